@@ -1,0 +1,7 @@
+Partial Class DsAuditoria
+
+    Partial Class TblAuditoriaDataTable
+
+    End Class
+
+End Class

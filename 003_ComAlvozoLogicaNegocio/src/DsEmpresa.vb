@@ -1,0 +1,2 @@
+Partial Class DsEmpresa
+End Class

@@ -1,0 +1,6 @@
+Partial Public Class DsEmpresaAuditoria
+    Partial Class TblEmpresaAuditoriaRow
+
+    End Class
+
+End Class

@@ -1,0 +1,6 @@
+Partial Class DsEmpresaXAuditar
+    Partial Public Class TblEmpresaXAuditarRow
+
+    End Class
+
+End Class

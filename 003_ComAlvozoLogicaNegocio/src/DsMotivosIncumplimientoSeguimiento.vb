@@ -1,0 +1,3 @@
+Partial Class DsMotivosIncumplimientoSeguimiento
+
+End Class

@@ -1,0 +1,11 @@
+Namespace MaquinaDeEstados
+Public Enum EstadoPosible
+    ''' <summary>
+    ''' Zero is the default of an unset EstadoPosible variable.
+    ''' </summary>
+    Indefinido = 0
+    Pendiente = 1
+    EnEstudio = 2
+    Terminado = 3
+End Enum
+End Namespace

@@ -1,0 +1,14 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class AlcancePruebaSustantiva
+
+    '''<summary>
+    '''Control rvAlcancePruebaSustantiva.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificaciones, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvAlcancePruebaSustantiva As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

@@ -1,0 +1,22 @@
+Imports Com.Alvozo.Reportes
+
+Public Class AlcancePruebaSustantiva
+    Inherits System.Web.UI.Page
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not Page.IsPostBack Then
+            Dim reporte As Com.Alvozo.Reportes.AlcancePruebaSustantiva = CType(rvAlcancePruebaSustantiva.Report, Com.Alvozo.Reportes.AlcancePruebaSustantiva)
+
+            If Not IsNothing(Request("IdEmpresa")) Then
+                reporte.IdEmpresa = CInt(Request("IdEmpresa"))
+                reporte.IdEstudio = CInt(Request("IdEstudio"))
+                reporte.PageSettings.Landscape = True
+            End If
+
+            Dim mstDatos As EncabezadoAudap = CType(Master, EncabezadoAudap)
+            Dim strReturnTo As String = "?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & Request("idEstudio")
+            mstDatos.CargarMenu("0404", 6, strReturnTo, CInt(Request("IdEstudio")), CInt(Request("IdEmpresa")))
+            mstDatos.RutaPagina("0404070103", strReturnTo)
+        End If
+    End Sub
+End Class

@@ -1,0 +1,15 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class AvanceAuditoriaporAuditor
+
+    '''<summary>
+    '''Control rvAvanceAuditoriaporAuditor.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvAvanceAuditoriaporAuditor As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

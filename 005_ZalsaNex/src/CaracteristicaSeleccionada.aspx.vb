@@ -1,0 +1,19 @@
+Public Class CaracteristicaSeleccionada
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not Page.IsPostBack Then
+            Dim reporte As Com.Alvozo.Reportes.CaracteristicaSeleccionada = CType(rvCobit.Report, Com.Alvozo.Reportes.CaracteristicaSeleccionada)
+
+            If Not IsNothing(Request("IdEmpresa")) Then
+                reporte.IdEmpresa = CInt(Request("IdEmpresa"))
+                reporte.IdEstudio = CInt(Request("IdEstudio"))
+            End If
+
+            Dim mstDatos As EncabezadoAudap = CType(Master, EncabezadoAudap)
+            Dim strReturnTo As String = "?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & Request("idEstudio")
+            mstDatos.CargarMenu("0404", 6, strReturnTo, CInt(Request("IdEstudio")), CInt(Request("IdEmpresa")))
+            mstDatos.RutaPagina(Request("id"), strReturnTo)
+        End If
+    End Sub
+End Class

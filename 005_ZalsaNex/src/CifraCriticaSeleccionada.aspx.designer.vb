@@ -1,0 +1,14 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class CifraAmenazaSeleccionada
+
+    '''<summary>
+    '''Control rvCifraAmenazaSeleccionada.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificaciones, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvCifraAmenazaSeleccionada As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

@@ -1,0 +1,14 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class ControlesAVerificar
+
+    '''<summary>
+    '''Control rvControlesAVerificar.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvControlesAVerificar As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

@@ -1,0 +1,23 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class ControlesSeleccionadosxTecnicaSeleccionada
+
+    '''<summary>
+    '''Control rvControlesAVerificar.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvControlesAVerificar As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    '''<summary>
+    '''Control lblNoInfo.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblNoInfo As Global.System.Web.UI.WebControls.Label
+End Class

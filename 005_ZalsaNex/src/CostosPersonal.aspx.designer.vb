@@ -1,0 +1,15 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class CostosPersonal
+
+    '''<summary>
+    '''Control rvCostosPersonal.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvCostosPersonal As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

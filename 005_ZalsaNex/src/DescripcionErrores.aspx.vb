@@ -1,0 +1,8 @@
+Public Class DescripcionErrores
+  Inherits System.Web.UI.Page
+
+  Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+      Throw New ArgumentException()
+  End Sub
+
+End Class

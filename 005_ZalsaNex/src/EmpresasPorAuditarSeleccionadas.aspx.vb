@@ -1,0 +1,28 @@
+Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.AccesoDatosImpl.SistemaGestionRiesgos
+Imports Com.Alvozo.Reportes
+Public Class EmpresasporAuditarSeleccionadas
+    Inherits BasePage
+
+    Private idEmpresa As Integer
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack Then
+            Dim Encabezado As EncabezadoAudap = Master
+            Dim parametros As String = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
+            Encabezado.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
+            Encabezado.RutaPagina("0402010301", parametros)
+            If Not IsNothing(Request("IdEmpresa")) Then
+                idEmpresa = Request("IdEmpresa")
+            End If
+        End If
+
+        Dim Reporte As Com.Alvozo.Reportes.EmpresasporAuditarSeleccionadas = CType(Me.rvRespuestaFactor.Report, Com.Alvozo.Reportes.EmpresasporAuditarSeleccionadas)
+        If Not IsNothing(Request("IdEmpresa")) Then
+            Reporte.IdEmpresa = Request("IdEmpresa")
+            Reporte.AnnoFiscal = Request("PeriodoFiscal")
+            idEmpresa = Request("IdEmpresa")
+
+        End If
+    End Sub
+End Class

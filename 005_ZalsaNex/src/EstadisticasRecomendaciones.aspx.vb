@@ -1,0 +1,73 @@
+Imports System.Web.UI.WebControls
+Imports Com.Alvozo
+Imports Com.Alvozo.AccesoDatosImpl
+
+Public Class EstadisticasRecomendaciones
+    Inherits BasePage
+    Public Shared idEmpresa As Integer
+    Public Shared idEstudio As Integer
+    Protected Sub MenuPestanas_MenuItemClick(ByVal sender As Object, ByVal e As MenuEventArgs) Handles MenuPestanas.MenuItemClick
+        mvEnvioAlertas.ActiveViewIndex = Integer.Parse(e.Item.Value)
+        For i As Integer = 0 To MenuPestanas.Items.Count - 1
+            If i = e.Item.Value Then
+                If e.Item.Value = 0 Then MenuPestanas.Items(i).Selectable = False
+                If e.Item.Value = 1 Then MenuPestanas.Items(i).Selectable = False
+                If e.Item.Value = 2 Then MenuPestanas.Items(i).Selectable = False
+
+
+            Else
+                MenuPestanas.Items(i).Selectable = True
+                lblExito.Visible = False
+
+            End If
+
+        Next
+    End Sub
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not Page.IsPostBack Then
+            MenuPestanas.Items(0).Selected = True
+            MenuPestanas.StaticSelectedStyle.BorderColor = Drawing.Color.Black
+            MenuPestanas.DynamicSelectedStyle.BorderColor = Drawing.Color.Black
+            MenuPestanas.DynamicSelectedStyle.BorderStyle = BorderStyle.Solid
+            MenuPestanas.StaticSelectedStyle.BorderStyle = BorderStyle.Solid
+        End If
+        If IsPostBack = False Then
+            Dim paginaMaestra As EncabezadoAudap = Me.Master
+            Dim rutaparametros As String = "?idEmpresa=" + Request("IdEmpresa") + "&idUsuario=" + Request("idUsuario")
+            paginaMaestra.CargarMenu("00", 0, rutaparametros, Request("idEstudio"), Request("IdEmpresa"))
+            paginaMaestra.RutaPagina("0404", rutaparametros)
+
+            If Not IsNothing(Request("IdEmpresa")) Then
+                idEmpresa = Request("IdEmpresa")
+                CargarNombreEmpresa(idEmpresa)
+
+            End If
+        End If
+        validarPermisos()
+    End Sub
+    Sub validarPermisos()
+        Dim daousuario As ConfiguracionEmpresa.DaoUsuario
+        daousuario = New ConfiguracionEmpresa.DaoUsuario
+        Dim dt As DataSet
+
+        dt = daousuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        If dt.Tables(0).Rows.Count = 0 Then
+            Response.Redirect("~/Public/SinPermisos.aspx")
+        End If
+        Dim perfil As Object = dt.Tables(0).Rows(0)("idPerfil")
+        Dim esPerfilAutorizado As Boolean = If(perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17, True, False)
+    End Sub
+    Private Sub CargarNombreEmpresa(empresaId As Integer)
+        Dim _serv As LogicaNegocio.Configuracion.IConfiguracionEmpresa
+        _serv = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.ConfiguracionEmpresa)
+        Dim dao As New AccesoDatosImpl.ConfiguracionEmpresa.DaoEmpresa
+        Dim ds As LogicaNegocio.DsEmpresa = _serv.CargarEmpresa(empresaId)
+        Dim Ejemplo As Integer = dao.EmpresaEjemplo(empresaId)
+        If Ejemplo > 0 Then
+            lblNombreEmpresa.Text = ds.TblEmpresa(0).nombreEmpresa & "-" & String.Format(GetGlobalResourceObject("Idioma", "lblEjemplo"))
+        Else
+            lblNombreEmpresa.Text = ds.TblEmpresa(0).nombreEmpresa
+        End If
+
+    End Sub
+End Class

@@ -1,0 +1,11 @@
+Partial Public Class InFormeCumplimientoporAreaConsolidadoEjecutivo
+
+    '''<summary>
+    '''rvInformeControlInternoDetallado control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvInformeControlInternoDetallado As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

@@ -1,0 +1,35 @@
+Imports Com.Alvozo.Comunes.Utilidades
+Imports Com.Alvozo.Reportes
+Imports Com.Alvozo.Comunes.Constantes
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocioImpl
+
+Public Class InFormeCumplimientoporAreaConsolidadoEjecutivo
+    Inherits BasePage
+
+    Private idEmpresa As Integer
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack Then
+            Dim pagina As EncabezadoAudap = Master
+            Dim parametros As String = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario")
+            pagina.CargarMenu("0404", 8, parametros, Request("idEstudio"), Request("IdEmpresa"))
+            pagina.RutaPagina("0404060403", parametros)
+            If (Not IsNothing(Request("IdEmpresa"))) Then
+                idEmpresa = CInt(Request("IdEmpresa"))
+            End If
+        End If
+        Dim reporte As Com.Alvozo.Reportes.InFormeCumplimientoporAreaConsolidadoEjecutivo = rvInformeControlInternoDetallado.Report
+        If (Not IsNothing(Request("IdEmpresa"))) Then
+            reporte.IdEmpresa = Request("IdEmpresa")
+            reporte.IdEstudio = Request("idEstudio")
+            reporte.IdEtapa = Left(Request("id"), 6)
+            reporte.NivelInforme = "AC"
+            reporte.IdSitioSeleccionado = 0
+            reporte.IdEstudioArea = 0
+            reporte.EjecutivooDetallado = "E"
+            reporte.IdFechaCorte = 0
+            reporte.PageSettings.Landscape = True
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,11 @@
+Partial Public Class InformeCobit
+
+    '''<summary>
+    '''Control rvInforme.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvInforme As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

@@ -1,0 +1,24 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class MotivosIncumplimientoporSitio
+
+    '''<summary>
+    '''Control rvMotivos.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Modificar la declaración del campo al generador de código.
+    '''</remarks>
+    Protected WithEvents rvMotivos As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    '''<summary>
+    '''Control lblNoInfo.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Modificar la declaración del campo al generador de código.
+    '''</remarks>
+    Protected WithEvents lblNoInfo As Global.System.Web.UI.WebControls.Label
+End Class

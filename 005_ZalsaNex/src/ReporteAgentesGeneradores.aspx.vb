@@ -1,0 +1,26 @@
+Imports Com.Alvozo.Reportes
+Imports LogicaNegocio
+
+Public Class ReporteAgentesGeneradores
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack Then
+            Dim rep As Com.Alvozo.Reportes.ReporteAgentesGeneradores = CType(rvAgentesGeneradores.Report, Com.Alvozo.Reportes.ReporteAgentesGeneradores)
+            If Not IsNothing(Request("IdEmpresa")) Then
+                rep.IdEmpresa = Request("IdEmpresa")
+            End If
+            'Cargar el encabezado
+            Dim audap As EncabezadoAudap = Me.Master
+            Dim url As String = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario")
+            If String.IsNullOrEmpty(Request("mod")) Then
+                audap.CargarMenu("0403", 8, url, 0, Request("IdEmpresa"))
+                audap.RutaPagina("0403020207", url)
+            Else
+                audap.CargarMenu("0404", 6, url, Request("idEstudio"), Request("IdEmpresa"))
+                audap.RutaPagina("04040305", url)
+            End If
+
+        End If
+    End Sub
+End Class

@@ -1,0 +1,27 @@
+Imports Com.Alvozo.Reportes
+Imports LogicaNegocio
+
+Public Class ReporteAmenazas
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack Then
+            Dim rep As Com.Alvozo.Reportes.ReporteAmenazas = CType(rvAmenazas.Report, Com.Alvozo.Reportes.ReporteAmenazas)
+            If Not IsNothing(Request("IdEmpresa")) Then
+                rep.IdEmpresa = Request("IdEmpresa")
+            End If
+            'Cargar el encabezado
+            Dim audap As EncabezadoAudap = Me.Master
+            Dim url As String = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario")
+            If String.IsNullOrEmpty(Request("mod")) Then
+                audap.CargarMenu("0403", 8, url, 0, Request("IdEmpresa"))
+                audap.RutaPagina("0403020203", url)
+            Else
+                audap.CargarMenu(IIf(Request("mod") = "ar", "0404", ""), 6, url, Request("idEstudio"), Request("idEmpresa"))
+                audap.RutaPagina(IIf(Request("mod") = "ar", "04040304", ""), url)
+            End If
+
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,21 @@
+Imports Com.Alvozo.Reportes
+Imports LogicaNegocio
+
+Public Class ReporteAreasOrganizacionales
+    Inherits BasePage
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack Then
+            Dim rep As Com.Alvozo.Reportes.ReporteAreasOrganizacionales = CType(rvAreasOrganizacionales.Report, Com.Alvozo.Reportes.ReporteAreasOrganizacionales)
+            If Not IsNothing(Request("IdEmpresa")) Then
+                rep.IdEmpresa = Request("IdEmpresa")
+            End If
+
+            'Cargar el encabezado
+            Dim audap As EncabezadoAudap = Me.Master
+            Dim url As String = "?idEmpresa=" & Request("IdEmpresa") & "&idUsuario=" & Request("idUsuario")
+            audap.CargarMenu("0403", 8, url, 0, Request("IdEmpresa"))
+            audap.RutaPagina("0403020105", url)
+        End If
+    End Sub
+End Class

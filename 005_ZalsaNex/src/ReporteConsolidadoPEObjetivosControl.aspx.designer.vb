@@ -1,0 +1,14 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class ReporteConsolidadoPEObjetivosControl
+
+    '''<summary>
+    '''rvHallazgos control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvHallazgos As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

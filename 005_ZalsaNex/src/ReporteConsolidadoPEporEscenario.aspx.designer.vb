@@ -1,0 +1,14 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class ReporteConsolidadoPEporEscenario
+
+    '''<summary>
+    '''Control rvHallazgos.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvHallazgos As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

@@ -1,0 +1,15 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class ReporteFuncionarios
+
+    '''<summary>
+    '''Control rvFuncionarios.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvFuncionarios As Global.Telerik.ReportViewer.WebForms.ReportViewer
+End Class

@@ -1,0 +1,20 @@
+Partial Public Class ReporteListarMotivosIncumplimientoE8
+
+    '''<summary>
+    '''Control rvListaMotivosE6.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvListaMotivosE6 As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    '''<summary>
+    '''Control lblNoInfo.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblNoInfo As Global.System.Web.UI.WebControls.Label
+End Class

@@ -1,0 +1,20 @@
+Imports Com.Alvozo.Reportes
+
+Public Class ReporteOficinas
+    Inherits BasePage
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Not IsPostBack Then
+            Dim rpt As Com.Alvozo.Reportes.ReporteOficinas = rvReporteOficinas.Report
+            If Not IsNothing(Request("IdEmpresa")) Then
+                rpt.IdEmpresa = Request("IdEmpresa")
+            End If
+            If Not IsNothing(Request("IdArea")) Then
+                rpt.IdArea = Request("IdArea")
+            End If
+            Dim encabezado = CType(Me.Master, EncabezadoAudap)
+            Dim vinculo As String = "?idEmpresa=" + Request("IdEmpresa") + "&idUsuario=" + Request("idUsuario")
+            encabezado.CargarMenu("0403", 8, vinculo, 0, Request("IdEmpresa"))
+            encabezado.RutaPagina("0403020105", vinculo)
+        End If
+    End Sub
+End Class

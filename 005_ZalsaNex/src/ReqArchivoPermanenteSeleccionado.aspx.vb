@@ -1,0 +1,82 @@
+Imports Com.Alvozo.Comunes
+Imports Telerik.Reporting
+Imports Telerik.ReportViewer.Common
+Imports System
+Imports Telerik.Reporting.Processing
+Imports Com.Alvozo.Reportes
+
+Public Class ReqArchivoPermanenteSeleccionado
+    Inherits BasePage
+#Region "Variables"
+    Private idEmpresa As Integer
+    Private db As Com.Alvozo.AccesoDatos.IDataBase
+    Private daoEstudio As New Com.Alvozo.AccesoDatosImpl.SistemaGestionRiesgos.DaoEstudio
+    Private Tipoestudio As Com.Alvozo.LogicaNegocio.DsEstudio
+#End Region
+
+#Region "Métodos"
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim Reporte As Com.Alvozo.Reportes.ReqArchivoPermanenteSeleccionado
+
+        If Not IsPostBack Then
+
+            'Variable que contendra los parametros a pasar al menu
+            Dim parametros As String
+            Dim ObjMaster As EncabezadoAudap
+
+            'asignamos el master
+            ObjMaster = DirectCast(Master, EncabezadoAudap)
+
+            'Cargamos los parametros que debe de llevar el menu
+            parametros = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario")
+
+            'Cargamos el menu
+            ObjMaster.CargarMenu("0404", Constantes.AplicacionEB.AuditorOperativo, parametros, CType(Request("idEstudio"), Integer), CType(Request("IdEmpresa"), Integer))
+
+            'Cargamos la ruta de la pagina
+            ObjMaster.RutaPagina("0404020101", parametros)
+
+            If Not IsNothing(Request("IdEmpresa")) Then
+                idEmpresa = CType(Request("IdEmpresa"), Integer)
+            End If
+        End If
+
+        Reporte = DirectCast(rvReqArchivoPermanenteSeleccionado.Report, Com.Alvozo.Reportes.ReqArchivoPermanenteSeleccionado)
+
+        If Not IsNothing(Request("IdEmpresa")) Then
+
+            db = Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio _
+            (Com.Alvozo.AccesoDatos.LocalizadorAccesoDatos.DataBase)
+            Tipoestudio = daoEstudio.ConsultarDatosPoridEstudio(CType(Request("idEstudio"), Integer), db)
+
+            'Cargamos los parametros del reporte
+            Reporte.IdEmpresa = CType(Request("IdEmpresa"), Integer)
+            Reporte.IdEstudio = CType(Request("idEstudio"), Integer)
+            Reporte.IdTipoAuditoria = Tipoestudio.TblEstudio(0).idTipoEstudio
+
+            idEmpresa = CType(Request("IdEmpresa"), Integer)
+        End If
+
+        ExisteInfo(idEmpresa, CType(Request("idEstudio"), Integer))
+    End Sub
+
+    Protected Sub ExisteInfo(ByVal IdEmpresa As Integer, ByVal IdEstudio As Integer)
+        'Declaramos variables
+        Dim Reporte As Com.Alvozo.Reportes.ReqArchivoPermanenteSeleccionado
+        Dim existeinformacion As Boolean
+
+        'Asignamos el reporte a la variable
+        Reporte = DirectCast(rvReqArchivoPermanenteSeleccionado.Report, Com.Alvozo.Reportes.ReqArchivoPermanenteSeleccionado)
+        'llamammos la funcion que verifica si existe informacion
+        existeinformacion = Com.Alvozo.Reportes.ReqArchivoPermanenteSeleccionado.ExisteInfo(IdEmpresa, IdEstudio)
+
+        'si la funcion regresa false entonces no hay informacion
+        If existeinformacion = False Then
+            'ocultamos el Reporte mostrando el label
+            lblNoInfo.Visible = True
+            rvReqArchivoPermanenteSeleccionado.Visible = False
+        End If
+
+    End Sub
+#End Region
+End Class

@@ -1,0 +1,24 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class SitioPruebaSeleccionadoE6
+
+    '''<summary>
+    '''rvSitioPruebaSeleccionado control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents rvSitioPruebaSeleccionado As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    '''<summary>
+    '''lblNoInfo control.
+    '''</summary>
+    '''<remarks>
+    '''Auto-generated field.
+    '''To modify move field declaration from designer file to code-behind file.
+    '''</remarks>
+    Protected WithEvents lblNoInfo As Global.System.Web.UI.WebControls.Label
+End Class

@@ -1,0 +1,23 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class TecnicasSeleccionadas
+
+    '''<summary>
+    '''Control rvTecnicasSeleccionadas.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificaciones, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents rvTecnicasSeleccionadas As Global.Telerik.ReportViewer.WebForms.ReportViewer
+
+    '''<summary>
+    '''Control lblNoInfo.
+    '''</summary>
+    '''<remarks>
+    '''Campo generado automáticamente.
+    '''Para modificaciones, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
+    '''</remarks>
+    Protected WithEvents lblNoInfo As Global.System.Web.UI.WebControls.Label
+End Class

@@ -1,0 +1,2 @@
+Partial Class ReporteSegmentos
+End Class
