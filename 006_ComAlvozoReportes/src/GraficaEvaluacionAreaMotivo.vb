@@ -149,7 +149,7 @@ Partial Public Class GraficaEvaluacionAreaMotivo
         ' Total is the sum of Veces over every row returned, so the percentages add up to about
         ' 100.
         Total = Total + CInt(tabla.Tables(0).Compute("sum(Veces)", "").ToString)
-        For Each row As Data.DataRow In tabla.Tables(0).Rows
+        For Each row As System.Data.DataRow In tabla.Tables(0).Rows
             ' Each slice is the reason's share of Total, rounded to two decimals, for example 3 of
             ' 8 gives 37.5. The returned table must already have a "porcentaje" column to hold it.
             row.Item("porcentaje") = CDec(Format(row("Veces") * 100 / Total, "#,##0.00"))

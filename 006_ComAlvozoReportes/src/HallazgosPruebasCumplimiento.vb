@@ -476,7 +476,7 @@ Partial Public Class HallazgosPruebasCumplimiento
     Public Shared Function Licencia() As String
         Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim dao As New ConfiguracionEmpresa.DaoEmpresa
-        Dim ds As Data.DataSet
+        Dim ds As System.Data.DataSet
 
         ds = dao.LicenciaAdquirida()
 

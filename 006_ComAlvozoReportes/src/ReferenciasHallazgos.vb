@@ -181,8 +181,8 @@ Public Class ReferenciasHallazgos
     ''' </summary>
     Protected Sub referenciasdelosHallazgos_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
         Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
-        Dim dsReferenciasHallazgos As Data.DataSet
-        Dim dtReferenciasHallazgos As Data.DataTable
+        Dim dsReferenciasHallazgos As System.Data.DataSet
+        Dim dtReferenciasHallazgos As System.Data.DataTable
 
         Dim IdEmpresa, IdEstudio, IdHallazgo As String
 

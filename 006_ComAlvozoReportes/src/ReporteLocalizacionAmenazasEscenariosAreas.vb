@@ -103,7 +103,7 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosAreas
         Dim ds = servicioEtapaTres.ConsultarAreasPorIdEstudioQuePasanDeEtapaTresEnAdelante(IdEstudio)
         Dim tablaEscenario = servicioEtapaTres.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(IdEstudio)
 
-        Dim dt As System.Data.DataTable = New Data.DataTable
+        Dim dt As System.Data.DataTable = New System.Data.DataTable
         Dim col1, col2 As Type
         col1 = Type.GetType("System.Int32")
         col2 = Type.GetType("System.String")
@@ -170,7 +170,7 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosAreas
         ' rendered.
         Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
         ' The table name "Table" must equal DataMember below.
-        dtTablePrincipal = New Data.DataTable("Table")
+        dtTablePrincipal = New System.Data.DataTable("Table")
         dtTablePrincipal.Merge(dt)
         processingReport.DataMember = "Table"
         processingReport.DataSource = dtTablePrincipal

@@ -159,7 +159,7 @@ Partial Public Class ReportePriorizacionProcesosPorNivelSeg
         Dim consultaFactoresPorProceso As DsFactorRiesgoProcesoAuditado = plan.ConsultarFactoresRiesgoPorProcesoPeso(IdTipoAuditoria, IdTrabajoAuditoria, AnnoFiscal, IdEmpresa)
         ' The rows are copied into a table named "Table". DataMember below must use that same
         ' name.
-        Dim dtFactoresRiesgoPorProceso As DataTable = New Data.DataTable("Table")
+        Dim dtFactoresRiesgoPorProceso As DataTable = New System.Data.DataTable("Table")
         dtFactoresRiesgoPorProceso.Merge(consultaFactoresPorProceso.TblFactorRiesgoProceso)
         processingReport.DataMember = "Table"
         processingReport.DataSource = dtFactoresRiesgoPorProceso

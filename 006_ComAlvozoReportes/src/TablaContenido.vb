@@ -274,7 +274,7 @@ Public Class TablaContenido
         Return My.Resources.Idioma.FechaReporte
     End Function
     Public Shared Function Licencia() As String
-        Dim odsLicencia As Data.DataSet
+        Dim odsLicencia As System.Data.DataSet
         Dim DaoConfiguracionArchivos As IConfiguracionEmpresa
         DaoConfiguracionArchivos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim DaoConfiguracionEmpresa As DaoEmpresa = New DaoEmpresa()

@@ -187,7 +187,7 @@ Public Class audPlaneacionAuditoria
     End Function
     'fin
     'Inicio
-    Public Function ConsultarFactoresRiesgoPorTipoAuditorias(ByVal idTipoAuditoria As Integer, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As Com.Alvozo.LogicaNegocio.DsFactorRiesgoTipoAuditoria Implements LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria.ConsultarFactoresRiesgoPorTipoAuditoria
+    Public Function ConsultarFactoresRiesgoPorTipoAuditorias(ByVal idTipoAuditoria As Integer, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As Com.Alvozo.LogicaNegocio.DsFactorRiesgoTipoAuditoria Implements LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria.ConsultarFactoresRiesgoPorTipoAuditorias
         ' The class method name ends in "Auditorias", but through Implements it serves the
         ' three-argument ConsultarFactoresRiesgoPorTipoAuditoria of the interface. Callers using
         ' the interface see only the interface name.
@@ -558,7 +558,7 @@ Public Class audPlaneacionAuditoria
     'fin
     'fin
     'inicio
-    Public Function GuardarTrabajoAuditoria(ByVal TrabajoAuditoria As Com.Alvozo.LogicaNegocio.DsTrabajosAuditoria)
+    Public Function GuardarTrabajoAuditoria(ByVal TrabajoAuditoria As Com.Alvozo.LogicaNegocio.DsTrabajosAuditoria) Implements LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria.GuardarTrabajoAuditoria
         ' This member has no Implements clause and no declared return type, so it is reachable
         ' only through the class type and returns Object.
         Return audGestorPlanAnualAuditoria.getInstance.GuardarTrabajoAuditoria(TrabajoAuditoria)

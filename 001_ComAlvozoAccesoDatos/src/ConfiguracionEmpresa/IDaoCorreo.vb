@@ -24,5 +24,10 @@ Namespace ConfiguracionEmpresa
         ''' connection.
         ''' </summary>
         Sub EliminarCorreo(ByVal id As Integer, ByVal db As IDataBase)
+        Function AgregaContacto(ByVal idEmpresa As Integer, ByVal Contacto As String, ByVal Telefonos As String, ByVal Cargo As String) As Integer
+        Function ActualizaContacto(ByVal id As Integer, ByVal Contacto As String, ByVal Telefonos As String, ByVal Cargo As String) As Integer
+        Function EliminaContacto(ByVal id As Integer) As Integer
+        Function ConsultaContactoPorEmpresa(ByVal idEmpresa As Integer) As DataSet
+        Function ConsultaContactoPorContacto(ByVal id As Integer) As DataSet
     End Interface
 End Namespace

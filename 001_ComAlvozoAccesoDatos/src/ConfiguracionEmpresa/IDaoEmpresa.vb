@@ -49,5 +49,8 @@ Namespace ConfiguracionEmpresa
 
         Function ConsultarEmpresaE1() As DsEmpresa
 
+        Function LicenciaAdquirida() As System.Data.DataSet
+        Function EmpresaRelacionada(ByVal idUsuario As Object) As DataSet
+        Function EmpresaEjemplo(ByVal idEmpresa As Integer) As String
     End Interface
 End Namespace

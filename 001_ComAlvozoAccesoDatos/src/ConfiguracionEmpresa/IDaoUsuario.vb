@@ -24,5 +24,17 @@ Namespace ConfiguracionEmpresa
 
         Function ConsultarPerfiles() As DsPerfil
 
+        Function ConsultarUsuarioPorCedula(ByVal cedula As String) As DataSet
+        Function EliminarUsuarioEstudio(ByVal idUsuario As Integer, ByVal idEmpresa As String) As Integer
+        Function InsertarUsuarioEstudio(ByVal idUsuario As Integer, ByVal idEmpresa As Integer, ByVal idPerfil As Integer, ByVal idEstudio As String) As Integer
+        Function ActualizarUsuarioEstudio(ByVal idUsuarioEstudio As Integer, ByVal idEmpresa As Integer, ByVal idPerfil As Integer, ByVal idEstudio As String) As Integer
+        Function ConsultarUsuarioEstudio(ByVal idUsuario As String, ByVal idEmpresa As String, ByVal idPerfil As String) As System.Data.DataSet
+        Function PermisoUsuario(ByVal idUsuario As Integer) As DsPermisoUsuario
+        Function PerfilUsuario(ByVal idUsuario As Integer, ByVal idEmpresa As Integer, ByVal idEstudio As Integer) As DataSet
+        Function ConsultarUsuarioEstudio(ByVal idUsuario As String, ByVal idEmpresa As String) As System.Data.DataSet
+        Function ConsultarUsuarioPorId(ByVal idUsuario As String) As System.Data.DataSet
+        Function ConsultarUsuarioyCargoPorId(ByVal idUsuario As String) As System.Data.DataSet
+        Function ConsultarSuscriptor(ByVal usuario As String) As System.Data.DataSet
+        Sub AgragaSuscripcionAcceso(ByVal idSuscriptor As Integer, ByVal pc As String)
     End Interface
 End Namespace

@@ -23,6 +23,7 @@ Namespace SistemaGestionRiesgos
 
         Sub EliminarIncidenteSeguridad(ByVal id As Integer, ByVal db As IDataBase)
 
+        Function ConsultarIncidenteSeguridadPorDescripcion(ByVal descripcionIncidente As String, ByVal idEstudioAmenaza As Integer) As Com.Alvozo.LogicaNegocio.DsIncidenteSeguridad
     End Interface
 
 End Namespace

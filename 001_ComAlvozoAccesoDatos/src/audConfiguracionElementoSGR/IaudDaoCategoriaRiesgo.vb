@@ -31,5 +31,8 @@ Public Interface IaudDaoCategoriaRiesgo
     ''' </summary>
     Sub ActualizarSaldoProvisionDeCategoria(ByVal idCategoriaRiesgo As Integer, ByVal saldoProvision As Decimal)
 
+    Sub EliminarCategoriaRiesgoSeleccionada(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer, ByVal idModuloPlaneacion As Integer, Optional ByVal idCategoria As String = "")
+    Function InsertarCategoria(ByVal Categoria As DsCategoriaRiesgo.TblCategoriaRiesgoRow) As Integer
+    Function ConsultarCategoriaRiesgoPoridEmpresaparaSeleccionar(ByVal idEmpresa As Integer, ByVal annofiscal As Integer, ByVal moduloplaneacion As Integer) As Com.Alvozo.LogicaNegocio.DsCategoriaRiesgo
 End Interface
 End Namespace

@@ -12,5 +12,12 @@ Public Interface IaudDaoEmpresa
     ''' Filters by company and fiscal year, both Integer.
     ''' </summary>
     Function ReporteEmpresasAuditadasPorEntidad(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As DsEmpresaXAuditar
+    Function ConsultarNombreEmpresaporNombreyId(ByVal nombreEmpresa As String, ByVal idEmpresa As Integer) As DsEmpresa
+    Function ConsultarNombreEmpresa(ByVal nombreEmpresa As String) As DsEmpresa
+    Function GuardarEmpresa(ByVal empresa As DsEmpresa) As Integer
+    Function ConsultarEmpresasporAuditar(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As DsEmpresa
+    Function EliminarEmpresasSeleccionadas(ByVal IdEmpresa As Integer, ByVal annofiscal As Integer, ByVal IdEmpresaSeleccionada As Integer) As Integer
+    Function GuardarEmpresasSeleccionadas(ByVal fila As DsEmpresa.TblEmpresaRow, ByVal annoFiscal As Integer) As Integer
+    Function ReporteEmpresasAuditadasPorEntidadSeleccionadas(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As DsEmpresaXAuditar
 End Interface
 End Namespace

@@ -22,5 +22,8 @@ Public Interface IaudDaoModeloRiesgo
     ''' Returns an Integer and takes the caller's IDataBase.
     ''' </summary>
     Function GuardarModeloRiesgo(ByVal modeloRiesgo As DsModeloRiesgo, ByVal db As IDataBase) As Integer
+    Function ConsultarCategoriasAsociadasAModeloDeRiesgoPlaneacion(idEmpresa As Integer, annofiscal As Integer, moduloPlaneacion As Integer, Optional idCategoria As String = "") As DsCategoriaRiesgo
+    Function ConsultarCategoriasAsociadasAModeloDeRiesgoPlaneacionInterna(idEmpresa As Integer, annofiscal As Integer, moduloPlaneacion As Integer) As DsCategoriaRiesgo
+    Function ConsultarOpcionesModelosRiesgoParaEmpresaPlaneacion(idEmpresa As Integer, annoFiscal As Integer, moduloPlaneacion As Integer) As DsModeloRiesgo
 End Interface
 End Namespace

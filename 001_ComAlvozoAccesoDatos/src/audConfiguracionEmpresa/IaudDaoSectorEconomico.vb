@@ -13,5 +13,7 @@ Public Interface IaudDaoSectorEconomico
     ''' </summary>
     Function GuardarSectorEconomico(ByVal sectorE As DsSectorEconomico, ByVal db As IDataBase)
     Function ConsultarSectoresEconomicosAuditadosPorEmpresa(ByVal idEmpresa As Integer) As DsSectorEconomico
+    Function ConsultarSectorPlaneacionExternasPrograma(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As Com.Alvozo.LogicaNegocio.DsSectorEconomico
+    Function ConsultarSectorPlaneacionExternas(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As Com.Alvozo.LogicaNegocio.DsSectorEconomico
 End Interface
 End Namespace

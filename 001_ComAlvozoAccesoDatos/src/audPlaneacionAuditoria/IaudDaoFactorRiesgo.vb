@@ -73,5 +73,8 @@ Namespace audPlaneacionAuditoria
         Sub EliminarFactorRiesgoporEmpresayTipoAuditoria(ByVal idEmpresa As Integer, ByVal idTipoAuditoria As Integer, ByVal annoFiscal As Integer)
         Function InsertarFactorTipoAuditoriaClase(ByVal idfactorRiesgo As Int32, ByVal idTipoAuditoria As Int32)
         Function InsertarFactorSectorClase(ByVal idfactorRiesgo As Int32, ByVal idSector As Int32)
+        Sub EliminarFactorRiesgoTipoauditoriaclase(idFactorRiesgo As Integer, idSector As Integer)
+        Sub EliminarFactorRiesgoSectorClase(idFactorRiesgo As Integer, idSector As Integer)
+        Sub EliminarRespuestasFactorRiesgo(idFactorRiesgo As Integer)
     End Interface
 End Namespace

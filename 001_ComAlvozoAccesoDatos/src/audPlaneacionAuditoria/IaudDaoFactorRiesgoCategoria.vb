@@ -35,6 +35,7 @@ Namespace audPlaneacionAuditoria
         ''' </summary>
         Function GuardarImpactoFactorEnCategoria(ByVal idFactorRiesgoCategoria As Int32, ByVal expoRiesgo As Decimal, ByVal idSector As Int32, ByVal annoFiscal As Int32, ByVal idEmpresaAuditora As Int32) As Int32
         Function ConsultarPesoCategoriaPorIdCategoriaAndIdFactorRiesgoAndModelo(ByVal idCategoriaRiesgo As Int32, ByVal idFactorRiesgo As Int32, ByVal idModRiesgo As Int32, ByVal idSector As Int32, ByVal annoFiscal As Int32, ByVal idEmpresaAuditora As Int32) As Int32
+        Function ConsultarPesoCategoriaPorTipoAuditoria(ByVal idTipoAuditoria As Integer, ByVal annoFiscal As Integer, ByVal idEmpresa As Integer, Optional ByVal idFactor As String = "", Optional ByVal idCategoria As String = "") As LogicaNegocio.DsFactorRiesgoCategoriaProceso
     End Interface
 
 End Namespace

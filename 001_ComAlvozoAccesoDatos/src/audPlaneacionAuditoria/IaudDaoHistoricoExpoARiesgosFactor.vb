@@ -42,6 +42,17 @@ Namespace audPlaneacionAuditoria
         Function ObtenerRankingFactorPorExpoARiesgo(ByVal idFactorRiesgo As Int32, ByVal idEmpresa As Int32, ByVal idPlanAnualAuditoria As Int32, ByVal idEmpresaAuditora As Int32) As Int32
         Function ConsultarPonderacionFactoresDescParaReporte(ByVal IdEmpresa As Int32, ByVal IdPlanAnualAuditoria As Int32, ByVal idEmpresaAuditora As Int32) As DsHistoricoExpoARiesgosFactor
         Function ObtenerImpactosFactorPorExpoARiesgo(ByVal idFactorRiesgo As Int32, ByVal idEmpresa As Int32, ByVal idPlanAnualAuditoria As Int32, ByVal idEmpresaAuditora As Int32) As Decimal
+        Function ConsultarPriorizacionporEmpresaExternas(ByVal idEmpresaAuditada As Integer, ByVal idEmpresaAuditora As Integer, ByVal idSector As Integer, ByVal AnnoFiscal As Integer) As System.Data.DataSet
+        Function ConsultarPriorizacionporCategoriaExternas(ByVal idCategoriaRiesgo As Integer, ByVal idEmpresaAuditora As Integer, ByVal idSector As Integer, ByVal AnnoFiscal As Integer) As System.Data.DataSet
+        Function ConsultarValoresMatrizPlanAnualporEmpresa(ByVal annoFiscal As Integer, ByVal idCategoria As Integer, ByVal idEmpresaporAuditar As Integer, ByVal idSector As Integer, ByVal idEmpresaAuditora As Integer) As DsHistoricoPlan
+        Function reporteConsultarValoresMatrizPlanAnualporEmpresa(ByVal annoFiscal As Integer, ByVal idSector As Integer, ByVal idEmpresaAuditora As Integer) As DsHistoricoPlan
+        Function reporteConsultarValoresMatrizPlanAnualporTrabajo(ByVal idTipoAuditoria As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As DsHistoricoPlan
+        Function SeleccionDeTrabajosporPrioridad(ByVal idTipoAuditoria As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As DsHistoricoPlan
+        Function reporteConsultarValoresMatrizPlanAnualporTrabajoycategoria(ByVal idTipoAuditoria As Integer, ByVal idCategoriaRiesgo As Integer, ByVal idTrabajoAuditoria As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As DsHistoricoPlan
+        Function reporteConsultarValoresMatrizEspecificoPlanAnualporcategoriaRiesgo(ByVal idTipoAuditoria As Integer, ByVal idCategoriaRiesgo As Integer, ByVal idTrabajoAuditoria As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As DsHistoricoPlan
+        Function reporteExpoRiesgosporEmpresa(ByVal annoFiscal As Integer, ByVal idCategoriaRiesgo As Integer, ByVal idSector As Integer, ByVal idEmpresaAuditora As Integer, ByVal idEmpresa As Integer) As DsHistoricoPlan
+        Function reporteConsultarValoresMatrizPlanAnualporEmpresaycategoria(ByVal annoFiscal As Integer, ByVal idCategoriaRiesgo As Integer, ByVal idSector As Integer, ByVal idEmpresaAuditora As Integer) As DsHistoricoPlan
+        Function MatrizPlanAnual(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer, ByVal idTrabajo As String) As System.Data.DataSet
     End Interface
 
 End Namespace

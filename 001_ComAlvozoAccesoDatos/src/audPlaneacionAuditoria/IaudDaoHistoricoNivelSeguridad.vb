@@ -20,6 +20,8 @@ Namespace audPlaneacionAuditoria
         Function ConsultarIdentificarNivelSeguridadPorRango(ByVal porcentaje As Decimal) As Int32
         Function ConsultarHistoricoNivelSeguridadPorEmpresaAuditoraAndSector(ByVal idEmpresa As Int32, ByVal idSector As Int32, ByVal annoFiscal As Int32) As DsHistoricoNivelSeguridad
         Function ConsultarHistoricoNivelSeguridadInterna(ByVal idTrabajo As Int32, ByVal idTipoAuditoria As Int32, ByVal annofiscal As Int32, ByVal idempresaAuditora As Int32) As DsHistoricoNivelSeguridad
+        Function InsertarHistoricoNivelSeguridad(ByVal historico As DsHistoricoNivelSeguridad) As Object
+        Function ActualizarHistoricoNivelSeguridad(ByVal historico As DsHistoricoNivelSeguridad) As Object
     End Interface
 
 End Namespace

@@ -21,5 +21,7 @@ Namespace audPlaneacionAuditoria
         ''' Returns Object, so callers must cast the result.
         ''' </summary>
         Function GuardarTrabajoAuditoria(ByVal trabajoAuditoria As DsTrabajosAuditoria, ByVal db As IDataBase) As Object
+        Function ConsultarAnnoFiscal(ByVal annofiscal As Integer) As DataSet
+        Function ConsultarResponsabilidadesAsignadasEnAuditorias() As DsResponsabilidad.TblResponsabilidadDataTable
     End Interface
 End Namespace

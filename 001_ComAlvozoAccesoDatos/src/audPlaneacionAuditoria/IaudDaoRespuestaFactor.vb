@@ -19,6 +19,7 @@ Namespace audPlaneacionAuditoria
         Function GuardarPesosRespuestaPorFactor(ByVal fila As DsRespuestaFactor.TblRespuestaFactorRow, ByVal db As IDataBase)
         Function ConsultarRespuestaFactorPorIdRespuestaFactor(ByVal idRespuestaFactor) As DsRespuestaFactor
         Function ConsultarPuntajeMaximoPosibleParaFactorUnicaRespuesta(ByVal idFactorRiesgo As Int32) As Int32
+        Function ConsultarRespuestaFactorPorIdfactor(ByVal idFactorriesgo As Object) As DsRespuestaFactor
     End Interface
 
 End Namespace

@@ -32,6 +32,9 @@ Namespace audPlaneacionAuditoria
         ''' year.
         ''' </summary>
         Function GuardarSeguimientoExternas(ByVal seguimiento As DsSeguimientoExternas, ByVal idEmpresaAuditora As Integer, ByVal annoFiscal As Integer) As Integer
+        Function reporteTotalcantidadTrabajoAuditoriaexternas(ByVal idempresa As Integer, ByVal annoFiscal As Integer, ByVal idempresaauditada As Integer) As Integer
+        Function reporteTotalcantidadTrabajoAuditoriainternas(ByVal idempresa As Integer, ByVal annoFiscal As Integer) As Integer
+        Function ConsultarSeguimientos(ByVal idTrabajo As Integer, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As LogicaNegocio.DsSeguimiento
     End Interface
 
 

@@ -30,6 +30,13 @@ Namespace audPlaneacionAuditoria
         Function ReporteTabajoAuditoria(ByVal idEmpresa As Integer, ByVal AnnoFiscal As Int32) As DataSet
 
 
+        Function ConsultarTrabajosAuditoriaseleccionadosparaplan(ByVal idTipoAuditoria As Integer, ByVal idEmpresa As Integer, ByVal AnnoFiscal As Integer) As DsTrabajosAuditoria
+        Function EliminarTrabajosSeleccionados(ByVal IdEmpresa As Integer, ByVal annofiscal As Integer, ByVal idTipoAuditoria As Integer, ByVal idTrabajoAuditoria As Integer) As Integer
+        Function GuardartrabajosSeleccionados(ByVal fila As DsTrabajosAuditoria.TblTrabajosAuditoriaRow, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As Integer
+        Function ConsultarTrabajosparamatriz(ByVal idTipoAuditoria As Integer, ByVal idEmpresa As Integer, ByVal AnnoFiscal As Integer) As DsTrabajosAuditoria
+        Function ConsultartrabajosSeleccionados(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As DsTrabajosAuditoria
+        Function ConsultaAuditoriaVigente(ByVal idEmpresa As Integer) As DataSet
+        Function ReporteTrabajoSeleccionado(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As DataSet
     End Interface
 
 End Namespace

@@ -54,6 +54,33 @@ Namespace audPlaneacionAuditoria
         ''' </summary>
         Function GuardarDatosbasicosTrabajoCandidatoAud(ByVal trabajo As DsTrabajoAudCandidato, ByVal db As IDataBase, ByVal annofiscal As Int32, ByVal idempresaAuditora As Int32) As Int32
         Function GuardarDatosbasicosTrabajoCandidatoAudInternas(ByVal trabajo As DsTrabajoAudCandidato, ByVal db As IDataBase, ByVal annofiscal As Int32, ByVal idempresaAuditora As Int32) As Int32
+        Function ConsultarCargosAuditoresPlaneacionporNivel(idNivel As String) As System.Data.DataSet
+        Function ConsultarNivelesAuditoresPlaneacion(Optional NumeroAuditores As String = "", Optional idNivel As String = "") As System.Data.DataSet
+        Function ConsultarEmpresasseleccionadasporplan(ByVal idSector As Integer, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As DsEmpresa
+        Function ConsultarEmpresasAuditadasPorEntidadAndSectorPriorizaparprograma(ByVal idSector As Integer, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As DsEmpresa
+        Function InsertarempresaAuditoriaSeleccionada(ByVal fila As DsEmpresaAuditoria.TblEmpresaAuditoriaRow) As Integer
+        Function ReporteConsultarresponsablesTrabajoCandidatoAuditoria(ByVal idEmpresa As Integer, annoFiscal As Integer, idEmpresaAuditora As Integer) As DsTrabajoAudCandidato
+        Function ReporteConsultarDatosBasicosTrabajoCandidatoAuditoria(ByVal idEmpresa As Integer, annoFiscal As Integer, idEmpresaAuditora As Integer) As DsTrabajoAudCandidato
+        Function ReporteConsolidaConsultarDatosBasicosTrabajoCandidatoAuditoria(idsector As Integer, annoFiscal As Integer, idEmpresaAuditora As Integer, idEmpresaAuditada As Integer) As DsTrabajoAudCandidato
+        Function ReporteConsolidaConsultarDatosBasicosTrabajoCandidatoAuditoriadetallado(idsector As Integer, annoFiscal As Integer, idEmpresaAuditora As Integer, idEmpresaAuditada As Integer) As DsTrabajoAudCandidato
+        Function InsertarTrabajoCanditadoAudProceso(trabajo As DsTrabajoAudCandidato, db As IDataBase)
+        Function ActualizarTrabajoCanditadoAudProceso(trabajo As DsTrabajoAudCandidato, db As IDataBase)
+        Function InsertarTrabajoCanditadoAud(trabajo As DsTrabajoAudCandidato, db As IDataBase)
+        Function ActualizarTrabajoCanditadoAud(trabajo As DsTrabajoAudCandidato, db As IDataBase)
+        Function InsertarDatosBasicosTrabajoCanditadoAudInternas(trabajo As DsTrabajoAudCandidato, db As IDataBase, annofiscal As Integer, idempresaAuditora As Integer) As Object
+        Function ActualizarDatosBasicosTrabajoCanditadoAudInternas(trabajo As DsTrabajoAudCandidato, db As IDataBase, annofiscal As Integer, idempresaAuditora As Integer) As Object
+        Function InsertarDatosBasicosTrabajoCanditadoAud(trabajo As DsTrabajoAudCandidato, db As IDataBase, annofiscal As Integer, idempresaAuditora As Integer) As Object
+        Function ActualizarDatosBasicosTrabajoCanditadoAud(trabajo As DsTrabajoAudCandidato, db As IDataBase, annofiscal As Integer, idempresaAuditora As Integer) As Object
+        Function InsertarAuditoresPorTrabajoCandAuditoriaInternas(trabajo As DsResponsablesTrabajo, db As IDataBase, annofiscal As Integer, idEmpresa As Integer) As Object
+        Function ActualizarAuditoresPorTrabajoCandAuditoriaInternas(trabajo As DsResponsablesTrabajo, db As IDataBase, annofiscal As Integer, idEmpresa As Integer) As Object
+        Function InsertarAuditoresPorTrabajoCandAuditoria(trabajo As DsResponsablesTrabajo, db As IDataBase) As Object
+        Function ActualizarAuditoresPorTrabajoCandAuditoria(trabajo As DsResponsablesTrabajo, db As IDataBase) As Object
+        Function InsertarotrosgastosPorTrabajoCandAuditoriaProceso(trabajo As DsOtrosGastos, db As IDataBase, idEmpresa As Integer, annoFiscal As Integer) As Object
+        Function ActualizarotrosgastosPorTrabajoCandAuditoriaProceso(trabajo As DsOtrosGastos, db As IDataBase, idEmpresa As Integer, annoFiscal As Integer) As Object
+        Function InsertarotrosgastosPorTrabajoCandAuditoriaExternas(trabajo As DsOtrosGastos, db As IDataBase) As Object
+        Function ActualizarotrosgastosPorTrabajoCandAuditoriaExternas(trabajo As DsOtrosGastos, db As IDataBase) As Object
+        Function ConsultaAuditoriaVigente(idEmpresa As Integer) As DataSet
+        Function ConsultarPorcentajeAvanceAuditoriaAnterior(nombreTrabajo As String, idempresaAuditora As Integer, annoFiscal As Integer) As DataSet
     End Interface
 
 End Namespace

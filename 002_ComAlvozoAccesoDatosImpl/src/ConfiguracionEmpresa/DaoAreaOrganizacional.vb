@@ -201,7 +201,7 @@ Namespace ConfiguracionEmpresa
         End Sub
 
 
-        Public Function ContarAreaOrganizacionalEnEstudioArea(ByVal id As Integer) As Integer
+        Public Function ContarAreaOrganizacionalEnEstudioArea(ByVal id As Integer) As Integer Implements IDaoAreaOrganizacional.ContarAreaOrganizacionalEnEstudioArea
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim cmds() As CmdParameter
             Dim query As String

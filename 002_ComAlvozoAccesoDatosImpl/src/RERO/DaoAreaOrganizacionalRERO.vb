@@ -1,5 +1,5 @@
 Imports Com.Alvozo.AccesoDatos
-Imports Com.Alvozo.AccesoDatos.IDaoAreaOrganizacionalRERO
+Imports IDaoAreaOrganizacionalRERO = Com.Alvozo.AccesoDatos.IDaoAreaOrganizacionalRERO
 Imports Com.Alvozo.LogicaNegocio
 
 Namespace RERO

@@ -392,7 +392,7 @@ Namespace SistemaGestionRiesgos
         ''' </summary>
         Public Function ConsultarAmenazasPorIdEstudioCategoriaAndValorProbabilidadAndValorImpacto(ByVal idEstudioCategoria,
                                                                                                   ByVal valorProbabilidad,
-                                                                                                  ByVal valorImpacto)
+                                                                                                  ByVal valorImpacto) Implements IDaoCategoriaRiesgoEstudio.ConsultarAmenazasPorIdEstudioCategoriaAndValorProbabilidadAndValorImpacto
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
             Dim query As String = "SELECT  a.idAmenaza, a.descripcionAmenaza, ec.idEstudioCategoria, d.texto AS descripcionProbabilidad " &
@@ -520,7 +520,7 @@ Namespace SistemaGestionRiesgos
             Return ds
         End Function
 
-        Public Function ConsultarDatosMonitoreoDeAmenazaPorCategoria(ByVal idEstudioCategoria As Integer) As LogicaNegocio.DsEstudioAmenaza
+        Public Function ConsultarDatosMonitoreoDeAmenazaPorCategoria(ByVal idEstudioCategoria As Integer) As LogicaNegocio.DsEstudioAmenaza Implements IDaoCategoriaRiesgoEstudio.ConsultarDatosMonitoreoDeAmenazaPorCategoria
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             ' rangoPerdidaDC joins the bounds of the loss range after controls as text. For
             ' example, 1000 and 5000 give "1000 - 5000".

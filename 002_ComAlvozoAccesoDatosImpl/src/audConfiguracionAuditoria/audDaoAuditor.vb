@@ -21,7 +21,7 @@ Public Class audDaoAuditor
         Return ds
     End Function
 
-    Public Function ConsultarAuditorPorid(ByVal idAuditor As Integer) As DsAuditor Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoAuditor.ConsultarAuditor
+    Public Function ConsultarAuditorPorid(ByVal idAuditor As Integer) As DsAuditor Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoAuditor.ConsultarAuditorPorid
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim ds As New DsAuditor()
         Dim dt As New DataSet

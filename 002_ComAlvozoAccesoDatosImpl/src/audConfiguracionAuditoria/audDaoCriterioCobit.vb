@@ -17,7 +17,7 @@ Public Class audDaoCriterioCobit
     ''' Returns the criteria of one company. An empty idCriterio returns all of them.
     ''' </summary>
     Public Function ConsultarCriterioCobitPorId(ByVal idEmpresa As Integer, ByVal idCriterio As String) As Com.Alvozo.LogicaNegocio.DsCriterioCobit Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarCriterioCobitPorId
-        Dim coCriterio As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterio As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' When idCriterio is "", the parameter is NULL and the filter becomes idCriterio =
         ' idCriterio. That matches every row of the company except a row whose idCriterio is NULL.
         ' Every optional IsNull filter in this class works this way.
@@ -39,7 +39,7 @@ Public Class audDaoCriterioCobit
     ''' Both filters are optional: 0 for idEmpresa and "" for idCriterio each mean no filter.
     ''' </summary>
     Public Function ConsultarCriterioCobitPoridEmpresa(ByVal idEmpresa As Integer, ByVal idCriterio As String) As Com.Alvozo.LogicaNegocio.DsCriterioCobit Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarCriterioCobitPoridEmpresa
-        Dim coCriterio As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterio As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sSql As String = "SELECT * FROM CriterioCobit WHERE idEmpresa = IsNull(@idEmpresa, idEmpresa) AND idCriterio = IsNull(@idCriterio, idCriterio)"
 
         Dim DsCriterioCobit As New Com.Alvozo.LogicaNegocio.DsCriterioCobit
@@ -77,7 +77,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Private Function InsertarCriterioCobit(ByVal CriterioCobit As Com.Alvozo.LogicaNegocio.DsCriterioCobit) As Integer
-        Dim coCriterio As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterio As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sSql As String = "INSERT INTO CriterioCobit (idEmpresa, nombreCriterio, descripcionCriterio,idUsuario ) VALUES(@idEmpresa, @nombreCriterio, @descripcionCriterio,@idUsuario); SELECT SCOPE_IDENTITY(); "
 
         Dim param(3) As CmdParameter
@@ -97,7 +97,7 @@ Public Class audDaoCriterioCobit
 
 
     Private Function ActualizarCriterioCobit(ByVal CriterioCobit As Com.Alvozo.LogicaNegocio.DsCriterioCobit) As Integer
-        Dim coCriterio As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterio As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' idEmpresa is not in the SET list, so an update never moves a criterion to another
         ' company.
         Dim sSql As String = "UPDATE CriterioCobit SET descripcionCriterio = @descripcionCriterio, nombreCriterio = @nombreCriterio, idUsuario=@idUsuario WHERE idCriterio = @idCriterio"
@@ -113,7 +113,7 @@ Public Class audDaoCriterioCobit
 
 
     Public Sub EliminarCriterioCobit(ByVal id As Integer) Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.EliminarCriterioCobit
-        Dim coConsulta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConsulta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Deletes children before parents. The questionnaire rows and conclusions that reference
         ' this criterion's study links go first, then the links, then the criterion itself. This
         ' order leaves no row pointing to a removed CriteriosPorEstudio or CriterioCobit row.
@@ -134,7 +134,7 @@ Public Class audDaoCriterioCobit
     '[inicio] Modifến Cobit Agregó Respuesta 
 
     Public Function ConsultarPreguntaCobit(ByVal idPregunta As String, ByVal idCriterio As String, ByVal idEmpresa As Integer) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarPreguntaCobit
-        Dim coPregunta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coPregunta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Returns the questions of one company's criteria. An empty idCriterio or idPregunta lifts
         ' that filter. The company filter is on CriterioCobit.idEmpresa, not on
         ' PreguntaCobit.idEmpresa.
@@ -160,7 +160,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function ConsultarRespuestaCobit(ByVal IdPregunta As String) As Com.Alvozo.LogicaNegocio.DsPreguntaCobit Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarRespuestaCobit
-        Dim coRespuesta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coRespuesta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' The text always comes from DescripcionModificada rows with idEmpresa = 1, whatever
         ' company the question belongs to. A question whose answer code has no such text row is
         ' dropped by the inner join.
@@ -192,7 +192,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function ConsultarPesoRespuestaCobit(ByVal IdRespuesta As String) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarPesoRespuestaCobit
-        Dim coRespuesta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coRespuesta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' DescripcionModificada is matched on codigo alone. An answer whose code has text rows for
         ' several companies therefore comes back once for each of those rows.
         Dim sSql As String = "SELECT Respuesta.idRespuesta, " & _
@@ -216,7 +216,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function ConsultarRespuestaPoridEmpresa(ByVal idEmpresa As String) As Com.Alvozo.LogicaNegocio.DsPreguntaCobit Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarRespuestaPoridEmpresa
-        Dim coPregunta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coPregunta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' An empty idEmpresa returns the questions of every company. The inner join to Respuesta
         ' leaves out questions with no idRespuesta.
         Dim sSql As String = "SELECT PreguntaCobit.idPregunta, " & _
@@ -260,7 +260,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Private Function InsertarPregunta(ByVal Pregunta As Com.Alvozo.LogicaNegocio.DsPreguntaCobit) As Integer
-        Dim coPregunta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coPregunta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         Dim sSql As String = "INSERT INTO PreguntaCobit(idCriterio, idEmpresa, descripcionPregunta, idRespuesta) VALUES(@idCriterio, @idEmpresa, @descripcionPregunta, @idRespuesta); SELECT SCOPE_IDENTITY(); "
 
@@ -278,7 +278,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Private Function ActualizarPregunta(ByVal Pregunta As Com.Alvozo.LogicaNegocio.DsPreguntaCobit) As Integer
-        Dim coPregunta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coPregunta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' idEmpresa is not updated, so a question keeps the company it was inserted with.
         Dim sSql As String = "UPDATE PreguntaCobit SET idCriterio = @idCriterio, descripcionPregunta = @descripcionPregunta, idRespuesta = @idRespuesta WHERE idPregunta = @idPregunta "
@@ -293,7 +293,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Sub EliminarPreguntaCobit(ByVal idPregunta As Integer) Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.EliminarPreguntaCobit
-        Dim coPregunta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coPregunta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Questionnaire rows that use the question are deleted first, so none is left pointing to
         ' a removed question.
         Dim sSql As String = "DELETE FROM CuestionarioCriterioCobit WHERE idPregunta = @idPregunta ; DELETE FROM PreguntaCobit WHERE idPregunta = @idPregunta"
@@ -306,7 +306,7 @@ Public Class audDaoCriterioCobit
     '[fin]
 
     Public Function ConsultarCaracteristicaPorSeleccionar(ByVal idEmpresa As Integer, ByVal idEstudio As Integer) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarCaracteristicaPorSeleccionar
-        Dim coConsulta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConsulta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Returns the company's criteria that are not yet linked to the study. If the subquery
         ' yields a NULL idCriterio, NOT IN returns no rows at all.
         Dim sSql As String = "SELECT * FROM CriterioCobit " & _
@@ -323,7 +323,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function ConsultarCaracteristicaSeleccionada(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, Optional ByVal idCriterioEstudio As String = "") As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarCaracteristicaSeleccionada
-        Dim coConsulta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConsulta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' nombreCaracteristica reads like "12 - Name". Str pads the number to ten characters,
         ' giving "        12", and LTrim removes the padding.
         Dim sSql As String = "SELECT *, " & _
@@ -342,7 +342,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function ConsultarCaracteristicaSinPregunta(ByVal idEstudio As Integer) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarCaracteristicaSinPregunta
-        Dim coConsulta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConsulta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Returns the study links that have no question in the questionnaire yet. If any
         ' questionnaire row of the study has a NULL idCriterioEstudio, NOT IN returns no rows at
         ' all.
@@ -360,7 +360,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function CriterioElegible(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, Optional ByVal idCriterio As String = "") As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.CriterioElegible
-        Dim coCriterio As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterio As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Returns the questions of the criteria linked to the study that are not yet in the
         ' questionnaire of that same link. The subquery is correlated on idCriterioEstudio.
         ' PreguntaCobit must match CriterioCobit on both idCriterio and idEmpresa.
@@ -383,7 +383,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function CriterioElegido(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idCriterioEstudio As String) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.CriterioElegido
-        Dim coCriterio As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterio As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sSql As String = "SELECT * FROM PreguntaCobit " & _
         "INNER JOIN CriterioCobit ON CriterioCobit.idCriterio = PreguntaCobit.idCriterio AND CriterioCobit.idEmpresa = PreguntaCobit.idEmpresa " & _
         "INNER JOIN CriteriosPorEstudio ON CriteriosPorEstudio.idCriterio = CriterioCobit.idCriterio " & _
@@ -420,7 +420,7 @@ Public Class audDaoCriterioCobit
         If lngExiste Then
             Return idCriterio
         Else
-            Dim coCriterios As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+            Dim coCriterios As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Dim sSql As String = "INSERT INTO CriteriosPorEstudio (idEstudio, idCriterio) VALUES (@idEstudio, @idCriterio); SELECT SCOPE_IDENTITY()"
             Dim prms(1) As CmdParameter
             prms(0) = New CmdParameter("@idEstudio", idEstudio)
@@ -430,7 +430,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function QuitarCaracteristicaEstudio(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idCriterioEstudio As Integer) As Integer Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.QuitarCaracteristicaEstudio
-        Dim coCriterios As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterios As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Removes the link's questionnaire rows and conclusion before the link itself. Only
         ' idCriterioEstudio decides what is deleted.
         Dim sSql As String = "DELETE FROM CuestionarioCriterioCobit WHERE idCriterioEstudio = @idCriterioEstudio; DELETE FROM ConclusionesCriteriosCobit WHERE idCriterioEstudio = @idCriterioEstudio; DELETE FROM CriteriosPorEstudio WHERE idCriterioEstudio = @idCriterioEstudio "
@@ -459,7 +459,7 @@ Public Class audDaoCriterioCobit
         If idResultado > 0 Then
             Return idResultado
         Else
-            Dim coCriterios As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+            Dim coCriterios As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Dim sSql As String = "INSERT INTO CuestionarioCriterioCobit (idEstudio, idCriterioEstudio, idPregunta) VALUES (@idEstudio, @idCriterioEstudio, @idPregunta); SELECT SCOPE_IDENTITY()"
             Dim prms(2) As CmdParameter
             prms(0) = New CmdParameter("@idEstudio", idEstudio)
@@ -473,7 +473,7 @@ Public Class audDaoCriterioCobit
     '[fin]
 
     Public Function QuitarCriterioEstudio(ByVal idCuestionarioCriterio As Integer) As Integer Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.QuitarCriterioEstudio
-        Dim coCriterios As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterios As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sSql As String = "DELETE FROM CuestionarioCriterioCobit WHERE idCuestionarioCriterio = @idCuestionarioCriterio"
 
         Dim prms(0) As CmdParameter
@@ -482,7 +482,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function ListaChequeoVacio(ByVal idEmpresa As Integer, ByVal idEstudio As Integer) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ListaChequeoVacio
-        Dim coCriterios As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterios As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Has the same column names as ListaChequeoDiligenciado, but every answer column and
         ' Comentario is an empty string. Because no join to Respuesta is made, every question of
         ' the study's questionnaire appears, answered or not.
@@ -513,7 +513,7 @@ Public Class audDaoCriterioCobit
 
     'Modifký en cobit agrego texto inicial al cuestionario
     Public Function ListaChequeoDiligenciado(ByVal idEmpresa As Integer, ByVal idEstudio As Integer) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ListaChequeoDiligenciado
-        Dim coCriterios As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterios As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Marks exactly one of S, CS, SAV and NS with 'X', for valorRespuesta 5, 4, 3 and 0. Any
         ' other value leaves all four columns blank. The inner join to Respuesta leaves out
         ' questions that have no answer yet.
@@ -558,7 +558,7 @@ Public Class audDaoCriterioCobit
 
 
     Public Function Cuestionario(ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal idCriterioEstudio As String) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.Cuestionario
-        Dim coCriterios As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coCriterios As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' The LEFT JOIN keeps questions that are not yet answered, with valorRespuesta NULL. An
         ' empty idCriterioEstudio returns the whole questionnaire of the study.
         Dim sSql As String = "SELECT CriterioCobit.idCriterio, " & _
@@ -591,7 +591,7 @@ Public Class audDaoCriterioCobit
 
   
     Public Function ActualizaCuestionario(ByVal idRespuesta As Integer, ByVal Comentario As String, ByVal idCuestionarioCriterio As Integer) As Integer Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ActualizaCuestionario
-        Dim coConclusion As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConclusion As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Replaces both the answer and the comment of one questionnaire row. An empty Comentario
         ' stores an empty string over the old one.
         Dim sSql As String = "UPDATE CuestionarioCriterioCobit SET idRespuesta = @idRespuesta, Comentario = @Comentario WHERE idCuestionarioCriterio = @idCuestionarioCriterio "
@@ -604,7 +604,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function PreguntaSinRespuesta(ByVal idEmpresa As Integer, ByVal idEstudio As String) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.PreguntaSinRespuesta
-        Dim coConsulta As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConsulta As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Returns only questionnaire rows whose idRespuesta is still NULL. An empty result means
         ' every question of the study has an answer.
         Dim sSql As String = "SELECT CriterioCobit.idCriterio, " & _
@@ -639,7 +639,7 @@ Public Class audDaoCriterioCobit
     ''' the ratings will not match the percentage shown.
     ''' </summary>
     Public Function ResultadoEvaluacion(ByVal idEmpresa As Integer, ByVal idEstudio As String) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ResultadoEvaluacion
-        Dim coResultado As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coResultado As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Scores each criterion of the study. Pmp is 5 points for every questionnaire row of the
         ' criterion, answered or not. Puntos sums only the answered rows, because the inner join
         ' to Respuesta drops rows with no idRespuesta. For example, with 4 questions answered 5, 4
@@ -692,7 +692,7 @@ Public Class audDaoCriterioCobit
 
 
     Public Function ConclusionResultado(ByVal idEmpresa As Integer, ByVal idEstudio As String) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConclusionResultado
-        Dim coConclusion As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConclusion As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Uses the same scoring as ResultadoEvaluacion, and adds idCriterioEstudio and the stored
         ' conclusion. The LEFT JOIN keeps criteria that have no conclusion yet: Terminado is 0 for
         ' them and 1 once a conclusion exists. Conclusion is part of the GROUP BY, so two
@@ -747,7 +747,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function AgregarConclusion(ByVal idCriterioEstudio As Integer, ByVal Conclusion As String) As Integer Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.AgregarConclusion
-        Dim coConclusion As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConclusion As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' Inserts when the link has no conclusion yet and overwrites it otherwise, so this method
         ' keeps at most one conclusion per idCriterioEstudio.
         Dim sSql As String = "IF NOT EXISTS (SELECT TOP 1 1 FROM ConclusionesCriteriosCobit WHERE idCriterioEstudio = @idCriterioEstudio) INSERT INTO ConclusionesCriteriosCobit (idCriterioEstudio, Conclusion) VALUES (@idCriterioEstudio, @Conclusion) ELSE UPDATE ConclusionesCriteriosCobit SET Conclusion = @Conclusion WHERE idCriterioEstudio = @idCriterioEstudio"
@@ -759,7 +759,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function ConsultarConclusion(ByVal idCriterioEstudio As String) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.ConsultarConclusion
-        Dim coConclusion As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConclusion As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sSql As String = "SELECT * FROM ConclusionesCriteriosCobit WHERE idCriterioEstudio = @idCriterioEstudio "
 
         Dim dt As New DataSet
@@ -771,7 +771,7 @@ Public Class audDaoCriterioCobit
     End Function
 
     Public Function InformeAuditoria(ByVal idEmpresa As Integer, ByVal idEstudio As String) As DataSet Implements Com.Alvozo.AccesoDatos.audConfiguracionAuditoria.IaudDaoCriterioCobit.InformeAuditoria
-        Dim coConclusion As IDataBase = CType(ObtenerServicio(DataBase), IDataBase)
+        Dim coConclusion As IDataBase = CType(ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' The inner join to ConclusionesCriteriosCobit means criteria of the study without a
         ' conclusion do not appear in the report.
         Dim sSql As String = "SELECT CriterioCobit.idCriterio, CriterioCobit.nombreCriterio, ConclusionesCriteriosCobit.idConclusion, ConclusionesCriteriosCobit.Conclusion FROM CriterioCobit " & _

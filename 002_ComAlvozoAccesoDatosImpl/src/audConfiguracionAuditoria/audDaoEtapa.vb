@@ -68,7 +68,7 @@ Public Class audDaoEtapa
     ''' <summary>
     ''' Returns every row of Etapa.
     ''' </summary>
-    Public Function ConsultarEtapaPoridEmpresa(ByVal idEtapa As Integer) As DsEtapa
+    Public Function ConsultarEtapaPoridEmpresa(ByVal idEtapa As Integer) As DsEtapa Implements IaudDaoEtapa.ConsultarEtapaPoridEmpresa
         Dim db As IDataBase
         db = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 

@@ -21,7 +21,7 @@ Public Class audDaoFactorRiesgo
     ''' <param name="AnnoFiscal"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ConsultarFactoresRiesgoPorEmpresaySectorSeleccionado(ByVal idEmpresa As Integer, ByVal idSector As Integer, ByVal annoFiscal As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoPorEmpresaySectorSeleccionado(ByVal idEmpresa As Integer, ByVal idSector As Integer, ByVal annoFiscal As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorEmpresaySectorSeleccionado
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' IN returns each factor once, even if FactorRiesgoSector holds several rows for the same
@@ -49,7 +49,7 @@ Public Class audDaoFactorRiesgo
         Return data
     End Function
 
-    Public Function ReporteFactoresRiesgoPorSector(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgo
+    Public Function ReporteFactoresRiesgoPorSector(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ReporteFactoresRiesgoPorSector
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' The INNER JOIN gives one row per answer and repeats the factor columns on each. A linked
@@ -87,7 +87,7 @@ Public Class audDaoFactorRiesgo
     ''' <param name="annoFiscal"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ConsultarFactoresRiesgoPorSector(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoSector
+    Public Function ConsultarFactoresRiesgoPorSector(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoSector Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorSector
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' Returns factors with no FactorRiesgoSector row for this sector and year. If the subquery
@@ -113,7 +113,7 @@ Public Class audDaoFactorRiesgo
         Return data
     End Function
 
-    Public Function ConsultarFactoresRiesgoPorSectorSeleccion(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoSector
+    Public Function ConsultarFactoresRiesgoPorSectorSeleccion(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoSector Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorSectorSeleccion
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' Reads the saved sector weights for one sector, company and year. The description comes
@@ -136,7 +136,7 @@ Public Class audDaoFactorRiesgo
     End Function
 
 
-    Public Function InsertarFactorRiesgoSector(ByVal fila As DsFactorRiesgoSector.TblFactorRiesgoSectorRow) As Integer
+    Public Function InsertarFactorRiesgoSector(ByVal fila As DsFactorRiesgoSector.TblFactorRiesgoSectorRow) As Integer Implements IaudDaoFactorRiesgo.InsertarFactorRiesgoSector
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sql As String
 
@@ -291,7 +291,7 @@ Public Class audDaoFactorRiesgo
     ''' <param name="AnnoFiscal"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ConsultarFactoresRiesgoPorTipoAuditoria(idTipoAuditoria As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoTipoAuditoria
+    Public Function ConsultarFactoresRiesgoPorTipoAuditoria(idTipoAuditoria As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoTipoAuditoria Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorTipoAuditoria
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' The rows come from FactorRiesgo alone, so ponderacionFactor here is the general weight
@@ -320,7 +320,7 @@ Public Class audDaoFactorRiesgo
         Return data
     End Function
 
-    Public Function ConsultarFactoresRiesgoPorTipoAuditoriaSeleccion(idTipoAuditoria As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoTipoAuditoria
+    Public Function ConsultarFactoresRiesgoPorTipoAuditoriaSeleccion(idTipoAuditoria As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoTipoAuditoria Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorTipoAuditoriaSeleccion
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' ft.ponderacionFactor is the weight saved for this audit type, company and year.
@@ -351,7 +351,7 @@ Public Class audDaoFactorRiesgo
     ''' <param name="idempresa"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ConsultarFactoresRiesgoPorEmpresa(ByVal idEmpresa As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoPorEmpresa(ByVal idEmpresa As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorEmpresa
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' Returns only factors whose idEmpresa equals the argument.
@@ -371,7 +371,7 @@ Public Class audDaoFactorRiesgo
         Return data
     End Function
 
-    Public Function ConsultarFactoresRiesgoPorTipoAuditoriaClaseElegibles(idTipoAuditoria As Integer, annoFiscal As Integer, idEmpresa As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoPorTipoAuditoriaClaseElegibles(idTipoAuditoria As Integer, annoFiscal As Integer, idEmpresa As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorTipoAuditoriaClaseElegibles
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' The eligible factors are those linked to the audit type at class level, minus those
         ' already saved in FactorRiesgoTipoAuditoria for this company and year. For example, with
@@ -405,7 +405,7 @@ Public Class audDaoFactorRiesgo
     ''' <summary>
     ''' Lists every factor linked to the audit type at class level, with no company or year filter.
     ''' </summary>
-    Public Function ConsultarFactoresRiesgoPorTipoAuditoriaClase(idTipoAuditoria As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoPorTipoAuditoriaClase(idTipoAuditoria As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorTipoAuditoriaClase
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sql As String = "SELECT idFactorRiesgo, idEmpresa, descripcionFactor, detalleFactor, ponderacionFactor, unicaRespuesta FROM FactorRiesgo where idFactorRiesgo in ( " & _
                             "select idFactorRiesgo from FactorRiesgoTipoAuditoriaClase " & _
@@ -427,7 +427,7 @@ Public Class audDaoFactorRiesgo
     ''' <summary>
     ''' Lists every factor linked to the sector at class level, with no company or year filter.
     ''' </summary>
-    Public Function ConsultarFactoresRiesgoPorSectorClase(idSector As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoPorSectorClase(idSector As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorSectorClase
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sql As String = "SELECT idFactorRiesgo, idEmpresa, descripcionFactor, detalleFactor, ponderacionFactor, unicaRespuesta FROM FactorRiesgo where idFactorRiesgo in ( " & _
                             "select idFactorRiesgo from FactorRiesgoSectorClase " & _
@@ -446,7 +446,7 @@ Public Class audDaoFactorRiesgo
         Return data
     End Function
 
-    Public Function ConsultarFactoresRiesgoPorSectorClaseElegibles(idempresa As Integer, idsector As Integer, annoFiscal As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoPorSectorClaseElegibles(idempresa As Integer, idsector As Integer, annoFiscal As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorSectorClaseElegibles
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         ' The RIGHT JOIN keeps every class link of the sector even when its factor row is missing,
         ' with null descriptive columns. idFactorRiesgo is taken from the link table so it is
@@ -479,7 +479,7 @@ Public Class audDaoFactorRiesgo
     ''' Adds one weight row for a factor, audit type, company and year. The caller's db is used so
     ''' the insert runs on the instance it passes.
     ''' </summary>
-    Public Function InsertarFactorRiesgoTipoAuditoria(fila As DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoriaRow, db As IDataBase) As Integer
+    Public Function InsertarFactorRiesgoTipoAuditoria(fila As DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoriaRow, db As IDataBase) As Integer Implements IaudDaoFactorRiesgo.InsertarFactorRiesgoTipoAuditoria
         Dim sql As String
 
         sql = "INSERT INTO FactorRiesgoTipoAuditoria (idFactorRiesgo, idTipoAuditoria,  idEmpresa,AnnoFiscal,ponderacionFactor) " & _
@@ -503,7 +503,7 @@ Public Class audDaoFactorRiesgo
     ''' Deletes the saved weight keyed by audit type, factor, company and year from the row. The
     ''' answers and impacts for the same key are removed by the next two methods.
     ''' </summary>
-    Public Sub EliminarFactorRiesgoTipoAuditoria(fila As DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoriaRow, db As IDataBase)
+    Public Sub EliminarFactorRiesgoTipoAuditoria(fila As DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoriaRow, db As IDataBase) Implements IaudDaoFactorRiesgo.EliminarFactorRiesgoTipoAuditoria
         Dim sql As String
 
         sql = "DELETE " & _
@@ -523,7 +523,7 @@ Public Class audDaoFactorRiesgo
 
         db.ExecuteCommand(sql, CommandType.Text, params)
     End Sub
-    Public Sub EliminarrespuestasFactorRiesgoporAnnoEmpresa(fila As DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoriaRow, db As IDataBase)
+    Public Sub EliminarrespuestasFactorRiesgoporAnnoEmpresa(fila As DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoriaRow, db As IDataBase) Implements IaudDaoFactorRiesgo.EliminarrespuestasFactorRiesgoporAnnoEmpresa
         Dim sql As String
 
         ' In this table the factor column is idFactorriesgoProceso, and it is matched against the
@@ -546,7 +546,7 @@ Public Class audDaoFactorRiesgo
         db.ExecuteCommand(sql, CommandType.Text, params)
     End Sub
 
-    Public Sub EliminarImpactoFactorRiesgo(fila As DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoriaRow, db As IDataBase)
+    Public Sub EliminarImpactoFactorRiesgo(fila As DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoriaRow, db As IDataBase) Implements IaudDaoFactorRiesgo.EliminarImpactoFactorRiesgo
         Dim sql As String
 
         ' Uses the same four-part key as EliminarFactorRiesgoTipoAuditoria, applied to
@@ -570,7 +570,7 @@ Public Class audDaoFactorRiesgo
     ''' Removes every factor weight of the audit type for this company and year in one statement.
     ''' Answers and impacts in the other tables are left as they are.
     ''' </summary>
-    Public Sub EliminarFactorRiesgoporEmpresayTipoAuditoria(idEmpresa As Integer, ByVal idTipoAuditoria As Integer, annoFiscal As Integer)
+    Public Sub EliminarFactorRiesgoporEmpresayTipoAuditoria(idEmpresa As Integer, ByVal idTipoAuditoria As Integer, annoFiscal As Integer) Implements IaudDaoFactorRiesgo.EliminarFactorRiesgoporEmpresayTipoAuditoria
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim sql As String
 
@@ -588,7 +588,7 @@ Public Class audDaoFactorRiesgo
         db.ExecuteCommand(sql, CommandType.Text, params)
     End Sub
 
-    Public Function ConsultarFactoresRiesgoPorTipoAuditoriaSeleccionPorTrabajoInterno(idTipoAuditoria As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoProcesoAuditado
+    Public Function ConsultarFactoresRiesgoPorTipoAuditoriaSeleccionPorTrabajoInterno(idTipoAuditoria As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoProcesoAuditado Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorTipoAuditoriaSeleccionPorTrabajoInterno
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' Same selection as ConsultarFactoresRiesgoPorTipoAuditoriaSeleccion, but merged into
@@ -618,7 +618,7 @@ Public Class audDaoFactorRiesgo
     ''' <param name="annoFiscal"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ConsultarFactoresRiesgoQueTienenRespestaPorEmpresaSeleccion(idTipoAuditoria As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoQueTienenRespestaPorEmpresaSeleccion(idTipoAuditoria As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoQueTienenRespestaPorEmpresaSeleccion
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' The WHERE tests columns of ft, so a factor with no FactorRiesgoTipoAuditoria row for
@@ -648,7 +648,7 @@ Public Class audDaoFactorRiesgo
     ''' <param name="idEmpresa"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ConsultarFactoresRiesgoPorEmpresaInterna(ByVal idEmpresa As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoPorEmpresaInterna(ByVal idEmpresa As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorEmpresaInterna
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' The three UNION ALL rows carry the fixed ids -1, -2 and -3 and follow the stored factors
@@ -672,7 +672,7 @@ Public Class audDaoFactorRiesgo
     End Function
 
 
-    Public Function BuscarFactorRiesgoPorIdentificador(ByVal idFactorRiesgo As Integer, idEmpresa As Integer) As DsFactorRiesgo
+    Public Function BuscarFactorRiesgoPorIdentificador(ByVal idFactorRiesgo As Integer, idEmpresa As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.BuscarFactorRiesgoPorIdentificador
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' Looks up one factor by id only.
@@ -699,7 +699,7 @@ Public Class audDaoFactorRiesgo
     ''' <param name="descripcionFactor"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function BuscarFactorRiesgoPorDescripcion(ByVal idEmpresa As Integer, descripcionFactor As String) As DsFactorRiesgo
+    Public Function BuscarFactorRiesgoPorDescripcion(ByVal idEmpresa As Integer, descripcionFactor As String) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.BuscarFactorRiesgoPorDescripcion
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' The input is wrapped in % on both sides, so it matches anywhere in the description. For
@@ -729,7 +729,7 @@ Public Class audDaoFactorRiesgo
     ''' </summary>
     ''' <param name="idFactorRiesgo"></param>
     ''' <remarks></remarks>
-    Public Sub EliminarFactorRiesgo(idFactorRiesgo As Integer)
+    Public Sub EliminarFactorRiesgo(idFactorRiesgo As Integer) Implements IaudDaoFactorRiesgo.EliminarFactorRiesgo
         ' Only the FactorRiesgo row is deleted. Its answers and its sector and audit-type links
         ' are removed by their own methods.
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
@@ -750,7 +750,7 @@ Public Class audDaoFactorRiesgo
     ''' <param name="idFactorRiesgo"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ConsultarFactorRiesgoSectorPorId(ByVal idFactorRiesgo As Integer, idsector As Integer, annoFiscal As Integer, idEmpresa As Integer) As DsFactorRiesgoSector
+    Public Function ConsultarFactorRiesgoSectorPorId(ByVal idFactorRiesgo As Integer, idsector As Integer, annoFiscal As Integer, idEmpresa As Integer) As DsFactorRiesgoSector Implements IaudDaoFactorRiesgo.ConsultarFactorRiesgoSectorPorId
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' Filters on sector, fiscal year and company. The factor filter is optional through the
@@ -785,7 +785,7 @@ Public Class audDaoFactorRiesgo
         data.TblFactorRiesgoSector.Merge(dsTemp.Tables(0))
         Return data
     End Function
-    Public Function ConsultarFactorRiesgoPorId(ByVal idFactorRiesgo As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactorRiesgoPorId(ByVal idFactorRiesgo As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactorRiesgoPorId
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         Dim sql As String = "SELECT * FROM FactorRiesgo " & _
@@ -803,7 +803,7 @@ Public Class audDaoFactorRiesgo
         Return data
     End Function
 
-    Public Function ConsultarFactorPorDescripcionAndEmpresaValidarNombre(ByVal idEmpresa As Integer, descripcionFactor As String) As DsFactorRiesgo
+    Public Function ConsultarFactorPorDescripcionAndEmpresaValidarNombre(ByVal idEmpresa As Integer, descripcionFactor As String) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactorPorDescripcionAndEmpresaValidarNombre
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' Uses exact equality, unlike BuscarFactorRiesgoPorDescripcion, so "liq" matches only a
@@ -830,7 +830,7 @@ Public Class audDaoFactorRiesgo
     ''' <param name="factorRiesgo"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function GuardarFactorRiesgo(ByVal factorRiesgo As DsFactorRiesgo, db As IDataBase) As Integer
+    Public Function GuardarFactorRiesgo(ByVal factorRiesgo As DsFactorRiesgo, db As IDataBase) As Integer Implements IaudDaoFactorRiesgo.GuardarFactorRiesgo
 
         ' Only the first row of the table is read, and an empty table throws on
         ' TblFactorRiesgo(0). A null id, or an id of zero or below, is inserted as a new factor,
@@ -956,7 +956,7 @@ Public Class audDaoFactorRiesgo
         Return id
     End Function
 
-    Public Function ConsultarFactoresRiesgoQueTienenRespestaPorEmpresa(ByVal idSector As Integer, annoFiscal As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoQueTienenRespestaPorEmpresa(ByVal idSector As Integer, annoFiscal As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoQueTienenRespestaPorEmpresa
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' The CASE turns unicaRespuesta 1 into 'Unica', and any other value, NULL included, into
@@ -991,7 +991,7 @@ Public Class audDaoFactorRiesgo
         Return data
     End Function
 
-    Public Function ConsultarFactoresRiesgoQueTienenRespestaPorSector(ByVal idSector As Integer) As DsFactorRiesgo
+    Public Function ConsultarFactoresRiesgoQueTienenRespestaPorSector(ByVal idSector As Integer) As DsFactorRiesgo Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoQueTienenRespestaPorSector
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
         ' Lists every factor linked to the sector at class level, with one row per answer and the

@@ -202,7 +202,7 @@ Public Class audDaoFactorRiesgoCategoria
     ''' Inserts one weight for a sector, fiscal year and auditing company, and returns the new row's
     ''' identity from SCOPE_IDENTITY. No duplicate check is done here.
     ''' </summary>
-    Public Function GuardarRelacionFactorRiesgoCategoria(ByVal asignacionPesos As Com.Alvozo.LogicaNegocio.DsFactorRiesgoCategoria.TblFactorRiesgoCategoriaRow, ByVal idSector As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As Integer
+    Public Function GuardarRelacionFactorRiesgoCategoria(ByVal asignacionPesos As Com.Alvozo.LogicaNegocio.DsFactorRiesgoCategoria.TblFactorRiesgoCategoriaRow, ByVal idSector As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As Integer Implements IaudDaoFactorRiesgoCategoria.GuardarRelacionFactorRiesgoCategoria
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim idFactorRiesgo As Integer
 
@@ -283,7 +283,7 @@ Public Class audDaoFactorRiesgoCategoria
     ''' Updates the weight for an existing sector row matched on all five keys. Like the Internas
     ''' update, it returns the factor id and not the affected-row count.
     ''' </summary>
-    Public Function ActualizarRelacionFactorRiesgoCategoria(ByVal asignacionPesos As Com.Alvozo.LogicaNegocio.DsFactorRiesgoCategoria.TblFactorRiesgoCategoriaRow, ByVal idSector As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As Integer
+    Public Function ActualizarRelacionFactorRiesgoCategoria(ByVal asignacionPesos As Com.Alvozo.LogicaNegocio.DsFactorRiesgoCategoria.TblFactorRiesgoCategoriaRow, ByVal idSector As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As Integer Implements IaudDaoFactorRiesgoCategoria.ActualizarRelacionFactorRiesgoCategoria
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim query As String = "UPDATE FactorRiesgoCategoria " +
                                 "SET " +
@@ -341,7 +341,7 @@ Public Class audDaoFactorRiesgoCategoria
     ''' </summary>
     Public Function ConsultarPesoCategoriaPorIdCategoriaAndIdFactorRiesgoAndModelo(ByVal idCategoriaRiesgo As Integer, ByVal idFactorRiesgo As Integer,
                                                                                    ByVal idModRiesgo As Integer, ByVal idSector As Integer,
-                                                                                    ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As Integer
+                                                                                    ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As Integer Implements IaudDaoFactorRiesgoCategoria.ConsultarPesoCategoriaPorIdCategoriaAndIdFactorRiesgoAndModelo
 
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
@@ -443,7 +443,7 @@ Public Class audDaoFactorRiesgoCategoria
     ''' company. A 0 sector means all sectors. Unlike the audit-type query, these joins carry no
     ''' company or year condition.
     ''' </summary>
-    Public Function ConsultarPesoCategoriaPorSector(ByVal idSector As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As LogicaNegocio.DsFactorRiesgoCategoria
+    Public Function ConsultarPesoCategoriaPorSector(ByVal idSector As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As LogicaNegocio.DsFactorRiesgoCategoria Implements IaudDaoFactorRiesgoCategoria.ConsultarPesoCategoriaPorSector
 
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 

@@ -232,7 +232,7 @@ Namespace audPlaneacionAuditoria
         ''' respondidos is 1 when the option was chosen in any engagement of that company and fiscal
         ''' year.
         ''' </summary>
-        Public Function RespuestasProcesoCuestionario(idFactorRiesgoProceso As Integer, idProceso As Integer, annofiscal As Integer, idempresa As Integer) As DataSet
+        Public Function RespuestasProcesoCuestionario(idFactorRiesgoProceso As Integer, idProceso As Integer, annofiscal As Integer, idempresa As Integer) As DataSet Implements IaudDaoFactorRiesgoEntidadAuditada.RespuestasProcesoCuestionario
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Dim consulta = "select RespuestaFactor.*, RespuestaFactorRiesgoTrabajoAud.idRespuestaFactor,  " _
                 & " case when RespuestaFactorRiesgoTrabajoAud.idRespuestaFactor is null then 0  " _

@@ -34,7 +34,7 @@ Namespace audPlaneacionAuditoria
         ''' Reads the same RespuestaFactor table as ConsultarRespuestaFactorPorIdRespuestaFactor,
         ''' only into DsRespuestaFactorInterna. It is not part of IaudDaoRespuestaFactor.
         ''' </summary>
-        Public Function ConsultarRespuestaFactorPorIdRespuestaFactorInterna(ByVal idRespuestaFactor As Object) As DsRespuestaFactorInterna
+        Public Function ConsultarRespuestaFactorPorIdRespuestaFactorInterna(ByVal idRespuestaFactor As Object) As DsRespuestaFactorInterna Implements IaudDaoRespuestaFactor.ConsultarRespuestaFactorPorIdRespuestaFactorInterna
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
             Dim CMD As String = "SELECT * FROM RespuestaFactor WHERE idRespuestaFactor = @idRespuestaFactor"

@@ -18,7 +18,7 @@ Namespace audPlaneacionAuditoria
     ''' <param name="annoFiscal">Año fiscal en el que se buscará el seguimiento</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ConsultarSeguimientosExternas(ByVal idempresa As Integer, ByVal idEmpresaAuditora As Integer, ByVal annoFiscal As Integer) As LogicaNegocio.DsSeguimientoExternas Implements audPlaneacionAuditoria.IaudDaoSeguimiento.ConsultarSeguimientosExternas
+    Public Function ConsultarSeguimientosExternas(ByVal idempresa As Integer, ByVal idEmpresaAuditora As Integer, ByVal annoFiscal As Integer) As LogicaNegocio.DsSeguimientoExternas Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.ConsultarSeguimientosExternas
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
       Dim Query As String = " select idSeguimiento, idEmpresa,  fechaseguimiento, porcentajeAvance, descripcionAvance, comentarios, idSupervisor " & _
                 "FROM seguimientoEmpresas " & _
@@ -49,7 +49,7 @@ Namespace audPlaneacionAuditoria
     ''' <param name="annoFiscal">Año fiscal en el que se buscará el seguimiento</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ConsultarSeguimientosExternasporidTrabajo(ByVal idempresa As Integer, ByVal idTrabajo As Integer, ByVal idEmpresaAuditora As String, ByVal annoFiscal As Integer) As LogicaNegocio.DsSeguimientoExternas Implements audPlaneacionAuditoria.IaudDaoSeguimiento.ConsultarSeguimientosExternasporidTrabajo
+    Public Function ConsultarSeguimientosExternasporidTrabajo(ByVal idempresa As Integer, ByVal idTrabajo As Integer, ByVal idEmpresaAuditora As String, ByVal annoFiscal As Integer) As LogicaNegocio.DsSeguimientoExternas Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.ConsultarSeguimientosExternasporidTrabajo
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
       Dim Query As String = " select idSeguimiento, idEmpresa,  fechaseguimiento, porcentajeAvance, descripcionAvance, comentarios, idSupervisor " & _
                 "FROM seguimientoEmpresas " & _
@@ -82,7 +82,7 @@ Namespace audPlaneacionAuditoria
     ''' <summary>
     ''' Counts the external candidate jobs of one auditing firm, audited company and fiscal year.
     ''' </summary>
-    Public Function reporteTotalcantidadTrabajoAuditoriaexternas(ByVal idempresa As Integer, ByVal annoFiscal As Integer, ByVal idempresaauditada As Integer) As Integer Implements audPlaneacionAuditoria.IaudDaoSeguimiento.reporteTotalcantidadTrabajoAuditoriaexternas
+    Public Function reporteTotalcantidadTrabajoAuditoriaexternas(ByVal idempresa As Integer, ByVal annoFiscal As Integer, ByVal idempresaauditada As Integer) As Integer Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.reporteTotalcantidadTrabajoAuditoriaexternas
 
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
@@ -112,7 +112,7 @@ Namespace audPlaneacionAuditoria
     ''' Counts the internal candidate jobs of one auditing firm and fiscal year, across all audited
     ''' areas.
     ''' </summary>
-    Public Function reporteTotalcantidadTrabajoAuditoriainternas(ByVal idempresa As Integer, ByVal annoFiscal As Integer) As Integer Implements audPlaneacionAuditoria.IaudDaoSeguimiento.reporteTotalcantidadTrabajoAuditoriainternas
+    Public Function reporteTotalcantidadTrabajoAuditoriainternas(ByVal idempresa As Integer, ByVal annoFiscal As Integer) As Integer Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.reporteTotalcantidadTrabajoAuditoriainternas
 
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
@@ -136,7 +136,7 @@ Namespace audPlaneacionAuditoria
     ''' Counts the internal candidate jobs of a firm and year, grouped by the state of each job's
     ''' latest follow-up.
     ''' </summary>
-    Public Function reportecantidadTrabajoAuditoria(ByVal idempresa As Integer, ByVal annoFiscal As Integer) As LogicaNegocio.DsSeguimiento Implements audPlaneacionAuditoria.IaudDaoSeguimiento.reportecantidadTrabajoAuditoria
+    Public Function reportecantidadTrabajoAuditoria(ByVal idempresa As Integer, ByVal annoFiscal As Integer) As LogicaNegocio.DsSeguimiento Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.reportecantidadTrabajoAuditoria
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
       ' Example: five jobs, two whose latest follow-up has estado X and three with no follow-up,
@@ -170,7 +170,7 @@ Namespace audPlaneacionAuditoria
     ''' Counts the external candidate jobs of one audited company, firm and year by the state of the
     ''' latest follow-up, together with the company and sector names.
     ''' </summary>
-    Public Function reportecantidadTrabajoAuditoriaExternas(ByVal idEmpresaAuditada As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As LogicaNegocio.DsSeguimientoExternas Implements audPlaneacionAuditoria.IaudDaoSeguimiento.reportecantidadTrabajoAuditoriaExternas
+    Public Function reportecantidadTrabajoAuditoriaExternas(ByVal idEmpresaAuditada As Integer, ByVal annoFiscal As Integer, ByVal idEmpresaAuditora As Integer) As LogicaNegocio.DsSeguimientoExternas Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.reportecantidadTrabajoAuditoriaExternas
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
       ' The LEFT JOINs keep jobs that have no follow-up, company or sector; the missing names come
@@ -223,7 +223,7 @@ Namespace audPlaneacionAuditoria
     ''' <param name="idTrabajo"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ReporteEstadoSeguimientosExternas(ByVal annofiscal As Integer, ByVal idEmpresaAuditora As Integer, Optional ByVal idTrabajo As String = "") As LogicaNegocio.DsSeguimientoExternas Implements audPlaneacionAuditoria.IaudDaoSeguimiento.ReporteEstadoSeguimientosExternas
+    Public Function ReporteEstadoSeguimientosExternas(ByVal annofiscal As Integer, ByVal idEmpresaAuditora As Integer, Optional ByVal idTrabajo As String = "") As LogicaNegocio.DsSeguimientoExternas Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.ReporteEstadoSeguimientosExternas
       ' Returns only the follow-ups dated on each company's newest follow-up date, joined with the
       ' company, sector and job names.
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
@@ -270,7 +270,7 @@ Namespace audPlaneacionAuditoria
     ''' <param name="annoFiscal">Año fiscal en el que se hará la consulta</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ReporteEstadoSeguimientos(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer, Optional ByVal idTrabajo As String = "") As LogicaNegocio.DsSeguimiento Implements audPlaneacionAuditoria.IaudDaoSeguimiento.ReporteEstadoSeguimientos
+    Public Function ReporteEstadoSeguimientos(ByVal idEmpresa As Integer, ByVal annoFiscal As Integer, Optional ByVal idTrabajo As String = "") As LogicaNegocio.DsSeguimiento Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.ReporteEstadoSeguimientos
       ' Returns the latest follow-up of each internal job of a company in a year. The INNER JOIN
       ' drops follow-ups whose job is absent from TrabajoAuditoria.
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
@@ -313,7 +313,7 @@ Namespace audPlaneacionAuditoria
     ''' of the company and year.
     ''' </summary>
     Public Function ConsultarSeguimientos(ByVal idTrabajo As Integer, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) _
-             As LogicaNegocio.DsSeguimiento Implements audPlaneacionAuditoria.IaudDaoSeguimiento.ConsultarSeguimientos
+             As LogicaNegocio.DsSeguimiento Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.ConsultarSeguimientos
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
       Dim Query As String = _
       "  SELECT idSeguimiento, idTrabajoAuditoria, " & _
@@ -343,7 +343,7 @@ Namespace audPlaneacionAuditoria
     ''' <summary>
     ''' Saves row 0 of the dataset as a follow-up of an internal audit and returns its id.
     ''' </summary>
-    Public Function GuardarSeguimiento(ByVal seguimiento As Com.Alvozo.LogicaNegocio.DsSeguimiento, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As Integer Implements audPlaneacionAuditoria.IaudDaoSeguimiento.GuardarSeguimiento
+    Public Function GuardarSeguimiento(ByVal seguimiento As Com.Alvozo.LogicaNegocio.DsSeguimiento, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer) As Integer Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.GuardarSeguimiento
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
       ' IsidSeguimientoNull is checked first because reading a null column of a typed row throws
@@ -434,7 +434,7 @@ Namespace audPlaneacionAuditoria
     ''' Saves row 0 as an external follow-up. The same IDataBase instance is handed to the insert or
     ''' update helper.
     ''' </summary>
-    Public Function GuardarSeguimientoExternas(ByVal seguimiento As Com.Alvozo.LogicaNegocio.DsSeguimientoExternas, ByVal idEmpresaAuditora As Integer, ByVal annoFiscal As Integer) As Integer Implements audPlaneacionAuditoria.IaudDaoSeguimiento.GuardarSeguimientoExternas
+    Public Function GuardarSeguimientoExternas(ByVal seguimiento As Com.Alvozo.LogicaNegocio.DsSeguimientoExternas, ByVal idEmpresaAuditora As Integer, ByVal annoFiscal As Integer) As Integer Implements AccesoDatos.audPlaneacionAuditoria.IaudDaoSeguimiento.GuardarSeguimientoExternas
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
       If Not seguimiento.TblSeguimiento(0).IsidSeguimientoNull Then

@@ -615,7 +615,7 @@ Namespace audPlaneacionAuditoria
         ''' is not part of IaudDaoTrabajoCandidatoAud, so callers must hold the class type to use
         ''' it.
         ''' </summary>
-        Public Function ConsultarDatosBasicosTrabajoCandidatoAuditoria(idTrabajoAudCandidato As Integer) As DsTrabajoAudCandidato
+        Public Function ConsultarDatosBasicosTrabajoCandidatoAuditoria(idTrabajoAudCandidato As Integer) As DsTrabajoAudCandidato Implements IaudDaoTrabajoCandidatoAud.ConsultarDatosBasicosTrabajoCandidatoAuditoria
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim sql As String
             Dim data As DsTrabajoAudCandidato
@@ -658,7 +658,7 @@ Namespace audPlaneacionAuditoria
         ''' Internal jobs whose nombreTrabajo exactly equals the argument. The idEmpresaAuditada
         ''' argument is matched against the table's idEmpresaAuditora column.
         ''' </summary>
-        Public Function ConsultarTrabajoPorNombrePorNombreyEmpresaAuditadaProceso(idEmpresaAuditada As Integer, nombreTrabajo As String) As DsTrabajoAudCandidato
+        Public Function ConsultarTrabajoPorNombrePorNombreyEmpresaAuditadaProceso(idEmpresaAuditada As Integer, nombreTrabajo As String) As DsTrabajoAudCandidato Implements IaudDaoTrabajoCandidatoAud.ConsultarTrabajoPorNombrePorNombreyEmpresaAuditadaProceso
 
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim sql As String
@@ -686,7 +686,7 @@ Namespace audPlaneacionAuditoria
         ''' Returns every candidate job with exactly this name, audited company, fiscal year and
         ''' auditing entity. An empty table means no such job has been stored yet.
         ''' </summary>
-        Public Function ConsultarTrabajoPorNombrePorNombreyEmpresaAuditada(idEmpresaAuditada As Integer, nombreTrabajo As String, idempresaAuditora As Integer, annoFiscal As Integer) As DsTrabajoAudCandidato
+        Public Function ConsultarTrabajoPorNombrePorNombreyEmpresaAuditada(idEmpresaAuditada As Integer, nombreTrabajo As String, idempresaAuditora As Integer, annoFiscal As Integer) As DsTrabajoAudCandidato Implements IaudDaoTrabajoCandidatoAud.ConsultarTrabajoPorNombrePorNombreyEmpresaAuditada
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim sql As String
             Dim data As DsTrabajoAudCandidato

@@ -16,18 +16,18 @@ Namespace Configuracion
         ''' by name. Results are filtered by both company and impact type.
         ''' </summary>
         Function ConsultarRangos(ByVal IdEmpresa As Integer, ByVal idTipoImpacto As Integer) As DataSet
-        Sub GuardarRango(ByVal rango As Data.DsRangoPerdida)
-        Function CargarRango(ByVal IdRango As Integer) As Data.DsRangoPerdida
+        Sub GuardarRango(ByVal rango As DsRangoPerdida)
+        Function CargarRango(ByVal IdRango As Integer) As DsRangoPerdida
         Sub EliminarRango(ByVal IdRango As Integer)
         Overloads Function ConsultarFrecuenciaAmenaza(ByVal IdEmpresa As Integer) As DataSet
-        Function CargarFrecuenciaAmenaza(ByVal IdFrecuencia As Integer) As Data.DsFrecuenciaOcurrencia
+        Function CargarFrecuenciaAmenaza(ByVal IdFrecuencia As Integer) As DsFrecuenciaOcurrencia
 
         Function ConsultarFactorI(ByVal IdEmpresa As Integer) As DataSet
-        Sub GuardarFactorI(ByVal factorI As Data.DsFactorImpactado)
-        Function CargarFactorI(ByVal IdFactorI As Integer) As Data.DsFactorImpactado
+        Sub GuardarFactorI(ByVal factorI As DsFactorImpactado)
+        Function CargarFactorI(ByVal IdFactorI As Integer) As DsFactorImpactado
         Sub EliminarFactorI(ByVal IdFactorI As Integer)
 
-        Sub GuardarFrecuenciaAmenaza(ByVal frecuenciaA As Data.DsFrecuenciaOcurrencia)
+        Sub GuardarFrecuenciaAmenaza(ByVal frecuenciaA As DsFrecuenciaOcurrencia)
 
         ''' <summary>
         ''' Argument order is probabilidad before impacto, the reverse of the method name. Both are
@@ -36,14 +36,14 @@ Namespace Configuracion
         Function ConsultarRiesgoInherentePorValorImpactoAndValorProbabilidad( _
                    ByVal idEmpresa As Integer, _
                    ByVal valorProbabilidad As Integer, _
-                   ByVal valorImpacto As Integer) As Data.DsRiesgoInherente
+                   ByVal valorImpacto As Integer) As DsRiesgoInherente
 
 #End Region
 
 
 #Region "Amenazas"
 
-        Overloads Function ConsultarAmenazas(ByVal IdEmpresa As Integer) As Data.DsAmenaza
+        Overloads Function ConsultarAmenazas(ByVal IdEmpresa As Integer) As DsAmenaza
         ''' <summary>
         ''' The second Integer is the acting user's id, not the company id. Some deletions here take
         ''' it and others do not, so check each signature.
@@ -53,8 +53,8 @@ Namespace Configuracion
         ''' Identifier searches take the record id first and the company id second. Description
         ''' searches take the company id first. Mixing up the order still compiles.
         ''' </summary>
-        Function BuscarAmenazaPorIdentificador(ByVal idAmenaza As Integer, ByVal idEmpresa As Integer) As Data.DsAmenaza
-        Function BuscarAmenazaPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String) As Data.DsAmenaza
+        Function BuscarAmenazaPorIdentificador(ByVal idAmenaza As Integer, ByVal idEmpresa As Integer) As DsAmenaza
+        Function BuscarAmenazaPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String) As DsAmenaza
 
 #End Region
 
@@ -64,96 +64,96 @@ Namespace Configuracion
         ''' Takes a control id, not a company id. ConsultarControlesPorEmpresa lists a company's
         ''' controls.
         ''' </summary>
-        Overloads Function ConsultarControles(ByVal IdControl As Integer) As Data.DsControl
-        Overloads Function ConsultarControlesPorEmpresa(ByVal IdEmpresa As Integer) As Data.DsControl
-        Function BuscarControlPorIdentificador(ByVal idControl As Integer, ByVal idEmpresa As Integer) As Data.DsControl
-        Function BuscarControlPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcionControl As String) As Data.DsControl
+        Overloads Function ConsultarControles(ByVal IdControl As Integer) As DsControl
+        Overloads Function ConsultarControlesPorEmpresa(ByVal IdEmpresa As Integer) As DsControl
+        Function BuscarControlPorIdentificador(ByVal idControl As Integer, ByVal idEmpresa As Integer) As DsControl
+        Function BuscarControlPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcionControl As String) As DsControl
         ''' <summary>
         ''' No return type is declared and this file does not set Option Strict, so the result is
         ''' Object. Callers must cast it themselves.
         ''' </summary>
-        Function GuardarControl(ByVal control As Data.DsControl)
+        Function GuardarControl(ByVal control As DsControl)
         Sub EliminarControl(ByVal idControl As Integer, ByVal idUsuario As Integer)
 
 #End Region
 
 #Region "Amenaza"
 
-        Function CargarAmenaza(ByVal idAmenaza As Integer) As Data.DsAmenaza
-        Sub GuardarAmenaza(ByVal amenaza As Data.DsAmenaza)
+        Function CargarAmenaza(ByVal idAmenaza As Integer) As DsAmenaza
+        Sub GuardarAmenaza(ByVal amenaza As DsAmenaza)
 
 #End Region
 
 #Region "Objetivos Control"
-        Function ConsultarObjetivosControlPorEmpresa(ByVal IdEmpresa As Integer) As Data.DsObjetivoControl
-        Function ConsultarClaseControl(ByVal idEmpresa As Integer) As Data.DsClaseControl
-        Function ConsultarEfectividad(ByVal idEmpresa As Integer) As Data.DsEfectividadControl
+        Function ConsultarObjetivosControlPorEmpresa(ByVal IdEmpresa As Integer) As DsObjetivoControl
+        Function ConsultarClaseControl(ByVal idEmpresa As Integer) As DsClaseControl
+        Function ConsultarEfectividad(ByVal idEmpresa As Integer) As DsEfectividadControl
         ''' <summary>
         ''' Takes no company id, unlike the other parameter queries in this region.
         ''' </summary>
-        Function ConsultarTipoControl() As Data.DsTipoControl
-        Function BuscarObjetivoControlPorIdentificador(ByVal idObjetivo As Integer) As Data.DsObjetivoControl
-        Function BuscarObjetivoControlPorDescripcion(ByVal idObjetivo As Integer, ByVal descripcionObjetivo As String) As Data.DsObjetivoControl
+        Function ConsultarTipoControl() As DsTipoControl
+        Function BuscarObjetivoControlPorIdentificador(ByVal idObjetivo As Integer) As DsObjetivoControl
+        Function BuscarObjetivoControlPorDescripcion(ByVal idObjetivo As Integer, ByVal descripcionObjetivo As String) As DsObjetivoControl
 
         ''' <summary>
         ''' The result is Object because no return type is declared.
         ''' </summary>
-        Function GuardarObjetivoControl(ByVal objetivo As Data.DsObjetivoControl)
+        Function GuardarObjetivoControl(ByVal objetivo As DsObjetivoControl)
         Sub EliminarObjetivoControl(ByVal IdObjetivo As Integer, ByVal idUsuario As Integer)
 #End Region
 
 #Region "Activos Impactados"
 
-        Function ConsultarActivos(ByVal idEmpresa As Integer) As Data.DsActivoImpactado
+        Function ConsultarActivos(ByVal idEmpresa As Integer) As DsActivoImpactado
         Sub EliminarActivo(ByVal idActivo As Integer)
-        Function BuscarActivoPorIdentificador(ByVal idActivo As Integer, ByVal idEmpresa As Integer) As Data.DsActivoImpactado
-        Function BuscarActivoPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String) As Data.DsActivoImpactado
-        Function CargarActivo(ByVal idActivo As Integer) As Data.DsActivoImpactado
-        Sub GuardarActivo(ByVal activo As Data.DsActivoImpactado)
+        Function BuscarActivoPorIdentificador(ByVal idActivo As Integer, ByVal idEmpresa As Integer) As DsActivoImpactado
+        Function BuscarActivoPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String) As DsActivoImpactado
+        Function CargarActivo(ByVal idActivo As Integer) As DsActivoImpactado
+        Sub GuardarActivo(ByVal activo As DsActivoImpactado)
 
 #End Region
 
 #Region "Agentes generadores"
 
-        Function ConsultarAgentes(ByVal idEmpresa As Integer) As Data.DsAgenteGenerador
+        Function ConsultarAgentes(ByVal idEmpresa As Integer) As DsAgenteGenerador
         Sub EliminarAgente(ByVal idAgente As Integer)
-        Function BuscarAgentePorIdentificador(ByVal idAgente As Integer, ByVal idEmpresa As Integer) As Data.DsAgenteGenerador
-        Function BuscarAgentePorNombre(ByVal idEmpresa As Integer, ByVal descripcion As String) As Data.DsAgenteGenerador
+        Function BuscarAgentePorIdentificador(ByVal idAgente As Integer, ByVal idEmpresa As Integer) As DsAgenteGenerador
+        Function BuscarAgentePorNombre(ByVal idEmpresa As Integer, ByVal descripcion As String) As DsAgenteGenerador
 #End Region
 
 #Region "Categorias"
 
-        Function ConsultarCategorias(ByVal IdEmpresa As Integer) As Data.DsCategoriaRiesgo
+        Function ConsultarCategorias(ByVal IdEmpresa As Integer) As DsCategoriaRiesgo
         Sub EliminarCategoria(ByVal IdCategoria As Integer, ByVal idUsuario As Integer)
-        Function BuscarCategoriaPorIdentificador(ByVal idCategoria As Integer, ByVal idEmpresa As Integer) As Data.DsCategoriaRiesgo
-        Function BuscarCategoriaPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String) As Data.DsCategoriaRiesgo
-        Function CargarAgente(ByVal idAgente As Integer) As Data.DsAgenteGenerador
+        Function BuscarCategoriaPorIdentificador(ByVal idCategoria As Integer, ByVal idEmpresa As Integer) As DsCategoriaRiesgo
+        Function BuscarCategoriaPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String) As DsCategoriaRiesgo
+        Function CargarAgente(ByVal idAgente As Integer) As DsAgenteGenerador
 
         ''' <summary>
         ''' The result is Object because no return type is declared. GuardarCategoria, by contrast,
         ''' declares Integer.
         ''' </summary>
-        Function GuardarAgente(ByVal agente As Data.DsAgenteGenerador)
+        Function GuardarAgente(ByVal agente As DsAgenteGenerador)
 #End Region
 
 #Region "Segmentos"
 
-        Function ConsultarSegmentos(ByVal idAgente As Integer) As Data.DsSegmento
+        Function ConsultarSegmentos(ByVal idAgente As Integer) As DsSegmento
         Sub EliminarSegmento(ByVal IdSegmento As Integer)
-        Function CargarSegmento(ByVal idSegmento As Integer) As Data.DsSegmento
-        Sub GuardarSegmento(ByVal segmento As Data.DsSegmento)
+        Function CargarSegmento(ByVal idSegmento As Integer) As DsSegmento
+        Sub GuardarSegmento(ByVal segmento As DsSegmento)
 #End Region
 
-        Function CargarCategoria(ByVal idCategoria As Integer) As Data.DsCategoriaRiesgo
+        Function CargarCategoria(ByVal idCategoria As Integer) As DsCategoriaRiesgo
         ''' <summary>
         ''' Declares an Integer result. The other saves in this file return nothing or an untyped
         ''' Object.
         ''' </summary>
-        Overloads Function GuardarCategoria(ByVal categoria As Data.DsCategoriaRiesgo) As Integer
+        Overloads Function GuardarCategoria(ByVal categoria As DsCategoriaRiesgo) As Integer
 
 #Region "Modelos de riesgo"
 
-        Overloads Function ConsultarModRiesgos(ByVal idEmpresa As Integer) As Data.DsModRiesgo
+        Overloads Function ConsultarModRiesgos(ByVal idEmpresa As Integer) As DsModRiesgo
 
 #End Region
 
@@ -162,113 +162,113 @@ Namespace Configuracion
         ''' <summary>
         ''' Scenario type comes before the company id, the reverse of most queries here.
         ''' </summary>
-        Overloads Function ConsultarEscenarios(ByVal IdTipoEscenario As Integer, ByVal IdEmpresa As Integer) As Data.DsEscenario
+        Overloads Function ConsultarEscenarios(ByVal IdTipoEscenario As Integer, ByVal IdEmpresa As Integer) As DsEscenario
         ''' <summary>
         ''' Adds the study id as a third filter on the same type and company pair.
         ''' </summary>
-        Function ConsultarEscenariosPorProceso(ByVal IdTipoEscenario As Integer, ByVal IdEmpresa As Integer, ByVal idEstudio As Integer) As Data.DsEscenario
+        Function ConsultarEscenariosPorProceso(ByVal IdTipoEscenario As Integer, ByVal IdEmpresa As Integer, ByVal idEstudio As Integer) As DsEscenario
 
         Sub EliminarEscenario(ByVal IdEscenario As Integer)
         ''' <summary>
         ''' The scenario type is passed last and is part of the search key, so the same id or
         ''' description under another type is not found.
         ''' </summary>
-        Function BuscarEscenarioPorIdentificador(ByVal idEscenario As Integer, ByVal idEmpresa As Integer, ByVal idTipoEscenario As Integer) As Data.DsEscenario
-        Function BuscarEscenarioPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String, ByVal idTipoEscenario As Integer) As Data.DsEscenario
-        Function CargarEscenario(ByVal idEscenario As Integer) As Data.DsEscenario
-        Sub GuardarEscenario(ByVal escenario As Data.DsEscenario)
+        Function BuscarEscenarioPorIdentificador(ByVal idEscenario As Integer, ByVal idEmpresa As Integer, ByVal idTipoEscenario As Integer) As DsEscenario
+        Function BuscarEscenarioPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String, ByVal idTipoEscenario As Integer) As DsEscenario
+        Function CargarEscenario(ByVal idEscenario As Integer) As DsEscenario
+        Sub GuardarEscenario(ByVal escenario As DsEscenario)
 #End Region
 
         'Nuevo modulo de configuracion.
 
-        Function ConsultarRelacionCategoriaAmenaza(ByVal idCategoria As Integer) As Data.DsRiesgoAmenaza
+        Function ConsultarRelacionCategoriaAmenaza(ByVal idCategoria As Integer) As DsRiesgoAmenaza
         Sub EliminarRelacionCategoriaAmenaza(ByVal idRiesgoAmenaza As Integer)
-        Sub EstablecerRelacionCategoriaAmenaza(ByVal riesgoAmenaza As Data.DsRiesgoAmenaza)
-        Function ConsultarRelacionEscenarioObjetivo(ByVal idEscenario As Integer) As Data.DsEscenarioObjetivo
+        Sub EstablecerRelacionCategoriaAmenaza(ByVal riesgoAmenaza As DsRiesgoAmenaza)
+        Function ConsultarRelacionEscenarioObjetivo(ByVal idEscenario As Integer) As DsEscenarioObjetivo
         Sub EliminarRelacionEscenarioObjetivo(ByVal idEscenarioObjetivo As Integer)
-        Sub EstablecerRelacionEscenarioObjetivo(ByVal escenarioObjetivo As Data.DsEscenarioObjetivo)
+        Sub EstablecerRelacionEscenarioObjetivo(ByVal escenarioObjetivo As DsEscenarioObjetivo)
 
         'Parametrizacion de Controles.
 
-        Sub GuardarParametrizacionControles(ByVal dsClase As Data.DsClaseControl, ByVal dsEfectividad As Data.DsEfectividadControl)
-        Function ConsultarProbabilidad(ByVal idEmpresa As Integer) As Data.DsProbabilidad
-        Function ConsultarImpactoDescendiente(ByVal idEmpresa As Integer) As Data.DsImpacto
-        Function ConsultarImpacto(ByVal idEmpresa As Integer) As Data.DsImpacto
+        Sub GuardarParametrizacionControles(ByVal dsClase As DsClaseControl, ByVal dsEfectividad As DsEfectividadControl)
+        Function ConsultarProbabilidad(ByVal idEmpresa As Integer) As DsProbabilidad
+        Function ConsultarImpactoDescendiente(ByVal idEmpresa As Integer) As DsImpacto
+        Function ConsultarImpacto(ByVal idEmpresa As Integer) As DsImpacto
 
         ''' <summary>
         ''' Probability and impact scales are saved in one call, so both datasets must be passed
         ''' together.
         ''' </summary>
-        Sub GuardarParametrizacionProbImpacto(ByVal dsProbabilidad As Data.DsProbabilidad, ByVal dsImpacto As Data.DsImpacto)
+        Sub GuardarParametrizacionProbImpacto(ByVal dsProbabilidad As DsProbabilidad, ByVal dsImpacto As DsImpacto)
 
-        Function ConsultarAlternativaTratamiento(ByVal idEmpresa As Integer) As Data.DsAlternativaTratamiento
+        Function ConsultarAlternativaTratamiento(ByVal idEmpresa As Integer) As DsAlternativaTratamiento
 
-        Sub GuardarParametrizacionAlternativaTratamientoRiesgo(ByVal dsAlternativa As Data.DsAlternativaTratamiento)
+        Sub GuardarParametrizacionAlternativaTratamientoRiesgo(ByVal dsAlternativa As DsAlternativaTratamiento)
         ''' <summary>
         ''' Five monitoring parameter sets go in one call. Each has its own dataset type, so a wrong
         ''' slot fails to compile.
         ''' </summary>
-        Sub GuardarParametrosMonitoreo(ByVal manejabilidadRiesgo As Data.DsManejabilidadRiesgoResidual, ByVal estadoRiesgo As Data.DsEstadoRiesgo, ByVal efectividadATratamiento As Data.DsEfectividadTratamiento, ByVal prioridadRecomendacion As Data.DsPrioridadAccionTratamiento, ByVal estadoRecomendacion As Data.DsEstadoRecomendacion)
+        Sub GuardarParametrosMonitoreo(ByVal manejabilidadRiesgo As DsManejabilidadRiesgoResidual, ByVal estadoRiesgo As DsEstadoRiesgo, ByVal efectividadATratamiento As DsEfectividadTratamiento, ByVal prioridadRecomendacion As DsPrioridadAccionTratamiento, ByVal estadoRecomendacion As DsEstadoRecomendacion)
 
-        Function ConsultarRelacionAmenazaControl(ByVal idAmenaza As Integer) As Data.DsAmenazaControl
+        Function ConsultarRelacionAmenazaControl(ByVal idAmenaza As Integer) As DsAmenazaControl
         Sub EliminarRelacionAmenazaControl(ByVal idAmenazaControl As Integer)
-        Sub EstablecerRelacionAmenazaControl(ByVal amenazaControl As Data.DsAmenazaControl)
+        Sub EstablecerRelacionAmenazaControl(ByVal amenazaControl As DsAmenazaControl)
 
-        Function ConsultarRespuesta(ByVal idEmpresa As Integer) As Data.DsRespuesta
-        Function CargarNombreAgentePorIdSegmento(ByVal IdSegmento As Integer) As Data.DsAgenteGenerador
+        Function ConsultarRespuesta(ByVal idEmpresa As Integer) As DsRespuesta
+        Function CargarNombreAgentePorIdSegmento(ByVal IdSegmento As Integer) As DsAgenteGenerador
 
-        Function CargarParametrosPeyRr(ByVal idEmpresa As Integer) As Data.DsProteccionRiesgo
-        Sub GuardarParametrizacionProteccionExistenteRiesgoResidual(ByVal dsEvaluacionAmenazas As Data.DsProteccionRiesgo)
-        Sub GuardarParametrosRespuesta(ByVal dsRespuesta As Data.DsRespuesta)
+        Function CargarParametrosPeyRr(ByVal idEmpresa As Integer) As DsProteccionRiesgo
+        Sub GuardarParametrizacionProteccionExistenteRiesgoResidual(ByVal dsEvaluacionAmenazas As DsProteccionRiesgo)
+        Sub GuardarParametrosRespuesta(ByVal dsRespuesta As DsRespuesta)
 
-        Function ConsultarRiesgoInherente(ByVal idEmpresa As Integer) As Data.DsRiesgoInherente
-        Sub GuardarParametrizacionRiesgoInherente(ByVal dsRiesgo As Data.DsRiesgoInherente)
+        Function ConsultarRiesgoInherente(ByVal idEmpresa As Integer) As DsRiesgoInherente
+        Sub GuardarParametrizacionRiesgoInherente(ByVal dsRiesgo As DsRiesgoInherente)
 
-        Function ConsultarVulnerabilidades(ByVal IdEmpresa As Integer) As Data.DsVulnerabilidad
-        Function BuscarVulnerabilidadPorIdentificador(ByVal idVulnerabilidad As Integer, ByVal idEmpresa As Integer) As Data.DsVulnerabilidad
-        Function BuscarVulnerabilidadPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String) As Data.DsVulnerabilidad
-        Function CargarVulnerabilidad(ByVal idVulnerabilidad As Integer) As Data.DsVulnerabilidad
-        Sub GuardarVulnerabilidad(ByVal vulnerabilidad As Data.DsVulnerabilidad)
+        Function ConsultarVulnerabilidades(ByVal IdEmpresa As Integer) As DsVulnerabilidad
+        Function BuscarVulnerabilidadPorIdentificador(ByVal idVulnerabilidad As Integer, ByVal idEmpresa As Integer) As DsVulnerabilidad
+        Function BuscarVulnerabilidadPorDescripcion(ByVal idEmpresa As Integer, ByVal descripcion As String) As DsVulnerabilidad
+        Function CargarVulnerabilidad(ByVal idVulnerabilidad As Integer) As DsVulnerabilidad
+        Sub GuardarVulnerabilidad(ByVal vulnerabilidad As DsVulnerabilidad)
         Sub EliminarVulnerabilidad(ByVal idVulnerabilidad As Integer)
 
-        Function ConsultarRiesgoAmenazaPoridCategoriaRiesgoYNoEstudio(ByVal idCategoriaRiesgo As Integer, ByVal idEstudio As Integer) As Data.DsRiesgoAmenaza
+        Function ConsultarRiesgoAmenazaPoridCategoriaRiesgoYNoEstudio(ByVal idCategoriaRiesgo As Integer, ByVal idEstudio As Integer) As DsRiesgoAmenaza
 
-        Sub GuardarTipoRiesgo(ByVal tipoRiesgo As Data.DsTipoRiesgo)
+        Sub GuardarTipoRiesgo(ByVal tipoRiesgo As DsTipoRiesgo)
 
-        Function ConsultarEfectividadAccionesTratamiento(ByVal idEmpresa As Integer) As Data.DsEfectividadTratamiento
-        Function ConsultarManejabilidadRiesgoResidual(ByVal idEmpresa As Integer) As Data.DsManejabilidadRiesgoResidual
-        Function ConsultarEstadoRiesgo(ByVal idEmpresa As Integer) As Data.DsEstadoRiesgo
-        Function ConsultarEstadoRecomendacion(ByVal idEmpresa As Integer) As Data.DsEstadoRecomendacion
-        Function ConsultarPrioridadAccionesTratamiento(ByVal idEmpresa As Integer) As Data.DsPrioridadAccionTratamiento
+        Function ConsultarEfectividadAccionesTratamiento(ByVal idEmpresa As Integer) As DsEfectividadTratamiento
+        Function ConsultarManejabilidadRiesgoResidual(ByVal idEmpresa As Integer) As DsManejabilidadRiesgoResidual
+        Function ConsultarEstadoRiesgo(ByVal idEmpresa As Integer) As DsEstadoRiesgo
+        Function ConsultarEstadoRecomendacion(ByVal idEmpresa As Integer) As DsEstadoRecomendacion
+        Function ConsultarPrioridadAccionesTratamiento(ByVal idEmpresa As Integer) As DsPrioridadAccionTratamiento
 
-        Function ConsultarControlPorIdControl(ByVal idControl As Integer) As Data.DsControl
-        Function ConsultarEstadoRecomedacionPorIdEstadoAccion(ByVal idEstadoAccion As Integer) As Data.DsEstadoRecomendacion
+        Function ConsultarControlPorIdControl(ByVal idControl As Integer) As DsControl
+        Function ConsultarEstadoRecomedacionPorIdEstadoAccion(ByVal idEstadoAccion As Integer) As DsEstadoRecomendacion
         ''' <summary>
         ''' Looks up the recommendation state by its numeric value within a company, not by its
         ''' identifier.
         ''' </summary>
-        Function ConsultarIdentificadorEstadoRecomendacion(ByVal idEmpresa As Integer, ByVal valorRecomendacion As Integer) As Data.DsEstadoRecomendacion
-        Function ConsultarRespuestaPorIdRespuestaEmpresa(ByVal idRespuestaEmpresa As Integer) As Data.DsRespuesta
+        Function ConsultarIdentificadorEstadoRecomendacion(ByVal idEmpresa As Integer, ByVal valorRecomendacion As Integer) As DsEstadoRecomendacion
+        Function ConsultarRespuestaPorIdRespuestaEmpresa(ByVal idRespuestaEmpresa As Integer) As DsRespuesta
         ''' <summary>
         ''' Takes no company id.
         ''' </summary>
-        Function ConsultarNivelesRiesgo() As Data.DsCriticidad
+        Function ConsultarNivelesRiesgo() As DsCriticidad
 
         ''' <summary>
         ''' Takes no company id, unlike most configuration queries here.
         ''' </summary>
-        Function ConsultarCostoControles() As Data.DsCostoControl
-        Function CargarDatosCostoControl(ByVal idFactorCostoControl As Integer) As Data.DsCostoControl
-        Sub GuardarCostoControl(ByVal costo As Data.DsCostoControl)
+        Function ConsultarCostoControles() As DsCostoControl
+        Function CargarDatosCostoControl(ByVal idFactorCostoControl As Integer) As DsCostoControl
+        Sub GuardarCostoControl(ByVal costo As DsCostoControl)
         Sub EliminarModeloRiesgo(ByVal idModeloRiesgo As Integer)
-        Function CargarModeloRiesgoPorIdModelo(ByVal IdModeloRiesgo As Integer) As Data.DsModRiesgo
-        Sub GuardarModeloRiesgo(ByVal modeloRiesgo As Data.DsModRiesgo)
+        Function CargarModeloRiesgoPorIdModelo(ByVal IdModeloRiesgo As Integer) As DsModRiesgo
+        Sub GuardarModeloRiesgo(ByVal modeloRiesgo As DsModRiesgo)
 
-        Function ConsultarFrecuenciaAplicacionControlPorEmpresaParaConfiguracion(ByVal idEmpresa As Integer) As Data.DsFrecuenciaAplicacionControl
-        Function ConsultarCategoriasPorModeloRiesgo(ByVal idModRiego As Integer, ByVal idEmpresa As Integer) As Data.DsCategoriaRiesgo
+        Function ConsultarFrecuenciaAplicacionControlPorEmpresaParaConfiguracion(ByVal idEmpresa As Integer) As DsFrecuenciaAplicacionControl
+        Function ConsultarCategoriasPorModeloRiesgo(ByVal idModRiego As Integer, ByVal idEmpresa As Integer) As DsCategoriaRiesgo
         ''' <summary>
         ''' Takes no company id.
         ''' </summary>
-        Function ConsultarModelos() As Data.DsModelo
+        Function ConsultarModelos() As DsModelo
     End Interface
 End Namespace

@@ -8,8 +8,8 @@ Namespace Configuracion
         ''' <summary>
         ''' Filters travel in a DsConsultaCambios. Results are an untyped DataSet.
         ''' </summary>
-        Function ConsultarCambiosEnTabla(ByVal parametrosConsultaCambios As Data.DsConsultaCambios) As DataSet
-        Function ConsultarCambiosEnTablasEstudio(ByVal parametrosConsultaCambios As Data.DsConsultaCambios) As DataSet
+        Function ConsultarCambiosEnTabla(ByVal parametrosConsultaCambios As DsConsultaCambios) As DataSet
+        Function ConsultarCambiosEnTablasEstudio(ByVal parametrosConsultaCambios As DsConsultaCambios) As DataSet
 
     End Interface
 End Namespace

@@ -64,25 +64,25 @@ Namespace PlaneacionAuditoria
 
 #Region "Capitulo"
 
-        Function ConsultarCapitulosPorEmpresa(ByVal idEmpresa As Integer) As Data.DsCapitulo
+        Function ConsultarCapitulosPorEmpresa(ByVal idEmpresa As Integer) As DsCapitulo
 
         Function ConsultarCapituloPorId( _
-           ByVal idCapitulo As Integer) As Data.DsCapitulo
+           ByVal idCapitulo As Integer) As DsCapitulo
 
         Function GuardarCapitulo( _
-            ByVal capitulo As Data.DsCapitulo) As Integer
+            ByVal capitulo As DsCapitulo) As Integer
 
         Function BuscarCapituloPorIdentificador( _
            ByVal idCapitulo As Integer, _
-           ByVal idEmpresa As Integer) As Data.DsCapitulo
+           ByVal idEmpresa As Integer) As DsCapitulo
 
         Function BuscarCapituloPorDescripcion( _
            ByVal idEmpresa As Integer, _
-           ByVal descripcionCapitulo As String) As Data.DsCapitulo
+           ByVal descripcionCapitulo As String) As DsCapitulo
 
-        Function ConsultarTipoCapitulos() As Data.DsTipoCapitulo
+        Function ConsultarTipoCapitulos() As DsTipoCapitulo
 
-        Function ConsultarNormasPorEmpresaAndTipoAuditoria(ByVal idEmpresa As Integer, ByVal opcion As Integer) As Data.DsNorma
+        Function ConsultarNormasPorEmpresaAndTipoAuditoria(ByVal idEmpresa As Integer, ByVal opcion As Integer) As DsNorma
 
         ''' <summary>
         ''' Company id comes first and norma id second, unlike BuscarCapituloPorIdentificador, which
@@ -91,35 +91,35 @@ Namespace PlaneacionAuditoria
         Function BuscarNormaPorIdentificadorAndTipoAuditoria( _
          ByVal idEmpresa As Integer, _
          ByVal idNorma As Integer, _
-         ByVal opcion As Integer) As Data.DsNorma
+         ByVal opcion As Integer) As DsNorma
 
         Function BuscarNormaPorDescripcionAndTipoAuditoria( _
           ByVal idEmpresa As Integer, _
           ByVal descripcionNorma As String, _
-          ByVal opcion As Integer) As Data.DsNorma
+          ByVal opcion As Integer) As DsNorma
 
-        Function ConsultarCapitulosPorEmpresaAndTipoAuditoria(ByVal idEmpresa As Integer, ByVal opcion As Integer) As Data.DsCapitulo
+        Function ConsultarCapitulosPorEmpresaAndTipoAuditoria(ByVal idEmpresa As Integer, ByVal opcion As Integer) As DsCapitulo
 
         Function GuardarNorma( _
-            ByVal norma As Data.DsNorma) As Integer
+            ByVal norma As DsNorma) As Integer
 
 #End Region
 
 #Region "Metodos nuevos"
 
-        Sub GuardarObjetivosSeleccionadosParaAuditoria(ByVal dsObjetivosAuditoria As Data.DsPlanAuditoriaObjetivo)
+        Sub GuardarObjetivosSeleccionadosParaAuditoria(ByVal dsObjetivosAuditoria As DsPlanAuditoriaObjetivo)
 
         Sub GuardarActividadesSeleccionadasParaAuditoria( _
-           ByVal dsActividadesAuditoria As Data.DsActividadAuditoria)
+           ByVal dsActividadesAuditoria As DsActividadAuditoria)
 
         ''' <summary>
         ''' The scope is a plain string keyed only by plan id.
         ''' </summary>
         Sub GuardarAlcanceAuditoria(ByVal idPlanAuditoria As Integer, ByVal alcance As String)
 
-        Sub GuardarAuditoresSeleccionadosParaAuditoria(ByVal dsAuditores As Data.DsAuditorPlanAuditoria)
+        Sub GuardarAuditoresSeleccionadosParaAuditoria(ByVal dsAuditores As DsAuditorPlanAuditoria)
 
-        Sub GuardarCronogramaAuditoria(ByVal dsCronograma As Data.DsCronogramaAuditoria)
+        Sub GuardarCronogramaAuditoria(ByVal dsCronograma As DsCronogramaAuditoria)
 
         ''' <summary>
         ''' Hours are whole Integer values, passed separately from the schedule rows saved by

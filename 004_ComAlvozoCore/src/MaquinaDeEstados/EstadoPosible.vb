@@ -7,5 +7,6 @@ Public Enum EstadoPosible
     Pendiente = 1
     EnEstudio = 2
     Terminado = 3
+    EnProceso = EnEstudio
 End Enum
 End Namespace

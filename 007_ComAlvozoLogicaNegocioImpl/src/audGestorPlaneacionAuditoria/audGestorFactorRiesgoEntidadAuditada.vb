@@ -39,8 +39,8 @@ Namespace audGestorPlaneacionAuditoria
                                                          ByVal annoFiscal As Integer,
                                                          ByVal empresa As Integer) As DsFactorRiesgoCategoriaProceso
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
             Dim dsFactorRiesgoCategoriaProceso As DsFactorRiesgoCategoriaProceso =
            servicioFactorRiesgoEntidadAuditada.ConsultarFactoresRiesgoProcesoPesoUnidad(idTipoAuditoria, idProceso,
                                                                                         idFactor, annoFiscal, empresa)
@@ -53,8 +53,8 @@ Namespace audGestorPlaneacionAuditoria
                                                        ByVal annoFiscal As Integer,
                                                        ByVal idEmpresa As Integer) As DsFactorRiesgoProcesoAuditado
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
             Dim dsFactorRiesgoProcesoAuditado As DsFactorRiesgoProcesoAuditado =
             servicioFactorRiesgoEntidadAuditada.ConsultarFactoresRiesgoProcesoPeso(idTipoAuditoria, idTrabajo, annoFiscal, idEmpresa)
 
@@ -67,10 +67,10 @@ Namespace audGestorPlaneacionAuditoria
                                                                        ByVal annofiscal As Integer
                                                                        ) As DsFactorRiesgoProcesoAuditado
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim servicioRespuestaFactor As audPlaneacionAuditoria.IaudDaoRespuestaFactor
-            servicioRespuestaFactor = ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioRespuestaFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoRespuestaFactor
+            servicioRespuestaFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
             Dim dsFactorRiesgoProcesoAuditado As DsFactorRiesgoProcesoAuditado
             Dim i As Integer
 
@@ -113,10 +113,10 @@ Namespace audGestorPlaneacionAuditoria
                                                                                ByVal annofiscal As Integer
                                                                                ) As DsFactorRiesgoProcesoAuditado
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim servicioRespuestaFactor As audPlaneacionAuditoria.IaudDaoRespuestaFactor
-            servicioRespuestaFactor = ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioRespuestaFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoRespuestaFactor
+            servicioRespuestaFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
             Dim dsFactorRiesgoProcesoAuditado As DsFactorRiesgoProcesoAuditado
             Dim i As Integer
 
@@ -154,12 +154,12 @@ Namespace audGestorPlaneacionAuditoria
                                                                        ByVal annoFiscal As Integer,
                                                                        ByVal idEmpresa As Integer) As DsFactorRiesgoTipoAuditoria
 
-            Dim servicioTipoAuditoria As audPlaneacionAuditoria.IaudDaoFactorRiesgo
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim servicioRespuestaFactor As audPlaneacionAuditoria.IaudDaoRespuestaFactor
-            servicioRespuestaFactor = ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
-            servicioTipoAuditoria = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgo)
+            Dim servicioTipoAuditoria As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgo
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioRespuestaFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoRespuestaFactor
+            servicioRespuestaFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
+            servicioTipoAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgo)
             Dim dsFactorRiesgoTipoAuditoria As DsFactorRiesgoTipoAuditoria = servicioTipoAuditoria.ConsultarFactoresRiesgoPorTipoAuditoria(idTipoAuditoria, idEmpresa, annoFiscal)
             Dim i As Integer
             Dim dsFRepuestas As DsFactorRiesgoProcesoAuditado
@@ -193,8 +193,8 @@ Namespace audGestorPlaneacionAuditoria
                                                                         ByVal annofiscal As Integer,
                                                                         ByVal idempresa As Integer
                                                                         )
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
             Dim servicioRespuesta As New audDaoRespuestaFactor
             Dim dsRespuestas As DsRespuestaFactor
             Dim dsFP As DsFactorRiesgoProcesoAuditado
@@ -294,12 +294,12 @@ Namespace audGestorPlaneacionAuditoria
                                                         ByVal idempresa As Integer
                                                         )
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim servicioRespuestaFactor As audPlaneacionAuditoria.IaudDaoRespuestaFactor
-            servicioRespuestaFactor = ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioRespuestaFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoRespuestaFactor
+            servicioRespuestaFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
             Dim db As Com.Alvozo.AccesoDatos.IDataBase
-            db = ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            db = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim peso As Integer
             Dim puntaje As Integer
             Dim porcentaje As Decimal
@@ -324,7 +324,7 @@ Namespace audGestorPlaneacionAuditoria
                     Next
                 End If
 
-                Dim servicioEmpresa As audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
+                Dim servicioEmpresa As LogicaNegocio.audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
                 Dim servicioFactorRiesgo As New audDaoFactorRiesgo
 
                 For Each tblFactorRiesgoEntidadAuditada As DsFactorRiesgoProcesoAuditado.TblFactorRiesgoProcesoRow In dsGuiaRespuesta.TblFactorRiesgoProceso
@@ -368,13 +368,13 @@ Namespace audGestorPlaneacionAuditoria
                                                       ByVal annofiscal As Integer, _
                                                       ByVal idEmpresaAuditora As Integer)
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim servicioRespuestaFactor As audPlaneacionAuditoria.IaudDaoRespuestaFactor
-            servicioRespuestaFactor = ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioRespuestaFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoRespuestaFactor
+            servicioRespuestaFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
             Dim db As Com.Alvozo.AccesoDatos.IDataBase
-            db = ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-            Dim servicioEmpresa As audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
+            db = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim servicioEmpresa As LogicaNegocio.audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
             Dim dsEmpresaAuditada As DsEmpresa
             Dim dsPonderacionPorSector As DataSet
             Dim servicioFactorRiesgo As New audDaoFactorRiesgo
@@ -439,12 +439,12 @@ Namespace audGestorPlaneacionAuditoria
                                                                  ByVal idempresa As Integer,
                                                                  ByVal idTipoAuditoria As Integer) As DsRespuestaFactorInterna
 
-            Dim servicioFactorRiesgo As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgo = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioFactorRiesgo As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
             Dim db As Com.Alvozo.AccesoDatos.IDataBase
             Dim dsRespuesta As New DsRespuestaFactorInterna
 
-            db = ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            db = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim dsFP As DsFactorRiesgoProcesoAuditado =
             servicioFactorRiesgo.ConsultarRespuestaFactorRiesgoProceso(idFactorRiesgo, _
                                                                        idTipoAuditoria, _
@@ -512,12 +512,12 @@ Namespace audGestorPlaneacionAuditoria
                                                                  ByVal idProceso As Integer, _
                                                                  ByVal annoFiscal As Integer) As DsRespuestaFactorInterna
 
-            Dim servicioFactorRiesgo As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgo = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioFactorRiesgo As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
             Dim db As Com.Alvozo.AccesoDatos.IDataBase
             Dim dsRespuesta As New DsRespuestaFactorInterna
 
-            db = ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            db = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim dsFP As DsFactorRiesgoProcesoAuditado =
             servicioFactorRiesgo.ConsultarRespuestaFactorRiesgoProceso(idFactorRiesgo, _
                                                                        idTipoAuditoria, _
@@ -579,10 +579,10 @@ Namespace audGestorPlaneacionAuditoria
                                                                  ByVal idempresa As Integer,
                                                                  ByVal annofiscal As Integer) As DsFactorRiesgoProcesoAuditado
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim servicioRespuestaFactor As audPlaneacionAuditoria.IaudDaoRespuestaFactor
-            servicioRespuestaFactor = ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioRespuestaFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoRespuestaFactor
+            servicioRespuestaFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
             Dim dsFactorRiesgoProcesoAuditado As DsFactorRiesgoProcesoAuditado = servicioFactorRiesgoEntidadAuditada.ConsultarFactoresRiesgoTipoAuditoria(idTipoAuditoria, annofiscal, idempresa)
             Dim i As Integer
             Dim dsFRepuestas As DsFactorRiesgoProcesoAuditado
@@ -611,10 +611,10 @@ Namespace audGestorPlaneacionAuditoria
                                                                  ByVal idempresa As Integer,
                                                                  ByVal annofiscal As Integer) As DsFactorRiesgoProcesoAuditado
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim servicioRespuestaFactor As audPlaneacionAuditoria.IaudDaoRespuestaFactor
-            servicioRespuestaFactor = ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioRespuestaFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoRespuestaFactor
+            servicioRespuestaFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
             Dim dsFactorRiesgoProcesoAuditado As DsFactorRiesgoProcesoAuditado = servicioFactorRiesgoEntidadAuditada.ConsultarFactoresRiesgoTipoAuditoria(idTipoAuditoria, annofiscal, idempresa)
             Dim i As Integer
             Dim dsFRepuestas As DsFactorRiesgoProcesoAuditado
@@ -649,10 +649,10 @@ Namespace audGestorPlaneacionAuditoria
                                                             ByVal annoFiscal As Integer, _
                                                             ByVal idEmpresa As Integer) As DsFactorRiesgoEntidadAuditada
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim servicioRespuestaFactor As audPlaneacionAuditoria.IaudDaoRespuestaFactor
-            servicioRespuestaFactor = ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioRespuestaFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoRespuestaFactor
+            servicioRespuestaFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
             Dim dsFactorRiesgoEntidadAuditada = servicioFactorRiesgoEntidadAuditada.ConsultarFactoresRiesgoEnFactorRiesgoEntidadAuditada(idEmpresaAuditada,
                                                                                                        idSector, annoFiscal, idEmpresa)
             Dim i As Integer
@@ -692,12 +692,12 @@ Namespace audGestorPlaneacionAuditoria
                                                                         ByVal annoFiscal As Integer,
                                                                         ByVal idEmpresaAuditora As Integer) As DsRespuestaFactor
 
-            Dim servicioFactorRiesgo As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgo = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioFactorRiesgo As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
             Dim db As Com.Alvozo.AccesoDatos.IDataBase
             Dim dsRespuesta As New DsRespuestaFactor
 
-            db = ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            db = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim dsFR As DsFactorRiesgoEntidadAuditada =
             servicioFactorRiesgo.ConsultarRespuestaFactorRiesgoAndEmpresaAuditora(idFactorRiesgo, _
                                                                        idEmpresa, _
@@ -752,8 +752,8 @@ Namespace audGestorPlaneacionAuditoria
                                                                         ByVal db As Com.Alvozo.AccesoDatos.IDataBase, _
                                                                         ByVal annoFiscal As Integer, _
                                                                         ByVal idEmpresaAuditora As Integer)
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
             Dim dsFP As DsFactorRiesgoEntidadAuditada
             Dim flag As Boolean
 
@@ -822,10 +822,10 @@ Namespace audGestorPlaneacionAuditoria
                                                                              ByVal annoFiscal As Integer, _
                                                                              ByVal idEmpresaAuditora As Integer) As DsFactorRiesgoEntidadAuditada
 
-            Dim servicioFactorRiesgoEntidadAuditada As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
-            servicioFactorRiesgoEntidadAuditada = ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim servicioRespuestaFactor As audPlaneacionAuditoria.IaudDaoRespuestaFactor
-            servicioRespuestaFactor = ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
+            Dim servicioFactorRiesgoEntidadAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada
+            servicioFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim servicioRespuestaFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoRespuestaFactor
+            servicioRespuestaFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoRespuestaFactor)
             Dim puntajeMaximo As Integer
             Dim dsFactorRiesgoEntidadAuditada = servicioFactorRiesgoEntidadAuditada.ConsultarFactoresRiesgoEnFactorRiesgoEntidadAuditada(idEmpresa, _
                                                                                                        idSector, annoFiscal, idEmpresaAuditora)

@@ -36,12 +36,12 @@ Namespace audGestorPlaneacionAuditoria
         ''' </summary>
         Public Sub CalcularResultadosPriorizacionSegunExpoARiesgosPorFactor(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer, moduloplaneacion As Integer, idempresaAuditora As Integer)
 
-            Dim manejadorFactorRiesgoEntidadAudita As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim manejadorSector As audConfiguracionEmpresa.IaudDaoSectorEconomico = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoSectorEconomico)
-            Dim manejadorModeloRiesgo As audConfiguracionElementoSGR.IaudDaoModeloCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoModeloCategoria)
-            Dim manejadorCategorias As audConfiguracionEmpresa.IaudDaoModeloRiesgo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoModeloRiesgo)
-            Dim manejadorPlanAnual As audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
-            Dim manejadorEmpresaAuditada As audPlaneacionAuditoria.IaudDaoTrabajoCandidatoAud = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoTrabajoCandidatoAud)
+            Dim manejadorFactorRiesgoEntidadAudita As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim manejadorSector As AccesoDatos.audConfiguracionEmpresa.IaudDaoSectorEconomico = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoSectorEconomico)
+            Dim manejadorModeloRiesgo As AccesoDatos.audConfiguracionElementoSGR.IaudDaoModeloCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoModeloCategoria)
+            Dim manejadorCategorias As AccesoDatos.audConfiguracionEmpresa.IaudDaoModeloRiesgo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoModeloRiesgo)
+            Dim manejadorPlanAnual As AccesoDatos.audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
+            Dim manejadorEmpresaAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoTrabajoCandidatoAud = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoTrabajoCandidatoAud)
             Dim managerFactorRiesgoCategoria As AccesoDatosImpl.audPlaneacionAuditoria.audDaoFactorRiesgoCategoria = New AccesoDatosImpl.audPlaneacionAuditoria.audDaoFactorRiesgoCategoria()
             Dim categoriasRiesgoRel As DsCategoriaRiesgo
             Dim dsFactoresPorRespuestas As DsFactorRiesgoEntidadAuditada
@@ -116,7 +116,7 @@ Namespace audGestorPlaneacionAuditoria
         End Sub
 
         Protected Sub GuardarExpoAriesgosPorFactor(expoRiesgo As DsHistoricoExpoARiesgosFactor, idempresaAuditora As Integer)
-            Dim manejador As audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
+            Dim manejador As AccesoDatos.audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
             Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Try
                 ' Each factor impact is saved in its own transaction. An exception rolls back only
@@ -144,7 +144,7 @@ Namespace audGestorPlaneacionAuditoria
         ''' </summary>
         Protected Sub CalcularPonderacionFactoresRiesgoPorCategoria(dsfactores As DsFactorRiesgoEntidadAuditada, idEmpresa As Integer, idPlanAnualAuditoria As Integer, idempresaAuditora As Integer)
 
-            Dim manejadorHistoricoExpoARiesgosFactor As audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
+            Dim manejadorHistoricoExpoARiesgosFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
             Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim dsImpactosExpoDeFactor As DsHistoricoExpoARiesgosFactor = New DsHistoricoExpoARiesgosFactor
             Dim dsHistoricoFactors As DsHistoricoExpoARiesgosFactor
@@ -192,7 +192,7 @@ Namespace audGestorPlaneacionAuditoria
         ''' Writes a rank per stored factor history row of the company and plan.
         ''' </summary>
         Protected Sub GenerarRankingExpoRiesgoPorFactores(idEmpresa As Integer, idPlanAnualAuditoria As Integer, idEmpresaAuditora As Integer)
-            Dim manejadorHistoricoExpoARiesgosFactor As audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
+            Dim manejadorHistoricoExpoARiesgosFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
             Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim dsExposicionARiesgosFactor As DsHistoricoExpoARiesgosFactor
             Dim ranking As Integer = 1
@@ -219,11 +219,11 @@ Namespace audGestorPlaneacionAuditoria
         ''' sector-wide total for the fiscal year.
         ''' </summary>
         Public Sub CalcularPriorizacionExpoRiesgosParaEntidadesAuditadas(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer, idEmpresaauditora As Integer)
-            Dim manejadorSector As audConfiguracionEmpresa.IaudDaoSectorEconomico = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoSectorEconomico)
-            Dim manejadorPlanAnual As audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
-            Dim manejadorHistoricoExpoARiesgosFactor As audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
-            Dim manejadorFactorRiesgoEntidadAudita As audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
-            Dim manejadorEmpresaAuditada As audPlaneacionAuditoria.IaudDaoTrabajoCandidatoAud = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoTrabajoCandidatoAud)
+            Dim manejadorSector As AccesoDatos.audConfiguracionEmpresa.IaudDaoSectorEconomico = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoSectorEconomico)
+            Dim manejadorPlanAnual As AccesoDatos.audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
+            Dim manejadorHistoricoExpoARiesgosFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
+            Dim manejadorFactorRiesgoEntidadAudita As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoEntidadAuditada = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoEntidadAuditada)
+            Dim manejadorEmpresaAuditada As AccesoDatos.audPlaneacionAuditoria.IaudDaoTrabajoCandidatoAud = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoTrabajoCandidatoAud)
             Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim sumatoriaDeImpactosPorPlan As Decimal
             Dim registroHistoricoExpoRiesgo As DsHistoricoExpoARiesgos
@@ -307,8 +307,8 @@ Namespace audGestorPlaneacionAuditoria
         ''' Returns the prioritized companies with a rank numbered from 1.
         ''' </summary>
         Public Function ConsultarResultadosPriorizacionSegunExpoARiesgos(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsHistoricoExpoARiesgos
-            Dim manejadorHistoricoExpoARiesgosFactor As audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
-            Dim manejadorPlanAnual As audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
+            Dim manejadorHistoricoExpoARiesgosFactor As AccesoDatos.audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
+            Dim manejadorPlanAnual As AccesoDatos.audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
             Dim dsResultadoPriorizacionCategoria As DsHistoricoExpoARiesgos
 
             dsResultadoPriorizacionCategoria = manejadorHistoricoExpoARiesgosFactor.ConsultarPriorizacionEntidadesSegunExpoRiesgos(idSector, idEmpresa, annoFiscal)
@@ -329,11 +329,11 @@ Namespace audGestorPlaneacionAuditoria
         ''' current plan, without saving it.
         ''' </summary>
         Public Function ConsultarEstimacionImpactoFactorEnCategoria(idFactorRiesgo As Integer, idCategoriaRiesgo As Integer, idEmpresa As Integer, annoFiscal As Integer, idSector As Integer, moduloplaneacion As Integer, idEmpresaAuditora As Integer) As DsHistoricoExpoARiesgosFactor
-            Dim managerFactorRiesgoCategoria As audPlaneacionAuditoria.IaudDaoFactorRiesgoCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoCategoria)
-            Dim manejadorHistoricoExpoARiesgos As audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
-            Dim managerModeloRiesgo As audConfiguracionEmpresa.IaudDaoModeloRiesgo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoModeloRiesgo)
-            Dim managerEmpresa As audConfiguracionEmpresa.IaudDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoEmpresa)
-            Dim manejadorPlanAnual As audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
+            Dim managerFactorRiesgoCategoria As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgoCategoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoFactorRiesgoCategoria)
+            Dim manejadorHistoricoExpoARiesgos As AccesoDatos.audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
+            Dim managerModeloRiesgo As AccesoDatos.audConfiguracionEmpresa.IaudDaoModeloRiesgo = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoModeloRiesgo)
+            Dim managerEmpresa As AccesoDatos.audConfiguracionEmpresa.IaudDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoEmpresa)
+            Dim manejadorPlanAnual As AccesoDatos.audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
             Dim ImpactoExpoFactor As DsHistoricoExpoARiesgosFactor = New DsHistoricoExpoARiesgosFactor
             Dim impactoCalculado As Decimal
             Dim pesoObtenidoFactor As Decimal
@@ -372,27 +372,27 @@ Namespace audGestorPlaneacionAuditoria
         End Function
 
         Public Function ObtenerPonderacionFactorPorExpoARiesgo(idFactorRiesgo As Integer, idEmpresa As Integer, annoFiscal As Integer, idEmpresaAuditora As Integer) As Decimal
-            Dim manejadorHistoricoExpoARiesgos As audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
-            Dim manejadorEmpresa As audConfiguracionEmpresa.IaudDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoEmpresa)
-            Dim manejadorPlanAnual As audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
+            Dim manejadorHistoricoExpoARiesgos As AccesoDatos.audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
+            Dim manejadorEmpresa As AccesoDatos.audConfiguracionEmpresa.IaudDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoEmpresa)
+            Dim manejadorPlanAnual As AccesoDatos.audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
             Dim dsEmpresa As DsEmpresa = manejadorEmpresa.CargarEmpresa(idEmpresa)
 
             Return manejadorHistoricoExpoARiesgos.ObtenerPonderacionFactorPorExpoARiesgo(idFactorRiesgo, idEmpresa, annoFiscal, idEmpresaAuditora)
         End Function
 
         Public Function ObtenerRankingFactorPorExpoARiesgo(idFactorRiesgo As Integer, idEmpresa As Integer, annoFiscal As Integer, idEmpresaAuditora As Integer) As Integer
-            Dim manejadorHistoricoExpoARiesgos As audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
-            Dim manejadorEmpresa As audConfiguracionEmpresa.IaudDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoEmpresa)
-            Dim manejadorPlanAnual As audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
+            Dim manejadorHistoricoExpoARiesgos As AccesoDatos.audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
+            Dim manejadorEmpresa As AccesoDatos.audConfiguracionEmpresa.IaudDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoEmpresa)
+            Dim manejadorPlanAnual As AccesoDatos.audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
             Dim dsEmpresa As DsEmpresa = manejadorEmpresa.CargarEmpresa(idEmpresa)
 
             Return manejadorHistoricoExpoARiesgos.ObtenerRankingFactorPorExpoARiesgo(idFactorRiesgo, idEmpresa, annoFiscal, idEmpresaAuditora)
         End Function
 
         Public Function ObtenerImpactoFactorPorExpoARiesgo(idFactorRiesgo As Integer, idEmpresa As Integer, annoFiscal As Integer, idEmpresaAuditora As Integer) As Decimal
-            Dim manejadorHistoricoExpoARiesgos As audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
-            Dim manejadorEmpresa As audConfiguracionEmpresa.IaudDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoEmpresa)
-            Dim manejadorPlanAnual As audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
+            Dim manejadorHistoricoExpoARiesgos As AccesoDatos.audPlaneacionAuditoria.IaudDaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
+            Dim manejadorEmpresa As AccesoDatos.audConfiguracionEmpresa.IaudDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoEmpresa)
+            Dim manejadorPlanAnual As AccesoDatos.audPlaneacionAuditoria.IaudDaoPlanAnualAuditoria = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoPlanAnualAuditoria)
             Dim dsEmpresa As DsEmpresa = manejadorEmpresa.CargarEmpresa(idEmpresa)
             ' Item(0) needs the company to exist; with an empty table the indexer throws before
             ' the impact is read.

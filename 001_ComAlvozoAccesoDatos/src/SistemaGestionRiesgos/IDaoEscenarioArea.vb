@@ -1,0 +1,5 @@
+Namespace SistemaGestionRiesgos
+    Public Interface IDaoEscenarioArea
+
+    End Interface
+End Namespace

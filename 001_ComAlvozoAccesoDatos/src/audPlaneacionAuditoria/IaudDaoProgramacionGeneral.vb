@@ -1,0 +1,5 @@
+Namespace audPlaneacionAuditoria
+    Public Interface IaudDaoProgramacionGeneral
+
+    End Interface
+End Namespace

@@ -1,0 +1,178 @@
+Namespace ConfiguracionElementoSGR
+
+    ''' <summary>
+    ''' Loss ranges of a company (RangoPerdidaEmpresa), grouped by impact type, and the impact
+    ''' criteria chosen for each threat of a study (CriterioImpactoEstudioAmenaza): one range per
+    ''' impact type, the one with the highest impact becoming the threat's range. Impact type 1 is
+    ''' the economic one.
+    ''' </summary>
+    Public Class DaoRangoPerdida
+        Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida
+
+        Private Function Consultar(ByVal sql As String, ByVal params() As CmdParameter) As DataSet
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim ds As New DataSet
+            Try
+                db.ExecuteQuery(ds, sql, CommandType.Text, params)
+            Finally
+                db.Close()
+            End Try
+            Return ds
+        End Function
+
+        Private Sub Ejecutar(ByVal sql As String, ByVal params() As CmdParameter)
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Try
+                db.ExecuteCommand(sql, CommandType.Text, params)
+            Finally
+                db.Close()
+            End Try
+        End Sub
+
+        Public Function ConsultarRangoPerdidasPoridRango(ByVal idRango As Integer) As DsRangoPerdida Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ConsultarRangoPerdidasPoridRango
+            Dim sql As String = "SELECT rp.idRango, rp.idEmpresa, rp.idImpacto, rp.idTipoImpacto, rp.descripcion, rp.valorInicial, rp.valorFinal, " & _
+                                " i.valorImpacto FROM RangoPerdidaEmpresa rp INNER JOIN Impacto i ON i.idImpacto = rp.idImpacto " & _
+                                " WHERE rp.idRango = @idRango"
+            Dim params() As CmdParameter = New CmdParameter(0) {}
+            params(0) = New CmdParameter("@idRango", idRango)
+            Dim rango As New DsRangoPerdida
+            rango.TblRangoPerdida.Merge(Consultar(sql, params).Tables(0))
+            Return rango
+        End Function
+
+        ''' <summary>
+        ''' The compliance percentage ranges used to evaluate in the audit, with the existing
+        ''' protection and residual risk each one stands for.
+        ''' </summary>
+        Public Function ParametroCriterioEvaluacionAuditoria() As DataSet
+            Dim sql As String = "SELECT r.idRangoPorcentajeCumplimiento, r.DescripcionRangoPorcentajeCumplimiento, " & _
+                                " r.idProteccionExistente, dpe.texto AS descripcionPE, r.idRiesgoResidual, drr.texto AS descripcionRR " & _
+                                " FROM RangosPorcentajeCumplimientoPEyRR r " & _
+                                " LEFT JOIN DescripcionModificada dpe ON dpe.idDescripcion = r.idDescripcionPE " & _
+                                " LEFT JOIN DescripcionModificada drr ON drr.idDescripcion = r.idDescripcionRR " & _
+                                " ORDER BY r.idRangoPorcentajeCumplimiento"
+            Return Consultar(sql, New CmdParameter() {})
+        End Function
+
+        ''' <summary>
+        ''' Removes the criterion the threat had for one impact type.
+        ''' </summary>
+        Public Sub BorrarCriterioImpactoAmenzaEstudio(ByVal idTipoImpacto As Integer, ByVal idEstudioAmenaza As Integer, ByVal tipo As String)
+            Dim sql As String = "DELETE FROM CriterioImpactoEstudioAmenaza WHERE idTipoImpacto = @idTipoImpacto " & _
+                                " AND idEstudioAmenaza = @idEstudioAmenaza AND tipo = @tipo"
+            Dim params() As CmdParameter = New CmdParameter(2) {}
+            params(0) = New CmdParameter("@idTipoImpacto", idTipoImpacto)
+            params(1) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(2) = New CmdParameter("@tipo", tipo)
+            Ejecutar(sql, params)
+        End Sub
+
+        ''' <summary>
+        ''' Stores the range chosen for the threat; its impact type is the range's own.
+        ''' </summary>
+        Public Sub InsertarCriterioImpactoAmenazaEstudio(ByVal idRango As Integer, ByVal idEstudioAmenaza As Integer, ByVal tipo As String, ByVal rangoElegido As Integer, ByVal valorImpacto As Integer)
+            Dim sql As String = "INSERT INTO CriterioImpactoEstudioAmenaza (idEstudioAmenaza, idTipoImpacto, idRango, tipo, rangoElegido, valorImpacto) " & _
+                                " SELECT @idEstudioAmenaza, rp.idTipoImpacto, rp.idRango, @tipo, @rangoElegido, @valorImpacto " & _
+                                " FROM RangoPerdidaEmpresa rp WHERE rp.idRango = @idRango"
+            Dim params() As CmdParameter = New CmdParameter(4) {}
+            params(0) = New CmdParameter("@idRango", idRango)
+            params(1) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(2) = New CmdParameter("@tipo", tipo)
+            params(3) = New CmdParameter("@rangoElegido", rangoElegido)
+            params(4) = New CmdParameter("@valorImpacto", valorImpacto)
+            Ejecutar(sql, params)
+        End Sub
+
+        ''' <summary>
+        ''' The threat's criterion with the highest impact value: idRango, RangoElegido (the range
+        ''' that becomes the threat's range) and valorImpacto. Ties go to the lowest impact type.
+        ''' </summary>
+        Public Function RangoMayorImpacto(ByVal idEmpresa As Integer, ByVal idEstudioAmenaza As Integer, ByVal tipo As String) As DataSet
+            Dim sql As String = "SELECT TOP 1 c.idRango, c.idRango AS RangoElegido, i.valorImpacto, c.idTipoImpacto " & _
+                                " FROM CriterioImpactoEstudioAmenaza c " & _
+                                " INNER JOIN RangoPerdidaEmpresa rp ON rp.idRango = c.idRango " & _
+                                " INNER JOIN Impacto i ON i.idImpacto = rp.idImpacto " & _
+                                " WHERE rp.idEmpresa = @idEmpresa AND c.idEstudioAmenaza = @idEstudioAmenaza AND c.tipo = @tipo " & _
+                                " ORDER BY i.valorImpacto DESC, c.idTipoImpacto"
+            Dim params() As CmdParameter = New CmdParameter(2) {}
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(1) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(2) = New CmdParameter("@tipo", tipo)
+            Return Consultar(sql, params)
+        End Function
+
+        ''' <summary>
+        ''' Marks on the threat's criterion for idRango which range was chosen and its impact value.
+        ''' </summary>
+        Public Sub ActualizarRangoSeleccionado(ByVal idEstudioAmenaza As Integer, ByVal idRango As Integer, ByVal rangoElegido As Integer, ByVal valorImpacto As Integer, ByVal tipo As String)
+            Dim sql As String = "UPDATE CriterioImpactoEstudioAmenaza SET rangoElegido = @rangoElegido, valorImpacto = @valorImpacto " & _
+                                " WHERE idEstudioAmenaza = @idEstudioAmenaza AND idRango = @idRango AND tipo = @tipo"
+            Dim params() As CmdParameter = New CmdParameter(4) {}
+            params(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(1) = New CmdParameter("@idRango", idRango)
+            params(2) = New CmdParameter("@rangoElegido", rangoElegido)
+            params(3) = New CmdParameter("@valorImpacto", valorImpacto)
+            params(4) = New CmdParameter("@tipo", tipo)
+            Ejecutar(sql, params)
+        End Sub
+
+        ''' <summary>
+        ''' The ranges chosen for the threat, one row per impact type (idTipoImpacto, idRango).
+        ''' </summary>
+        Public Function ConsultarRangoEnCriterioImpacto(ByVal idEstudioAmenaza As Integer, ByVal tipo As String) As DataSet
+            Dim sql As String = "SELECT idEstudioAmenaza, idTipoImpacto, idRango, rangoElegido, valorImpacto FROM CriterioImpactoEstudioAmenaza " & _
+                                " WHERE idEstudioAmenaza = @idEstudioAmenaza AND tipo = @tipo ORDER BY idTipoImpacto"
+            Dim params() As CmdParameter = New CmdParameter(1) {}
+            params(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(1) = New CmdParameter("@tipo", tipo)
+            Return Consultar(sql, params)
+        End Function
+
+        ''' <summary>
+        ''' The impact types the company has configured.
+        ''' </summary>
+        Public Function ConsultarTipoImpacto(ByVal idEmpresa As Integer) As DataSet
+            Dim sql As String = "SELECT idEmpresa, idTipoImpacto, nombreTipoImpacto, seleccionado FROM TipoImpactoEmpresa " & _
+                                " WHERE idEmpresa = @idEmpresa ORDER BY idTipoImpacto"
+            Dim params() As CmdParameter = New CmdParameter(0) {}
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            Return Consultar(sql, params)
+        End Function
+
+        ''' <summary>
+        ''' Adds an impact type to the company's configured ones, not yet selected.
+        ''' </summary>
+        Public Sub AgregaTipoImpacto(ByVal idEmpresa As Integer, ByVal nombreTipoImpacto As String, ByVal idTipoImpacto As Integer)
+            Dim sql As String = "INSERT INTO TipoImpactoEmpresa (idEmpresa, idTipoImpacto, nombreTipoImpacto, seleccionado) " & _
+                                " VALUES (@idEmpresa, @idTipoImpacto, @nombreTipoImpacto, 0)"
+            Dim params() As CmdParameter = New CmdParameter(2) {}
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(1) = New CmdParameter("@idTipoImpacto", idTipoImpacto)
+            params(2) = New CmdParameter("@nombreTipoImpacto", nombreTipoImpacto)
+            Ejecutar(sql, params)
+        End Sub
+
+        ''' <summary>
+        ''' The economic range (impact type 1) chosen for the threat in the company, 0 when none.
+        ''' </summary>
+        Public Function ImpactoEconomicoSeleccionado(ByVal idEmpresa As Integer, ByVal idEstudioAmenaza As Integer) As Integer
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String = "SELECT c.idRango FROM CriterioImpactoEstudioAmenaza c " & _
+                                " INNER JOIN RangoPerdidaEmpresa rp ON rp.idRango = c.idRango " & _
+                                " WHERE rp.idEmpresa = @idEmpresa AND c.idEstudioAmenaza = @idEstudioAmenaza AND c.idTipoImpacto = 1"
+            Dim params() As CmdParameter = New CmdParameter(1) {}
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(1) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            Try
+                Dim id As Object = db.ExecuteScalar(sql, CommandType.Text, params)
+                If id Is Nothing OrElse IsDBNull(id) Then
+                    Return 0
+                End If
+                Return CInt(id)
+            Finally
+                db.Close()
+            End Try
+        End Function
+
+    End Class
+End Namespace
