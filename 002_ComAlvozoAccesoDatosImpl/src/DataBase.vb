@@ -54,7 +54,7 @@ Public Class DataBase
         For Each p As CmdParameter In parametros
             Dim parametro As DbParameter = cmd.CreateParameter()
             parametro.ParameterName = p.Name.Trim()
-            parametro.Value = If(p.Value Is Nothing, DBNull.Value, p.Value)
+            parametro.Value = p.Value
             cmd.Parameters.Add(parametro)
         Next
         Return cmd

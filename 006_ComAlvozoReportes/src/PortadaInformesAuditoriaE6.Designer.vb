@@ -33,7 +33,7 @@ Partial Class PortadaInformesAuditoriaE6
         Me.TextBox1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(16.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.6R, Telerik.Reporting.Drawing.UnitType.Cm))
-        Me.TextBox1.Value = "=InformeDetallado()"
+        Me.TextBox1.Value = "=InformeDetallado(Parameters.EjecutivooDetallado)"
         '
         'TextBox2
         '

@@ -243,7 +243,9 @@ Public Class ComandoSqlServer
         cmd.CommandTimeout = CommandTimeout
         For Each p As DbParameter In parametros
             Dim valor As Object = p.Value
-            If valor Is Nothing Then valor = DBNull.Value
+            If valor Is Nothing Then
+                Throw New InvalidOperationException("The parameterized query expects the parameter '" & p.ParameterName & "', which was not supplied.")
+            End If
             If TypeOf valor Is Char Then valor = valor.ToString()
             If valor.GetType().IsEnum Then valor = Convert.ChangeType(valor, [Enum].GetUnderlyingType(valor.GetType()))
             Dim np As New NpgsqlParameter(Traductor.NombreParametro(p.ParameterName), valor)
@@ -343,6 +345,7 @@ Public Class LectorSqlServer
     Private ReadOnly r As NpgsqlDataReader
     Private ReadOnly lote As Lote
     Private nombresActuales As String()
+    Private primerResultado As Boolean = True
 
     Friend Sub New(ByVal cmd As NpgsqlCommand, ByVal r As NpgsqlDataReader, ByVal lote As Lote)
         Me.cmd = cmd
@@ -362,7 +365,7 @@ Public Class LectorSqlServer
         If nombresActuales IsNot Nothing AndAlso nombresActuales.Length = r.FieldCount Then Return nombresActuales
         Dim res(r.FieldCount - 1) As String
         Dim columnas As List(Of String) = Nothing
-        If lote IsNot Nothing AndAlso lote.Sentencias.Count > 0 Then columnas = lote.Sentencias(0).Columnas
+        If primerResultado AndAlso lote IsNot Nothing AndAlso lote.Sentencias.Count > 0 Then columnas = lote.Sentencias(0).Columnas
         If columnas IsNot Nothing AndAlso columnas.Count <> r.FieldCount Then columnas = Nothing
         For k As Integer = 0 To r.FieldCount - 1
             Dim pg As String = r.GetName(k)
@@ -541,6 +544,7 @@ Public Class LectorSqlServer
 
     Public Overrides Function NextResult() As Boolean
         nombresActuales = Nothing
+        primerResultado = False
         Return r.NextResult()
     End Function
 

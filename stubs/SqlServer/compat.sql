@@ -139,6 +139,23 @@ DO $$ BEGIN
         CREATE OPERATOR <> (LEFTARG = integer, RIGHTARG = boolean, FUNCTION = compat_int_bool_ne, COMMUTATOR = <>, NEGATOR = =);
     END IF;
 END $$;
+-- Text compared with a whole number is read as a number, as SQL Server does (int outranks varchar).
+CREATE OR REPLACE FUNCTION compat_texto_int_eq(citext, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS
+$$ SELECT $1::text::numeric = $2 $$;
+CREATE OR REPLACE FUNCTION compat_int_texto_eq(integer, citext) RETURNS boolean LANGUAGE sql IMMUTABLE AS
+$$ SELECT $1 = $2::text::numeric $$;
+CREATE OR REPLACE FUNCTION compat_texto_int_ne(citext, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS
+$$ SELECT $1::text::numeric <> $2 $$;
+CREATE OR REPLACE FUNCTION compat_int_texto_ne(integer, citext) RETURNS boolean LANGUAGE sql IMMUTABLE AS
+$$ SELECT $1 <> $2::text::numeric $$;
+DO $$ BEGIN
+    IF NOT EXISTS (SELECT 1 FROM pg_operator WHERE oprname = '=' AND oprleft = 'citext'::regtype AND oprright = 'integer'::regtype) THEN
+        CREATE OPERATOR = (LEFTARG = citext, RIGHTARG = integer, FUNCTION = compat_texto_int_eq, COMMUTATOR = =, NEGATOR = <>);
+        CREATE OPERATOR <> (LEFTARG = citext, RIGHTARG = integer, FUNCTION = compat_texto_int_ne, COMMUTATOR = <>, NEGATOR = =);
+        CREATE OPERATOR = (LEFTARG = integer, RIGHTARG = citext, FUNCTION = compat_int_texto_eq, COMMUTATOR = =, NEGATOR = <>);
+        CREATE OPERATOR <> (LEFTARG = integer, RIGHTARG = citext, FUNCTION = compat_int_texto_ne, COMMUTATOR = <>, NEGATOR = =);
+    END IF;
+END $$;
 UPDATE pg_cast SET castcontext = 'a'
 WHERE (castsource, casttarget) IN (('integer'::regtype, 'boolean'::regtype), ('boolean'::regtype, 'integer'::regtype));
 

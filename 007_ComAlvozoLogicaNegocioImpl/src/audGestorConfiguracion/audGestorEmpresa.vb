@@ -29,7 +29,7 @@ Namespace audGestorConfiguracion
         Public Function ConsultarEmpresa() As DsEmpresa.TblEmpresaDataTable
             ' Uses the audDaoEmpresa key but is typed as IDaoEmpresa, unlike the other methods
             ' here, which use IaudDaoEmpresa.
-            Dim daoEmpresa As IDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoEmpresa)
+            Dim daoEmpresa As IDaoEmpresa = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEmpresa)
             Return daoEmpresa.ConsultarEmpresa()
         End Function
 
