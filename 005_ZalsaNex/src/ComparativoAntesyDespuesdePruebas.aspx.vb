@@ -256,7 +256,7 @@ Partial Public Class ComparativoAntesyDespuesdePruebas
 
             e.Row.Cells(10).Text = dsColorTextoCumplimiento.Tables(0).Rows(0).Item("textoRR")
 
-            e.Row.ForeColor = Drawing.Color.DarkOrange
+            e.Row.ForeColor = System.Drawing.Color.DarkOrange
         End If
 
 

@@ -75,47 +75,47 @@ Public Class ComparativoRiesgoResidual
 
             Select Case lblColorRI.Text
                 Case "rojo"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Red
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Green
-                    e.Row.Cells(3).ForeColor = Drawing.Color.White
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.White
             End Select
 
             Select Case lblColorRR.Text
                 Case "rojo"
-                    e.Row.Cells(6).BackColor = Drawing.Color.Red
-                    e.Row.Cells(6).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(6).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(6).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(6).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(6).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(6).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(6).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(6).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(6).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(6).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(6).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(6).BackColor = Drawing.Color.Green
-                    e.Row.Cells(6).ForeColor = Drawing.Color.White
+                    e.Row.Cells(6).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(6).ForeColor = System.Drawing.Color.White
             End Select
 
             Select Case lblColorRRPruebas.Text
                 Case "rojo"
-                    e.Row.Cells(10).BackColor = Drawing.Color.Red
-                    e.Row.Cells(10).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(10).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(10).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(10).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(10).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(10).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(10).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(10).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(10).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(10).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(10).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(10).BackColor = Drawing.Color.Green
-                    e.Row.Cells(10).ForeColor = Drawing.Color.White
+                    e.Row.Cells(10).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(10).ForeColor = System.Drawing.Color.White
             End Select
 
         ElseIf (e.Row.RowType = DataControlRowType.Footer) Then
@@ -131,17 +131,17 @@ Public Class ComparativoRiesgoResidual
 
             Select Case ds.Tables(0).Rows(0).Item("areaColorProRI_AC")
                 Case "rojo"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Red
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Green
-                    e.Row.Cells(3).ForeColor = Drawing.Color.White
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.White
             End Select
 
             e.Row.Cells(5).Text = ds.Tables(0).Rows(0).Item("areaProRR_AC")
@@ -150,17 +150,17 @@ Public Class ComparativoRiesgoResidual
 
             Select Case ds.Tables(0).Rows(0).Item("areaColorProRR_AC")
                 Case "rojo"
-                    e.Row.Cells(6).BackColor = Drawing.Color.Red
-                    e.Row.Cells(6).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(6).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(6).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(6).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(6).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(6).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(6).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(6).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(6).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(6).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(6).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(6).BackColor = Drawing.Color.Green
-                    e.Row.Cells(6).ForeColor = Drawing.Color.White
+                    e.Row.Cells(6).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(6).ForeColor = System.Drawing.Color.White
             End Select
 
             e.Row.Cells(8).Text = Format(ds.Tables(0).Rows(0).Item("areaProPorcentajeCumplimiento"), "#0.00")
@@ -170,22 +170,22 @@ Public Class ComparativoRiesgoResidual
 
             Select Case ds.Tables(0).Rows(0).Item("areaColorProRR")
                 Case "rojo"
-                    e.Row.Cells(10).BackColor = Drawing.Color.Red
-                    e.Row.Cells(10).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(10).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(10).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(10).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(10).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(10).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(10).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(10).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(10).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(10).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(10).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(10).BackColor = Drawing.Color.Green
-                    e.Row.Cells(10).ForeColor = Drawing.Color.White
+                    e.Row.Cells(10).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(10).ForeColor = System.Drawing.Color.White
             End Select
 
             e.Row.Cells(10).Text = ds.Tables(0).Rows(0).Item("areaDescripcionProRR")
 
-            e.Row.ForeColor = Drawing.Color.DarkOrange
+            e.Row.ForeColor = System.Drawing.Color.DarkOrange
 
         End If
 

@@ -47,7 +47,7 @@ Partial Public Class CostoPersonal
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents ucErroresLN As Global.UCErroresLogicaNegocio
+    Protected WithEvents ucErroresLN As UCErroresLogicaNegocio
 
     '''<summary>
     '''lblNoEtapas control.

@@ -294,7 +294,7 @@ Partial Class Cuestionario
                 CodigoMenu = MenuLimite
             End If
             Dim l_resAuditoria As Integer
-            l_resAuditoria = dao.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "0404070201", CodigoMenu)
+            dao.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "0404070201", CodigoMenu)
         Else
             daoCuestionario.BorrarRespuestaSinMotivo(lblIdEmpresa.Text, lblIdEstudio.Text, drpSitio.SelectedValue)
             Dim drows As DataRow
@@ -320,7 +320,7 @@ Partial Class Cuestionario
                         CodigoMenu1 = MenuLimite
                     End If
                     Dim l_resAuditoria As Integer
-                    l_resAuditoria = dao.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "0404070201", CodigoMenu1)
+                    dao.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "0404070201", CodigoMenu1)
                     Exit For
                 End If
             Next

@@ -15,7 +15,7 @@ Imports Com.Alvozo.Comunes
 ''' </summary>
 ''' <remarks></remarks>
 Partial Public Class EditarAgenteGenerador
-    Inherits Com.Alvozo.Comunes.BasePage
+    Inherits BasePage
 
     Private idEmpresa As Integer
     Private idAgente As Integer

@@ -111,8 +111,8 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
         Dim daositio As New DaoSitio
 
         Dim dsPerf As DataSet
-        Dim dao As New DaoUsuario
-        dsPerf = dao.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
+        Dim daoU As New DaoUsuario
+        dsPerf = daoU.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
 
         'Seleccionar si el usuario logueado es un usuario auditado o uno interno puede revisar los check list de todos los sitios para cargar el menú lateral
         If dsPerf.Tables(0).Rows(0)("idPerfil") = 17 Then

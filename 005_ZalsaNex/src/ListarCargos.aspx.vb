@@ -138,7 +138,7 @@ Public Class ListarCargos
     ''' <param name="idEmpresa"></param>
     ''' <remarks></remarks>
     Private Sub LlenarDatosCargos(ByVal idEmpresa As Integer)
-        Dim servicio As IConfiguracionEmpresa = ObtenerServicio(ConfiguracionEmpresa)
+        Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim ds As DsCargo
 
         ds = servicio.ConsultarCargos(idEmpresa)
@@ -162,7 +162,7 @@ Public Class ListarCargos
     ''' <param name="IdEmpresa"></param>
     ''' <remarks></remarks>
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)
-        Dim servicio As IConfiguracionEmpresa = ObtenerServicio(ConfiguracionEmpresa)
+        Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim ds As DsEmpresa
 
         ds = servicio.CargarEmpresa(IdEmpresa)
@@ -219,7 +219,7 @@ Public Class ListarCargos
             ElseIf (e.CommandName = "ELIMINAR") Then
 
                 cargoTemporal = CType(e.CommandArgument, Integer)
-                Dim servicio As IConfiguracionEmpresa = ObtenerServicio(ConfiguracionEmpresa)
+                Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
 
                 servicio.EliminarCargo(cargoTemporal)
                 If Me.lblIdPlanMejoramientoAmenaza.Text <> "" Then
@@ -270,7 +270,7 @@ Public Class ListarCargos
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Protected Sub gvListaCargo_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs) Handles gvListaCargo.PageIndexChanging
-        Dim servicio As IConfiguracionEmpresa = ObtenerServicio(ConfiguracionEmpresa)
+        Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim dsCargo As DsCargo
         dsCargo = servicio.ConsultarCargos(CType(lblIdEmpresa.Text, Integer))
 
@@ -332,7 +332,7 @@ Public Class ListarCargos
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuscar.Click
-        Dim servicio As IConfiguracionEmpresa = ObtenerServicio(ConfiguracionEmpresa)
+        Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim ds As DsCargo
 
         If rblCriterio.SelectedValue = "codigo" Then

@@ -34,14 +34,14 @@ Public Class ListarPuntoInteres
         fase = estadoEtapa.ConsultarMaximopasoTerminadoDesarrolloAuditorias(CInt(Request("idEstudio")), CInt(Request("idEmpresa")))
         If (fase.Tables(0).Rows(0).Item("maximo") < Trim(Request("id")) And gvListaPuntoInteres.Rows.Count > 0) Then
 
-            dsmenu = daomodulos.ActualizarEstados(CInt(Request("idEmpresa")), CInt(Request("idEstudio")), "T", "0404010101", "0404010104")
+            daomodulos.ActualizarEstados(CInt(Request("idEmpresa")), CInt(Request("idEstudio")), "T", "0404010101", "0404010104")
             Dim objPadre As EncabezadoAudap
             objPadre = DirectCast(Me.Master, EncabezadoAudap)
             Dim QueryString As String = "?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & Request("idEstudio")
             objPadre.CargarMenu("0404", 8, QueryString, CInt(Request("idEstudio")), CInt(Request("IdEmpresa")))
 
         ElseIf (gvListaPuntoInteres.Rows.Count = 0) Then
-            dsmenu = daomodulos.ActualizarEstados(CInt(Request("idEmpresa")), CInt(Request("idEstudio")), "T", "0404010101", "0404010103")
+            daomodulos.ActualizarEstados(CInt(Request("idEmpresa")), CInt(Request("idEstudio")), "T", "0404010101", "0404010103")
             Dim objPadre As EncabezadoAudap
             objPadre = DirectCast(Me.Master, EncabezadoAudap)
             Dim QueryString As String = "?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & Request("idEstudio")

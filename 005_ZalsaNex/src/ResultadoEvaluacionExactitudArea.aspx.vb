@@ -119,7 +119,7 @@ Public Class ResultadoEvaluacionExactitudArea
 
 
         'Actualizar etapa Pruebas de cumplimiento por Sitio
-        dsProceso4 = daoMenu.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "0404070301", stRutaMenu)
+        daoMenu.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "0404070301", stRutaMenu)
         'Remueve la palabra terminado del resultado por amenaza
         For index As Integer = 0 To drpAreaSeleccionada.Items.Count - 1
             drpAreaSeleccionada.Items(index).Text = Replace(drpAreaSeleccionada.Items(index).Text, " - " & GetGlobalResourceObject("Idioma", "lblTerminadoM"), "")
@@ -142,7 +142,7 @@ Public Class ResultadoEvaluacionExactitudArea
         Next
 
         If existe = False Then
-            dsProceso4 = daoMenu.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "0404070301", "0404070301")
+            daoMenu.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "0404070301", "0404070301")
         End If
 
 

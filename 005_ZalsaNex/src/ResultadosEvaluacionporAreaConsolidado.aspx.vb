@@ -121,7 +121,7 @@ Public Class ResultadosEvaluacionporAreaConsolidado
             Dim numfilas As Integer
             Dim s2 As SiteMapDao = SiteMapDao.ObtenerInstancia()
 
-            numfilas = s2.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "0404060302", "0404060303")
+            s2.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "0404060302", "0404060303")
 
             Dim encabezado As EncabezadoAudap
             encabezado = CType(Master, EncabezadoAudap)
@@ -135,7 +135,7 @@ Public Class ResultadosEvaluacionporAreaConsolidado
             If dsOpinionAuditor.Tables(0).Rows.Count = 0 Then
                 Dim s2 As SiteMapDao = SiteMapDao.ObtenerInstancia()
                 Dim numfilas As Integer
-                numfilas = s2.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "0404060302", "0404060302")
+                s2.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "0404060302", "0404060302")
 
                 Dim encabezado As EncabezadoAudap
                 encabezado = CType(Master, EncabezadoAudap)

@@ -628,7 +628,7 @@ Partial Class SeleccionAmenaza
         Dim cantidadCifraCriticaValida As Integer = 0
 
         Dim objCifras As New audCifra
-        Dim dsCifra As DataSet = objCifras.CifraElegida(Me.lblIdEmpresa.Text, Me.lblIdEstudio.Text)
+        Dim dsCifra As DataSet = objCifras.CifraElegida(Me.lblIdEmpresa.Text, Me.lblIdEstudio.Text, "")
 
         For i = 0 To drpAmenaza.Items.Count - 1
 

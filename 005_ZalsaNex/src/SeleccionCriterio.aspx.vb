@@ -11,7 +11,7 @@ Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
 
 
 Public Class SeleccionCriterio
-    Inherits Com.Alvozo.Comunes.BasePage
+    Inherits BasePage
 
 #Region "Menu"
     ''' <summary>

@@ -1,5 +1,5 @@
-Imports Com.Alvozo.LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria
-Imports Com.Alvozo.LogicaNegocio.audConfiguracionEmpresa.IaudConfiguracionEmpresa
+Imports IaudPlaneacionAuditoria = Com.Alvozo.LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria
+Imports IaudConfiguracionEmpresa = Com.Alvozo.LogicaNegocio.audConfiguracionEmpresa.IaudConfiguracionEmpresa
 Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.AccesoDatosImpl
 Imports System.Web.UI.WebControls

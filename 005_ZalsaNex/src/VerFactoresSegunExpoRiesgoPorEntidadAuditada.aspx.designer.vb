@@ -65,7 +65,7 @@ Partial Public Class VerFactoresSegunExpoRiesgoPorEntidadAuditada
     '''Campo generado automáticamente.
     '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents ucErroresLN As Global.UCErroresLogicaNegocio
+    Protected WithEvents ucErroresLN As UCErroresLogicaNegocio
 
     '''<summary>
     '''Control lblPeriodoAuditoria.

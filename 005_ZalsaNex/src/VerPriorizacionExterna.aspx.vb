@@ -66,7 +66,7 @@ Public Class VerPriorizacionExterna
             MenuPestanas.DynamicSelectedStyle.BorderColor = Color.Black
             MenuPestanas.DynamicSelectedStyle.BorderStyle = BorderStyle.Solid
             MenuPestanas.StaticSelectedStyle.BorderStyle = BorderStyle.Solid
-            CType(Me.Master, EncabezadoAudap).CargarMenuPlaneacionAnualExternas(tieneNodoBase:="040201", tamanyoMenu:=8, paginaRef:="?idEmpresa=" + Request("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idUsuario=" + Request("idUsuario"), annoFiscal:=Request("PeriodoFiscal"), idEmpresa:=Request("IdEmpresa"))
+            CType(Me.Master, EncabezadoAudap).CargarMenuPlaneacionAnualExternas(Inicio:="040201", nivel:=8, parametros:="?idEmpresa=" + Request("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idUsuario=" + Request("idUsuario"), annoFiscal:=Request("PeriodoFiscal"), idEmpresa:=Request("IdEmpresa"))
             CType(Me.Master, EncabezadoAudap).RutaPagina("0402010203", "?idEmpresa=" + Request("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idUsuario=" + Request("idUsuario"))
             If IsNothing(Request("IdEmpresa")) = False Then
 
@@ -136,7 +136,7 @@ Public Class VerPriorizacionExterna
         Dim daoSectorEconomico As audDaoSectorEconomico
         Dim SectorEconomico As DsSectorEconomico
         daoSectorEconomico = New audDaoSectorEconomico
-        SectorEconomico = daoSectorEconomico.ConsultarSectorPlaneacionExternas(idEmpresa:=Request("idEmpresa"), PeriodoFiscal:=Request("periodoFiscal"))
+        SectorEconomico = daoSectorEconomico.ConsultarSectorPlaneacionExternas(idEmpresa:=Request("idEmpresa"), annoFiscal:=Request("periodoFiscal"))
 
         Dim dataRowSector As DataRow
 

@@ -331,7 +331,7 @@ Public Class VerPriorizacionInterna
             ' each row total lands there. Summary rows still hold "&nbsp;" in their category cells
             ' and get 0 here. Example: category values 4, 0 and 2.5 give 6.5.
             row.Cells(c).Text = totColum
-            row.Cells(c).ForeColor = Drawing.Color.DarkOrange
+            row.Cells(c).ForeColor = System.Drawing.Color.DarkOrange
             row.Cells(c).Font.Bold = True
             gridtotFil = gridtotFil + totColum
         Next
@@ -363,10 +363,10 @@ Public Class VerPriorizacionInterna
             ' of all jobs, e.g. job totals 6.5 and 3.5 give 10. With no jobs the inner loop does
             ' not run and cc stays 0, which is then the sum row.
             gvMatriz.Rows(cc).Cells(NumeroColumna).Text = fil
-            gvMatriz.Rows(cc).Cells(NumeroColumna).ForeColor = Drawing.Color.DarkOrange
+            gvMatriz.Rows(cc).Cells(NumeroColumna).ForeColor = System.Drawing.Color.DarkOrange
             gvMatriz.Rows(cc).Cells(NumeroColumna).Font.Bold = True
             griTotCol = griTotCol + fil
-            gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(c).ForeColor = Drawing.Color.DarkOrange
+            gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(c).ForeColor = System.Drawing.Color.DarkOrange
             gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(c).Font.Bold = True
         Next c
         ' The weighting shares add up to 100, so the sum row's weighting cell and the weighting
@@ -374,9 +374,9 @@ Public Class VerPriorizacionInterna
         gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 2).Text = "100"
         gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text = "100"
         gvMatriz.Rows(gvMatriz.Rows.Count - 1).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text = ""
-        gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 3).ForeColor = Drawing.Color.DarkViolet
-        gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).ForeColor = Drawing.Color.DarkViolet
-        gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 2).ForeColor = Drawing.Color.DarkViolet
+        gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 3).ForeColor = System.Drawing.Color.DarkViolet
+        gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).ForeColor = System.Drawing.Color.DarkViolet
+        gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 2).ForeColor = System.Drawing.Color.DarkViolet
         gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 3).Font.Bold = True
         gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Font.Bold = True
         gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 2).Font.Bold = True
@@ -406,12 +406,12 @@ Public Class VerPriorizacionInterna
             ' cc has run past the last job and now points at the sum row; the weighting row is cc
             ' + 1.
             gvMatriz.Rows(cc).Cells(c).Text = ValPonderacionColumna
-            gvMatriz.Rows(cc).Cells(c).ForeColor = Drawing.Color.Red
+            gvMatriz.Rows(cc).Cells(c).ForeColor = System.Drawing.Color.Red
             ' Divides by the grand total that TotalesPoFila left in the sum row's total column, so
             ' that method must run first. Example: a category total of 4 out of 10 gives 40,
             ' rounded to two places.
             gvMatriz.Rows(cc + 1).Cells(c).Text = Math.Round((ValPonderacionColumna * 100) / gvMatriz.Rows(cc).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text, 2)
-            gvMatriz.Rows(cc + 1).Cells(c).ForeColor = Drawing.Color.Red
+            gvMatriz.Rows(cc + 1).Cells(c).ForeColor = System.Drawing.Color.Red
         Next c
     End Sub
     Private Sub PonderacionFactorRiesgo()
@@ -435,7 +435,7 @@ Public Class VerPriorizacionInterna
             ' Writes the job's share of the grand total into the weighting column, which
             ' RankingPorFila reads. Example: a job total of 6.5 out of 10 gives 65.
             gvMatriz.Rows(cc).Cells(gvMatriz.Rows(cc).Cells.Count - 2).Text = Math.Round(ValorPonderacionTrabajo * 100 / CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text), 2)
-            gvMatriz.Rows(cc).Cells(gvMatriz.Rows(cc).Cells.Count - 2).ForeColor = Drawing.Color.Red
+            gvMatriz.Rows(cc).Cells(gvMatriz.Rows(cc).Cells.Count - 2).ForeColor = System.Drawing.Color.Red
             TotalValorPonderacionTrabajo = TotalValorPonderacionTrabajo + ValorPonderacionTrabajo
         Next cc
     End Sub
@@ -485,7 +485,7 @@ Public Class VerPriorizacionInterna
                     ' get consecutive ranks in column order. Example: totals 4, 6 and 4 give ranks
                     ' 2, 1 and 3.
                     m4.Cells(j1).Text = i1 + 1
-                    m4.Cells(j1).ForeColor = Drawing.Color.DarkRed
+                    m4.Cells(j1).ForeColor = System.Drawing.Color.DarkRed
                     m4.Cells(j1).Font.Bold = True
                     Exit For
                 End If
@@ -519,7 +519,7 @@ Public Class VerPriorizacionInterna
                         ' equal weightings get consecutive ranks in row order, e.g. 65, 35 and 65
                         ' give 1, 3 and 2.
                         gvMatriz.Rows(j).Cells(gvMatriz.Rows(0).Cells.Count - 1).Text = i + 1
-                        gvMatriz.Rows(j).Cells(gvMatriz.Rows(0).Cells.Count - 1).ForeColor = Drawing.Color.DarkRed
+                        gvMatriz.Rows(j).Cells(gvMatriz.Rows(0).Cells.Count - 1).ForeColor = System.Drawing.Color.DarkRed
                         gvMatriz.Rows(j).Cells(gvMatriz.Rows(0).Cells.Count - 1).Font.Bold = True
                         Exit For
                     End If

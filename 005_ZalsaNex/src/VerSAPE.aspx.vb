@@ -325,32 +325,32 @@ Public Class VerSAPE
 
             Select Case label.Text
                 Case "rojo"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Red
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Green
-                    e.Row.Cells(3).ForeColor = Drawing.Color.White
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.White
             End Select
 
             Select Case labelRR.Text
                 Case "rojo"
-                    e.Row.Cells(8).BackColor = Drawing.Color.Red
-                    e.Row.Cells(8).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(8).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(8).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(8).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(8).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(8).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(8).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(8).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(8).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(8).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(8).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(8).BackColor = Drawing.Color.Green
-                    e.Row.Cells(8).ForeColor = Drawing.Color.White
+                    e.Row.Cells(8).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(8).ForeColor = System.Drawing.Color.White
             End Select
 
         End If
@@ -369,17 +369,17 @@ Public Class VerSAPE
             Dim promedioColor = ColorpromedioRiesgoinherente(CInt(e.Row.Cells(2).Text))
             Select Case promedioColor
                 Case "rojo"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Red
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(3).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(3).BackColor = Drawing.Color.Green
-                    e.Row.Cells(3).ForeColor = Drawing.Color.White
+                    e.Row.Cells(3).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(3).ForeColor = System.Drawing.Color.White
             End Select
 
 
@@ -395,26 +395,26 @@ Public Class VerSAPE
             Dim promedioColorRR = ColorpromedioRiesgoresidual(CInt(e.Row.Cells(2).Text), CInt(e.Row.Cells(5).Text))
             Select Case promedioColorRR
                 Case "rojo"
-                    e.Row.Cells(8).BackColor = Drawing.Color.Red
-                    e.Row.Cells(8).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(8).BackColor = System.Drawing.Color.Red
+                    e.Row.Cells(8).ForeColor = System.Drawing.Color.Black
                 Case "amarillo"
-                    e.Row.Cells(8).BackColor = Drawing.Color.Yellow
-                    e.Row.Cells(8).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(8).BackColor = System.Drawing.Color.Yellow
+                    e.Row.Cells(8).ForeColor = System.Drawing.Color.Black
                 Case "naranja"
-                    e.Row.Cells(8).BackColor = Drawing.Color.Orange
-                    e.Row.Cells(8).ForeColor = Drawing.Color.Black
+                    e.Row.Cells(8).BackColor = System.Drawing.Color.Orange
+                    e.Row.Cells(8).ForeColor = System.Drawing.Color.Black
                 Case "verde"
-                    e.Row.Cells(8).BackColor = Drawing.Color.Green
-                    e.Row.Cells(8).ForeColor = Drawing.Color.White
+                    e.Row.Cells(8).BackColor = System.Drawing.Color.Green
+                    e.Row.Cells(8).ForeColor = System.Drawing.Color.White
             End Select
 
 
             e.Row.Cells(8).Text = TextopromedioRiesgoresidual(CInt(e.Row.Cells(2).Text), CInt(e.Row.Cells(5).Text))
 
-            e.Row.Cells(1).ForeColor = Drawing.Color.DarkOrange
-            e.Row.Cells(2).ForeColor = Drawing.Color.DarkOrange
-            e.Row.Cells(5).ForeColor = Drawing.Color.DarkOrange
-            e.Row.Cells(7).ForeColor = Drawing.Color.DarkOrange
+            e.Row.Cells(1).ForeColor = System.Drawing.Color.DarkOrange
+            e.Row.Cells(2).ForeColor = System.Drawing.Color.DarkOrange
+            e.Row.Cells(5).ForeColor = System.Drawing.Color.DarkOrange
+            e.Row.Cells(7).ForeColor = System.Drawing.Color.DarkOrange
 
         End If
 

@@ -195,8 +195,10 @@ CREATE OR REPLACE VIEW sysforeignkeys AS
          unnest(k.conkey, k.confkey) WITH ORDINALITY AS c(fkey, rkey, keyno)
     WHERE n.nspname = 'public' AND k.contype = 'f';
 
+GRANT SELECT ON compat_nombres, sysobjects, syscolumns, sysforeignkeys TO PUBLIC;
+
 -- Last, so that only the schema's own DDL is recorded.
-CREATE OR REPLACE FUNCTION compat_guardar_nombres() RETURNS event_trigger LANGUAGE plpgsql AS $$
+CREATE OR REPLACE FUNCTION compat_guardar_nombres() RETURNS event_trigger LANGUAGE plpgsql SECURITY DEFINER SET search_path = public, pg_catalog AS $$
 DECLARE
     texto text := current_query();
 BEGIN

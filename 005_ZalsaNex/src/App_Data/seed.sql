@@ -841,3 +841,9 @@ begin
                        c.table_name, c.column_name, c.column_name, c.column_name, c.table_name);
     end loop;
 end $$;
+
+-- SiteMapDao.ObtenerMenu has no ORDER BY and the master page builds the menu tree assuming each
+-- option comes after its parent, as SQL Server returns them (clustered on idMenu). Keep menu
+-- physically in idMenu order and give the planner statistics, so that it scans menu first.
+cluster menu using menu_pkey;
+analyze;

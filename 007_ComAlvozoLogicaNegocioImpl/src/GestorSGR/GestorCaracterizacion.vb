@@ -29,6 +29,7 @@ Namespace GestorSGR
             Dim idProceso As Integer
             Try
                 db.BeginTran()
+                CompletarConGuardado(dsProceso.TblProceso(0), ConsultarProcesoPoridEstudio(dsProceso.TblProceso(0).idEstudio).TblProceso)
                 idProceso = dao.GuardarProceso(dsProceso, db)
                 GuardarEscenariosEstudio(dsEstudioEscenario, db)
                 db.CommitTran()
@@ -49,6 +50,7 @@ Namespace GestorSGR
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Try
                 db.BeginTran()
+                CompletarConGuardado(proceso.TblProceso(0), ConsultarProcesoPoridEstudio(proceso.TblProceso(0).idEstudio).TblProceso)
                 dao.GuardarProceso(proceso, db)
                 GestorEstudioArea.getInstance().GuardarAreasEstudio(dsEstudioArea, db)
                 db.CommitTran()
@@ -85,6 +87,7 @@ Namespace GestorSGR
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Try
                 db.BeginTran()
+                CompletarConGuardado(aplicacion.TblAplicacion(0), ConsultarAplicacionPoridEstudio(aplicacion.TblAplicacion(0).idEstudio).TblAplicacion)
                 dao.GuardarAplicacion(aplicacion, db)
                 GuardarEscenariosEstudio(dsEstudioEscenario, db)
                 db.CommitTran()
@@ -101,6 +104,7 @@ Namespace GestorSGR
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Try
                 db.BeginTran()
+                CompletarConGuardado(aplicacion.TblAplicacion(0), ConsultarAplicacionPoridEstudio(aplicacion.TblAplicacion(0).idEstudio).TblAplicacion)
                 dao.GuardarAplicacion(aplicacion, db)
                 GestorEstudioArea.getInstance().GuardarAreasEstudio(dsEstudioArea, db)
                 db.CommitTran()
@@ -132,6 +136,7 @@ Namespace GestorSGR
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
             Try
                 db.BeginTran()
+                CompletarConGuardado(fichaT.TblAplicacion(0), ConsultarAplicacionPoridEstudio(fichaT.TblAplicacion(0).idEstudio).TblAplicacion)
                 dao.GuardarAplicacion(fichaT, db)
                 db.CommitTran()
             Catch ex As Exception
@@ -220,6 +225,20 @@ Namespace GestorSGR
             End Try
         End Sub
 #End Region
+
+        ''' <summary>
+        ''' Cada paso de la caracterización diligencia solo sus campos; los que la fila trae vacíos
+        ''' se toman de lo ya guardado para el estudio, para que guardar un paso no borre los otros.
+        ''' </summary>
+        Private Sub CompletarConGuardado(ByVal fila As DataRow, ByVal guardados As DataTable)
+            If guardados.Rows.Count = 0 Then Return
+            Dim guardada As DataRow = guardados.Rows(0)
+            For Each columna As DataColumn In fila.Table.Columns
+                If fila.IsNull(columna) AndAlso guardados.Columns.Contains(columna.ColumnName) AndAlso Not guardada.IsNull(columna.ColumnName) Then
+                    fila.Item(columna) = guardada.Item(columna.ColumnName)
+                End If
+            Next
+        End Sub
 
         ''' <summary>
         ''' Un escenario marcado y sin id se inserta; uno con id y ya no marcado se borra.

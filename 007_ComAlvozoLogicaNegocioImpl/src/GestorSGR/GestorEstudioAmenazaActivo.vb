@@ -38,7 +38,8 @@ Namespace GestorSGR
         End Sub
 
         ''' <summary>
-        ''' Activos de la empresa; las filas con idEstudioAmenazaActivo distinto de 0 son las ya relacionadas con la amenaza.
+        ''' Activos de la empresa; las filas con idEstudioAmenazaActivo distinto de 0 son las ya
+        ''' relacionadas con la amenaza.
         ''' </summary>
         Public Function ConsultarActivosAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEmpresa As Integer) As DsEstudioAmenazaActivo
             Dim dao As IDaoEstudioAmenazaActivo = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaActivo), IDaoEstudioAmenazaActivo)

@@ -38,7 +38,8 @@ Namespace GestorSGR
         End Sub
 
         ''' <summary>
-        ''' Agentes generadores de la empresa; las filas con idEstudioAmenazaAgente distinto de 0 son las ya relacionadas con la amenaza.
+        ''' Agentes generadores de la empresa; las filas con idEstudioAmenazaAgente distinto de 0
+        ''' son las ya relacionadas con la amenaza.
         ''' </summary>
         Public Function ConsultarAgentesAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEmpresa As Integer) As DsEstudioAmenazaAgente
             Dim dao As IDaoEstudioAmenazaAgente = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaAgente), IDaoEstudioAmenazaAgente)

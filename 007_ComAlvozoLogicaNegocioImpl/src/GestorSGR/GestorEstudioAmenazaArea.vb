@@ -38,7 +38,8 @@ Namespace GestorSGR
         End Sub
 
         ''' <summary>
-        ''' Áreas del estudio; las filas con idEstudioAmenazaArea distinto de 0 son las ya relacionadas con la amenaza.
+        ''' Áreas del estudio; las filas con idEstudioAmenazaArea distinto de 0 son las ya
+        ''' relacionadas con la amenaza.
         ''' </summary>
         Public Function ConsultarAreasAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEstudio As Integer) As DsEstudioAmenazaArea
             Dim dao As IDaoEstudioAmenazaArea = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaArea), IDaoEstudioAmenazaArea)

@@ -38,7 +38,8 @@ Namespace GestorSGR
         End Sub
 
         ''' <summary>
-        ''' Escenarios del estudio; las filas con idEstudioAmenazaEscenario distinto de 0 son las ya relacionadas con la amenaza.
+        ''' Escenarios del estudio; las filas con idEstudioAmenazaEscenario distinto de 0 son las ya
+        ''' relacionadas con la amenaza.
         ''' </summary>
         Public Function ConsultarEscenariosAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEstudio As Integer) As DsEstudioAmenazaEscenario
             Dim dao As IDaoEstudioAmenazaEscenario = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaEscenario), IDaoEstudioAmenazaEscenario)

@@ -38,7 +38,8 @@ Namespace GestorSGR
         End Sub
 
         ''' <summary>
-        ''' Vulnerabilidades de la empresa; las filas con idEstudioAmenazaVulnerabilidad distinto de 0 son las ya relacionadas con la amenaza.
+        ''' Vulnerabilidades de la empresa; las filas con idEstudioAmenazaVulnerabilidad distinto de
+        ''' 0 son las ya relacionadas con la amenaza.
         ''' </summary>
         Public Function ConsultarVulnerabilidadesAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEmpresa As Integer) As DsEstudioAmenazaVulnerabilidad
             Dim dao As IDaoEstudioAmenazaVulnerabilidad = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaVulnerabilidad), IDaoEstudioAmenazaVulnerabilidad)

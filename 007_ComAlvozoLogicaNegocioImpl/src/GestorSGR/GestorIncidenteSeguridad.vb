@@ -38,7 +38,9 @@ Namespace GestorSGR
             Dim fila As DsIncidenteSeguridad.TblIncidenteSeguridadRow = incidenteSeguridad.TblIncidenteSeguridad(0)
             Dim encontrados As DsIncidenteSeguridad = dao.ConsultarIncidenteSeguridadPordescripcionIncidenteAndidEstudioAmenaza(fila.descripcionIncidente, fila.idEstudioAmenaza)
             If encontrados.TblIncidenteSeguridad.Count > 0 Then
-                If encontrados.TblIncidenteSeguridad(0).idIncidenteSeguridad <> fila.idIncidenteSeguridad Then
+                Dim idIncidente As Integer = 0
+                If Not fila.IsidIncidenteSeguridadNull Then idIncidente = fila.idIncidenteSeguridad
+                If encontrados.TblIncidenteSeguridad(0).idIncidenteSeguridad <> idIncidente Then
                     Dim elError As New ErrorLogicaNegocio()
                     Dim elException As New ExceptionLogicaNegocio()
                     elError.Descripcion = String.Format(My.Resources.DescripcionErrores.IncidenteSeguridadExistePorDescripcion, fila.descripcionIncidente)

@@ -1,0 +1,132 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+Imports Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria
+
+''' <summary>
+''' Estado de atención de todas las recomendaciones del seguimiento, por sitio de prueba.
+''' </summary>
+Partial Public Class EstadoRecomendacionesPorSitioPrueba
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Private _idEstudio As Integer
+    Public Property IdEstudio() As Integer
+        Get
+            Return _idEstudio
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEstudio(value)
+            _idEstudio = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEstudio(ByVal IdEstudio As Integer)
+        Me.ReportParameters("IdEstudio").Value = IdEstudio
+    End Sub
+
+    Private _idEtapa As String
+    Public Property IdEtapa() As String
+        Get
+            Return _idEtapa
+        End Get
+        Set(ByVal value As String)
+            InicializarEtapa(value)
+            _idEtapa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEtapa(ByVal IdEtapa As String)
+        Me.ReportParameters("IdEtapa").Value = IdEtapa
+    End Sub
+
+    Private _tipoResponsabilidad As String
+    Public Property TipoResponsabilidad() As String
+        Get
+            Return _tipoResponsabilidad
+        End Get
+        Set(ByVal value As String)
+            InicializarTipoResponsabilidad(value)
+            _tipoResponsabilidad = value
+        End Set
+    End Property
+
+    Protected Sub InicializarTipoResponsabilidad(ByVal TipoResponsabilidad As String)
+        Me.ReportParameters("TipoResponsabilidad").Value = TipoResponsabilidad
+    End Sub
+
+    Private _tipoSeguimiento As String
+    Public Property TipoSeguimiento() As String
+        Get
+            Return _tipoSeguimiento
+        End Get
+        Set(ByVal value As String)
+            InicializarTipoSeguimiento(value)
+            _tipoSeguimiento = value
+        End Set
+    End Property
+
+    Protected Sub InicializarTipoSeguimiento(ByVal TipoSeguimiento As String)
+        Me.ReportParameters("TipoSeguimiento").Value = TipoSeguimiento
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReporteEstadoRecomendacionesConsolidaSitio
+    End Function
+
+    Public Shared Function SitiodePrueba() As String
+        Return My.Resources.Idioma.SitioPrueba
+    End Function
+
+    Public Shared Function Recomendacion() As String
+        Return My.Resources.Idioma.Recomendacion
+    End Function
+
+    Public Shared Function FechaCompromiso() As String
+        Return My.Resources.Idioma.FechaCompromiso
+    End Function
+
+    Public Shared Function EstadoAtencion() As String
+        Return My.Resources.Idioma.EstadoAtencion
+    End Function
+
+    Public Shared Function Comentario() As String
+        Return My.Resources.Idioma.Comentario
+    End Function
+
+    Private Sub EstadoRecomendacionesPorSitioPrueba_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim IdEstudio As String = processingReport.Parameters("IdEstudio").ToString()
+        Dim IdEtapa As String = processingReport.Parameters("IdEtapa").ToString()
+        Dim TipoResponsabilidad As String = processingReport.Parameters("TipoResponsabilidad").ToString()
+        Dim TipoSeguimiento As String = processingReport.Parameters("TipoSeguimiento").ToString()
+
+        Dim dao As New audDaoEjecucionSeguimiento
+        Dim ds As DataSet = dao.ReporteEstadoRecomendacionesporSitioPrueba(CInt(IdEstudio), TipoResponsabilidad, TipoSeguimiento, IdEtapa)
+
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+    End Sub
+
+End Class

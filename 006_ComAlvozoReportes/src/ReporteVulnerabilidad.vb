@@ -1,0 +1,61 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionElementoSGR
+
+''' <summary>
+''' Catálogo de vulnerabilidades de la empresa.
+''' </summary>
+Partial Public Class ReporteVulnerabilidad
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReporteVulnerabilidad
+    End Function
+
+    Public Shared Function Id() As String
+        Return My.Resources.Idioma.Id
+    End Function
+
+    Public Shared Function Vulnerabilidad() As String
+        Return My.Resources.Idioma.Vulnerabilidad
+    End Function
+
+    Public Shared Function Detalle() As String
+        Return My.Resources.Idioma.Detalle
+    End Function
+
+    Private Sub ReporteVulnerabilidad_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim IdEmpresa As String = processingReport.Parameters("IdEmpresa").ToString()
+
+        Dim dao As New DaoVulnerabilidad
+        Dim ds As DataSet = dao.ConsultarVulnerabilidadesPoridEmpresa(CInt(IdEmpresa))
+
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+    End Sub
+
+End Class
