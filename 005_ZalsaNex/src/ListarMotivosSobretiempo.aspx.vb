@@ -30,9 +30,9 @@ Public Class ListarMotivosSobretiempo
     End Sub
 
     Public Sub validarPermisos()
-        Dim audDaoCierreEtapas = New audEjecutarAuditoria.audDaoCierreEtapas
+        Dim audDaoCierreEtapas = New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoCierreEtapas
         Dim dsEstadoEtapa = audDaoCierreEtapas.ConsultarEstadoEtapa(CInt(Request("idEstudio")))
-        Dim daoUsuario = New ConfiguracionEmpresa.DaoUsuario
+        Dim daoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfilUsuario = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
         If (dsPerfilUsuario.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")

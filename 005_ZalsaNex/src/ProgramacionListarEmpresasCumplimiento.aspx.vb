@@ -69,7 +69,7 @@ Public Class ProgramacionListarEmpresasCumplimiento
 
         Dim empresasDao = New audDaoEmpresa
 
-        Dim ds As LogicaNegocio.DsEmpresaXAuditar
+        Dim ds As Com.Alvozo.LogicaNegocio.DsEmpresaXAuditar
         ds = empresasDao.ReporteEmpresasAuditadasPorEntidadSeleccionadas(Request("idEmpresa"), Request("PeriodoFiscal"))
 
         If ds.Tables(0).Rows.Count <= 0 Then
@@ -105,7 +105,7 @@ Public Class ProgramacionListarEmpresasCumplimiento
 
         Dim empresasDao = New audDaoEmpresa
 
-        Dim ds As LogicaNegocio.DsEmpresaXAuditar
+        Dim ds As Com.Alvozo.LogicaNegocio.DsEmpresaXAuditar
         ds = empresasDao.ReporteEmpresasAuditadasPorEntidadSeleccionadas(Request("idEmpresa"), Request("PeriodoFiscal"))
 
 

@@ -113,7 +113,7 @@ Public Class VerPriorizacionEntidadSegunNivelSeguridad
         Dim dshistorico As DataSet = dao.ConsultarHistorico(CInt(Request("periodoFiscal")), CInt(Request("idEmpresa")))
         If ((dshistorico.Tables(0).Rows.Count > 0) And
             (dspasoTerminado.Tables(0).Rows(0).Item("maximo") < (Request("id")))) Then
-            Dim sitemap As Seguridad.Dao.SiteMapDao = Seguridad.Dao.SiteMapDao.ObtenerInstancia
+            Dim sitemap As Dao.SiteMapDao = Com.Alvozo.Core.Seguridad.Dao.SiteMapDao.ObtenerInstancia
             sitemap.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"),
                                                 CInt(Request("periodoFiscal")), "T", "040201", "0402010301")
 

@@ -337,7 +337,7 @@ Partial Class audCaracterizacionProcesoA
         Dim dsEscenarios As DsEstudioEscenario
         dsEscenarios = New DsEstudioEscenario
 
-        Dim indNuevo As [Integer]
+        Dim indNuevo As Integer
         indNuevo = 0
 
         Dim idUsuario As Integer

@@ -3,7 +3,6 @@ Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
 Imports Com.Alvozo.LogicaNegocioImpl.GestorSGR
 Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.AccesoDatos.SistemaGestionRiesgos
-Imports Com.Alvozo.Core.MaquinaDeEstados
 
 ''' <summary>
 ''' Etapa cuatro del sistema de gestión de riesgos: evaluación de la protección que ofrecen los
@@ -174,23 +173,9 @@ Public Class SistemaGestionRiesgosEtapaCuatro
 
 #Region "RELACION CONTROLES - OBJETIVOS DE CONTROL"
     ''' <summary>
-    ''' Escenarios del estudio para relacionar controles con objetivos. Con actualizarEstado, el
-    ''' paso de relacionar controles con objetivos queda en estudio.
+    ''' Escenarios del estudio para relacionar controles con objetivos.
     ''' </summary>
     Public Function ConsultarEscenariosPorIdEstudioParaRelacionControlObjetivo(ByVal idEstudio As Integer, ByVal idEmpresa As Integer, ByVal actualizarEstado As Boolean) As DsEstudioEscenario Implements ISistemaGestionRiesgosEtapaCuatro.ConsultarEscenariosPorIdEstudioParaRelacionControlObjetivo
-        If actualizarEstado Then
-            Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-            Try
-                db.BeginTran()
-                ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", "RelacionControlesObjetivos", EstadoPosible.EnEstudio, db)
-                db.CommitTran()
-            Catch ex As Exception
-                db.RollbackTran()
-                Throw ex
-            Finally
-                db.Close()
-            End Try
-        End If
         Return GestorEstudioEscenario.getInstance.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(idEstudio)
     End Function
 

@@ -499,7 +499,6 @@ Public Class SistemaGestionRiesgosEtapaDos
     End Function
 
     Public Sub ActualizarEstadoPerfilRIPorArea(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaDos.ActualizarEstadoPerfilRIPorArea
-        FijarEstadoTerminado(idEstudio, "RiesgoInherenteArea")
     End Sub
 #End Region
 
@@ -557,7 +556,6 @@ Public Class SistemaGestionRiesgosEtapaDos
     End Function
 
     Public Sub ActualizarEstadoPerfilRIPorEscenario(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaDos.ActualizarEstadoPerfilRIPorEscenario
-        FijarEstadoTerminado(idEstudio, "RiesgoInherenteEscenario")
     End Sub
 #End Region
 

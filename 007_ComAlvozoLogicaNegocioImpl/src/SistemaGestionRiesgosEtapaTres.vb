@@ -3,7 +3,6 @@ Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
 Imports Com.Alvozo.LogicaNegocioImpl.GestorSGR
 Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.AccesoDatos.SistemaGestionRiesgos
-Imports Com.Alvozo.Core.MaquinaDeEstados
 Imports Com.Alvozo.Modelo
 
 ''' <summary>
@@ -297,57 +296,39 @@ Public Class SistemaGestionRiesgosEtapaTres
 
 #Region "Menú Relacionar Escenarios"
     Public Sub ManejarEstadosMatrizEscenariosAreas(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosMatrizEscenariosAreas
-        FijarEstado(idEstudio, "MatrizEscenariosAreas", EstadoPosible.Terminado)
     End Sub
 
     Public Sub ManejarEstadosMatrizEscenariosCategorias(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosMatrizEscenariosCategorias
-        FijarEstado(idEstudio, "MatrizEscenariosCategorias", EstadoPosible.Terminado)
     End Sub
 
     Public Sub ManejarEstadosMatrizAreasCategorias(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosMatrizAreasCategorias
-        FijarEstado(idEstudio, "MatrizAreasCategorias", EstadoPosible.Terminado)
     End Sub
 #End Region
 
 #Region "Menú Ver Matriz Amenazas de Escenarios Relacionados con "
     Public Sub ManejarEstadosVerMatrizAmenazasEscenariosAreas(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosVerMatrizAmenazasEscenariosAreas
-        FijarEstado(idEstudio, "VerMatrizAmenazasEscenariosAreas", EstadoPosible.Terminado)
     End Sub
 
     Public Sub ManejarEstadosVerMatrizAmenazasEscenariosCategorias(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosVerMatrizAmenazasEscenariosCategorias
-        FijarEstado(idEstudio, "VerMatrizAmenazasEscenariosCategorias", EstadoPosible.Terminado)
     End Sub
 
     Public Sub ManejarEstadosVerMatrizAmenazasAreasCategorias(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosVerMatrizAmenazasAreasCategorias
-        FijarEstado(idEstudio, "VerMatrizAmenazasAreasCategorias", EstadoPosible.Terminado)
     End Sub
 #End Region
 
 #Region "Manejo de Estados Etapa Tres"
     Public Sub FijarEstadoEnEstudioEnEstablecerRelacionEscenariosObjetivos(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.FijarEstadoEnEstudioEnEstablecerRelacionEscenariosObjetivos
-        FijarEstado(idEstudio, "EstablecerRelacionEscenariosObjetivos", EstadoPosible.EnEstudio)
     End Sub
 
     Public Sub FijarEstadoTerminadoEnEstablecerRelacionEscenariosObjetivos(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.FijarEstadoTerminadoEnEstablecerRelacionEscenariosObjetivos
-        FijarEstado(idEstudio, "EstablecerRelacionEscenariosObjetivos", EstadoPosible.Terminado)
     End Sub
 #End Region
 
     ''' <summary>
-    ''' Escenarios del estudio para relacionar objetivos con amenazas. Con actualizarEstado, el
-    ''' paso queda terminado cuando ninguno tiene amenazas sin objetivo, y en estudio si alguno
-    ''' las tiene.
+    ''' Escenarios del estudio para relacionar objetivos con amenazas.
     ''' </summary>
     Public Function ConsultarEscenariosPorIdEstudioEnRelacionObjetivosAmenazas(ByVal idEstudio As Integer, ByVal actualizarEstado As Boolean) As DsEstudioEscenario Implements ISistemaGestionRiesgosEtapaTres.ConsultarEscenariosPorIdEstudioEnRelacionObjetivosAmenazas
         Dim escenarios As DsEstudioEscenario = GestorEstudioEscenario.getInstance.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(idEstudio)
-        If actualizarEstado Then
-            Dim dao As IDaoEscenarioObjetivoEstudio = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEscenarioObjetivoEstudio), IDaoEscenarioObjetivoEstudio)
-            If dao.AmenazaSinControlObjetivo(idEstudio, "").Tables(0).Rows.Count > 0 Then
-                FijarEstado(idEstudio, "EstablecerRelacionObjetivosAmenazas", EstadoPosible.EnEstudio)
-            Else
-                FijarEstado(idEstudio, "EstablecerRelacionObjetivosAmenazas", EstadoPosible.Terminado)
-            End If
-        End If
         Return escenarios
     End Function
 
@@ -416,22 +397,5 @@ Public Class SistemaGestionRiesgosEtapaTres
     Public Function ConsultarCategoriasCriticasPorEstudioQuepasanDeEtapaTresEnAdelante(ByVal idEstudio As Integer) As DsEstudioCategoria Implements ISistemaGestionRiesgosEtapaTres.ConsultarCategoriasCriticasPorEstudioQuepasanDeEtapaTresEnAdelante
         Return GestorEstudioCategoriaRiesgo.getInstance.ConsultarCategoriasCriticasPorEstudioQuepasanDeEtapaTresEnAdelante(idEstudio)
     End Function
-
-    ''' <summary>
-    ''' Fija el estado de un paso de la metodología para el estudio, en su propia transacción.
-    ''' </summary>
-    Private Sub FijarEstado(ByVal idEstudio As Integer, ByVal nombreEstado As String, ByVal estado As EstadoPosible)
-        Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-        Try
-            db.BeginTran()
-            ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos", nombreEstado, estado, db)
-            db.CommitTran()
-        Catch ex As Exception
-            db.RollbackTran()
-            Throw ex
-        Finally
-            db.Close()
-        End Try
-    End Sub
 
 End Class

@@ -2,9 +2,9 @@
 -- Load after schema.sql. A call with CommandType.StoredProcedure runs as
 --   select * from sp_name(param => value, ...)
 -- with the parameter names the callers give (CmdParameter name without '@').
--- Procedures whose callers fill a DataSet return the columns the callers read;
--- the others return void. The SQL Server stand-in drops the "dbo." prefix, so the scalar
--- functions the SQL calls as fn_... are created here as public fn_... .
+-- Procedures whose callers fill a DataSet return the columns the callers read; the others
+-- return void (the study copies return the new idEstudio). The SQL Server stand-in drops the
+-- "dbo." prefix, so the scalar functions the SQL calls as dbo.fn_... are public fn_... here.
 
 -------------------------------------------------------------------------------
 -- Menu and breadcrumbs (004 SiteMapDao)

@@ -229,8 +229,8 @@ insert into TipoEstudio (idTipoEstudio, tipoEstudio) values
     (1, 'Auditoría de procesos'), (2, 'Auditoría de aplicaciones');
 
 insert into TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria, idTipoEstudio, proceso, seguimiento) values
-    (1, 'Auditoría de procesos', 'Auditoría basada en riesgos de un proceso de negocio', 1, 1, 0),
-    (2, 'Auditoría de aplicaciones', 'Auditoría basada en riesgos de una aplicación de computador', 2, 0, 0);
+    (1, 'Auditoría de procesos', 'Auditoría basada en riesgos de un proceso de negocio', 1, true, false),
+    (2, 'Auditoría de aplicaciones', 'Auditoría basada en riesgos de una aplicación de computador', 2, false, false);
 
 insert into Divisa (idDivisa, nombreDivisa) values
     (1, 'Peso'), (2, 'Dólar'), (3, 'Euro');

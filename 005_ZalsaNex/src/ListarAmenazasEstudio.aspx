@@ -1,0 +1,20 @@
+<%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.ListarAmenazasEstudio" %>
+<asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+<asp:Label ID="lblIdEmpresa" runat="server" />
+<asp:Label ID="lblIdEstudio" runat="server" />
+<asp:Label ID="lblEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
+<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
+<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
+<asp:Label ID="lblAmenazasEstudio" runat="server" Text="Amenazas estudio" />
+<asp:Label ID="lblEscenariosSinRelacionar" runat="server" Text="Escenarios sin relacionar" />
+<asp:Label ID="lblAreasSinRelacionar" runat="server" Text="Areas sin relacionar" />
+<asp:GridView ID="gvListaAmenaza" runat="server" AutoGenerateColumns="true">
+<Columns>
+<asp:TemplateField><ItemTemplate><asp:Label ID="lblSi" runat="server" /><asp:Label ID="lblTerminado" runat="server" /></ItemTemplate></asp:TemplateField>
+</Columns>
+</asp:GridView>
+<asp:DropDownList ID="drpReportes" runat="server" />
+<asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" />
+<asp:Button ID="btnAgregarToDos" runat="server" Text="Agregar to dos" />
+</asp:Content>

@@ -1,0 +1,5 @@
+<%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.DisennoyPlanEjecucionPruebasCumplimiento" %>
+<asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+<telerik:ReportViewer ID="rvDisenno" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.DisennoyPlanEjecucionPruebasCumplimiento, ComAlvozoReportes" />
+<asp:Label ID="lblNoInfo" runat="server" Text="No info" />
+</asp:Content>

@@ -1,0 +1,4 @@
+<%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.ListaHallazgosEvaluacion" %>
+<asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+<telerik:ReportViewer ID="rvListaComprobacion" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.HallazgosResumidoSitioPrueba, ComAlvozoReportes" />
+</asp:Content>

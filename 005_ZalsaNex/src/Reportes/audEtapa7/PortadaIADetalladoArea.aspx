@@ -1,0 +1,4 @@
+<%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.PortadaIADetalladoArea" %>
+<asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+<telerik:ReportViewer ID="rvPortada" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.ReporteIADetalladoArea, ComAlvozoReportes" />
+</asp:Content>

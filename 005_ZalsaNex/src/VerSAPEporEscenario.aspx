@@ -1,0 +1,38 @@
+<%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.VerSAPEporEscenario" %>
+<%@ Register Src="~/UCErroresLogicaNegocio.ascx" TagName="UCErroresLogicaNegocio" TagPrefix="uc1" %>
+<asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
+<asp:Label ID="lblIdEmpresa" runat="server" />
+<asp:Label ID="lblIdEstudio" runat="server" />
+<asp:Label ID="lblEscenarioSinOpinion" runat="server" Text="Escenario sin opinion" />
+<asp:Label ID="lblEscenarioSeleccionado" runat="server" Text="Escenario seleccionado" />
+<asp:Label ID="lblEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
+<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
+<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
+<asp:Label ID="lblVerSAPE" runat="server" Text="Ver SAPE" />
+<uc1:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
+<asp:Label ID="lblSeleccionUnEscenario" runat="server" Text="<%$ Resources:Idioma, lblSeleccionUnEscenario %>" />
+<asp:DropDownList ID="drpEscenarios" runat="server" AutoPostBack="true" />
+<asp:Label ID="lblopinionAuditor0" runat="server" Text="Opinion auditor" />
+<asp:Label ID="lblExito" runat="server" Text="<%$ Resources:Idioma, lblExito %>" />
+<asp:TextBox ID="txtopinionAuditor" runat="server" />
+<asp:RequiredFieldValidator ID="rfvtxtopinionAuditor" runat="server" ControlToValidate="txtopinionAuditor" ErrorMessage="*" Display="Dynamic" />
+<asp:Label ID="lblDescripcionObligatoria" runat="server" Text="Descripcion obligatoria" />
+<asp:Button ID="btnguardar" runat="server" Text="Guardar" />
+<asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" />
+<asp:Label ID="lblAmenaza" runat="server" Text="<%$ Resources:Idioma, lblAmenaza %>" />
+<asp:GridView ID="gvListaAmenaza" runat="server" AutoGenerateColumns="true">
+<Columns>
+<asp:TemplateField><ItemTemplate><asp:Label ID="lblColorRI" runat="server" /><asp:Label ID="lblColorRR" runat="server" /></ItemTemplate></asp:TemplateField>
+<asp:TemplateField></asp:TemplateField>
+<asp:TemplateField></asp:TemplateField>
+<asp:TemplateField></asp:TemplateField>
+<asp:TemplateField></asp:TemplateField>
+<asp:TemplateField></asp:TemplateField>
+<asp:TemplateField></asp:TemplateField>
+<asp:TemplateField></asp:TemplateField>
+<asp:TemplateField></asp:TemplateField>
+</Columns>
+</asp:GridView>
+<telerik:ReportViewer ID="rvSemaforo" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.ReporteGraficaProteccionExistenteYRiesgoResidualSAPEPorEscenario, ComAlvozoReportes" />
+</asp:Content>
