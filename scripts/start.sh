@@ -40,7 +40,7 @@ nginx -t -q -c "$RUN/nginx.conf" -p "$RUN/"
 nginx -c "$RUN/nginx.conf" -p "$RUN/" >"$RUN/nginx.out" 2>&1 &
 echo $! >"$RUN/nginx.master.pid"
 
-up() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
+up() { ss -Hltn "sport = :$1" | grep -q .; }
 for i in $(seq 60); do up "$PORT" && up "$FCGI_PORT" && up "${SMTP#*:}" && break; sleep 1; done
 for p in "$PORT" "$FCGI_PORT" "${SMTP#*:}"; do
     up "$p" || { echo "port $p did not open; see $RUN" >&2; bash scripts/stop.sh; exit 1; }

@@ -19,7 +19,6 @@
 <asp:Label ID="lblErrorActivo" runat="server" CssClass="Error" Text="<%$ Resources:Idioma, errUsuarioInactivo %>" />
 <asp:Label ID="lblErrorNumero" runat="server" CssClass="Error" Text="<%$ Resources:Idioma, errContrasenaSinNumero %>" />
 <asp:Label ID="lblErrorCambioPassword" runat="server" CssClass="Error" Text="<%$ Resources:Idioma, errCambioContrasena %>" />
-<asp:Literal ID="FailureText" runat="server" EnableViewState="false" />
 </td></tr>
 </table>
 </LayoutTemplate>

@@ -8,8 +8,8 @@ Public Class ReporteAreasYOficinasSeleccionadasEnElMonitoreoActual
 
     Protected Sub Page_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
-            Dim rptSitios As SitioPruebaSeleccionadoE7
-            rptSitios = CType(rvReporteAreasYOficinasSeleccionadasEnElMonitoreoActual.Report, SitioPruebaSeleccionadoE7)
+            Dim rptSitios As Com.Alvozo.Reportes.SitioPruebaSeleccionadoE7
+            rptSitios = CType(rvReporteAreasYOficinasSeleccionadasEnElMonitoreoActual.Report, Com.Alvozo.Reportes.SitioPruebaSeleccionadoE7)
             If Not IsNothing(Request("IdEmpresa")) Then
                 rptSitios.IdEmpresa = Request("IdEmpresa")
                 rptSitios.IdEstudio = Request("IdEstudio")

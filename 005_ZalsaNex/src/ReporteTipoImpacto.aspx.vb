@@ -4,7 +4,7 @@ Public Class ReporteTipoImpacto
     Inherits BasePage
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
-            Dim rpt As TipoImpacto = rvTipoImpacto.Report
+            Dim rpt As Com.Alvozo.Reportes.TipoImpacto = rvTipoImpacto.Report
             If Not IsNothing(Request("IdEmpresa")) Then
                 rpt.IdEmpresa = Request("IdEmpresa")
             End If

@@ -19,6 +19,6 @@
 <asp:TemplateField></asp:TemplateField>
 </Columns>
 </asp:GridView>
-<telerik:ReportViewer ID="rvGraficaCriterio" runat="server" Width="100%" Height="600px" Report="Reportes.GraficaEvaluacionCriterio, ComAlvozoReportes" />
+<telerik:ReportViewer ID="rvGraficaCriterio" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.GraficaEvaluacionCriterio, ComAlvozoReportes" />
 <asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" />
 </asp:Content>

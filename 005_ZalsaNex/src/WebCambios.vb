@@ -61,14 +61,14 @@ Public Module WebCambios
 
     ''' <summary>
     ''' Llena los datos de auditoría de los registros que se van a guardar: el usuario de la sesión
-    ''' en la columna idUsuario de las tablas que la tienen.
+    ''' en la columna idUsuario de las tablas que la tienen, donde no viene.
     ''' </summary>
     Public Sub LlenarDatosAuditoria(ByVal datos As DataSet)
         Dim sesionActual As Sesion = CType(HttpContext.Current.Session(DATOS_SESION), Sesion)
         For Each tabla As DataTable In datos.Tables
             If tabla.Columns.Contains("idUsuario") Then
                 For Each fila As DataRow In tabla.Rows
-                    If fila.RowState <> DataRowState.Deleted Then
+                    If fila.RowState <> DataRowState.Deleted AndAlso fila.IsNull("idUsuario") Then
                         fila("idUsuario") = sesionActual.IdUsuario
                     End If
                 Next

@@ -115,6 +115,6 @@ Public Class GestorEstudioAgente
     Public Sub ActualizarEstadoPerfilRiesgoInherentePorAgente(ByVal idEstudio As Integer)
         Dim conexion As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         ProcesadorMaquinaDeEstados.ActualizarEstadoInstancia(idEstudio, "MetodologiaSistemaGestionDeRiesgos",
-                                                             "RiesgoInherenteAgente", EstadoPosible.FINALIZADA, conexion)
+                                                             "RiesgoInherenteAgente", EstadoPosible.Terminado, conexion)
     End Sub
 End Class

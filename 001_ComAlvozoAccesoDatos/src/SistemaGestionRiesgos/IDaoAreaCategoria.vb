@@ -9,6 +9,7 @@ Namespace SistemaGestionRiesgos
         Function InsertarAreaCategoria(ByVal areaCategoria As LogicaNegocio.DsAreaCategoria, ByVal db As IDataBase) As Integer
         Function ActualizarAreaCategoria(ByVal areaCategoria As LogicaNegocio.DsAreaCategoria, ByVal db As IDataBase) As Integer
         Function ReporteRelacionAreasCategoriasRiesgo(ByVal IdEstudio As Integer) As DataSet
+        Sub EliminarAreaCategoria(ByVal idAreaCategoria As Integer, ByVal db As IDataBase)
 
     End Interface
 End Namespace

@@ -46,6 +46,7 @@ Namespace SistemaGestionRiesgos
         Function ConsultarCategoriaRiesgoSinAmenaza(ByVal idEstudio As Integer) As Integer
         Function ConsultarAmenazasPorIdEstudioCategoriaAndValorProbabilidadAndValorImpacto(ByVal idEstudioCategoria, ByVal valorProbabilidad, ByVal valorImpacto)
         Function ConsultarDatosMonitoreoDeAmenazaPorCategoria(ByVal idEstudioCategoria As Integer) As LogicaNegocio.DsEstudioAmenaza
+        Function ConsultaReporteDelphyUno(ByVal idEstudio As Integer) As DsRangoImpacto
 
     End Interface
 End Namespace

@@ -34,6 +34,7 @@ Namespace SistemaGestionRiesgos
         Sub ActualizarDatosDePeYRrDeEscenarioParaHistoricoCumplControles(ByVal datosEscenario As Com.Alvozo.LogicaNegocio.DsEstudioEscenario.TblEstudioEscenarioRow, ByVal db As Com.Alvozo.AccesoDatos.IDataBase)
         Function ConsultarPorcentajeCumplimientoControlesPorEscenarios(ByVal idPlanAuditoria As Integer) As Com.Alvozo.LogicaNegocio.DsEstudioEscenario
         Function ConsultarHallazgosCumplControlesPorEscenario(ByVal idEstudioEscenario As Integer) As Com.Alvozo.LogicaNegocio.DsHallazgoCumplimientoControl
+        Function ConsultarEscenariosEstudios(ByVal idTipoEscenario As Integer, ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal perteneceproceso As String) As DsEstudioEscenario
 
     End Interface
 End Namespace

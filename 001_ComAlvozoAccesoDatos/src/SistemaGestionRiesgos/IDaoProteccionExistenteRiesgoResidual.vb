@@ -22,6 +22,7 @@ Namespace SistemaGestionRiesgos
         Function ReporteProteccionExistentePorEscenarioAmenaza(ByVal IdEstudio As Integer) As DataSet
         Function ConsultarValorAndSignificadoPEPorPorcentaje(ByVal proteccionExistente As Decimal, _
                                                              ByVal idEmpresa As Integer) As DsProteccionRiesgo
+        Sub GuardarProteccionExistenteRiesgoResidual(ByVal proteccion As DsProteccionRiesgo, ByVal db As IDataBase)
 
     End Interface
 End Namespace

@@ -56,6 +56,7 @@ Namespace audPlaneacionAuditoria
         ''' </summary>
         Sub EliminarFactorRiesgo(ByVal idFactorRiesgo As Integer)
         Function ConsultarFactorRiesgoSectorPorId(ByVal idFactorRiesgo As Int32, ByVal idSector As Int32, ByVal annoFiscal As Int32, ByVal idEmpresa As Int32) As DsFactorRiesgoSector
+        Function ConsultarFactorRiesgoSectorPorIdySector(ByVal idFactorRiesgo As Integer, ByVal idSector As Integer, ByVal annoFiscal As Integer, ByVal idEmpresa As Integer) As DataSet
         Function ConsultarFactorRiesgoPorId(ByVal idFactorRiesgo As Int32) As DsFactorRiesgo
         Function ConsultarFactorPorDescripcionAndEmpresaValidarNombre(ByVal idEmpresa As Integer, ByVal descripcionFactor As String) As DsFactorRiesgo
         Function GuardarFactorRiesgo(ByVal factorRiesgo As DsFactorRiesgo, ByVal db As IDataBase) As Integer

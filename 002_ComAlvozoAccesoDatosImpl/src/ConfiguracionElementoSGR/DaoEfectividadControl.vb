@@ -40,5 +40,22 @@ Namespace ConfiguracionElementoSGR
             Return Consultar(sql, params)
         End Function
 
+        ''' <summary>
+        ''' Each row keeps its level; its value and the text of its description are replaced.
+        ''' </summary>
+        Public Sub GuardarEfectividadControl(ByVal efectividad As DsEfectividadControl, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoEfectividadControl.GuardarEfectividadControl
+            For Each fila As DsEfectividadControl.TblEfectividadControlRow In efectividad.TblEfectividadControl
+                Dim params() As CmdParameter = New CmdParameter(1) {}
+                params(0) = New CmdParameter("@valorEfectividad", fila("valorEfectividad"))
+                params(1) = New CmdParameter("@idEfectividadControl", fila.idEfectividadControl)
+                db.ExecuteCommand("UPDATE EfectividadControl SET valorEfectividad = @valorEfectividad WHERE idEfectividadControl = @idEfectividadControl", CommandType.Text, params)
+                Dim paramsTexto() As CmdParameter = New CmdParameter(1) {}
+                paramsTexto(0) = New CmdParameter("@texto", fila("texto"))
+                paramsTexto(1) = New CmdParameter("@idEfectividadControl", fila.idEfectividadControl)
+                db.ExecuteCommand("UPDATE DescripcionModificada SET texto = @texto WHERE idDescripcion = " & _
+                                  " (SELECT idDescripcion FROM EfectividadControl WHERE idEfectividadControl = @idEfectividadControl)", CommandType.Text, paramsTexto)
+            Next
+        End Sub
+
     End Class
 End Namespace

@@ -31,7 +31,9 @@ Namespace ConfiguracionElementoSGR
 
         Public Function ConsultarRangoPerdidasPoridRango(ByVal idRango As Integer) As DsRangoPerdida Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ConsultarRangoPerdidasPoridRango
             Dim sql As String = "SELECT rp.idRango, rp.idEmpresa, rp.idImpacto, rp.idTipoImpacto, rp.descripcion, rp.valorInicial, rp.valorFinal, " & _
-                                " i.valorImpacto FROM RangoPerdidaEmpresa rp INNER JOIN Impacto i ON i.idImpacto = rp.idImpacto " & _
+                                " CAST(i.valorImpacto AS INT) AS valorImpacto, dm.texto FROM RangoPerdidaEmpresa rp INNER JOIN Impacto i ON i.idImpacto = rp.idImpacto " & _
+                                " LEFT JOIN ImpactoEmpresa ie ON ie.idImpacto = rp.idImpacto AND ie.idEmpresa = rp.idEmpresa " & _
+                                " LEFT JOIN DescripcionModificada dm ON dm.idDescripcion = ie.idDescripcion " & _
                                 " WHERE rp.idRango = @idRango"
             Dim params() As CmdParameter = New CmdParameter(0) {}
             params(0) = New CmdParameter("@idRango", idRango)
@@ -173,6 +175,67 @@ Namespace ConfiguracionElementoSGR
                 db.Close()
             End Try
         End Function
+
+        ''' <summary>
+        ''' The company's ranges of the impact type, by impact level, with the text of the level and
+        ''' the midpoint of each range.
+        ''' </summary>
+        Public Function ConsultarRangoPerdidasPoridEmpresaAndidTipoImpacto(ByVal idEmpresa As Integer, ByVal idTipoImpacto As Integer) As DsRangoPerdida Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ConsultarRangoPerdidasPoridEmpresaAndidTipoImpacto
+            Dim sql As String = "SELECT rp.idRango, rp.idEmpresa, rp.idImpacto, rp.idTipoImpacto, rp.descripcion, rp.valorInicial, rp.valorFinal, " & _
+                                " (rp.valorInicial + rp.valorFinal) / 2 AS puntoMedio, CAST(i.valorImpacto AS INT) AS valorImpacto, dm.texto " & _
+                                " FROM RangoPerdidaEmpresa rp INNER JOIN Impacto i ON i.idImpacto = rp.idImpacto " & _
+                                " LEFT JOIN ImpactoEmpresa ie ON ie.idImpacto = rp.idImpacto AND ie.idEmpresa = rp.idEmpresa " & _
+                                " LEFT JOIN DescripcionModificada dm ON dm.idDescripcion = ie.idDescripcion " & _
+                                " WHERE rp.idEmpresa = @idEmpresa AND rp.idTipoImpacto = @idTipoImpacto ORDER BY i.valorImpacto"
+            Dim params() As CmdParameter = New CmdParameter(1) {}
+            params(0) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(1) = New CmdParameter("@idTipoImpacto", idTipoImpacto)
+            Dim rango As New DsRangoPerdida
+            rango.TblRangoPerdida.Merge(Consultar(sql, params).Tables(0))
+            Return rango
+        End Function
+
+        ''' <summary>
+        ''' Only row 0 is saved: an idRango of 0 (or null) inserts, any other updates. Returns the
+        ''' range's id, also written back into the row.
+        ''' </summary>
+        Public Function GuardarRangoPerdida(ByVal rango As DsRangoPerdida, ByVal db As IDataBase) As Integer Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.GuardarRangoPerdida
+            Dim fila As DsRangoPerdida.TblRangoPerdidaRow = rango.TblRangoPerdida(0)
+            Dim params As New List(Of CmdParameter)
+            params.Add(New CmdParameter("@idEmpresa", fila("idEmpresa")))
+            params.Add(New CmdParameter("@idImpacto", fila("idImpacto")))
+            params.Add(New CmdParameter("@idTipoImpacto", fila("idTipoImpacto")))
+            params.Add(New CmdParameter("@descripcion", fila("descripcion")))
+            params.Add(New CmdParameter("@valorInicial", fila("valorInicial")))
+            params.Add(New CmdParameter("@valorFinal", fila("valorFinal")))
+            If Not fila.IsidRangoNull AndAlso fila.idRango > 0 Then
+                params.Add(New CmdParameter("@idRango", fila.idRango))
+                db.ExecuteCommand("UPDATE RangoPerdidaEmpresa SET idEmpresa = @idEmpresa, idImpacto = @idImpacto, idTipoImpacto = @idTipoImpacto, " & _
+                                  " descripcion = @descripcion, valorInicial = @valorInicial, valorFinal = @valorFinal WHERE idRango = @idRango", CommandType.Text, params.ToArray())
+                Return fila.idRango
+            Else
+                Dim id As Integer = CInt(db.ExecuteScalar("INSERT INTO RangoPerdidaEmpresa (idEmpresa, idImpacto, idTipoImpacto, descripcion, valorInicial, valorFinal) " & _
+                                  " VALUES (@idEmpresa, @idImpacto, @idTipoImpacto, @descripcion, @valorInicial, @valorFinal); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params.ToArray()))
+                fila.idRango = id
+                Return id
+            End If
+        End Function
+
+        ''' <summary>
+        ''' The study threats whose range is this one.
+        ''' </summary>
+        Public Function ContarRangoPerdidaEnEstudioAmenaza(ByVal id As Integer) As Integer Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.ContarRangoPerdidaEnEstudioAmenaza
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Try
+                Return CInt(db.ExecuteScalar("SELECT COUNT(*) FROM EstudioAmenaza WHERE idRango = @idRango", CommandType.Text, New CmdParameter("@idRango", id)))
+            Finally
+                db.Close()
+            End Try
+        End Function
+
+        Public Sub EliminarRangoPerdida(ByVal id As Integer, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRangoPerdida.EliminarRangoPerdida
+            db.ExecuteCommand("DELETE FROM RangoPerdidaEmpresa WHERE idRango = @idRango", CommandType.Text, New CmdParameter("@idRango", id))
+        End Sub
 
     End Class
 End Namespace

@@ -158,5 +158,15 @@ Namespace SistemaGestionRiesgos
             db.ExecuteQuery(dsTmp, querySql, CommandType.Text, cmdParameters)
             Return dsTmp
         End Function
+
+        ''' <summary>
+        ''' Deletes the relation on the caller's db.
+        ''' </summary>
+        Public Sub EliminarAreaCategoria(ByVal idAreaCategoria As Integer, ByVal db As IDataBase) Implements AccesoDatos.SistemaGestionRiesgos.IDaoAreaCategoria.EliminarAreaCategoria
+            Dim cmdParameters As CmdParameter() = New CmdParameter(0) {}
+            cmdParameters(0) = New CmdParameter("@idAreaCategoria", idAreaCategoria)
+            db.ExecuteCommand("DELETE FROM AreaCategoria WHERE idAreaCategoria = @idAreaCategoria", CommandType.Text, cmdParameters)
+        End Sub
+
     End Class
 End Namespace

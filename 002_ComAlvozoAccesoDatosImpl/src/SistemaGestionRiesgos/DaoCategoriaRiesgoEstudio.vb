@@ -1330,5 +1330,25 @@ Namespace SistemaGestionRiesgos
 
         End Function
 
+        ''' <summary>
+        ''' The impact ranges the categories of the study were evaluated with, lowest first.
+        ''' </summary>
+        Public Function ConsultaReporteDelphyUno(ByVal idEstudio As Integer) As DsRangoImpacto Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.ConsultaReporteDelphyUno
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String = "SELECT idRangoImpacto, idEstudio, idImpactoCategoria, CAST(valorHasta AS INT) AS valorHasta " & _
+                " FROM RangoImpacto WHERE idEstudio = @idEstudio ORDER BY valorHasta, idRangoImpacto"
+            Dim params() As CmdParameter = New CmdParameter(0) {}
+            params(0) = New CmdParameter("@idEstudio", idEstudio)
+            Dim rangos As New DsRangoImpacto
+            Dim ds As New DataSet
+            Try
+                db.ExecuteQuery(ds, sql, CommandType.Text, params)
+            Finally
+                db.Close()
+            End Try
+            rangos.TblRangoImpacto.Merge(ds.Tables(0))
+            Return rangos
+        End Function
+
     End Class
 End Namespace

@@ -20,7 +20,7 @@ Namespace SistemaGestionRiesgos
             " INNER JOIN DescripcionModificada di ON di.idDescripcion = ie.idDescripcion "
 
         Friend Const SelectAmenazaProbabilidadImpacto As String = "SELECT DISTINCT ea.idEstudioAmenaza, ea.idEstudio, ea.idEmpresa, a.idAmenaza, a.descripcionAmenaza, " & _
-            " d.texto AS descripcionProbabilidad, p.valorProbabilidad, di.texto AS descripcionImpacto, i.valorImpacto "
+            " d.texto AS descripcionProbabilidad, CAST(p.valorProbabilidad AS INT) AS valorProbabilidad, di.texto AS descripcionImpacto, CAST(i.valorImpacto AS INT) AS valorImpacto "
 
         Private Function ConsultarAmenazas(ByVal sql As String, ByVal params() As CmdParameter) As DsEstudioAmenaza
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
@@ -41,7 +41,7 @@ Namespace SistemaGestionRiesgos
         ''' </summary>
         Public Function ConsultarRiesgoInherentePorAgenteGenerador(ByVal idEstudio As Integer) As DsEstudioAmenazaAgente Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAgente.ConsultarRiesgoInherentePorAgenteGenerador
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-            Dim sql As String = "SELECT eag.idAgente, ag.nombreAgente, MAX(ri.valorRiesgoInherente) AS RiesgoInherente " & _
+            Dim sql As String = "SELECT eag.idAgente, ag.nombreAgente, CAST(MAX(ri.valorRiesgoInherente) AS INT) AS RiesgoInherente " & _
                                 " FROM EstudioAmenazaAgente eag " & _
                                 " INNER JOIN EstudioAmenaza ea ON ea.idEstudioAmenaza = eag.idEstudioAmenaza " & _
                                 " INNER JOIN AgenteGenerador ag ON ag.idAgente = eag.idAgente " & _
@@ -66,7 +66,7 @@ Namespace SistemaGestionRiesgos
         ''' </summary>
         Public Function ObtenerTotalAmenazasPorNivel(ByVal idEstudio As Integer, ByVal idAgente As Integer) As DsAmenazasPorNivelRiesgo Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAgente.ObtenerTotalAmenazasPorNivel
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-            Dim sql As String = "SELECT eag.idAgente, nr.idNivel, nr.colorNivel, COUNT(DISTINCT ea.idEstudioAmenaza) AS TotalAmenazas " & _
+            Dim sql As String = "SELECT eag.idAgente, nr.idNivel, nr.colorNivel, CAST(COUNT(DISTINCT ea.idEstudioAmenaza) AS INT) AS TotalAmenazas " & _
                                 " FROM EstudioAmenazaAgente eag " & _
                                 " INNER JOIN EstudioAmenaza ea ON ea.idEstudioAmenaza = eag.idEstudioAmenaza " & _
                                 " INNER JOIN RiesgoInherente ri ON ri.idRiesgo = ea.idRiesgoInherente " & _

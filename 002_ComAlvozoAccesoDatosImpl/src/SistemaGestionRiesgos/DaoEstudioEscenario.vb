@@ -743,5 +743,36 @@ Namespace SistemaGestionRiesgos
             Return dsHallazgoCumplControles
         End Function
 
+        ''' <summary>
+        ''' The company's scenarios of the type, with seleccionado true and their idEstudioEscenario
+        ''' for those already in the study (0 for the rest). A non-empty perteneceproceso keeps only
+        ''' the scenarios already in the study.
+        ''' </summary>
+        Public Function ConsultarEscenariosEstudios(ByVal idTipoEscenario As Integer, ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal perteneceproceso As String) As Com.Alvozo.LogicaNegocio.DsEstudioEscenario Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioEscenario.ConsultarEscenariosEstudios
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String = "SELECT e.idEscenario, e.descripcionEscenario, e.detalleEscenario, e.idEmpresa, @idEstudio AS idEstudio, " & _
+                " ISNULL(ee.idEstudioEscenario, 0) AS idEstudioEscenario, " & _
+                " CAST(CASE WHEN ee.idEstudioEscenario IS NULL THEN 0 ELSE 1 END AS BIT) AS seleccionado " & _
+                " FROM Escenario e LEFT JOIN EstudioEscenario ee ON ee.idEscenario = e.idEscenario AND ee.idEstudio = @idEstudio " & _
+                " WHERE e.idEmpresa = @idEmpresa AND e.idTipoEscenario = @idTipoEscenario "
+            If perteneceproceso <> "" Then
+                sql = sql & " AND ee.idEstudioEscenario IS NOT NULL "
+            End If
+            sql = sql & " ORDER BY e.idEscenario"
+            Dim params() As CmdParameter = New CmdParameter(2) {}
+            params(0) = New CmdParameter("@idEstudio", idEstudio)
+            params(1) = New CmdParameter("@idEmpresa", idEmpresa)
+            params(2) = New CmdParameter("@idTipoEscenario", idTipoEscenario)
+            Dim escenarios As New DsEstudioEscenario
+            Dim ds As New DataSet
+            Try
+                db.ExecuteQuery(ds, sql, CommandType.Text, params)
+            Finally
+                db.Close()
+            End Try
+            escenarios.TblEstudioEscenario.Merge(ds.Tables(0))
+            Return escenarios
+        End Function
+
     End Class
 End Namespace

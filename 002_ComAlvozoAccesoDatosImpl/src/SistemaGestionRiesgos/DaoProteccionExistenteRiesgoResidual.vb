@@ -221,5 +221,26 @@ Namespace SistemaGestionRiesgos
             Return ConsultarIdProteccionEmpresaPorPorcentajePE(proteccionExistente, idEmpresa)
         End Function
 
+        ''' <summary>
+        ''' Each row keeps its level; its protection value and the company's PE and RR texts are
+        ''' replaced.
+        ''' </summary>
+        Public Sub GuardarProteccionExistenteRiesgoResidual(ByVal proteccion As DsProteccionRiesgo, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoProteccionExistenteRiesgoResidual.GuardarProteccionExistenteRiesgoResidual
+            For Each fila As DsProteccionRiesgo.TblProtExistenteRiesgoResidualRow In proteccion.TblProtExistenteRiesgoResidual
+                Dim params() As CmdParameter = New CmdParameter(1) {}
+                params(0) = New CmdParameter("@valorProteccion", fila("valorProteccion"))
+                params(1) = New CmdParameter("@idProteccion", fila.idProteccion)
+                db.ExecuteCommand("UPDATE ProtExistenteRiesgoResidual SET valorProteccion = @valorProteccion WHERE idProteccion = @idProteccion", CommandType.Text, params)
+                Dim paramsPE() As CmdParameter = New CmdParameter(1) {}
+                paramsPE(0) = New CmdParameter("@texto", fila("descripcionPE"))
+                paramsPE(1) = New CmdParameter("@idDescripcion", fila.idDescripcionPE)
+                db.ExecuteCommand("UPDATE DescripcionModificada SET texto = @texto WHERE idDescripcion = @idDescripcion", CommandType.Text, paramsPE)
+                Dim paramsRR() As CmdParameter = New CmdParameter(1) {}
+                paramsRR(0) = New CmdParameter("@texto", fila("descripcionRR"))
+                paramsRR(1) = New CmdParameter("@idDescripcion", fila.idDescripcionRR)
+                db.ExecuteCommand("UPDATE DescripcionModificada SET texto = @texto WHERE idDescripcion = @idDescripcion", CommandType.Text, paramsRR)
+            Next
+        End Sub
+
     End Class
 End Namespace

@@ -16,5 +16,37 @@ Namespace audEjecutarAuditoria
             db.ExecuteCommand(sql, CommandType.Text, params)
         End Sub
 
+        ''' <summary>
+        ''' The controls applied to the threat in the scenario, with their frequency of application.
+        ''' </summary>
+        Public Function ConsultarControlesEscenarioPorIdEstudioAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEstudioEscenario As Integer) As DsEstudioEscenarioAmenazaControl Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioEscenarioAmenazaControl.ConsultarControlesEscenarioPorIdEstudioAmenaza
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String = "SELECT eeac.idEstudioAmenazaEscenario, eeac.idControl, eeac.idFrecuenciaAplicacion " & _
+                " FROM EstudioEscenarioAmenazaControl eeac " & _
+                " INNER JOIN EstudioAmenazaEscenario eae ON eae.idEstudioAmenazaEscenario = eeac.idEstudioAmenazaEscenario " & _
+                " WHERE eae.idEstudioAmenaza = @idEstudioAmenaza AND eae.idEstudioEscenario = @idEstudioEscenario ORDER BY eeac.idControl"
+            Dim params() As CmdParameter = New CmdParameter(1) {}
+            params(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
+            params(1) = New CmdParameter("@idEstudioEscenario", idEstudioEscenario)
+            Dim controles As New DsEstudioEscenarioAmenazaControl
+            Dim ds As New DataSet
+            Try
+                db.ExecuteQuery(ds, sql, CommandType.Text, params)
+            Finally
+                db.Close()
+            End Try
+            controles.TblEstudioEscenarioAmenazaControl.Merge(ds.Tables(0))
+            Return controles
+        End Function
+
+        Public Sub InsertarControlEnEscenario(ByVal idEstudioAmenazaEscenario As Integer, ByVal idControl As Integer, ByVal idFrecuenciaAplicacion As Integer, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioEscenarioAmenazaControl.InsertarControlEnEscenario
+            Dim params() As CmdParameter = New CmdParameter(2) {}
+            params(0) = New CmdParameter("@idEstudioAmenazaEscenario", idEstudioAmenazaEscenario)
+            params(1) = New CmdParameter("@idControl", idControl)
+            params(2) = New CmdParameter("@idFrecuenciaAplicacion", idFrecuenciaAplicacion)
+            db.ExecuteCommand("INSERT INTO EstudioEscenarioAmenazaControl (idEstudioAmenazaEscenario, idControl, idFrecuenciaAplicacion) " & _
+                " VALUES (@idEstudioAmenazaEscenario, @idControl, @idFrecuenciaAplicacion)", CommandType.Text, params)
+        End Sub
+
     End Class
 End Namespace

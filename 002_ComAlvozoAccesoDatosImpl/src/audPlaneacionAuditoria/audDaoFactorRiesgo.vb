@@ -745,6 +745,29 @@ Public Class audDaoFactorRiesgo
     End Sub
 
     ''' <summary>
+    ''' The weighting row (FactorRiesgoSector) of one factor in the sector, fiscal year and
+    ''' auditing company; callers read "ponderacion" from its first row.
+    ''' </summary>
+    Public Function ConsultarFactorRiesgoSectorPorIdySector(ByVal idFactorRiesgo As Integer, ByVal idSector As Integer, ByVal annoFiscal As Integer, ByVal idEmpresa As Integer) As DataSet Implements IaudDaoFactorRiesgo.ConsultarFactorRiesgoSectorPorIdySector
+        Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
+
+        Dim sql As String = "SELECT idFactorRiesgo, idSector, annoFiscal, idEmpresa, ponderacion FROM FactorRiesgoSector " & _
+                                        "WHERE idFactorRiesgo = @idFactorRiesgo And idSector = @idSector and annoFiscal = @annoFiscal and idEmpresa = @idEmpresa"
+        Dim dsTemp As New DataSet
+        Dim params = New CmdParameter(3) {}
+        params(0) = New CmdParameter("@idFactorRiesgo", idFactorRiesgo)
+        params(1) = New CmdParameter("@idSector", idSector)
+        params(2) = New CmdParameter("@annoFiscal", annoFiscal)
+        params(3) = New CmdParameter("@idEmpresa", idEmpresa)
+        Try
+            db.ExecuteQuery(dsTemp, sql, CommandType.Text, params)
+        Finally
+            db.Close()
+        End Try
+        Return dsTemp
+    End Function
+
+    ''' <summary>
     ''' Permite consultar los factores de riesgo asociados a un sector o presupuesto,
     ''' </summary>
     ''' <param name="idFactorRiesgo"></param>

@@ -1,0 +1,86 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
+
+''' <summary>
+''' Áreas organizacionales (dependencias) asociadas a cada amenaza del estudio.
+''' </summary>
+Partial Public Class ReporteAmenazaDependencia
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Private _idEstudio As Integer
+    Public Property IdEstudio() As Integer
+        Get
+            Return _idEstudio
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEstudio(value)
+            _idEstudio = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEstudio(ByVal IdEstudio As Integer)
+        Me.ReportParameters("IdEstudio").Value = IdEstudio
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReporteAmenazasDependencia
+    End Function
+
+    Public Shared Function Amenaza() As String
+        Return My.Resources.Idioma.Amenaza
+    End Function
+
+    Public Shared Function AreaOrganizacional() As String
+        Return My.Resources.Idioma.AreaOrganizacional
+    End Function
+
+    Private Sub ReporteAmenazaDependencia_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim IdEstudio As String = processingReport.Parameters("IdEstudio").ToString()
+
+        Dim servicioDos As ISistemaGestionRiesgosEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
+        Dim amenazas As DsEstudioAmenaza = servicioDos.ConsultarAmenazasPorIdEstudio(CInt(IdEstudio))
+
+        Dim ds As New DataSet
+        Dim relacion As DataTable = ds.Tables.Add("Table")
+        relacion.Columns.Add("descripcionAmenaza", GetType(String))
+        relacion.Columns.Add("nombreArea", GetType(String))
+        ' El área está asociada a la amenaza cuando tiene relación (idEstudioAmenazaArea distinto de cero).
+        For Each amenaza As DsEstudioAmenaza.TblEstudioAmenazaRow In amenazas.TblEstudioAmenaza
+            For Each area As DsEstudioAmenazaArea.TblEstudioAmenazaAreaRow In servicioDos.ConsultarAreasAmenaza(amenaza.idEstudioAmenaza, CInt(IdEstudio)).TblEstudioAmenazaArea
+                If Not area.IsidEstudioAmenazaAreaNull AndAlso area.idEstudioAmenazaArea <> 0 Then
+                    relacion.Rows.Add(amenaza.descripcionAmenaza, area.nombreArea)
+                End If
+            Next
+        Next
+
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+    End Sub
+
+End Class

@@ -1,0 +1,83 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
+
+''' <summary>
+''' Amenazas del estudio en cada categoría de riesgo crítica.
+''' </summary>
+Partial Public Class ReporteAmenazasRiesgo
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Private _idEstudio As Integer
+    Public Property IdEstudio() As Integer
+        Get
+            Return _idEstudio
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEstudio(value)
+            _idEstudio = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEstudio(ByVal IdEstudio As Integer)
+        Me.ReportParameters("IdEstudio").Value = IdEstudio
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReporteAmenazasRiesgo
+    End Function
+
+    Public Shared Function CategoriaRiesgo() As String
+        Return My.Resources.Idioma.CategoriaRiesgo
+    End Function
+
+    Public Shared Function Amenaza() As String
+        Return My.Resources.Idioma.Amenaza
+    End Function
+
+    Private Sub ReporteAmenazasRiesgo_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim IdEstudio As String = processingReport.Parameters("IdEstudio").ToString()
+
+        Dim servicioDos As ISistemaGestionRiesgosEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
+        Dim categorias As DsEstudioCategoria = servicioDos.ConsultarCategoriasCriticasPorEstudio(CInt(IdEstudio))
+
+        Dim ds As New DataSet
+        Dim relacion As DataTable = ds.Tables.Add("Table")
+        relacion.Columns.Add("descripcionCategoria", GetType(String))
+        relacion.Columns.Add("descripcionAmenaza", GetType(String))
+        For Each categoria As DsEstudioCategoria.TblEstudioCategoriaRow In categorias.TblEstudioCategoria
+            For Each amenaza As DsRiesgoAmenazaEstudio.TblRiesgoAmenazaEstudioRow In servicioDos.ConsultarAmenazaPoridEstudioAndidCategoria(CInt(IdEstudio), categoria.idCategoriaRiesgo).TblRiesgoAmenazaEstudio
+                relacion.Rows.Add(categoria.descripcionCategoria, amenaza.descripcionAmenaza)
+            Next
+        Next
+
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+    End Sub
+
+End Class

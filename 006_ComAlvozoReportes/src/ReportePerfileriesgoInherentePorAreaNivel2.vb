@@ -1,0 +1,89 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
+
+''' <summary>
+''' Amenazas de un área organizacional en cada nivel de riesgo inherente.
+''' </summary>
+Partial Public Class ReportePerfileriesgoInherentePorAreaNivel2
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Private _idEstudio As Integer
+    Public Property IdEstudio() As Integer
+        Get
+            Return _idEstudio
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEstudio(value)
+            _idEstudio = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEstudio(ByVal IdEstudio As Integer)
+        Me.ReportParameters("IdEstudio").Value = IdEstudio
+    End Sub
+
+    Private _idArea As Integer
+    Public Property IdArea() As Integer
+        Get
+            Return _idArea
+        End Get
+        Set(ByVal value As Integer)
+            InicializarArea(value)
+            _idArea = value
+        End Set
+    End Property
+
+    Protected Sub InicializarArea(ByVal IdArea As Integer)
+        Me.ReportParameters("IdArea").Value = IdArea
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReportePerfilRiesgosInherentePorAreaNivel2
+    End Function
+
+    Public Shared Function NivelRiesgo() As String
+        Return My.Resources.Idioma.NivelRiesgo
+    End Function
+
+    Public Shared Function TotalAmenazas() As String
+        Return My.Resources.Idioma.TotalAmenazas
+    End Function
+
+    Private Sub ReportePerfileriesgoInherentePorAreaNivel2_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim IdEstudio As String = processingReport.Parameters("IdEstudio").ToString()
+        Dim IdArea As String = processingReport.Parameters("IdArea").ToString()
+
+        Dim servicio As ISistemaGestionRiesgosEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
+        Dim ds As DsEstudioAmenazaArea = servicio.ConsultarNivelRiesgoInherentePorArea(CInt(IdEstudio), CInt(IdArea))
+
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+    End Sub
+
+End Class

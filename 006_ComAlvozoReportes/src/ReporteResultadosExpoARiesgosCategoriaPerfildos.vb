@@ -1,0 +1,106 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria
+
+''' <summary>
+''' Exposición a riesgos de los trabajos de auditoría de un tipo en una categoría de riesgo.
+''' </summary>
+Partial Public Class ReporteResultadosExpoARiesgosCategoriaPerfildos
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Private _idTipoAuditoria As Integer
+    Public Property IdTipoAuditoria() As Integer
+        Get
+            Return _idTipoAuditoria
+        End Get
+        Set(ByVal value As Integer)
+            InicializarTipoAuditoria(value)
+            _idTipoAuditoria = value
+        End Set
+    End Property
+
+    Protected Sub InicializarTipoAuditoria(ByVal IdTipoAuditoria As Integer)
+        Me.ReportParameters("IdTipoAuditoria").Value = IdTipoAuditoria
+    End Sub
+
+    Private _idCategoriaRiesgo As Integer
+    Public Property IdCategoriaRiesgo() As Integer
+        Get
+            Return _idCategoriaRiesgo
+        End Get
+        Set(ByVal value As Integer)
+            InicializarCategoriaRiesgo(value)
+            _idCategoriaRiesgo = value
+        End Set
+    End Property
+
+    Protected Sub InicializarCategoriaRiesgo(ByVal IdCategoriaRiesgo As Integer)
+        Me.ReportParameters("IdCategoriaRiesgo").Value = IdCategoriaRiesgo
+    End Sub
+
+    Private _annoFiscal As Integer
+    Public Property AnnoFiscal() As Integer
+        Get
+            Return _annoFiscal
+        End Get
+        Set(ByVal value As Integer)
+            InicializarAnnoFiscal(value)
+            _annoFiscal = value
+        End Set
+    End Property
+
+    Protected Sub InicializarAnnoFiscal(ByVal AnnoFiscal As Integer)
+        Me.ReportParameters("AnnoFiscal").Value = AnnoFiscal
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReporteExpoRiesgosCategoriaPerfildos
+    End Function
+
+    Public Shared Function TrabajoAuditoria() As String
+        Return My.Resources.Idioma.TrabajoAuditoria
+    End Function
+
+    Public Shared Function Total() As String
+        Return My.Resources.Idioma.Total
+    End Function
+
+    Private Sub ReporteResultadosExpoARiesgosCategoriaPerfildos_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim IdEmpresa As String = processingReport.Parameters("IdEmpresa").ToString()
+        Dim IdTipoAuditoria As String = processingReport.Parameters("IdTipoAuditoria").ToString()
+        Dim IdCategoriaRiesgo As String = processingReport.Parameters("IdCategoriaRiesgo").ToString()
+        Dim AnnoFiscal As String = processingReport.Parameters("AnnoFiscal").ToString()
+
+        Dim dao As New audDaoHistoricoExpoARiesgosFactor
+        Dim ds As DsHistoricoPlan = dao.reporteConsultarValoresMatrizEspecificoPlanAnualporcategoriaRiesgo(CInt(IdTipoAuditoria), CInt(IdCategoriaRiesgo), 0, CInt(AnnoFiscal), CInt(IdEmpresa))
+
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+    End Sub
+
+End Class
