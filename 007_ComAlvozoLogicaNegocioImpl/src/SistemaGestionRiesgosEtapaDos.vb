@@ -499,6 +499,7 @@ Public Class SistemaGestionRiesgosEtapaDos
     End Function
 
     Public Sub ActualizarEstadoPerfilRIPorArea(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaDos.ActualizarEstadoPerfilRIPorArea
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 #End Region
 
@@ -556,6 +557,7 @@ Public Class SistemaGestionRiesgosEtapaDos
     End Function
 
     Public Sub ActualizarEstadoPerfilRIPorEscenario(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaDos.ActualizarEstadoPerfilRIPorEscenario
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 #End Region
 

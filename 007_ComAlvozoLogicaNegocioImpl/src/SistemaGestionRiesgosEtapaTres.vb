@@ -296,31 +296,39 @@ Public Class SistemaGestionRiesgosEtapaTres
 
 #Region "Menú Relacionar Escenarios"
     Public Sub ManejarEstadosMatrizEscenariosAreas(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosMatrizEscenariosAreas
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 
     Public Sub ManejarEstadosMatrizEscenariosCategorias(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosMatrizEscenariosCategorias
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 
     Public Sub ManejarEstadosMatrizAreasCategorias(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosMatrizAreasCategorias
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 #End Region
 
 #Region "Menú Ver Matriz Amenazas de Escenarios Relacionados con "
     Public Sub ManejarEstadosVerMatrizAmenazasEscenariosAreas(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosVerMatrizAmenazasEscenariosAreas
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 
     Public Sub ManejarEstadosVerMatrizAmenazasEscenariosCategorias(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosVerMatrizAmenazasEscenariosCategorias
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 
     Public Sub ManejarEstadosVerMatrizAmenazasAreasCategorias(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.ManejarEstadosVerMatrizAmenazasAreasCategorias
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 #End Region
 
 #Region "Manejo de Estados Etapa Tres"
     Public Sub FijarEstadoEnEstudioEnEstablecerRelacionEscenariosObjetivos(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.FijarEstadoEnEstudioEnEstablecerRelacionEscenariosObjetivos
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 
     Public Sub FijarEstadoTerminadoEnEstablecerRelacionEscenariosObjetivos(ByVal idEstudio As Integer) Implements ISistemaGestionRiesgosEtapaTres.FijarEstadoTerminadoEnEstablecerRelacionEscenariosObjetivos
+        ' La máquina MetodologiaSistemaGestionDeRiesgos no tiene un paso para esto.
     End Sub
 #End Region
 

@@ -8,7 +8,7 @@ Namespace SistemaGestionRiesgos
         Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoProteccionExistenteRiesgoResidual
 
         ' Levels of one company with the company's own PE and RR texts.
-        Private Const SelectProteccionEmpresa As String = "SELECT pee.idProteccionEmpresa, pee.idEmpresa, pe.idProteccion, pe.idNivel, pe.valorProteccion, " & _
+        Private Const SelectProteccionEmpresa As String = "SELECT pee.idProteccionEmpresa, pee.idEmpresa, pe.idProteccion, pe.idNivel, CAST(pe.valorProteccion AS INT) AS valorProteccion, " & _
             " nr.colorNivel, pee.idDescripcionPE, dpe.texto AS descripcionPE, pee.idDescripcionRR, drr.texto AS descripcionRR " & _
             " FROM ProtExistenteRiesgoResidualEmpresa pee " & _
             " INNER JOIN ProtExistenteRiesgoResidual pe ON pe.idProteccion = pee.idProteccion " & _
@@ -50,7 +50,7 @@ Namespace SistemaGestionRiesgos
         ''' The protection levels whose PorcentajePE range holds the percentage, with the range id.
         ''' </summary>
         Public Function ConsultarDatosPorPorcentajePE(ByVal porcentajePE As Double, ByVal db As IDataBase) As DsProteccionRiesgo Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoProteccionExistenteRiesgoResidual.ConsultarDatosPorPorcentajePE
-            Dim sql As String = "SELECT pj.idPorcentaje, pe.idProteccion, pe.idNivel, pe.valorProteccion, pe.idmetodo " & _
+            Dim sql As String = "SELECT pj.idPorcentaje, pe.idProteccion, pe.idNivel, CAST(pe.valorProteccion AS INT) AS valorProteccion, pe.idmetodo " & _
                                 " FROM PorcentajePE pj INNER JOIN ProtExistenteRiesgoResidual pe ON pe.idNivel = pj.idNivel " & _
                                 " WHERE pj.limiteInferior <= @porcentaje AND @porcentaje <= pj.limiteSuperior"
             Dim params() As CmdParameter = New CmdParameter(0) {}

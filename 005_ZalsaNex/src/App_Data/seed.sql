@@ -830,6 +830,14 @@ values (1, 'admin', 'FU93MBAeuRxbSICozYFwdVuy7nHvSglucttSCjq+pME=', 'Administrad
 insert into UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil, idEstudio)
 values (1, 1, 1, 13, NULL);
 
+-- Cost and benefit scales of the controls and the efficiency of each pair.
+insert into Costo (idCosto, significadoCosto) values (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
+insert into Beneficio (idBeneficio, significadoBeneficio) values (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
+insert into Eficiencia (idBeneficio, idCosto, relacionBeneficioCosto) values
+    (1, 1, 'Aceptable'), (1, 2, 'Apropiada'), (1, 3, 'Apropiada'),
+    (2, 1, 'Inapropiada'), (2, 2, 'Aceptable'), (2, 3, 'Apropiada'),
+    (3, 1, 'Inapropiada'), (3, 2, 'Inapropiada'), (3, 3, 'Aceptable');
+
 -- Identity sequences past the ids given above.
 do $$
 declare

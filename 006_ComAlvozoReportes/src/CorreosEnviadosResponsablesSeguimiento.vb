@@ -1,0 +1,175 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+Imports Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria
+
+''' <summary>
+''' Último envío de correos a los auditores asignados al seguimiento de las recomendaciones.
+''' </summary>
+Partial Public Class CorreosEnviadosResponsablesSeguimiento
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Private _idEstudio As Integer
+    Public Property IdEstudio() As Integer
+        Get
+            Return _idEstudio
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEstudio(value)
+            _idEstudio = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEstudio(ByVal IdEstudio As Integer)
+        Me.ReportParameters("IdEstudio").Value = IdEstudio
+    End Sub
+
+    Private _tipoResponsabilidad As String
+    Public Property TipoResponsabilidad() As String
+        Get
+            Return _tipoResponsabilidad
+        End Get
+        Set(ByVal value As String)
+            InicializarTipoResponsabilidad(value)
+            _tipoResponsabilidad = value
+        End Set
+    End Property
+
+    Protected Sub InicializarTipoResponsabilidad(ByVal TipoResponsabilidad As String)
+        Me.ReportParameters("TipoResponsabilidad").Value = TipoResponsabilidad
+    End Sub
+
+    Private _tipoSeguimiento As String
+    Public Property TipoSeguimiento() As String
+        Get
+            Return _tipoSeguimiento
+        End Get
+        Set(ByVal value As String)
+            InicializarTipoSeguimiento(value)
+            _tipoSeguimiento = value
+        End Set
+    End Property
+
+    Protected Sub InicializarTipoSeguimiento(ByVal TipoSeguimiento As String)
+        Me.ReportParameters("TipoSeguimiento").Value = TipoSeguimiento
+    End Sub
+
+    Private _idEtapa As String
+    Public Property IdEtapa() As String
+        Get
+            Return _idEtapa
+        End Get
+        Set(ByVal value As String)
+            InicializarEtapa(value)
+            _idEtapa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEtapa(ByVal IdEtapa As String)
+        Me.ReportParameters("IdEtapa").Value = IdEtapa
+    End Sub
+
+    Private _nivelInforme As String
+    Public Property NivelInforme() As String
+        Get
+            Return _nivelInforme
+        End Get
+        Set(ByVal value As String)
+            InicializarNivelInforme(value)
+            _nivelInforme = value
+        End Set
+    End Property
+
+    Protected Sub InicializarNivelInforme(ByVal NivelInforme As String)
+        Me.ReportParameters("NivelInforme").Value = NivelInforme
+    End Sub
+
+    Private _fechaEnvio As Date
+    Public Property FechaEnvio() As Date
+        Get
+            Return _fechaEnvio
+        End Get
+        Set(ByVal value As Date)
+            InicializarFechaEnvio(value)
+            _fechaEnvio = value
+        End Set
+    End Property
+
+    Protected Sub InicializarFechaEnvio(ByVal FechaEnvio As Date)
+        Me.ReportParameters("FechaEnvio").Value = FechaEnvio
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReporteCorreosEnviadosTipodeResponsabilidadAA
+    End Function
+
+    Public Shared Function Auditor() As String
+        Return My.Resources.Idioma.Auditor
+    End Function
+
+    Public Shared Function Perfil() As String
+        Return My.Resources.Idioma.Perfil
+    End Function
+
+    Public Shared Function Email() As String
+        Return My.Resources.Idioma.Email
+    End Function
+
+    Public Shared Function Recomendacion() As String
+        Return My.Resources.Idioma.Recomendacion
+    End Function
+
+    Public Shared Function NombreEstudio() As String
+        Return My.Resources.Idioma.NombreEstudio
+    End Function
+
+    Public Shared Function FechaCompromiso() As String
+        Return My.Resources.Idioma.FechaCompromiso
+    End Function
+
+    Public Shared Function Fecha() As String
+        Return My.Resources.Idioma.Fecha
+    End Function
+
+    Public Shared Function ExisteInfo(ByVal TipoSeguimiento As String, ByVal TipoResponsabilidad As String, ByVal IdEmpresa As Integer) As Boolean
+        Dim dao As New audDaoEnvioCorreos
+        Dim ds As DataSet = dao.ConsultarLogEnviocorreoDetalladoAA(TipoResponsabilidad, TipoSeguimiento, IdEmpresa)
+        Return ds.Tables(0).Rows.Count > 0
+    End Function
+
+    Private Sub CorreosEnviadosResponsablesSeguimiento_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim IdEmpresa As String = processingReport.Parameters("IdEmpresa").ToString()
+        Dim TipoResponsabilidad As String = processingReport.Parameters("TipoResponsabilidad").ToString()
+        Dim TipoSeguimiento As String = processingReport.Parameters("TipoSeguimiento").ToString()
+
+        Dim dao As New audDaoEnvioCorreos
+        Dim ds As DataSet = dao.ConsultarLogEnviocorreoDetalladoAA(TipoResponsabilidad, TipoSeguimiento, CInt(IdEmpresa))
+
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+    End Sub
+
+End Class

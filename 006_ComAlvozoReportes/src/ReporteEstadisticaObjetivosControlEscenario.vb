@@ -1,0 +1,81 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
+
+''' <summary>
+''' Número de objetivos de control relacionados con cada escenario de riesgo del estudio.
+''' </summary>
+Partial Public Class ReporteEstadisticaObjetivosControlEscenario
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Private _idEstudio As Integer
+    Public Property IdEstudio() As Integer
+        Get
+            Return _idEstudio
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEstudio(value)
+            _idEstudio = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEstudio(ByVal IdEstudio As Integer)
+        Me.ReportParameters("IdEstudio").Value = IdEstudio
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReporteEstadisticasObjetivosControlEscenario
+    End Function
+
+    Public Shared Function Escenario() As String
+        Return My.Resources.Idioma.Escenario
+    End Function
+
+    Public Shared Function ObjetivosControl() As String
+        Return My.Resources.Idioma.ObjetivosControl
+    End Function
+
+    Private Sub ReporteEstadisticaObjetivosControlEscenario_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim IdEstudio As String = processingReport.Parameters("IdEstudio").ToString()
+
+        Dim servicioTres As ISistemaGestionRiesgosEtapaTres = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
+        Dim escenarios As DsEstudioEscenario = servicioTres.ConsultarEscenariosPorIdEstudioEnRelacionObjetivosAmenazas(CInt(IdEstudio), False)
+
+        Dim ds As New DataSet
+        Dim estadistica As DataTable = ds.Tables.Add("Table")
+        estadistica.Columns.Add("descripcionEscenario", GetType(String))
+        estadistica.Columns.Add("totalObjetivos", GetType(Integer))
+        For Each escenario As DsEstudioEscenario.TblEstudioEscenarioRow In escenarios.TblEstudioEscenario
+            estadistica.Rows.Add(escenario.descripcionEscenario, servicioTres.ConsultarObjetivosPorIdEstudioEscenario(escenario.idEstudioEscenario).TblEscenarioObjetivoEstudio.Count)
+        Next
+
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+    End Sub
+
+End Class

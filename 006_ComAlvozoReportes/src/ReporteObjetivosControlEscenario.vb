@@ -1,0 +1,83 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
+
+''' <summary>
+''' Objetivos de control relacionados con cada escenario de riesgo del estudio.
+''' </summary>
+Partial Public Class ReporteObjetivosControlEscenario
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Private _idEstudio As Integer
+    Public Property IdEstudio() As Integer
+        Get
+            Return _idEstudio
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEstudio(value)
+            _idEstudio = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEstudio(ByVal IdEstudio As Integer)
+        Me.ReportParameters("IdEstudio").Value = IdEstudio
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReporteObjetivosControlEscenario
+    End Function
+
+    Public Shared Function Escenario() As String
+        Return My.Resources.Idioma.Escenario
+    End Function
+
+    Public Shared Function ObjetivosControl() As String
+        Return My.Resources.Idioma.ObjetivosControl
+    End Function
+
+    Private Sub ReporteObjetivosControlEscenario_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
+        Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
+        Dim IdEstudio As String = processingReport.Parameters("IdEstudio").ToString()
+
+        Dim servicioTres As ISistemaGestionRiesgosEtapaTres = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
+        Dim escenarios As DsEstudioEscenario = servicioTres.ConsultarEscenariosPorIdEstudioEnRelacionObjetivosAmenazas(CInt(IdEstudio), False)
+
+        Dim ds As New DataSet
+        Dim relacion As DataTable = ds.Tables.Add("Table")
+        relacion.Columns.Add("descripcionEscenario", GetType(String))
+        relacion.Columns.Add("descripcionObjetivo", GetType(String))
+        For Each escenario As DsEstudioEscenario.TblEstudioEscenarioRow In escenarios.TblEstudioEscenario
+            For Each objetivo As DsEscenarioObjetivoEstudio.TblEscenarioObjetivoEstudioRow In servicioTres.ConsultarObjetivosPorIdEstudioEscenario(escenario.idEstudioEscenario).TblEscenarioObjetivoEstudio
+                relacion.Rows.Add(escenario.descripcionEscenario, objetivo.descripcionObjetivo)
+            Next
+        Next
+
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
+        processingReport.DataMember = "Table"
+        processingReport.DataSource = tabla
+    End Sub
+
+End Class
