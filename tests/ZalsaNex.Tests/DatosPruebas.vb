@@ -59,6 +59,7 @@ Public Class DatosPruebas
 
     <Fact>
     Public Sub ElAvanceSeInsertaLaPrimeraVezYSeActualizaLaSegunda()
+        Bd.Ejecutar("DELETE FROM AvanceAuditoria WHERE idEstudio = @p0", 9001)
         Dim dao As New audDaoAvanceAuditoria
         Dim ds As New DsAvanceAuditoria
         Dim fila = ds.TblAvanceAuditoria.NewTblAvanceAuditoriaRow()
@@ -72,6 +73,11 @@ Public Class DatosPruebas
 
     <Fact>
     Public Sub ElPivoteReparteLasRecomendacionesPorEstadoDeAtencion()
+        For Each tabla In {"EjecucionSeguimiento WHERE idPlanResponsablesSeguimiento", "PlanResponsablesSeguimiento WHERE idPlanResponsableSeguimiento",
+                           "RecomendacionesHallazgosAuditoria WHERE idRecomendacion", "HallazgosAuditoria WHERE idHallazgo", "Escenario WHERE idEscenario",
+                           "AreaOrganizacional WHERE idArea", "Funcionario WHERE idFuncionario"}
+            Bd.Ejecutar("DELETE FROM " & tabla & " BETWEEN 9000 AND 9099")
+        Next
         Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario) VALUES (@p0, @p1)", 9002, "Escenario de prueba")
         Bd.Ejecutar("INSERT INTO HallazgosAuditoria (idHallazgo, idEstudio, idEscenario) VALUES (@p0, @p1, @p2)", 9002, 9002, 9002)
         Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (@p0, @p1, 1)", 9002, "Area de prueba")

@@ -90,7 +90,7 @@ Namespace ConfiguracionElementoSGR
             params(0) = New CmdParameter("@idUsuario", idUsuario)
             params(1) = New CmdParameter("@idAmenaza", id)
             Try
-                db.ExecuteCommand("UPDATE Amenaza SET idUsuario = @idUsuario WHERE idAmenaza = @idAmenaza", CommandType.Text, params)
+                db.ExecuteCommand("UPDATE Amenaza SET idUsuario = @idUsuario WHERE idAmenaza = @idAmenaza", CommandType.Text, params.ToArray())
             Finally
                 db.Close()
             End Try
@@ -102,22 +102,21 @@ Namespace ConfiguracionElementoSGR
         ''' </summary>
         Public Function GuardarAmenaza(ByVal amenaza As DsAmenaza, ByVal db As IDataBase) As Integer Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoAmenaza.GuardarAmenaza
             Dim fila As DsAmenaza.TblAmenazaRow = amenaza.TblAmenaza(0)
-            Dim params() As CmdParameter = New CmdParameter(6) {}
-            params(0) = New CmdParameter("@idEmpresa", fila("idEmpresa"))
-            params(1) = New CmdParameter("@codigo", fila("codigo"))
-            params(2) = New CmdParameter("@descripcionAmenaza", fila("descripcionAmenaza"))
-            params(3) = New CmdParameter("@detalleAmenaza", fila("detalleAmenaza"))
-            params(4) = New CmdParameter("@eventoOperativo", fila("eventoOperativo"))
-            params(5) = New CmdParameter("@idUsuario", fila("idUsuario"))
+            Dim params As New List(Of CmdParameter)
+            params.Add(New CmdParameter("@idEmpresa", fila("idEmpresa")))
+            params.Add(New CmdParameter("@codigo", fila("codigo")))
+            params.Add(New CmdParameter("@descripcionAmenaza", fila("descripcionAmenaza")))
+            params.Add(New CmdParameter("@detalleAmenaza", fila("detalleAmenaza")))
+            params.Add(New CmdParameter("@eventoOperativo", fila("eventoOperativo")))
+            params.Add(New CmdParameter("@idUsuario", fila("idUsuario")))
             If Not fila.IsidAmenazaNull AndAlso fila.idAmenaza > 0 Then
-                params(6) = New CmdParameter("@idAmenaza", fila.idAmenaza)
+                params.Add(New CmdParameter("@idAmenaza", fila.idAmenaza))
                 db.ExecuteCommand("UPDATE Amenaza SET idEmpresa = @idEmpresa, codigo = @codigo, descripcionAmenaza = @descripcionAmenaza, " & _
-                                  " detalleAmenaza = @detalleAmenaza, eventoOperativo = @eventoOperativo, idUsuario = @idUsuario WHERE idAmenaza = @idAmenaza", CommandType.Text, params)
+                                  " detalleAmenaza = @detalleAmenaza, eventoOperativo = @eventoOperativo, idUsuario = @idUsuario WHERE idAmenaza = @idAmenaza", CommandType.Text, params.ToArray())
                 Return fila.idAmenaza
             Else
-                params(6) = New CmdParameter("@idAmenaza", DBNull.Value)
                 Dim id As Integer = CInt(db.ExecuteScalar("INSERT INTO Amenaza (idEmpresa, codigo, descripcionAmenaza, detalleAmenaza, eventoOperativo, idUsuario) " & _
-                                  " VALUES (@idEmpresa, @codigo, @descripcionAmenaza, @detalleAmenaza, @eventoOperativo, @idUsuario); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params))
+                                  " VALUES (@idEmpresa, @codigo, @descripcionAmenaza, @detalleAmenaza, @eventoOperativo, @idUsuario); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params.ToArray()))
                 fila.idAmenaza = id
                 Return id
             End If
