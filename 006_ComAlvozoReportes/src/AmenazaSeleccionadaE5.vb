@@ -8,7 +8,7 @@ Imports Com.Alvozo.LogicaNegocio.Configuracion
 Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
 Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
 
-Partial Class AmenazaSeleccionadaE5
+Partial Public Class AmenazaSeleccionadaE5
     Inherits Telerik.Reporting.Report
 
     ''' <summary>

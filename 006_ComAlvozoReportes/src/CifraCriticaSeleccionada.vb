@@ -1,4 +1,4 @@
-Partial Class CifraCriticaSeleccionada
+Partial Public Class CifraCriticaSeleccionada
      
 
     Private _idEmpresa As Integer

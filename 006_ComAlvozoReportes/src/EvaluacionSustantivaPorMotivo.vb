@@ -10,7 +10,7 @@ Imports Com.Alvozo.AccesoDatosImpl.audEtapaSiete
 Imports Com.Alvozo.LogicaNegocio.audEtapaSiete
 Imports Com.Alvozo.AccesoDatos
 
-Partial Class EvaluacionSustantivaPorMotivo
+Partial Public Class EvaluacionSustantivaPorMotivo
 #Region "Fields"
 
     Dim _idEmpresa As Int32

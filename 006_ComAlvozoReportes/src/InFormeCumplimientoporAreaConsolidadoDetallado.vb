@@ -1,4 +1,4 @@
-Partial Class InFormeCumplimientoporAreaConsolidadoDetallado
+Partial Public Class InFormeCumplimientoporAreaConsolidadoDetallado
     Inherits Telerik.Reporting.Report
     Public Sub New()
         InitializeComponent()

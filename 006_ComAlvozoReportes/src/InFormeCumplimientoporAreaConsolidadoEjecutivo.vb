@@ -1,4 +1,4 @@
-Partial Class InFormeCumplimientoporAreaConsolidadoEjecutivo
+Partial Public Class InFormeCumplimientoporAreaConsolidadoEjecutivo
     Inherits Telerik.Reporting.Report
     Public Sub New()
         InitializeComponent()
