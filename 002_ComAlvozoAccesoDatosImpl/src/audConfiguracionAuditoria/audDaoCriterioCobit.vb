@@ -451,7 +451,7 @@ Public Class audDaoCriterioCobit
         If dst.Tables(0).Rows.Count > 0 Then
             For Each clave As DataRow In dst.Tables(0).Rows
                 If clave("idPregunta") = idPregunta Then
-                    idResultado = clave("idCuestionarioEstudio")
+                    idResultado = clave("idCuestionarioCriterio")
                     Exit For
                 End If
             Next

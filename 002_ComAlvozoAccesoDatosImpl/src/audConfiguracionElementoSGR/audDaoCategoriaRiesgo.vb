@@ -167,7 +167,7 @@ Namespace audConfiguracionElementoSGR
                   "); SELECT SCOPE_IDENTITY();"
 
             ' Six parameters are filled, indices 0 to 5, in the order listed.
-            Dim params(5) As  _
+            Dim params(7) As  _
                 Com.Alvozo.AccesoDatos.CmdParameter
 
             params(0) = New Com.Alvozo.AccesoDatos.CmdParameter( _
@@ -201,6 +201,8 @@ Namespace audConfiguracionElementoSGR
 
             params(5) = New Com.Alvozo.AccesoDatos.CmdParameter( _
                 "@idUsuario", categoriaRiesgo.TblCategoriaRiesgo(0).idUsuario)
+            params(6) = New Com.Alvozo.AccesoDatos.CmdParameter("@provision", categoriaRiesgo.TblCategoriaRiesgo(0).provision)
+            params(7) = New Com.Alvozo.AccesoDatos.CmdParameter("@saldoProvision", categoriaRiesgo.TblCategoriaRiesgo(0).saldoProvision)
 
             idCategoriaRiesgo = CInt(db.ExecuteScalar(sql, _
                                           CommandType.Text, _
@@ -228,7 +230,7 @@ Namespace audConfiguracionElementoSGR
                   "WHERE idCategoriaRiesgo = @idCategoriaRiesgo"
 
             ' Seven parameters are filled, indices 0 to 6. Index 0 is the key used in WHERE.
-            Dim params(6) As  _
+            Dim params(8) As  _
                 Com.Alvozo.AccesoDatos.CmdParameter
 
             params(0) = New Com.Alvozo.AccesoDatos.CmdParameter( _
@@ -263,6 +265,8 @@ Namespace audConfiguracionElementoSGR
 
             params(6) = New Com.Alvozo.AccesoDatos.CmdParameter( _
                 "@idUsuario", categoriaRiesgo.TblCategoriaRiesgo(0).idUsuario)
+            params(7) = New Com.Alvozo.AccesoDatos.CmdParameter("@provision", categoriaRiesgo.TblCategoriaRiesgo(0).provision)
+            params(8) = New Com.Alvozo.AccesoDatos.CmdParameter("@saldoProvision", categoriaRiesgo.TblCategoriaRiesgo(0).saldoProvision)
 
             db.ExecuteCommand(sql, _
                               CommandType.Text, _

@@ -64,6 +64,13 @@ insert into DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) valu
     (182, 'EFECTIVIDAD', NULL, 'Media'),
     (183, 'EFECTIVIDAD', NULL, 'Baja');
 
+-- Security levels of the annual-plan prioritization, by the percentage of the maximum score a
+-- company or job obtains in its questionnaire (HistoricoNivelSeguridad).
+insert into DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) values
+    (191, 'NIVELSEGURIDAD', NULL, 'Bajo'), (192, 'NIVELSEGURIDAD', NULL, 'Medio'), (193, 'NIVELSEGURIDAD', NULL, 'Alto');
+insert into NivelSeguridad (idNivelSeguridad, idDescripcionModificada, limiteInferior, limiteSuperior) values
+    (1, 191, 0, 40), (2, 192, 40, 70), (3, 193, 70, 100);
+
 insert into Perfil (idPerfil, idDescripcionPerfil) values
     (1, 1),
     (2, 2),
@@ -185,9 +192,9 @@ insert into Criticidad (idImpacto, idProbabilidad, idRiesgo) values
     (5, 5, 5);
 
 insert into Respuesta (idRespuesta, codigo, valorRespuesta) values
-    (1, 'S', 3),
-    (2, 'CS', 2),
-    (3, 'SAV', 1),
+    (1, 'S', 5),
+    (2, 'CS', 4),
+    (3, 'SAV', 3),
     (4, 'NS', 0);
 
 insert into ClaseControl (idClase, clase, idDescripcion, valorClase) values
@@ -205,8 +212,8 @@ insert into EfectividadControl (idEfectividadControl, idDescripcion, valorEfecti
     (2, 182, 2),
     (3, 183, 1);
 
-insert into FrecuenciaAplicacionControl (idFrecuenciaAplicacion, nombrefrecuencia) values
-    (1, 'Diaria'), (2, 'Semanal'), (3, 'Mensual'), (4, 'Trimestral'), (5, 'Anual'), (6, 'Ocasional');
+insert into FrecuenciaAplicacionControl (idFrecuenciaAplicacion, nombrefrecuencia, idEmpresa) values
+    (1, 'Diaria', 1), (2, 'Semanal', 1), (3, 'Mensual', 1), (4, 'Trimestral', 1), (5, 'Anual', 1), (6, 'Ocasional', 1);
 
 -- States of the follow-up of recommendations, in the order of the statistics (PIVOT [1]..[5]).
 insert into EstadosAtencionSeguimientoHallazgos (idEstadoAtencion, DescripcionEstado) values
@@ -837,6 +844,12 @@ insert into Eficiencia (idBeneficio, idCosto, relacionBeneficioCosto) values
     (1, 1, 'Aceptable'), (1, 2, 'Apropiada'), (1, 3, 'Apropiada'),
     (2, 1, 'Inapropiada'), (2, 2, 'Aceptable'), (2, 3, 'Apropiada'),
     (3, 1, 'Inapropiada'), (3, 2, 'Inapropiada'), (3, 3, 'Aceptable');
+
+-- Report level of each delivery letter, by the menu id its pages get (CartaEntrega, CartadeEntrega).
+insert into NivelesCarta (idMenu, NivelInforme) values
+    ('0404050501', 'CI'), ('040406020501', 'SA'), ('040406030401', 'AS'), ('0404060401', 'AC'),
+    ('040407020501', 'SA'), ('040407030401', 'AS'), ('0404070501', 'AC'),
+    ('040408010302', 'P5'), ('040408020302', 'P6'), ('040408030302', 'P7');
 
 -- Identity sequences past the ids given above.
 do $$

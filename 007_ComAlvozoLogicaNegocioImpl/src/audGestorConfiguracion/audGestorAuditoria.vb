@@ -147,7 +147,7 @@ Namespace audGestorConfiguracion
             Return dao.ConsultarCriterioCobitPorId(idEmpresa, idCriterioCobit)
         End Function
 
-        Public Function ConsultarCriterioCobitPoridEmpresa(ByVal idEmpresa As Integer, ByVal idCriterioCobit As Integer) As DsCriterioCobit
+        Public Function ConsultarCriterioCobitPoridEmpresa(ByVal idEmpresa As Integer, ByVal idCriterioCobit As String) As DsCriterioCobit
             Dim dao As IaudDaoCriterioCobit = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoCriterioCobit)
             ' CStr turns the integer id into the string form the DAO takes. For example, 12
             ' becomes "12".

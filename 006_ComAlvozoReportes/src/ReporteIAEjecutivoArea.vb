@@ -1,0 +1,95 @@
+Imports Telerik.Reporting
+Imports Telerik.Reporting.Drawing
+
+''' <summary>
+''' Informe de auditoría ejecutivo: portada, contenido, carta, objetivo, alcance y resultados consolidados.
+''' </summary>
+Partial Public Class ReporteIAEjecutivoArea
+    Inherits Telerik.Reporting.Report
+
+    Public Sub New()
+        InitializeComponent()
+
+        Me.DataSource = Nothing
+    End Sub
+
+    Private _idEmpresa As Integer
+    Public Property IdEmpresa() As Integer
+        Get
+            Return _idEmpresa
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEmpresa(value)
+            _idEmpresa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEmpresa(ByVal IdEmpresa As Integer)
+        Me.ReportParameters("IdEmpresa").Value = IdEmpresa
+    End Sub
+
+    Private _idEstudio As Integer
+    Public Property IdEstudio() As Integer
+        Get
+            Return _idEstudio
+        End Get
+        Set(ByVal value As Integer)
+            InicializarEstudio(value)
+            _idEstudio = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEstudio(ByVal IdEstudio As Integer)
+        Me.ReportParameters("IdEstudio").Value = IdEstudio
+    End Sub
+
+    Private _idEtapa As String
+    Public Property IdEtapa() As String
+        Get
+            Return _idEtapa
+        End Get
+        Set(ByVal value As String)
+            InicializarEtapa(value)
+            _idEtapa = value
+        End Set
+    End Property
+
+    Protected Sub InicializarEtapa(ByVal IdEtapa As String)
+        Me.ReportParameters("IdEtapa").Value = IdEtapa
+    End Sub
+
+    Private _nivelInforme As String
+    Public Property NivelInforme() As String
+        Get
+            Return _nivelInforme
+        End Get
+        Set(ByVal value As String)
+            InicializarNivelInforme(value)
+            _nivelInforme = value
+        End Set
+    End Property
+
+    Protected Sub InicializarNivelInforme(ByVal NivelInforme As String)
+        Me.ReportParameters("NivelInforme").Value = NivelInforme
+    End Sub
+
+    Private _idSitioSeleccionado As String
+    Public Property IdSitioSeleccionado() As String
+        Get
+            Return _idSitioSeleccionado
+        End Get
+        Set(ByVal value As String)
+            InicializarSitioSeleccionado(value)
+            _idSitioSeleccionado = value
+        End Set
+    End Property
+
+    Protected Sub InicializarSitioSeleccionado(ByVal IdSitioSeleccionado As String)
+        Me.ReportParameters("IdSitioSeleccionado").Value = IdSitioSeleccionado
+    End Sub
+
+    Public Shared Function Titulo() As String
+        Return My.Resources.Idioma.ReporteInformeAuditoria
+    End Function
+
+End Class

@@ -1,0 +1,547 @@
+Imports Xunit
+Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.AccesoDatosImpl
+Imports Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
+
+' Estudios de prueba de J32..J43: ids 100000 + trabajo*1000 en adelante.
+Friend Module EstudiosPrueba
+
+    Friend Function EtapaUno() As ISistemaGestionRiesgosEtapaUno
+        Return CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno), ISistemaGestionRiesgosEtapaUno)
+    End Function
+
+    ' Un estudio de la empresa 1 registrado como auditoría, con el id dado (borra antes lo que quedó de él).
+    Friend Sub Crear(ByVal idEstudio As Integer, ByVal idTipoEstudio As Integer, ByVal ParamArray tablas() As String)
+        For Each tabla In tablas.Concat({"INT_AuditoriaEstudio", "Estudio"})
+            Bd.Ejecutar("DELETE FROM " & tabla & " WHERE idEstudio = @p0", idEstudio)
+        Next
+        Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio, idTipoEstudio, fechaCreacion) VALUES (@p0, 1, @p1, @p2, getdate())", idEstudio, "Estudio " & idEstudio, idTipoEstudio)
+        Call New SistemaGestionRiesgos.DaoAuditoriaEstudio().InsertarAuditoriaEstudio(1, "C", idEstudio, "", "")
+    End Sub
+
+    ' El HTML que el visor de la página da para el reporte.
+    Friend Function Mostrar(ByVal reporte As Telerik.Reporting.Report) As String
+        Dim visor As New Telerik.ReportViewer.WebForms.ReportViewer With {.Report = reporte}
+        Dim texto As New IO.StringWriter()
+        visor.RenderControl(New Web.UI.HtmlTextWriter(texto))
+        Return texto.ToString()
+    End Function
+
+End Module
+
+' J32 Lista de auditorías y herramientas por auditoría
+Public Class J32_ListaAuditorias
+
+    <Fact>
+    Public Sub UnaAuditoriaNuevaSeListaYOtraConElMismoNombreSeRechaza()
+        Dim servicio = EstudiosPrueba.EtapaUno()
+        Bd.Ejecutar("DELETE FROM INT_AuditoriaEstudio WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio LIKE 'J32 %')")
+        Bd.Ejecutar("DELETE FROM Estudio WHERE nombreEstudio LIKE 'J32 %'")
+        Dim ds As New DsEstudio
+        ds.TblEstudio.AddTblEstudioRow(ds.TblEstudio.NewTblEstudioRow())
+        ds.TblEstudio(0).idEstudio = 0 : ds.TblEstudio(0).idEmpresa = 1 : ds.TblEstudio(0).nombreEstudio = "J32 Auditoría de cartera"
+        ds.TblEstudio(0).idTipoEstudio = 1 : ds.TblEstudio(0).idProcesoEmpresa = 0
+        servicio.GuardarEstudio(ds)
+        Dim idEstudio = ds.TblEstudio(0).idEstudio
+        Assert.True(idEstudio > 0)
+        Dim daoAuditoria As New SistemaGestionRiesgos.DaoAuditoriaEstudio
+        Assert.False(daoAuditoria.ExisteEstudio(1, idEstudio))
+        daoAuditoria.InsertarAuditoriaEstudio(1, "C", idEstudio, "", "")
+        Assert.True(daoAuditoria.ExisteEstudio(1, idEstudio))
+
+        Dim lista = servicio.ConsultarEstudios(1)
+        Dim fila = lista.TblEstudio.Cast(Of DsEstudio.TblEstudioRow)().Single(Function(f) f.idEstudio = idEstudio)
+        Assert.Equal("J32 Auditoría de cartera", fila.nombreEstudio)
+
+        Dim otro As New DsEstudio
+        otro.TblEstudio.AddTblEstudioRow(otro.TblEstudio.NewTblEstudioRow())
+        otro.TblEstudio(0).idEstudio = 0 : otro.TblEstudio(0).idEmpresa = 1 : otro.TblEstudio(0).nombreEstudio = "J32 Auditoría de cartera"
+        otro.TblEstudio(0).idTipoEstudio = 1 : otro.TblEstudio(0).idProcesoEmpresa = 0
+        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarEstudio(otro))
+        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM Estudio WHERE nombreEstudio = @p0", "J32 Auditoría de cartera")))
+    End Sub
+
+End Class
+
+' J33 Avance de la auditoría y motivos de sobretiempo
+Public Class J33_AvanceYMotivosSobretiempo
+
+    <Fact>
+    Public Sub LosMotivosElegidosDeUnaEtapaSeMarcanYSeBorranSoloLosDeEsaEtapa()
+        Dim dao As New audDaoMotivosSobretiempo
+        Bd.Ejecutar("DELETE FROM MotivosAuditoria WHERE idEstudio = 133000")
+        Bd.Ejecutar("DELETE FROM MotivosSobretiempo WHERE descripcion LIKE 'J33 %'")
+        Assert.Equal(1, dao.InsertarMotivosSobretiempo("J33 Falta de información", "El área no entregó a tiempo"))
+        Assert.Equal(1, dao.InsertarMotivosSobretiempo("J33 Cambio de alcance", ""))
+        Dim ids = dao.ConsultarMotivosSobreTiempo().Tables(0).Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("descripcion")).StartsWith("J33 ")).ToDictionary(Function(r) CStr(r("descripcion")), Function(r) CInt(r("idMotivo")))
+        Assert.Equal(2, ids.Count)
+
+        Dim ds As New DsMotivosSobretiempo
+        For Each etapa In {"040401", "040402"}
+            Dim fila = ds.TblMotivosSobretiempo.NewTblMotivosSobretiempoRow()
+            fila.idEmpresa = 1 : fila.idEstudio = 133000 : fila.idEtapa = etapa : fila.idMotivo = ids("J33 Falta de información") : fila.seleccionado = 0
+            ds.TblMotivosSobretiempo.AddTblMotivosSobretiempoRow(fila)
+            Assert.Equal(1, dao.GuardarMotivosSeleccionados(fila))
+        Next
+        Dim seleccion = dao.ConsultarMotivosSeleccionados(1, 133000, "040401").Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("idMotivo")), Function(r) CInt(r("seleccionado")))
+        Assert.Equal(ids("J33 Falta de información"), seleccion(ids("J33 Falta de información")))
+        Assert.Equal(0, seleccion(ids("J33 Cambio de alcance")))
+
+        dao.EliminarMotivosSeleccionados(1, 133000, "040401")
+        Assert.Equal(0, dao.ConsultarMotivosporEstudioyEtapa(1, 133000, "040401").Tables(0).Rows.Count)
+        Assert.Equal(1, dao.ConsultarMotivosporEstudioyEtapa(1, 133000, "040402").Tables(0).Rows.Count)
+    End Sub
+
+End Class
+
+' J34 Etapa 1, planeación: objetivos, escenarios, puntos de interés, duración, responsabilidades
+Public Class J34_PlaneacionEtapaUno
+
+    <Fact>
+    Public Sub LaDuracionEstimadaSeGuardaUnaSolaVezPorEstudioYSinLaHora()
+        Bd.Ejecutar("DELETE FROM DuracionEstimadaAuditoria WHERE idEstudio = 134000")
+        Dim dao As New audDaoDuracionEstimada
+        Assert.Equal(1, dao.InsertarDuracionEstimada(New DateTime(2026, 3, 2, 14, 30, 0), New DateTime(2026, 4, 30), "120", 1, 134000))
+        Assert.Equal(1, dao.InsertarDuracionEstimada(New DateTime(2026, 3, 9), New DateTime(2026, 5, 15, 18, 0, 0), "96", 1, 134000))
+        Dim filas = dao.ConsultarHorasEstimadas(1, 134000).Tables(0).Rows
+        Assert.Equal(1, filas.Count)
+        Assert.Equal(New DateTime(2026, 3, 9), CDate(filas(0)("fechainicial")))
+        Assert.Equal(New DateTime(2026, 5, 15), CDate(filas(0)("fechafinal")))
+        Assert.Equal(96, CInt(filas(0)("horasestimadas")))
+        ' unas horas que no son un número no se guardan
+        Assert.Equal(-1, dao.InsertarDuracionEstimada(New DateTime(2026, 3, 9), New DateTime(2026, 5, 15), "cien", 1, 134000))
+        Assert.Equal(0, dao.ConsultarHorasEstimadas(1, 135999).Tables(0).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LosPuntosDeInteresSonLosDelEstudio()
+        Bd.Ejecutar("DELETE FROM PuntoInteres WHERE idEstudio IN (134000, 134001)")
+        Dim dao As New audDaoPuntoInteres
+        Assert.Equal(1, dao.InsertarPuntoInteres("Conciliaciones bancarias", 1, 134000))
+        Assert.Equal(1, dao.InsertarPuntoInteres("Cuentas inactivas", 1, 134000))
+        Assert.Equal(1, dao.InsertarPuntoInteres("Otro estudio", 1, 134001))
+        Dim puntos = dao.ConsultarPuntosdeInteres(1, 134000).Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r("descripcionPunto")), Function(r) CInt(r("idPuntoInteres")))
+        Assert.Equal({"Conciliaciones bancarias", "Cuentas inactivas"}, puntos.Keys.OrderBy(Function(k) k).ToArray())
+        dao.ActualizarPuntoInteres(puntos("Cuentas inactivas"), "Cuentas inactivas sin movimiento", 1, 134000)
+        dao.EliminarPuntoInteres(puntos("Conciliaciones bancarias"))
+        Dim quedan = dao.ConsultarPuntosdeInteres(1, 134000).Tables(0).Rows
+        Assert.Equal(1, quedan.Count)
+        Assert.Equal("Cuentas inactivas sin movimiento", CStr(quedan(0)("descripcionPunto")))
+    End Sub
+
+End Class
+
+' J35 Etapa 1, recursos: tiempo, costo de personal, otros recursos
+Public Class J35_RecursosEtapaUno
+
+    <Fact>
+    Public Sub LasEtapasRepartenLasHorasEstimadasYSeAjustanUnaAUna()
+        Bd.Ejecutar("DELETE FROM Etapa WHERE idEstudio = 135000")
+        Bd.Ejecutar("DELETE FROM DuracionEstimadaAuditoria WHERE idEstudio = 135000")
+        Call New audDaoDuracionEstimada().InsertarDuracionEstimada(New DateTime(2026, 2, 1), New DateTime(2026, 3, 1), "80", 1, 135000)
+        Dim dao As New audDaoRecursosTiempo
+        Assert.Equal(8, dao.GuardarEtapasInicialmente(1, 135000, "80"))
+        Dim etapas = dao.ConsultarEtapas(1, 135000).Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r("idEtapa")))
+        Assert.Equal(8, etapas.Count)
+        Assert.Equal(100D, etapas.Values.Sum(Function(r) CDec(r("porcentaje"))))
+        Assert.Equal(16D, CDec(etapas("040401")("horas")))
+        Assert.Equal(12D, CDec(etapas("040402")("horas")))
+        Assert.Equal(0D, CDec(etapas("040408")("horas")))
+        Assert.Equal(80, CInt(etapas("040401")("horasestimadas")))
+
+        Dim ds As New DsEtapa
+        Dim fila = ds.tblEtapa.NewtblEtapaRow()
+        fila.idEtapa = "040402" : fila.idEmpresa = 1 : fila.idEstudio = 135000 : fila.porcentaje = 25 : fila.Horas = 20
+        ds.tblEtapa.AddtblEtapaRow(fila)
+        Assert.Equal(1, dao.GuardarRecursosTiempo(fila))
+        Assert.Equal(20D, CDec(dao.ConsultarEtapas(1, 135000).Tables(0).Select("idEtapa = '040402'")(0)("horas")))
+    End Sub
+
+End Class
+
+' J36 Etapa 2: requerimientos de archivo permanente y referencias de papeles de trabajo
+Public Class J36_ArchivoPermanente
+
+    <Fact>
+    Public Sub UnRequerimientoElegidoSaleDeLosCandidatosYSoloEntraUnaVez()
+        Bd.Ejecutar("DELETE FROM ArchivoPermanenteSeleccionado WHERE idEstudio = 136000")
+        Bd.Ejecutar("DELETE FROM ArchivoPermanente WHERE idRequerimiento BETWEEN 136000 AND 136999")
+        Bd.Ejecutar("INSERT INTO ArchivoPermanente (idRequerimiento, descripcion, detalle, idTipoAuditoria) VALUES (136001, 'Organigrama', '', 2), (136002, 'Manual de usuario', '', 2), (136003, 'Mapa de procesos', '', 1)")
+        Dim dao As New audDaoArchivoPermanente
+        Dim candidatos = Function() dao.CargarRequerimientosArchivoPermanente(2, 1, 136000).Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("idRequerimiento"))).Where(Function(id) id >= 136000 AndAlso id < 137000).OrderBy(Function(id) id).ToArray()
+        Assert.Equal({136001, 136002}, candidatos())
+
+        ' la página borra y vuelve a insertar cada requerimiento marcado
+        For i As Integer = 1 To 2
+            dao.EliminarReqArchivoPermanenteSeleccion(136001, 1, 136000)
+            dao.InsertarReqArchivoPermaenteSeleccionados(136001, 1, 136000)
+        Next
+        Assert.Equal({136002}, candidatos())
+        Dim elegidos = dao.CargarRequerimientosSeleccionados(1, 136000).Tables(0).Rows
+        Assert.Equal(1, elegidos.Count)
+        Assert.Equal("Organigrama", CStr(elegidos(0)("descripcion")))
+    End Sub
+
+End Class
+
+' J37 Etapa 2: caracterización de la aplicación o del proceso y cifras críticas
+Public Class J37_CaracterizacionYCifrasCriticas
+
+    <Fact>
+    Public Sub LasCifrasCriticasSonDelEstudioYSoloSeEditanDesdeEl()
+        Bd.Ejecutar("DELETE FROM CifrasCriticas WHERE idEstudio IN (137000, 137001)")
+        Dim dao As New audDaoCifrasCriticas
+        Assert.Equal(1, dao.InsertarCifraCritica("Saldo de cartera", "Al cierre del mes", "N", 137000, 1))
+        Assert.Equal(1, dao.InsertarCifraCritica("Fecha de corte", "", "F", 137000, 1))
+        Assert.Equal(1, dao.InsertarCifraCritica("Otra auditoría", "", "N", 137001, 1))
+        Dim cifras = dao.ConsultarCifrasCriticas(137000, 1).Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r("descripcion")))
+        Assert.Equal(2, cifras.Count)
+        Assert.Equal("F", CStr(cifras("Fecha de corte")("tipoDato")))
+        Dim idSaldo = CStr(cifras("Saldo de cartera")("idCifra"))
+        ' desde otro estudio no se cambia nada
+        Assert.Equal(0, dao.ActualizarCifraCritica(1, 137001, idSaldo, "Cambiada", "", "N"))
+        Assert.Equal(1, dao.ActualizarCifraCritica(1, 137000, idSaldo, "Saldo de cartera vencida", "Más de 30 días", "N"))
+        Assert.Equal("Saldo de cartera vencida", CStr(dao.ConsultarCifrasCriticasporId(idSaldo).Tables(0).Rows(0)("descripcion")))
+        Assert.Equal(1, dao.EliminarCifraCriticaporId(idSaldo))
+        Assert.Equal(1, dao.ConsultarCifrasCriticas(137000, 1).Tables(0).Rows.Count)
+    End Sub
+
+End Class
+
+' J38 Etapa 3: riesgos aplicables, método Delphi, riesgos críticos, relación amenaza-riesgo
+Public Class J38_RiesgosAplicablesYDelphi
+
+    <Fact>
+    Public Sub LasCategoriasMarcadasSeGuardanYLasDesmarcadasSeQuitan()
+        Bd.Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio = 138000")
+        Bd.Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN 138000 AND 138999")
+        EstudiosPrueba.Crear(138000, 1)
+        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (138001, 'Riesgo de crédito', 1), (138002, 'Riesgo operativo', 1), (138003, 'Riesgo legal', 1)")
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
+        Dim lista = Function() servicio.ConsultarCategoriasRiesgoEmpresa(1, 138000).TblEstudioCategoria.Cast(Of DsEstudioCategoria.TblEstudioCategoriaRow)().Where(Function(f) f.idCategoriaRiesgo >= 138000 AndAlso f.idCategoriaRiesgo < 139000).ToDictionary(Function(f) f.idCategoriaRiesgo, Function(f) f.idEstudioCategoria)
+        Assert.Equal({0, 0, 0}, lista().Values.ToArray())
+
+        ' como la página: una fila por categoría marcada o ya guardada
+        Dim guardar = Sub(marcadas As Integer(), guardadas As Dictionary(Of Integer, Integer))
+                          Dim ds As New DsEstudioCategoria
+                          For Each id In guardadas.Keys.Where(Function(k) marcadas.Contains(k) OrElse guardadas(k) <> 0)
+                              Dim fila = ds.TblEstudioCategoria.NewTblEstudioCategoriaRow()
+                              fila.idEstudioCategoria = guardadas(id) : fila.idEmpresa = 1 : fila.idCategoriaRiesgo = id
+                              fila.idEstudio = 138000 : fila.seleccionado = marcadas.Contains(id) : fila.idUsuario = 1
+                              ds.TblEstudioCategoria.AddTblEstudioCategoriaRow(fila)
+                          Next
+                          servicio.GuardarRiesgosAplicables(ds)
+                      End Sub
+        guardar({138001, 138002}, lista())
+        Dim primera = lista()
+        Assert.True(primera(138001) > 0 AndAlso primera(138002) > 0)
+        Assert.Equal(0, primera(138003))
+
+        guardar({138002, 138003}, primera)
+        Dim segunda = lista()
+        Assert.Equal(0, segunda(138001))
+        Assert.Equal(primera(138002), segunda(138002))
+        Assert.True(segunda(138003) > 0)
+        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM EstudioCategoria WHERE idEstudio = 138000")))
+    End Sub
+
+End Class
+
+' J39 Etapa 3: documentación de amenazas (incidentes, segmentos, tipos de riesgo)
+Public Class J39_DocumentarAmenazas
+
+    ' Estudio 139000 con la amenaza 139001 de la empresa 1, una vulnerabilidad, una frecuencia
+    ' (probabilidad 4) y un rango de pérdida (impacto 5) propios.
+    Private Shared Sub Preparar()
+        Bd.Ejecutar("DELETE FROM IncidenteSeguridad WHERE idEstudioAmenaza = 139001")
+        Bd.Ejecutar("DELETE FROM EstudioAmenazaVulnerabilidad WHERE idEstudioAmenaza = 139001")
+        Bd.Ejecutar("DELETE FROM Amenaza WHERE idAmenaza = 139001")
+        Bd.Ejecutar("DELETE FROM Vulnerabilidad WHERE idVulnerabilidad = 139001")
+        Bd.Ejecutar("DELETE FROM FrecuenciaOcurrenciaEmpresa WHERE idFrecuencia = 139001")
+        Bd.Ejecutar("DELETE FROM RangoPerdidaEmpresa WHERE idRango = 139001")
+        EstudiosPrueba.Crear(139000, 1, "EstudioAmenaza")
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (139001, 'Fraude interno', 1)")
+        Bd.Ejecutar("INSERT INTO Vulnerabilidad (idVulnerabilidad, descripcionVulnerabilidad, idEmpresa) VALUES (139001, 'Claves compartidas', 1)")
+        Bd.Ejecutar("INSERT INTO FrecuenciaOcurrenciaEmpresa (idFrecuencia, idEmpresa, idProbabilidad, numeroVecesAno) VALUES (139001, 1, 4, 12)")
+        Bd.Ejecutar("INSERT INTO RangoPerdidaEmpresa (idRango, idEmpresa, idImpacto, valorInicial, valorFinal) VALUES (139001, 1, 5, 0, 100)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa) VALUES (139001, 139000, 139001, 1)")
+    End Sub
+
+    <Fact>
+    Public Sub LaFrecuenciaYElRangoDanElRiesgoInherenteDeLaMatrizYSinVulnerabilidadNoSeGuarda()
+        Preparar()
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
+        Dim amenaza As New DsEstudioAmenaza
+        Dim fila = amenaza.TblEstudioAmenaza.NewTblEstudioAmenazaRow()
+        fila.idEstudioAmenaza = 139001 : fila.idEstudio = 139000 : fila.idAmenaza = 139001 : fila.idEmpresa = 1
+        fila.consecuenciaOrganizacion = "Pérdida de recursos" : fila.idRiesgoInherente = 0 : fila.idFrecuencia = 139001
+        fila.idRango = 139001 : fila.valorTotalActivo = 0 : fila.idTipoRiesgo = 0
+        amenaza.TblEstudioAmenaza.AddTblEstudioAmenazaRow(fila)
+        Dim vulnerabilidades As New DsEstudioAmenazaVulnerabilidad
+        Dim guardar = Sub() servicio.GuardarDocumentacionAmenaza(amenaza, vulnerabilidades, New DsEstudioAmenazaAgente, New DsEstudioAmenazaActivo, New DsEstudioAmenazaArea, New DsEstudioAmenazaEscenario, "Vulnerabilidad")
+
+        Assert.Throws(Of ExceptionLogicaNegocio)(guardar)
+        Assert.True(IsDBNull(Bd.Valor("SELECT idRiesgoInherente FROM EstudioAmenaza WHERE idEstudioAmenaza = 139001")))
+
+        Dim v = vulnerabilidades.TblEstudioAmenazaVulnerabilidad.NewTblEstudioAmenazaVulnerabilidadRow()
+        v.idEstudioAmenazaVulnerabilidad = 0 : v.idVulnerabilidad = 139001 : v.idEstudioAmenaza = 139001 : v.seleccionado = True
+        vulnerabilidades.TblEstudioAmenazaVulnerabilidad.AddTblEstudioAmenazaVulnerabilidadRow(v)
+        guardar()
+        ' probabilidad 4 e impacto 5 dan el riesgo 4 de la matriz de criticidad
+        Assert.Equal(4, CInt(Bd.Valor("SELECT idRiesgoInherente FROM EstudioAmenaza WHERE idEstudioAmenaza = 139001")))
+        Assert.Equal(139001, CInt(Bd.Valor("SELECT idFrecuencia FROM EstudioAmenaza WHERE idEstudioAmenaza = 139001")))
+        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM EstudioAmenazaVulnerabilidad WHERE idEstudioAmenaza = 139001")))
+    End Sub
+
+    <Fact>
+    Public Sub UnIncidenteRepetidoEnLaMismaAmenazaSeRechaza()
+        Preparar()
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
+        Dim nuevo = Function(descripcion As String, id As Integer)
+                        Dim ds As New DsIncidenteSeguridad
+                        ds.TblIncidenteSeguridad.AddTblIncidenteSeguridadRow(ds.TblIncidenteSeguridad.NewTblIncidenteSeguridadRow())
+                        ds.TblIncidenteSeguridad(0).idIncidenteSeguridad = id : ds.TblIncidenteSeguridad(0).idEstudioAmenaza = 139001
+                        ds.TblIncidenteSeguridad(0).descripcionIncidente = descripcion : ds.TblIncidenteSeguridad(0).fechaOcurrencia = New DateTime(2025, 11, 3)
+                        Return ds
+                    End Function
+        servicio.GuardarIncidenteSeguridad(nuevo("Retiro no autorizado", 0))
+        servicio.GuardarIncidenteSeguridad(nuevo("Cheque adulterado", 0))
+        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarIncidenteSeguridad(nuevo("Retiro no autorizado", 0)))
+
+        Dim incidentes = servicio.ConsultarIncidentesAmenaza(139001).TblIncidenteSeguridad
+        Assert.Equal(2, incidentes.Count)
+        ' el mismo incidente se puede guardar otra vez con su descripción
+        servicio.GuardarIncidenteSeguridad(nuevo("Retiro no autorizado", incidentes(0).idIncidenteSeguridad))
+        servicio.EliminarIncidenteSeguridad(incidentes(1).idIncidenteSeguridad)
+        Dim quedan = servicio.ConsultarIncidentesAmenaza(139001).TblIncidenteSeguridad
+        Assert.Equal(1, quedan.Count)
+        Assert.Equal("Retiro no autorizado", quedan(0).descripcionIncidente)
+    End Sub
+
+End Class
+
+' J40 Etapa 3: reportes de riesgo inherente y perfiles de riesgo
+Public Class J40_PerfilesRiesgoInherente
+
+    <Fact>
+    Public Sub ElPerfilPorCategoriaTomaElMayorRiesgoDeSusAmenazasYLoGrafica()
+        For Each borrar In {"DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria BETWEEN 140000 AND 140999",
+                         "DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza BETWEEN 140000 AND 140999",
+                         "DELETE FROM EstudioCategoria WHERE idEstudio = 140000",
+                         "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN 140000 AND 140999",
+                         "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 140000 AND 140999"}
+            Bd.Ejecutar(borrar)
+        Next
+        EstudiosPrueba.Crear(140000, 1, "EstudioAmenaza")
+        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (140001, 'Riesgo de liquidez', 1), (140002, 'Riesgo reputacional', 1), (140003, 'Riesgo no crítico', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (140001, 140001, 140000, true), (140002, 140002, 140000, true), (140003, 140003, 140000, false)")
+        ' amenazas 140001 y 140002 en liquidez (riesgo 2 y 5), 140003 en reputacional y en la no crítica (riesgo 3)
+        For Each r In {({140001, 140001, 140001}), ({140002, 140002, 140001}), ({140003, 140003, 140002}), ({140004, 140003, 140003})}
+            Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (@p0, @p1, @p2)", r(0), r(1), r(2))
+            Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (@p0, @p1, @p0)", r(0), r(2))
+        Next
+        For Each a In {140001, 140002, 140003}
+            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a, "Amenaza " & a)
+            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, idRiesgoInherente) VALUES (@p0, 140000, @p0, 1, @p1)", a, If(a = 140001, 2, If(a = 140002, 5, 3)))
+        Next
+
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
+        Dim perfil = servicio.ConsultarRiesgoInherentePorCategoriaRiesgo(140000).TblRiesgoAmenazaEstudio
+        Assert.Equal(2, perfil.Count)
+        Assert.Equal("Riesgo de liquidez", perfil(0).descripcionCategoria)
+        Assert.Equal(5, CInt(perfil(0).RInherente))
+        Assert.Equal(2, CInt(perfil(0)("TotalAmenazas")))
+        Assert.Equal(3, CInt(perfil(1).RInherente))
+
+        Dim reporte As New Com.Alvozo.Reportes.ReporteGraficaPerfileriesgoInherentePorCategoriaRiesgo()
+        reporte.IdEstudio = 140000
+        Dim html = EstudiosPrueba.Mostrar(reporte)
+        Assert.Contains("<td>Riesgo de liquidez</td><td>5</td>", html)
+        Assert.Contains("<td>Riesgo reputacional</td><td>3</td>", html)
+        Assert.DoesNotContain("Riesgo no crítico", html)
+    End Sub
+
+End Class
+
+' J41 Etapa 4: matrices de localización de amenazas (escenario x área x categoría de riesgo)
+Public Class J41_MatricesLocalizacion
+
+    <Fact>
+    Public Sub LaMatrizEscenarioAreaSoloRelacionaLasCeldasConAmenazasElegidasYGuardaSuOcurrencia()
+        For Each borrar In {"DELETE FROM EscenarioArea WHERE idEstudioEscenario BETWEEN 141000 AND 141999",
+                            "DELETE FROM EstudioAmenazaEscenario WHERE idEstudioEscenario BETWEEN 141000 AND 141999",
+                            "DELETE FROM EstudioAmenazaArea WHERE idEstudioArea BETWEEN 141000 AND 141999",
+                            "DELETE FROM EstudioEscenario WHERE idEstudio = 141000", "DELETE FROM EstudioArea WHERE idEstudio = 141000",
+                            "DELETE FROM Escenario WHERE idEscenario BETWEEN 141000 AND 141999",
+                            "DELETE FROM AreaOrganizacional WHERE idArea BETWEEN 141000 AND 141999",
+                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 141000 AND 141999"}
+            Bd.Ejecutar(borrar)
+        Next
+        EstudiosPrueba.Crear(141000, 1, "EstudioAmenaza")
+        For Each id In {141001, 141002}
+            Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, @p1, 1)", id, "Escenario " & id)
+            Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, 141000)", id)
+            Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (@p0, @p1, 1)", id, "Área " & id)
+            Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (@p0, @p0, 141000)", id)
+            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", id, "Amenaza " & id)
+            ' solo la amenaza 141001 quedó elegida en el estudio
+            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (@p0, 141000, @p0, 1, @p1)", id, id = 141001)
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenaza, idEstudioEscenario) VALUES (@p0, @p0)", id)
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0)", id)
+        Next
+        ' una relación que ya no tiene amenazas
+        Bd.Ejecutar("INSERT INTO EscenarioArea (idEstudioEscenario, idEstudioArea) VALUES (141002, 141002)")
+
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres), ISistemaGestionRiesgosEtapaTres)
+        Dim areas = servicio.ConsultarAreasPorIdEstudioQuePasanDeEtapaTresEnAdelante(141000).TblEstudioArea
+        Dim escenarios = servicio.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(141000).TblEstudioEscenario
+        Assert.Equal(1, areas.Count)
+        Assert.Equal(1, escenarios.Count)
+
+        ' como la página al armar la matriz con todas las celdas del estudio
+        For Each idEscenario In {141001, 141002}
+            For Each idArea In {141001, 141002}
+                Dim relacion = servicio.ConsultarEscenarioAreaPorIdEstudioEscenarioAndIdEstudioArea(idEscenario, idArea)
+                If servicio.ConsultarAmenazasEnEscenarioAndDependencia(idEscenario, idArea).TblEscenarioArea.Count <> 0 Then
+                    If relacion.TblEscenarioArea.Count = 0 Then
+                        relacion.TblEscenarioArea.AddTblEscenarioAreaRow(relacion.TblEscenarioArea.NewTblEscenarioAreaRow())
+                        relacion.TblEscenarioArea(0).idEscenarioArea = 0 : relacion.TblEscenarioArea(0).idEstudioEscenario = idEscenario : relacion.TblEscenarioArea(0).idEstudioArea = idArea
+                        servicio.GuardarEscenarioArea(relacion)
+                    End If
+                ElseIf relacion.TblEscenarioArea.Count <> 0 Then
+                    servicio.EliminarEscenarioArea(relacion.TblEscenarioArea(0).idEscenarioArea)
+                End If
+            Next
+        Next
+        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM EscenarioArea WHERE idEstudioEscenario BETWEEN 141000 AND 141999")))
+        Dim celda = servicio.ConsultarEscenarioAreaPorIdEstudioEscenarioAndIdEstudioArea(141001, 141001)
+        Assert.Equal(1, celda.TblEscenarioArea.Count)
+
+        celda.TblEscenarioArea(0).ocurrencia = 3
+        servicio.GuardarOcurrenciaEscenarioArea(celda)
+        Assert.Equal(3, CInt(servicio.ConsultarEscenarioAreaPorIdEstudioEscenarioAndIdEstudioArea(141001, 141001).TblEscenarioArea(0).ocurrencia))
+    End Sub
+
+End Class
+
+' J42 Etapa 4: objetivos de control por escenario y por amenaza
+Public Class J42_ObjetivosControlEstudio
+
+    <Fact>
+    Public Sub LosObjetivosElegidosSalenDeLosDisponiblesYUnoConAmenazasNoSeQuita()
+        For Each borrar In {"DELETE FROM EstudioAmenazaObjetivo WHERE idEstudioAmenazaEscenario BETWEEN 142000 AND 142999",
+                            "DELETE FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario BETWEEN 142000 AND 142999",
+                            "DELETE FROM EscenarioObjetivo WHERE idEscenarioObjetivo BETWEEN 142000 AND 142999",
+                            "DELETE FROM ObjetivoControl WHERE idObjetivo BETWEEN 142000 AND 142999",
+                            "DELETE FROM EstudioAmenazaEscenario WHERE idEstudioAmenazaEscenario BETWEEN 142000 AND 142999",
+                            "DELETE FROM EstudioEscenario WHERE idEstudio = 142000",
+                            "DELETE FROM Escenario WHERE idEscenario BETWEEN 142000 AND 142999",
+                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 142000 AND 142999"}
+            Bd.Ejecutar(borrar)
+        Next
+        EstudiosPrueba.Crear(142000, 1, "EstudioAmenaza")
+        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (142001, 'Cajeros automáticos', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (142001, 142001, 142000)")
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (142001, 'Clonación de tarjetas', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (142001, 142000, 142001, 1, true)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario) VALUES (142001, 142001, 142001)")
+        For Each id In {142001, 142002, 142003}
+            Bd.Ejecutar("INSERT INTO ObjetivoControl (idObjetivo, descripcionObjetivo, idEmpresa) VALUES (@p0, @p1, 1)", id, "Objetivo " & id)
+            Bd.Ejecutar("INSERT INTO EscenarioObjetivo (idEscenarioObjetivo, idEscenario, idObjetivo) VALUES (@p0, 142001, @p0)", id)
+        Next
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres), ISistemaGestionRiesgosEtapaTres)
+        Assert.Equal(3, servicio.ConsultarRelacionEscenarioObjetivoYNoEstudio(142001, 142001).Tables(0).Rows.Count)
+
+        Dim elegidos As New DsEscenarioObjetivoEstudio
+        For Each id In {142001, 142002}
+            Dim fila = elegidos.TblEscenarioObjetivoEstudio.NewTblEscenarioObjetivoEstudioRow()
+            fila.idEscenarioObjetivoEstudio = 0 : fila.idEstudioEscenario = 142001 : fila.idEscenarioObjetivo = id
+            elegidos.TblEscenarioObjetivoEstudio.AddTblEscenarioObjetivoEstudioRow(fila)
+        Next
+        servicio.GuardarRelacionEscenarioObjetivoEnEstudio(elegidos)
+        Dim disponibles = servicio.ConsultarRelacionEscenarioObjetivoYNoEstudio(142001, 142001).Tables(0).Rows
+        Assert.Equal(1, disponibles.Count)
+        Assert.Equal(142003, CInt(disponibles(0)("idObjetivo")))
+        Dim delEstudio = servicio.ConsultarObjetivosPorIdEstudioEscenario(142001).TblEscenarioObjetivoEstudio
+        Assert.Equal(2, delEstudio.Count)
+
+        ' el primer objetivo cubre la amenaza del escenario
+        Dim relacion As New DsEstudioAmenazaObjetivo
+        Dim r = relacion.TblEstudioAmenazaObjetivo.NewTblEstudioAmenazaObjetivoRow()
+        r.idEstudioAmenazaObjetivo = 0 : r.idEstudioAmenazaEscenario = 142001 : r.idEscenarioObjetivoEstudio = elegidos.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio
+        relacion.TblEstudioAmenazaObjetivo.AddTblEstudioAmenazaObjetivoRow(r)
+        servicio.GuardarRelacionObjetivoAmenazaEnEstudio(relacion)
+        Assert.Equal(1, servicio.ConsultarAmenazasPorIdEscenarioObjetivoEstudio(elegidos.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio).Tables(0).Rows.Count)
+
+        ' quitar los dos se rechaza entero porque uno ya tiene amenazas
+        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.EliminarObjetivosEstudio(elegidos))
+        Assert.Equal(2, servicio.ConsultarObjetivosPorIdEstudioEscenario(142001).TblEscenarioObjetivoEstudio.Count)
+    End Sub
+
+End Class
+
+' J43 Etapa 5: controles necesarios, protección ofrecida y vistas SAPE (riesgo residual)
+Public Class J43_ProteccionOfrecida
+
+    <Fact>
+    Public Sub LaEvaluacionGuardaLosControlesMarcadosConSuFrecuenciaYSuPromedioDeClase()
+        For Each borrar In {"DELETE FROM EstudioEscenarioAmenazaControl WHERE idEstudioAmenazaEscenario = 143001",
+                            "DELETE FROM EstudioAmenazaEscenario WHERE idEstudioAmenazaEscenario = 143001",
+                            "DELETE FROM EstudioEscenario WHERE idEstudio = 143000",
+                            "DELETE FROM Escenario WHERE idEscenario = 143001", "DELETE FROM Amenaza WHERE idAmenaza = 143001",
+                            "DELETE FROM Control WHERE idControl BETWEEN 143000 AND 143999",
+                            "DELETE FROM FrecuenciaAplicacionControl WHERE idFrecuenciaAplicacion = 143001"}
+            Bd.Ejecutar(borrar)
+        Next
+        EstudiosPrueba.Crear(143000, 1, "EstudioAmenaza")
+        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (143001, 'Banca por internet', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (143001, 143001, 143000)")
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (143001, 'Suplantación de clientes', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion, idRiesgoInherente) VALUES (143001, 143000, 143001, 1, true, 4)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario) VALUES (143001, 143001, 143001)")
+        Bd.Ejecutar("INSERT INTO FrecuenciaAplicacionControl (idFrecuenciaAplicacion, nombrefrecuencia, idEmpresa) VALUES (143001, 'Diaria', 1)")
+        ' un control preventivo (clase de valor 3), uno detectivo (valor 2) y uno que no se marca
+        Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, idClase, idTipo, idEmpresa) VALUES (143001, 'Segundo factor', 1, 1, 1), (143002, 'Alertas de fraude', 2, 2, 1), (143003, 'Sin marcar', 3, 3, 1)")
+
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro), ISistemaGestionRiesgosEtapaCuatro)
+        Assert.False(servicio.ConsultarAmenazasPorEscenarioConSeleccion(143001).TblEstudioAmenazaEscenario(0).seleccionado)
+
+        ' como la página con la lista de controles: los marcados llevan frecuencia, costo y beneficio
+        Dim ds As New DsEvaluacionProteccionOfrecida
+        For Each c In {({143001, 1}), ({143002, 2}), ({143003, 0})}
+            Dim fila = ds.TblEvaluacionProteccionOfrecida.NewTblEvaluacionProteccionOfrecidaRow()
+            fila.idEstudioAmenaza = 143001 : fila.idEstudioEscenario = 143001 : fila.idControl = c(0) : fila.tieneControl = True : fila.idUsuario = 1
+            fila.seleccion = c(1) <> 0
+            If fila.seleccion Then
+                fila.idFrecuenciaAplicacion = 143001 : fila.idTipo = c(1) : fila.valorClase = 4 - c(1)
+                fila.idCosto = 2 : fila.idBeneficio = 1 : fila.idEmpresa = 1
+            Else
+                fila.idFrecuenciaAplicacion = 0
+            End If
+            ds.TblEvaluacionProteccionOfrecida.AddTblEvaluacionProteccionOfrecidaRow(fila)
+        Next
+        servicio.GuardarProteccionOfrecidaAmenaza(ds)
+
+        Dim controles = servicio.ConsultarControlesEscenarioPorIdEstudioAmenaza(143001, 143001).Tables(0).Rows
+        Assert.Equal({143001, 143002}, controles.Cast(Of DataRow)().Select(Function(r) CInt(r("idControl"))).ToArray())
+        Assert.All(controles.Cast(Of DataRow)(), Sub(r) Assert.Equal(143001, CInt(r("idFrecuenciaAplicacion"))))
+        Dim evaluacion = servicio.ConsultarEvaluacionAmenaza(143001, 143001).TblEstudioAmenazaEscenario(0)
+        Assert.Equal(2.5, CDbl(evaluacion.promedioClaseControl))
+        Assert.Equal(2, evaluacion.idCosto)
+        Assert.Equal(1, evaluacion.idBeneficio)
+        Assert.True(CBool(Bd.Valor("SELECT tieneControl FROM EstudioAmenaza WHERE idEstudioAmenaza = 143001")))
+
+        ' guardar otra vez sin controles deja la amenaza sin ninguno
+        Dim sinControl As New DsEvaluacionProteccionOfrecida
+        Dim s = sinControl.TblEvaluacionProteccionOfrecida.NewTblEvaluacionProteccionOfrecidaRow()
+        s.idEstudioAmenaza = 143001 : s.idFrecuenciaAplicacion = 0 : s.seleccion = False : s.idTipo = 0 : s.valorClase = 0 : s.idCosto = 1 : s.idBeneficio = 1
+        s.idEstudioEscenario = 143001 : s.idEstudioAmenazaControl = 0 : s.idControl = 0 : s.idEmpresa = 1 : s.tieneControl = False : s.idUsuario = 1
+        sinControl.TblEvaluacionProteccionOfrecida.AddTblEvaluacionProteccionOfrecidaRow(s)
+        servicio.GuardarProteccionOfrecidaAmenaza(sinControl)
+        Assert.Equal(0, servicio.ConsultarControlesEscenarioPorIdEstudioAmenaza(143001, 143001).Tables(0).Rows.Count)
+        Assert.False(CBool(Bd.Valor("SELECT tieneControl FROM EstudioAmenaza WHERE idEstudioAmenaza = 143001")))
+    End Sub
+
+End Class
