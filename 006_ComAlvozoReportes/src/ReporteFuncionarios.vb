@@ -4,7 +4,7 @@ Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.Configuracion
 
 ''' <summary>
-''' Funcionarios de la empresa con su cargo.
+''' Funcionarios de la empresa.
 ''' </summary>
 Partial Public Class ReporteFuncionarios
     Inherits Telerik.Reporting.Report
@@ -40,10 +40,6 @@ Partial Public Class ReporteFuncionarios
 
     Public Shared Function Funcionario() As String
         Return My.Resources.Idioma.Funcionario
-    End Function
-
-    Public Shared Function Cargo() As String
-        Return My.Resources.Idioma.Cargo
     End Function
 
     Private Sub ReporteFuncionarios_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource

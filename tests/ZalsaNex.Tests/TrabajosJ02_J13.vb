@@ -145,6 +145,25 @@ Public Class J03_Usuarios
         Assert.Equal(1, New DaoUsuario().ConsultarUsuarioEstudio(CStr(id), "1").Tables(0).Rows.Count)
     End Sub
 
+    ' Contrasena: a user who changes his own password gets it dated now; an administrator who
+    ' resets another's leaves it already expired, so the user must change it at the next login
+    <Fact>
+    Public Sub LaClavePropiaQuedaVigenteYLaQueCambiaOtroQuedaVencida()
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario IN (SELECT idUsuario FROM Usuario WHERE login = 'j03luis')")
+        Bd.Ejecutar("DELETE FROM Usuario WHERE login = 'j03luis'")
+        Dim id = Servicio.GuardarUsuario(Usuario(0, "j03luis", "inicial1", 1), 1)
+        Dim leer = Function() New DaoUsuario().ConsultarUsuarioPoridUsuario(id).TblUsuario(0)
+
+        Servicio.GuardarUsuario(Usuario(id, "j03luis", "propia22"), id)
+        Assert.Equal(Com.Alvozo.Comunes.Crypto.Encriptar("propia22", "j03luis"), leer().password)
+        Assert.InRange((Date.Now - leer().fechaUltimoCambioPassword).TotalMinutes, -1, 1)
+
+        Servicio.GuardarUsuario(Usuario(id, "j03luis", "reset333"), 1)
+        Assert.Equal(Com.Alvozo.Comunes.Crypto.Encriptar("reset333", "j03luis"), leer().password)
+        Assert.InRange((Date.Now - leer().fechaUltimoCambioPassword).TotalDays, 29.9, 30.1)
+        Assert.True(leer().debeCambiarPassword)
+    End Sub
+
 End Class
 
 ' J04 Menús de planeación, años fiscales, estado de las auditorías planeadas
@@ -442,10 +461,13 @@ End Class
 ' J10 Priorización externa: resultados, nivel de seguridad, exposición al riesgo, matriz del plan
 Public Class J10_PriorizacionExterna
 
-    <Fact>
-    Public Sub LasEntidadesConTodoRespondidoSeOrdenanPorPuntajeConSuNivelDeSeguridad()
+    ' Three entities of sector 4: 110001 and 110002 answered every factor, 110003 did not.
+    Private Shared Function Preparar() As Integer
         Dim anno = AnnoActual()
-        For Each borrar In {"DELETE FROM HistoricoNivelSeguridad WHERE idEmpresaAuditora = 110000", "DELETE FROM RespuestaFactorRiesgoEntidadAud WHERE idEmpresa = 110000",
+        For Each borrar In {"DELETE FROM HistoricoExpoARiesgos WHERE idEmpresaAuditora = 110000", "DELETE FROM HistoricoExpoARiesgosFactor WHERE idEmpresaAuditora = 110000",
+                            "DELETE FROM FactorRiesgoCategoria WHERE idEmpresaAuditora = 110000", "DELETE FROM ModeloCategoria WHERE idEmpresa = 110000",
+                            "DELETE FROM CategoriaRiesgo WHERE idEmpresa = 110000",
+                            "DELETE FROM HistoricoNivelSeguridad WHERE idEmpresaAuditora = 110000", "DELETE FROM RespuestaFactorRiesgoEntidadAud WHERE idEmpresa = 110000",
                             "DELETE FROM FactorRiesgoEntidadAuditada WHERE idEmpresaAuditora = 110000", "DELETE FROM RespuestaFactor WHERE idRespuestaFactor BETWEEN 110000 AND 110999",
                             "DELETE FROM factorRiesgoSector WHERE idEmpresa = 110000", "DELETE FROM FactorRiesgo WHERE idEmpresa = 110000",
                             "DELETE FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 110000", "DELETE FROM Empresa WHERE idEmpresa BETWEEN 110000 AND 110999"}
@@ -479,13 +501,49 @@ Public Class J10_PriorizacionExterna
         respondida(110002, 110002, 12, {110022})
         respondida(110003, 110001, 40, {110011, 110012})
         respondida(110003, 110002, 0, {})
+        Return anno
+    End Function
 
+    <Fact>
+    Public Sub LasEntidadesConTodoRespondidoSeOrdenanPorPuntajeConSuNivelDeSeguridad()
+        Dim anno = Preparar()
         Dim servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim resultado = servicio.ConsultarResultadosPriorizacionSegunNivelSeguridad(4, 110000, anno).TblHistoricoNivelSeguridad.Rows.Cast(Of DataRow)().ToList()
         Assert.Equal({110001, 110002}, resultado.Select(Function(r) CInt(r("idEmpresa"))).ToArray())
         Assert.Equal({92D, 24D}, resultado.Select(Function(r) CDec(r("porcentajeObtenido"))).ToArray())
         Assert.Equal({"Alto", "Bajo"}, resultado.Select(Function(r) CStr(r("nivelSeguridad"))).ToArray())
         Assert.Equal({1, 2}, resultado.Select(Function(r) CInt(r("ranking"))).ToArray())
+    End Sub
+
+    ' Exposure to risk: each factor's weight obtained is spread over the plan's categories by the
+    ' category weights; an entity's share is its total impact over the sector's total.
+    <Fact>
+    Public Sub LaExposicionAlRiesgoReparteLosPesosPorCategoriaYPriorizaPorParticipacion()
+        Dim anno = Preparar()
+        For i = 1 To 2
+            Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, idEmpresa, idModRiesgo, descripcionCategoria) VALUES (@p0, 110000, 110001, 'Categoría J10')", 110000 + i)
+            Bd.Ejecutar("INSERT INTO ModeloCategoria (idModeloCategoria, idCategoriaRiesgo, idModRiesgo, idEmpresa, annoFiscal, idModuloplaneacion) VALUES (@p0, @p0, 110001, 110000, @p1, 2)", 110000 + i, anno)
+        Next
+        For Each w In {New With {.f = 110001, .c = 110001, .peso = 50}, New With {.f = 110001, .c = 110002, .peso = 50},
+                       New With {.f = 110002, .c = 110001, .peso = 25}, New With {.f = 110002, .c = 110002, .peso = 75}}
+            Bd.Ejecutar("INSERT INTO FactorRiesgoCategoria (idFactorRiesgo, idModeloCategoria, pesoCategoriaFactor, idSector, annoFiscal, idEmpresaAuditora) VALUES (@p0, @p1, @p2, 4, @p3, 110000)", w.f, w.c, w.peso, anno)
+        Next
+        Dim servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        servicio.CalcularResultadosPriorizacionSegunExpoARiesgosPorFactor(4, 110000, anno, 2, 110000)
+        servicio.CalcularPriorizacionExpoRiesgosParaEntidadesAuditadas(4, 110000, anno, 110000)
+
+        ' 110001: factor 110001 32 x (50% + 50%) = 32, factor 110002 60 x (25% + 75%) = 60; 110002: 12 + 12
+        Dim factores = Bd.Nueva()
+        Dim porFactor As New DataSet
+        factores.ExecuteQuery(porFactor, "SELECT idFactorRiesgo, impactoExpoRiesgo, ranking FROM HistoricoExpoARiesgosFactor WHERE idEmpresaAuditada = 110001 AND idEmpresaAuditora = 110000 ORDER BY idFactorRiesgo", CommandType.Text, New CmdParameter() {})
+        factores.Close()
+        Assert.Equal({32D, 60D}, porFactor.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CDec(r("impactoExpoRiesgo"))).ToArray())
+        Assert.Equal({2, 1}, porFactor.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("ranking"))).ToArray())
+
+        Dim entidades = servicio.ConsultarResultadosPriorizacionSegunExpoARiesgos(4, 110000, anno).TblHistoricoExpoARiesgos.Rows.Cast(Of DataRow)().ToList()
+        Assert.Equal({110001, 110002}, entidades.Select(Function(r) CInt(r("idEmpresa"))).ToArray())
+        Assert.Equal({79.31D, 20.69D}, entidades.Select(Function(r) Math.Round(CDec(r("porcentajeObtenido")), 2)).ToArray())
+        Assert.All(entidades, Sub(r) Assert.Equal(116D, CDec(r("puntajeMaximoPosible"))))
     End Sub
 
 End Class

@@ -569,3 +569,46 @@ Public Class J31_CriteriosCobit
     End Sub
 
 End Class
+
+' J14 Internal prioritization: security-level questionnaires, risk exposure results, plan matrix
+Public Class J14_PriorizacionInterna
+
+    ' ResponderCuestionarioFactoresInterna: the rows the page builds for one factor and its chosen answers
+    Private Shared Function Respuestas(ByVal idFactor As Integer, ByVal ponderacion As Integer, ByVal ParamArray idsRespuesta() As Integer) As DsFactorRiesgoProcesoAuditado
+        Dim ds As New DsFactorRiesgoProcesoAuditado
+        For Each id In idsRespuesta
+            Dim fila = ds.TblFactorRiesgoProceso.NewTblFactorRiesgoProcesoRow()
+            fila.idProceso = 114000 : fila.idTipoAuditoria = 114000 : fila.idFactorRiesgo = idFactor : fila.idFactorRiesgoProceso = idFactor
+            fila.ponderacionFactor = ponderacion : fila.idRespuestaFactor = id
+            ds.TblFactorRiesgoProceso.AddTblFactorRiesgoProcesoRow(fila)
+        Next
+        Return ds
+    End Function
+
+    <Fact>
+    Public Sub ElCuestionarioDelTrabajoGuardaLasRespuestasElegidasYQuitaLasQueYaNoLoSon()
+        J14J31.Borrar("DELETE FROM RespuestaFactorRiesgoTrabajoAud WHERE idTrabajoAuditoria = 114000",
+               "DELETE FROM RespuestaFactor WHERE idFactorRiesgo BETWEEN 114000 AND 114999",
+               "DELETE FROM FactorRiesgoTipoAuditoria WHERE idTipoAuditoria = 114000",
+               "DELETE FROM FactorRiesgo WHERE idFactorRiesgo BETWEEN 114000 AND 114999")
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, ponderacionFactor, unicaRespuesta) VALUES (114001, 1, 'J14 Controles de acceso', 60, false), (114002, 1, 'J14 Rotacion de personal', 40, true)")
+        Bd.Ejecutar("INSERT INTO FactorRiesgoTipoAuditoria (annoFiscal, idEmpresa, idFactorRiesgo, idTipoAuditoria, ponderacionFactor) VALUES (2114, 1, 114001, 114000, 60), (2114, 1, 114002, 114000, 40)")
+        Bd.Ejecutar("INSERT INTO RespuestaFactor (idRespuestaFactor, idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (114011, 114001, 'Claves', 30), (114012, 114001, 'Biometria', 50), (114013, 114001, 'Ninguno', 0), (114021, 114002, 'Alta', 100)")
+        Dim servicio As Com.Alvozo.LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+
+        servicio.GuardarRespuestaCuestionarioFactorInternas(Respuestas(114001, 60, 114011, 114012), 114000, 2114, 1)
+        Dim factores = servicio.ConsultarFactoresRiesgoporTipoAuditoriaCuestionarioInterna(114000, 114000, 1, 2114).TblFactorRiesgoProceso.Rows.Cast(Of Object)().ToDictionary(Function(f) CInt(f.idFactorRiesgo), Function(f) CBool(f.respondido))
+        Assert.True(factores(114001))
+        Assert.False(factores(114002))
+        Dim elegidas = Function() servicio.ConsultarRespuestaFactorRiesgoAndProceso(114001, 114000, 1, 2114, 114000).TblRespuestaFactor.Rows.Cast(Of Object)().Where(Function(r) Not IsDBNull(r("seleccion")) AndAlso CBool(r.seleccion)).Select(Function(r) CInt(r.idRespuestaFactor)).OrderBy(Function(i) i).ToArray()
+        Assert.Equal({114011, 114012}, elegidas())
+        Assert.Equal(80, CInt(Bd.Valor("SELECT SUM(pesoRespuestas) FROM RespuestaFactorRiesgoTrabajoAud WHERE idTrabajoAuditoria = 114000")))
+
+        ' answered again with one option: the other one is taken out
+        servicio.GuardarRespuestaCuestionarioFactorInternas(Respuestas(114001, 60, 114012), 114000, 2114, 1)
+        Assert.Equal({114012}, elegidas())
+        ' another job of the same year and company is not answered
+        Assert.False(servicio.ConsultarFactoresRiesgoporTipoAuditoriaCuestionarioInterna(114999, 114000, 1, 2114).TblFactorRiesgoProceso.Rows.Cast(Of Object)().Any(Function(f) CBool(f.respondido)))
+    End Sub
+
+End Class

@@ -247,6 +247,34 @@ Public Class J38_RiesgosAplicablesYDelphi
         Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM EstudioCategoria WHERE idEstudio = 138000")))
     End Sub
 
+    <Fact>
+    Public Sub ElDelphiGuardadoDaLosPorcentajesDeLasCategoriasYSeReemplazaAlGuardarOtraVez()
+        Bd.Ejecutar("DELETE FROM Delphy WHERE idEstudio = 138100")
+        Bd.Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio = 138100")
+        EstudiosPrueba.Crear(138100, 1)
+        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio) VALUES (138101, 138001, 138100), (138102, 138002, 138100)")
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
+        ' cuatro participantes: tres ponen la primera categoría sobre la segunda, como la página
+        Dim delphi As New Com.Alvozo.Modelo.DsDelphy
+        For i As Integer = 1 To 2
+            delphi.TblDelphy.Clear() : delphi.TblEstudioCategoria.Clear()
+            Dim voto = delphi.TblDelphy.NewTblDelphyRow()
+            voto.idEstudio = 138100 : voto.estIdEstudioCategoria = 138101 : voto.idEstudioCategoria = 138102 : voto.valorHorizontal = 3 : voto.valorVertical = 1
+            delphi.TblDelphy.AddTblDelphyRow(voto)
+            For Each c In {({138101, 3, 1}), ({138102, 1, 2})}
+                Dim cat = delphi.TblEstudioCategoria.NewTblEstudioCategoriaRow()
+                cat.idEstudioCategoria = c(0) : cat.puntajeObtenido = c(1) : cat.porcentajeObtenido = c(1) / ((2 - 1) * 4) * 100 : cat.posicionCategoria = c(2)
+                delphi.TblEstudioCategoria.AddTblEstudioCategoriaRow(cat)
+            Next
+            servicio.GuardarDelphy(delphi)
+        Next
+        Dim guardado = servicio.ConsultarDelphy(138100).TblDelphy
+        Assert.Equal(1, guardado.Count)
+        Assert.Equal(3D, guardado(0).valorHorizontal)
+        Assert.Equal(75D, CDec(Bd.Valor("SELECT porcentajeObtenido FROM EstudioCategoria WHERE idEstudioCategoria = 138101")))
+        Assert.True(CBool(Bd.Valor("SELECT evaluacionDelphy FROM Estudio WHERE idEstudio = 138100")))
+    End Sub
+
 End Class
 
 ' J39 Etapa 3: documentación de amenazas (incidentes, segmentos, tipos de riesgo)
@@ -542,6 +570,36 @@ Public Class J43_ProteccionOfrecida
         servicio.GuardarProteccionOfrecidaAmenaza(sinControl)
         Assert.Equal(0, servicio.ConsultarControlesEscenarioPorIdEstudioAmenaza(143001, 143001).Tables(0).Rows.Count)
         Assert.False(CBool(Bd.Valor("SELECT tieneControl FROM EstudioAmenaza WHERE idEstudioAmenaza = 143001")))
+    End Sub
+
+    <Fact>
+    Public Sub ElSAPEPorCategoriaCruzaElRiesgoInherenteConLaProteccionParaDarElResidual()
+        For Each borrar In {"DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenazaEstudio BETWEEN 143100 AND 143199",
+                            "DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza BETWEEN 143100 AND 143199",
+                            "DELETE FROM EstudioCategoria WHERE idEstudio = 143100",
+                            "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = 143101",
+                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 143100 AND 143199"}
+            Bd.Ejecutar(borrar)
+        Next
+        EstudiosPrueba.Crear(143100, 1, "EstudioAmenaza")
+        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (143101, 'Riesgo tecnológico', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (143101, 143101, 143100, true)")
+        ' amenaza: riesgo inherente, protección de la empresa, elegida
+        For Each a In {({143101, 4, 2, 1}), ({143102, 5, 5, 1}), ({143103, 5, 1, 0})}
+            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a(0), "Amenaza " & a(0))
+            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, idRiesgoInherente, idProteccionEmpresa, seleccion) VALUES (@p0, 143100, @p0, 1, @p1, @p2, @p3)", a(0), a(1), a(2), a(3) = 1)
+            Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (@p0, @p0, 143101)", a(0))
+            Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (@p0, 143101, @p0)", a(0))
+        Next
+
+        Dim sape = New SistemaGestionRiesgos.DaoEstudioAmenaza().ConsultarSAPEdeAmenazasAgrupadoPorIdCategoriaRiesgoyCombinadoConRIyPE(143101).TblEstudioAmenaza
+        Dim porAmenaza = sape.Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("idAmenaza")))
+        Assert.Equal(2, porAmenaza.Count)
+        ' inherente 4 con protección 2 queda en residual 2; inherente 5 con protección 5 en 5
+        Assert.Equal(2, CInt(porAmenaza(143101)("valorriesgoresidual")))
+        Assert.Equal("Bajo", CStr(porAmenaza(143101)("riesgoResidual")))
+        Assert.Equal(5, CInt(porAmenaza(143102)("valorriesgoresidual")))
+        Assert.Equal("rojo", CStr(porAmenaza(143102)("colorNivelRR")))
     End Sub
 
 End Class

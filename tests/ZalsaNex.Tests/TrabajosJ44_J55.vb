@@ -658,3 +658,151 @@ Public Class J54_PlanYEjecucionSeguimiento
     End Sub
 
 End Class
+
+''' <summary>
+''' A small SMTP server on 127.0.0.1 (a free port) for the alert tests: it answers the dialogue and keeps the
+''' recipients and the data of each message it receives.
+''' </summary>
+Friend Class ReceptorSmtp
+    Implements IDisposable
+
+    Private ReadOnly escucha As Net.Sockets.TcpListener
+    Public ReadOnly Mensajes As New List(Of String)
+    Public ReadOnly Destinatarios As New List(Of String)
+    Public ReadOnly Puerto As Integer
+
+    Public Sub New()
+        escucha = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        escucha.Start()
+        Puerto = CType(escucha.LocalEndpoint, Net.IPEndPoint).Port
+        Dim hilo As New Threading.Thread(AddressOf Atender)
+        hilo.IsBackground = True
+        hilo.Start()
+    End Sub
+
+    Private Sub Atender()
+        Try
+            Do
+                Using cliente = escucha.AcceptTcpClient()
+                    Dim flujo = cliente.GetStream()
+                    Dim lector As New IO.StreamReader(flujo, Text.Encoding.ASCII)
+                    Dim escritor As New IO.StreamWriter(flujo, Text.Encoding.ASCII)
+                    escritor.NewLine = vbCrLf
+                    escritor.AutoFlush = True
+                    escritor.WriteLine("220 prueba ESMTP")
+                    Do
+                        Dim linea = lector.ReadLine()
+                        If linea Is Nothing Then Exit Do
+                        Dim orden = linea.ToUpperInvariant()
+                        If orden.StartsWith("RCPT TO:") Then
+                            SyncLock Mensajes
+                                Destinatarios.Add(linea.Substring(8).Trim().Trim("<"c, ">"c))
+                            End SyncLock
+                            escritor.WriteLine("250 OK")
+                        ElseIf orden = "DATA" Then
+                            escritor.WriteLine("354 Termine con <CRLF>.<CRLF>")
+                            Dim datos As New Text.StringBuilder()
+                            Do
+                                Dim l = lector.ReadLine()
+                                If l Is Nothing OrElse l = "." Then Exit Do
+                                datos.Append(If(l.StartsWith(".."), l.Substring(1), l)).Append(vbCrLf)
+                            Loop
+                            SyncLock Mensajes
+                                Mensajes.Add(datos.ToString())
+                            End SyncLock
+                            escritor.WriteLine("250 OK")
+                        ElseIf orden = "QUIT" Then
+                            escritor.WriteLine("221 Adios")
+                            Exit Do
+                        Else
+                            escritor.WriteLine("250 OK")
+                        End If
+                    Loop
+                End Using
+            Loop
+        Catch ex As Net.Sockets.SocketException
+        Catch ex As ObjectDisposedException
+        Catch ex As InvalidOperationException
+        Catch ex As IO.IOException
+        End Try
+    End Sub
+
+    ''' <summary>A header of a received message, its encoded words decoded.</summary>
+    Public Shared Function Encabezado(ByVal mensaje As String, ByVal nombre As String) As String
+        Dim cabecera = Regex.Replace(mensaje.Split({vbCrLf & vbCrLf}, 2, StringSplitOptions.None)(0), "\r\n[ \t]+", " ")
+        Dim m = Regex.Match(cabecera, "^" & nombre & ":\s*(.*)$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
+        Dim valor = Regex.Replace(m.Groups(1).Value.TrimEnd(), "\?=\s+=\?", "?==?")
+        Return Regex.Replace(valor, "=\?([^?]+)\?([BbQq])\?([^?]*)\?=",
+                             Function(p) If(p.Groups(2).Value.ToUpperInvariant() = "B",
+                                            Text.Encoding.GetEncoding(p.Groups(1).Value).GetString(Convert.FromBase64String(p.Groups(3).Value)),
+                                            ComillasImprimibles(p.Groups(3).Value.Replace("_", " "), Text.Encoding.GetEncoding(p.Groups(1).Value))))
+    End Function
+
+    ''' <summary>The body of a received message, decoded from its transfer encoding (UTF-8 text).</summary>
+    Public Shared Function Cuerpo(ByVal mensaje As String) As String
+        Dim partes = mensaje.Split({vbCrLf & vbCrLf}, 2, StringSplitOptions.None)
+        Dim codificacion = Encabezado(mensaje, "Content-Transfer-Encoding").ToLowerInvariant()
+        If codificacion = "base64" Then Return Text.Encoding.UTF8.GetString(Convert.FromBase64String(Regex.Replace(partes(1), "\s", "")))
+        If codificacion = "quoted-printable" Then Return ComillasImprimibles(Regex.Replace(partes(1), "=\r\n", ""), Text.Encoding.UTF8).TrimEnd()
+        Return partes(1).TrimEnd()
+    End Function
+
+    Private Shared Function ComillasImprimibles(ByVal texto As String, ByVal codificacion As Text.Encoding) As String
+        Dim bytes As New List(Of Byte)
+        Dim i As Integer = 0
+        While i < texto.Length
+            If texto(i) = "="c AndAlso i + 2 < texto.Length AndAlso Uri.IsHexDigit(texto(i + 1)) AndAlso Uri.IsHexDigit(texto(i + 2)) Then
+                bytes.Add(Convert.ToByte(texto.Substring(i + 1, 2), 16))
+                i += 3
+            Else
+                bytes.AddRange(codificacion.GetBytes(texto(i).ToString()))
+                i += 1
+            End If
+        End While
+        Return codificacion.GetString(bytes.ToArray())
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        escucha.Stop()
+    End Sub
+
+End Class
+
+' J55 Audit stage 8: recommendation status/statistics, overdue items, responsible persons, e-mail alerts
+Public Class J55_AlertasYEstadoRecomendaciones
+
+    <Fact>
+    Public Sub ElRecordatorioVencidoLlegaPorCorreoALasDireccionesDelFuncionarioUnaSolaVez()
+        Bd.Ejecutar("DELETE FROM RecordatorioAuditoriaFuncionario WHERE idRecordatorioAuditoria BETWEEN 155000 AND 155999")
+        EtapasFinales.BorrarRango(155000, "RecordatorioAuditoria", "idRecordatorioAuditoria", "Correo", "idCorreo", "Funcionario", "idFuncionario")
+        Bd.Ejecutar("DELETE FROM ConfiguraCorreo WHERE idEmpresa = 155001")
+        Bd.Ejecutar("INSERT INTO Funcionario (idFuncionario, nombreFuncionario, idEmpresa) VALUES (155001, 'Marta Diaz', 155001), (155002, 'Sin correo', 155001)")
+        Bd.Ejecutar("INSERT INTO Correo (idCorreo, idFuncionario, direccionCorreo) VALUES (155001, 155001, 'marta@empresa.test'), (155002, 155001, 'mdiaz@casa.test')")
+        ' due on the day: one to the official with addresses, one to the official without; one due later
+        For Each r In {({155001, 155001, 1}), ({155002, 155002, 1}), ({155003, 155001, 20})}
+            Bd.Ejecutar("INSERT INTO RecordatorioAuditoria (idRecordatorioAuditoria, asuntoAlerta, mensajeAlerta, fechaAlerta) VALUES (@p0, @p1, @p2, @p3)",
+                        r(0), "Vence la recomendación " & r(0), "Debe implantar la recomendación " & r(0) & " del plan de mejoramiento.", New Date(2001, 5, r(2), 9, 0, 0))
+            Bd.Ejecutar("INSERT INTO RecordatorioAuditoriaFuncionario (idRecordatorioAuditoria, idFuncionario) VALUES (@p0, @p1)", r(0), r(1))
+        Next
+
+        Using receptor As New ReceptorSmtp()
+            ' ConfiguracionCorreos: the company's mail server is the local receiver
+            Assert.Equal(1, New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoConfiguracionCorreos().InsertarConfiguracioncorreo("127.0.0.1", receptor.Puerto, "alertas@zalsanex.test", "", False, 155001, "Alertas ZalsaNex"))
+            Dim gestor = Com.Alvozo.LogicaNegocioImpl.GestorEnvioDeAlertas.GestorEnvioAlertas.getInstance()
+            gestor.envioRecordatorios(New Date(2001, 5, 1))
+            gestor.envioRecordatorios(New Date(2001, 5, 1))
+
+            Dim mensaje = receptor.Mensajes.Single()
+            Assert.Equal({"marta@empresa.test", "mdiaz@casa.test"}, receptor.Destinatarios.OrderBy(Function(d) d).ToArray())
+            Assert.Equal("Vence la recomendación 155001", ReceptorSmtp.Encabezado(mensaje, "Subject"))
+            Assert.Contains("alertas@zalsanex.test", ReceptorSmtp.Encabezado(mensaje, "From"))
+            Assert.Contains("Alertas ZalsaNex", ReceptorSmtp.Encabezado(mensaje, "From"))
+            Assert.Equal("Debe implantar la recomendación 155001 del plan de mejoramiento.", ReceptorSmtp.Cuerpo(mensaje))
+        End Using
+        Dim enviadas = Function(id As Integer) Bd.Valor("SELECT enviada FROM RecordatorioAuditoria WHERE idRecordatorioAuditoria = @p0", id)
+        Assert.True(CBool(enviadas(155001)))
+        Assert.True(IsDBNull(enviadas(155002)))
+        Assert.True(IsDBNull(enviadas(155003)))
+    End Sub
+
+End Class

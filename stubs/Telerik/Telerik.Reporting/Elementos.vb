@@ -13,6 +13,17 @@ Namespace Telerik.Reporting
         ''' <summary>El elemento que contiene a este (sección o reporte); Nothing si no está en ninguno.</summary>
         Friend Property Contenedor As ReportItemBase
 
+        ''' <summary>El reporte que contiene al elemento; un reporte es su propio reporte.</summary>
+        Public ReadOnly Property Report As Report
+            Get
+                Dim elemento As ReportItemBase = Me
+                While elemento IsNot Nothing AndAlso Not TypeOf elemento Is Report
+                    elemento = elemento.Contenedor
+                End While
+                Return CType(elemento, Report)
+            End Get
+        End Property
+
         Public ReadOnly Property Items() As ItemCollection
             Get
                 If _items Is Nothing Then _items = New ItemCollection(Me)
