@@ -2,7 +2,7 @@
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
 <asp:Label ID="lblBienvenido" runat="server" Text="<%$ Resources:Idioma, lblBienvenido %>" />
 <asp:Label ID="lblDatos" runat="server" Text="Datos" />
-<asp:Label ID="lblNumeroIntentos" runat="server" Text="Numero intentos" />
+<asp:Label ID="lblNumeroIntentos" runat="server" Visible="false" />
 <asp:Login ID="lgnLogin" runat="server" DisplayRememberMe="false">
 <LayoutTemplate>
 <table id="idDatosUsuario" runat="server">

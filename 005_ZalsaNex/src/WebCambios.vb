@@ -42,8 +42,7 @@ Public Module WebCambios
     End Function
 
     ''' <summary>
-    ''' La fecha que se guarda en lugar de una fecha vacía (la menor que acepta un datetime de SQL Server
-    ''' en las columnas de fecha de la aplicación).
+    ''' La fecha que se guarda en lugar de una fecha vacía (la menor de un smalldatetime de SQL Server).
     ''' </summary>
     Public Function ObtenerFechaNula() As Date
         Return New Date(1900, 1, 1)

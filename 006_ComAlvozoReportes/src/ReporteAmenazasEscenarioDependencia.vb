@@ -69,7 +69,6 @@ Partial Public Class ReporteAmenazasEscenarioDependencia
         Dim servicioTres As ISistemaGestionRiesgosEtapaTres = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
         Dim escenarios As DsEstudioEscenario = servicioDos.ConsultarEscenariosPorIdEstudio(CInt(IdEstudio))
         Dim areas As DsEstudioArea = servicioDos.ConsultarAreasPorIdEstudio(CInt(IdEstudio))
-        Dim amenazas As DsEstudioAmenaza = servicioDos.ConsultarAmenazasPorIdEstudio(CInt(IdEstudio))
 
         Dim ds As New DataSet
         Dim relacion As DataTable = ds.Tables.Add("Table")
@@ -79,9 +78,7 @@ Partial Public Class ReporteAmenazasEscenarioDependencia
         For Each escenario As DsEstudioEscenario.TblEstudioEscenarioRow In escenarios.TblEstudioEscenario
             For Each area As DsEstudioArea.TblEstudioAreaRow In areas.TblEstudioArea
                 For Each fila As DsEscenarioArea.TblEscenarioAreaRow In servicioTres.ConsultarAmenazasEnEscenarioAndDependencia(escenario.idEstudioEscenario, area.idEstudioArea).TblEscenarioArea
-                    For Each amenaza As DsEstudioAmenaza.TblEstudioAmenazaRow In amenazas.TblEstudioAmenaza.Select("idAmenaza = " & fila.idAmenaza)
-                        relacion.Rows.Add(escenario.descripcionEscenario, area.nombreArea, amenaza.descripcionAmenaza)
-                    Next
+                    relacion.Rows.Add(escenario.descripcionEscenario, area.nombreArea, fila("descripcionAmenaza"))
                 Next
             Next
         Next

@@ -69,7 +69,6 @@ Partial Public Class ReporteAmenazasEscenariosCategorias
         Dim servicioTres As ISistemaGestionRiesgosEtapaTres = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
         Dim escenarios As DsEstudioEscenario = servicioDos.ConsultarEscenariosPorIdEstudio(CInt(IdEstudio))
         Dim categorias As DsEstudioCategoria = servicioDos.ConsultarCategoriasCriticasPorEstudio(CInt(IdEstudio))
-        Dim amenazas As DsEstudioAmenaza = servicioDos.ConsultarAmenazasPorIdEstudio(CInt(IdEstudio))
 
         Dim ds As New DataSet
         Dim relacion As DataTable = ds.Tables.Add("Table")
@@ -79,9 +78,7 @@ Partial Public Class ReporteAmenazasEscenariosCategorias
         For Each escenario As DsEstudioEscenario.TblEstudioEscenarioRow In escenarios.TblEstudioEscenario
             For Each categoria As DsEstudioCategoria.TblEstudioCategoriaRow In categorias.TblEstudioCategoria
                 For Each fila As DsEscenarioCategoria.TblEscenarioCategoriaRow In servicioTres.ConsultarAmenazasEnEscenarioAndCategoria(escenario.idEstudioEscenario, categoria.idEstudioCategoria).TblEscenarioCategoria
-                    For Each amenaza As DsEstudioAmenaza.TblEstudioAmenazaRow In amenazas.TblEstudioAmenaza.Select("idAmenaza = " & fila.idAmenaza)
-                        relacion.Rows.Add(escenario.descripcionEscenario, categoria.descripcionCategoria, amenaza.descripcionAmenaza)
-                    Next
+                    relacion.Rows.Add(escenario.descripcionEscenario, categoria.descripcionCategoria, fila("descripcionAmenaza"))
                 Next
             Next
         Next

@@ -7,10 +7,10 @@ Imports Com.Alvozo.AccesoDatosImpl.audConfiguracionEmpresa
 Imports Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria
 
 ' Jobs J02 to J13 (home, security, annual plan). Rows with explicit ids use 100000 + job*1000 .. +999.
-Friend Module PlanAnualPruebas
+Friend NotInheritable Class PlanAnualPruebas
 
     ' The HTML the page's ReportViewer writes for the report.
-    Public Function Renderizar(ByVal reporte As Telerik.Reporting.Report) As String
+    Public Shared Function Renderizar(ByVal reporte As Telerik.Reporting.Report) As String
         Dim visor As New Telerik.ReportViewer.WebForms.ReportViewer()
         visor.Report = reporte
         Dim texto As New IO.StringWriter()
@@ -19,22 +19,22 @@ Friend Module PlanAnualPruebas
     End Function
 
     ' The data rows the report wrote, each by its column names.
-    Public Function Filas(ByVal html As String) As List(Of Dictionary(Of String, String))
+    Public Shared Function Filas(ByVal html As String) As List(Of Dictionary(Of String, String))
         Dim columnas = Text.RegularExpressions.Regex.Matches(html, "<tr class=""columnas"">(.*?)</tr>")
         Dim nombres = Celdas(columnas(0).Groups(1).Value)
         Return Text.RegularExpressions.Regex.Matches(html, "<tr class=""fila"">(.*?)</tr>").Cast(Of Text.RegularExpressions.Match)() _
             .Select(Function(m) Celdas(m.Groups(1).Value).Select(Function(v, i) New With {.k = nombres(i), .v = v}).ToDictionary(Function(x) x.k, Function(x) x.v, StringComparer.OrdinalIgnoreCase)).ToList()
     End Function
 
-    Private Function Celdas(ByVal fila As String) As List(Of String)
+    Private Shared Function Celdas(ByVal fila As String) As List(Of String)
         Return Text.RegularExpressions.Regex.Matches(fila, "<t[hd]>(.*?)</t[hd]>").Cast(Of Text.RegularExpressions.Match)().Select(Function(c) Net.WebUtility.HtmlDecode(c.Groups(1).Value)).ToList()
     End Function
 
-    Public Function AnnoActual() As Integer
+    Public Shared Function AnnoActual() As Integer
         Return CInt(Bd.Valor("SELECT MAX(AnnoFiscal) FROM anofiscal WHERE Estado = 'A'"))
     End Function
 
-End Module
+End Class
 
 ' J02 Inicio: lista de empresas, edición de empresa, empresas auditadas
 Public Class J02_Empresas
@@ -219,7 +219,7 @@ Public Class J05_EntidadesVigiladas
 
     <Fact>
     Public Sub LasEntidadesSeleccionadasParaElAnnoSalenMarcadasYEnElReporte()
-        Dim anno = AnnoActual()
+        Dim anno = PlanAnualPruebas.AnnoActual()
         Bd.Ejecutar("DELETE FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 105000")
         Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresaAuditora = 105000")
         Dim dao As New audDaoEmpresa
@@ -243,12 +243,29 @@ Public Class J05_EntidadesVigiladas
 
         Dim reporte As New Com.Alvozo.Reportes.EmpresasporAuditar()
         reporte.IdEmpresa = 105000 : reporte.AnnoFiscal = anno
-        Dim html = Renderizar(reporte)
+        Dim html = PlanAnualPruebas.Renderizar(reporte)
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(html, "<tr class=""fila"">").Count)
         Assert.Contains("J05 Seguros Tres", html)
 
         Assert.Equal(1, dao.EliminarEmpresasSeleccionadas(105000, anno, ids(0)))
         Assert.Equal(1, dao.ConsultarEmpresasporAuditar(105000, anno).TblEmpresa.Select("empresaSeleccionPlan <> 0").Length)
+    End Sub
+
+    ' audEditarTipoE: a new kind of entity, whose name is not repeated
+    <Fact>
+    Public Sub UnTipoDeEntidadNoRepiteNombre()
+        Bd.Ejecutar("DELETE FROM TipoEmpresa WHERE nombreTipoEmpresa = 'Cooperativa J05'")
+        Dim servicio As audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
+        Dim tipo = Function(nombre As String)
+                       Dim ds As New DsTipoEmpresa
+                       Dim f = ds.TblTipoEmpresa.NewTblTipoEmpresaRow()
+                       f.idTipoEmpresa = 0 : f.nombreTipoEmpresa = nombre
+                       ds.TblTipoEmpresa.AddTblTipoEmpresaRow(f)
+                       Return ds
+                   End Function
+        servicio.GuardarTipoEmpresa(tipo("Cooperativa J05"))
+        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM TipoEmpresa WHERE nombreTipoEmpresa = 'Cooperativa J05'")))
+        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarTipoEmpresa(tipo("COOPERATIVA J05")))
     End Sub
 
 End Class
@@ -320,7 +337,7 @@ Public Class J07_CategoriasAplicables
 
     <Fact>
     Public Sub LasCategoriasElegidasParaElPlanExternoQuedanMarcadasSoloEnEseModulo()
-        Dim anno = AnnoActual()
+        Dim anno = PlanAnualPruebas.AnnoActual()
         Bd.Ejecutar("DELETE FROM ModeloCategoria WHERE idEmpresa = 107000")
         Bd.Ejecutar("DELETE FROM CategoriaRiesgo WHERE idEmpresa = 107000")
         Bd.Ejecutar("DELETE FROM ModRiesgo WHERE idModRiesgo = 107001")
@@ -353,7 +370,7 @@ Public Class J08_PonderacionFactores
 
     <Fact>
     Public Sub LosPesosDeCadaFactorPorCategoriaSeGuardanSeCorrigenYSalenEnElReporte()
-        Dim anno = AnnoActual()
+        Dim anno = PlanAnualPruebas.AnnoActual()
         For Each borrar In {"DELETE FROM FactorRiesgoCategoria WHERE idEmpresaAuditora = 108000", "DELETE FROM factorRiesgoSector WHERE idEmpresa = 108000",
                          "DELETE FROM FactorRiesgo WHERE idEmpresa = 108000", "DELETE FROM ModeloCategoria WHERE idEmpresa = 108000",
                          "DELETE FROM CategoriaRiesgo WHERE idEmpresa = 108000", "DELETE FROM Empresa WHERE idEmpresa = 108000"}
@@ -395,7 +412,7 @@ Public Class J08_PonderacionFactores
 
         Dim reporte As New Com.Alvozo.Reportes.pesosfactorCategoriaExternas()
         reporte.IdEmpresa = 108000 : reporte.IdSector = 1 : reporte.AnnoFiscal = anno
-        Dim pesos = Filas(Renderizar(reporte))
+        Dim pesos = PlanAnualPruebas.Filas(PlanAnualPruebas.Renderizar(reporte))
         Assert.Equal(4, pesos.Count)
         Assert.Equal("70", pesos.Single(Function(f) f("descripcionFactor") = "Factor J08 2" AndAlso f("descripcionCategoria") = "Categoría J08 2")("pesoCategoriaFactor").Split(","c, "."c)(0))
         Assert.All(pesos.GroupBy(Function(f) f("idFactorRiesgo")), Sub(g) Assert.Equal(100D, g.Sum(Function(f) CDec(f("pesoCategoriaFactor")))))
@@ -408,13 +425,15 @@ Public Class J09_CuestionariosEntidades
 
     Private Shared ReadOnly Servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
 
-    ' the rows the page builds from the ticked answers of one factor
+    ' the rows the page builds from the ticked answers of one factor, with the entity's link to
+    ' the factor as the answer guide gives it (0 before the first answer)
     Private Shared Sub Responder(ByVal anno As Integer, ByVal factor As Integer, ByVal ParamArray respuestas() As Integer)
+        Dim vinculo = Servicio.ConsultarRespuestaFactorRiesgoAndEmpresaAuditora(factor, 109001, anno, 109000).TblRespuestaFactor(0).idFactorRiesgoEntidad
         Dim ds As New DsFactorRiesgoEntidadAuditada
         For Each r In respuestas
             Dim f = ds.TblFactorRiesgoEntidadAuditada.NewTblFactorRiesgoEntidadAuditadaRow()
             f.idEmpresaAuditada = 109001 : f.idFactorRiesgo = factor : f.idRespuestaFactor = r : f.idEmpresaAuditora = 109000
-            f.idFactorRiesgoEntidad = factor : f.ponderacionFactor = 0
+            f.idFactorRiesgoEntidad = vinculo : f.ponderacionFactor = 0
             ds.TblFactorRiesgoEntidadAuditada.AddTblFactorRiesgoEntidadAuditadaRow(f)
         Next
         Servicio.GuardarRespuestaCuestionarioFactor(ds, anno, 109000)
@@ -422,7 +441,7 @@ Public Class J09_CuestionariosEntidades
 
     <Fact>
     Public Sub ElPuntajeDeCadaFactorEsLaSumaDeSusRespuestasPorLaPonderacionDelSector()
-        Dim anno = AnnoActual()
+        Dim anno = PlanAnualPruebas.AnnoActual()
         For Each borrar In {"DELETE FROM RespuestaFactorRiesgoEntidadAud WHERE idEmpresa = 109000", "DELETE FROM FactorRiesgoEntidadAuditada WHERE idEmpresaAuditora = 109000",
                             "DELETE FROM RespuestaFactor WHERE idRespuestaFactor BETWEEN 109000 AND 109999", "DELETE FROM factorRiesgoSector WHERE idEmpresa = 109000",
                             "DELETE FROM FactorRiesgo WHERE idEmpresa = 109000", "DELETE FROM Empresa WHERE idEmpresa IN (109000, 109001)"}
@@ -432,7 +451,6 @@ Public Class J09_CuestionariosEntidades
         For Each f In {New With {.id = 109001, .unica = False, .pond = 40}, New With {.id = 109002, .unica = True, .pond = 60}}
             Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, unicaRespuesta) VALUES (@p0, 109000, @p1, @p2)", f.id, "Factor J09 " & f.id, f.unica)
             Bd.Ejecutar("INSERT INTO factorRiesgoSector (idFactorRiesgo, idSector, idEmpresa, annoFiscal, ponderacion) VALUES (@p0, 3, 109000, @p1, @p2)", f.id, anno, f.pond)
-            Bd.Ejecutar("INSERT INTO FactorRiesgoEntidadAuditada (idFactorRiesgoEntidad, idFactorRiesgo, idEmpresaAuditada, idEmpresaAuditora, annoFiscal) VALUES (@p0, @p0, 109001, 109000, @p1)", f.id, anno)
         Next
         For Each r In {New With {.id = 109011, .f = 109001, .peso = 30}, New With {.id = 109012, .f = 109001, .peso = 50}, New With {.id = 109021, .f = 109002, .peso = 100}}
             Bd.Ejecutar("INSERT INTO RespuestaFactor (idRespuestaFactor, idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (@p0, @p1, @p2, @p3)", r.id, r.f, "Respuesta " & r.id, r.peso)
@@ -443,7 +461,7 @@ Public Class J09_CuestionariosEntidades
 
         Responder(anno, 109001, 109011, 109012)
         Responder(anno, 109002, 109021)
-        Dim peso = Function(id As Integer) CDec(Bd.Valor("SELECT pesoObtenidoFactor FROM FactorRiesgoEntidadAuditada WHERE idFactorRiesgoEntidad = @p0", id))
+        Dim peso = Function(factor As Integer) CDec(Bd.Valor("SELECT pesoObtenidoFactor FROM FactorRiesgoEntidadAuditada WHERE idFactorRiesgo = @p0 AND idEmpresaAuditada = 109001", factor))
         Assert.Equal(32D, peso(109001))   ' 40 * (30 + 50) / 100
         Assert.Equal(60D, peso(109002))
         Assert.Equal(2, mios().Count)
@@ -452,6 +470,7 @@ Public Class J09_CuestionariosEntidades
         ' answered again with one answer less: the score drops and the unticked answer goes
         Responder(anno, 109001, 109012)
         Assert.Equal(20D, peso(109001))
+        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM FactorRiesgoEntidadAuditada WHERE idEmpresaAuditada = 109001")))
         Dim guia = Servicio.ConsultarRespuestaFactorRiesgoAndEmpresaAuditora(109001, 109001, anno, 109000).TblRespuestaFactor
         Assert.Equal({109012}, guia.Rows.Cast(Of DsRespuestaFactor.TblRespuestaFactorRow)().Where(Function(r) Not r.IsseleccionNull AndAlso r.seleccion).Select(Function(r) r.idRespuestaFactor).ToArray())
     End Sub
@@ -463,7 +482,7 @@ Public Class J10_PriorizacionExterna
 
     ' Three entities of sector 4: 110001 and 110002 answered every factor, 110003 did not.
     Private Shared Function Preparar() As Integer
-        Dim anno = AnnoActual()
+        Dim anno = PlanAnualPruebas.AnnoActual()
         For Each borrar In {"DELETE FROM HistoricoExpoARiesgos WHERE idEmpresaAuditora = 110000", "DELETE FROM HistoricoExpoARiesgosFactor WHERE idEmpresaAuditora = 110000",
                             "DELETE FROM FactorRiesgoCategoria WHERE idEmpresaAuditora = 110000", "DELETE FROM ModeloCategoria WHERE idEmpresa = 110000",
                             "DELETE FROM CategoriaRiesgo WHERE idEmpresa = 110000",
@@ -563,7 +582,7 @@ Public Class J11_PlanExterno
 
     <Fact>
     Public Sub LasEntidadesElegidasSeProgramanYSuTrabajoCalculaFechaFinYCosto()
-        Dim anno = AnnoActual()
+        Dim anno = PlanAnualPruebas.AnnoActual()
         For Each borrar In {"DELETE FROM TrabajoAudCandidato WHERE idEmpresaAuditora = 111000", "DELETE FROM EmpresasSeleccionadasPlanAnualprograma WHERE idEmpresa = 111000",
                             "DELETE FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 111000", "DELETE FROM Empresa WHERE idEmpresa = 111000 OR idEmpresaAuditora = 111000"}
             Bd.Ejecutar(borrar)
@@ -615,7 +634,7 @@ Public Class J12_SeguimientoExterno
 
     <Fact>
     Public Sub ElEstadoDeCadaTrabajoEsElDeSuUltimoSeguimiento()
-        Dim anno = AnnoActual()
+        Dim anno = PlanAnualPruebas.AnnoActual()
         Bd.Ejecutar("DELETE FROM seguimientoEmpresas WHERE idEmpresaAuditora = 112000")
         Bd.Ejecutar("DELETE FROM TrabajoAudCandidato WHERE idEmpresaAuditora = 112000")
         Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresa BETWEEN 112000 AND 112999")
@@ -646,7 +665,7 @@ Public Class J13_TrabajosAuditoria
 
     <Fact>
     Public Sub LosTrabajosDelTipoSeEligenParaPriorizarYSalenEnElReporte()
-        Dim anno = AnnoActual()
+        Dim anno = PlanAnualPruebas.AnnoActual()
         Bd.Ejecutar("DELETE FROM TrabajoAuditoriaSeleccionadoparaPriorizar WHERE idEmpresa = 113000")
         Bd.Ejecutar("DELETE FROM TrabajoAuditoria WHERE idEmpresa = 113000")
         Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresa = 113000")
@@ -675,7 +694,7 @@ Public Class J13_TrabajosAuditoria
 
         Dim reporte As New Com.Alvozo.Reportes.TrabajoAuditoria()
         reporte.IdEmpresa = 113000 : reporte.AnnoFiscal = anno
-        Dim filas = PlanAnualPruebas.Filas(Renderizar(reporte))
+        Dim filas = PlanAnualPruebas.Filas(PlanAnualPruebas.Renderizar(reporte))
         Assert.Equal({"Compras y pagos", "Nómina"}, filas.Select(Function(f) f("NombreTrabajoAuditoria")).OrderBy(Function(n) n).ToArray())
 
         dao.EliminarTrabajosSeleccionados(113000, anno, 1, ids(1))

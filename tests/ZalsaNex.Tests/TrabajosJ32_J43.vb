@@ -63,6 +63,25 @@ Public Class J32_ListaAuditorias
         Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM Estudio WHERE nombreEstudio = @p0", "J32 Auditoría de cartera")))
     End Sub
 
+    <Fact>
+    Public Sub LaNotaDelSupervisorLaVeSoloSuAuditorYAlComentarlaQuedaCerrada()
+        Bd.Ejecutar("DELETE FROM NotasAuditor WHERE idEstudio = 132000")
+        Dim dao As New audDaoNotasauditor
+        ' el supervisor (usuario 1) deja una nota a cada auditor en el mismo paso
+        dao.InsertarNotasSupervisor("0404010101", "Falta el objetivo general", "P", Date.Today, 1, 132000, 1, 132001)
+        dao.InsertarNotasSupervisor("0404010101", "Revisar el alcance", "P", Date.Today, 1, 132000, 1, 132002)
+        Assert.Equal(2, dao.ConsultarnotasSupervisor(132000, 1, "0404010101", 0).Tables(0).Rows.Count)
+        Dim delAuditor = dao.ConsultarnotasAuditor(132000, 1, "0404010101", 0, 132001).Tables(0).Rows
+        Assert.Equal(1, delAuditor.Count)
+        Assert.Equal("Falta el objetivo general", CStr(delAuditor(0)("observacion")))
+        Assert.Equal(0, dao.ConsultarnotasAuditor(132000, 1, "0404010102", 0, 132001).Tables(0).Rows.Count)
+
+        dao.InsertarComentariosAuditor(CStr(delAuditor(0)("idNotaAuditor")), 132001, "Ya se incluyó", Date.Today)
+        Dim nota = dao.ConsultarnotasAuditor(132000, 1, "0404010101", CStr(delAuditor(0)("idNotaAuditor")), 0).Tables(0).Rows(0)
+        Assert.Equal("C", CStr(nota("estado")))
+        Assert.Equal("Ya se incluyó", CStr(nota("comentario")))
+    End Sub
+
 End Class
 
 ' J33 Avance de la auditoría y motivos de sobretiempo
@@ -206,6 +225,35 @@ Public Class J37_CaracterizacionYCifrasCriticas
         Assert.Equal("Saldo de cartera vencida", CStr(dao.ConsultarCifrasCriticasporId(idSaldo).Tables(0).Rows(0)("descripcion")))
         Assert.Equal(1, dao.EliminarCifraCriticaporId(idSaldo))
         Assert.Equal(1, dao.ConsultarCifrasCriticas(137000, 1).Tables(0).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LaCaracterizacionDelProcesoEsUnaPorEstudioYSeActualiza()
+        Bd.Ejecutar("DELETE FROM Proceso WHERE idEstudio = 137100")
+        EstudiosPrueba.Crear(137100, 1)
+        Dim servicio = EstudiosPrueba.EtapaUno()
+        Assert.False(servicio.ConsultarExistenciaCaracterizacionProceso(137100))
+        ' como la página: el primer guardado va con id 0
+        Dim proceso = Function(id As Integer, nombre As String)
+                          Dim ds As New DsProceso
+                          ds.TblProceso.AddTblProcesoRow(ds.TblProceso.NewTblProcesoRow())
+                          With ds.TblProceso(0)
+                              .idProceso = id : .idEstudio = 137100 : .nombreProceso = nombre : .objetivoEstudio = "Otorgar créditos"
+                              .entradaEstudio = "Solicitud" : .salidaEstudio = "Desembolso" : .inicioEstudio = "Radicación" : .finEstudio = "Pago"
+                              .clienteEstudio = "Asociados" : .proveedorEstudio = "Centrales de riesgo" : .idTipoEstudio = 1
+                          End With
+                          Return ds
+                      End Function
+        Dim idProceso = servicio.GuardarProceso(proceso(0, "Crédito de consumo"), New DsEstudioEscenario)
+        Assert.True(idProceso > 0)
+        Assert.True(servicio.ConsultarExistenciaCaracterizacionProceso(137100))
+        servicio.GuardarProceso(proceso(idProceso, "Crédito de consumo y libranza"), New DsEstudioEscenario)
+        Dim guardados = servicio.ConsultarProceso(137100).TblProceso
+        Assert.Equal(1, guardados.Count)
+        Assert.Equal("Crédito de consumo y libranza", guardados(0).nombreProceso)
+        Assert.Equal("Centrales de riesgo", servicio.CargarProceso(idProceso).TblProceso(0).proveedorEstudio)
+        ' un estudio ya caracterizado no se elimina
+        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.EliminarEstudio(137100))
     End Sub
 
 End Class
@@ -391,6 +439,57 @@ Public Class J40_PerfilesRiesgoInherente
         Assert.DoesNotContain("Riesgo no crítico", html)
     End Sub
 
+    <Fact>
+    Public Sub LasAmenazasDeRiesgoMayorQuedanElegidasYLaDeRiesgoUnoSoloSiSeElige()
+        For Each borrar In {"DELETE FROM EstudioAmenazaAlternativa WHERE idEstudioAmenaza BETWEEN 140100 AND 140199",
+                            "DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenazaEstudio BETWEEN 140100 AND 140199",
+                            "DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza BETWEEN 140100 AND 140199",
+                            "DELETE FROM EstudioCategoria WHERE idEstudio = 140100",
+                            "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = 140101",
+                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 140100 AND 140199"}
+            Bd.Ejecutar(borrar)
+        Next
+        EstudiosPrueba.Crear(140100, 1, "EstudioAmenaza")
+        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (140101, 'Riesgo de mercado', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (140101, 140101, 140100, true)")
+        For Each a In {({140101, 1}), ({140102, 4})}
+            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a(0), "Amenaza " & a(0))
+            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, idRiesgoInherente, seleccion) VALUES (@p0, 140100, @p0, 1, @p1, false)", a(0), a(1))
+            Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (@p0, @p0, 140101)", a(0))
+            Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (@p0, 140101, @p0)", a(0))
+        Next
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
+        Dim seleccion = Function(id As Integer) CBool(Bd.Valor("SELECT seleccion FROM EstudioAmenaza WHERE idEstudioAmenaza = @p0", id))
+
+        Assert.Equal(2, servicio.ConsultarAmenazasAndRiesgoInherentePorEstudio(1, 140100, False).TblEstudioAmenaza.Count)
+        Assert.True(seleccion(140102))
+        Assert.False(seleccion(140101))
+
+        ' como la página: una fila por amenaza de la lista, marcada o no
+        Dim elegidas As New DsEstudioAmenaza
+        For Each a In {140101, 140102}
+            Dim fila = elegidas.TblEstudioAmenaza.NewTblEstudioAmenazaRow()
+            fila.idEstudioAmenaza = a : fila.seleccion = True
+            elegidas.TblEstudioAmenaza.AddTblEstudioAmenazaRow(fila)
+        Next
+        servicio.GuardarSeleccionAmenazas(elegidas)
+        Assert.True(seleccion(140101))
+
+        ' una alternativa de tratamiento marcada deja la amenaza terminada
+        Dim alternativas As New DsEstudioAmenazaAlternativa
+        For Each alt In {({1, 1}), ({2, 0})}
+            Dim fila = alternativas.TblEstudioAmenazaAlternativa.NewTblEstudioAmenazaAlternativaRow()
+            fila.idEstudioAmenaza = 140101 : fila.idAlternativa = alt(0) : fila.seleccion = alt(1) = 1
+            alternativas.TblEstudioAmenazaAlternativa.AddTblEstudioAmenazaAlternativaRow(fila)
+        Next
+        servicio.GuardarAlternativaTratamientoAmenaza(alternativas)
+        servicio.GuardarAlternativaTratamientoAmenaza(alternativas)
+        Assert.Equal(1, servicio.ConsultarAlternativasTratamientoPorAmenaza(140101).TblEstudioAmenazaAlternativa.Count)
+        Dim terminadas = servicio.ConsultarAmenazasAndRiesgoInherentePorEstudio(1, 140100, False).TblEstudioAmenaza.Cast(Of DsEstudioAmenaza.TblEstudioAmenazaRow)().ToDictionary(Function(f) f.idEstudioAmenaza, Function(f) f.terminado)
+        Assert.True(terminadas(140101))
+        Assert.False(terminadas(140102))
+    End Sub
+
 End Class
 
 ' J41 Etapa 4: matrices de localización de amenazas (escenario x área x categoría de riesgo)
@@ -450,6 +549,61 @@ Public Class J41_MatricesLocalizacion
         celda.TblEscenarioArea(0).ocurrencia = 3
         servicio.GuardarOcurrenciaEscenarioArea(celda)
         Assert.Equal(3, CInt(servicio.ConsultarEscenarioAreaPorIdEstudioEscenarioAndIdEstudioArea(141001, 141001).TblEscenarioArea(0).ocurrencia))
+    End Sub
+
+    <Fact>
+    Public Sub LaMatrizAreaCategoriaSoloRelacionaLasCategoriasCriticasConAmenazasEnElArea()
+        For Each borrar In {"DELETE FROM AreaCategoria WHERE idEstudioArea BETWEEN 141100 AND 141199",
+                            "DELETE FROM EstudioAmenazaArea WHERE idEstudioArea BETWEEN 141100 AND 141199",
+                            "DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenazaEstudio BETWEEN 141100 AND 141199",
+                            "DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza BETWEEN 141100 AND 141199",
+                            "DELETE FROM EstudioCategoria WHERE idEstudio = 141100", "DELETE FROM EstudioArea WHERE idEstudio = 141100",
+                            "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN 141100 AND 141199",
+                            "DELETE FROM AreaOrganizacional WHERE idArea BETWEEN 141100 AND 141199",
+                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 141100 AND 141199"}
+            Bd.Ejecutar(borrar)
+        Next
+        EstudiosPrueba.Crear(141100, 1, "EstudioAmenaza")
+        Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (141101, 'Tesorería', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (141101, 141101, 141100)")
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (141101, 'Pago duplicado', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (141101, 141100, 141101, 1, true)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (141101, 141101)")
+        ' dos categorías críticas: solo la de liquidez tiene la amenaza
+        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (141101, 'Liquidez', 1), (141102, 'Legal', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (141101, 141101, 141100, true), (141102, 141102, 141100, true)")
+        Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (141101, 141101, 141101)")
+        Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (141101, 141101, 141101)")
+        Bd.Ejecutar("INSERT INTO AreaCategoria (idEstudioArea, idEstudioCategoria) VALUES (141101, 141102)")
+
+        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres), ISistemaGestionRiesgosEtapaTres)
+        Dim categorias = servicio.ConsultarCategoriasCriticasPorEstudioQuepasanDeEtapaTresEnAdelante(141100).TblEstudioCategoria
+        Assert.Equal(1, categorias.Count)
+        Assert.Equal(141101, categorias(0).idEstudioCategoria)
+
+        ' como la página con cada categoría crítica del estudio
+        For Each idCategoria In {141101, 141102}
+            Dim relacion = servicio.ConsultarAreaCategoriaPorIdEstudioAreaAndIdEstudioCategoria(141101, idCategoria)
+            If servicio.ConsultarAmenazasEnAreaAndCategoria(141101, idCategoria).TblAreaCategoria.Count <> 0 Then
+                If relacion.TblAreaCategoria.Count = 0 Then
+                    relacion.TblAreaCategoria.AddTblAreaCategoriaRow(relacion.TblAreaCategoria.NewTblAreaCategoriaRow())
+                    relacion.TblAreaCategoria(0).idAreaCategoria = 0 : relacion.TblAreaCategoria(0).idEstudioArea = 141101 : relacion.TblAreaCategoria(0).idEstudioCategoria = idCategoria
+                    servicio.GuardarAreaCategoria(relacion)
+                End If
+            ElseIf relacion.TblAreaCategoria.Count <> 0 Then
+                servicio.EliminarAreaCategoria(relacion.TblAreaCategoria(0).idAreaCategoria)
+            End If
+        Next
+        Assert.Equal(0, servicio.ConsultarAreaCategoriaPorIdEstudioAreaAndIdEstudioCategoria(141101, 141102).TblAreaCategoria.Count)
+        Dim celda = servicio.ConsultarAreaCategoriaPorIdEstudioAreaAndIdEstudioCategoria(141101, 141101)
+        Assert.Equal(1, celda.TblAreaCategoria.Count)
+
+        Dim ocurrencia As New DsAreaCategoria
+        ocurrencia.TblAreaCategoria.AddTblAreaCategoriaRow(ocurrencia.TblAreaCategoria.NewTblAreaCategoriaRow())
+        ocurrencia.TblAreaCategoria(0).idAreaCategoria = celda.TblAreaCategoria(0).idAreaCategoria
+        ocurrencia.TblAreaCategoria(0).idEstudioArea = 141101 : ocurrencia.TblAreaCategoria(0).idEstudioCategoria = 141101 : ocurrencia.TblAreaCategoria(0).ocurrencia = 2
+        servicio.GuardarOcurrenciaAreaCategoria(ocurrencia)
+        Assert.Equal(2, CInt(servicio.ConsultarAreaCategoriaPorIdEstudioAreaAndIdEstudioCategoria(141101, 141101).TblAreaCategoria(0).ocurrencia))
     End Sub
 
 End Class

@@ -805,4 +805,22 @@ Public Class J55_AlertasYEstadoRecomendaciones
         Assert.True(IsDBNull(enviadas(155003)))
     End Sub
 
+    <Fact>
+    Public Sub LosResponsablesQueVencenEnTreintaDiasSalenConLaFechaDelAuditorAsignado()
+        Dim ids = EtapasFinales.NuevoSeguimiento(155500)
+        Const estudio As Integer = 155501
+        Dim plan As New audDaoPlanSeguimiento
+        plan.GuardarresponsablesPlanEjecucion(estudio, ids(1), 155501, 155501, 0, Today.AddDays(10), "RI", "CI")
+        plan.GuardarresponsablesPlanEjecucion(estudio, ids(1), 0, 0, 1, Today.AddDays(5), "AA", "CI")
+        plan.GuardarresponsablesPlanEjecucion(estudio, ids(2), 155501, 155501, 0, Today.AddDays(60), "RI", "CI")
+
+        Dim reporte As New Com.Alvozo.Reportes.ResponsablesdeImplantarVenceTreintadias()
+        reporte.IdEmpresa = 1 : reporte.IdEstudio = estudio : reporte.TipoSeguimiento = "CI" : reporte.TipoResponsabilidad = "RI"
+        Dim fila = EtapasFinales.Filas(EtapasFinales.Renderizar(reporte)).Single()
+        Assert.Equal(ids(1), CInt(fila("idRecomendacion")))
+        Assert.Equal("Marta Diaz", fila("nombreFuncionario"))
+        Assert.Equal("Contador", fila("NombreCargo"))
+        Assert.Equal(Today.AddDays(5), CDate(fila("FechaCompromisoAuditorAsignado")).Date)
+    End Sub
+
 End Class

@@ -384,6 +384,13 @@ Namespace audGestorPlaneacionAuditoria
             Dim dsRespuestaFactor As DsRespuestaFactor
 
             Try
+                ' The first answer of the entity to the factor creates their link.
+                If dsGuiaRespuesta.TblFactorRiesgoEntidadAuditada(0).idFactorRiesgoEntidad = 0 AndAlso dsGuiaRespuesta.TblFactorRiesgoEntidadAuditada(0).idRespuestaFactor <> 0 Then
+                    Dim idRelacion As Integer = servicioFactorRiesgoEntidadAuditada.GuardarRelacionFactorEmpresaAuditada(dsGuiaRespuesta.TblFactorRiesgoEntidadAuditada(0).idEmpresaAuditada, dsGuiaRespuesta.TblFactorRiesgoEntidadAuditada(0).idFactorRiesgo, annofiscal, idEmpresaAuditora)
+                    For Each fila As DsFactorRiesgoEntidadAuditada.TblFactorRiesgoEntidadAuditadaRow In dsGuiaRespuesta.TblFactorRiesgoEntidadAuditada
+                        fila.idFactorRiesgoEntidad = idRelacion
+                    Next
+                End If
 
                 ' Only the first row is checked. If its idRespuestaFactor is 0, puntaje stays 0
                 ' and no row below is saved.
