@@ -1,10 +1,18 @@
 #!/usr/bin/env bash
-# Builds every part and runs the tests against a fresh database.
+# Builds every part, starts the site on a fresh database (scripts/start.sh), runs the tests, checks
+# the site's login and the markup of every page (scripts/check-site.sh), and stops the site.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
-bash scripts/db.sh
 dotnet build ZalsaNex.slnx -nologo -v q -clp:NoSummary
-dotnet test tests/ZalsaNex.Tests/ZalsaNex.Tests.vbproj --no-build -nologo --logger "console;verbosity=normal" 2>&1 | tee /tmp/zalsanex-tests.log
+trap 'bash scripts/stop.sh --keep-db >/dev/null 2>&1 || true' EXIT
+bash scripts/start.sh
+set +e
+dotnet test tests/ZalsaNex.Tests/ZalsaNex.Tests.vbproj --no-build -nologo --logger "console;verbosity=normal" > /tmp/zalsanex-tests.log 2>&1
+resultado=$?
+set -e
+grep -E "^\s+(Passed|Failed) |Error Message|Assert|Expected|Actual|^Failed!|^Passed!" /tmp/zalsanex-tests.log || cat /tmp/zalsanex-tests.log
+bash scripts/check-site.sh
 # the closing line in plain words
 sed -n 's/.*Failed: *\([0-9]*\), Passed: *\([0-9]*\), Skipped: *\([0-9]*\).*/\2 passed, \1 failed, \3 skipped/p' /tmp/zalsanex-tests.log | tail -1
+exit $resultado

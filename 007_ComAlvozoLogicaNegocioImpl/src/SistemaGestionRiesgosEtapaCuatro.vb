@@ -146,6 +146,7 @@ Public Class SistemaGestionRiesgosEtapaCuatro
         Dim daoEstudioAmenaza As IDaoEstudioAmenaza = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenaza), IDaoEstudioAmenaza)
         Dim daoAmenazaEscenario As IDaoEstudioAmenazaEscenario = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaEscenario), IDaoEstudioAmenazaEscenario)
         Dim daoControlEscenario As IDaoEstudioEscenarioAmenazaControl = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioEscenarioAmenazaControl), IDaoEstudioEscenarioAmenazaControl)
+        Dim daoProteccion As IDaoProteccionExistenteRiesgoResidual = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual), IDaoProteccionExistenteRiesgoResidual)
         Dim evaluacion As DsEvaluacionProteccionOfrecida.TblEvaluacionProteccionOfrecidaRow = evaluacionProteccionOfrecida.TblEvaluacionProteccionOfrecida(0)
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Try
@@ -158,6 +159,17 @@ Public Class SistemaGestionRiesgosEtapaCuatro
                     daoControlEscenario.InsertarControlEnEscenario(idEstudioAmenazaEscenario, fila.idControl, fila.idFrecuenciaAplicacion, db)
                 End If
             Next
+            daoAmenazaEscenario.ActualizarEvaluacionProteccionOfrecida(idEstudioAmenazaEscenario, evaluacion, db)
+            ' protección: 5 sin controles; con controles, 4 menos los criterios cumplidos (los tres cumplidos dan 1)
+            Dim evaluada As DataRow = daoAmenazaEscenario.ConsultarEstudioAmenazaEscenarioPoridEstudioAmenazaAndidEstudioEscenarioConDb(evaluacion.idEstudioAmenaza, evaluacion.idEstudioEscenario, db).TblEstudioAmenazaEscenario(0)
+            Dim valorProteccion As Integer = 5
+            If evaluacion.tieneControl Then
+                valorProteccion = 4
+                For Each criterio As String In New String() {"criterio1", "criterio2", "criterio3"}
+                    If CBool(evaluada(criterio)) Then valorProteccion -= 1
+                Next
+            End If
+            evaluacion.idProteccionEmpresa = daoProteccion.ConsultarIdentificadorDeProteccion(amenazaEscenario.TblEstudioAmenazaEscenario(0).idEmpresa, valorProteccion)
             daoAmenazaEscenario.ActualizarEvaluacionProteccionOfrecida(idEstudioAmenazaEscenario, evaluacion, db)
             daoEstudioAmenaza.ActualizarProteccionExistenteAndRiesgoResidualEstudioAmenaza(evaluacion, db)
             daoEstudioAmenaza.ActualizarHayControl(evaluacion.idEstudioAmenaza, evaluacion.tieneControl, db)

@@ -18,13 +18,13 @@ Namespace ConfiguracionEmpresa
         End Function
 
         Public Function ListarTipoImpacto() As DataSet
-            Return Consultar("SELECT idTipoImpacto, descripcion, detalle FROM TipoImpacto ORDER BY idTipoImpacto", New CmdParameter() {})
+            Return Consultar("SELECT idTipoImpacto, descripcion, detalleDescripcion FROM TipoImpacto ORDER BY idTipoImpacto", New CmdParameter() {})
         End Function
 
         Public Function ConsultarTipoImpactoPorId(ByVal idTipoImpacto As Integer) As DataSet
             Dim params() As CmdParameter = New CmdParameter(0) {}
             params(0) = New CmdParameter("@idTipoImpacto", idTipoImpacto)
-            Return Consultar("SELECT idTipoImpacto, descripcion, detalle FROM TipoImpacto WHERE idTipoImpacto = @idTipoImpacto", params)
+            Return Consultar("SELECT idTipoImpacto, descripcion, detalleDescripcion FROM TipoImpacto WHERE idTipoImpacto = @idTipoImpacto", params)
         End Function
 
         ''' <summary>
@@ -33,7 +33,7 @@ Namespace ConfiguracionEmpresa
         Public Function ConsultarTipoImpactoPorNombre(ByVal descripcion As String) As DataSet
             Dim params() As CmdParameter = New CmdParameter(0) {}
             params(0) = New CmdParameter("@descripcion", descripcion)
-            Return Consultar("SELECT idTipoImpacto, descripcion, detalle FROM TipoImpacto WHERE descripcion LIKE '%' + @descripcion + '%' ORDER BY idTipoImpacto", params)
+            Return Consultar("SELECT idTipoImpacto, descripcion, detalleDescripcion FROM TipoImpacto WHERE descripcion LIKE '%' + @descripcion + '%' ORDER BY idTipoImpacto", params)
         End Function
 
         ''' <summary>
@@ -45,7 +45,7 @@ Namespace ConfiguracionEmpresa
             params(0) = New CmdParameter("@descripcion", descripcion)
             params(1) = New CmdParameter("@detalle", detalle)
             Try
-                Return CInt(db.ExecuteScalar("INSERT INTO TipoImpacto (descripcion, detalle) VALUES (@descripcion, @detalle); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params))
+                Return CInt(db.ExecuteScalar("INSERT INTO TipoImpacto (descripcion, detalleDescripcion) VALUES (@descripcion, @detalle); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params))
             Finally
                 db.Close()
             End Try
@@ -58,7 +58,7 @@ Namespace ConfiguracionEmpresa
             params(1) = New CmdParameter("@descripcion", descripcion)
             params(2) = New CmdParameter("@detalle", detalle)
             Try
-                db.ExecuteCommand("UPDATE TipoImpacto SET descripcion = @descripcion, detalle = @detalle WHERE idTipoImpacto = @idTipoImpacto", CommandType.Text, params)
+                db.ExecuteCommand("UPDATE TipoImpacto SET descripcion = @descripcion, detalleDescripcion = @detalle WHERE idTipoImpacto = @idTipoImpacto", CommandType.Text, params)
             Finally
                 db.Close()
             End Try

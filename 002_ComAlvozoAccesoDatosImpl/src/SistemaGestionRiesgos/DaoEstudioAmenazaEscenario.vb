@@ -281,8 +281,10 @@ Namespace SistemaGestionRiesgos
         End Function
 
         ''' <summary>
-        ''' Keeps on the link the protection the controls give to the threat in the scenario and the
-        ''' cost and benefit evaluated, on the caller's db.
+        ''' Keeps on the link the protection the controls give to the threat in the scenario, the
+        ''' cost and benefit evaluated and the criteria of the page: criterio1 the marked controls
+        ''' cover every control type (preventive, detective, corrective), criterio2 their average class
+        ''' value is at least 3.5, criterio3 the benefit-cost relation is "Razonable"; on the caller's db.
         ''' </summary>
         Public Sub ActualizarEvaluacionProteccionOfrecida(ByVal idEstudioAmenazaEscenario As Integer, ByVal evaluacion As DsEvaluacionProteccionOfrecida.TblEvaluacionProteccionOfrecidaRow, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaEscenario.ActualizarEvaluacionProteccionOfrecida
             Dim params() As CmdParameter = New CmdParameter(3) {}
@@ -290,7 +292,12 @@ Namespace SistemaGestionRiesgos
             params(1) = New CmdParameter("@idCosto", PrimerValor(evaluacion, "idCosto"))
             params(2) = New CmdParameter("@idBeneficio", PrimerValor(evaluacion, "idBeneficio"))
             params(3) = New CmdParameter("@idEstudioAmenazaEscenario", idEstudioAmenazaEscenario)
-            db.ExecuteCommand("UPDATE EstudioAmenazaEscenario SET idProteccionEmpresa = @idProteccionEmpresa, idCosto = @idCosto, idBeneficio = @idBeneficio " & _
+            db.ExecuteCommand("UPDATE EstudioAmenazaEscenario SET idProteccionEmpresa = @idProteccionEmpresa, idCosto = @idCosto, idBeneficio = @idBeneficio, " & _
+                " criterio1 = CASE WHEN (SELECT COUNT(DISTINCT c.idTipo) FROM EstudioEscenarioAmenazaControl x INNER JOIN Control c ON c.idControl = x.idControl " & _
+                "   WHERE x.idEstudioAmenazaEscenario = @idEstudioAmenazaEscenario) = (SELECT COUNT(*) FROM TipoControl) THEN 1 ELSE 0 END, " & _
+                " criterio2 = CASE WHEN (SELECT AVG(CAST(cc.valorClase AS FLOAT)) FROM EstudioEscenarioAmenazaControl x INNER JOIN Control c ON c.idControl = x.idControl " & _
+                "   INNER JOIN ClaseControl cc ON cc.idClase = c.idClase WHERE x.idEstudioAmenazaEscenario = @idEstudioAmenazaEscenario) >= 3.5 THEN 1 ELSE 0 END, " & _
+                " criterio3 = CASE WHEN EXISTS (SELECT 1 FROM Eficiencia WHERE idCosto = @idCosto AND idBeneficio = @idBeneficio AND relacionBeneficioCosto = 'Razonable') THEN 1 ELSE 0 END " & _
                 " WHERE idEstudioAmenazaEscenario = @idEstudioAmenazaEscenario", CommandType.Text, params)
         End Sub
 

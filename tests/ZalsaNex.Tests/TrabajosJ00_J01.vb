@@ -1,0 +1,94 @@
+Imports Xunit
+Imports System.Net
+Imports System.IO
+Imports System.Text.RegularExpressions
+
+' The site as its host serves it (scripts/start.sh, which scripts/test.sh runs before the tests):
+' nginx and fastcgi-mono-server4 on 127.0.0.1, the compiled pages from 005_ZalsaNex/src/bin.
+Public Module Sitio
+
+    Public ReadOnly Base As String = If(Environment.GetEnvironmentVariable("ZALSANEX_URL"), "http://127.0.0.1:8080")
+
+    ''' <summary>Pide una página; devuelve el código, la dirección final y el texto.</summary>
+    Public Function Pedir(ByVal ruta As String, ByVal galletas As CookieContainer, Optional ByVal formulario As String = Nothing) As Tuple(Of Integer, String, String)
+        Dim pedido = CType(WebRequest.Create(Base & ruta), HttpWebRequest)
+        pedido.CookieContainer = galletas
+        pedido.Timeout = 300000
+        If formulario IsNot Nothing Then
+            pedido.Method = "POST"
+            pedido.ContentType = "application/x-www-form-urlencoded"
+            Using escritor As New StreamWriter(pedido.GetRequestStream())
+                escritor.Write(formulario)
+            End Using
+        End If
+        Dim respuesta As HttpWebResponse
+        Try
+            respuesta = CType(pedido.GetResponse(), HttpWebResponse)
+        Catch ex As WebException When ex.Response IsNot Nothing
+            respuesta = CType(ex.Response, HttpWebResponse)
+        End Try
+        Using respuesta
+            Using lector As New StreamReader(respuesta.GetResponseStream())
+                Return Tuple.Create(CInt(respuesta.StatusCode), respuesta.ResponseUri.AbsolutePath, lector.ReadToEnd())
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>Envía el formulario de Login.aspx con un usuario y su contraseña.</summary>
+    Public Function Ingresar(ByVal usuario As String, ByVal clave As String) As Tuple(Of Integer, String, String)
+        Dim galletas As New CookieContainer
+        Dim html = Pedir("/Login.aspx", galletas).Item3
+        Dim campo = Function(nombre As String) Regex.Match(html, "id=""" & nombre & """ value=""([^""]*)""").Groups(1).Value
+        Dim formulario = "__VIEWSTATE=" & Uri.EscapeDataString(campo("__VIEWSTATE")) &
+                         "&__EVENTVALIDATION=" & Uri.EscapeDataString(campo("__EVENTVALIDATION")) &
+                         "&" & Uri.EscapeDataString("ctl00$ContenidoPrincipal$lgnLogin$UserName") & "=" & Uri.EscapeDataString(usuario) &
+                         "&" & Uri.EscapeDataString("ctl00$ContenidoPrincipal$lgnLogin$Password") & "=" & Uri.EscapeDataString(clave) &
+                         "&" & Uri.EscapeDataString("ctl00$ContenidoPrincipal$lgnLogin$LoginButton") & "=Ingresar"
+        Return Pedir("/Login.aspx", galletas, formulario)
+    End Function
+
+End Module
+
+' J00 Start: Application_Start loads the table structures and the state machine and asks the
+' licence through the key (the Sentinel stand-in refuses), and the site still serves its login.
+<Collection("Sitio")>
+Public Class J00_Inicio
+
+    <Fact>
+    Public Sub ElSitioArrancaYSirveElIngreso()
+        Dim pagina = Sitio.Pedir("/Login.aspx", New CookieContainer)
+        Assert.Equal(200, pagina.Item1)
+        Assert.Contains("lgnLogin$Password", pagina.Item3)
+        Assert.DoesNotContain("Exception", pagina.Item3)
+    End Sub
+
+End Class
+
+' J01 Login, session start and public pages: the login's outcomes with the licence in force.
+<Collection("Sitio")>
+Public Class J01_Ingreso
+
+    <Fact>
+    Public Sub UnaClaveEquivocadaMuestraElErrorDeIngreso()
+        Dim pagina = Sitio.Ingresar("admin", "clave-equivocada")
+        Assert.Equal("/Login.aspx", pagina.Item2)
+        Assert.Contains("lgnLogin_lblError", pagina.Item3)
+        Assert.DoesNotContain("lgnLogin_lblErrorActivo", pagina.Item3)
+    End Sub
+
+    <Fact>
+    Public Sub UnIngresoValidoTerminaEnElLimiteDeSesionesPorqueNoHayLicencia()
+        Dim pagina = Sitio.Ingresar("ADMIN", "Admin2026")
+        Assert.Equal(200, pagina.Item1)
+        Assert.Equal("/Public/LimiteSesionesAlcanzado.aspx", pagina.Item2)
+    End Sub
+
+    <Fact>
+    Public Sub LasPaginasPublicasSeSirvenSinSesion()
+        For Each ruta In {"/Public/SinPermisos.aspx", "/Public/SesionIniciadaEnOtroEquipo.aspx"}
+            Dim pagina = Sitio.Pedir(ruta, New CookieContainer)
+            Assert.Equal(200, pagina.Item1)
+        Next
+    End Sub
+
+End Class
