@@ -14,5 +14,7 @@ set -e
 grep -E "^\s+(Passed|Failed) |Error Message|Assert|Expected|Actual|^Failed!|^Passed!" /tmp/zalsanex-tests.log || cat /tmp/zalsanex-tests.log
 bash scripts/check-site.sh
 # the closing line in plain words
-sed -n 's/.*Failed: *\([0-9]*\), Passed: *\([0-9]*\), Skipped: *\([0-9]*\).*/\2 passed, \1 failed, \3 skipped/p' /tmp/zalsanex-tests.log | tail -1
+pasaron=$(sed -n 's/^ *Passed: *\([0-9]*\).*/\1/p' /tmp/zalsanex-tests.log | tail -1)
+fallaron=$(sed -n 's/^ *Failed: *\([0-9]*\).*/\1/p' /tmp/zalsanex-tests.log | tail -1)
+echo "${pasaron:-0} passed, ${fallaron:-0} failed"
 exit $resultado

@@ -684,7 +684,7 @@ Public Class J43_ProteccionOfrecida
         Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion, idRiesgoInherente) VALUES (143001, 143000, 143001, 1, true, 4)")
         Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario) VALUES (143001, 143001, 143001)")
         Bd.Ejecutar("INSERT INTO FrecuenciaAplicacionControl (idFrecuenciaAplicacion, nombrefrecuencia, idEmpresa) VALUES (143001, 'Diaria', 1)")
-        ' un control preventivo (clase de valor 3), uno detectivo (valor 2) y uno que no se marca
+        ' un control preventivo manual (clase de valor 3), uno detectivo semiautomático (valor 4) y uno que no se marca
         Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, idClase, idTipo, idEmpresa) VALUES (143001, 'Segundo factor', 1, 1, 1), (143002, 'Alertas de fraude', 2, 2, 1), (143003, 'Sin marcar', 3, 3, 1)")
 
         Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro), ISistemaGestionRiesgosEtapaCuatro)
@@ -710,9 +710,12 @@ Public Class J43_ProteccionOfrecida
         Assert.Equal({143001, 143002}, controles.Cast(Of DataRow)().Select(Function(r) CInt(r("idControl"))).ToArray())
         Assert.All(controles.Cast(Of DataRow)(), Sub(r) Assert.Equal(143001, CInt(r("idFrecuenciaAplicacion"))))
         Dim evaluacion = servicio.ConsultarEvaluacionAmenaza(143001, 143001).TblEstudioAmenazaEscenario(0)
-        Assert.Equal(2.5, CDbl(evaluacion.promedioClaseControl))
+        Assert.Equal(3.5, CDbl(evaluacion.promedioClaseControl))
         Assert.Equal(2, evaluacion.idCosto)
         Assert.Equal(1, evaluacion.idBeneficio)
+        ' falta el correctivo; el promedio llega a 3.5 y el costo-beneficio es razonable
+        Dim criterio = Function(n As Integer) CBool(Bd.Valor("SELECT criterio" & n & " FROM EstudioAmenazaEscenario WHERE idEstudioAmenazaEscenario = 143001"))
+        Assert.Equal({False, True, True}, {criterio(1), criterio(2), criterio(3)})
         Assert.True(CBool(Bd.Valor("SELECT tieneControl FROM EstudioAmenaza WHERE idEstudioAmenaza = 143001")))
 
         ' guardar otra vez sin controles deja la amenaza sin ninguno

@@ -54,12 +54,12 @@ insert into DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) valu
     (152, 'RESPUESTA', NULL, 'Casi siempre'),
     (153, 'RESPUESTA', NULL, 'Algunas veces'),
     (154, 'RESPUESTA', NULL, 'Nunca'),
-    (161, 'CLASECONTROL', NULL, 'Preventivo'),
-    (162, 'CLASECONTROL', NULL, 'Detectivo'),
-    (163, 'CLASECONTROL', NULL, 'Correctivo'),
-    (171, 'TIPOCONTROL', NULL, 'Manual'),
-    (172, 'TIPOCONTROL', NULL, 'Automático'),
-    (173, 'TIPOCONTROL', NULL, 'Semiautomático'),
+    (161, 'CLASECONTROL', NULL, 'Manual'),
+    (162, 'CLASECONTROL', NULL, 'Semiautomático'),
+    (163, 'CLASECONTROL', NULL, 'Automático'),
+    (171, 'TIPOCONTROL', NULL, 'Preventivo'),
+    (172, 'TIPOCONTROL', NULL, 'Detectivo'),
+    (173, 'TIPOCONTROL', NULL, 'Correctivo'),
     (181, 'EFECTIVIDAD', NULL, 'Alta'),
     (182, 'EFECTIVIDAD', NULL, 'Media'),
     (183, 'EFECTIVIDAD', NULL, 'Baja');
@@ -199,8 +199,8 @@ insert into Respuesta (idRespuesta, codigo, valorRespuesta) values
 
 insert into ClaseControl (idClase, clase, idDescripcion, valorClase) values
     (1, 1, 161, 3),
-    (2, 2, 162, 2),
-    (3, 3, 163, 1);
+    (2, 2, 162, 4),
+    (3, 3, 163, 5);
 
 insert into TipoControl (idTipo, idDescripcion) values
     (1, 171),
@@ -837,13 +837,14 @@ values (1, 'admin', 'FU93MBAeuRxbSICozYFwdVuy7nHvSglucttSCjq+pME=', 'Administrad
 insert into UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil, idEstudio)
 values (1, 1, 1, 13, NULL);
 
--- Cost and benefit scales of the controls and the efficiency of each pair.
+-- Cost and benefit scales of the controls; a pair is reasonable when the benefit is at least as
+-- high as the cost (the protection evaluation compares with 'Razonable').
 insert into Costo (idCosto, significadoCosto) values (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
 insert into Beneficio (idBeneficio, significadoBeneficio) values (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
 insert into Eficiencia (idBeneficio, idCosto, relacionBeneficioCosto) values
-    (1, 1, 'Aceptable'), (1, 2, 'Apropiada'), (1, 3, 'Apropiada'),
-    (2, 1, 'Inapropiada'), (2, 2, 'Aceptable'), (2, 3, 'Apropiada'),
-    (3, 1, 'Inapropiada'), (3, 2, 'Inapropiada'), (3, 3, 'Aceptable');
+    (1, 1, 'Razonable'), (1, 2, 'Razonable'), (1, 3, 'Razonable'),
+    (2, 1, 'No razonable'), (2, 2, 'Razonable'), (2, 3, 'Razonable'),
+    (3, 1, 'No razonable'), (3, 2, 'No razonable'), (3, 3, 'Razonable');
 
 -- Report level of each delivery letter, by the menu id its pages get (CartaEntrega, CartadeEntrega).
 insert into NivelesCarta (idMenu, NivelInforme) values
