@@ -35,16 +35,17 @@ Public Module Sitio
     End Function
 
     ''' <summary>Envía el formulario de Login.aspx con un usuario y su contraseña.</summary>
-    Public Function Ingresar(ByVal usuario As String, ByVal clave As String) As Tuple(Of Integer, String, String)
+    Public Function Ingresar(ByVal usuario As String, ByVal clave As String, Optional ByVal ruta As String = "/Login.aspx", Optional ByVal nuevaClave As String = "") As Tuple(Of Integer, String, String)
         Dim galletas As New CookieContainer
-        Dim html = Pedir("/Login.aspx", galletas).Item3
+        Dim html = Pedir(ruta, galletas).Item3
         Dim campo = Function(nombre As String) Regex.Match(html, "id=""" & nombre & """ value=""([^""]*)""").Groups(1).Value
         Dim formulario = "__VIEWSTATE=" & Uri.EscapeDataString(campo("__VIEWSTATE")) &
                          "&__EVENTVALIDATION=" & Uri.EscapeDataString(campo("__EVENTVALIDATION")) &
                          "&" & Uri.EscapeDataString("ctl00$ContenidoPrincipal$lgnLogin$UserName") & "=" & Uri.EscapeDataString(usuario) &
                          "&" & Uri.EscapeDataString("ctl00$ContenidoPrincipal$lgnLogin$Password") & "=" & Uri.EscapeDataString(clave) &
+                         If(nuevaClave = "", "", "&" & Uri.EscapeDataString("ctl00$ContenidoPrincipal$lgnLogin$txtNuevoPassword1") & "=" & Uri.EscapeDataString(nuevaClave)) &
                          "&" & Uri.EscapeDataString("ctl00$ContenidoPrincipal$lgnLogin$LoginButton") & "=Ingresar"
-        Return Pedir("/Login.aspx", galletas, formulario)
+        Return Pedir(ruta, galletas, formulario)
     End Function
 
 End Module
@@ -81,6 +82,28 @@ Public Class J01_Ingreso
         Dim pagina = Sitio.Ingresar("ADMIN", "Admin2026")
         Assert.Equal(200, pagina.Item1)
         Assert.Equal("/Public/LimiteSesionesAlcanzado.aspx", pagina.Item2)
+    End Sub
+
+    ' Users of the test's own: one inactive, one whose password expired long ago.
+    <Fact>
+    Public Sub UnUsuarioInactivoYUnaClaveVencidaNoEntranYLaNuevaClaveDebeTenerUnNumero()
+        Bd.Ejecutar("DELETE FROM Usuario WHERE idUsuario BETWEEN 101001 AND 101002")
+        For Each u In {({101001, "inactivo01", False}), ({101002, "vencido01", True})}
+            Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, password, nombreUsuario, activo, debeCambiarPassword, fechaUltimoCambioPassword, vencimientoPassword, idEmpresa, idPerfil) " &
+                        "VALUES (@p0, @p1, @p2, @p1, @p3, @p4, @p5, 30, 1, 13)", u(0), u(1), Com.Alvozo.Comunes.Crypto.Encriptar("Clave2026", CStr(u(1))), u(2), False, New DateTime(2001, 1, 1))
+        Next
+
+        Dim inactivo = Sitio.Ingresar("inactivo01", "Clave2026")
+        Assert.Equal("/Login.aspx", inactivo.Item2)
+        Assert.Contains("lgnLogin_lblErrorActivo", inactivo.Item3)
+
+        Dim vencido = Sitio.Ingresar("vencido01", "Clave2026")
+        Assert.Contains("lgnLogin_lblErrorCambioPassword", vencido.Item3)
+        Assert.Contains("lgnLogin_txtNuevoPassword1", vencido.Item3)
+
+        Dim sinNumero = Sitio.Ingresar("vencido01", "Clave2026", "/Login.aspx?Error=2&Login=vencido01", "solamenteletras")
+        Assert.Contains("lgnLogin_lblErrorNumero", sinNumero.Item3)
+        Assert.Equal(Com.Alvozo.Comunes.Crypto.Encriptar("Clave2026", "vencido01"), CStr(Bd.Valor("SELECT password FROM Usuario WHERE idUsuario = 101002")))
     End Sub
 
     <Fact>
