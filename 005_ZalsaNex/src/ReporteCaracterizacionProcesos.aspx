@@ -1,4 +1,4 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.ReporteCaracterizacionProcesos" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<telerik:ReportViewer ID="rvReporteCaracterizacionProcesos" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.ReporteCaracterizacionProcesos, ComAlvozoReportes" />
+<telerik:ReportViewer ID="rvReporteCaracterizacionProcesos" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.audCaracterizacionProcesos, ComAlvozoReportes" />
 </asp:Content>

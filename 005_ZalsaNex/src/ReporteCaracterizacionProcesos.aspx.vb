@@ -7,7 +7,7 @@ Public Class ReporteCaracterizacionProcesos
 
         If Not IsPostBack Then
 
-            Dim reporte As Com.Alvozo.Reportes.ReporteCaracterizacionProcesos = CType(rvReporteCaracterizacionProcesos.Report, Com.Alvozo.Reportes.ReporteCaracterizacionProcesos)
+            Dim reporte As Com.Alvozo.Reportes.audCaracterizacionProcesos = CType(rvReporteCaracterizacionProcesos.Report, Com.Alvozo.Reportes.audCaracterizacionProcesos)
             If Not IsNothing(Request("IdEmpresa")) Then
                 reporte.IdEmpresa = CInt(Request("IdEmpresa"))
                 reporte.IdEstudio = CInt(Request("IdEstudio"))

@@ -18,7 +18,7 @@ Public Class ReporteCategoriasRiesgo
                 audap.RutaPagina(IIf(Request("mod") = "ar", "04040301", ""), url)
             End If
 
-            Dim rep As Com.Alvozo.Reportes.ReporteCategoriasriesgo = rvCategoriasRiesgo.Report
+            Dim rep As Com.Alvozo.Reportes.audReporteCategoriasRiesgo = rvCategoriasRiesgo.Report
             If Not IsNothing(Request("IdEmpresa")) Then
                 rep.IdEmpresa = Request("IdEmpresa")
             End If

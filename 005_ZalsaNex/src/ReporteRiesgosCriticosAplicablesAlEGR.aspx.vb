@@ -4,7 +4,7 @@ Partial Public Class ReporteRiesgosCriticosAplicablesAlEGR
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack() Then
-            Dim reporte As Com.Alvozo.Reportes.ReporteRiesgosCriticosAplicablesAlEGR = Me.rvReporteRiesgosCriticosAplicablesAlEGR.Report
+            Dim reporte As Com.Alvozo.Reportes.SubReporteRiesgosCriticosAplicablesAlEGR = Me.rvReporteRiesgosCriticosAplicablesAlEGR.Report
             If Not IsNothing(Request("IdEmpresa")) Then
                 reporte.IdEmpresa = Request("IdEmpresa")
                 reporte.IdEstudio = Request("IdEstudio")

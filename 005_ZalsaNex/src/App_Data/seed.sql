@@ -837,6 +837,10 @@ values (1, 'admin', 'FU93MBAeuRxbSICozYFwdVuy7nHvSglucttSCjq+pME=', 'Administrad
 insert into UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil, idEstudio)
 values (1, 1, 1, 13, NULL);
 
+-- Company 1 sends its alerts to the SMTP receiver that scripts/start.sh runs on this machine.
+insert into ConfiguraCorreo (idEmpresa, Host, puerto, emailEnvios, NombreIdentificarEnvio, HabilitaSSL, pasWord) values
+    (1, '127.0.0.1', 2525, 'zalsanex@localhost', 'ZalsaNex', false, '');
+
 -- Cost and benefit scales of the controls; a pair is reasonable when the benefit is at least as
 -- high as the cost (the protection evaluation compares with 'Razonable').
 insert into Costo (idCosto, significadoCosto) values (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
