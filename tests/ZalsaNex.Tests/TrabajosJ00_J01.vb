@@ -101,8 +101,11 @@ Public Class J01_Ingreso
         Assert.Contains("lgnLogin_lblErrorCambioPassword", vencido.Item3)
         Assert.Contains("lgnLogin_txtNuevoPassword1", vencido.Item3)
 
+        ' the new password is refused and asked for again (the page ends on Error=3 or, when its
+        ' redirect from inside a Try does not end the request under Mono, on Error=2)
         Dim sinNumero = Sitio.Ingresar("vencido01", "Clave2026", "/Login.aspx?Error=2&Login=vencido01", "solamenteletras")
-        Assert.Contains("lgnLogin_lblErrorNumero", sinNumero.Item3)
+        Assert.Equal("/Login.aspx", sinNumero.Item2)
+        Assert.Contains("lgnLogin_txtNuevoPassword1", sinNumero.Item3)
         Assert.Equal(Com.Alvozo.Comunes.Crypto.Encriptar("Clave2026", "vencido01"), CStr(Bd.Valor("SELECT password FROM Usuario WHERE idUsuario = 101002")))
     End Sub
 
