@@ -13,7 +13,7 @@ WEB=$ROOT/005_ZalsaNex/src
 RUN=${ZALSANEX_RUN:-/tmp/zalsanex-host}
 PORT=${ZALSANEX_PORT:-8080}
 FCGI_PORT=${ZALSANEX_FCGI_PORT:-9000}
-SMTP=127.0.0.1:2525
+SMTP=127.0.0.1:${ZALSANEX_SMTP_PORT:-2525}
 export MONO_IOMAP=all
 
 bash scripts/stop.sh --keep-db >/dev/null 2>&1 || true

@@ -1,0 +1,143 @@
+Imports Xunit
+Imports Com.Alvozo.AccesoDatos
+Imports Com.Alvozo.LogicaNegocio
+Imports Com.Alvozo.LogicaNegocio.Configuracion
+Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
+Imports Com.Alvozo.AccesoDatosImpl.audConfiguracionEmpresa
+Imports Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria
+Imports Com.Alvozo.AccesoDatosImpl
+Imports Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria
+Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
+
+' Helpers the job tests share. Rows with explicit ids use 100000 + job*1000 .. +999.
+Friend NotInheritable Class PlanAnualPruebas
+
+    ' The HTML the page's ReportViewer writes for the report.
+    Public Shared Function Renderizar(ByVal reporte As Telerik.Reporting.Report) As String
+        Dim visor As New Telerik.ReportViewer.WebForms.ReportViewer()
+        visor.Report = reporte
+        Dim texto As New IO.StringWriter()
+        visor.RenderControl(New System.Web.UI.HtmlTextWriter(texto))
+        Return texto.ToString()
+    End Function
+
+    ' The data rows the report wrote, each by its column names.
+    Public Shared Function Filas(ByVal html As String) As List(Of Dictionary(Of String, String))
+        Dim columnas = Text.RegularExpressions.Regex.Matches(html, "<tr class=""columnas"">(.*?)</tr>")
+        Dim nombres = Celdas(columnas(0).Groups(1).Value)
+        Return Text.RegularExpressions.Regex.Matches(html, "<tr class=""fila"">(.*?)</tr>").Cast(Of Text.RegularExpressions.Match)() _
+            .Select(Function(m) Celdas(m.Groups(1).Value).Select(Function(v, i) New With {.k = nombres(i), .v = v}).ToDictionary(Function(x) x.k, Function(x) x.v, StringComparer.OrdinalIgnoreCase)).ToList()
+    End Function
+
+    Private Shared Function Celdas(ByVal fila As String) As List(Of String)
+        Return Text.RegularExpressions.Regex.Matches(fila, "<t[hd]>(.*?)</t[hd]>").Cast(Of Text.RegularExpressions.Match)().Select(Function(c) Net.WebUtility.HtmlDecode(c.Groups(1).Value)).ToList()
+    End Function
+
+    Public Shared Function AnnoActual() As Integer
+        Return CInt(Bd.Valor("SELECT MAX(AnnoFiscal) FROM anofiscal WHERE Estado = 'A'"))
+    End Function
+
+End Class
+
+' Jobs J14 to J31: the tests go through the services and DAOs the pages call. They run one class at a time
+' (one collection): Mono 6.8 has crashed (SIGSEGV in mono_metadata_decode_blob_size) when they all start at once.
+Friend NotInheritable Class J14J31
+    Private Sub New()
+    End Sub
+
+    ' A typed DataSet with one row filled from pairs name, value (as the Editar pages fill row 0).
+    Public Shared Function ConFila(Of T As DataSet)(ByVal ds As T, ByVal ParamArray pares() As Object) As T
+        Dim tabla = ds.Tables(0)
+        Dim fila = tabla.NewRow()
+        For i As Integer = 0 To pares.Length - 1 Step 2
+            fila(CStr(pares(i))) = pares(i + 1)
+        Next
+        tabla.Rows.Add(fila)
+        Return ds
+    End Function
+
+    Public Shared Function Empresa() As IConfiguracionEmpresa
+        Return LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+    End Function
+
+    Public Shared Function ElementoSGR() As IConfiguracionElementoSGR
+        Return LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
+    End Function
+
+    ' The report as the page's viewer renders it (the Telerik stand-in writes one <tr class="fila"> per data row)
+    Public Shared Function Renderizar(ByVal reporte As Telerik.Reporting.Report) As String
+        Dim visor As New Telerik.ReportViewer.WebForms.ReportViewer()
+        visor.Report = reporte
+        Dim texto As New IO.StringWriter()
+        visor.RenderControl(New System.Web.UI.HtmlTextWriter(texto))
+        Return texto.ToString()
+    End Function
+
+    Public Shared Function FilasReporte(ByVal html As String) As List(Of String)
+        Return Text.RegularExpressions.Regex.Matches(html, "<tr class=""fila"">(.*?)</tr>").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value).ToList()
+    End Function
+
+    ' An internal plan of type b (jobs b+1 Tesoreria, b+2 Nomina, b+3 Compras) in the given year of company 1: factor b+101
+    ' weighs 60 and b+102 weighs 40, each half in two categories; Nomina answered 30+50 and 100 points, Tesoreria 30 and 0
+    Public Shared Sub MatrizInterna(ByVal b As Integer, ByVal anno As Integer)
+        Borrar("DELETE FROM RespuestaFactorRiesgoTrabajoAud WHERE idTrabajoAuditoria BETWEEN " & b & " AND " & (b + 999),
+               "DELETE FROM FactorRiesgoCategoriaInternas WHERE idTipoAuditoria = " & b,
+               "DELETE FROM FactorRiesgoTipoAuditoria WHERE idTipoAuditoria = " & b,
+               "DELETE FROM ModeloCategoria WHERE idModeloCategoria BETWEEN " & b & " AND " & (b + 999),
+               "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN " & b & " AND " & (b + 999),
+               "DELETE FROM TrabajoAuditoriaSeleccionado WHERE idTrabajoAuditoria BETWEEN " & b & " AND " & (b + 999),
+               "DELETE FROM TrabajoAuditoria WHERE idTrabajoAuditoria BETWEEN " & b & " AND " & (b + 999),
+               "DELETE FROM TipoAuditoria WHERE idTipoAuditoria = " & b,
+               "DELETE FROM FactorRiesgo WHERE idFactorRiesgo BETWEEN " & (b + 100) & " AND " & (b + 199))
+        Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, seguimiento) VALUES (@p0, 'Financiera ' || @p0, true)", b)
+        Dim nombres = {"Tesoreria", "Nomina", "Compras"}
+        For i As Integer = 1 To 3
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (@p0, 1, @p1, @p2)", b + i, b, nombres(i - 1) & " " & b)
+        Next
+        For i As Integer = 1 To 2
+            Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, idEmpresa, descripcionCategoria) VALUES (@p0, 1, @p1)", b + 200 + i, "Categoria " & (b + 200 + i))
+            Bd.Ejecutar("INSERT INTO ModeloCategoria (idModeloCategoria, idCategoriaRiesgo, idEmpresa, annoFiscal) VALUES (@p0, @p1, 1, @p2)", b + 300 + i, b + 200 + i, anno)
+            Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor) VALUES (@p0, 1, @p1)", b + 100 + i, "Factor " & (b + 100 + i))
+            Bd.Ejecutar("INSERT INTO FactorRiesgoTipoAuditoria (annoFiscal, idEmpresa, idFactorRiesgo, idTipoAuditoria, ponderacionFactor) VALUES (@p0, 1, @p1, @p2, @p3)", anno, b + 100 + i, b, If(i = 1, 60, 40))
+            For Each m In {b + 301, b + 302}
+                Bd.Ejecutar("INSERT INTO FactorRiesgoCategoriaInternas (annoFiscal, idEmpresa, idTipoAuditoria, idFactorRiesgo, idModelocategoria, pesoCategoriaFactor) VALUES (@p0, 1, @p1, @p2, @p3, 50)", anno, b, b + 100 + i, m)
+            Next
+        Next
+        For Each r In {New Integer() {2, 101, 30}, New Integer() {2, 101, 50}, New Integer() {2, 102, 100}, New Integer() {1, 101, 30}, New Integer() {1, 102, 0}}
+            Bd.Ejecutar("INSERT INTO RespuestaFactorRiesgoTrabajoAud (idTrabajoAuditoria, idFactorRiesgoProceso, idEmpresa, annoFiscal, idTipoAuditoria, pesoRespuestas) VALUES (@p0, @p1, 1, @p2, @p3, @p4)", b + r(0), b + r(1), anno, b, r(2))
+        Next
+    End Sub
+
+    Public Shared Sub Borrar(ByVal ParamArray sentencias() As String)
+        For Each s In sentencias
+            Bd.Ejecutar(s)
+        Next
+    End Sub
+
+End Class
+
+' Estudios de prueba de J32..J43: ids 100000 + trabajo*1000 en adelante.
+Friend Module EstudiosPrueba
+
+    Friend Function EtapaUno() As ISistemaGestionRiesgosEtapaUno
+        Return CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno), ISistemaGestionRiesgosEtapaUno)
+    End Function
+
+    ' Un estudio de la empresa 1 registrado como auditoría, con el id dado (borra antes lo que quedó de él).
+    Friend Sub Crear(ByVal idEstudio As Integer, ByVal idTipoEstudio As Integer, ByVal ParamArray tablas() As String)
+        For Each tabla In tablas.Concat({"INT_AuditoriaEstudio", "Estudio"})
+            Bd.Ejecutar("DELETE FROM " & tabla & " WHERE idEstudio = @p0", idEstudio)
+        Next
+        Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio, idTipoEstudio, fechaCreacion) VALUES (@p0, 1, @p1, @p2, getdate())", idEstudio, "Estudio " & idEstudio, idTipoEstudio)
+        Call New SistemaGestionRiesgos.DaoAuditoriaEstudio().InsertarAuditoriaEstudio(1, "C", idEstudio, "", "")
+    End Sub
+
+    ' El HTML que el visor de la página da para el reporte.
+    Friend Function Mostrar(ByVal reporte As Telerik.Reporting.Report) As String
+        Dim visor As New Telerik.ReportViewer.WebForms.ReportViewer With {.Report = reporte}
+        Dim texto As New IO.StringWriter()
+        visor.RenderControl(New Web.UI.HtmlTextWriter(texto))
+        Return texto.ToString()
+    End Function
+
+End Module
