@@ -102,7 +102,7 @@ Public Class PriorizacionEntidadparaplan
             If e.CommandName = "VER" Then
                 Dim index As Integer
                 index = e.CommandArgument
-                Response.Redirect("VerFactoresSegunNivelSegAndEmpresaAud.aspx?idEmpresa=" + Request("idEmpresa") + "&IdEmpresaAuditada=" & index & "&moduloplaneacion=" + Request("moduloplaneacion") + "&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idUsuario=" + Request("idUsuario"))
+                Response.Redirect("VerFactoresSegunNivelSegAndEmpresaAud.aspx?idEmpresa=" + Request("idEmpresa") + "&IdEmpresaAuditada=" & index & "&IdSector=" & drpSectores.SelectedValue & "&moduloplaneacion=" + Request("moduloplaneacion") + "&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idUsuario=" + Request("idUsuario"))
             End If
 
         Catch ex As ExceptionLogicaNegocio

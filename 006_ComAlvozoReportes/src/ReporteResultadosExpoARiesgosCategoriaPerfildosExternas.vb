@@ -101,8 +101,20 @@ Partial Public Class ReporteResultadosExpoARiesgosCategoriaPerfildosExternas
         Dim dao As New audDaoHistoricoExpoARiesgosFactor
         Dim ds As DataSet = dao.ConsultarPriorizacionporCategoriaExternas(CInt(IdCategoriaRiesgo), CInt(IdEmpresa), CInt(IdSector), CInt(AnnoFiscal))
 
-        Dim tabla As New DataTable("Table")
-        tabla.Merge(ds.Tables(0))
+        ' The query weighs the impacts of every entity of the auditor, whatever its sector, and gives
+        ' a weighting of 0: the rows are the sector's entities of the plan (the matrix's rows), ranked
+        ' again, each weighted by its share of their total in the category.
+        Dim delSector As DsEmpresa = New audDaoTrabajoCandidatoAud().ConsultarEmpresasAuditadasPorEntidadAndSectorPrioriza(CInt(IdSector), CInt(IdEmpresa), CInt(AnnoFiscal))
+        Dim tabla As DataTable = ds.Tables(0).Clone()
+        tabla.TableName = "Table"
+        For Each fila As DataRow In ds.Tables(0).Rows
+            If delSector.TblEmpresa.Select("idEmpresa = " & CInt(fila("idEmpresaAuditada"))).Length > 0 Then tabla.ImportRow(fila)
+        Next
+        Dim suma As Object = tabla.Compute("sum(total)", "")
+        For i As Integer = 0 To tabla.Rows.Count - 1
+            tabla.Rows(i)("ranking") = i + 1
+            If CDec(suma) <> 0 Then tabla.Rows(i)("ponderacion") = Math.Round(CDec(tabla.Rows(i)("total")) * 100 / CDec(suma), 2)
+        Next
         processingReport.DataMember = "Table"
         processingReport.DataSource = tabla
     End Sub
