@@ -528,9 +528,7 @@ Public Class audPlaneacionAuditoria
     'fin
     'Inicio
     Public Function ConsultarTiemposEstimadosAuditoriaProgramadaexternas(ByVal idTrabajoAudCandidato As Integer, ByVal annofiscal As Integer, ByVal idEmpresa As Integer) As Com.Alvozo.LogicaNegocio.DsTrabajoAudCandidato Implements LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria.ConsultarTiemposEstimadosAuditoriaProgramadaexternas
-        ' Calls the same manager method as ConsultarTiemposEstimadosAuditoriaProgramada with the
-        ' same arguments, so both return the same result.
-        Return audGestorTrabajoCandidatoAud.getInstance.ConsultarTiemposEstimadosAuditoriaProgramada(idTrabajoAudCandidato, annofiscal, idEmpresa)
+        Return audGestorTrabajoCandidatoAud.getInstance.ConsultarTiemposEstimadosAuditoriaProgramadaExternas(idTrabajoAudCandidato, annofiscal, idEmpresa)
     End Function
     'Fin
     Public Function ConsultarTiemposEstimadosAuditoriaProgramada(ByVal idTrabajoAudCandidato As Integer, ByVal annofiscal As Integer, ByVal idEmpresa As Integer) As Com.Alvozo.LogicaNegocio.DsTrabajoAudCandidato Implements LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria.ConsultarTiemposEstimadosAuditoriaProgramada
