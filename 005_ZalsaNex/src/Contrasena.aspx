@@ -1,8 +1,8 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.Contrasena" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
 <asp:Label ID="lblNomEmpresa" runat="server" Text="Nom empresa" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblDatos" runat="server" Text="Datos" />
 <asp:Login ID="lgnLogin" runat="server" DisplayRememberMe="false">
 <LayoutTemplate>

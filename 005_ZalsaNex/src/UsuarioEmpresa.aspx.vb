@@ -13,6 +13,7 @@ Public Class UsuarioEmpresa
         lblError.Visible = False
         lblExito.Visible = False
         If Not Page.IsPostBack Then
+            CargarCombos()
             If Not IsNothing(Request("IdPersona")) Then
                 Me.lblIdUsuario.Text = Request("IdPersona")
                 If Me.lblIdUsuario.Text <> "" Then

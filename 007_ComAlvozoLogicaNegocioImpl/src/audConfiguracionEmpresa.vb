@@ -5,7 +5,7 @@ Imports Com.Alvozo.LogicaNegocio.audConfiguracionEmpresa
 ''' Clase de Lógica de Negocio Implementada  para Configuración de Empresas
 ''' </summary>
 ''' <remarks></remarks>
-Public Class audConfiguracionEmpresa : Implements IaudConfiguracionEmpresa
+Public Class audConfiguracionEmpresa : Inherits ConfiguracionEmpresa : Implements IaudConfiguracionEmpresa
 
     ''' <summary>
     ''' Each method gets the matching shared manager through getInstance on every call and
