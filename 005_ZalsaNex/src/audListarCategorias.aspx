@@ -1,17 +1,25 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.audListarCategorias" %>
 <%@ Register Src="~/UCErroresLogicaNegocio.ascx" TagName="UCErroresLogicaNegocio" TagPrefix="uc1" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
 <asp:Label ID="lblNomEmpresa" runat="server" Text="Nom empresa" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblListadoCategoria" runat="server" Text="Listado categoria" />
 <uc1:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
-<asp:Label ID="lblCodigoNoValido" runat="server" Text="Codigo no valido" />
-<asp:Label ID="lblNoCategoria" runat="server" Text="No categoria" />
-<asp:GridView ID="gvListaCategoria" runat="server" AutoGenerateColumns="true" AllowPaging="true">
+<asp:Label ID="lblCodigoNoValido" runat="server" Visible="false" />
+<asp:Label ID="lblNoCategoria" runat="server" Visible="false" />
+<asp:GridView ID="gvListaCategoria" runat="server" AutoGenerateColumns="false" AllowPaging="true">
 <Columns>
-<asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkEliminar" runat="server" CommandName="ELIMINAR" Text="Eliminar" /></ItemTemplate></asp:TemplateField>
+<asp:BoundField DataField="idCategoriaRiesgo" HeaderText="Código" />
+<asp:BoundField DataField="descripcionCategoria" HeaderText="Categoría" />
+<asp:BoundField DataField="nombreModalidad" HeaderText="Modelo de riesgo" />
+<asp:TemplateField>
+<ItemTemplate>
+<asp:LinkButton ID="lnkEditar" runat="server" CommandName="EDITAR" CommandArgument='<%# Eval("idCategoriaRiesgo") %>' CausesValidation="false" Text="<%$ Resources:Idioma, lblEditar %>" />
+<asp:LinkButton ID="lnkEliminar" runat="server" CommandName="ELIMINAR" CommandArgument='<%# Eval("idCategoriaRiesgo") %>' CausesValidation="false" Text="<%$ Resources:Idioma, lblEliminar %>" />
+</ItemTemplate>
+</asp:TemplateField>
 </Columns>
 </asp:GridView>
 <asp:Label ID="lblBuscar" runat="server" Text="<%$ Resources:Idioma, lblBuscar %>" />
@@ -22,6 +30,6 @@
 <asp:Button ID="btnBuscar" runat="server" Text="<%$ Resources:Idioma, btnBuscar %>" />
 <asp:RequiredFieldValidator ID="rfvBusqueda" runat="server" ControlToValidate="txtCriterio" ErrorMessage="*" Display="Dynamic" />
 <asp:Label ID="lblBusqueda" runat="server" Text="Busqueda" />
-<asp:Button ID="btnAgregarCategoria" runat="server" Text="Agregar categoria" />
-<asp:Button ID="btnCargarDatos" runat="server" Text="<%$ Resources:Idioma, btnCargarDatos %>" />
+<asp:Button ID="btnAgregarCategoria" runat="server" Text="Agregar categoría" CausesValidation="false" />
+<asp:Button ID="btnCargarDatos" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" CausesValidation="false" />
 </asp:Content>
