@@ -1,5 +1,5 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.pesoFactorCategoriaExternas" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
 <telerik:ReportViewer ID="rvRespuestaFactor" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.pesosfactorCategoriaExternas, ComAlvozoReportes" />
-<asp:Label ID="lblNoInfo" runat="server" Text="No info" />
+<asp:Label ID="lblNoInfo" runat="server" Text="<%$ Resources:Idioma, lblNoExiste %>" Visible="false" />
 </asp:Content>
