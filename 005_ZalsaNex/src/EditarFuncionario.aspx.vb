@@ -169,7 +169,7 @@ Public Class EditarFuncionario
 
     End Sub
 
-    Protected Sub cargarCargo()
+    Protected Sub cargarCargo() Handles drpDepenedencia.SelectedIndexChanged
         Dim configuracionServicio As IConfiguracionEmpresa
         configuracionServicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
         Dim dsCargos As DsCargo

@@ -32,13 +32,13 @@ Namespace ConfiguracionEmpresa
 
         ''' <summary>
         ''' Only row 0 is saved: an IDMACROPROCESO of 0 (or null) inserts, any other updates.
-        ''' An IDTIPOMACRO of 0 is stored as NULL. Returns the macroprocess id.
+        ''' IDTIPOMACRO is stored as given (0 when the page gives no type). Returns the macroprocess id.
         ''' </summary>
         Public Function GuardarMacroproceso(ByVal macroproceso As DsMacroproceso, ByVal db As IDataBase) As Integer Implements Com.Alvozo.AccesoDatos.ConfiguracionEmpresa.IDaoMacroproceso.GuardarMacroproceso
             Dim fila As DsMacroproceso.TblMacroprocesoRow = macroproceso.TblMacroproceso(0)
             Dim params() As CmdParameter = New CmdParameter(6) {}
             params(0) = New CmdParameter("@IDEMPRESA", fila.IDEMPRESA)
-            If fila.IsIDTIPOMACRONull OrElse fila.IDTIPOMACRO = 0 Then
+            If fila.IsIDTIPOMACRONull Then
                 params(1) = New CmdParameter("@IDTIPOMACRO", DBNull.Value)
             Else
                 params(1) = New CmdParameter("@IDTIPOMACRO", fila.IDTIPOMACRO)
