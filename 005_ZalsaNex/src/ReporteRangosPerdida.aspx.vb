@@ -19,6 +19,6 @@ Public Class ReporteRangosPerdida
     End Sub
     Protected Sub btnVolver_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVolver.Click
         Dim idEmpresa As Integer = Request("IdEmpresa")
-        Response.Redirect("ListarRangosPerdida.aspx?IdEmpresa=" & idEmpresa & "&idUsuario=" & Request("idUsuario"))
+        Response.Redirect("ListarRangosPerdida.aspx?IdEmpresa=" & idEmpresa & "&idTipoImpacto=" & Request("idTipoImpacto") & "&idUsuario=" & Request("idUsuario"))
     End Sub
 End Class
