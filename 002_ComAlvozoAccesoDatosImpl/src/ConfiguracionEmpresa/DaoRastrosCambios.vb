@@ -12,19 +12,22 @@ Namespace ConfiguracionEmpresa
         End Function
 
         ''' <summary>
-        ''' The changes of the table in the company, oldest first, filtered by operation when one is
+        ''' The changes of the table (of every table when none is given) in the company, oldest first, filtered by operation when one is
         ''' given, by the date range (both days included) when opcionPorFecha is set and by the
         ''' users of idsUsuarios (ids separated by commas) when opcionPorUsuario is set. porEstudio
         ''' keeps the changes of the study idEstudio; otherwise only those outside any study.
         ''' </summary>
         Friend Function ConsultarCambios(ByVal parametrosConsultaCambios As DsConsultaCambios, ByVal porEstudio As Boolean) As DataSet
             Dim fila As DsConsultaCambios.TblConsultaCambiosRow = parametrosConsultaCambios.TblConsultaCambios(0)
-            Dim sql As String = "SELECT rc.fechaCambio, rc.tipoOperacion, (u.nombreUsuario + ' ' + u.apellidoUsuario) AS usuario, rc.idRegistro, " & _
+            Dim sql As String = "SELECT rc.nombreTabla, rc.fechaCambio, rc.tipoOperacion, (u.nombreUsuario + ' ' + u.apellidoUsuario) AS usuario, rc.idRegistro, " & _
                                 " rc.valoresAnteriores, rc.valoresNuevos FROM RastroCambios rc LEFT JOIN Usuario u ON u.idUsuario = rc.idUsuario " & _
-                                " WHERE rc.nombreTabla = @nombreTabla AND rc.idEmpresa = @idEmpresa "
+                                " WHERE rc.idEmpresa = @idEmpresa "
             Dim params As New List(Of CmdParameter)
-            params.Add(New CmdParameter("@nombreTabla", fila.nombreTabla))
             params.Add(New CmdParameter("@idEmpresa", fila.idEmpresa))
+            If Not fila.IsnombreTablaNull Then
+                sql = sql & " AND rc.nombreTabla = @nombreTabla "
+                params.Add(New CmdParameter("@nombreTabla", fila.nombreTabla))
+            End If
             If porEstudio Then
                 sql = sql & " AND rc.idEstudio = @idEstudio "
                 params.Add(New CmdParameter("@idEstudio", fila.idEstudio))
