@@ -44,12 +44,12 @@ Namespace ConfiguracionElementoSGR
 
         ''' <summary>
         ''' The compliance percentage ranges used to evaluate in the audit, with the existing
-        ''' protection and residual risk each one stands for.
+        ''' protection and residual risk each one stands for, and the colour of that residual risk level.
         ''' </summary>
         Public Function ParametroCriterioEvaluacionAuditoria() As DataSet
             Dim sql As String = "SELECT r.idRangoPorcentajeCumplimiento, r.DescripcionRangoPorcentajeCumplimiento, " & _
-                                " r.idProteccionExistente, dpe.texto AS descripcionPE, r.idRiesgoResidual, drr.texto AS descripcionRR " & _
-                                " FROM RangosPorcentajeCumplimientoPEyRR r " & _
+                                " r.idProteccionExistente, dpe.texto AS descripcionPE, r.idRiesgoResidual, drr.texto AS descripcionRR, nrr.colorNivel " & _
+                                " FROM RangosPorcentajeCumplimientoPEyRR r LEFT JOIN NivelRiesgo nrr ON nrr.idNivel = r.idNivelRiesgoRR " & _
                                 " LEFT JOIN DescripcionModificada dpe ON dpe.idDescripcion = r.idDescripcionPE " & _
                                 " LEFT JOIN DescripcionModificada drr ON drr.idDescripcion = r.idDescripcionRR " & _
                                 " ORDER BY r.idRangoPorcentajeCumplimiento"
