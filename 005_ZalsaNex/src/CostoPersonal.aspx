@@ -1,13 +1,20 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.CostoPersonal" %>
 <%@ Register Src="~/UCErroresLogicaNegocio.ascx" TagName="UCErroresLogicaNegocio" TagPrefix="uc1" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblNomEmpresa" runat="server" Text="Nom empresa" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
-<asp:Label ID="lblCostosdePersonal" runat="server" Text="Costosde personal" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblNomEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
+<asp:Label ID="lblCostosdePersonal" runat="server" Text="Costos de personal" />
 <uc1:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
-<asp:Label ID="lblNoEtapas" runat="server" Text="No etapas" />
-<asp:GridView ID="gvListaCostoPersonal" runat="server" AutoGenerateColumns="true" AllowPaging="true">
+<asp:Label ID="lblNoEtapas" runat="server" Visible="false" />
+<asp:GridView ID="gvListaCostoPersonal" runat="server" AutoGenerateColumns="false" AllowPaging="true">
+<Columns>
+<asp:BoundField DataField="idUsuario" HeaderText="Código" />
+<asp:BoundField DataField="auditor" HeaderText="Auditor" />
+<asp:BoundField DataField="horasauditor" HeaderText="Horas" DataFormatString="{0:##,##0.00}" />
+<asp:BoundField DataField="costohora" HeaderText="Costo hora" DataFormatString="{0:##,##0.00}" />
+<asp:BoundField DataField="valortotal" HeaderText="Valor total" DataFormatString="{0:##,##0.00}" />
+</Columns>
 </asp:GridView>
 <asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" />
 </asp:Content>

@@ -193,7 +193,7 @@ Partial Public Class asignarResponsabilidades
 
         Try
             'Consulta la responsabilidad del auditor a editar
-            Dim dsRespAudotorEditar As DataSet = daoAsignaEstudio.ConsultarListaAuditoresyResponsabilidadesporId(Request("idEmpresa"), Request("idEstudio"), Request("idUsuario"))
+            Dim dsRespAudotorEditar As DataSet = daoAsignaEstudio.ConsultarListaAuditoresyResponsabilidadesporId(Request("idEmpresa"), Request("idEstudio"), txtId.Text)
 
             'llamado al metodo para guardar en la tabla
             valor = daoAsignaEstudio.GuardarResponsabilidadAuditorPorCodigo(txtId.Text, Request("idEmpresa"), Request("idEstudio"), dsRespAudotorEditar.Tables(0).Rows(0)("idResponsabilidad"), txtPorcentaje.Text, txtCostoHora.Text)

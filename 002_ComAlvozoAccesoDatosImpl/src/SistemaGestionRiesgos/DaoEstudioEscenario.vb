@@ -746,7 +746,7 @@ Namespace SistemaGestionRiesgos
         ''' <summary>
         ''' The company's scenarios of the type, with seleccionado true and their idEstudioEscenario
         ''' for those already in the study (0 for the rest). A non-empty perteneceproceso keeps only
-        ''' the scenarios already in the study.
+        ''' the scenarios of the study's own process (Escenario.idEstudio), as type 4 has.
         ''' </summary>
         Public Function ConsultarEscenariosEstudios(ByVal idTipoEscenario As Integer, ByVal idEmpresa As Integer, ByVal idEstudio As Integer, ByVal perteneceproceso As String) As Com.Alvozo.LogicaNegocio.DsEstudioEscenario Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioEscenario.ConsultarEscenariosEstudios
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
@@ -756,7 +756,7 @@ Namespace SistemaGestionRiesgos
                 " FROM Escenario e LEFT JOIN EstudioEscenario ee ON ee.idEscenario = e.idEscenario AND ee.idEstudio = @idEstudio " & _
                 " WHERE e.idEmpresa = @idEmpresa AND e.idTipoEscenario = @idTipoEscenario "
             If perteneceproceso <> "" Then
-                sql = sql & " AND ee.idEstudioEscenario IS NOT NULL "
+                sql = sql & " AND e.idEstudio = @idEstudio "
             End If
             sql = sql & " ORDER BY e.idEscenario"
             Dim params() As CmdParameter = New CmdParameter(2) {}
