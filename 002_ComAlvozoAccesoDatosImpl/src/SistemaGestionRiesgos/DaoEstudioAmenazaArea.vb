@@ -49,7 +49,7 @@ Namespace SistemaGestionRiesgos
             " INNER JOIN RiesgoInherente ri ON ri.idRiesgo = ea.idRiesgoInherente "
 
         Private Const SelectTotalesArea As String = "SELECT ar.idEstudioArea, ar.idArea, ao.nombreArea, ea.idEmpresa, ar.idEstudio, " & _
-            " CAST(MAX(ri.valorRiesgoInherente) AS INT) AS RiesgoInherente, CAST(COUNT(DISTINCT ea.idEstudioAmenaza) AS INT) AS totalAmenazas " & _
+            " CAST(MAX(ri.valorRiesgoInherente) AS INT) AS RiesgoInherente, CAST(COUNT(DISTINCT ea.idEstudioAmenaza) AS INT) AS totalAmenazas " & DaoEstudioArea.SelectColorRiesgo & _
             FromAmenazaArea
 
         Private Function Consultar(ByVal sql As String, ByVal params() As CmdParameter) As DsEstudioAmenazaArea

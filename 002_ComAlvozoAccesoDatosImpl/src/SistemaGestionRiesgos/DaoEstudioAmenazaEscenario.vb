@@ -129,7 +129,7 @@ Namespace SistemaGestionRiesgos
             " INNER JOIN RiesgoInherente ri ON ri.idRiesgo = ea.idRiesgoInherente "
 
         Private Const SelectTotalesEscenario As String = "SELECT ee.idEstudioEscenario, ee.idEscenario, e.descripcionEscenario, ea.idEmpresa, ee.idEstudio, " & _
-            " CAST(MAX(ri.valorRiesgoInherente) AS INT) AS RiesgoInherente, CAST(COUNT(DISTINCT ea.idEstudioAmenaza) AS INT) AS TotalAmenazas " & _
+            " CAST(MAX(ri.valorRiesgoInherente) AS INT) AS RiesgoInherente, CAST(COUNT(DISTINCT ea.idEstudioAmenaza) AS INT) AS TotalAmenazas " & DaoEstudioArea.SelectColorRiesgo & _
             FromAmenazaEscenarioRiesgo
 
         Private Const AgruparEscenario As String = " GROUP BY ee.idEstudioEscenario, ee.idEscenario, e.descripcionEscenario, ea.idEmpresa, ee.idEstudio "

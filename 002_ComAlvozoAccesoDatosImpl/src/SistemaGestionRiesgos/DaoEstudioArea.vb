@@ -85,6 +85,12 @@ Namespace SistemaGestionRiesgos
             " INNER JOIN DescripcionModificada dm ON dm.idDescripcion = riem.idDescripcion " & _
             " WHERE em.idEmpresa = t.idEmpresa AND rim.valorRiesgoInherente = t.RiesgoInherente) "
 
+        ' The colour of the level of the highest inherent risk of a group of threats (the profile grids colour it).
+        Friend Const SelectColorRiesgo As String = ", (SELECT MAX(nr.colorNivel) FROM Empresa em " & _
+            " INNER JOIN RiesgoInherente rim ON rim.idMetodo = em.idMetodo " & _
+            " INNER JOIN NivelRiesgo nr ON nr.idNivel = rim.idNivel " & _
+            " WHERE em.idEmpresa = ea.idEmpresa AND rim.valorRiesgoInherente = MAX(ri.valorRiesgoInherente)) AS colorNivel "
+
         Private Function ConsultarAmenazas(ByVal sql As String, ByVal params() As CmdParameter) As DsEstudioAmenaza
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim amenazas As New DsEstudioAmenaza

@@ -105,7 +105,7 @@ Namespace SistemaGestionRiesgos
             " INNER JOIN RiesgoInherente ri ON ri.idRiesgo = ea.idRiesgoInherente "
 
         Private Const SelectTotalesCategoria As String = "SELECT ec.idEstudioCategoria, ec.idCategoriaRiesgo, cr.descripcionCategoria, ec.idEstudio, ea.idEmpresa, " & _
-            " CAST(MAX(ri.valorRiesgoInherente) AS INT) AS RInherente, CAST(COUNT(DISTINCT ea.idEstudioAmenaza) AS INT) AS TotalAmenazas " & _
+            " CAST(MAX(ri.valorRiesgoInherente) AS INT) AS RInherente, CAST(COUNT(DISTINCT ea.idEstudioAmenaza) AS INT) AS TotalAmenazas " & DaoEstudioArea.SelectColorRiesgo & _
             FromRiesgoAmenaza
 
         Private Const AgruparCategoria As String = " GROUP BY ec.idEstudioCategoria, ec.idCategoriaRiesgo, cr.descripcionCategoria, ec.idEstudio, ea.idEmpresa "
