@@ -1,38 +1,38 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.PerfilRIEscenarioNivelDos" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblIdEscenario" runat="server" />
-<asp:Label ID="lblIdNivelRojo" runat="server" />
-<asp:Label ID="lblIdNivelAmarillo" runat="server" />
-<asp:Label ID="lblIdNivelVerde" runat="server" />
-<asp:Label ID="lblIdEstudioAmenazaEscenario" runat="server" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblIdEscenario" runat="server" Visible="false" />
+<asp:Label ID="lblIdNivelRojo" runat="server" Visible="false" />
+<asp:Label ID="lblIdNivelAmarillo" runat="server" Visible="false" />
+<asp:Label ID="lblIdNivelVerde" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudioAmenazaEscenario" runat="server" Visible="false" />
 <asp:Label ID="lblEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
-<asp:Label ID="lblPerfilRIEscenario" runat="server" Text="Perfil RI escenario" />
+<asp:Label ID="lblNombreEstudio" runat="server" />
+<asp:Label ID="lblPerfilRIEscenario" runat="server" Text="Perfil de riesgo inherente por escenario" />
 <asp:Label ID="lblDatosEscenario" runat="server" Text="<%$ Resources:Idioma, lblDatosEscenario %>" />
-<asp:Label ID="lblNombreEscenario" runat="server" Text="Nombre escenario" />
-<asp:Label ID="lblEscenario" runat="server" Text="<%$ Resources:Idioma, lblEscenario %>" />
-<asp:Label ID="lblNuneroTotalAmenazas" runat="server" Text="Nunero total amenazas" />
-<asp:Label ID="lblAmenazas" runat="server" Text="<%$ Resources:Idioma, lblAmenazas %>" />
-<asp:Label ID="lblRiesgoCategoria" runat="server" Text="Riesgo categoria" />
-<asp:Label ID="lblRiesgoInherente" runat="server" Text="Riesgo inherente" />
-<asp:Label ID="lblSignificadoRiesgoInherente" runat="server" Text="Significado riesgo inherente" />
-<asp:Label ID="lblSignificadoRiesgo" runat="server" Text="Significado riesgo" />
+<asp:Label ID="lblNombreEscenario" runat="server" Text="Escenario:" />
+<asp:Label ID="lblEscenario" runat="server" />
+<asp:Label ID="lblNuneroTotalAmenazas" runat="server" Text="Número total de amenazas:" />
+<asp:Label ID="lblAmenazas" runat="server" />
+<asp:Label ID="lblRiesgoCategoria" runat="server" Text="Riesgo inherente:" />
+<asp:Label ID="lblRiesgoInherente" runat="server" />
+<asp:Label ID="lblSignificadoRiesgoInherente" runat="server" Text="<%$ Resources:Idioma, lblSignificadoRI %>" />
+<asp:Label ID="lblSignificadoRiesgo" runat="server" />
 <asp:Label ID="lblNivel1" runat="server" Text="Nivel" />
+<asp:LinkButton ID="lnkNivelMuyAlto" runat="server" Text="Muy alto" Visible="false" />
+<asp:Label ID="lblMuyAlto" runat="server" />
+<asp:Label ID="lblVerMA" runat="server" Text="<%$ Resources:Idioma, lblAmenazas %>" />
 <asp:Label ID="lblNivel2" runat="server" Text="Nivel" />
+<asp:LinkButton ID="lnkNivelAlto" runat="server" Text="<%$ Resources:Idioma, lblAlto %>" Visible="false" />
+<asp:Label ID="lblAlto" runat="server" />
+<asp:Label ID="lblVerA" runat="server" Text="<%$ Resources:Idioma, lblAmenazas %>" />
 <asp:Label ID="lblNivel3" runat="server" Text="Nivel" />
-<asp:Label ID="lblMuyAlto" runat="server" Text="Muy alto" />
-<asp:LinkButton ID="lnkNivelMuyAlto" runat="server" Text="Nivel muy alto" />
-<asp:Label ID="lblVerMA" runat="server" Text="Ver MA" />
-<asp:Label ID="lblAlto" runat="server" Text="<%$ Resources:Idioma, lblAlto %>" />
-<asp:LinkButton ID="lnkNivelAlto" runat="server" Text="Nivel alto" />
-<asp:Label ID="lblVerA" runat="server" Text="Ver a" />
-<asp:Label ID="lblAceptable" runat="server" Text="<%$ Resources:Idioma, lblAceptable %>" />
-<asp:LinkButton ID="lnkNivelAceptable" runat="server" Text="Nivel aceptable" />
-<asp:Label ID="lblVer" runat="server" Text="<%$ Resources:Idioma, lblVer %>" />
+<asp:LinkButton ID="lnkNivelAceptable" runat="server" Text="<%$ Resources:Idioma, lblAceptable %>" Visible="false" />
+<asp:Label ID="lblAceptable" runat="server" />
+<asp:Label ID="lblVer" runat="server" Text="<%$ Resources:Idioma, lblAmenazas %>" />
 <telerik:ReportViewer ID="rvReporteGraficaPerfileriesgoInherentePorEscenarioNivel2" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.ReporteGraficaPerfileriesgoInherentePorEscenarioNivel2, ComAlvozoReportes" />
 <asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" />
 </asp:Content>

@@ -20,7 +20,8 @@ Namespace SistemaGestionRiesgos
             " INNER JOIN DescripcionModificada di ON di.idDescripcion = ie.idDescripcion "
 
         Friend Const SelectAmenazaProbabilidadImpacto As String = "SELECT DISTINCT ea.idEstudioAmenaza, ea.idEstudio, ea.idEmpresa, a.idAmenaza, a.descripcionAmenaza, " & _
-            " d.texto AS descripcionProbabilidad, CAST(p.valorProbabilidad AS INT) AS valorProbabilidad, di.texto AS descripcionImpacto, CAST(i.valorImpacto AS INT) AS valorImpacto "
+            " d.texto AS descripcionProbabilidad, CAST(p.valorProbabilidad AS INT) AS valorProbabilidad, di.texto AS descripcionImpacto, CAST(i.valorImpacto AS INT) AS valorImpacto, " & _
+            " (SELECT CAST(ri.valorRiesgoInherente AS INT) FROM RiesgoInherente ri WHERE ri.idRiesgo = ea.idRiesgoInherente) AS riesgoInherente "
 
         Private Function ConsultarAmenazas(ByVal sql As String, ByVal params() As CmdParameter) As DsEstudioAmenaza
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
