@@ -4,59 +4,65 @@ Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria
 
 ' J44 Audit stage 5: findings and recommendations
+<Collection("Sitio")>
 Public Class J44_HallazgosYRecomendaciones
 
+    ' The audit's findings list opens a finding to document: its analysis, two recommendations (one
+    ' edited), and its validation, refused "with observations" until an observation is given. The
+    ' documented finding is then answered in the list, and the findings report shows it with its numbered
+    ' recommendations while the finding left undocumented stays out.
     <Fact>
-    Public Sub ElHallazgoAnalizadoValidadoYConRecomendacionesSaleEnElReporteConSusRecomendacionesNumeradas()
+    Public Sub ElHallazgoDocumentadoEnSusPestanasSaleRespondidoYEnElReporteConSusRecomendaciones()
         Const estudio As Integer = 144001
-        EtapasFinales.BorrarHallazgos(estudio)
-        EtapasFinales.NuevoEstudio(estudio, "Auditoria J44")
-        Dim dao As New audDaoHallazgos
-        ' saving the same threat, scenario and type again only changes the description
-        Assert.Equal(1, dao.GuardarHallazgoControlInterno(144001, estudio, 144001, "Claves compartidas", "C", "040405", 0, 0, 0, 1))
-        Assert.Equal(1, dao.GuardarHallazgoControlInterno(144001, estudio, 144001, "Claves compartidas entre usuarios", "C", "040405", 0, 0, 0, 1))
-        dao.GuardarHallazgoControlInterno(144002, estudio, 144001, "Sin copias de respaldo", "C", "040405", 0, 0, 0, 1)
-        dao.GuardarHallazgoControlInterno(144003, estudio, 144002, "Otro escenario", "C", "040405", 0, 0, 0, 1)
+        Etapas5y6.AuditoriaConHallazgos(144000)
+        Dim id = CInt(Bd.Valor("SELECT idHallazgo FROM HallazgosAuditoria WHERE idEstudio = @p0 AND idAmenaza = 144001", estudio))
+        Dim lista = Etapas5y6.Ruta("ListarHallazgosdeAuditoria.aspx", estudio, "04040503")
+        Dim b = New Navegador().Entrar().Abrir(lista).SinFalla()
+        Dim filas = b.Filas("gvListaHallazgosControlInterno").Skip(1).ToList()
+        Assert.Equal(2, filas.Count)
+        Dim fila = filas.FindIndex(Function(f) f(1) = "Pagos sin conciliar")
+        Assert.Equal(CStr(id), filas(fila)(0))
+        Dim agregar = filas(fila)(3)
+        b.Pulsar("lnkResponder", "", fila).SinFalla()
+        Assert.Contains("DocumentarHallazgos.aspx", b.Url.ToString())
+        Assert.Contains("idHallazgo=" & id, b.Url.ToString())
+        Assert.Contains("4 - Alto", b.Filas("gvListaAmenaza")(1))
 
-        Dim hallazgos = dao.ConsultarHallazgos("040405", estudio, "144001").Tables(0).Rows.Cast(Of DataRow)().ToList()
-        Assert.Equal(2, hallazgos.Count)
-        Assert.All(hallazgos, Sub(h) Assert.Equal("False", CStr(h("Respondido"))))
-        Dim id As Integer = CInt(hallazgos.First(Function(h) CInt(h("idAmenaza")) = 144001)("idHallazgo"))
-        Assert.Equal("Claves compartidas entre usuarios", CStr(hallazgos.First(Function(h) CInt(h("idHallazgo")) = id)("descripcionHallazgo")))
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"txtdetalleHallazgo", "Diez pagos duplicados en marzo"}, {"txtCausasHallazgo", "Sin conciliacion diaria"},
+                 {"txtDescripcionImpacto", "Perdida de fondos"}, {"drpCalificacionesImpacto", "1"}, {"txtEstandarComparacion", "Manual de tesoreria"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
 
-        Assert.Equal(1, dao.GuardarAnalisisdeHallazgoControlInterno("Sin politica de claves", 1, "Acceso indebido", "", "ISO 27001", "1", Today, id, "Detalle del hallazgo"))
-        Dim datos = dao.ConsultarDatosHallazgos("040405", estudio, CStr(id)).Tables(0).Rows(0)
-        Assert.Equal("True", CStr(datos("Respondido")))
-        Assert.Equal(0, CInt(datos("idEstandarComparacion")))
-        Assert.Equal("E", CStr(datos("Estado")))
+        b.Enviar(objetivo:="MenuPestanas", argumento:="2").SinFalla()
+        For Each r In {({"Conciliar a diario", "Conciliar los pagos cada dia", "1"}), ({"Doble revision", "Revisar cada pago", "2"})}
+            b.Enviar(New Dictionary(Of String, String) From {{"txtRecomendacion", r(0)}, {"txtDetalleRecomendacion", r(1)}, {"drpPrioridadRecomendacion", r(2)}}, "btnGuardarRecomendacion").SinFalla()
+        Next
+        b.Pulsar("lnkEditar", "", 1).SinFalla()
+        Assert.Equal("Doble revision", b.Campos()("ctl00$ContenidoPrincipal$txtRecomendacion"))
+        b.Enviar(New Dictionary(Of String, String) From {{"txtDetalleRecomendacion", "Revisar cada pago antes de enviarlo"}}, "btnGuardarRecomendacion").SinFalla()
+        Dim recomendaciones = b.Filas("gvListaRecomendaciones").Skip(1).ToList()
+        Assert.Equal(2, recomendaciones.Count)
+        Assert.Equal({"Doble revision", "Revisar cada pago antes de enviarlo", "Media"}, recomendaciones(1).Take(3))
 
-        Dim recomendaciones As New audDaoRecomendacionesHallazgos
-        recomendaciones.GuardarRecomendacionHallazgoAuditoria(0, id, "Politica", "Definir la politica de claves", 1, 1, 1)
-        recomendaciones.GuardarRecomendacionHallazgoAuditoria(0, id, "Capacitar", "Capacitar", 2, 1, 1)
-        Dim lista = recomendaciones.ConsultarrecomendacionesHallazgos(CStr(id)).Tables(0)
-        Assert.Equal(2, lista.Rows.Count)
-        Dim idCapacitar As Integer = CInt(lista.Select("descripcion = 'Capacitar'")(0)("idRecomendacion"))
-        ' editing keeps the same recommendation
-        recomendaciones.GuardarRecomendacionHallazgoAuditoria(idCapacitar, id, "Capacitar", "Capacitar a los usuarios", 2, 1, 1)
-        Assert.Equal("Media", CStr(recomendaciones.ConsultarrecomendacionesHallazgos(CStr(id), CStr(idCapacitar)).Tables(0).Rows(0)("descripcionprioridad")))
+        ' "accepted with observations" needs an observation
+        b.Enviar(objetivo:="MenuPestanas", argumento:="4").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"rbResultadosValidacion", "ACO"}}, "btnGuardarvalidacion").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblObservacion"))
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT count(*) FROM ValidacionHallazgoAuditoria WHERE idHallazgo = @p0", id)))
+        b.Enviar(New Dictionary(Of String, String) From {{"txtobservaciones", "Conciliacion semanal aceptada"}}, "btnGuardarvalidacion").SinFalla()
+        Assert.Contains("lblExitoValidacion", b.Html)
 
-        Dim reporte = Sub(r As Com.Alvozo.Reportes.Hallazgos)
-                          r.IdEmpresa = 1 : r.IdEstudio = estudio : r.IdEtapa = "040405"
-                      End Sub
-        Dim sinValidar As New Com.Alvozo.Reportes.Hallazgos()
-        reporte(sinValidar)
-        Assert.DoesNotContain("Claves compartidas entre usuarios", EtapasFinales.Renderizar(sinValidar))
-
-        Assert.Equal(1, New audDaoValidacionHallazgo().GuardarValidacionHallazgoAuditoria(id, Today, "1", "Aceptado", 0, 0))
-        Dim validado As New Com.Alvozo.Reportes.Hallazgos()
-        reporte(validado)
-        Dim html = EtapasFinales.Renderizar(validado)
-        Assert.Contains("Claves compartidas entre usuarios", html)
-        Assert.Contains("1) Definir la politica de claves" & vbCrLf & "2) Capacitar a los usuarios", html)
-        Assert.DoesNotContain("Sin copias de respaldo", html)
-
-        recomendaciones.EliminarRecomendacion(idCapacitar)
-        Assert.Equal(1, recomendaciones.ConsultarrecomendacionesHallazgos(CStr(id)).Tables(0).Rows.Count)
+        ' answered now: the list offers to edit it
+        b.Abrir(lista).SinFalla()
+        filas = b.Filas("gvListaHallazgosControlInterno").Skip(1).ToList()
+        Assert.NotEqual(agregar, filas.Single(Function(f) f(1) = "Pagos sin conciliar")(3))
+        Assert.Equal(agregar, filas.Single(Function(f) f(1) = "Transferencias sin doble firma")(3))
+        b.Enviar(New Dictionary(Of String, String) From {{"drpReportes", "2"}}, "btnReporte").SinFalla()
+        Assert.Contains("Reportes/audEtapa5/Hallazgos.aspx", b.Url.ToString())
+        Dim reporte = b.Texto()
+        Assert.Contains("Pagos sin conciliar", reporte)
+        Assert.Contains("1) Conciliar los pagos cada dia 2) Revisar cada pago antes de enviarlo", reporte)
+        Assert.DoesNotContain("Transferencias sin doble firma", reporte)
     End Sub
 
 End Class
@@ -284,6 +290,61 @@ Public Class J49_ResultadosPruebasCumplimiento
         Assert.Equal("verde", filas(149002)("ColorProteccion"))
         Assert.Equal(90D, CDec(filas(149002)("porcentajecumplimiento")))
         Assert.Equal("149001 - Fraude interno", filas(149002)("descripcionLista"))
+    End Sub
+
+End Class
+
+' Audits of J44-J49 worked through their pages: an audit of company 1 whose earlier stages are done.
+Friend NotInheritable Class Etapas5y6
+
+    ''' <summary>The path of a stage page of the audit, with the query its menu link carries.</summary>
+    Public Shared Function Ruta(ByVal pagina As String, ByVal idEstudio As Integer, ByVal idMenu As String, Optional ByVal mas As String = "") As String
+        Return "/" & pagina & "?idEmpresa=1&idUsuario=1&idEstudio=" & idEstudio & "&id=" & idMenu & mas
+    End Function
+
+    ''' <summary>The text of a message label of the page, "" if it shows none.</summary>
+    Public Shared Function Mensaje(ByVal b As Navegador, ByVal id As String) As String
+        Return Regex.Match(b.Html, "<span id=""[^""]*_" & id & """[^>]*>(.*?)</span>", RegexOptions.Singleline).Groups(1).Value.Trim()
+    End Function
+
+    ''' <summary>The audit as ListarAuditoriasE1 lists it (stages 5 to 7 pending), its menu done up to the given option.</summary>
+    Public Shared Sub NuevaAuditoria(ByVal idEstudio As Integer, ByVal hasta As String)
+        Bd.Ejecutar("DELETE FROM MenuEstados WHERE idEstudio = @p0", idEstudio)
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI' WHERE idEstudio = @p0", idEstudio)
+        Dim menu As New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao
+        menu.ActualizarEstados(1, idEstudio, "I", "0404", "04049")
+        menu.ActualizarEstados(1, idEstudio, "T", "0404", hasta)
+    End Sub
+
+    ''' <summary>
+    ''' An audit (base + 1) at stage 5 with two control findings in scenario base + 1 "Pagos": threat base + 1
+    ''' "Pagos duplicados" (risk 4, protection 2) found "Pagos sin conciliar", threat base + 2 found
+    ''' "Transferencias sin doble firma". Area, post and official base + 1 ("Tesorero", "Marta Diaz") validate.
+    ''' </summary>
+    Public Shared Sub AuditoriaConHallazgos(ByVal baseId As Integer)
+        Dim estudio As Integer = baseId + 1
+        EtapasFinales.BorrarHallazgos(estudio)
+        EtapasFinales.BorrarRango(baseId, "EstudioAmenazaArea", "idEstudioAmenazaArea", "EstudioAmenazaEscenario", "idEstudioAmenazaEscenario",
+                                  "EstudioAmenaza", "idEstudioAmenaza", "EstudioEscenario", "idEstudioEscenario", "EstudioArea", "idEstudioArea",
+                                  "Amenaza", "idAmenaza", "Escenario", "idEscenario", "Funcionario", "idFuncionario", "Cargo", "idCargo", "AreaOrganizacional", "idArea")
+        EtapasFinales.NuevoEstudio(estudio, "Auditoria " & baseId)
+        NuevaAuditoria(estudio, "04040502")
+        Bd.Ejecutar("INSERT INTO prioridadimpacto (descripcion) SELECT 'Alto' WHERE NOT EXISTS (SELECT 1 FROM prioridadimpacto)")
+        Dim id As Integer = baseId + 1
+        Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (@p0, 'Tesoreria', 1)", id)
+        Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (@p0, @p0, @p1)", id, estudio)
+        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (@p0, 'Tesorero', @p0, 1)", id)
+        Bd.Ejecutar("INSERT INTO Funcionario (idFuncionario, nombreFuncionario, idCargo, idEmpresa) VALUES (@p0, 'Marta Diaz', @p0, 1)", id)
+        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, 'Pagos', 1)", id)
+        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, @p1)", id, estudio)
+        Dim hallazgos As New audDaoHallazgos
+        For Each a In {({id, "Pagos duplicados", 4, 2, "Pagos sin conciliar"}), ({id + 1, "Fraude en transferencias", 5, 3, "Transferencias sin doble firma"})}
+            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a(0), a(1))
+            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idAmenaza, idEstudio, idEmpresa, seleccion, idRiesgoInherente, idProteccionEmpresa) VALUES (@p0, @p0, @p1, 1, TRUE, @p2, @p3)", a(0), estudio, a(2), a(3))
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (@p0, @p0, @p1, @p2)", a(0), id, a(3))
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0, @p1)", a(0), id)
+            hallazgos.GuardarHallazgoControlInterno(CInt(a(0)), estudio, id, CStr(a(4)), "CI", "040405", CInt(a(0)), CInt(a(0)), id, 1)
+        Next
     End Sub
 
 End Class
