@@ -68,44 +68,42 @@ Public Class J44_HallazgosYRecomendaciones
 End Class
 
 ' J45 Audit stage 5: consolidated protection (PE/SAPE) and control-objective coverage reports
+<Collection("Sitio")>
 Public Class J45_ConsolidadoProteccionExistente
 
+    ' The scenarios' consolidated page averages the risk and protection of each scenario's threats and
+    ' lists its findings; the auditor's opinion saved there goes into the scenarios' report.
+    ' The distribution of controls shows each scenario's objectives and the controls that serve them.
     <Fact>
-    Public Sub ElConsolidadoPorEscenarioPromediaRiesgoYProteccionDeSusAmenazasYListaSusHallazgos()
+    Public Sub ElConsolidadoPorEscenarioGuardaLaOpinionYLaDistribucionMuestraLosControlesDeCadaObjetivo()
         Const estudio As Integer = 145001
-        EtapasFinales.BorrarHallazgos(estudio)
-        EtapasFinales.BorrarRango(145000, "EstudioAmenazaEscenario", "idEstudioAmenazaEscenario", "EstudioAmenaza", "idEstudioAmenaza",
-                                  "EstudioEscenario", "idEstudioEscenario", "Amenaza", "idAmenaza", "Escenario", "idEscenario")
-        EtapasFinales.NuevoEstudio(estudio, "Auditoria J45")
-        For Each e In {145001, 145002}
-            Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, @p1, 1)", e, "Escenario " & e)
-            Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, @p1)", e, estudio)
-        Next
-        ' scenario 145001: risks 4 and 5, protections 2 and 3 -> averages 4.5 and 2.5, rounded to 5 and 3
-        ' scenario 145002: risk 2, protection 4
-        For Each a In {({145001, 145001, 4, 2}), ({145002, 145001, 5, 3}), ({145003, 145002, 2, 4})}
-            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a(0), "Amenaza " & a(0))
-            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idAmenaza, idEstudio, idEmpresa, seleccion, idRiesgoInherente) VALUES (@p0, @p0, @p1, 1, TRUE, @p2)", a(0), estudio, a(2))
-            Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (@p0, @p0, @p1, @p2)", a(0), a(1), a(3))
-        Next
-        Dim hallazgos As New audDaoHallazgos
-        hallazgos.GuardarHallazgoControlInterno(145001, estudio, 145001, "Sin monitoreo", "C", "040405", 145001, 145001, 145001, 1)
-        Dim idHallazgo = CInt(Bd.Valor("SELECT idHallazgo FROM HallazgosAuditoria WHERE idEstudio = @p0", estudio))
+        Etapas5y6.AuditoriaConHallazgos(145000)
+        Etapas5y6.ObjetivosYControles(145000)
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("ConsolidadoSAPEporEscenario.aspx", estudio, "0404050401")).SinFalla()
+        Dim filas = b.Filas("gvListaEscenarios")
+        Assert.Equal(4, filas.Count)
+        ' Pagos: risks 4 and 5, protections 2 and 3 average to 5 and 3; Cobros: risk 2, protection 4
+        Dim pagos = filas.Single(Function(f) f(1) = "Pagos")
+        Assert.Equal({"5", "3", "3", "3 - Medio"}, {pagos(2), pagos(5), pagos(7), pagos(8)})
+        Assert.Equal(2, pagos(4).Split("-"c).Length)
+        Dim cobros = filas.Single(Function(f) f(1) = "Cobros")
+        Assert.Equal({"2", "", "4", "2"}, {cobros(2), cobros(4), cobros(5), cobros(7)})
 
-        Dim reporte As New Com.Alvozo.Reportes.ReporteConsolidadoPEporEscenario()
-        reporte.IdEmpresa = 1
-        reporte.IdEstudio = estudio
-        Dim filas = EtapasFinales.Filas(EtapasFinales.Renderizar(reporte)).ToDictionary(Function(f) CInt(f("idEscenario")))
-        Assert.Equal(2, filas.Count)
-        Assert.Equal("5", filas(145001)("valorRiesgoInherente"))
-        Assert.Equal("3", filas(145001)("valorProteccion"))
-        Assert.Equal("3", filas(145001)("valorriesgoresidual"))
-        Assert.Equal("5-Muy alto", filas(145001)("RiesgoInherente"))
-        Assert.Equal("Aceptable", filas(145001)("proteccionExistente"))
-        Assert.Equal(vbCrLf & "1) " & idHallazgo & "- Sin monitoreo", filas(145001)("Hallazgo"))
-        Assert.Equal("2", filas(145002)("valorriesgoresidual"))
-        Assert.Equal("verde", filas(145002)("colorNivel"))
-        Assert.Equal(EtapasFinales.Idioma("NoHallazgosparaEscenarios"), filas(145002)("Hallazgo"))
+        b.Enviar(New Dictionary(Of String, String) From {{"txtopinionAuditor", "Riesgo residual medio en pagos"}}, "btnguardarOpinionAuditor").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnReporte").SinFalla()
+        Assert.Contains("ReporteConsolidadoPEporEscenario.aspx", b.Url.ToString())
+        Assert.Contains("Riesgo residual medio en pagos", b.Texto())
+        Assert.Contains("1) ", b.Texto())
+
+        b.Abrir(Etapas5y6.Ruta("DistribucionDeControlesEnObjetivos.aspx", estudio, "0404050404")).SinFalla()
+        Assert.Equal("Pagos autorizados", b.Filas("gvListaobjetivos")(1)(2))
+        Assert.Equal({"145001", "145002"}, b.Filas("gvListaControles").Skip(1).Select(Function(f) f(1)))
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaControles$ctl03$chkControl", "on"}}, objetivo:="gvListaControles$ctl03$chkControl").SinFalla()
+        Assert.Equal("Doble firma", b.Campos()("ctl00$ContenidoPrincipal$txtDescripcionControl").Trim())
+        b.Enviar(New Dictionary(Of String, String) From {{"drpEscenarios", "145002"}}, objetivo:="drpEscenarios").SinFalla()
+        Assert.Equal("Cobro oportuno", b.Filas("gvListaobjetivos")(1)(2))
+        Assert.Empty(b.Filas("gvListaControles"))
     End Sub
 
 End Class
@@ -345,6 +343,36 @@ Friend NotInheritable Class Etapas5y6
             Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0, @p1)", a(0), id)
             hallazgos.GuardarHallazgoControlInterno(CInt(a(0)), estudio, id, CStr(a(4)), "CI", "040405", CInt(a(0)), CInt(a(0)), id, 1)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Adds to AuditoriaConHallazgos a second scenario base + 2 "Cobros" with threat base + 3 (risk 2,
+    ''' protection 4), and one control objective per scenario: "Pagos autorizados", served by the controls
+    ''' of both threats of Pagos ("Conciliacion bancaria", "Doble firma"), and "Cobro oportuno", with none.
+    ''' </summary>
+    Public Shared Sub ObjetivosYControles(ByVal baseId As Integer)
+        Dim estudio As Integer = baseId + 1, id As Integer = baseId + 1
+        Bd.Ejecutar("DELETE FROM EstudioAmenazaObjetivo WHERE idEstudioAmenazaEscenario BETWEEN @p0 AND @p1", baseId, baseId + 999)
+        Bd.Ejecutar("DELETE FROM OpinionAuditorControlInterno WHERE idEstudio = @p0", estudio)
+        EtapasFinales.BorrarRango(baseId, "EscenarioObjetivoEstudio", "idEscenarioObjetivoEstudio", "EscenarioObjetivo", "idEscenarioObjetivo", "ObjetivoControl", "idObjetivo",
+                                  "EstudioEscenarioAmenazaControl", "idControl", "Control", "idControl")
+        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, 'Cobros', 1)", id + 1)
+        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, @p1)", id + 1, estudio)
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, 'Cartera sin gestion', 1)", id + 2)
+        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idAmenaza, idEstudio, idEmpresa, seleccion, idRiesgoInherente, idProteccionEmpresa) VALUES (@p0, @p0, @p1, 1, TRUE, 2, 4)", id + 2, estudio)
+        Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (@p0, @p0, @p1, 4)", id + 2, id + 1)
+        Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0, @p1)", id + 2, id)
+        For Each o In {({id, "Pagos autorizados"}), ({id + 1, "Cobro oportuno"})}
+            Bd.Ejecutar("INSERT INTO ObjetivoControl (idObjetivo, descripcionObjetivo, idEmpresa) VALUES (@p0, @p1, 1)", o(0), o(1))
+            Bd.Ejecutar("INSERT INTO EscenarioObjetivo (idEscenarioObjetivo, idEscenario, idObjetivo) VALUES (@p0, @p0, @p0)", o(0))
+            Bd.Ejecutar("INSERT INTO EscenarioObjetivoEstudio (idEscenarioObjetivoEstudio, idEscenarioObjetivo, idEstudioEscenario) VALUES (@p0, @p0, @p0)", o(0))
+        Next
+        For Each c In {({id, "Conciliacion bancaria"}), ({id + 1, "Doble firma"})}
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaObjetivo (idEscenarioObjetivoEstudio, idEstudioAmenazaEscenario) VALUES (@p0, @p1)", id, c(0))
+            Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (@p0, @p1, '', 1, 1, 1)", c(0), c(1))
+            Bd.Ejecutar("INSERT INTO EstudioEscenarioAmenazaControl (idControl, idEstudioAmenazaEscenario) VALUES (@p0, @p0)", c(0))
+        Next
+        Bd.Ejecutar("INSERT INTO EstudioAmenazaObjetivo (idEscenarioObjetivoEstudio, idEstudioAmenazaEscenario) VALUES (@p0, @p1)", id + 1, id + 2)
     End Sub
 
 End Class

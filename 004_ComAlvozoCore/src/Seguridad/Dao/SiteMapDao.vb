@@ -136,7 +136,7 @@ Public Class SiteMapDao
                             " INNER JOIN Perfil ON PaginaPerfil.idPerfil = Perfil.idPerfil" & _
                             " INNER JOIN UsuarioEstudio ON UsuarioEstudio.idPerfil = Perfil.idPerfil" & _
                             " WHERE UsuarioEstudio.idUsuario = @idUsuario" & _
-                            " AND UsuarioEstudio.idEmpresa = @idEmpresa )) "
+                            " AND UsuarioEstudio.idEmpresa = @idEmpresa )) ORDER BY Menu.idMenu "
 
         Dim ds As New DataSet
         Dim parameters(4) As CmdParameter
