@@ -35,7 +35,8 @@ Friend NotInheritable Class PlanAnualPruebas
     End Function
 
     Public Shared Function AnnoActual() As Integer
-        Return CInt(Bd.Valor("SELECT MAX(AnnoFiscal) FROM anofiscal WHERE Estado = 'A'"))
+        ' the seed's year, the one that holds today (MenuPlaneaciones rewrites every year's Estado when it opens)
+        Return CInt(Bd.Valor("SELECT MAX(AnnoFiscal) FROM anofiscal WHERE @p0 BETWEEN FechaInicio AND FechaFin", Date.Now))
     End Function
 
 End Class
