@@ -108,7 +108,7 @@ Partial Public Class FactorPonderacionCategoriaTotal
         Dim servicio As IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
         Dim planeacionAuditoria As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim daoModeloRiesGo As New audDaoModeloRiesgo
-        Dim dsCategoriasRiesgos As DsCategoriaRiesgo = daoModeloRiesGo.ConsultarCategoriasAsociadasAModeloDeRiesgoPlaneacion(Request("idEmpresa"), Request("periodoFiscal"), Request("moduloplaneacion"), "")
+        Dim dsCategoriasRiesgos As DsCategoriaRiesgo = daoModeloRiesGo.ConsultarCategoriasAsociadasAModeloDeRiesgoPlaneacionInterna(Request("idEmpresa"), Request("periodoFiscal"), Request("moduloplaneacion"))
         Dim dsFactorRiesgo As DsFactorRiesgoProcesoAuditado = planeacionAuditoria.ConsultarFactoresRiesgoporTipoAuditoriaInterna(idEmpresa, Request("idTipoAuditoria"), CInt(Request("idEmpresa")), CInt(Request("periodoFiscal")))
         Dim nombreColumna As String
         numeroFilas = dsFactorRiesgo.TblFactorRiesgoProceso.Count + 1
