@@ -101,6 +101,7 @@ Public Class J02_Empresas
 End Class
 
 ' J03 Seguridad: usuarios, perfiles por empresa, cambio de contraseña
+<Collection("Sitio")>
 Public Class J03_Usuarios
 
     Private Shared ReadOnly Servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
@@ -120,30 +121,42 @@ Public Class J03_Usuarios
         Return ds
     End Function
 
+    ' Two users are entered through EditarUsuario (a repeated cedula is refused), listed by ListarUsuarios,
+    ' and one of them gets another company with another profile through UsuarioEmpresa.
     <Fact>
-    Public Sub UnUsuarioNuevoGuardaSuClaveCifradaSusEmpresasYNoRepiteLogin()
+    Public Sub LosUsuariosSeCreanDesdeSuPaginaSinRepetirCedulaYRecibenOtraEmpresa()
         Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario IN (SELECT idUsuario FROM Usuario WHERE login LIKE 'j03%')")
         Bd.Ejecutar("DELETE FROM Usuario WHERE login LIKE 'j03%'")
         Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresa = 103001")
-        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idRelacionada, pertenecePlan) VALUES (103001, 'Filial J03', 1, false)")
+        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (103001, 'Filial J03', false)")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/ListarUsuarios.aspx?idEmpresa=1&idUsuario=1&id=040101").SinFalla()
+        b.Enviar(boton:="btnAgregarUsuario").SinFalla()
+        Dim principal = Paginas.Ctl(Paginas.FilaCon(b, "gvEmpresaAsignada", "Empresa principal"))
+        Dim nuevo = Function(login As String, cedula As String)
+                        b.Abrir("/EditarUsuario.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+                        Return b.Enviar(New Dictionary(Of String, String) From {{"txtLogin", login}, {"txtNombreUsuario", "Ana"}, {"txtApellidoUsuario", "Prueba"},
+                                        {"txtCedula", cedula}, {"txtPassword", "clave1"}, {"txtRepitaPassword", "clave1"}, {"drpPerfil", "3"},
+                                        {"gvEmpresaAsignada$" & principal & "$chkEmpresa", "on"}}, "btnAceptar").SinFalla()
+                    End Function
+        Assert.Contains("lblExito", nuevo("j03ana", "J03-1").Html)
+        Assert.Contains("lblExito", nuevo("j03pedro", "J03-2").Html)
+        Assert.DoesNotContain("lblExito", nuevo("j03otro", "J03-1").Html)
+        Assert.Contains("Usuario repetido", b.Texto())
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM Usuario WHERE login LIKE 'j03%'")))
 
-        Dim id = Servicio.GuardarUsuario(Usuario(0, "j03ana", "clave1", 1, 103001), 1)
-        Dim guardado = New DaoUsuario().ConsultarUsuarioPoridUsuario(id).TblUsuario(0)
-        Assert.NotEqual("clave1", guardado.password)
-        Assert.True(guardado.debeCambiarPassword)
-        Assert.InRange((Date.Now - guardado.fechaUltimoCambioPassword).TotalDays, 29.9, 30.1)
-        ' the companies the user sees: the linked one is 'S', the other (no licence, no relation) 'E'
-        Dim relacion = New DaoEmpresa().EmpresaRelacionada(id).Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("idEmpresa")), Function(r) CStr(r("Relacion")))
-        Assert.Equal("S", relacion(103001))
-        Assert.Equal(2, relacion.Count)
-
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() Servicio.GuardarUsuario(Usuario(0, "J03ANA", "otra2", 1), 1))
-
-        ' saved again with no password and one company unticked: the password stays, the link goes
-        Servicio.GuardarUsuario(Usuario(id, "j03ana", "", 1), 1)
-        Assert.Equal(guardado.password, New DaoUsuario().ConsultarUsuarioPoridUsuario(id).TblUsuario(0).password)
-        Assert.Equal(0, New DaoUsuario().ConsultarUsuarioEstudio(CStr(id), "103001").Tables(0).Rows.Count)
-        Assert.Equal(1, New DaoUsuario().ConsultarUsuarioEstudio(CStr(id), "1").Tables(0).Rows.Count)
+        b.Abrir("/ListarUsuarios.aspx?idEmpresa=1&idUsuario=1&id=040101").SinFalla()
+        Assert.True(Paginas.FilaCon(b, "gvListaUsuario", "j03pedro") >= 0)
+        b.Pulsar("lnkEditar", "", Paginas.FilaCon(b, "gvListaUsuario", "j03ana")).SinFalla()
+        Assert.Equal("J03-1", b.Campos()("ctl00$ContenidoPrincipal$txtCedula"))
+        b.Enviar(boton:="btnAsignarEmpresa").SinFalla()
+        Assert.Contains("UsuarioEmpresa.aspx", b.Url.ToString())
+        Assert.Contains("Empresa principal", b.Filas("gvListaEmpresa").SelectMany(Function(f) f))
+        b.Enviar(boton:="btnAsignar").SinFalla()
+        Assert.Contains(b.Opciones("drpEmpresa"), Function(o) o.Item1 = "103001")
+        b.Enviar(New Dictionary(Of String, String) From {{"drpEmpresa", "103001"}, {"drpPerfil", "6"}}, "btnGuarda").SinFalla()
+        Assert.Contains("Filial J03", b.Filas("gvListaEmpresa").SelectMany(Function(f) f))
+        Assert.Equal(6, CInt(Bd.Valor("SELECT ue.idPerfil FROM UsuarioEstudio ue JOIN Usuario u ON u.idUsuario = ue.idUsuario WHERE u.login = 'j03ana' AND ue.idEmpresa = 103001")))
     End Sub
 
     ' Contrasena: a user who changes his own password gets it dated now; an administrator who
@@ -168,88 +181,65 @@ Public Class J03_Usuarios
 End Class
 
 ' J04 Menús de planeación, años fiscales, estado de las auditorías planeadas
+<Collection("Sitio")>
 Public Class J04_AnnosFiscales
 
+    ' Two fiscal years (far in the past, so the year the page proposes next stays the same) are added
+    ' through ListarAnnoFiscales, a start date out of its year is refused, and one year is edited.
     <Fact>
-    Public Sub LosAnnosFiscalesSeGuardanYTomanElEstadoDeSusTrabajos()
-        ' years far in the past, so the next fiscal year the page proposes stays the same
-        Bd.Ejecutar("DELETE FROM TrabajoAuditoriaSeleccionado WHERE idEmpresa = 104000")
-        Bd.Ejecutar("DELETE FROM anofiscal WHERE AnnoFiscal IN (1904, 1905)")
-        Dim dao As New audDaoAnnoFiscal
-        Dim siguiente = CInt(dao.ConsultarAnnofiscalSiguiente().Tables(0).Rows(0)("AnnoFiscal"))
+    Public Sub LosAnnosFiscalesSeAgreganYEditanDesdeSuLista()
+        Bd.Ejecutar("DELETE FROM anofiscal WHERE AnnoFiscal BETWEEN 1904 AND 1906")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/ListarAnnoFiscales.aspx?idEmpresa=1&idUsuario=1&id=0402").SinFalla()
         For Each anno In {1904, 1905}
-            Dim inicio = New Date(anno, 2, 1)
-            dao.InsertarAnnoFiscal(inicio, DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Year, 1, inicio)), CStr(anno))
+            b.Enviar(boton:="btnAgregarAnnoFiscal").SinFalla()
+            b.Enviar(New Dictionary(Of String, String) From {{"txtAnnoFiscal", CStr(anno)}, {"txtFechaInicial", "01/02/" & anno}}, "btnGuardar").SinFalla()
+            Assert.Contains("31/01/" & (anno + 1), b.Filas("gvAnnoFiscal")(Paginas.FilaCon(b, "gvAnnoFiscal", CStr(anno)) + 1))
         Next
-        Assert.Equal(siguiente, CInt(dao.ConsultarAnnofiscalSiguiente().Tables(0).Rows(0)("AnnoFiscal")))
-        dao.ActualizarAnnoFiscal(1905, New Date(1905, 3, 1), New Date(1906, 2, 28))
-        Assert.Equal(New Date(1905, 3, 1), CDate(dao.ConsultarAnnofiscal(1905).Tables(0).Rows(0)("FechaInicio")))
-        Assert.Equal(New Date(1905, 1, 31), CDate(dao.ConsultarAnnofiscal(1904).Tables(0).Rows(0)("FechaFin")))
-        Assert.True(dao.ConsultarAnnofiscal(0).Tables(0).Rows.Count >= 3)
+        b.Enviar(boton:="btnAgregarAnnoFiscal").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"txtAnnoFiscal", "1906"}, {"txtFechaInicial", "01/02/1907"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblNoFechas", b.Html)
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT count(*) FROM anofiscal WHERE AnnoFiscal = 1906")))
 
-        ' 1904 has one job still open, 1905 none: the menu marks them EE and PI
-        Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionado (idEmpresa, annoFiscal, idTrabajoAuditoria, terminado) VALUES (104000, 1904, 104001, true), (104000, 1904, 104002, false)")
-        Dim trabajos = dao.ConsultarEstadoTrabajosAnnofiscal(1904, 104000).Tables(0)
-        Assert.Equal(1, trabajos.Rows.Cast(Of DataRow)().Count(Function(r) r("Terminado") = False))
-        Assert.Equal(0, dao.ConsultarEstadoTrabajosAnnofiscal(1905, 104000).Tables(0).Rows.Count)
-        dao.ActualizarEstadoAnnoFiscal(1904, "EE")
-        dao.ActualizarEstadoAnnoFiscal(1905, "PI")
-        Dim enEjecucion = dao.ConsultarAnnoFiscalporEstado("EE").Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("AnnoFiscal"))).ToList()
-        Assert.Contains(1904, enEjecucion)
-        Assert.DoesNotContain(1905, enEjecucion)
-
-        Bd.Ejecutar("DELETE FROM TrabajoAuditoriaSeleccionado WHERE idEmpresa = 104000")
-        Bd.Ejecutar("DELETE FROM anofiscal WHERE AnnoFiscal IN (1904, 1905)")
+        b.Abrir("/ListarAnnoFiscales.aspx?idEmpresa=1&idUsuario=1&id=0402").SinFalla()
+        b.Pulsar("lnkEditar", "", Paginas.FilaCon(b, "gvAnnoFiscal", "1905")).SinFalla()
+        Assert.Equal("1905", b.Campos()("ctl00$ContenidoPrincipal$txtAnnoFiscal"))
+        b.Enviar(New Dictionary(Of String, String) From {{"txtFechaInicial", "01/03/1905"}}, "btnGuardar").SinFalla()
+        Assert.Equal({"1905", "01/03/1905", "28/02/1906"}, b.Filas("gvAnnoFiscal")(Paginas.FilaCon(b, "gvAnnoFiscal", "1905") + 1).Take(3).ToArray())
     End Sub
 
 End Class
 
 ' J05 Plan anual externo: entidades vigiladas por auditar
+<Collection("Sitio")>
 Public Class J05_EntidadesVigiladas
 
-    Private Shared Function Entidad(ByVal nombre As String, ByVal sector As Integer) As DsEmpresa
-        Dim ds As New DsEmpresa
-        Dim f = ds.TblEmpresa.NewTblEmpresaRow()
-        f.idEmpresa = 0 : f.idTipoEmpresa = 3 : f.idSector = sector : f.idEmpresaAuditora = 105000 : f.idMetodo = 1
-        f.nombreEmpresa = nombre : f.descripcionEmpresa = "" : f.fechaConstitucion = New Date(1990, 1, 1)
-        f.direccionPrincipal = "" : f.telefono = "" : f.codigo = "" : f.contacto = "Contacto " & nombre
-        f.auditora = False : f.pertenecePlan = True
-        ds.TblEmpresa.AddTblEmpresaRow(f)
-        Return ds
-    End Function
-
+    ' The auditing company 105000 enters two supervised entities through audEditarEmpresa (the founding
+    ' date may stay empty; a repeated name is refused) and selects them for the year in audListarEmpresas.
     <Fact>
-    Public Sub LasEntidadesSeleccionadasParaElAnnoSalenMarcadasYEnElReporte()
+    Public Sub LasEntidadesSeCreanSinRepetirNombreYSeSeleccionanParaElAnno()
         Dim anno = PlanAnualPruebas.AnnoActual()
         Bd.Ejecutar("DELETE FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 105000")
         Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresaAuditora = 105000")
-        Dim dao As New audDaoEmpresa
-        Dim ids As New List(Of Integer)
-        For Each nombre In {"J05 Banco Uno", "J05 Banco Dos", "J05 Seguros Tres"}
-            Assert.Equal(0, dao.ConsultarNombreEmpresa(nombre).TblEmpresa.Count)
-            ids.Add(dao.GuardarEmpresa(Entidad(nombre, If(nombre.Contains("Seguros"), 2, 1))))
+        Dim b = Paginas.PlanExterno(105000, anno)
+        Dim lista = "/audListarEmpresas.aspx?idEmpresa=105000&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1"
+        For Each e In {New String() {"J05 Banco Uno", "1"}, New String() {"J05 Seguros Dos", "2"}, New String() {"J05 BANCO UNO", "1"}}
+            b.Abrir(lista).SinFalla()
+            b.Enviar(boton:="btnAgregar").SinFalla()
+            b.Enviar(New Dictionary(Of String, String) From {{"txtNombreEmpresa", e(0)}, {"txtFechaC", ""}, {"txtContacto", "Contacto"},
+                                                             {"drpTipoE", "3"}, {"drpSectorE", e(1)}}, "btnAceptar").SinFalla()
         Next
-        ' the page refuses a repeated name before saving
-        Assert.Equal(1, dao.ConsultarNombreEmpresa("J05 BANCO UNO").TblEmpresa.Count)
+        Assert.Contains("audEditarEmpresa.aspx", b.Url.ToString())
+        Assert.Contains("lblNombreRepetido", b.Html)
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM Empresa WHERE idEmpresaAuditora = 105000")))
 
-        For Each id In {ids(0), ids(2)}
-            Dim sel = New DsEmpresa().TblEmpresa.NewTblEmpresaRow()
-            sel.idEmpresa = 105000 : sel.idEmpresaSel = id : sel.idSector = 1
-            Assert.Equal(1, dao.GuardarEmpresasSeleccionadas(sel, anno))
-        Next
-        Dim lista = dao.ConsultarEmpresasporAuditar(105000, anno)
-        Assert.Equal(3, lista.TblEmpresa.Count)
-        Dim marcadas = lista.TblEmpresa.Select("empresaSeleccionPlan <> 0")
-        Assert.Equal({"J05 Banco Uno", "J05 Seguros Tres"}, marcadas.Select(Function(r) CStr(r("nombreEmpresa"))).OrderBy(Function(n) n).ToArray())
-
-        Dim reporte As New Com.Alvozo.Reportes.EmpresasporAuditar()
-        reporte.IdEmpresa = 105000 : reporte.AnnoFiscal = anno
-        Dim html = PlanAnualPruebas.Renderizar(reporte)
-        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(html, "<tr class=""fila"">").Count)
-        Assert.Contains("J05 Seguros Tres", html)
-
-        Assert.Equal(1, dao.EliminarEmpresasSeleccionadas(105000, anno, ids(0)))
-        Assert.Equal(1, dao.ConsultarEmpresasporAuditar(105000, anno).TblEmpresa.Select("empresaSeleccionPlan <> 0").Length)
+        b.Abrir(lista).SinFalla()
+        Dim uno = Paginas.Ctl(Paginas.FilaCon(b, "gvEmpresas", "J05 Banco Uno")), dos = Paginas.Ctl(Paginas.FilaCon(b, "gvEmpresas", "J05 Seguros Dos"))
+        b.Enviar(New Dictionary(Of String, String) From {{"gvEmpresas$" & uno & "$chkSeleccion", "on"}, {"gvEmpresas$" & dos & "$chkSeleccion", "on"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Abrir(lista).SinFalla()
+        Assert.Equal(2, b.Campos().Keys.Where(Function(k) k.EndsWith("$chkSeleccion")).Count())
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 105000 AND annoFiscal = @p0", anno)))
     End Sub
 
     ' audEditarTipoE: a new kind of entity, whose name is not repeated
@@ -272,151 +262,162 @@ Public Class J05_EntidadesVigiladas
 End Class
 
 ' J06 Plan anual: factores de riesgo, respuestas y cuestionarios
+<Collection("Sitio")>
 Public Class J06_FactoresRiesgo
 
-    Private Shared ReadOnly Servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-
-    Private Shared Function Factor(ByVal nombre As String, ByVal unica As Boolean) As DsFactorRiesgo
-        Dim ds As New DsFactorRiesgo
-        Dim f = ds.TblFactorRiesgo.NewTblFactorRiesgoRow()
-        f.idFactorRiesgo = 0 : f.idEmpresa = 106000 : f.descripcionFactor = nombre : f.detalleFactor = "Detalle"
-        f.ponderacionFactor = 30 : f.unicaRespuesta = unica
-        ds.TblFactorRiesgo.AddTblFactorRiesgoRow(f)
-        Return ds
-    End Function
-
-    Private Shared Sub Respuesta(ByVal idFactor As Integer, ByVal texto As String, ByVal peso As Integer)
-        Dim ds As New DsRespuestaFactor
-        Dim r = ds.TblRespuestaFactor.NewTblRespuestaFactorRow()
-        r.idRespuestaFactor = 0 : r.idFactorRiesgo = idFactor : r.descripcionRespuesta = texto : r.pesoRespuesta = peso
-        ds.TblRespuestaFactor.AddTblRespuestaFactorRow(r)
-        Servicio.GuardarRespuestaFactor(ds)
-    End Sub
-
+    ' Two risk factors of sector 5 are entered through ListarFactoresRiesgo and EditarFactorRiesgo (a repeated
+    ' name is refused); the answers of the several-answer factor may not weigh more than 100 in all, those of
+    ' the single-answer factor weigh what they like.
     <Fact>
     Public Sub LosFactoresDelSectorNoRepitenNombreYSusRespuestasNoPasanDeCien()
-        Const mios As String = "(SELECT idFactorRiesgo FROM FactorRiesgo WHERE idEmpresa = 106000)"
+        Const mios As String = "(SELECT idFactorRiesgo FROM FactorRiesgo WHERE descripcionFactor LIKE 'J06 %')"
         Bd.Ejecutar("DELETE FROM RespuestaFactor WHERE idFactorRiesgo IN " & mios)
         Bd.Ejecutar("DELETE FROM factorRiesgoSectorClase WHERE idFactorRiesgo IN " & mios)
-        Bd.Ejecutar("DELETE FROM FactorRiesgo WHERE idEmpresa = 106000")
+        Bd.Ejecutar("DELETE FROM FactorRiesgo WHERE descripcionFactor LIKE 'J06 %'")
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        Dim b = New Navegador().Entrar().SinFalla()
+        Dim lista = "/ListarFactoresRiesgo.aspx?IdEmpresa=1&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idSector=5&idUsuario=1"
+        For Each f In {New String() {"J06 Solvencia", "2"}, New String() {"J06 Tamaño", "1"}, New String() {"J06 SOLVENCIA", "1"}}
+            b.Abrir(lista).SinFalla()
+            b.Enviar(boton:="btnAgregar").SinFalla()
+            b.Enviar(New Dictionary(Of String, String) From {{"txtFactor", f(0)}, {"txtDetalleFactor", "Detalle"}, {"txtPonderacion", "50"},
+                                                             {"rbtnTipoRespuesta", f(1)}}, "btnAceptar").SinFalla()
+        Next
+        Assert.Contains("EditarFactorRiesgo.aspx", b.Url.ToString())
+        Assert.Contains("ucErroresLN_blErrores", b.Html)
 
-        Dim varias = Servicio.GuardarFactorRiesgoSectorClase(Factor("J06 Solvencia", False), 5)
-        Dim unica = Servicio.GuardarFactorRiesgoSectorClase(Factor("J06 Tamaño", True), 5)
-        Dim delSector = New audDaoFactorRiesgo().ConsultarFactoresRiesgoPorSectorClase(5).TblFactorRiesgo.Rows.Cast(Of DsFactorRiesgo.TblFactorRiesgoRow)().Select(Function(f) f.idFactorRiesgo).ToList()
-        Assert.Contains(varias, delSector)
-        Assert.Contains(unica, delSector)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() Servicio.GuardarFactorRiesgoSectorClase(Factor("J06 Solvencia", True), 4))
-
-        Respuesta(varias, "Alta", 40)
-        Respuesta(varias, "Media", 50)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() Respuesta(varias, "Baja", 20))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() Respuesta(varias, "Media", 5))
-        Respuesta(varias, "Baja", 10)
-        ' a factor with a single answer adds no weights
-        Respuesta(unica, "Grande", 80)
-        Respuesta(unica, "Pequeña", 80)
-
-        Dim pesos = Servicio.ConsultarRespuestasPorFactorRiesgo(varias).TblRespuestaFactor.Rows.Cast(Of DsRespuestaFactor.TblRespuestaFactorRow)().Select(Function(r) r.pesoRespuesta).ToList()
-        Assert.Equal(100, pesos.Sum())
-        Assert.Equal(3, pesos.Count)
-        Assert.Equal(2, Servicio.ConsultarRespuestasPorFactorRiesgo(unica).TblRespuestaFactor.Count)
+        b.Abrir(lista).SinFalla()
+        Dim respuestas = Function(factor As String, pesos As Integer())
+                             b.Abrir(lista).SinFalla()
+                             b.Pulsar("lnkRespuestas", "", Paginas.FilaCon(b, "gvListaFactores", factor)).SinFalla()
+                             For Each peso In pesos
+                                 b.Enviar(boton:="btnAgregar").SinFalla()
+                                 b.Enviar(New Dictionary(Of String, String) From {{"txtDescripcion", "R" & peso}, {"txtPeso", CStr(peso)}}, "btnAgregar").SinFalla()
+                                 If b.Url.ToString().Contains("EditarRespuestaFactor") Then b.Abrir(b.Url.ToString().Replace("EditarRespuestaFactor", "ListarRespuestasPorFactor")).SinFalla()
+                             Next
+                             Return b.Filas("gvListaRespuestas").Skip(1).Select(Function(r) r(0)).ToList()
+                         End Function
+        Assert.Equal({"R40", "R50", "R10"}, respuestas("J06 Solvencia", {40, 50, 20, 10}))
+        Assert.Equal({"R80", "R70"}, respuestas("J06 Tamaño", {80, 70}))
+        ' the weights are corrected in the list, where they must still add up to 100
+        respuestas("J06 Solvencia", New Integer() {})
+        Dim valores = Function(p As String()) New Dictionary(Of String, String) From {{"gvListaRespuestas$ctl02$txtPesoRespuesta", p(0)}, {"gvListaRespuestas$ctl03$txtPesoRespuesta", p(1)}, {"gvListaRespuestas$ctl04$txtPesoRespuesta", p(2)}}
+        b.Enviar(valores({"30", "60", "20"}), "btnGuardar").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        b.Enviar(valores({"30", "60", "10"}), "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal("30 60 10", CStr(Bd.Valor("SELECT string_agg(CAST(pesoRespuesta AS varchar), ' ' ORDER BY idRespuestaFactor) FROM RespuestaFactor r JOIN FactorRiesgo f ON f.idFactorRiesgo = r.idFactorRiesgo WHERE f.descripcionFactor = 'J06 Solvencia'")))
     End Sub
 
 End Class
 
 ' J07 Plan anual: categorías de riesgo aplicables y relación modelo-categoría
+<Collection("Sitio")>
 Public Class J07_CategoriasAplicables
 
-    Private Shared Function Categoria(ByVal nombre As String, ByVal codigo As String) As DsCategoriaRiesgo
-        Dim ds As New DsCategoriaRiesgo
-        Dim c = ds.TblCategoriaRiesgo.NewTblCategoriaRiesgoRow()
-        c.idCategoriaRiesgo = 0 : c.idModRiesgo = 107001 : c.idEmpresa = 107000 : c.descripcionCategoria = nombre
-        c.detalleCategoria = "" : c.codigo = codigo : c.provision = 0 : c.saldoProvision = 0 : c.idUsuario = 1
-        ds.TblCategoriaRiesgo.AddTblCategoriaRiesgoRow(c)
-        Return ds
-    End Function
-
+    ' Company 107000 enters two risk categories of its model through audListarCategorias and audEditarCategoria
+    ' (a repeated name is refused, a detail longer than its field too) and marks them applicable to the
+    ' external plan in SeleccionCategoriasRiesgosAplicables; unmarked, one goes out of the plan again.
     <Fact>
-    Public Sub LasCategoriasElegidasParaElPlanExternoQuedanMarcadasSoloEnEseModulo()
+    Public Sub LasCategoriasSeCreanYSeMarcanAplicablesAlPlanExterno()
         Dim anno = PlanAnualPruebas.AnnoActual()
         Bd.Ejecutar("DELETE FROM ModeloCategoria WHERE idEmpresa = 107000")
         Bd.Ejecutar("DELETE FROM CategoriaRiesgo WHERE idEmpresa = 107000")
         Bd.Ejecutar("DELETE FROM ModRiesgo WHERE idModRiesgo = 107001")
         Bd.Ejecutar("INSERT INTO ModRiesgo (idModRiesgo, nombreModalidad, idEmpresa) VALUES (107001, 'Modelo J07', 107000)")
-        Dim servicio As IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
-        Dim ids = {"Crédito", "Mercado", "Liquidez"}.Select(Function(n, i) servicio.GuardarCategoria(Categoria(n, "J07C" & i))).ToList()
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarCategoria(Categoria("Mercado", "J07X")))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarCategoria(Categoria("Operativo", "J07C1")))
-
-        Dim dao As New Com.Alvozo.AccesoDatosImpl.audConfiguracionElementoSGR.audDaoCategoriaRiesgo
-        Dim seleccion = dao.ConsultarCategoriaRiesgoPoridEmpresaparaSeleccionar(107000, anno, 2)
-        Assert.Equal(3, seleccion.TblCategoriaRiesgo.Count)
-        For Each fila In seleccion.TblCategoriaRiesgo.Rows.Cast(Of DsCategoriaRiesgo.TblCategoriaRiesgoRow)().Where(Function(f) f.idCategoriaRiesgo <> ids(2))
-            fila.annoFiscal = anno : fila.idEmpresa = 107000 : fila.idModuloPlaneacion = 2
-            dao.InsertarCategoria(fila)
+        Dim b = Paginas.PlanExterno(107000, anno)
+        Dim q = "?idEmpresa=107000&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1"
+        For Each c In {New String() {"J07 Crédito", "Detalle", "J07C1"}, New String() {"J07 Mercado", "Detalle", "J07C2"}, New String() {"J07 MERCADO", "Detalle", "J07C3"}, New String() {"J07 Liquidez", New String("x"c, 501), "J07C4"}}
+            b.Abrir("/audListarCategorias.aspx" & q).SinFalla()
+            b.Enviar(boton:="btnAgregarCategoria").SinFalla()
+            b.Enviar(New Dictionary(Of String, String) From {{"txtDescripcionCategoria", c(0)}, {"txtDetalleCategoria", c(1)}, {"txtCodigo", c(2)}, {"drpModRiesgo", "107001"}}, "btnAgregarCategoria").SinFalla()
+            If c(0) = "J07 MERCADO" Then Assert.Contains("ucErroresLN_blErrores", b.Html)
         Next
-        Dim externas = dao.ConsultarCategoriaRiesgoPoridEmpresaparaSeleccionar(107000, anno, 2).TblCategoriaRiesgo
-        Assert.Equal({ids(0), ids(1)}, externas.Select("seleccionado <> 0", "idCategoriaRiesgo").Select(Function(r) CInt(r("idCategoriaRiesgo"))).ToArray())
-        Assert.Equal("Modelo J07", CStr(externas.Rows(0)("nombreModalidad")))
-        Assert.Empty(dao.ConsultarCategoriaRiesgoPoridEmpresaparaSeleccionar(107000, anno, 1).TblCategoriaRiesgo.Select("seleccionado <> 0"))
+        Assert.Contains("audEditarCategoria.aspx", b.Url.ToString())
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM CategoriaRiesgo WHERE idEmpresa = 107000")))
 
-        dao.EliminarCategoriaRiesgoSeleccionada(107000, anno, 2, CStr(ids(0)))
-        Assert.Single(dao.ConsultarCategoriaRiesgoPoridEmpresaparaSeleccionar(107000, anno, 2).TblCategoriaRiesgo.Select("seleccionado <> 0"))
+        Dim seleccion = "/SeleccionCategoriasRiesgosAplicables.aspx" & q & "&id=0402010103"
+        b.Abrir(seleccion).SinFalla()
+        Dim credito = "gvListaCategoria$" & Paginas.Ctl(Paginas.FilaCon(b, "gvListaCategoria", "J07 Crédito")) & "$chkCategoria"
+        Dim mercado = "gvListaCategoria$" & Paginas.Ctl(Paginas.FilaCon(b, "gvListaCategoria", "J07 Mercado")) & "$chkCategoria"
+        b.Enviar(New Dictionary(Of String, String) From {{credito, "on"}, {mercado, "on"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(New Dictionary(Of String, String) From {{credito, Nothing}}, "btnGuardar").SinFalla()
+        b.Abrir(seleccion).SinFalla()
+        Assert.Equal({"ctl00$ContenidoPrincipal$" & mercado}, b.Campos().Keys.Where(Function(k) k.EndsWith("$chkCategoria")).ToArray())
+        Assert.Equal("J07 Mercado", CStr(Bd.Valor("SELECT c.descripcionCategoria FROM ModeloCategoria m JOIN CategoriaRiesgo c ON c.idCategoriaRiesgo = m.idCategoriaRiesgo WHERE m.idEmpresa = 107000 AND m.annoFiscal = @p0 AND m.idModuloPlaneacion = 2", anno)))
     End Sub
 
 End Class
 
 ' J08 Plan anual: ponderación de factores por categoría (sector / tipo de auditoría)
+<Collection("Sitio")>
 Public Class J08_PonderacionFactores
 
+    ' Company 108000 has two categories in its external plan and two factors of sector 1; from
+    ' ListarSectorParaImpactoxFactor the weights of each factor over the categories are entered in
+    ' FactorPonderacionPorCategoria (a row that does not add up to 100 is refused) and read back.
     <Fact>
-    Public Sub LosPesosDeCadaFactorPorCategoriaSeGuardanSeCorrigenYSalenEnElReporte()
+    Public Sub LosPesosDeCadaFactorPorCategoriaSumanCienYSeGuardan()
         Dim anno = PlanAnualPruebas.AnnoActual()
-        For Each borrar In {"DELETE FROM FactorRiesgoCategoria WHERE idEmpresaAuditora = 108000", "DELETE FROM factorRiesgoSector WHERE idEmpresa = 108000",
-                         "DELETE FROM FactorRiesgo WHERE idEmpresa = 108000", "DELETE FROM ModeloCategoria WHERE idEmpresa = 108000",
-                         "DELETE FROM CategoriaRiesgo WHERE idEmpresa = 108000", "DELETE FROM Empresa WHERE idEmpresa = 108000"}
-            Bd.Ejecutar(borrar)
+        For Each borrar In {"FactorRiesgoCategoria WHERE idEmpresaAuditora = 108000", "factorRiesgoSector WHERE idEmpresa = 108000", "FactorRiesgo WHERE idEmpresa = 108000",
+                            "ModeloCategoria WHERE idEmpresa = 108000", "CategoriaRiesgo WHERE idEmpresa = 108000", "EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 108000"}
+            Bd.Ejecutar("DELETE FROM " & borrar)
         Next
-        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (108000, 'Auditora J08', false)")
+        Dim b = Paginas.PlanExterno(108000, anno)
+        Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnual (annoFiscal, idEmpresa, idEmpresaSel, idSector) VALUES (@p0, 108000, 108009, 1)", anno)
         For i = 1 To 2
             Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, idEmpresa, idModRiesgo, descripcionCategoria) VALUES (@p0, 108000, 108001, @p1)", 108000 + i, "Categoría J08 " & i)
             Bd.Ejecutar("INSERT INTO ModeloCategoria (idModeloCategoria, idCategoriaRiesgo, idModRiesgo, idEmpresa, annoFiscal, idModuloplaneacion) VALUES (@p0, @p0, 108001, 108000, @p1, 2)", 108000 + i, anno)
             Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, unicaRespuesta) VALUES (@p0, 108000, @p1, false)", 108000 + i, "Factor J08 " & i)
             Bd.Ejecutar("INSERT INTO factorRiesgoSector (idFactorRiesgo, idSector, idEmpresa, annoFiscal) VALUES (@p0, 1, 108000, @p1)", 108000 + i, anno)
         Next
-        Dim servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim categorias = New audDaoModeloRiesgo().ConsultarCategoriasAsociadasAModeloDeRiesgoPlaneacion(108000, anno, 2, "").TblCategoriaRiesgo
-        Dim factores = servicio.ConsultarFactoresRiesgoPorEmpresaySectorSeleccionado(108000, 1, anno).TblFactorRiesgo
-        Assert.Equal(2, categorias.Count)
-        Assert.Equal(2, factores.Count)
+        b.Abrir("/ListarSectorParaImpactoxFactor.aspx?idEmpresa=108000&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1&id=0402010104").SinFalla()
+        b.Pulsar("lnkAsignar", "", Paginas.FilaCon(b, "gvListaSectorE", "Financiero")).SinFalla()
+        Assert.Contains("FactorPonderacionPorCategoria.aspx", b.Url.ToString())
+        ' the matrix: a row per factor (its id first), a text box per category
+        Dim celda = Function(factor As Integer, categoria As Integer) "gvMatriz$" & Paginas.Ctl(Paginas.FilaCon(b, "gvMatriz", CStr(108000 + factor))) & "$ctl0" & (2 * (categoria - 1))
+        Dim pesos = Function(valores As Integer()) New Dictionary(Of String, String) From {{celda(1, 1), CStr(valores(0))}, {celda(1, 2), CStr(valores(1))}, {celda(2, 1), CStr(valores(2))}, {celda(2, 2), CStr(valores(3))}}
+        b.Enviar(pesos({60, 30, 50, 50}), "btnGuardar").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT count(*) FROM FactorRiesgoCategoria WHERE idEmpresaAuditora = 108000")))
+        b.Enviar(pesos({60, 40, 30, 70}), "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
 
-        ' as the page saves the matrix: insert a weight the first time, update it after
-        Dim dao As New audDaoFactorRiesgoCategoria
-        Dim guardar = Sub(factor As Integer, valores As Integer())
-                          Dim ds As New DsFactorRiesgoCategoria
-                          For c = 0 To 1
-                              Dim f = ds.TblFactorRiesgoCategoria.NewTblFactorRiesgoCategoriaRow()
-                              f.idModeloCategoria = categorias(c).idModeloCategoria : f.idFactorRiesgo = factor : f.pesoCategoriaFactor = valores(c) : f.idSector = 1
-                              ds.TblFactorRiesgoCategoria.AddTblFactorRiesgoCategoriaRow(f)
-                              If dao.ConsultarExistenciaRelacionFactorRiesgoCategoria(f.idModeloCategoria, factor, 1, anno, 108000) = 0 Then
-                                  dao.GuardarRelacionFactorRiesgoCategoria(f, 1, anno, 108000)
-                              Else
-                                  dao.ActualizarRelacionFactorRiesgoCategoria(f, 1, anno, 108000)
-                              End If
-                          Next
-                      End Sub
-        guardar(108001, {60, 40})
-        guardar(108002, {30, 70})
-        guardar(108001, {50, 50})
-        Assert.Equal(1, dao.ConsultarExistenciaRelacionFactorRiesgoCategoria(categorias(0).idModeloCategoria, 108001, 1, anno, 108000))
-        Assert.Equal(50D, dao.ConsultarPesoCategoriaPorIdCategoriaAndIdFactorRiesgo(categorias(0).idModeloCategoria, 108001, 1, anno, 108000).TblFactorRiesgoCategoria(0).pesoCategoriaFactor)
-
-        Dim reporte As New Com.Alvozo.Reportes.pesosfactorCategoriaExternas()
-        reporte.IdEmpresa = 108000 : reporte.IdSector = 1 : reporte.AnnoFiscal = anno
-        Dim pesos = PlanAnualPruebas.Filas(PlanAnualPruebas.Renderizar(reporte))
-        Assert.Equal(4, pesos.Count)
-        Assert.Equal("70", pesos.Single(Function(f) f("descripcionFactor") = "Factor J08 2" AndAlso f("descripcionCategoria") = "Categoría J08 2")("pesoCategoriaFactor").Split(","c, "."c)(0))
-        Assert.All(pesos.GroupBy(Function(f) f("idFactorRiesgo")), Sub(g) Assert.Equal(100D, g.Sum(Function(f) CDec(f("pesoCategoriaFactor")))))
+        b.Abrir(b.Url.PathAndQuery).SinFalla()
+        Dim campos = b.Campos()
+        Assert.Equal({"60", "40", "30", "70"}, {celda(1, 1), celda(1, 2), celda(2, 1), celda(2, 2)}.Select(Function(c) campos("ctl00$ContenidoPrincipal$" & c).Split(","c, "."c)(0)).ToArray())
+        Assert.Equal(200D, CDec(Bd.Valor("SELECT SUM(pesoCategoriaFactor) FROM FactorRiesgoCategoria WHERE idEmpresaAuditora = 108000")))
     End Sub
+
+End Class
+
+' Helpers of the page tests of J02-J08.
+Friend NotInheritable Class Paginas
+    Private Sub New()
+    End Sub
+
+    ' The data row (from 0) of the grid whose cells hold that text.
+    Public Shared Function FilaCon(ByVal b As Navegador, ByVal grid As String, ByVal texto As String) As Integer
+        Dim i = b.Filas(grid).FindIndex(Function(f) f.Contains(texto))
+        Assert.True(i > 0, texto & " is not in " & grid & " on " & b.Url.ToString())
+        Return i - 1
+    End Function
+
+    ' The naming container of a grid's data row: ctl02 for the first.
+    Public Shared Function Ctl(ByVal fila As Integer) As String
+        Return "ctl" & (fila + 2).ToString("00")
+    End Function
+
+    ' A company of the test's own that admin administers (profile 13), whose external plan of the year
+    ' starts as it does from the menu (MenuPlaneacionAnual); a session on it.
+    Public Shared Function PlanExterno(ByVal idEmpresa As Integer, ByVal anno As Integer) As Navegador
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idEmpresa = @p0", idEmpresa)
+        Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresa = @p0", idEmpresa)
+        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idSector, idTipoEmpresa, idMetodo, pertenecePlan) VALUES (@p0, @p1, 1, 1, 1, true)", idEmpresa, "Auditora " & idEmpresa)
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuario, idEmpresa, idPerfil) VALUES (1, @p0, 13)", idEmpresa)
+        Dim b = New Navegador().Entrar().SinFalla()
+        Return b.Abrir("/MenuPlaneacionAnual.aspx?idEmpresa=" & idEmpresa & "&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1&id=040201").SinFalla()
+    End Function
 
 End Class
