@@ -222,7 +222,7 @@ Public Class J05_EntidadesVigiladas
         Bd.Ejecutar("DELETE FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 105000")
         Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresaAuditora = 105000")
         Dim b = Paginas.PlanExterno(105000, anno)
-        Dim lista = "/audListarEmpresas.aspx?idEmpresa=105000&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1"
+        Dim lista = "/audConfiguracion/audListarEmpresas.aspx?idEmpresa=105000&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1"
         For Each e In {New String() {"J05 Banco Uno", "1"}, New String() {"J05 Seguros Dos", "2"}, New String() {"J05 BANCO UNO", "1"}}
             b.Abrir(lista).SinFalla()
             b.Enviar(boton:="btnAgregar").SinFalla()
