@@ -390,6 +390,38 @@ Public Class J08_PonderacionFactores
         Assert.Equal(200D, CDec(Bd.Valor("SELECT SUM(pesoCategoriaFactor) FROM FactorRiesgoCategoria WHERE idEmpresaAuditora = 108000")))
     End Sub
 
+    ' FactorPonderacionCategoriaTotal: the internal matrix of one job weighs each factor's score over the
+    ' categories and adds the impact, weighting and ranking columns and rows (factor 2 scores 40 of 58).
+    <Fact>
+    Public Sub LaMatrizTotalSumaElImpactoDeCadaFactorYLoOrdena()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM RespuestaFactorRiesgoTrabajoAud WHERE idTrabajoAuditoria = 108501", "DELETE FROM FactorRiesgoCategoriaInternas WHERE idTipoAuditoria = 108500",
+                      "DELETE FROM FactorRiesgoTipoAuditoria WHERE idTipoAuditoria = 108500", "DELETE FROM RespuestaFactor WHERE idFactorRiesgo IN (108531, 108532)",
+                      "DELETE FROM FactorRiesgo WHERE idFactorRiesgo IN (108531, 108532)", "DELETE FROM ModeloCategoria WHERE idModeloCategoria IN (108521, 108522)",
+                      "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo IN (108511, 108512)", "DELETE FROM TrabajoAuditoria WHERE idTrabajoAuditoria = 108501",
+                      "DELETE FROM TipoAuditoria WHERE idTipoAuditoria = 108500")
+        Dim b = Paginas.PlanExterno(108000, anno)
+        Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria) VALUES (108500, 'Financiera', 'Financiera')")
+        Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (108501, 108000, 108500, 'Tesorería')")
+        For i = 1 To 2
+            Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, idEmpresa, idModRiesgo, descripcionCategoria) VALUES (@p0, 108000, 108510, @p1)", 108510 + i, "Clase " & i)
+            Bd.Ejecutar("INSERT INTO ModeloCategoria (idModeloCategoria, idCategoriaRiesgo, idModRiesgo, idEmpresa, annoFiscal, idModuloplaneacion) VALUES (@p0, @p1, 108510, 108000, @p2, 1)", 108520 + i, 108510 + i, anno)
+            Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor) VALUES (@p0, 108000, @p1)", 108530 + i, "Factor " & i)
+            Bd.Ejecutar("INSERT INTO RespuestaFactor (idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (@p0, 'Máxima', 100)", 108530 + i)
+            Bd.Ejecutar("INSERT INTO FactorRiesgoTipoAuditoria (annoFiscal, idEmpresa, idFactorRiesgo, idTipoAuditoria, ponderacionFactor) VALUES (@p0, 108000, @p1, 108500, @p2)", anno, 108530 + i, If(i = 1, 60, 40))
+            Bd.Ejecutar("INSERT INTO RespuestaFactorRiesgoTrabajoAud (idTrabajoAuditoria, idFactorRiesgoProceso, idEmpresa, annoFiscal, idTipoAuditoria, pesoRespuestas) VALUES (108501, @p0, 108000, @p1, 108500, @p2)", 108530 + i, anno, If(i = 1, 30, 100))
+            For Each m In {108521, 108522}
+                Bd.Ejecutar("INSERT INTO FactorRiesgoCategoriaInternas (annoFiscal, idEmpresa, idTipoAuditoria, idFactorRiesgo, idModelocategoria, pesoCategoriaFactor) VALUES (@p0, 108000, 108500, @p1, @p2, 50)", anno, 108530 + i, m)
+            Next
+        Next
+        b.Abrir("/FactorPonderacionCategoriaTotal.aspx?IdEmpresa=108000&idTipoAuditoria=108500&IdTrabajoAuditoria=108501&moduloplaneacion=1&PeriodoFiscal=" & anno & "&idUsuario=1").SinFalla()
+        Dim campos = b.Campos()
+        Dim celda = Function(factor As Integer, caja As Integer) campos("ctl00$ContenidoPrincipal$gvMatriz$" & Paginas.Ctl(Paginas.FilaCon(b, "gvMatriz", CStr(108530 + factor))) & "$ctl0" & caja)
+        ' the boxes of a row: the two classes (0, 2), impact (4), weighting (6), ranking (8)
+        Assert.Equal({"9,00", "9,00", "18,00", "2"}, {celda(1, 0), celda(1, 2), celda(1, 4), celda(1, 8)})
+        Assert.Equal({"20,00", "20,00", "40,00", "1"}, {celda(2, 0), celda(2, 2), celda(2, 4), celda(2, 8)})
+    End Sub
+
 End Class
 
 ' Helpers of the page tests of J02-J08.
