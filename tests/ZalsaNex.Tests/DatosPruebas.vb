@@ -98,4 +98,89 @@ Public Class DatosPruebas
         Assert.Equal(0D, porcentaje("aplazada"))
     End Sub
 
+    ' Every typed DataSet table named after a table of the schema (with or without "Tbl") reads its
+    ' columns in the types the database gives them through the stand-in, so Merge and Fill keep them.
+    ' DsHallazgosAuditoria is left out: no code fills it (its text columns are typed as numbers).
+    <Fact>
+    Public Sub LasColumnasDelEsquemaTienenElTipoDeLosDataSetsTipados()
+        Dim esquema As New Dictionary(Of String, DataTable)(StringComparer.OrdinalIgnoreCase)
+        Dim db = Bd.Nueva()
+        Try
+            Dim tablas As New DataSet
+            db.ExecuteQuery(tablas, "SELECT table_name FROM information_schema.tables WHERE table_schema = 'public' AND table_type = 'BASE TABLE'", CommandType.Text)
+            For Each fila As DataRow In tablas.Tables(0).Rows
+                Dim vacia As New DataSet
+                db.ExecuteQuery(vacia, "SELECT * FROM " & CStr(fila(0)) & " WHERE 1 = 0", CommandType.Text)
+                esquema(CStr(fila(0))) = vacia.Tables(0)
+            Next
+        Finally
+            db.Close()
+        End Try
+        Dim distintas As New List(Of String)
+        For Each tipo In GetType(DsTiposAuditoria).Assembly.GetTypes().Where(Function(t) t.IsSubclassOf(GetType(DataSet)) AndAlso t.Name <> "DsHallazgosAuditoria")
+            For Each tabla As DataTable In CType(Activator.CreateInstance(tipo), DataSet).Tables
+                Dim nombre = If(tabla.TableName.StartsWith("Tbl", StringComparison.OrdinalIgnoreCase), tabla.TableName.Substring(3), tabla.TableName)
+                If Not esquema.ContainsKey(nombre) Then Continue For
+                For Each columna As DataColumn In tabla.Columns
+                    Dim enBd = esquema(nombre).Columns(columna.ColumnName)
+                    If enBd IsNot Nothing AndAlso enBd.DataType IsNot columna.DataType Then
+                        distintas.Add(tipo.Name & "." & tabla.TableName & "." & columna.ColumnName & ": " & columna.DataType.Name & " / " & enBd.DataType.Name)
+                    End If
+                Next
+            Next
+        Next
+        Assert.True(distintas.Count = 0, String.Join(vbLf, distintas))
+    End Sub
+
+    ' Each menu option opens the page whose code passes the option's id to RutaPagina/CargarMenu (or takes
+    ' it from the request), standing where the option's link says, and has its text in Menu.resx.
+    ' Pointing 04040305 at ListarActivosImpactados again (DocumentarAmenaza's catalog) fails it.
+    <Fact>
+    Public Sub CadaOpcionDelMenuAbreLaPaginaQuePasaSuIdYTieneSuTexto()
+        Dim src = IO.Path.Combine(SitioPrueba.Raiz, "005_ZalsaNex", "src")
+        Dim codigo As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        For Each archivo In IO.Directory.GetFiles(src, "*.aspx.vb")
+            Dim texto = IO.File.ReadAllText(archivo)
+            Dim clase = Text.RegularExpressions.Regex.Match(texto, "^\s*(?:Partial\s+)?(?:Public\s+)?(?:Partial\s+)?Class\s+(\w+)", Text.RegularExpressions.RegexOptions.Multiline Or Text.RegularExpressions.RegexOptions.IgnoreCase)
+            codigo(clase.Groups(1).Value) = texto
+        Next
+        Dim textos = IO.File.ReadAllText(IO.Path.Combine(src, "App_GlobalResources", "Menu.resx"))
+        Dim menu As New DataSet
+        Dim db = Bd.Nueva()
+        Try
+            db.ExecuteQuery(menu, "SELECT idMenu, enlace FROM menu", CommandType.Text)
+        Finally
+            db.Close()
+        End Try
+        Dim fallas As New List(Of String)
+        For Each fila As DataRow In menu.Tables(0).Rows
+            Dim id = CStr(fila("idMenu"))
+            Dim texto = Text.RegularExpressions.Regex.Match(textos, "<data name=""m" & id & """[^>]*>\s*<value>([^<]*)</value>")
+            If Not texto.Success OrElse texto.Groups(1).Value.StartsWith("Opción") Then fallas.Add(id & ": sin texto")
+            If IsDBNull(fila("enlace")) Then Continue For
+            Dim marcado = IO.Path.Combine(src, CStr(fila("enlace")).Substring(2))
+            If Not IO.File.Exists(marcado) Then
+                fallas.Add(id & ": " & CStr(fila("enlace")) & " no existe")
+                Continue For
+            End If
+            Dim clase = Text.RegularExpressions.Regex.Match(IO.File.ReadAllText(marcado), "Inherits=""ZalsaNex\.(\w+)""").Groups(1).Value
+            Dim pagina = If(codigo.ContainsKey(clase), codigo(clase), "")
+            ' a page may also show the option's own menu (CargarMenu of its parent), or have no menu at all
+            Dim padre = id.Substring(0, id.Length - 2)
+            If Not Text.RegularExpressions.Regex.IsMatch(pagina, "(RutaPagina|CargarMenu\w*)\([^\n]*""" & id & """|Request(\.Item)?\(""id""\)|CargarMenu\(""" & padre & """,", Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso
+               (pagina.Contains("RutaPagina(") OrElse pagina.Contains("CargarMenu")) Then
+                fallas.Add(id & ": " & clase & " no pasa el id")
+            End If
+            ' and it is where the option starts: no other page of the option leads to it (only back)
+            For Each otra In codigo.Where(Function(c) c.Key <> clase AndAlso Text.RegularExpressions.Regex.IsMatch(c.Value, "RutaPagina\([^\n]*""" & id & """"))
+                If Enlaza(otra.Value, clase) AndAlso Not Enlaza(pagina, otra.Key) Then fallas.Add(id & ": " & clase & " se abre desde " & otra.Key)
+            Next
+        Next
+        Assert.True(fallas.Count = 0, String.Join(vbLf, fallas))
+    End Sub
+
+    Private Shared Function Enlaza(ByVal codigo As String, ByVal clase As String) As Boolean
+        Return Text.RegularExpressions.Regex.IsMatch(codigo, "[/""]" & clase & "\.aspx", Text.RegularExpressions.RegexOptions.IgnoreCase)
+    End Function
+
 End Class

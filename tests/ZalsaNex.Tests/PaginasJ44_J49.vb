@@ -124,9 +124,9 @@ Public Class J46_CartasDeEntrega
         Dim nivel = CStr(dao.ConsultarNivelCartaEntrega("040406020501").Tables(0).Rows(0)("NivelInforme"))
         Assert.Equal("SA", nivel)
         ' one letter per test site; saving the first site's sender again updates it
-        Assert.Equal(1, dao.GuardarCartaAuditoriaControlInterno("040406", "Cali", New Date(2026, 3, 9, 15, 45, 0), "Ana", 146001, 1, estudio, "Grupo A", nivel, 146001, 0, 0))
-        Assert.Equal(1, dao.GuardarCartaAuditoriaControlInterno("040406", "Bogota", New Date(2026, 3, 10), "Ana", 146001, 1, estudio, "Grupo A", nivel, 146001, 0, 0))
-        Assert.Equal(1, dao.GuardarCartaAuditoriaControlInterno("040406", "Medellin", New Date(2026, 3, 11), "Luis", 146001, 1, estudio, "Grupo B", nivel, 146002, 0, 0))
+        Assert.Equal(1, dao.GuardarCartaAuditoriaControlInterno("040406", "Cali", New Date(2026, 3, 9, 15, 45, 0), "1", 146001, 1, estudio, "Grupo A", nivel, 146001, 0, 0))
+        Assert.Equal(1, dao.GuardarCartaAuditoriaControlInterno("040406", "Bogota", New Date(2026, 3, 10), "1", 146001, 1, estudio, "Grupo A", nivel, 146001, 0, 0))
+        Assert.Equal(1, dao.GuardarCartaAuditoriaControlInterno("040406", "Medellin", New Date(2026, 3, 11), "1", 146001, 1, estudio, "Grupo B", nivel, 146002, 0, 0))
         Assert.Equal(1, dao.GuardarCartaAuditoriaDestinoControlInterno("040406", "1", 0, 146001, "Bogota", "2", 1, estudio, nivel, 146001, 0, 0))
         Assert.Equal(1, dao.GuardarTextoCartaAuditoriaControlInterno("040406", 0, "Presentamos", "Evaluar el control", 0, 1, estudio, "Enero a marzo", nivel, 146001, 0, 0))
         Assert.Equal(1, dao.GuardarValidacionInformeCartaAuditoriaControlInterno("040406", "146001", New Date(2026, 3, 20), 1, estudio, nivel, 146001, 0, 0))

@@ -169,7 +169,7 @@ Public Class J53_InformeAuditoria
         Call New DaoSitio().ActualizaEstadoSitio(sitio, "T")
         Dim carta As New audDaoCartaAuditoria
         For Each s In {sitio, 153002}
-            carta.GuardarCartaAuditoriaControlInterno("040407", "Ciudad " & s, New Date(2026, 4, 1), "Ana", 0, 1, estudio, "Grupo A", "SA", s, 0, 0)
+            carta.GuardarCartaAuditoriaControlInterno("040407", "Ciudad " & s, New Date(2026, 4, 1), "1", 0, 1, estudio, "Grupo A", "SA", s, 0, 0)
             carta.GuardarCartaAuditoriaDestinoControlInterno("040407", "2", 0, 0, "Cali", "1", 1, estudio, "SA", s, 0, 0)
         Next
         Dim hallazgos As New audDaoHallazgos

@@ -95,59 +95,61 @@ insert into Perfil (idPerfil, idDescripcionPerfil) values
 insert into MetodoEvaluacion (idMetodo, codigo, nombreMetodo) values
     (1, 'M5', 'Matriz de cinco niveles');
 
--- Colours as the pages and reports compare them.
+-- Colours as the pages and reports compare them, in the order the risk profiles read the levels
+-- (PerfilRI*NivelDos: 1 red "muy alto", 2 yellow "alto", 3 green "aceptable").
 insert into NivelRiesgo (idNivel, colorNivel) values
-    (1, 'verde'), (2, 'amarillo'), (3, 'naranja'), (4, 'rojo');
+    (1, 'rojo'), (2, 'amarillo'), (3, 'verde'), (4, 'naranja');
 
+-- Inherent risk falls in the three levels of the profiles.
 insert into RiesgoInherente (idRiesgo, idMetodo, idNivel, valorRiesgoInherente) values
-    (1, 1, 1, 1),
-    (2, 1, 1, 2),
+    (1, 1, 3, 1),
+    (2, 1, 3, 2),
     (3, 1, 2, 3),
-    (4, 1, 3, 4),
-    (5, 1, 4, 5);
+    (4, 1, 2, 4),
+    (5, 1, 1, 5);
 
 insert into ProtExistenteRiesgoResidual (idProteccion, idmetodo, idNivel, valorProteccion) values
-    (1, 1, 1, 1),
-    (2, 1, 1, 2),
+    (1, 1, 3, 1),
+    (2, 1, 3, 2),
     (3, 1, 2, 3),
-    (4, 1, 3, 4),
-    (5, 1, 4, 5);
+    (4, 1, 4, 4),
+    (5, 1, 1, 5);
 
 -- Residual risk of each inherent risk and existing protection (1 = strongest protection).
 insert into RiesgoResidual (valorriesgoinherente, valorproteccion, valorriesgoresidual, idNivel, idDescripcionRR) values
-    (1, 1, 1, 1, 121),
-    (1, 2, 1, 1, 121),
-    (1, 3, 1, 1, 121),
-    (1, 4, 1, 1, 121),
-    (1, 5, 1, 1, 121),
-    (2, 1, 1, 1, 121),
-    (2, 2, 1, 1, 121),
-    (2, 3, 1, 1, 121),
-    (2, 4, 2, 1, 122),
-    (2, 5, 2, 1, 122),
-    (3, 1, 1, 1, 121),
-    (3, 2, 1, 1, 121),
-    (3, 3, 2, 1, 122),
-    (3, 4, 2, 1, 122),
+    (1, 1, 1, 3, 121),
+    (1, 2, 1, 3, 121),
+    (1, 3, 1, 3, 121),
+    (1, 4, 1, 3, 121),
+    (1, 5, 1, 3, 121),
+    (2, 1, 1, 3, 121),
+    (2, 2, 1, 3, 121),
+    (2, 3, 1, 3, 121),
+    (2, 4, 2, 3, 122),
+    (2, 5, 2, 3, 122),
+    (3, 1, 1, 3, 121),
+    (3, 2, 1, 3, 121),
+    (3, 3, 2, 3, 122),
+    (3, 4, 2, 3, 122),
     (3, 5, 3, 2, 123),
-    (4, 1, 1, 1, 121),
-    (4, 2, 2, 1, 122),
-    (4, 3, 2, 1, 122),
+    (4, 1, 1, 3, 121),
+    (4, 2, 2, 3, 122),
+    (4, 3, 2, 3, 122),
     (4, 4, 3, 2, 123),
-    (4, 5, 4, 3, 124),
-    (5, 1, 1, 1, 121),
-    (5, 2, 2, 1, 122),
+    (4, 5, 4, 4, 124),
+    (5, 1, 1, 3, 121),
+    (5, 2, 2, 3, 122),
     (5, 3, 3, 2, 123),
-    (5, 4, 4, 3, 124),
-    (5, 5, 5, 4, 125);
+    (5, 4, 4, 4, 124),
+    (5, 5, 5, 1, 125);
 
 -- Compliance ranges of the tests and the protection / residual risk each one gives.
 insert into RangosPorcentajeCumplimientoPEyRR (idRangoPorcentajeCumplimiento, DescripcionRangoPorcentajeCumplimiento, idProteccionExistente, idDescripcionPE, idNivelRiesgoPE, idRiesgoResidual, idDescripcionRR, idNivelRiesgoRR) values
-    (1, '81 - 100 %', 1, 111, 1, 1, 121, 1),
-    (2, '61 - 80 %', 2, 112, 1, 2, 122, 1),
+    (1, '81 - 100 %', 1, 111, 3, 1, 121, 3),
+    (2, '61 - 80 %', 2, 112, 3, 2, 122, 3),
     (3, '41 - 60 %', 3, 113, 2, 3, 123, 2),
-    (4, '21 - 40 %', 4, 114, 3, 4, 124, 3),
-    (5, '0 - 20 %', 5, 115, 4, 5, 125, 4);
+    (4, '21 - 40 %', 4, 114, 4, 4, 124, 4),
+    (5, '0 - 20 %', 5, 115, 1, 5, 125, 1);
 
 insert into Impacto (idImpacto, valorImpacto) values
     (1, 1),
@@ -197,6 +199,10 @@ insert into Respuesta (idRespuesta, codigo, valorRespuesta) values
     (3, 'SAV', 3),
     (4, 'NS', 0);
 
+-- The answers' texts under their codes, as audDaoCriterioCobit joins them (codigo, company 1).
+insert into DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) values
+    (211, 'S', 1, 'Siempre'), (212, 'CS', 1, 'Casi siempre'), (213, 'SAV', 1, 'Algunas veces'), (214, 'NS', 1, 'Nunca');
+
 insert into ClaseControl (idClase, clase, idDescripcion, valorClase) values
     (1, 1, 161, 3),
     (2, 2, 162, 4),
@@ -222,6 +228,19 @@ insert into EstadosAtencionSeguimientoHallazgos (idEstadoAtencion, DescripcionEs
 insert into PrioridadRecomendacionesHallazgos (idPrioridadRecomendacion, descripcion) values
     (1, 'Alta'), (2, 'Media'), (3, 'Baja');
 
+-- Impact rating and comparison standards of a finding (DocumentarHallazgos).
+insert into prioridadimpacto (idPrioridad, descripcion) values
+    (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
+insert into EstandaresComparacion (idEstandarComparacion, descripcion) values
+    (1, 'Ley o regulación'), (2, 'Política o procedimiento de la entidad'), (3, 'Buenas prácticas'), (4, 'Estándar internacional');
+
+-- Treatment alternatives of a threat (SeleccionarAlternativaTratamientoEtapa2).
+insert into DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) values
+    (201, 'ALTERNATIVA', NULL, 'Evitar'), (202, 'ALTERNATIVA', NULL, 'Reducir'),
+    (203, 'ALTERNATIVA', NULL, 'Transferir'), (204, 'ALTERNATIVA', NULL, 'Aceptar');
+insert into AlternativaTratamiento (idAlternativa, idDescripcion) values
+    (1, 201), (2, 202), (3, 203), (4, 204);
+
 insert into SectorEconomico (idSector, nombreSector, DESCRIPCIONSECTOR) values
     (1, 'Financiero', 'Entidades financieras'),
     (2, 'Asegurador', 'Compañías de seguros'),
@@ -232,12 +251,15 @@ insert into SectorEconomico (idSector, nombreSector, DESCRIPCIONSECTOR) values
 insert into TipoEmpresa (IDTIPOEMPRESA, nombreTipoEmpresa) values
     (1, 'Auditora'), (2, 'Auditada'), (3, 'Vigilada');
 
+-- Study types as the pages compare them (audCaracterizacionAplicacionA: 1 application, else
+-- process; audCaracterizacionProcesoB: 2 process, 3 IT, 4 TI), and the scenario type of each audit
+-- type (EditarEscenario: 1 application, 2 TI, 3 IT, 4 process scenarios of the study).
 insert into TipoEstudio (idTipoEstudio, tipoEstudio) values
-    (1, 'Auditoría de procesos'), (2, 'Auditoría de aplicaciones');
+    (1, 'Auditoría de aplicaciones'), (2, 'Auditoría de procesos'), (3, 'Auditoría de infraestructura tecnológica'), (4, 'Auditoría de tecnología de información');
 
-insert into TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria, idTipoEstudio, proceso, seguimiento) values
-    (1, 'Auditoría de procesos', 'Auditoría basada en riesgos de un proceso de negocio', 1, true, false),
-    (2, 'Auditoría de aplicaciones', 'Auditoría basada en riesgos de una aplicación de computador', 2, false, false);
+insert into TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria, idTipoEstudio, idTipoEscenario, proceso, seguimiento) values
+    (1, 'Auditoría de aplicaciones', 'Auditoría basada en riesgos de una aplicación de computador', 1, 1, false, false),
+    (2, 'Auditoría de procesos', 'Auditoría basada en riesgos de un proceso de negocio', 2, 4, true, false);
 
 insert into Divisa (idDivisa, nombreDivisa) values
     (1, 'Peso'), (2, 'Dólar'), (3, 'Euro');
@@ -479,14 +501,14 @@ insert into menu (idMenu, descripcion, Enlace, opcional) values
     ('0404070203', 'Hallazgos de las pruebas', '~/ListarHallazgosdePruebas.aspx', true),
     ('0404070204', 'Exactitud por sitio y amenaza', '~/ResultadoEvaluacionExactitud.aspx', true),
     ('0404070205', 'Informes por sitio', NULL, true),
-    ('040407020501', 'Cartas de entrega por sitio', '~/audEjecutarAuditoria/EjecutarAuditoriaE5/CartadeEntrega.aspx', true),
+    ('040407020501', 'Cartas de entrega por sitio', '~/ListaSitiosCartaporSitio.aspx', true),
     ('040407020502', 'Informe de auditoría por sitio', '~/InformeAuditoria.aspx', true),
     ('04040703', 'Resultados por área', NULL, true),
     ('0404070301', 'Exactitud por área', '~/ResultadoEvaluacionExactitudArea.aspx', true),
     ('0404070302', 'Exactitud consolidada por área', '~/ResultadoEvaluacionConsolidadoArea.aspx', true),
     ('0404070303', 'Comparativo del riesgo residual', '~/ComparativoRiesgoResidual.aspx', true),
     ('0404070304', 'Informes por área', NULL, true),
-    ('040407030401', 'Cartas de entrega por área', '~/audEjecutarAuditoria/EjecutarAuditoriaE5/CartadeEntrega.aspx', true),
+    ('040407030401', 'Cartas de entrega por área', '~/ListarAreasCartaporArea.aspx', true),
     ('040407030402', 'Informe de auditoría por área', '~/InformeAuditoriaArea.aspx', true),
     ('04040704', 'Criterios de información COBIT', NULL, true),
     ('0404070401', 'Selección de criterios', '~/SeleccionCriterio.aspx', true),
@@ -751,14 +773,14 @@ insert into Pagina (idPagina, idMenu, nombre) values
     (225, '0404070203', 'ListarHallazgosdePruebas'),
     (226, '0404070204', 'ResultadoEvaluacionExactitud'),
     (227, '0404070205', 'Informes por sitio'),
-    (228, '040407020501', 'CartadeEntrega'),
+    (228, '040407020501', 'ListaSitiosCartaporSitio'),
     (229, '040407020502', 'InformeAuditoria'),
     (230, '04040703', 'Resultados por área'),
     (231, '0404070301', 'ResultadoEvaluacionExactitudArea'),
     (232, '0404070302', 'ResultadoEvaluacionConsolidadoArea'),
     (233, '0404070303', 'ComparativoRiesgoResidual'),
     (234, '0404070304', 'Informes por área'),
-    (235, '040407030401', 'CartadeEntrega'),
+    (235, '040407030401', 'ListarAreasCartaporArea'),
     (236, '040407030402', 'InformeAuditoriaArea'),
     (237, '04040704', 'Criterios de información COBIT'),
     (238, '0404070401', 'SeleccionCriterio'),
@@ -812,12 +834,26 @@ insert into ImpactoEmpresa (idEmpresa, idImpacto, idDescripcion)
 select 1, i.idImpacto, 130 + i.idImpacto from Impacto i;
 insert into ProbabilidadEmpresa (idProbabilidadEmpresa, idEmpresa, idProbabilidad, idDescripcion)
 select p.idProbabilidad, 1, p.idProbabilidad, 140 + p.idProbabilidad from Probabilidad p;
+-- Each answer has its text and its own abbreviation (EditarRespuesta saves both).
+insert into DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) values
+    (155, 'RESPUESTA', NULL, 'S'), (156, 'RESPUESTA', NULL, 'CS'), (157, 'RESPUESTA', NULL, 'AV'), (158, 'RESPUESTA', NULL, 'N');
 insert into RespuestaEmpresa (idRespuestaEmpresa, idEmpresa, idRespuesta, idDescripcion, idDescripcionA)
-select r.idRespuesta, 1, r.idRespuesta, 150 + r.idRespuesta, 150 + r.idRespuesta from Respuesta r;
+select r.idRespuesta, 1, r.idRespuesta, 150 + r.idRespuesta, 154 + r.idRespuesta from Respuesta r;
+
+-- Company 1's threat frequencies, one per probability (ListarFrecuenciaAmenaza edits them).
+insert into DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) values
+    (221, 'FRECUENCIA', 1, 'Muy rara vez'), (222, 'FRECUENCIA', 1, 'Rara vez'), (223, 'FRECUENCIA', 1, 'Una vez al año'),
+    (224, 'FRECUENCIA', 1, 'Mensual'), (225, 'FRECUENCIA', 1, 'Semanal');
+insert into FrecuenciaOcurrenciaEmpresa (idFrecuencia, idDescripcion, idEmpresa, idProbabilidad, numeroVecesAno) values
+    (1, 221, 1, 1, 0.1), (2, 222, 1, 2, 0.5), (3, 223, 1, 3, 1), (4, 224, 1, 4, 12), (5, 225, 1, 5, 52);
+
+-- The monetary impact type, which the loss-range pages treat as type 1.
+insert into TipoImpacto (idTipoImpacto, descripcion, detalleDescripcion) values
+    (1, 'Económico', 'Pérdida económica en dinero');
 
 insert into Usuario (idUsuario, login, password, nombreUsuario, apellidoUsuario, cedula, email, activo, debeCambiarPassword,
                      fechaUltimoCambioPassword, vencimientoPassword, idEmpresa, idArea, idOficina, idPerfil)
-values (1, 'admin', 'FU93MBAeuRxbSICozYFwdVuy7nHvSglucttSCjq+pME=', 'Administrador', 'ZalsaNex', '1', 'admin@localhost', true, false,
+values (1, 'admin', 'FU93MBAeuRxbSICozYFwdVuy7nHvSglucttSCjq+pME=', 'Administrador', 'ZalsaNex', '1', 'admin@localhost.localdomain', true, false,
         now(), 365, 1, 0, 0, 16);
 
 insert into UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil, idEstudio)
@@ -825,11 +861,14 @@ values (1, 1, 1, 16, NULL);
 
 -- Company 1 sends its alerts to the SMTP receiver that scripts/start.sh runs on this machine.
 insert into ConfiguraCorreo (idEmpresa, Host, puerto, emailEnvios, NombreIdentificarEnvio, HabilitaSSL, pasWord) values
-    (1, '127.0.0.1', 2525, 'zalsanex@localhost', 'ZalsaNex', false, '');
+    (1, '127.0.0.1', 2525, 'zalsanex@localhost.localdomain', 'ZalsaNex', false, '');
 
 -- Cost and benefit scales of the controls; a pair is reasonable when the benefit is at least as
 -- high as the cost (the protection evaluation compares with 'Razonable').
 insert into Costo (idCosto, significadoCosto) values (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
+-- Cost ranges of company 1's controls (ListarCostoControles, EditarCostoControles edit them).
+insert into CostoControl (idFactorCostoControl, idEmpresa, significadoCosto, valorInicial, valorFinal) values
+    (1, 1, 'Bajo', 0, 1000000), (2, 1, 'Medio', 1000000, 10000000), (3, 1, 'Alto', 10000000, 100000000);
 insert into Beneficio (idBeneficio, significadoBeneficio) values (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
 insert into Eficiencia (idBeneficio, idCosto, relacionBeneficioCosto) values
     (1, 1, 'Razonable'), (1, 2, 'Razonable'), (1, 3, 'Razonable'),
@@ -840,7 +879,16 @@ insert into Eficiencia (idBeneficio, idCosto, relacionBeneficioCosto) values
 insert into NivelesCarta (idMenu, NivelInforme) values
     ('0404050501', 'CI'), ('040406020501', 'SA'), ('040406030401', 'AS'), ('0404060401', 'AC'),
     ('040407020501', 'SA'), ('040407030401', 'AS'), ('0404070501', 'AC'),
-    ('040408010302', 'P5'), ('040408020302', 'P6'), ('040408030302', 'P7');
+    ('040408010301', 'P5'), ('040408020301', 'P6'), ('040408030301', 'P7');
+
+-- Courtesy and farewell phrases of the delivery letters (CartadeEntrega).
+insert into fraseCortesia (idFraseCortesia, fraseCortesia) values
+    (1, 'Cordial saludo'), (2, 'Respetado señor'), (3, 'Respetada señora');
+insert into FrasesDespedida (idFraseDespedida, fraseDespedida) values
+    (1, 'Atentamente'), (2, 'Cordialmente');
+
+-- The change trail starts empty: the rows above are the database's, not a user's changes.
+delete from RastroCambios;
 
 -- Identity sequences past the ids given above.
 do $$
