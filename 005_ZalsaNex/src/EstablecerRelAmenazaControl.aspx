@@ -1,21 +1,21 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.EstablecerRelAmenazaControl" %>
 <%@ Register Src="~/UCErroresLogicaNegocio.ascx" TagName="UCErroresLogicaNegocio" TagPrefix="uc1" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdAmenaza" runat="server" />
-<asp:Label ID="lblIdEstudioCategoria" runat="server" />
-<asp:Label ID="lblNomEmpresa" runat="server" Text="Nom empresa" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
-<asp:Label ID="lblEstablecerRelAmenazaControl" runat="server" Text="Establecer rel amenaza control" />
+<asp:Label ID="lblIdAmenaza" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudioCategoria" runat="server" Visible="false" />
+<asp:Label ID="lblNomEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
+<asp:Label ID="lblEstablecerRelAmenazaControl" runat="server" Text="Relacionar la amenaza con controles" />
 <uc1:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
-<asp:Label ID="lblRelacionExito" runat="server" Text="<%$ Resources:Idioma, lblRelacionExito %>" />
+<asp:Label ID="lblRelacionExito" runat="server" Text="<%$ Resources:Idioma, lblRelacionExito %>" Visible="false" />
 <asp:Label ID="lblAmenaza" runat="server" Text="<%$ Resources:Idioma, lblAmenaza %>" />
-<asp:Label ID="lblDescripcionAmenaza" runat="server" Text="Descripcion amenaza" />
-<asp:Label ID="lblNoControl" runat="server" Text="No control" />
-<asp:GridView ID="gvListaControl" runat="server" AutoGenerateColumns="true" AllowPaging="true">
+<asp:Label ID="lblDescripcionAmenaza" runat="server" />
+<asp:Label ID="lblNoControl" runat="server" Visible="false" />
+<asp:GridView ID="gvListaControl" runat="server" AutoGenerateColumns="false" AllowPaging="true">
 <Columns>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
+<asp:BoundField DataField="descripcionControl" HeaderText="Control" />
+<asp:BoundField DataField="detalleControl" HeaderText="<%$ Resources:Idioma, lblDetalle %>" />
+<asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkEstablecerRelacion" runat="server" CommandName="ESTABLECER RELACION" CommandArgument='<%# Eval("idControl") %>' Text="Relacionar" /></ItemTemplate></asp:TemplateField>
 </Columns>
 </asp:GridView>
 </asp:Content>

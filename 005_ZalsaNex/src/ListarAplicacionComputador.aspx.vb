@@ -117,7 +117,7 @@ Public Class ListarAplicacionComputador
             lblIdAplicacionComputador.Text = iAplicacionComputador.GuardarAplicacionComputador(txtNombreAplicativo.Text.Trim(), txtObjetivoAplicacion.Text.Trim(), drpTipoProcesamiento.SelectedValue, txtDatosAplicativo.Text.Trim(), lblIdEmpresa.Text)
 
         Else
-            lblIdAplicacionComputador.Text = iAplicacionComputador.ActualizarAplicacionComputador(txtNombreAplicativo.Text.Trim(), txtObjetivoAplicacion.Text.Trim(), drpTipoProcesamiento.SelectedValue, txtDatosAplicativo.Text.Trim(), lblIdAplicacionComputador.Text)
+            iAplicacionComputador.ActualizarAplicacionComputador(txtNombreAplicativo.Text.Trim(), txtObjetivoAplicacion.Text.Trim(), drpTipoProcesamiento.SelectedValue, txtDatosAplicativo.Text.Trim(), lblIdAplicacionComputador.Text)
         End If
 
     End Sub

@@ -8,7 +8,7 @@ Namespace ConfiguracionElementoSGR
 
         Public Function ConsultarAmenazaControlPoridAmenaza(ByVal idAmenaza As Integer) As DsAmenazaControl Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoAmenazaControl.ConsultarAmenazaControlPoridAmenaza
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-            Dim sql As String = "SELECT idAmenazaControl, idAmenaza, idControl FROM AmenazaControl WHERE idAmenaza = @idAmenaza ORDER BY idControl"
+            Dim sql As String = "SELECT ac.idAmenazaControl, ac.idAmenaza, ac.idControl, c.descripcionControl, c.detalleControl FROM AmenazaControl ac INNER JOIN Control c ON c.idControl = ac.idControl WHERE ac.idAmenaza = @idAmenaza ORDER BY ac.idControl"
             Dim amenazaControl As New DsAmenazaControl
             Dim ds As New DataSet
             Try

@@ -46,7 +46,7 @@ Namespace ConfiguracionElementoSGR
         Public Function ConsultarEscenarioObjetivoPoridEscenario(ByVal idEscenario As Integer) As DsEscenarioObjetivo Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoEscenarioObjetivo.ConsultarEscenarioObjetivoPoridEscenario
             Dim params() As CmdParameter = New CmdParameter(0) {}
             params(0) = New CmdParameter("@idEscenario", idEscenario)
-            Return Consultar("SELECT idEscenarioObjetivo, idEscenario, idObjetivo FROM EscenarioObjetivo WHERE idEscenario = @idEscenario ORDER BY idObjetivo", params)
+            Return Consultar("SELECT eo.idEscenarioObjetivo, eo.idEscenario, eo.idObjetivo, oc.descripcionObjetivo FROM EscenarioObjetivo eo INNER JOIN ObjetivoControl oc ON oc.idObjetivo = eo.idObjetivo WHERE eo.idEscenario = @idEscenario ORDER BY eo.idObjetivo", params)
         End Function
 
         Public Function ConsultarEscenarioObjetivoPoridEscenarioAndidObjetivo(ByVal idEscenario As Integer, ByVal idObjetivo As Integer) As DsEscenarioObjetivo Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoEscenarioObjetivo.ConsultarEscenarioObjetivoPoridEscenarioAndidObjetivo

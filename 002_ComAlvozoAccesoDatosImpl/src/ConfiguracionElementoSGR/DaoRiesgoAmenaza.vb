@@ -23,7 +23,7 @@ Namespace ConfiguracionElementoSGR
         Public Function ConsultarRiesgoAmenazaPoridCategoriaRiesgo(ByVal idCategoriaRiesgo As Integer) As DsRiesgoAmenaza Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoAmenaza.ConsultarRiesgoAmenazaPoridCategoriaRiesgo
             Dim params() As CmdParameter = New CmdParameter(0) {}
             params(0) = New CmdParameter("@idCategoriaRiesgo", idCategoriaRiesgo)
-            Return Consultar("SELECT idRiesgoAmenaza, idCategoriaRiesgo, idAmenaza FROM RiesgoAmenaza WHERE idCategoriaRiesgo = @idCategoriaRiesgo ORDER BY idAmenaza", params)
+            Return Consultar("SELECT ra.idRiesgoAmenaza, ra.idCategoriaRiesgo, ra.idAmenaza, a.descripcionAmenaza, a.detalleAmenaza FROM RiesgoAmenaza ra INNER JOIN Amenaza a ON a.idAmenaza = ra.idAmenaza WHERE ra.idCategoriaRiesgo = @idCategoriaRiesgo ORDER BY ra.idAmenaza", params)
         End Function
 
         ''' <summary>
