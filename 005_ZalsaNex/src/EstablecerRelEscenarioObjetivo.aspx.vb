@@ -30,7 +30,7 @@ Partial Class EstablecerRelEscenarioObjetivo
                 ObtenerIdEscenario(idEstudioEscenario)
             End If
 
-            If Not IsNothing(Request.Params("IdEstudio")) Then
+            If Not String.IsNullOrEmpty(Request.Params("IdEstudio")) Then
                 idEstudio = Request.Params("IdEstudio")
                 ObtenerTipoEscenarioPorIdEstudio(Request("IdEstudio"))
             End If
