@@ -4,7 +4,7 @@ Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.Configuracion
 
 ' J17 Configuration menu and bulk data load (Excel/XML)
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J17_CargaMasiva
 
     Private Shared Function RaizSitio() As String
@@ -49,29 +49,39 @@ Public Class J17_CargaMasiva
         Return archivo
     End Function
 
+    ' From the positions list to the bulk load: two positions from an XML file and one from a sheet of a
+    ' workbook, and the sheet's name that the page asks for when it is missing; the list then finds them.
     <Fact>
-    Public Sub LosCargosDeUnXmlYDeUnaHojaExcelSeCarganConSuAreaYEmpresa()
+    Public Sub LaPaginaCargaCargosDeUnXmlYDeUnaHojaYPideElNombreDeLaHoja()
         Preparar()
-        Dim tablas = Com.Alvozo.Core.CargaMasiva.CargadorMasivo.hashTablas
-        Assert.True(tablas.ContainsKey("Cargo") AndAlso tablas.ContainsKey("Oficina"))
-        Dim xml = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(xml, "<Cargos><Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Comprador</NombreCargo><CodigoCargo>J17A</CodigoCargo></Cargo>" &
-                                  "<Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Jefe de compras</NombreCargo><DescripcionCargo>Aprueba</DescripcionCargo></Cargo></Cargos>")
-        Dim cargador As New Com.Alvozo.Core.CargaMasiva.CargadorMasivo()
-        cargador.CargarDatos(xml, Com.Alvozo.Core.CargaMasiva.TipoArchivo.XML, "Cargo")
-        IO.File.Delete(xml)
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/audConfiguracion/MenuConfiguracion.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        Assert.Contains("Cargos", b.Texto())
+        b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnCargarDatos").SinFalla()
+        Assert.Contains("CargarDatos.aspx?Tabla=Cargo", b.Url.ToString())
+        Assert.Contains("NombreCargo", b.Filas("gvCamposTabla").SelectMany(Function(f) f))
 
+        b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoXML"), objetivo:="rdoXML").SinFalla()
+        Dim xml = Text.Encoding.UTF8.GetBytes("<Cargos><Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Comprador</NombreCargo></Cargo>" &
+                                              "<Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Jefe de compras</NombreCargo><DescripcionCargo>Aprueba</DescripcionCargo></Cargo></Cargos>")
+        PaginasJ17J24.Subir(b, PaginasJ17J24.V("TipoArchivo", "rdoXML"), "btnCargar", "fuArchivo", "cargos.xml", xml).SinFalla()
+        Assert.Contains("lblExito", b.Html)
+
+        b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoExcel"), objetivo:="rdoExcel").SinFalla()
+        b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoExcel", "txtNombreHoja", ""), "btnCargar").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        Assert.Equal({"Nombre hoja"}, PaginasJ17J24.Errores(b))
         Dim libro = LibroExcel("Hoja1", {New String() {"NombreEmpresa", "NombreArea", "NombreCargo", "DescripcionCargo"},
                                         New String() {"Empresa principal", "J17 Compras", "J17 Almacenista", "Recibe"}})
-        Dim cargadorExcel As New Com.Alvozo.Core.CargaMasiva.CargadorMasivo()
-        cargadorExcel.Ctx.NombreHojaExcel = "Hoja1"
-        cargadorExcel.CargarDatos(libro, Com.Alvozo.Core.CargaMasiva.TipoArchivo.Excel, "Cargo")
+        PaginasJ17J24.Subir(b, PaginasJ17J24.V("TipoArchivo", "rdoExcel", "txtNombreHoja", "Hoja1"), "btnCargar", "fuArchivo", "cargos.xlsx", IO.File.ReadAllBytes(libro)).SinFalla()
         IO.File.Delete(libro)
+        Assert.Contains("lblExito", b.Html)
 
-        Dim cargos = J14J31.Empresa().ConsultarCargoPoridArea(117000)
-        Dim nombres = cargos.TblCargo.Rows.Cast(Of DataRow)().Select(Function(c) CStr(c("nombreCargo"))).OrderBy(Function(n) n).ToList()
-        Assert.Equal({"J17 Almacenista", "J17 Comprador", "J17 Jefe de compras"}, nombres)
-        Assert.All(cargos.TblCargo.Rows.Cast(Of DataRow)(), Sub(c) Assert.Equal(1, CInt(c("idEmpresa"))))
+        b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J17 "), "btnBuscar").SinFalla()
+        Assert.Equal({"J17 Almacenista", "J17 Comprador", "J17 Jefe de compras"}, PaginasJ17J24.Columna(b, "gvListaCargo", 1).OrderBy(Function(n) n))
+        Assert.All(PaginasJ17J24.Columna(b, "gvListaCargo", 2), Sub(a) Assert.Equal("J17 Compras", a))
     End Sub
 
     <Fact>
@@ -97,11 +107,10 @@ Public Class J17_CargaMasiva
 End Class
 
 ' J18 Config: organisation catalogs - process types, macroprocesses, processes, zones, areas, offices
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J18_CatalogosOrganizacion
 
-    <Fact>
-    Public Sub UnAreaSinOficinasQuedaConSuOficinaFicticiaYLosNombresRepetidosSeRechazan()
+    Private Shared Sub Limpiar()
         J14J31.Borrar("DELETE FROM Oficina WHERE idArea IN (SELECT idArea FROM AreaOrganizacional WHERE nombreArea LIKE 'J18 %')",
                "DELETE FROM AreaOrganizacional WHERE nombreArea LIKE 'J18 %'",
                "DELETE FROM ZonaGeografica WHERE nombreZona LIKE 'J18 %'",
@@ -109,22 +118,57 @@ Public Class J18_CatalogosOrganizacion
                "DELETE FROM ProcesoEmpresa WHERE descripcionProceso LIKE 'J18 %'",
                "DELETE FROM Macroproceso WHERE descripcionMacroproceso LIKE 'J18 %'",
                "DELETE FROM TipoMacroproceso WHERE NOMBRETIPO LIKE 'J18 %'")
+    End Sub
+
+    ' From the areas list: an internal area with offices and an external one without (it keeps a fictitious
+    ' office in its zone), a repeated name refused; the list tells them apart and opens the offices of the
+    ' first, where one office is added.
+    <Fact>
+    Public Sub LasAreasSeGuardanDesdeLaListaYLaQueTieneOficinasLasAbre()
+        Limpiar()
+        Bd.Ejecutar("INSERT INTO ZonaGeografica (idZona, idEmpresa, nombreZona, codigo) VALUES (118001, 1, 'J18 Zona norte', 'J18N')")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarAreaorganizacional").SinFalla()
+        Assert.Contains("EditarArea.aspx", b.Url.ToString())
+        b.Enviar(PaginasJ17J24.V("rblTieneOficinas", "True"), objetivo:="rblTieneOficinas").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Caja y bancos", "drpZona", "118001"), "btnAgregarArea").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnAdicionarOtraArea").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rblTipoArea", "False", "txtNombreArea", "J18 Auditoria externa", "txtDescripcionArea", "Revisoria", "rblTieneOficinas", "False", "drpZona", "118001"), "btnAgregarArea").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnAdicionarOtraArea").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Otra", "rblTieneOficinas", "False"), "btnAgregarArea").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        Assert.Contains("J18 Tesoreria", PaginasJ17J24.Errores(b).Single())
+        Assert.Equal(118001, CInt(Bd.Valor("SELECT o.idZona FROM Oficina o INNER JOIN AreaOrganizacional a ON a.idArea = o.idArea WHERE a.nombreArea = 'J18 Auditoria externa' AND o.creadaPorUsuario = false")))
+
+        b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J18 "), "btnBuscar").SinFalla()
+        Dim filas = b.Filas("gvListaAreaOrganizacional").Skip(1).ToDictionary(Function(f) f(2), Function(f) f(3) & "/" & f(4))
+        Assert.Equal("Interna/Ver oficinas", filas("J18 Tesoreria"))
+        Assert.Equal("Externa/", filas("J18 Auditoria externa"))
+        b.Pulsar("lnkVerOficinas").SinFalla()
+        Assert.Contains("ListarOficinas.aspx", b.Url.ToString())
+        b.Enviar(boton:="btnAgregarOficina").SinFalla()
+        b.Enviar(PaginasJ17J24.V("txtNombreOficina", "J18 Sucursal centro", "txtDescripcionOficina", "Atiende el centro", "drpZona", "118001"), "btnAgregarOficina").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J18 Tes"), "btnBuscar").SinFalla()
+        b.Pulsar("lnkVerOficinas").SinFalla()
+        Assert.Equal({"J18 Sucursal centro", "Atiende el centro", "J18 Zona norte"}, b.Filas("gvListaOficina")(1).Skip(1).Take(3))
+    End Sub
+
+    <Fact>
+    Public Sub LasZonasOficinasTiposMacroprocesosYProcesosNoRepitenNombreNiSeEliminanEnUso()
+        Limpiar()
         Dim servicio = J14J31.Empresa()
         servicio.GuardarZona(J14J31.ConFila(New DsZonaGeografica, "idZona", 0, "idEmpresa", 1, "nombreZona", "J18 Zona norte", "codigo", "J18Z"))
         Dim idZona = CInt(servicio.ConsultarZonas(1).TblZonaGeografica.Rows.Cast(Of DataRow)().First(Function(z) CStr(z("nombreZona")) = "J18 Zona norte")("idZona"))
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarZona(J14J31.ConFila(New DsZonaGeografica, "idZona", 0, "idEmpresa", 1, "nombreZona", "J18 Zona sur", "codigo", "J18Z")))
 
         Dim idArea = servicio.GuardarAreaOrganizacional(J14J31.ConFila(New DsAreaOrganizacional, "idArea", 0, "idEmpresa", 1, "nombreArea", "J18 Tesoreria",
-                                                                "descripcionArea", "Caja", "codigo", "", "interna", True, "tieneOficinas", False, "idZona", idZona, "idUsuario", 1))
-        Dim oficinas = servicio.ConsultarOficinasRealesYFicticias(idArea)
-        Assert.Equal(1, oficinas.TblOficina.Count)
-        Assert.Equal("J18 Tesoreria", oficinas.TblOficina(0).nombreOficina)
-        Assert.False(oficinas.TblOficina(0).creadaPorUsuario)
-        Assert.Equal(idZona, oficinas.TblOficina(0).idZona)
-
-        Dim ex = Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarAreaOrganizacional(J14J31.ConFila(New DsAreaOrganizacional, "idArea", 0, "idEmpresa", 1, "nombreArea", "J18 Tesoreria", "idUsuario", 1)))
-        Assert.Contains("J18 Tesoreria", ex.getListaErrores()(0).Descripcion)
-
+                                                                "descripcionArea", "Caja", "codigo", "", "interna", True, "tieneOficinas", True, "idUsuario", 1))
         servicio.GuardarOficina(J14J31.ConFila(New DsOficina, "idOficina", 0, "idArea", idArea, "idZona", idZona, "nombreOficina", "J18 Sucursal centro", "creadaPorUsuario", True))
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarOficina(J14J31.ConFila(New DsOficina, "idOficina", 0, "idArea", idArea, "idZona", idZona, "nombreOficina", "J18 Sucursal centro", "creadaPorUsuario", True)))
         ' the zone has offices now: it cannot be deleted
@@ -323,3 +367,79 @@ Public Class J24_ActivosAgentesYVulnerabilidades
     End Sub
 
 End Class
+
+' Ayudas de las pruebas de páginas de J17 a J24.
+Friend Module PaginasJ17J24
+
+    ' Los valores de un formulario: pares nombre corto, valor.
+    Friend Function V(ByVal ParamArray pares() As String) As Dictionary(Of String, String)
+        Dim valores As New Dictionary(Of String, String)
+        For i As Integer = 0 To pares.Length - 1 Step 2
+            valores(pares(i)) = pares(i + 1)
+        Next
+        Return valores
+    End Function
+
+    ' El texto de la columna n (desde 0) de las filas de datos de una grilla.
+    Friend Function Columna(ByVal b As Navegador, ByVal grilla As String, ByVal n As Integer) As List(Of String)
+        Return b.Filas(grilla).Skip(1).Where(Function(f) f.Count > n).Select(Function(f) f(n)).ToList()
+    End Function
+
+    ' Los errores de negocio que la página muestra (UCErroresLogicaNegocio).
+    Friend Function Errores(ByVal b As Navegador) As List(Of String)
+        Dim lista = Text.RegularExpressions.Regex.Match(b.Html, "<ul[^>]*id=""[^""]*_ucErroresLN_blErrores""[^>]*>(.*?)</ul>", Text.RegularExpressions.RegexOptions.Singleline)
+        Return Text.RegularExpressions.Regex.Matches(lista.Groups(1).Value, "<li>(.*?)</li>", Text.RegularExpressions.RegexOptions.Singleline) _
+            .Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Net.WebUtility.HtmlDecode(m.Groups(1).Value).Trim()).ToList()
+    End Function
+
+    ' Envía el formulario de la página como multipart/form-data con un archivo, en la sesión del navegador.
+    Friend Function Subir(ByVal b As Navegador, ByVal valores As IDictionary(Of String, String), ByVal boton As String,
+                          ByVal campoArchivo As String, ByVal nombreArchivo As String, ByVal contenido As Byte()) As Navegador
+        Dim nombre = Function(corto As String) Text.RegularExpressions.Regex.Match(b.Html, "name=""([^""]*\$" & corto & ")""").Groups(1).Value
+        Dim datos = b.Campos()
+        datos("__EVENTTARGET") = "" : datos("__EVENTARGUMENT") = ""
+        For Each par In valores
+            datos(nombre(par.Key)) = par.Value
+        Next
+        datos(nombre(boton)) = "x"
+        Dim frontera = "----" & Guid.NewGuid().ToString("N")
+        Dim cuerpo As New IO.MemoryStream
+        Dim escribir = Sub(texto As String)
+                           Dim bytes = Text.Encoding.UTF8.GetBytes(texto)
+                           cuerpo.Write(bytes, 0, bytes.Length)
+                       End Sub
+        For Each d In datos
+            escribir("--" & frontera & vbCrLf & "Content-Disposition: form-data; name=""" & d.Key & """" & vbCrLf & vbCrLf & d.Value & vbCrLf)
+        Next
+        escribir("--" & frontera & vbCrLf & "Content-Disposition: form-data; name=""" & nombre(campoArchivo) & """; filename=""" & nombreArchivo & """" & vbCrLf &
+                 "Content-Type: application/octet-stream" & vbCrLf & vbCrLf)
+        cuerpo.Write(contenido, 0, contenido.Length)
+        escribir(vbCrLf & "--" & frontera & "--" & vbCrLf)
+
+        Dim accion = Text.RegularExpressions.Regex.Match(b.Html, "<form[^>]*action=""([^""]*)""")
+        Dim pedido = CType(Net.WebRequest.Create(New Uri(b.Url, Net.WebUtility.HtmlDecode(accion.Groups(1).Value))), Net.HttpWebRequest)
+        ' la sesión del navegador: sus galletas
+        pedido.CookieContainer = CType(GetType(Navegador).GetField("galletas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(b), Net.CookieContainer)
+        pedido.Method = "POST"
+        pedido.ContentType = "multipart/form-data; boundary=" & frontera
+        pedido.Timeout = 300000
+        Using salida = pedido.GetRequestStream()
+            cuerpo.WriteTo(salida)
+        End Using
+        Dim respuesta As Net.HttpWebResponse
+        Try
+            respuesta = CType(pedido.GetResponse(), Net.HttpWebResponse)
+        Catch ex As Net.WebException When ex.Response IsNot Nothing
+            respuesta = CType(ex.Response, Net.HttpWebResponse)
+        End Try
+        Using respuesta
+            b.Codigo = CInt(respuesta.StatusCode)
+            b.Url = respuesta.ResponseUri
+            Using lector As New IO.StreamReader(respuesta.GetResponseStream())
+                b.Html = lector.ReadToEnd()
+            End Using
+        End Using
+        Return b
+    End Function
+
+End Module
