@@ -194,89 +194,139 @@ Public Class J18_CatalogosOrganizacion
 End Class
 
 ' J19 Config: positions (cargos), staff (funcionarios) and their e-mails
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J19_CargosYFuncionarios
 
+    ' Two positions of an area (a repeated name refused), then an official of one of them: his area lists
+    ' its positions, he is saved with his e-mail, a second one is added, the first is refused again.
     <Fact>
-    Public Sub ElFuncionarioSeGuardaConSuCorreoEnSuCargoYUnNombreRepetidoSeRechaza()
+    Public Sub LosCargosYElFuncionarioConSusCorreosSeGuardanDesdeSusPaginas()
         J14J31.Borrar("DELETE FROM Correo WHERE idFuncionario IN (SELECT idFuncionario FROM Funcionario WHERE nombreFuncionario LIKE 'J19 %')",
                "DELETE FROM Funcionario WHERE nombreFuncionario LIKE 'J19 %'",
                "DELETE FROM Cargo WHERE nombreCargo LIKE 'J19 %'",
                "DELETE FROM AreaOrganizacional WHERE idArea = 119000")
         Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, idEmpresa, nombreArea, tieneOficinas) VALUES (119000, 1, 'J19 Contabilidad', true)")
-        Dim servicio = J14J31.Empresa()
-        servicio.Guardarcargo(J14J31.ConFila(New DsCargo, "idCargo", 0, "idEmpresa", 1, "idArea", 119000, "nombreCargo", "J19 Contador", "descripcionCargo", "Lleva libros", "codigo", "J19C"))
-        servicio.Guardarcargo(J14J31.ConFila(New DsCargo, "idCargo", 0, "idEmpresa", 1, "idArea", 119000, "nombreCargo", "J19 Auxiliar", "descripcionCargo", "Apoyo", "codigo", ""))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.Guardarcargo(J14J31.ConFila(New DsCargo, "idCargo", 0, "idEmpresa", 1, "idArea", 119000, "nombreCargo", "J19 Contador", "codigo", "")))
-        Dim cargos = servicio.ConsultarCargoPoridArea(119000)
-        Assert.Equal(2, cargos.TblCargo.Count)
-        Dim idCargo = CInt(cargos.TblCargo.Rows.Cast(Of DataRow)().First(Function(c) CStr(c("nombreCargo")) = "J19 Contador")("idCargo"))
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarCargo").SinFalla()
+        For Each cargo In {"J19 Contador", "J19 Auxiliar", "J19 Contador"}
+            b.Enviar(PaginasJ17J24.V("drpArea", "119000", "txtNombreCargo", cargo, "txtDescripcionCargo", "Libros", "txtCodigo", ""), "btnAgregarCargo").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroCargo").SinFalla()
+        Next
+        Assert.Contains("J19 Contador", PaginasJ17J24.Errores(b).Single())
+        b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J19 "), "btnBuscar").SinFalla()
+        Assert.Equal({"J19 Auxiliar", "J19 Contador"}, PaginasJ17J24.Columna(b, "gvListaCargo", 1).OrderBy(Function(n) n))
 
-        Dim correo = J14J31.ConFila(New DsCorreo, "idCorreo", 0, "idFuncionario", 0, "direccionCorreo", "ana@j19.test")
-        Dim idFuncionario = CInt(servicio.GuardarFuncionario(J14J31.ConFila(New DsFuncionario, "idFuncionario", 0, "idEmpresa", 1, "idCargo", idCargo, "nombreFuncionario", "J19 Ana Ruiz", "codigo", "J19F"), correo))
-        Assert.True(idFuncionario > 0)
-        Assert.Equal("ana@j19.test", CStr(servicio.ConsultarCorreos(idFuncionario).TblCorreo.Rows.Cast(Of DataRow)().Single()("direccionCorreo")))
-        Assert.Equal("J19 Ana Ruiz", CStr(servicio.ConsultarFuncionariosPorIdCargo(idCargo).TblFuncionario.Rows.Cast(Of DataRow)().Single()("nombreFuncionario")))
-
-        Dim ex = Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarFuncionario(J14J31.ConFila(New DsFuncionario, "idFuncionario", 0, "idEmpresa", 1, "idCargo", idCargo, "nombreFuncionario", "J19 Ana Ruiz", "codigo", ""), New DsCorreo))
-        Assert.Contains("J19 Ana Ruiz", ex.getListaErrores()(0).Descripcion)
-        ' EditarCorreo: a second address; the same address twice for one person is refused
-        Dim idCorreo = CInt(servicio.GuardarCorreo(J14J31.ConFila(New DsCorreo, "idCorreo", 0, "idFuncionario", idFuncionario, "direccionCorreo", "ana.ruiz@j19.test")))
-        Assert.Equal(idFuncionario, servicio.ConsultarCorreoPorIdCorreo(idCorreo).TblCorreo(0).idFuncionario)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarCorreo(J14J31.ConFila(New DsCorreo, "idCorreo", 0, "idFuncionario", idFuncionario, "direccionCorreo", "ana.ruiz@j19.test")))
-        Assert.Equal(2, servicio.ConsultarCorreos(idFuncionario).TblCorreo.Count)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarFuncionario(J14J31.ConFila(New DsFuncionario, "idFuncionario", idFuncionario, "idEmpresa", 1, "idCargo", idCargo, "nombreFuncionario", "J19 Ana Ruiz", "codigo", "J19F"),
-                                                                                        J14J31.ConFila(New DsCorreo, "idCorreo", 0, "idFuncionario", idFuncionario, "direccionCorreo", "ana@j19.test")))
+        b.Abrir("/Funcionario.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarFuncionario").SinFalla()
+        b.Enviar(PaginasJ17J24.V("drpDepenedencia", "119000"), objetivo:="drpDepenedencia").SinFalla()
+        Dim contador = b.Opciones("drpCargo").Single(Function(o) o.Item2 = "J19 Contador").Item1
+        b.Enviar(PaginasJ17J24.V("txtFuncionario", "J19 Ana Ruiz", "drpCargo", contador, "txtCodigo", "J19F", "txtCorreo", "ana@j19.test"), "btnAceptar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnCorreo").SinFalla()
+        b.Enviar(PaginasJ17J24.V("txtCorreo", "ana.ruiz@j19.test"), "btnAceptar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnCancelar").SinFalla()
+        Assert.Equal({"ana.ruiz@j19.test", "ana@j19.test"}, PaginasJ17J24.Columna(b, "gvListaCorreos", 0).OrderBy(Function(c) c))
+        b.Enviar(boton:="btnCorreo").SinFalla()
+        b.Enviar(PaginasJ17J24.V("txtCorreo", "ana@j19.test"), "btnAceptar").SinFalla()
+        Assert.Contains("ana@j19.test", PaginasJ17J24.Errores(b).Single())
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM Correo c INNER JOIN Funcionario f ON f.idFuncionario = c.idFuncionario WHERE f.nombreFuncionario = 'J19 Ana Ruiz' AND f.idCargo = @p0", CInt(contador))))
     End Sub
 
 End Class
 
 ' J20 Config: computer applications catalog
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J20_AplicacionesComputador
 
+    ' Two applications (a name entered again keeps the one saved), one edited from the list, which then
+    ' shows it; a code that is not a number is refused by the search.
     <Fact>
-    Public Sub UnNombreYaGuardadoDevuelveLaMismaAplicacionYSeActualizaYElimina()
+    Public Sub LasAplicacionesSeGuardanEditanYBuscanEnSuPagina()
         Bd.Ejecutar("DELETE FROM AplicacionComputador WHERE nombreAplicativo LIKE 'J20 %'")
-        Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoAplicacionComputador
-        Dim id = dao.GuardarAplicacionComputador("J20 Nomina", "Pagar salarios", "L", "Empleados", 1)
-        Dim id2 = dao.GuardarAplicacionComputador("J20 Cartera", "Cobros", "B", "Clientes", 1)
-        Assert.NotEqual(id, id2)
-        Assert.Equal(id, dao.GuardarAplicacionComputador("J20 Nomina", "Otro", "B", "Otros", 1))
-        Assert.Equal("1", dao.ActualizarAplicacionComputador("J20 Nomina web", "Pagar salarios", "L", "Empleados", CInt(id)))
-        Dim fila = dao.ListarAplicacionComputador(id).Tables(0).Rows(0)
-        Assert.Equal("J20 Nomina web", CStr(fila("NombreAplicativo")))
-        Assert.Equal("L", CStr(fila("TipoProcesamiento")))
-        Assert.Equal(2, dao.ConsultarAplicacionComputadorPorNombre("J20 ").Tables(0).Rows.Count)
-        dao.EliminarAplicacionComputador(CInt(id2))
-        Assert.Equal(0, dao.ListarAplicacionComputador(id2).Tables(0).Rows.Count)
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/ListarAplicacionComputador.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarPunto").SinFalla()
+        For Each app In {({"J20 Nomina", "L"}), ({"J20 Cartera", "T"}), ({"J20 Nomina", "A"})}
+            b.Enviar(PaginasJ17J24.V("txtNombreAplicativo", app(0), "txtObjetivoAplicacion", "Objetivo", "txtDatosAplicativo", "Datos", "drpTipoProcesamiento", app(1)), "btnAceptar").SinFalla()
+            b.Enviar(boton:="btnAgregar").SinFalla()
+        Next
+        b.Abrir("/ListarAplicacionComputador.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J20 "), "btnBuscar").SinFalla()
+        Dim filas = b.Filas("gvListaAplicacionComputador").Skip(1).ToList()
+        Assert.Equal({"J20 Cartera/Lote", "J20 Nomina/Linea"}, filas.Select(Function(f) f(1) & "/" & f(3)).OrderBy(Function(n) n))
+
+        b.Pulsar("lnkEditar", "", filas.FindIndex(Function(f) f(1) = "J20 Cartera")).SinFalla()
+        Assert.Equal("J20 Cartera", b.Campos().Single(Function(c) c.Key.EndsWith("$txtNombreAplicativo")).Value)
+        b.Enviar(PaginasJ17J24.V("txtDatosAplicativo", "Clientes y deudores"), "btnAceptar").SinFalla()
+        b.Enviar(boton:="btnDeshacer").SinFalla()
+        Assert.Equal({"J20 Cartera", "Clientes y deudores"}, b.Filas("gvListaAplicacionComputador").Skip(1).Single().Where(Function(c, n) n = 1 OrElse n = 4))
+
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "codigo", "txtCriterio", "abc"), "btnBuscar").SinFalla()
+        Assert.Contains("lblCodigoNoValido", b.Html)
+        Assert.DoesNotContain("gvListaAplicacionComputador", b.Html)
     End Sub
 
 End Class
 
 ' J21 Config: scenarios and control objectives (+ scenario-objective relation)
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J21_EscenariosYObjetivosControl
 
+    ' Two application scenarios (a repeated code refused) and two control objectives, both related to the
+    ' first scenario (a relation made twice refused); related, neither the scenario nor the objective goes.
     <Fact>
-    Public Sub ElEscenarioYElObjetivoSeRelacionanUnaVezYRelacionadosNoSeEliminan()
+    Public Sub EscenariosYObjetivosSeGuardanYRelacionanDesdeSusPaginas()
         J14J31.Borrar("DELETE FROM EscenarioObjetivo WHERE idEscenario IN (SELECT idEscenario FROM Escenario WHERE descripcionEscenario LIKE 'J21 %')",
                "DELETE FROM Escenario WHERE descripcionEscenario LIKE 'J21 %'",
-               "DELETE FROM ObjetivoControl WHERE descripcionObjetivo LIKE 'J21 %'")
-        Dim sgr = J14J31.ElementoSGR()
-        sgr.GuardarEscenario(J14J31.ConFila(New DsEscenario, "idEscenario", 0, "idEmpresa", 1, "idTipoEscenario", 1, "descripcionEscenario", "J21 Cajeros", "detalleEscenario", "Red de cajeros", "codigo", "J21E"))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarEscenario(J14J31.ConFila(New DsEscenario, "idEscenario", 0, "idEmpresa", 1, "idTipoEscenario", 1, "descripcionEscenario", "J21 Otro", "codigo", "J21E")))
-        Dim idEscenario = CInt(sgr.ConsultarEscenarios(1, 1).TblEscenario.Rows.Cast(Of DataRow)().Single(Function(e) CStr(e("descripcionEscenario")) = "J21 Cajeros")("idEscenario"))
+               "DELETE FROM ObjetivoControl WHERE descripcionObjetivo LIKE 'J21 %'",
+               "DELETE FROM TipoAuditoria WHERE idTipoAuditoria = 121000")
+        ' the list offers the scenario types of the audit types and converts every one (the seed's may still be empty)
+        Bd.Ejecutar("UPDATE TipoAuditoria SET idTipoEscenario = 4 WHERE idTipoEscenario IS NULL")
+        Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, idTipoEscenario) VALUES (121000, 'J21 Auditoría de aplicaciones', 1)")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarEscenarios.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(PaginasJ17J24.V("drpTipoEscenario", "1"), objetivo:="drpTipoEscenario").SinFalla()
+        b.Enviar(boton:="btnAgregarEscenario").SinFalla()
+        Assert.Contains("IdTipoEscenario=1", b.Url.ToString())
+        For Each escenario In {({"J21 Cajeros", "J21E1"}), ({"J21 Banca en linea", "J21E2"}), ({"J21 Otro", "J21E1"})}
+            b.Enviar(PaginasJ17J24.V("txtDescripcionEscenario", escenario(0), "txtDetalleEscenario", "Canal", "txtCodigo", escenario(1)), "btnAgregarEscenario").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroEscenario").SinFalla()
+        Next
+        Assert.Contains("J21E1", PaginasJ17J24.Errores(b).Single())
+        b.Abrir("/Configuracion/ListarEscenarios.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("drpTipoEscenario", "1"), objetivo:="drpTipoEscenario").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J21 "), "btnBuscar").SinFalla()
+        Dim escenarios = b.Filas("gvListaEscenario").Skip(1).ToDictionary(Function(f) f(2), Function(f) f(0))
+        Assert.Equal({"J21 Banca en linea", "J21 Cajeros"}, escenarios.Keys.OrderBy(Function(n) n))
 
-        Dim idObjetivo = CInt(sgr.GuardarObjetivoControl(J14J31.ConFila(New DsObjetivoControl, "idObjetivo", 0, "idEmpresa", 1, "descripcionObjetivo", "J21 Integridad", "detalleObjetivo", "Datos completos", "codigo", "J21O", "idUsuario", 1)))
-        Assert.True(idObjetivo > 0)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() sgr.GuardarObjetivoControl(J14J31.ConFila(New DsObjetivoControl, "idObjetivo", 0, "idEmpresa", 1, "descripcionObjetivo", "J21 Integridad", "idUsuario", 1)))
+        b.Abrir("/Configuracion/ListarObjetivoControl.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarObjControl").SinFalla()
+        For Each objetivo In {"J21 Integridad", "J21 Disponibilidad"}
+            b.Enviar(PaginasJ17J24.V("txtObjetivo", objetivo, "txtDetalleObjetivo", "De los datos", "txtCodigo", ""), "btnAceptar").SinFalla()
+            Assert.Contains("lblExito", b.Html)
+            b.Enviar(boton:="btnAdicionarOtroObjetivo").SinFalla()
+        Next
 
-        sgr.EstablecerRelacionEscenarioObjetivo(J14J31.ConFila(New DsEscenarioObjetivo, "idEscenarioObjetivo", 0, "idEscenario", idEscenario, "idObjetivo", idObjetivo))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EstablecerRelacionEscenarioObjetivo(J14J31.ConFila(New DsEscenarioObjetivo, "idEscenarioObjetivo", 0, "idEscenario", idEscenario, "idObjetivo", idObjetivo)))
-        Assert.Equal(idObjetivo, CInt(sgr.ConsultarRelacionEscenarioObjetivo(idEscenario).TblEscenarioObjetivo.Rows.Cast(Of DataRow)().Single()("idObjetivo")))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarEscenario(idEscenario))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarObjetivoControl(idObjetivo, 1))
+        ' the relations of a scenario, as the list's "ver relación" opens them
+        Dim relaciones = "/Configuracion/ListarRelacionesEscenarioObjetivoControl.aspx?idEscenario=" & escenarios("J21 Cajeros") & "&IdEmpresa=1&idUsuario=1"
+        b.Abrir(relaciones).SinFalla()
+        b.Enviar(boton:="btnEstablecerRelacion").SinFalla()
+        For Each objetivo In {"J21 Integridad", "J21 Disponibilidad", "J21 Integridad"}
+            b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J21 "), "btnBuscar").SinFalla()
+            b.Pulsar("lnkEstablecerRelacion", "", PaginasJ17J24.Columna(b, "gvListaObjetivo", 0).IndexOf(objetivo)).SinFalla()
+        Next
+        Assert.Single(PaginasJ17J24.Errores(b))
+        b.Abrir(relaciones).SinFalla()
+        Assert.Equal({"J21 Disponibilidad", "J21 Integridad"}, PaginasJ17J24.Columna(b, "gvListaRelEscenarioObjetivo", 1).OrderBy(Function(n) n))
+
+        b.Abrir("/Configuracion/ListarObjetivoControl.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J21 Integridad"), "btnBuscar").SinFalla()
+        b.Pulsar("lnkEliminar").SinFalla()
+        Assert.Single(PaginasJ17J24.Errores(b))
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM ObjetivoControl WHERE descripcionObjetivo = 'J21 Integridad'")))
     End Sub
 
 End Class
