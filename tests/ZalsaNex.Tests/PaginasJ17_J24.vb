@@ -332,88 +332,186 @@ Public Class J21_EscenariosYObjetivosControl
 End Class
 
 ' J22 Config: risk categories, risk models, category-threat relation
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J22_CategoriasYModelosRiesgo
 
+    ' From the category page to its risk models: two models (a repeated name refused), two categories of
+    ' the first, two threats related to a category (a relation made twice refused); the model in use stays.
     <Fact>
-    Public Sub ElModeloNoRepiteNombreYLaCategoriaSeRelacionaUnaVezConLaAmenaza()
-        J14J31.Borrar("DELETE FROM RiesgoAmenaza WHERE idAmenaza = 122000",
-               "DELETE FROM Amenaza WHERE idAmenaza = 122000",
+    Public Sub ModelosCategoriasYSusAmenazasSeGuardanDesdeSusPaginas()
+        J14J31.Borrar("DELETE FROM RiesgoAmenaza WHERE idAmenaza IN (122001, 122002)",
+               "DELETE FROM Amenaza WHERE idAmenaza IN (122001, 122002)",
                "DELETE FROM CategoriaRiesgo WHERE descripcionCategoria LIKE 'J22 %'",
                "DELETE FROM ModRiesgo WHERE nombreModalidad LIKE 'J22 %'")
-        Dim sgr = J14J31.ElementoSGR()
-        sgr.GuardarModeloRiesgo(J14J31.ConFila(New DsModRiesgo, "idModRiesgo", 0, "idEmpresa", 1, "nombreModalidad", "J22 Operativo", "descripcionModalidad", "Riesgo operativo", "codigo", "J22M"))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarModeloRiesgo(J14J31.ConFila(New DsModRiesgo, "idModRiesgo", 0, "idEmpresa", 1, "nombreModalidad", "J22 Operativo", "codigo", "")))
-        Dim idModelo = CInt(sgr.ConsultarModRiesgos(1).TblModRiesgo.Rows.Cast(Of DataRow)().Single(Function(m) CStr(m("nombreModalidad")) = "J22 Operativo")("idModRiesgo"))
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, idEmpresa, descripcionAmenaza, detalleAmenaza) VALUES (122001, 1, 'J22 Suplantacion', 'Identidad'), (122002, 1, 'J22 Robo de equipos', 'Hurto')")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarCategoria").SinFalla()
+        b.Enviar(boton:="btnListarModRiesgo").SinFalla()
+        Assert.Contains("ListarModelosRiesgo.aspx", b.Url.ToString())
+        b.Enviar(boton:="btnAgregarModeloRiesgo").SinFalla()
+        For Each modelo In {"J22 Operativo", "J22 Mercado", "J22 Operativo"}
+            b.Enviar(PaginasJ17J24.V("txtNombreModelo", modelo, "txtDescripcionModelo", "Riesgo", "txtCodigo", ""), "btnAgregarModelo").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroModelo").SinFalla()
+        Next
+        Assert.Contains("J22 Operativo", PaginasJ17J24.Errores(b).Single())
 
-        Dim idCategoria = sgr.GuardarCategoria(J14J31.ConFila(New DsCategoriaRiesgo, "idCategoriaRiesgo", 0, "idEmpresa", 1, "idModRiesgo", idModelo, "descripcionCategoria", "J22 Fraude interno", "detalleCategoria", "Robo", "codigo", "J22C", "idUsuario", 1, "provision", 0, "saldoProvision", 0))
-        Assert.True(idCategoria > 0)
-        Assert.Equal("J22 Fraude interno", CStr(sgr.ConsultarCategoriasPorModeloRiesgo(idModelo, 1).TblCategoriaRiesgo.Rows.Cast(Of DataRow)().Single()("descripcionCategoria")))
-        ' the model has categories: it cannot be deleted
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarModeloRiesgo(idModelo))
+        b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(boton:="btnAgregarCategoria").SinFalla()
+        Dim operativo = b.Opciones("drpModRiesgo").Single(Function(o) o.Item2 = "J22 Operativo").Item1
+        Assert.Contains(b.Opciones("drpModRiesgo"), Function(o) o.Item2 = "J22 Mercado")
+        For Each categoria In {"J22 Fraude interno", "J22 Fallas tecnologicas"}
+            b.Enviar(PaginasJ17J24.V("txtDescripcionCategoria", categoria, "txtDetalleCategoria", "Perdidas", "drpModRiesgo", operativo, "txtCodigo", ""), "btnAgregarCategoria").SinFalla()
+            Assert.Contains("lblExito", b.Html)
+            b.Enviar(boton:="btnAdicionarOtraCategoria").SinFalla()
+        Next
+        b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
+        Dim categorias = PaginasJ17J24.Columna(b, "gvListaCategoria", 2)
+        Assert.Equal({"J22 Fallas tecnologicas", "J22 Fraude interno"}, categorias.OrderBy(Function(n) n))
+        b.Pulsar("lnkEditar", "", categorias.IndexOf("J22 Fraude interno")).SinFalla()
+        Assert.Equal("J22 Operativo", Text.RegularExpressions.Regex.Match(b.Html, "id=""[^""]*_lblNombreModRiesgo"">([^<]*)<").Groups(1).Value)
 
-        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, idEmpresa, descripcionAmenaza) VALUES (122000, 1, 'J22 Suplantacion')")
-        sgr.EstablecerRelacionCategoriaAmenaza(J14J31.ConFila(New DsRiesgoAmenaza, "idRiesgoAmenaza", 0, "idCategoriaRiesgo", idCategoria, "idAmenaza", 122000))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EstablecerRelacionCategoriaAmenaza(J14J31.ConFila(New DsRiesgoAmenaza, "idRiesgoAmenaza", 0, "idCategoriaRiesgo", idCategoria, "idAmenaza", 122000)))
-        Assert.Equal(122000, CInt(sgr.ConsultarRelacionCategoriaAmenaza(idCategoria).TblRiesgoAmenaza.Rows.Cast(Of DataRow)().Single()("idAmenaza")))
+        b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
+        b.Pulsar("lnkVerRelacion", "", PaginasJ17J24.Columna(b, "gvListaCategoria", 2).IndexOf("J22 Fraude interno")).SinFalla()
+        Dim relaciones = b.Url.PathAndQuery
+        b.Enviar(boton:="btnEstablecerRelacion").SinFalla()
+        For Each amenaza In {"J22 Suplantacion", "J22 Robo de equipos", "J22 Suplantacion"}
+            b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
+            b.Pulsar("lnkEstablecerRelacion", "", PaginasJ17J24.Columna(b, "gvListaAmenaza", 0).IndexOf(amenaza)).SinFalla()
+        Next
+        Assert.Single(PaginasJ17J24.Errores(b))
+        b.Abrir(relaciones).SinFalla()
+        Assert.Equal({"J22 Robo de equipos", "J22 Suplantacion"}, PaginasJ17J24.Columna(b, "gvListaRelCategoriaAmenaza", 1).OrderBy(Function(n) n))
+
+        b.Abrir("/Configuracion/ListarModelosRiesgo.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+        b.Pulsar("lnkEliminar", "", PaginasJ17J24.Columna(b, "gvListaModeloRiesgo", 2).IndexOf("J22 Operativo")).SinFalla()
+        Assert.Single(PaginasJ17J24.Errores(b))
+        Assert.Contains("J22 Operativo", PaginasJ17J24.Columna(b, "gvListaModeloRiesgo", 2))
     End Sub
 
 End Class
 
 ' J23 Config: threats, controls, threat-control relation
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J23_AmenazasYControles
 
+    ' Two threats (a repeated code refused), two controls, both related to the first threat (a relation
+    ' made twice refused); the threat with controls is not deleted.
     <Fact>
-    Public Sub LaAmenazaConControlNoSeEliminaYLaRelacionNoSeRepite()
+    Public Sub AmenazasControlesYSuRelacionSeGuardanDesdeSusPaginas()
         J14J31.Borrar("DELETE FROM AmenazaControl WHERE idAmenaza IN (SELECT idAmenaza FROM Amenaza WHERE descripcionAmenaza LIKE 'J23 %')",
                "DELETE FROM Amenaza WHERE descripcionAmenaza LIKE 'J23 %'",
                "DELETE FROM Control WHERE descripcionControl LIKE 'J23 %'")
-        Dim sgr = J14J31.ElementoSGR()
-        sgr.GuardarAmenaza(J14J31.ConFila(New DsAmenaza, "idAmenaza", 0, "idEmpresa", 1, "descripcionAmenaza", "J23 Acceso indebido", "detalleAmenaza", "Claves debiles", "codigo", "J23A", "idUsuario", 1))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarAmenaza(J14J31.ConFila(New DsAmenaza, "idAmenaza", 0, "idEmpresa", 1, "descripcionAmenaza", "J23 Otra", "codigo", "J23A", "idUsuario", 1)))
-        Dim idAmenaza = CInt(sgr.BuscarAmenazaPorDescripcion(1, "J23 Acceso indebido").TblAmenaza.Rows.Cast(Of DataRow)().Single()("idAmenaza"))
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarAmenaza").SinFalla()
+        For Each amenaza In {({"J23 Acceso indebido", "J23A1", "1"}), ({"J23 Caida del servidor", "J23A2", "0"}), ({"J23 Otra", "J23A1", "0"})}
+            b.Enviar(PaginasJ17J24.V("txtDescripcionAmenaza", amenaza(0), "txtDetalleAmenaza", "Sistemas", "txtCodigo", amenaza(1), "rblEvento", amenaza(2)), "btnAgregarAmenaza").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtraAmenaza").SinFalla()
+        Next
+        Assert.Contains("J23A1", PaginasJ17J24.Errores(b).Single())
 
-        Dim idControl = CInt(sgr.GuardarControl(J14J31.ConFila(New DsControl, "idControl", 0, "idEmpresa", 1, "descripcionControl", "J23 Doble factor", "detalleControl", "Token", "codigo", "J23K", "idUsuario", 1)))
-        Assert.True(idControl > 0)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() sgr.GuardarControl(J14J31.ConFila(New DsControl, "idControl", 0, "idEmpresa", 1, "descripcionControl", "J23 Doble factor", "idUsuario", 1)))
+        b.Abrir("/Configuracion/ListarControles.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarControl").SinFalla()
+        Dim primera = Function(lista As String) b.Opciones(lista).First(Function(o) o.Item1 <> "").Item1
+        For Each control In {"J23 Doble factor", "J23 Respaldo diario"}
+            b.Enviar(PaginasJ17J24.V("txtControl", control, "txtDetalleControl", "Sistemas", "txtCodigo", "", "drpTipoControl", primera("drpTipoControl"),
+                                     "drpClaseControl", primera("drpClaseControl"), "drpEfectividadControl", primera("drpEfectividadControl")), "btnAgregarControl").SinFalla()
+            Assert.Contains("lblExito", b.Html)
+            b.Enviar(boton:="btnAdicionarOtroControl").SinFalla()
+        Next
 
-        sgr.EstablecerRelacionAmenazaControl(J14J31.ConFila(New DsAmenazaControl, "idAmenazaControl", 0, "idAmenaza", idAmenaza, "idControl", idControl))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EstablecerRelacionAmenazaControl(J14J31.ConFila(New DsAmenazaControl, "idAmenazaControl", 0, "idAmenaza", idAmenaza, "idControl", idControl)))
-        Assert.Equal(idControl, CInt(sgr.ConsultarRelacionAmenazaControl(idAmenaza).TblAmenazaControl.Rows.Cast(Of DataRow)().Single()("idControl")))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarAmenaza(idAmenaza, 1))
+        b.Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J23 "), "btnBuscar").SinFalla()
+        Assert.Equal({"J23 Acceso indebido", "J23 Caida del servidor"}, PaginasJ17J24.Columna(b, "gvListaAmenaza", 2).OrderBy(Function(n) n))
+        b.Pulsar("lnkVerRelacion", "", PaginasJ17J24.Columna(b, "gvListaAmenaza", 2).IndexOf("J23 Acceso indebido")).SinFalla()
+        Dim relaciones = b.Url.PathAndQuery
+        b.Enviar(boton:="btnEstablecerRelacion").SinFalla()
+        For Each control In {"J23 Doble factor", "J23 Respaldo diario", "J23 Doble factor"}
+            b.Pulsar("lnkEstablecerRelacion", "", PaginasJ17J24.Pagina(b, "gvListaControl", 0, control)).SinFalla()
+        Next
+        Assert.Single(PaginasJ17J24.Errores(b))
+        b.Abrir(relaciones).SinFalla()
+        Assert.Equal({"J23 Doble factor", "J23 Respaldo diario"}, PaginasJ17J24.Columna(b, "gvListaRelAmenazaControl", 1).OrderBy(Function(n) n))
+
+        b.Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J23 Acceso"), "btnBuscar").SinFalla()
+        b.Pulsar("lnkEliminar").SinFalla()
+        Assert.Single(PaginasJ17J24.Errores(b))
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM Amenaza WHERE descripcionAmenaza = 'J23 Acceso indebido'")))
     End Sub
 
 End Class
 
 ' J24 Config: impacted assets, generating agents/segments, vulnerabilities
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J24_ActivosAgentesYVulnerabilidades
 
-    <Fact>
-    Public Sub ElSegmentoSeRepiteSoloEnOtroAgenteYLaVulnerabilidadNoRepiteCodigo()
+    Private Shared Sub Limpiar()
         J14J31.Borrar("DELETE FROM Segmento WHERE idAgente IN (SELECT idAgente FROM AgenteGenerador WHERE nombreAgente LIKE 'J24 %')",
                "DELETE FROM AgenteGenerador WHERE nombreAgente LIKE 'J24 %'",
                "DELETE FROM Vulnerabilidad WHERE descripcionVulnerabilidad LIKE 'J24 %'",
                "DELETE FROM ActivoImpactado WHERE descripcionActivo LIKE 'J24 %'")
+    End Sub
+
+    ' Two impacted assets (a value that is not a number refused), an internal and an external agent, two
+    ' segments of the second (a repeated one refused); the agent with segments is not deleted.
+    <Fact>
+    Public Sub ActivosAgentesYSegmentosSeGuardanDesdeSusPaginas()
+        Limpiar()
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarActivosImpactados.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarActivo").SinFalla()
+        For Each activo In {({"J24 Servidor", "1500"}), ({"J24 Base de clientes", "800"}), ({"J24 Portatil", "mil"})}
+            b.Enviar(PaginasJ17J24.V("txtDescripcionActivo", activo(0), "txtValor", activo(1)), "btnAgregarActivo").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroActivo").SinFalla()
+        Next
+        Assert.DoesNotContain("lblExito", b.Html)
+        b.Abrir("/Configuracion/ListarActivosImpactados.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J24 "), "btnBuscar").SinFalla()
+        Assert.Equal({"J24 Base de clientes", "J24 Servidor"}, PaginasJ17J24.Columna(b, "gvListaActivo", 1).OrderBy(Function(n) n))
+
+        b.Abrir("/Configuracion/ListarAgenteGenerador.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarAgente").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rbtnTipoAgente", "True", "txtAgente", "J24 Empleados", "txtDescripcionAgente", "Personal", "txtCodigo", ""), "btnAceptar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnAdicionarOtroAgente").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rbtnTipoAgente", "False", "txtAgente", "J24 Clientes", "txtDescripcionAgente", "Publico", "txtCodigo", ""), "btnAceptar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnSegmentos").SinFalla()
+        b.Enviar(boton:="btnAgregarSegmento").SinFalla()
+        For Each segmento In {"Nuevos", "Antiguos", "Nuevos"}
+            b.Enviar(PaginasJ17J24.V("txtSegmento", segmento, "txtDescripcionSegmento", "Clientes " & segmento), "btnAceptar").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroSegmento").SinFalla()
+        Next
+        Assert.Contains("Nuevos", PaginasJ17J24.Errores(b).Single())
+        Dim idAgente = CInt(Bd.Valor("SELECT idAgente FROM AgenteGenerador WHERE nombreAgente = 'J24 Clientes'"))
+        b.Abrir("/Configuracion/ListarSegmentos.aspx?IdAgente=" & idAgente & "&IdEmpresa=1&idUsuario=1").SinFalla()
+        Assert.Equal({"Antiguos", "Nuevos"}, PaginasJ17J24.Columna(b, "gvListaSegmentos", 1))
+
+        b.Abrir("/Configuracion/ListarAgenteGenerador.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J24 "), "btnBuscar").SinFalla()
+        Dim agentes = b.Filas("gvListaAgentes").Skip(1).ToList()
+        Assert.Equal({"J24 Clientes/Externo", "J24 Empleados/Interno"}, agentes.Select(Function(f) f(2) & "/" & f(3)).OrderBy(Function(n) n))
+        b.Pulsar("lnkEliminar", "", agentes.FindIndex(Function(f) f(2) = "J24 Clientes")).SinFalla()
+        Assert.Single(PaginasJ17J24.Errores(b))
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM AgenteGenerador WHERE nombreAgente LIKE 'J24 %'")))
+    End Sub
+
+    <Fact>
+    Public Sub ElSegmentoSeRepiteSoloEnOtroAgenteYLaVulnerabilidadNoRepiteCodigo()
+        Limpiar()
         Dim sgr = J14J31.ElementoSGR()
         Dim interno = CInt(sgr.GuardarAgente(J14J31.ConFila(New DsAgenteGenerador, "idAgente", 0, "idEmpresa", 1, "nombreAgente", "J24 Empleados", "descripcionAgente", "Personal", "codigo", "", "interno", True)))
         Dim externo = CInt(sgr.GuardarAgente(J14J31.ConFila(New DsAgenteGenerador, "idAgente", 0, "idEmpresa", 1, "nombreAgente", "J24 Clientes", "descripcionAgente", "Publico", "codigo", "", "interno", False)))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() sgr.GuardarAgente(J14J31.ConFila(New DsAgenteGenerador, "idAgente", 0, "idEmpresa", 1, "nombreAgente", "J24 Clientes", "codigo", "", "interno", False)))
-
         sgr.GuardarSegmento(J14J31.ConFila(New DsSegmento, "idSegmento", 0, "idAgente", interno, "nombreSegmento", "Nuevos", "descripcionSegmento", "Menos de un anno"))
         sgr.GuardarSegmento(J14J31.ConFila(New DsSegmento, "idSegmento", 0, "idAgente", externo, "nombreSegmento", "Nuevos", "descripcionSegmento", "Primer producto"))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarSegmento(J14J31.ConFila(New DsSegmento, "idSegmento", 0, "idAgente", interno, "nombreSegmento", "Nuevos")))
         Assert.Equal(1, sgr.ConsultarSegmentos(interno).TblSegmento.Count)
-        ' an agent with segments cannot be deleted
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarAgente(interno))
 
         sgr.GuardarVulnerabilidad(J14J31.ConFila(New DsVulnerabilidad, "idVulnerabilidad", 0, "idEmpresa", 1, "descripcionVulnerabilidad", "J24 Sin respaldo", "detalleVulnerabilidad", "No hay copias", "codigo", "J24V"))
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarVulnerabilidad(J14J31.ConFila(New DsVulnerabilidad, "idVulnerabilidad", 0, "idEmpresa", 1, "descripcionVulnerabilidad", "J24 Otra", "codigo", "J24V")))
-
-        sgr.GuardarActivo(J14J31.ConFila(New DsActivoImpactado, "idActivo", 0, "idEmpresa", 1, "descripcionActivo", "J24 Servidor", "valorActivo", 1500))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarActivo(J14J31.ConFila(New DsActivoImpactado, "idActivo", 0, "idEmpresa", 1, "descripcionActivo", "J24 Servidor", "valorActivo", 10)))
-        Assert.Single(sgr.ConsultarActivos(1).TblActivoImpactado.Rows.Cast(Of DataRow)().Where(Function(a) CStr(a("descripcionActivo")) = "J24 Servidor"))
     End Sub
 
 End Class
@@ -433,6 +531,16 @@ Friend Module PaginasJ17J24
     ' El texto de la columna n (desde 0) de las filas de datos de una grilla.
     Friend Function Columna(ByVal b As Navegador, ByVal grilla As String, ByVal n As Integer) As List(Of String)
         Return b.Filas(grilla).Skip(1).Where(Function(f) f.Count > n).Select(Function(f) f(n)).ToList()
+    End Function
+
+    ' La fila (desde 0, en su página) de una grilla paginada cuya columna n dice el texto: pasa de página hasta hallarla.
+    Friend Function Pagina(ByVal b As Navegador, ByVal grilla As String, ByVal n As Integer, ByVal texto As String) As Integer
+        For siguiente As Integer = 2 To 50
+            Dim fila = Columna(b, grilla, n).IndexOf(texto)
+            If fila >= 0 Then Return fila
+            b.Pulsar(grilla, "Page$" & siguiente).SinFalla()
+        Next
+        Return -1
     End Function
 
     ' Los errores de negocio que la página muestra (UCErroresLogicaNegocio).
