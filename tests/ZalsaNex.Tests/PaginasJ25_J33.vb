@@ -41,37 +41,6 @@ Public Class J25_FrecuenciasRangosEImpactos
 
 End Class
 
-' J26 Config: audit techniques
-<Collection("TrabajosJ14_J31")>
-Public Class J26_TecnicasAuditoria
-
-    <Fact>
-    Public Sub LaTecnicaNoSeDuplicaPorNombreYSeSabeEnQueEstudioSeUsa()
-        J14J31.Borrar("DELETE FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = 126000",
-               "DELETE FROM TecnicaAuditoria WHERE nombre LIKE 'J26 %'",
-               "DELETE FROM Estudio WHERE idEstudio = 126000")
-        Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio) VALUES (126000, 1, 'J26 Auditoria de caja')")
-        Dim dao As New Com.Alvozo.AccesoDatosImpl.audConfiguracionAuditoria.DaoTecnicaAuditoria
-        Dim arqueo = CInt(dao.GuardarTecnicaAuditoria("J26 Arqueo", "Conteo de efectivo", "C", 1, 1))
-        Dim confirmacion = CInt(dao.GuardarTecnicaAuditoria("J26 Confirmacion", "Con terceros", "S", 1, 1))
-        Assert.Equal(arqueo, CInt(dao.GuardarTecnicaAuditoria("J26 Arqueo", "Otra vez", "D", 1, 1)))
-        dao.ActualizarTecnicaAuditoria(CStr(confirmacion), "J26 Confirmacion externa", "Con terceros", "D", 1)
-
-        Dim tipos = {"Cumplimiento", "Sustantiva", "Doble"}
-        Dim lista = dao.ListarTecnicaAuditoria(1, "", tipos).Tables(0).Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("nombre")).StartsWith("J26 ")).ToDictionary(Function(r) CStr(r("nombre")), Function(r) CStr(r("TipoAuditoria")))
-        Assert.Equal(2, lista.Count)
-        Assert.Equal("Cumplimiento", lista("J26 Arqueo"))
-        Assert.Equal("Doble", lista("J26 Confirmacion externa"))
-
-        dao.AdicionarTecnicaSeleccionada(126000, arqueo, "E6")
-        Assert.Equal(126000, CInt(dao.ConsultarExistenciadeTecnicaSeleccionadaEnAlgunEstudio(arqueo, 1).Tables(0).Rows(0)("idEstudio")))
-        Assert.Equal(0, dao.ConsultarExistenciadeTecnicaSeleccionadaEnAlgunEstudio(confirmacion, 1).Tables(0).Rows.Count)
-        dao.EliminarTecnicaAuditoria(confirmacion)
-        Assert.Equal(0, dao.ListarTecnicaAuditoria(1, CStr(confirmacion), tipos).Tables(0).Rows.Count)
-    End Sub
-
-End Class
-
 ' J27 Config: change trails (rastros de cambios)
 <Collection("TrabajosJ14_J31")>
 Public Class J27_RastrosCambios
@@ -95,44 +64,6 @@ Public Class J27_RastrosCambios
         filas = J14J31.FilasReporte(J14J31.Renderizar(reporte))
         Assert.Single(filas)
         Assert.Contains("Norte J27 febrero", filas(0))
-    End Sub
-
-End Class
-
-' J28 Config: alert e-mail settings and reminder messages
-<Collection("TrabajosJ14_J31")>
-Public Class J28_CorreosYMensajes
-
-    <Fact>
-    Public Sub LaCuentaDeCorreoSeGuardaUnaVezYElMensajeInicialSeReemplazaAlGuardar()
-        J14J31.Borrar("DELETE FROM MensajeRecordatorio WHERE idEmpresa = 128000", "DELETE FROM ConfiguraCorreo WHERE idEmpresa = 128000",
-               "DELETE FROM UsuarioEstudio WHERE idUsuario = 128000", "DELETE FROM Usuario WHERE idUsuario = 128000", "DELETE FROM Empresa WHERE idEmpresa = 128000")
-        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa) VALUES (128000, 'J28 Empresa')")
-        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, nombreUsuario, apellidoUsuario, login, activo, idEmpresa) VALUES (128000, 'J28', 'Coordinadora', 'j28', true, 128000)")
-        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idEmpresa, idUsuario, idPerfil) VALUES (128000, 128000, 18)")
-
-        Dim correos As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoConfiguracionCorreos
-        Assert.Equal(1, correos.InsertarConfiguracioncorreo("smtp.j28.test", 25, "alertas@j28.test", "clave", False, 128000, "Alertas J28"))
-        Dim cuenta = correos.ConsultarInformacionConfiguracionCorreoEmpresa(128000, "").Tables(0).Rows(0)
-        Assert.Equal(1, correos.ModificarConfiguracioncorreo("smtp2.j28.test", 587, "alertas@j28.test", "clave", True, CInt(cuenta("idConfiguracion")), 128000, "Alertas J28"))
-        Dim tabla = correos.ConsultarInformacionConfiguracionCorreoEmpresa(128000, "").Tables(0)
-        Assert.Equal(1, tabla.Rows.Count)
-        Assert.Equal("smtp2.j28.test", CStr(tabla.Rows(0)("Host")))
-        Assert.Equal(587, CInt(tabla.Rows(0)("puerto")))
-        Assert.True(CBool(tabla.Rows(0)("HabilitaSSL")))
-
-        ' InsertarMensajesPredefinidos: the first coordinator of the company sends; a second insert does nothing
-        Dim usuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario().ConsultarUsuarioParaConfigurarInicialmenteMensajesRecordatorio(128000).Tables(0).Rows(0)
-        Assert.Equal(128000, CInt(usuario("idUsuario")))
-        Dim mensajes As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoEnvioCorreos
-        mensajes.InsertarConfiguracionInicialMensajes("RI", "Seguimiento", "Estimado responsable", 128000, CInt(usuario("idUsuario")), CInt(usuario("idPerfil")))
-        mensajes.InsertarConfiguracionInicialMensajes("RI", "Otro", "Otro", 128000, CInt(usuario("idUsuario")), CInt(usuario("idPerfil")))
-        mensajes.GuardarConfiguracionMensajes("RI", "J28 Recomendaciones por vencer", "Le recordamos", 128000, 128000, 18)
-        Dim mensaje = mensajes.ConsultardatosMensajeConfiguracion("RI", 128000).Tables(0)
-        Assert.Equal(1, mensaje.Rows.Count)
-        Assert.Equal("J28 Recomendaciones por vencer", CStr(mensaje.Rows(0)("asunto")))
-        Assert.Equal("J28 Coordinadora", CStr(mensaje.Rows(0)("nombreCompletoUsuario")))
-        Assert.Equal(0, mensajes.ConsultardatosMensajeConfiguracion("AA", 128000).Tables(0).Rows.Count)
     End Sub
 
 End Class
@@ -181,123 +112,43 @@ Public Class J29_ParametrosEvaluacion
 
 End Class
 
-' J30 Config: audit types, audit objectives, permanent-file requirements
-<Collection("TrabajosJ14_J31")>
-Public Class J30_TiposAuditoriaYArchivoPermanente
-
-    <Fact>
-    Public Sub ElTipoDeAuditoriaSeCreaConSuArchivoPermanenteYElRequisitoUsadoSeSabe()
-        J14J31.Borrar("DELETE FROM ArchivoPermanenteseleccionado WHERE idEstudio = 130000", "DELETE FROM ObjetivoSeleccionados WHERE idEstudio = 130000",
-               "DELETE FROM ArchivoPermanente WHERE idTipoAuditoria IN (SELECT idTipoAuditoria FROM TipoAuditoria WHERE nombreAuditoria LIKE 'J30 %')",
-               "DELETE FROM ObjetivoAuditoria WHERE idtipoAuditoria IN (SELECT idTipoAuditoria FROM TipoAuditoria WHERE nombreAuditoria LIKE 'J30 %')",
-               "DELETE FROM TipoAuditoria WHERE nombreAuditoria LIKE 'J30 %'")
-        Dim servicio As Com.Alvozo.LogicaNegocio.audConfiguracion.IaudConfiguracionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionAuditoria)
-        Dim tipo = J14J31.ConFila(New DsTiposAuditoria, "idTipoAuditoria", 0, "seguimiento", True, "NombreAuditoria", "J30 Sistemas", "descripcionAuditoria", "Auditoria de sistemas")
-        servicio.GuardarTipoAuditorias(tipo)
-        Dim id = tipo.TipoAuditoria(0).idTipoAuditoria
-        Assert.True(id > 0)
-        servicio.GuardarTipoAuditorias(J14J31.ConFila(New DsTiposAuditoria, "idTipoAuditoria", id, "seguimiento", True, "NombreAuditoria", "J30 Sistemas de informacion", "descripcionAuditoria", "TI"))
-        Dim leido = servicio.ConsultarTipoauditoriaPorId(id).TipoAuditoria(0)
-        Assert.Equal("J30 Sistemas de informacion", leido.NombreAuditoria)
-        Assert.True(leido.seguimiento)
-
-        Dim archivo As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoArchivoPermanente
-        Assert.Equal(1, archivo.InsertarReqArchivoPermanente("J30 Organigrama", "Vigente", id))
-        Assert.Equal(1, archivo.InsertarReqArchivoPermanente("J30 Manual de funciones", "", id))
-        Dim requisitos = archivo.ConsultarRequerimientosporTipoAuditoria(id).Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r("descripcion")), Function(r) CInt(r("idRequerimiento")))
-        Assert.Equal(2, requisitos.Count)
-        Bd.Ejecutar("INSERT INTO ArchivoPermanenteseleccionado (idEmpresa, idEstudio, idRequerimiento) VALUES (1, 130000, @p0)", requisitos("J30 Organigrama"))
-        Assert.Equal(1, archivo.ConsultarSiElRequerimientoEstaSeleccionadoEnEstudio(requisitos("J30 Organigrama")).Tables(0).Rows.Count)
-        Assert.Equal(0, archivo.ConsultarSiElRequerimientoEstaSeleccionadoEnEstudio(requisitos("J30 Manual de funciones")).Tables(0).Rows.Count)
-        Assert.Equal(1, archivo.EliminarReqArchivoPermanente(CStr(requisitos("J30 Manual de funciones"))))
-        Assert.Equal(1, archivo.ConsultarRequerimientosporTipoAuditoria(id).Tables(0).Rows.Count)
-
-        ' audListarObjetivosAuditoria: an objective of the type; one chosen in a study is known as used
-        Dim objetivos As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoObjetivosAuditoria
-        Assert.Equal(1, objetivos.InsertarObjetivoAuditoria("J30 Verificar accesos", "Usuarios activos", id, 1, ""))
-        Assert.Equal(1, objetivos.InsertarObjetivoAuditoria("J30 Revisar respaldos", "", id, 1, ""))
-        Dim lista = objetivos.ConsultarObjetivosAuditoria(id, 1, "").Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(o) CStr(o("descripcionobjetivoaud")), Function(o) o)
-        Assert.Equal(2, lista.Count)
-        Assert.Equal("J30 Sistemas de informacion", CStr(lista("J30 Verificar accesos")("nombreauditoria")))
-        Dim usado = CInt(lista("J30 Verificar accesos")("idObjetivoAuditoria"))
-        Bd.Ejecutar("INSERT INTO ObjetivoSeleccionados (IdEmpresa, idEstudio, idObjetivoAuditoria) VALUES (1, 130000, @p0)", usado)
-        Assert.Equal(1, objetivos.ConsultarExistenciadeObjetivoSeleccionadoenAuditoria(usado).Tables(0).Rows.Count)
-        objetivos.EliminarObjetivoporId(CStr(lista("J30 Revisar respaldos")("idObjetivoAuditoria")))
-        Assert.Equal(1, objetivos.ConsultarObjetivosAuditoria(id, 1, "").Tables(0).Rows.Count)
-
-        J14J31.Borrar("DELETE FROM ArchivoPermanenteseleccionado WHERE idEstudio = 130000", "DELETE FROM ArchivoPermanente WHERE idTipoAuditoria = " & id,
-                      "DELETE FROM ObjetivoSeleccionados WHERE idEstudio = 130000", "DELETE FROM ObjetivoAuditoria WHERE idtipoAuditoria = " & id)
-        servicio.EliminarTipoAuditoria(id)
-        Assert.Equal(0, servicio.ConsultarTipoauditoriaPorId(id).TipoAuditoria.Count)
-    End Sub
-
-End Class
-
-' J31 Config: COBIT criteria and questions
-<Collection("TrabajosJ14_J31")>
-Public Class J31_CriteriosCobit
-
-    <Fact>
-    Public Sub ElCriterioSeListaConSusPreguntasYAlEliminarloSeVan()
-        J14J31.Borrar("DELETE FROM PreguntaCobit WHERE idEmpresa = 131000", "DELETE FROM CriterioCobit WHERE idEmpresa = 131000",
-               "DELETE FROM Empresa WHERE idEmpresa = 131000")
-        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa) VALUES (131000, 'J31 Empresa')")
-        Dim servicio As Com.Alvozo.LogicaNegocio.audConfiguracion.IaudConfiguracionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionAuditoria)
-        servicio.GuardarCriterioCobit(J14J31.ConFila(New DsCriterioCobit, "idCriterio", 0, "idEmpresa", 131000, "idUsuario", 1, "nombreCriterio", "J31 Eficacia", "descripcionCriterio", "Informacion pertinente"))
-        servicio.GuardarCriterioCobit(J14J31.ConFila(New DsCriterioCobit, "idCriterio", 0, "idEmpresa", 131000, "idUsuario", 1, "nombreCriterio", "J31 Integridad", "descripcionCriterio", "Informacion completa"))
-        ' ListarCriterioCobit: the company's criteria, as the list and its paging load them
-        Dim criterios = servicio.CargarCriterioCobit(131000, "").TblCriterioCobit.Rows.Cast(Of DataRow)().ToDictionary(Function(c) CStr(c("nombreCriterio")), Function(c) CInt(c("idCriterio")))
-        Assert.Equal(2, criterios.Count)
-        Assert.Equal(2, servicio.ConsultarCriterioCobitPorIdEmpresa(131000, "").TblCriterioCobit.Count)
-        Dim eficacia = criterios("J31 Eficacia")
-        servicio.GuardarCriterioCobit(J14J31.ConFila(New DsCriterioCobit, "idCriterio", eficacia, "idEmpresa", 131000, "idUsuario", 1, "nombreCriterio", "J31 Efectividad", "descripcionCriterio", "Informacion util"))
-        Assert.Equal("J31 Efectividad", servicio.CargarCriterioCobit(131000, CStr(eficacia)).TblCriterioCobit(0).nombreCriterio)
-
-        For Each pregunta In {"Se usa la informacion?", "Llega a tiempo?"}
-            servicio.GuardarPreguntaCobit(J14J31.ConFila(New DsPreguntaCobit, "idPregunta", 0, "idCriterio", eficacia, "idEmpresa", 131000, "descripcionPregunta", pregunta, "idRespuesta", 1))
-        Next
-        Dim preguntas = servicio.ConsultarPreguntaPorid("", CStr(eficacia), 131000).Tables(0)
-        Assert.Equal(2, preguntas.Rows.Count)
-        Assert.All(preguntas.Rows.Cast(Of DataRow)(), Sub(p) Assert.Equal("J31 Efectividad", CStr(p("nombreCriterio"))))
-        servicio.EliminarPreguntaCobit(CInt(preguntas.Rows(0)("idPregunta")))
-        Assert.Equal(1, servicio.ConsultarPreguntaPorid("", CStr(eficacia), 131000).Tables(0).Rows.Count)
-
-        servicio.EliminarCriterioCobit(criterios("J31 Integridad"))
-        Assert.Equal({"J31 Efectividad"}, servicio.CargarCriterioCobit(131000, "").TblCriterioCobit.Rows.Cast(Of DataRow)().Select(Function(c) CStr(c("nombreCriterio"))).ToArray())
-    End Sub
-
-End Class
-
 ' J32 Lista de auditorías y herramientas por auditoría
+<Collection("Sitio")>
 Public Class J32_ListaAuditorias
 
+    ' Two audits entered in the audit list (a repeated name is not saved); a row's link selects the audit,
+    ' whose stage menu then carries its id, and its edit link opens it; a code with letters is refused.
     <Fact>
-    Public Sub UnaAuditoriaNuevaSeListaYOtraConElMismoNombreSeRechaza()
-        Dim servicio = EstudiosPrueba.EtapaUno()
+    Public Sub LasAuditoriasNuevasSeListanYSuFilaAbreElMenuDeSusEtapas()
         Bd.Ejecutar("DELETE FROM INT_AuditoriaEstudio WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio LIKE 'J32 %')")
         Bd.Ejecutar("DELETE FROM Estudio WHERE nombreEstudio LIKE 'J32 %'")
-        Dim ds As New DsEstudio
-        ds.TblEstudio.AddTblEstudioRow(ds.TblEstudio.NewTblEstudioRow())
-        ds.TblEstudio(0).idEstudio = 0 : ds.TblEstudio(0).idEmpresa = 1 : ds.TblEstudio(0).nombreEstudio = "J32 Auditoría de cartera"
-        ds.TblEstudio(0).idTipoEstudio = 1 : ds.TblEstudio(0).idProcesoEmpresa = 0
-        servicio.GuardarEstudio(ds)
-        Dim idEstudio = ds.TblEstudio(0).idEstudio
-        Assert.True(idEstudio > 0)
-        Dim daoAuditoria As New SistemaGestionRiesgos.DaoAuditoriaEstudio
-        Assert.False(daoAuditoria.ExisteEstudio(1, idEstudio))
-        daoAuditoria.InsertarAuditoriaEstudio(1, "C", idEstudio, "", "")
-        Assert.True(daoAuditoria.ExisteEstudio(1, idEstudio))
+        Bd.Ejecutar("DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = 132000")
+        Bd.Ejecutar("INSERT INTO ProcesoEmpresa (idProcesoEmpresa, descripcionProceso, idEmpresa, idTipoMacroproceso) VALUES (132000, 'J32 Tesoreria', 1, 1)")
+        Dim lista = "/audEjecutarAuditoria/ListarAuditoriasE1.aspx?idEmpresa=1&idUsuario=1&id=0404"
+        Dim b = New Navegador().Entrar().Abrir(lista).SinFalla().Enviar(boton:="btnAgregarEstudio").SinFalla()
+        For Each a In {({"J32 Auditoria de caja", "1"}), ({"J32 Auditoria de cartera", "2"})}
+            b.Enviar(V("rbtnTipoEstudio", a(1), "txtEstudio", a(0), "drpTipoProceso", "132000"), "btnGuardar").SinFalla()
+            Assert.True(Visible(b, "btnAdicionarOtro"))
+            b.Enviar(boton:="btnAdicionarOtro").SinFalla()
+        Next
+        ' the same name again is not saved: the save button stays
+        b.Enviar(V("rbtnTipoEstudio", "2", "txtEstudio", "J32 Auditoria de caja", "drpTipoProceso", "132000"), "btnGuardar").SinFalla()
+        Assert.True(Visible(b, "btnGuardar"))
+        Assert.False(Visible(b, "btnAdicionarOtro"))
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM Estudio WHERE nombreEstudio = 'J32 Auditoria de caja'")))
 
-        Dim lista = servicio.ConsultarEstudios(1)
-        Dim fila = lista.TblEstudio.Cast(Of DsEstudio.TblEstudioRow)().Single(Function(f) f.idEstudio = idEstudio)
-        Assert.Equal("J32 Auditoría de cartera", fila.nombreEstudio)
+        Dim filas = b.Abrir(lista).SinFalla().Filas("gvListaEstudios").Skip(1).ToList()
+        Dim caja = filas.FindIndex(Function(f) f(2) = "J32 Auditoria de caja")
+        Assert.True(filas.Exists(Function(f) f(2) = "J32 Auditoria de cartera"))
+        Dim id = CInt(filas(caja)(1))
+        b.Enviar(objetivo:="gvListaEstudios", argumento:="Select$" & caja).SinFalla()
+        Assert.Contains("?idEmpresa=1&amp;idUsuario=1&amp;idEstudio=" & id & "&amp;id=0404010101", b.Html)
+        b.Pulsar("lnkEditar", "", caja).SinFalla()
+        Assert.Equal("J32 Auditoria de caja", Campo(b, "txtEstudio"))
+        Assert.Equal("1", Campo(b, "rbtnTipoEstudio"))
 
-        Dim otro As New DsEstudio
-        otro.TblEstudio.AddTblEstudioRow(otro.TblEstudio.NewTblEstudioRow())
-        otro.TblEstudio(0).idEstudio = 0 : otro.TblEstudio(0).idEmpresa = 1 : otro.TblEstudio(0).nombreEstudio = "J32 Auditoría de cartera"
-        otro.TblEstudio(0).idTipoEstudio = 1 : otro.TblEstudio(0).idProcesoEmpresa = 0
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarEstudio(otro))
-        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM Estudio WHERE nombreEstudio = @p0", "J32 Auditoría de cartera")))
+        b.Abrir(lista).Enviar(V("rblCriterio", "codigo", "txtCriterio", "abc"), "btnBuscar").SinFalla()
+        Assert.True(Visible(b, "lblCodigoNoValido"))
     End Sub
 
     <Fact>
@@ -322,7 +173,35 @@ Public Class J32_ListaAuditorias
 End Class
 
 ' J33 Avance de la auditoría y motivos de sobretiempo
+<Collection("Sitio")>
 Public Class J33_AvanceYMotivosSobretiempo
+
+    ' Two overtime reasons entered from the progress page; hours above the stage's estimate without a
+    ' reason are saved with a warning, which goes once a reason is chosen.
+    <Fact>
+    Public Sub LasHorasDeMasPidenUnMotivoYElegidoUnoElAvisoSeVa()
+        Const estudio As Integer = 133001
+        EstudiosPrueba.Crear(estudio, 1, "Etapa", "DuracionEstimadaAuditoria", "AvanceAuditoria", "MotivosAuditoria")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', EstadoFinalAuditoria = 'IA' WHERE idEstudio = @p0", estudio)
+        Bd.Ejecutar("INSERT INTO Etapa (horas, idEmpresa, idEstudio, idEtapa, nombreEtapa, porcentaje) VALUES (10, 1, @p0, '040401', 'Planeacion', 20)", estudio)
+        Bd.Ejecutar("INSERT INTO DuracionEstimadaAuditoria (horasestimadas, idEmpresa, idEstudio) VALUES (50, 1, @p0)", estudio)
+        Bd.Ejecutar("DELETE FROM MotivosSobretiempo WHERE descripcion LIKE 'J33 %'")
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, estudio, "T", "0404", "0404010101")
+        Dim pagina = "/AvanceAuditoria.aspx?idEmpresa=1&idEstudio=" & estudio & "&id=0404010401&idUsuario=1"
+        Dim b = New Navegador().Entrar().Abrir(pagina).SinFalla().Enviar(boton:="btnMantMotivosSobretiempo").SinFalla()
+        For Each m In {({"J33 Falta de informacion", "El area no entrego a tiempo"}), ({"J33 Cambio de alcance", "Nuevos procesos"})}
+            b.Enviar(boton:="btnAgregarOtrosRecursos").Enviar(V("txtDescripcion", m(0), "txtDetalle", m(1)), "btnGuardar").SinFalla()
+        Next
+        Assert.Equal(2, b.Filas("gvListaMotivosSobretiempo").Where(Function(f) f(0).StartsWith("J33 ")).Count())
+
+        b.Abrir(pagina).Enviar(V("gvListaAvanceAuditoria$ctl02$txtHorasReales", "15"), "btnGuardar").SinFalla()
+        Assert.True(Visible(b, "lblNoMotivosSobretiempo"))
+        Assert.Equal(15, CInt(Bd.Valor("SELECT horasreales FROM AvanceAuditoria WHERE idEstudio = @p0", estudio)))
+        Dim motivo = b.Filas("gvMotivosSobretiempo").Skip(1).ToList().FindIndex(Function(f) f(2) = "J33 Falta de informacion")
+        b.Enviar(V("gvListaAvanceAuditoria$ctl02$txtHorasReales", "15", "gvMotivosSobretiempo$ctl" & (motivo + 2).ToString("00") & "$chkSeleccionaMotivo", "on"), "btnGuardar").SinFalla()
+        Assert.False(Visible(b, "lblNoMotivosSobretiempo"))
+        Assert.Equal("J33 Falta de informacion", CStr(Bd.Valor("SELECT m.descripcion FROM MotivosAuditoria a JOIN MotivosSobretiempo m ON m.idMotivo = a.idMotivo WHERE a.idEstudio = @p0", estudio)))
+    End Sub
 
     <Fact>
     Public Sub LosMotivosElegidosDeUnaEtapaSeMarcanYSeBorranSoloLosDeEsaEtapa()
@@ -348,6 +227,262 @@ Public Class J33_AvanceYMotivosSobretiempo
         dao.EliminarMotivosSeleccionados(1, 133000, "040401")
         Assert.Equal(0, dao.ConsultarMotivosporEstudioyEtapa(1, 133000, "040401").Tables(0).Rows.Count)
         Assert.Equal(1, dao.ConsultarMotivosporEstudioyEtapa(1, 133000, "040402").Tables(0).Rows.Count)
+    End Sub
+
+End Class
+
+' What the page tests of J25-J33 share: field values by short control id, whether a control was rendered.
+Friend Module PaginasJ25J33
+
+    Friend Function V(ByVal ParamArray pares() As String) As Dictionary(Of String, String)
+        Dim valores As New Dictionary(Of String, String)
+        For i As Integer = 0 To pares.Length - 1 Step 2
+            valores(pares(i)) = pares(i + 1)
+        Next
+        Return valores
+    End Function
+
+    ' A control with Visible false is not rendered at all.
+    Friend Function Visible(ByVal b As Navegador, ByVal id As String) As Boolean
+        Return b.Html.Contains("_" & id & """")
+    End Function
+
+    Friend Function Campo(ByVal b As Navegador, ByVal id As String) As String
+        Return b.Campos().First(Function(c) c.Key.EndsWith("$" & id)).Value
+    End Function
+
+    ' A company of the test's own, administered by admin (profile 16).
+    Friend Sub EmpresaDePrueba(ByVal idEmpresa As Integer, ByVal ParamArray tablas() As String)
+        For Each tabla In tablas.Concat({"UsuarioEstudio", "Empresa"})
+            Bd.Ejecutar("DELETE FROM " & tabla & " WHERE idEmpresa = @p0", idEmpresa)
+        Next
+        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idMetodo) VALUES (@p0, @p1, 1)", idEmpresa, "Empresa " & idEmpresa)
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idEmpresa, idUsuario, idPerfil) VALUES (@p0, 1, 16)", idEmpresa)
+    End Sub
+
+End Module
+
+' J25: the control frequencies' list (menu 0403020209) and its edit page
+<Collection("Sitio")>
+Public Class J25_FrecuenciasPaginas
+
+    <Fact>
+    Public Sub LasFrecuenciasDeAplicacionSeAgreganYEditanDesdeSuListaYUnaRepetidaSeRechaza()
+        Bd.Ejecutar("DELETE FROM FrecuenciaAplicacionControl WHERE nombrefrecuencia LIKE 'J25 %'")
+        Dim lista = "/Configuracion/ListarFrecuenciaEjecucionControl.aspx?idEmpresa=1&idUsuario=1"
+        Dim b = New Navegador().Entrar()
+        For Each nombre In {"J25 Quincenal", "J25 Bimestral"}
+            b.Abrir(lista).SinFalla().Enviar(boton:="btnAgregar").SinFalla()
+            Assert.Contains("EditarFrecuenciaEjecucionControl.aspx", b.Url.ToString())
+            b.Enviar(V("txtNombreFrecuenciaAplicacion", nombre), "btnAgregar").SinFalla()
+            Assert.True(Visible(b, "lblExito"))
+        Next
+        b.Abrir(lista).SinFalla()
+        b.Pulsar("lnkEditar", "", b.Filas("gvListaFrecuenciaAplicacion").Skip(1).ToList().FindIndex(Function(f) f(0) = "J25 Quincenal")).SinFalla()
+        Assert.Equal("J25 Quincenal", Campo(b, "txtNombreFrecuenciaAplicacion"))
+        b.Enviar(V("txtNombreFrecuenciaAplicacion", "J25 Cada quince dias"), "btnAgregar").SinFalla()
+        Assert.True(Visible(b, "lblExito"))
+
+        ' the name of another frequency is refused with the service's message
+        b.Abrir(lista).Enviar(boton:="btnAgregar").Enviar(V("txtNombreFrecuenciaAplicacion", "j25 bimestral"), "btnAgregar").SinFalla()
+        Assert.False(Visible(b, "lblExito"))
+        Assert.Contains("j25 bimestral", b.Texto())
+        Dim nombres = b.Abrir(lista).Filas("gvListaFrecuenciaAplicacion").Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J25 ")).ToList()
+        Assert.Equal({"J25 Cada quince dias", "J25 Bimestral"}, nombres)
+    End Sub
+
+End Class
+
+' J26: audit techniques (TecanicaAuditoria, menu 0403020213)
+<Collection("Sitio")>
+Public Class J26_TecnicasAuditoria
+
+    <Fact>
+    Public Sub LasTecnicasSeGuardanConSuTipoYLaElegidaEnUnaAuditoriaNoSeElimina()
+        J14J31.Borrar("DELETE FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = 126000", "DELETE FROM TecnicaAuditoria WHERE nombre LIKE 'J26 %'",
+                      "DELETE FROM Estudio WHERE idEstudio = 126000")
+        Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio) VALUES (126000, 1, 'J26 Auditoria de caja')")
+        Dim pagina = "/TecanicaAuditoria.aspx?IdEmpresa=1&idUsuario=1"
+        Dim b = New Navegador().Entrar().Abrir(pagina).SinFalla().Enviar(boton:="btnAdiciona").SinFalla()
+        For Each t In {({"J26 Arqueo de caja", "C"}), ({"J26 Confirmacion", "S"})}
+            b.Enviar(V("txtDescripcion", t(0), "txtDetalle", "Detalle " & t(0), "rblTipo", t(1)), "btnGuardar").SinFalla()
+            Assert.True(Visible(b, "lblExito"))
+            b.Enviar(boton:="btnOtro").SinFalla()
+        Next
+        ' a name that begins like one already there stands for that one: nothing new is saved
+        b.Enviar(V("txtDescripcion", "J26 Arqueo", "rblTipo", "D"), "btnGuardar").SinFalla()
+        Dim tecnicas = Function() b.Abrir(pagina).Filas("gvTecnica").Where(Function(f) f(0).StartsWith("J26 ")).ToDictionary(Function(f) f(0), Function(f) f(2))
+        Assert.Equal(New Dictionary(Of String, String) From {{"J26 Arqueo de caja", "Cumplimiento"}, {"J26 Confirmacion", "Sustantiva"}}, tecnicas())
+
+        b.Pulsar("lnkEditar", "", b.Filas("gvTecnica").Skip(1).ToList().FindIndex(Function(f) f(0) = "J26 Confirmacion")).SinFalla()
+        b.Enviar(V("txtDescripcion", "J26 Confirmacion externa"), "btnGuardar").SinFalla()
+        Assert.Equal("Sustantiva", tecnicas()("J26 Confirmacion externa"))
+
+        ' the technique chosen in an audit stays, the other one goes
+        Dim arqueo = CInt(Bd.Valor("SELECT id FROM TecnicaAuditoria WHERE nombre = 'J26 Arqueo de caja'"))
+        Bd.Ejecutar("INSERT INTO TecnicasAuditoriaSeleccionada (idEstudio, idTecnica, Etapa) VALUES (126000, @p0, 'E6')", arqueo)
+        For Each nombre In {"J26 Arqueo de caja", "J26 Confirmacion externa"}
+            b.Abrir(pagina).Pulsar("lnkEliminar", "", b.Filas("gvTecnica").Skip(1).ToList().FindIndex(Function(f) f(0) = nombre)).SinFalla()
+        Next
+        Assert.Equal({"J26 Arqueo de caja"}, tecnicas().Keys)
+        b.Abrir(pagina).Pulsar("lnkEliminar", "", b.Filas("gvTecnica").Skip(1).ToList().FindIndex(Function(f) f(0) = "J26 Arqueo de caja")).SinFalla()
+        Assert.Contains("126000", b.Texto())
+    End Sub
+
+End Class
+
+' J27: the audits whose change trail can be followed, and the trail report from the menu (no table chosen) and for one table
+<Collection("Sitio")>
+Public Class J27_RastrosCambiosPaginas
+
+    <Fact>
+    Public Sub ElRastroDesdeElMenuMuestraLosCambiosDeTodasLasTablasYConTablaSoloLosDeEsa()
+        EstudiosPrueba.Crear(127001, 1)
+        Bd.Ejecutar("DELETE FROM RastroCambios WHERE nombreTabla IN ('J27Zona', 'J27Area')")
+        For Each c In {New Object() {"J27Zona", "I", "", "Norte J27"}, New Object() {"J27Zona", "U", "Norte J27", "Norte J27 febrero"}, New Object() {"J27Area", "D", "Centro J27", ""}}
+            Bd.Ejecutar("INSERT INTO RastroCambios (nombreTabla, tipoOperacion, fechaCambio, idUsuario, idEmpresa, idRegistro, valoresAnteriores, valoresNuevos) VALUES (@p0, @p1, getdate(), 1, 1, 7, @p2, @p3)", c)
+        Next
+        Dim b = New Navegador().Entrar().Abrir("/RastrosCambiosBD.aspx?idEmpresa=1&idUsuario=1&id=0403020302").SinFalla()
+        ' each audit opens its own trail (RastrosCambiosEGR, a page the first commit does not have)
+        b.Pulsar("lnkConsultar", "", b.Filas("gvListaEstudios").Skip(1).ToList().FindIndex(Function(f) f(1) = "Estudio 127001"))
+        Assert.Contains("RastrosCambiosEGR.aspx?IdEstudio=127001&IdEmpresa=1", b.Url.ToString())
+
+        Dim todo = b.Abrir("/ReporteRastrosCambios.aspx?idEmpresa=1&idUsuario=1&id=0403020301").SinFalla().Texto()
+        Assert.Contains("Norte J27 febrero", todo)
+        Assert.Contains("Centro J27", todo)
+        Dim zona = b.Abrir("/ReporteRastrosCambios.aspx?idEmpresa=1&idUsuario=1&tabla=J27Zona&tipoOperacion=U").SinFalla().Texto()
+        Assert.Contains("Norte J27 febrero", zona)
+        Assert.DoesNotContain("Centro J27", zona)
+    End Sub
+
+End Class
+
+' J28: the company's alert mail account (ConfiguracionCorreos, menu 04030204)
+<Collection("Sitio")>
+Public Class J28_CorreosYMensajes
+
+    <Fact>
+    Public Sub LaCuentaDeCorreoSeGuardaSiElCorreoDePruebaSaleYSiNoSaleQuedaLaAnterior()
+        EmpresaDePrueba(128000, "ConfiguraCorreo")
+        Dim puerto = If(Environment.GetEnvironmentVariable("ZALSANEX_SMTP_PORT"), "2525")
+        Dim pagina = "/ConfiguracionCorreos.aspx?idEmpresa=128000&idUsuario=1"
+        Dim b = New Navegador().Entrar()
+        For Each cuenta In {({"alertas@j28.test", "Alertas J28"}), ({"avisos@j28.test", "Avisos J28"})}
+            b.Abrir(pagina).SinFalla()
+            b.Enviar(V("txtHost", "127.0.0.1", "txtPuerto", puerto, "txtUsuario", cuenta(0), "txtAlias", cuenta(1), "txtContraseña", "clave1"), "btnGuardar").SinFalla()
+            Assert.True(Visible(b, "lblExito"), b.Texto())
+        Next
+        ' the stored password does not come back into its box
+        Assert.Equal("", Campo(b, "txtContraseña"))
+        Assert.Equal("avisos@j28.test", Campo(b, "txtUsuario"))
+
+        ' no mail server on that port: the error is shown and the account stays as it was
+        b.Enviar(V("txtPuerto", "1", "txtUsuario", "otro@j28.test", "txtContraseña", "clave1"), "btnGuardar").SinFalla()
+        Assert.True(Visible(b, "lblErrorEnvio"))
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM ConfiguraCorreo WHERE idEmpresa = 128000")))
+        Assert.Equal("avisos@j28.test", CStr(Bd.Valor("SELECT emailEnvios FROM ConfiguraCorreo WHERE idEmpresa = 128000")))
+        Assert.Equal(CInt(puerto), CInt(Bd.Valor("SELECT puerto FROM ConfiguraCorreo WHERE idEmpresa = 128000")))
+    End Sub
+
+End Class
+
+' J29: the texts of probability and impact (EditarProbabilidadImpacto, menu 0403030102)
+<Collection("Sitio")>
+Public Class J29_ProbabilidadImpactoPagina
+
+    <Fact>
+    Public Sub LosTextosDeProbabilidadEImpactoSeGuardanDesdeSusGrillasYUnoVacioNoGuardaNada()
+        EmpresaDePrueba(129500, "ProbabilidadEmpresa", "ImpactoEmpresa")
+        Bd.Ejecutar("DELETE FROM DescripcionModificada WHERE idDescripcion BETWEEN 129500 AND 129699")
+        For i As Integer = 1 To 3
+            Bd.Ejecutar("INSERT INTO DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) VALUES (@p0, 'PROBABILIDAD', 129500, @p1)", 129500 + i, "Probabilidad " & i)
+            Bd.Ejecutar("INSERT INTO ProbabilidadEmpresa (idDescripcion, idEmpresa, idProbabilidad) VALUES (@p0, 129500, @p1)", 129500 + i, i)
+            Bd.Ejecutar("INSERT INTO DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) VALUES (@p0, 'IMPACTO', 129500, @p1)", 129600 + i, "Impacto " & i)
+            Bd.Ejecutar("INSERT INTO ImpactoEmpresa (idDescripcion, idEmpresa, idImpacto) VALUES (@p0, 129500, @p1)", 129600 + i, i)
+        Next
+        Dim texto = Function(id As Integer) CStr(Bd.Valor("SELECT texto FROM DescripcionModificada WHERE idDescripcion = @p0", id))
+        Dim pagina = "/EditarProbabilidadImpacto.aspx?IdEmpresa=129500&idUsuario=1&id=0403030102"
+        Dim b = New Navegador().Entrar().Abrir(pagina).SinFalla()
+        Assert.Equal({"1", "2", "3"}, b.Filas("gvProbabilidad").Skip(1).Select(Function(f) f(0)))
+        Assert.Equal({"3", "2", "1"}, b.Filas("gvImpacto").Skip(1).Select(Function(f) f(0)))
+        b.Enviar(V("gvProbabilidad$ctl02$txtTextoProbabilidad", "Rara", "gvImpacto$ctl02$txtTextoImpacto", "Catastrofico"), "btnGuardar").SinFalla()
+        Assert.True(Visible(b, "lblExito"))
+        Assert.Equal("Rara", texto(129501))
+        Assert.Equal("Catastrofico", texto(129603))
+
+        ' an empty text stops the save before anything is written
+        b.Abrir(pagina).Enviar(V("gvProbabilidad$ctl03$txtTextoProbabilidad", "Posible", "gvImpacto$ctl04$txtTextoImpacto", ""), "btnGuardar").SinFalla()
+        Assert.False(Visible(b, "lblExito"))
+        Assert.True(Visible(b, "blErrores"))
+        Assert.Equal("Probabilidad 2", texto(129502))
+        Assert.Equal("Impacto 1", texto(129601))
+    End Sub
+
+End Class
+
+' J30: audit types (ListarTipoAuditoria, menu 0403030201)
+<Collection("Sitio")>
+Public Class J30_TiposAuditoriaYArchivoPermanente
+
+    <Fact>
+    Public Sub LosTiposDeAuditoriaSeAgreganYEditanYUnoDelSistemaNoSeElimina()
+        Bd.Ejecutar("DELETE FROM TipoAuditoria WHERE nombreAuditoria LIKE 'J30 %'")
+        Dim pagina = "/ListarTipoAuditoria.aspx?IdEmpresa=1&idUsuario=1&id=0403030201"
+        Dim b = New Navegador().Entrar().Abrir(pagina).SinFalla().Enviar(boton:="btnAgregarTipoAuditoria").SinFalla()
+        b.Enviar(V("txtNombreTipo", "J30 Sistemas", "txtDescripcionTipoAuditoria", "TI"), "btnAgregar").SinFalla()
+        Assert.True(Visible(b, "lblExito"))
+        b.Enviar(boton:="btnOtro").Enviar(V("txtNombreTipo", "J30 Financiera", "txtDescripcionTipoAuditoria", "Estados financieros"), "btnAgregar").SinFalla()
+        Assert.True(Visible(b, "lblExito"))
+        b.Enviar(boton:="btnCancelar").SinFalla()
+        Dim tipos = Function() b.Filas("gvListatiposAuditoria").Skip(1).ToList()
+        b.Pulsar("lnkEditar", "", tipos().FindIndex(Function(f) f(0) = "J30 Sistemas")).SinFalla()
+        Assert.Equal("TI", Campo(b, "txtDescripcionTipoAuditoria"))
+        b.Enviar(V("txtDescripcionTipoAuditoria", "Sistemas de informacion"), "btnAgregar").Enviar(boton:="btnCancelar").SinFalla()
+        Assert.Equal({"Sistemas de informacion", "Estados financieros"}, {"J30 Sistemas", "J30 Financiera"}.Select(Function(n) tipos().Single(Function(f) f(0) = n)(1)))
+
+        ' the system's own types (not for follow-up) are not deleted; one added here is
+        Dim sistema = CStr(Bd.Valor("SELECT nombreAuditoria FROM TipoAuditoria WHERE idTipoAuditoria = 1"))
+        b.Pulsar("lnkEliminar", "", tipos().FindIndex(Function(f) f(0) = sistema)).SinFalla()
+        Assert.True(Visible(b, "lblElimina"))
+        Assert.Contains(sistema, tipos().Select(Function(f) f(0)))
+        b.Pulsar("lnkEliminar", "", tipos().FindIndex(Function(f) f(0) = "J30 Financiera")).SinFalla()
+        Assert.Equal({"J30 Sistemas"}, tipos().Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J30 ")))
+    End Sub
+
+End Class
+
+' J31: COBIT criteria and their questions (ListarCriterioCobit, menu 0403030104)
+<Collection("Sitio")>
+Public Class J31_CriteriosCobit
+
+    <Fact>
+    Public Sub LosCriteriosSeListanConSusPreguntasYAlEliminarUnoSeVa()
+        Bd.Ejecutar("DELETE FROM PreguntaCobit WHERE idCriterio IN (SELECT idCriterio FROM CriterioCobit WHERE nombreCriterio LIKE 'J31 %')")
+        Bd.Ejecutar("DELETE FROM CriterioCobit WHERE nombreCriterio LIKE 'J31 %'")
+        Bd.Ejecutar("DELETE FROM DescripcionModificada WHERE idDescripcion = 131001")
+        Bd.Ejecutar("INSERT INTO DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) VALUES (131001, 'S', 1, 'J31 Siempre')")
+        Dim lista = "/audConfiguracion/ListarCriterioCobit.aspx?idEmpresa=1&idUsuario=1&id=0403030104"
+        Dim b = New Navegador().Entrar().Abrir(lista).SinFalla().Enviar(boton:="btnAgregarCriterioCobit").SinFalla()
+        b.Enviar(V("txtNombreCriterioCobit", "J31 Eficacia", "txtDescripcionCriterioCobit", "Informacion pertinente"), "btnAgregarCriterioCobit").SinFalla()
+        Assert.True(Visible(b, "lblExito"))
+        b.Enviar(boton:="btnAdicionarOtraCriterio").Enviar(V("txtNombreCriterioCobit", "J31 Integridad", "txtDescripcionCriterioCobit", "Informacion completa"), "btnAgregarCriterioCobit").SinFalla()
+        Dim criterios = Function() b.Abrir(lista).Filas("gvListaCriterioCobit").Skip(1).ToList()
+        Assert.Equal("Informacion completa", criterios().Single(Function(f) f(0) = "J31 Integridad")(1))
+
+        b.Pulsar("lnkPreguntas", "", criterios().FindIndex(Function(f) f(0) = "J31 Eficacia")).SinFalla()
+        Dim preguntas = b.Url.ToString()
+        Assert.Contains("J31 Eficacia", b.Texto())
+        b.Enviar(boton:="btnAgregarCriterioCobit").SinFalla()
+        Dim siempre = b.Opciones("drpPeso").First(Function(o) o.Item2 = "J31 Siempre").Item1
+        For Each pregunta In {"Se usa la informacion?", "Llega a tiempo?"}
+            b.Enviar(V("txtDescripcion", pregunta, "drpPeso", siempre), "btnAgregar").SinFalla()
+            Assert.True(Visible(b, "lblExito"))
+            b.Enviar(boton:="btnAdicionar").SinFalla()
+        Next
+        Assert.Equal({"Se usa la informacion?", "Llega a tiempo?"}, b.Abrir(preguntas).Filas("gvListaCriterioCobit").Skip(1).Select(Function(f) f(0)))
+
+        b.Abrir(lista).Pulsar("lnkEliminar", "", criterios().FindIndex(Function(f) f(0) = "J31 Integridad")).SinFalla()
+        Assert.Equal({"J31 Eficacia"}, criterios().Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J31 ")))
     End Sub
 
 End Class
