@@ -7,6 +7,7 @@ Namespace SistemaGestionRiesgos
         Function ConsultaReporteCaracterizacionAplicacion(ByVal idEstudio As Integer) As DataSet
         Function GuardarAplicacion(ByVal aplicacion As DsAplicacion, ByVal db As IDataBase) As Integer
         Function ConsultarAreasPoridEstudioAndIdEmpresa(ByVal idEstudio As Integer, ByVal idEmpresa As Integer, ByVal idArea As String, ByVal nombreArea As String) As DsEstudioArea
+        Function ConsultarAreasEmpresaEnEstudio(ByVal idEstudio As Integer, ByVal idEmpresa As Integer) As DsEstudioArea
         Function GuardarProceso(ByVal proceso As DsProceso, ByVal db As IDataBase) As Integer
         Function ConsultarProcesoPoridProceso(ByVal idProceso As Integer) As DsProceso
         Function ConsultarProcesoPoridEstudio(ByVal idEstudio As Integer) As DsProceso

@@ -96,6 +96,28 @@ Namespace SistemaGestionRiesgos
         End Function
 
         ''' <summary>
+        ''' All the company's areas, with their idEstudioArea and seleccionado true for those already in
+        ''' the study (0 and false for the rest), as the characterization pages tick them.
+        ''' </summary>
+        Public Function ConsultarAreasEmpresaEnEstudio(ByVal idEstudio As Integer, ByVal idEmpresa As Integer) As DsEstudioArea Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoCaracterizacion.ConsultarAreasEmpresaEnEstudio
+            Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
+            Dim sql As String = "SELECT ao.idArea, ao.idEmpresa, ao.nombreArea, @idEstudio AS idEstudio, ISNULL(ea.idEstudioArea, 0) AS idEstudioArea, " & _
+                " CAST(CASE WHEN ea.idEstudioArea IS NULL THEN 0 ELSE 1 END AS BIT) AS seleccionado, (CONVERT(VARCHAR, ao.idArea) + ' - ' + ao.nombreArea) AS descripcionLista " & _
+                " FROM AreaOrganizacional ao LEFT JOIN EstudioArea ea ON ea.idArea = ao.idArea AND ea.idEstudio = @idEstudio " & _
+                " WHERE ao.idEmpresa = @idEmpresa ORDER BY ao.idArea"
+            Dim params() As CmdParameter = {New CmdParameter("@idEstudio", idEstudio), New CmdParameter("@idEmpresa", idEmpresa)}
+            Dim areas As New DsEstudioArea
+            Dim ds As New DataSet
+            Try
+                db.ExecuteQuery(ds, sql, CommandType.Text, params)
+            Finally
+                db.Close()
+            End Try
+            areas.TblEstudioArea.Merge(ds.Tables(0))
+            Return areas
+        End Function
+
+        ''' <summary>
         ''' The application characterized in the study, once per area and scenario of the study
         ''' (tipo, id, descripcion). With no area or scenario it comes once with those empty.
         ''' </summary>

@@ -20,11 +20,11 @@ Namespace GestorSGR
         End Function
 
         ''' <summary>
-        ''' Áreas de la empresa que participan en el estudio.
+        ''' Áreas de la empresa, marcadas las que participan en el estudio.
         ''' </summary>
         Public Function ConsultarAreasEstudios(ByVal idEstudio As Integer, ByVal idEmpresa As Integer) As DsEstudioArea
             Dim dao As IDaoCaracterizacion = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoCaracterizacion), IDaoCaracterizacion)
-            Return dao.ConsultarAreasPoridEstudioAndIdEmpresa(idEstudio, idEmpresa, "", "")
+            Return dao.ConsultarAreasEmpresaEnEstudio(idEstudio, idEmpresa)
         End Function
 
         Public Function ConsultarAreasPorIdEstudio(ByVal idEstudio As Integer) As DsEstudioArea
