@@ -1,22 +1,25 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.SeleccionRiesgosAplicables" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblIdTipoEstudio" runat="server" />
-<asp:Label ID="lblIdEstudioCateg" runat="server" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblIdTipoEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudioCateg" runat="server" Visible="false" />
 <asp:Label ID="lblEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
+<asp:Label ID="lblNombreEstudio" runat="server" />
 <asp:Label ID="lblRiesgosAplicables" runat="server" Text="Riesgos aplicables" />
-<asp:Label ID="lblExito" runat="server" Text="<%$ Resources:Idioma, lblExito %>" />
-<asp:Label ID="lblNoSeleccion" runat="server" Text="<%$ Resources:Idioma, lblNoSeleccion %>" />
-<asp:GridView ID="gvListaCategoria" runat="server" AutoGenerateColumns="true">
+<asp:Label ID="lblExito" runat="server" Visible="false" />
+<asp:Label ID="lblNoSeleccion" runat="server" Text="<%$ Resources:Idioma, lblNoSeleccion %>" Visible="false" />
+<asp:GridView ID="gvListaCategoria" runat="server" AutoGenerateColumns="false">
 <Columns>
-<asp:TemplateField><ItemTemplate><asp:CheckBox ID="chkCategoria" runat="server" /><asp:Label ID="lblIdEstudioCategoria" runat="server" /></ItemTemplate></asp:TemplateField>
+<asp:BoundField DataField="idCategoriaRiesgo" HeaderText="Código" />
+<asp:TemplateField><ItemTemplate><asp:CheckBox ID="chkCategoria" runat="server" /><asp:Label ID="lblIdEstudioCategoria" runat="server" Text='<%# Eval("idEstudioCategoria") %>' Visible="false" /></ItemTemplate></asp:TemplateField>
+<asp:BoundField DataField="descripcionCategoria" HeaderText="Categoría de riesgo" />
+<asp:BoundField DataField="nombreModalidad" HeaderText="Modalidad" />
 </Columns>
 </asp:GridView>
-<asp:Button ID="btnCategoriasRiesgo" runat="server" Text="Categorias riesgo" />
+<asp:Button ID="btnCategoriasRiesgo" runat="server" />
 <asp:Button ID="btnGuardar" runat="server" Text="<%$ Resources:Idioma, btnGuardar %>" />
-<asp:Button ID="btnAgregarToDos" runat="server" Text="Agregar to dos" />
+<asp:Button ID="btnAgregarToDos" runat="server" Text="Notas del auditor" />
 </asp:Content>

@@ -11,7 +11,7 @@
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
 <asp:Label ID="lblNombreEstudio" runat="server" />
 <asp:Label ID="lblPaso" runat="server" Text="<%$ Resources:Idioma, lblPaso %>" />
-<asp:Label ID="lblCaracterizacionProceso" runat="server" Text="Caracterización del proceso" Visible="false" />
+<asp:Label ID="lblCaracterizacionProceso" runat="server" Text="Caracterización del proceso" />
 <asp:Label ID="lblCaracterizacionTI" runat="server" Text="Caracterización TI" Visible="false" />
 <asp:Label ID="lblCaracterizacionIT" runat="server" Text="Caracterización IT" Visible="false" />
 <uc1:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />

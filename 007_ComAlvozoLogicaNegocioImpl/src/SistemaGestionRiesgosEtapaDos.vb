@@ -144,7 +144,7 @@ Public Class SistemaGestionRiesgosEtapaDos
 
     ''' <summary>
     ''' Relaciona cada amenaza con la categoría del estudio. Una amenaza que aún no está en el
-    ''' estudio se agrega primero a él.
+    ''' estudio se agrega primero a él, seleccionada.
     ''' </summary>
     Public Sub GuardarAmenazasEstudio(ByVal dsRiesgoAmenazaEstudio As DsRiesgoAmenazaEstudio) Implements ISistemaGestionRiesgosEtapaDos.GuardarAmenazasEstudio
         Dim daoEstudioAmenaza As IDaoEstudioAmenaza = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenaza), IDaoEstudioAmenaza)
@@ -162,6 +162,8 @@ Public Class SistemaGestionRiesgosEtapaDos
                     filaAmenaza.idUsuario = fila.idUsuario
                     amenaza.TblEstudioAmenaza.AddTblEstudioAmenazaRow(filaAmenaza)
                     daoEstudioAmenaza.InsertarAmenaza(filaAmenaza, db)
+                    filaAmenaza.seleccion = True
+                    daoEstudioAmenaza.ActualizarEstudioAmenazaConAmenazasSeleccionadas(filaAmenaza, db)
                 End If
                 fila.idRiesgoAmenazaEstudio = daoRiesgoAmenaza.InsertarRiesgoAmenazaEstudio(fila, db)
             Next

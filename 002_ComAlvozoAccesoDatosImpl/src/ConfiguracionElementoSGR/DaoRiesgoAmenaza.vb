@@ -27,13 +27,15 @@ Namespace ConfiguracionElementoSGR
         End Function
 
         ''' <summary>
-        ''' The category's relations that no category of the study has taken yet.
+        ''' The category's relations that no category of the study has taken yet, with the threat's
+        ''' description and the study's idEstudioCategoria of that category, which the study page binds.
         ''' </summary>
         Public Function ConsultarRiesgoAmenazaPoridCategoriaRiesgoYNoEstudio(ByVal idCategoriaRiesgo As Integer, ByVal idEstudio As Integer) As DsRiesgoAmenaza Implements Com.Alvozo.AccesoDatos.ConfiguracionElementoSGR.IDaoRiesgoAmenaza.ConsultarRiesgoAmenazaPoridCategoriaRiesgoYNoEstudio
             Dim params() As CmdParameter = New CmdParameter(1) {}
             params(0) = New CmdParameter("@idCategoriaRiesgo", idCategoriaRiesgo)
             params(1) = New CmdParameter("@idEstudio", idEstudio)
-            Return Consultar("SELECT ra.idRiesgoAmenaza, ra.idCategoriaRiesgo, ra.idAmenaza FROM RiesgoAmenaza ra WHERE ra.idCategoriaRiesgo = @idCategoriaRiesgo " & _
+            Return Consultar("SELECT ra.idRiesgoAmenaza, ra.idCategoriaRiesgo, ra.idAmenaza, a.descripcionAmenaza, ec.idEstudioCategoria FROM RiesgoAmenaza ra INNER JOIN Amenaza a ON a.idAmenaza = ra.idAmenaza " & _
+                             " LEFT JOIN EstudioCategoria ec ON ec.idCategoriaRiesgo = ra.idCategoriaRiesgo AND ec.idEstudio = @idEstudio WHERE ra.idCategoriaRiesgo = @idCategoriaRiesgo " & _
                              " AND NOT EXISTS (SELECT 1 FROM RiesgoAmenazaEstudio rae INNER JOIN EstudioCategoria ec ON ec.idEstudioCategoria = rae.idEstudioCategoria " & _
                              " WHERE rae.idRiesgoAmenaza = ra.idRiesgoAmenaza AND ec.idEstudio = @idEstudio) ORDER BY ra.idAmenaza", params)
         End Function
