@@ -41,7 +41,7 @@
 <asp:Label ID="lblNombreObligatorio" runat="server" Text="<%$ Resources:Idioma, lblDescripcionObligatorio %>" />
 <asp:CustomValidator ID="cvdescripcion" runat="server" ControlToValidate="txtDescripcion" ValidateEmptyText="true" ErrorMessage="*" Display="Dynamic" />
 <asp:Label ID="lblFechaConsumo" runat="server" Text="<%$ Resources:Idioma, lblFechaConsumo %>" />
-<asp:TextBox ID="txtFechaConsumo" runat="server" MaxLength="10" />
+<asp:TextBox ID="txtFechaConsumo" runat="server" />
 <asp:Button ID="btnCalendariofechaConsumo" runat="server" Text="..." CausesValidation="false" />
 <asp:Calendar ID="CalendariofechaConsumo" runat="server" Visible="false" />
 <asp:RequiredFieldValidator ID="rvtxtFechaConsumo" runat="server" ControlToValidate="txtFechaConsumo" ErrorMessage="*" Display="Dynamic" />
