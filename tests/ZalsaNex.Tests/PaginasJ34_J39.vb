@@ -4,8 +4,11 @@ Imports Com.Alvozo.AccesoDatosImpl
 Imports Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria
 Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
+Imports System.Net
+Imports System.Text.RegularExpressions
 
 ' J34 Etapa 1, planeación: objetivos, escenarios, puntos de interés, duración, responsabilidades
+<Collection("Sitio")>
 Public Class J34_PlaneacionEtapaUno
 
     <Fact>
@@ -24,26 +27,98 @@ Public Class J34_PlaneacionEtapaUno
         Assert.Equal(0, dao.ConsultarHorasEstimadas(1, 135999).Tables(0).Rows.Count)
     End Sub
 
+    ' Auditoría de procesos 134100: sus dos objetivos propios y dos escenarios del proceso, y un
+    ' objetivo de otro estudio que la página no ofrece.
     <Fact>
-    Public Sub LosPuntosDeInteresSonLosDelEstudio()
-        Bd.Ejecutar("DELETE FROM PuntoInteres WHERE idEstudio IN (134000, 134001)")
-        Dim dao As New audDaoPuntoInteres
-        Assert.Equal(1, dao.InsertarPuntoInteres("Conciliaciones bancarias", 1, 134000))
-        Assert.Equal(1, dao.InsertarPuntoInteres("Cuentas inactivas", 1, 134000))
-        Assert.Equal(1, dao.InsertarPuntoInteres("Otro estudio", 1, 134001))
-        Dim puntos = dao.ConsultarPuntosdeInteres(1, 134000).Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r("descripcionPunto")), Function(r) CInt(r("idPuntoInteres")))
-        Assert.Equal({"Conciliaciones bancarias", "Cuentas inactivas"}, puntos.Keys.OrderBy(Function(k) k).ToArray())
-        dao.ActualizarPuntoInteres(puntos("Cuentas inactivas"), "Cuentas inactivas sin movimiento", 1, 134000)
-        dao.EliminarPuntoInteres(puntos("Conciliaciones bancarias"))
-        Dim quedan = dao.ConsultarPuntosdeInteres(1, 134000).Tables(0).Rows
-        Assert.Equal(1, quedan.Count)
-        Assert.Equal("Cuentas inactivas sin movimiento", CStr(quedan(0)("descripcionPunto")))
+    Public Sub LosObjetivosYEscenariosDelEstudioSeEligenEnSusPaginas()
+        Bd.Ejecutar("DELETE FROM ObjetivoSeleccionados WHERE idEstudio = 134100")
+        Bd.Ejecutar("DELETE FROM ObjetivoAuditoria WHERE idObjetivoAuditoria BETWEEN 134001 AND 134003")
+        Bd.Ejecutar("DELETE FROM Escenario WHERE idEscenario BETWEEN 134001 AND 134002")
+        AuditoriaPrueba.Crear(134100, 2, "EstudioEscenario")
+        Bd.Ejecutar("INSERT INTO ObjetivoAuditoria (idObjetivoAuditoria, descripcionobjetivoaud, detalleobjetivoAud, IdEmpresa, IdEstudio, idtipoAuditoria) VALUES " &
+                    "(134001, 'Verificar el otorgamiento', 'Políticas', 1, 134100, 2), (134002, 'Revisar la cartera vencida', 'Provisiones', 1, 134100, 2), (134003, 'De otro estudio', '', 1, 134101, 2)")
+        Dim tipoEscenario = AuditoriaPrueba.TipoEscenario(2)
+        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, detalleEscenario, idEmpresa, idTipoEscenario, idEstudio) VALUES " &
+                    "(134001, 'Originación', 'Solicitud a desembolso', 1, @p0, 134100), (134002, 'Cobranza', 'Mora', 1, @p0, 134100)", tipoEscenario)
+
+        Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("ObjetivosdelaAuditoria.aspx", 134100, "0404010101")).SinFalla()
+        Assert.Equal({"134001", "134002"}, b.Filas("gvListaObjetivos").Skip(1).Select(Function(f) f(1)))
+        b.Enviar(boton:="btnSelUno").SinFalla()
+        Assert.Contains("lblObjetivoSeleccionObligatorio", b.Html)
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaObjetivos", "134001", "chkobjetivo"), "on"},
+                                                         {AuditoriaPrueba.Casilla(b, "gvListaObjetivos", "134002", "chkobjetivo"), "on"}}, "btnSelUno").SinFalla()
+        Assert.DoesNotContain("lblObjetivoSeleccionObligatorio", b.Html)
+        Assert.Equal({"Verificar el otorgamiento", "Revisar la cartera vencida"}, b.Filas("gvListaSeleccionObjetivos").Skip(1).Select(Function(f) f(2)))
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM ObjetivoSeleccionados WHERE idEstudio = 134100")))
+
+        b.Abrir(AuditoriaPrueba.Ruta("SeleccionEscenariosAuditoria.aspx", 134100, "0404010102")).SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaEscenario", "134001", "chkEscenario"), "on"},
+                                                         {AuditoriaPrueba.Casilla(b, "gvListaEscenario", "134002", "chkEscenario"), "on"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        ' desmarcados todos, la página avisa que el estudio necesita un escenario
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaEscenario", "134001", "chkEscenario"), Nothing},
+                                                         {AuditoriaPrueba.Casilla(b, "gvListaEscenario", "134002", "chkEscenario"), Nothing}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblError", b.Html)
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM EstudioEscenario WHERE idEstudio = 134100")))
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaEscenario", "134002", "chkEscenario"), "on"}}, "btnGuardar").SinFalla()
+        Assert.Equal(134002, CInt(Bd.Valor("SELECT idEscenario FROM EstudioEscenario WHERE idEstudio = 134100")))
+    End Sub
+
+    ' Dos auditores de la empresa se asignan al estudio y cada uno se edita con su porcentaje; el
+    ' aviso de que los porcentajes no suman 100 se va cuando suman.
+    <Fact>
+    Public Sub LosAuditoresAsignadosSeEditanHastaSumarCienPorCiento()
+        Bd.Ejecutar("DELETE FROM AsignarResponsabilidad WHERE idEstudio = 134200")
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario BETWEEN 134001 AND 134002")
+        Bd.Ejecutar("DELETE FROM Usuario WHERE idUsuario BETWEEN 134001 AND 134002")
+        AuditoriaPrueba.Crear(134200, 1)
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES " &
+                    "(134001, 'j34ana', 'Ana', 'Rojas', true, 1, 16), (134002, 'j34luis', 'Luis', 'Mora', true, 1, 18)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (134001, 134001, 1, 16), (134002, 134002, 1, 18)")
+
+        Dim ruta = AuditoriaPrueba.Ruta("asignarResponsabilidades.aspx", 134200, "0404010105")
+        Dim b = New Navegador().Entrar().Abrir(ruta).SinFalla()
+        Assert.Contains("lblNosumaPorcentaje", b.Html)
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaAsignaResponsabilidades", "134001", "ChkSeleccionaUsuario"), "on"},
+                                                         {AuditoriaPrueba.Casilla(b, "gvListaAsignaResponsabilidades", "134002", "ChkSeleccionaUsuario"), "on"}}, "btnGuardarResponsables").SinFalla()
+        For Each auditor In {({"134001", "60"}), ({"134002", "40"})}
+            b.Pulsar("lnkEditar", "", Array.IndexOf({"134001", "134002"}, auditor(0))).SinFalla()
+            Assert.Equal(auditor(0), b.Campos()("ctl00$ContenidoPrincipal$txtId"))
+            b.Enviar(New Dictionary(Of String, String) From {{"txtPorcentaje", auditor(1)}, {"txtCostoHora", "30000"}}, "btnGuardar").SinFalla()
+            Assert.Equal(auditor(0) = "134001", b.Html.Contains("lblNosumaPorcentaje"))
+        Next
+        Dim filas = b.Filas("gvListaAsignaResponsabilidades")
+        Assert.Equal({"60", "30000"}, filas.Single(Function(f) f(1) = "134001").Skip(4).Take(2))
+        Assert.Equal({"40", "30000"}, filas.Single(Function(f) f(1) = "134002").Skip(4).Take(2))
     End Sub
 
 End Class
 
 ' J35 Etapa 1, recursos: tiempo, costo de personal, otros recursos
+<Collection("Sitio")>
 Public Class J35_RecursosEtapaUno
+
+    ' La página reparte 80 horas en las ocho etapas; dos etapas cambian de porcentaje, y un reparto
+    ' que no suma 100 no se guarda.
+    <Fact>
+    Public Sub LosPorcentajesDeLasEtapasSeGuardanSoloSiSumanCien()
+        AuditoriaPrueba.Crear(135200, 1, "Etapa", "DuracionEstimadaAuditoria")
+        Call New audDaoDuracionEstimada().InsertarDuracionEstimada(New DateTime(2026, 2, 1), New DateTime(2026, 3, 1), "80", 1, 135200)
+        Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("RecursosTiempo.aspx", 135200, "0404010201")).SinFalla()
+        Assert.Equal(9, b.Filas("gvListaRecusosTiempo").Count)
+        Dim planeacion = AuditoriaPrueba.Casilla(b, "gvListaRecusosTiempo", "01", "txtporcentaje")
+        Dim conocimiento = AuditoriaPrueba.Casilla(b, "gvListaRecusosTiempo", "02", "txtporcentaje")
+        Assert.Equal("20", b.Campos().Single(Function(c) c.Key.EndsWith(planeacion)).Value)
+
+        b.Enviar(New Dictionary(Of String, String) From {{planeacion, "30"}}, "btnGuardar").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        Assert.Equal(20D, CDec(Bd.Valor("SELECT porcentaje FROM Etapa WHERE idEstudio = 135200 AND idEtapa = '040401'")))
+
+        b.Enviar(New Dictionary(Of String, String) From {{planeacion, "25"}, {conocimiento, "10"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal(20D, CDec(Bd.Valor("SELECT horas FROM Etapa WHERE idEstudio = 135200 AND idEtapa = '040401'")))
+        Assert.Equal(8D, CDec(Bd.Valor("SELECT horas FROM Etapa WHERE idEstudio = 135200 AND idEtapa = '040402'")))
+    End Sub
 
     <Fact>
     Public Sub LasEtapasRepartenLasHorasEstimadasYSeAjustanUnaAUna()
@@ -71,32 +146,89 @@ Public Class J35_RecursosEtapaUno
 End Class
 
 ' J36 Etapa 2: requerimientos de archivo permanente y referencias de papeles de trabajo
+<Collection("Sitio")>
 Public Class J36_ArchivoPermanente
 
-    <Fact>
-    Public Sub UnRequerimientoElegidoSaleDeLosCandidatosYSoloEntraUnaVez()
-        Bd.Ejecutar("DELETE FROM ArchivoPermanenteSeleccionado WHERE idEstudio = 136000")
-        Bd.Ejecutar("DELETE FROM ArchivoPermanente WHERE idRequerimiento BETWEEN 136000 AND 136999")
-        Bd.Ejecutar("INSERT INTO ArchivoPermanente (idRequerimiento, descripcion, detalle, idTipoAuditoria) VALUES (136001, 'Organigrama', '', 2), (136002, 'Manual de usuario', '', 2), (136003, 'Mapa de procesos', '', 1)")
-        Dim dao As New audDaoArchivoPermanente
-        Dim candidatos = Function() dao.CargarRequerimientosArchivoPermanente(2, 1, 136000).Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("idRequerimiento"))).Where(Function(id) id >= 136000 AndAlso id < 137000).OrderBy(Function(id) id).ToArray()
-        Assert.Equal({136001, 136002}, candidatos())
+    Private Const Archivo As String = "j36_manual_credito.txt"
 
-        ' la página borra y vuelve a insertar cada requerimiento marcado
-        For i As Integer = 1 To 2
-            dao.EliminarReqArchivoPermanenteSeleccion(136001, 1, 136000)
-            dao.InsertarReqArchivoPermaenteSeleccionados(136001, 1, 136000)
-        Next
-        Assert.Equal({136002}, candidatos())
-        Dim elegidos = dao.CargarRequerimientosSeleccionados(1, 136000).Tables(0).Rows
-        Assert.Equal(1, elegidos.Count)
-        Assert.Equal("Organigrama", CStr(elegidos(0)("descripcion")))
+    ' Dos requerimientos se eligen para el estudio; el primero recibe una referencia en papel y el
+    ' segundo un archivo, que queda en RefPapeles y se abre desde la lista. Otro archivo con el
+    ' mismo nombre se rechaza.
+    <Fact>
+    Public Sub LosRequerimientosElegidosRecibenReferenciasEnPapelYEnArchivo()
+        Dim ruta = IO.Path.Combine(SitioPrueba.Raiz, "005_ZalsaNex", "src", "RefPapeles", Archivo)
+        IO.File.Delete(ruta)
+        Bd.Ejecutar("DELETE FROM ReferenciaPapelTrabajo WHERE idAuditoria = 136200 OR referencia = @p0", Archivo)
+        Bd.Ejecutar("DELETE FROM ArchivoPermanente WHERE idRequerimiento BETWEEN 136201 AND 136203")
+        AuditoriaPrueba.Crear(136200, 1, "ArchivoPermanenteSeleccionado")
+        Bd.Ejecutar("INSERT INTO ArchivoPermanente (idRequerimiento, descripcion, detalle, idTipoAuditoria) VALUES " &
+                    "(136201, 'Organigrama', 'Vigente', 1), (136202, 'Manual de crédito', 'Aprobado', 1), (136203, 'De otro tipo', '', 2)")
+        Try
+            Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("SelRequArchivoPermanente.aspx", 136200, "0404020101")).SinFalla()
+            Assert.DoesNotContain("De otro tipo", b.Texto())
+            b.Enviar(boton:="btnSelUno").SinFalla()
+            Assert.Contains("lblRequerimientoSeleccionObligatorio", b.Html)
+            b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaReqArchPermanente", "136201", "chkArchPermanente"), "on"},
+                                                             {AuditoriaPrueba.Casilla(b, "gvListaReqArchPermanente", "136202", "chkArchPermanente"), "on"}}, "btnSelUno").SinFalla()
+            Assert.Equal({"Organigrama", "Manual de crédito"}, b.Filas("gvListaSeleccionReqArchPermanente").Skip(1).Select(Function(f) f(2)))
+
+            Dim lista = AuditoriaPrueba.Ruta("ListarRefReqArchivoPermanente.aspx", 136200, "0404020102")
+            b.Abrir(lista).SinFalla().Pulsar("lnkAgregar", "", AuditoriaPrueba.Fila(b, "gvRequerimientosArchivoPermanente", "136201")).SinFalla()
+            Assert.Contains("MantRefPapeles.aspx", b.Url.ToString())
+            b.Enviar(New Dictionary(Of String, String) From {{"txtReferencia", "PT-01 Carpeta A"}}, "btnagregar").SinFalla()
+            Assert.Equal({"Organigrama", "Papel", "PT-01 Carpeta A"}, b.Filas("gvRequerimientosArchivoPermanente").Single(Function(f) f(0) = "136201").Skip(1).Take(3))
+
+            For Each contenido In {"Manual de crédito, versión 2", "Otra copia"}
+                b.Abrir(lista).SinFalla().Pulsar("lnkAgregar", "", AuditoriaPrueba.Fila(b, "gvRequerimientosArchivoPermanente", "136202")).SinFalla()
+                b.Enviar(New Dictionary(Of String, String) From {{"drpMedio", "Magnetico"}}, objetivo:="drpMedio").SinFalla()
+                AuditoriaPrueba.EnviarArchivo(b, "btnagregar", "MyFile", Archivo, contenido).SinFalla()
+            Next
+            ' el segundo archivo con el mismo nombre se queda en la página con su aviso
+            Assert.Contains("lblExisteArchivoIgualNombre", b.Html)
+            Assert.Equal("Manual de crédito, versión 2", IO.File.ReadAllText(ruta))
+            Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM ReferenciaPapelTrabajo WHERE idAuditoria = 136200 AND medio = 'Magnetico' AND referencia = @p0", Archivo)))
+
+            b.Abrir(lista).SinFalla().Pulsar("lnkVer", "", AuditoriaPrueba.Fila(b, "gvRequerimientosArchivoPermanente", "136202")).SinFalla()
+            Assert.Equal({Archivo, "Magnetico"}, b.Filas("gvReferencias")(1).Take(2))
+            b.Pulsar("gvReferencias").SinFalla()
+            Assert.EndsWith("/RefPapeles/" & Archivo, b.Url.AbsolutePath)
+            Assert.Equal("Manual de crédito, versión 2", b.Html)
+        Finally
+            IO.File.Delete(ruta)
+        End Try
     End Sub
 
 End Class
 
 ' J37 Etapa 2: caracterización de la aplicación o del proceso y cifras críticas
+<Collection("Sitio")>
 Public Class J37_CaracterizacionYCifrasCriticas
+
+    ' La aplicación se caracteriza en dos pasos: sin nombre no se guarda; luego sus dependencias
+    ' usuarias son dos áreas de la empresa, y sin ninguna marcada la página lo pide.
+    <Fact>
+    Public Sub LaAplicacionSeCaracterizaConSusDependenciasUsuarias()
+        Bd.Ejecutar("DELETE FROM AreaOrganizacional WHERE idArea BETWEEN 137201 AND 137202")
+        AuditoriaPrueba.Crear(137200, 1, "Aplicacion", "EstudioArea")
+        Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (137201, 'Tesorería J37', 1), (137202, 'Tecnología J37', 1)")
+
+        Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("audEjecutarAuditoria/EjecutarAuditoriaE2/audCaracterizacionAplicacionA.aspx", 137200, "04040202")).SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"txtNombreAplicacion", ""}, {"txtObjetivoAplicacion", "Registrar depósitos"}}, "btnGuardar").SinFalla()
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM Aplicacion WHERE idEstudio = 137200")))
+        b.Enviar(New Dictionary(Of String, String) From {{"txtNombreAplicacion", "Core bancario"}, {"txtObjetivoAplicacion", "Registrar depósitos"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal("Registrar depósitos", CStr(Bd.Valor("SELECT objetivoAplicacion FROM Aplicacion WHERE idEstudio = 137200 AND nombreAplicacion = 'Core bancario'")))
+
+        b.Pulsar("lnkSiguiente").SinFalla()
+        Assert.Contains("SistemaGestionRiesgos/CaracterizacionAplicacionB.aspx", b.Url.ToString())
+        b.Enviar(New Dictionary(Of String, String) From {{"txtIndicador", "Disponibilidad 99%"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblNoSeleccionArea", b.Html)
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaArea", "137201", "chkArea"), "on"},
+                                                         {AuditoriaPrueba.Casilla(b, "gvListaArea", "137202", "chkArea"), "on"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM EstudioArea WHERE idEstudio = 137200 AND idArea IN (137201, 137202)")))
+        Assert.Equal("Disponibilidad 99%", CStr(Bd.Valor("SELECT indicador FROM Aplicacion WHERE idEstudio = 137200")))
+    End Sub
 
     <Fact>
     Public Sub LasCifrasCriticasSonDelEstudioYSoloSeEditanDesdeEl()
@@ -149,40 +281,72 @@ Public Class J37_CaracterizacionYCifrasCriticas
 End Class
 
 ' J38 Etapa 3: riesgos aplicables, método Delphi, riesgos críticos, relación amenaza-riesgo
+<Collection("Sitio")>
 Public Class J38_RiesgosAplicablesYDelphi
 
-    <Fact>
-    Public Sub LasCategoriasMarcadasSeGuardanYLasDesmarcadasSeQuitan()
-        Bd.Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio = 138000")
-        Bd.Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN 138000 AND 138999")
-        EstudiosPrueba.Crear(138000, 1)
+    ' Categorías 138001 a 138003 de la empresa; las dos primeras se eligen como aplicables y como
+    ' críticas, y la primera recibe sus dos amenazas.
+    Private Shared Sub Preparar(ByVal estudio As Integer, ByVal ParamArray tablas() As String)
+        Bd.Ejecutar("DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria IN (SELECT idEstudioCategoria FROM EstudioCategoria WHERE idEstudio = @p0)", estudio)
+        Bd.Ejecutar("DELETE FROM Delphy WHERE idEstudio = @p0", estudio)
+        AuditoriaPrueba.Crear(estudio, 1, tablas.Concat({"EstudioAmenaza", "EstudioCategoria"}).ToArray())
+        Bd.Ejecutar("DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza BETWEEN 138001 AND 138999")
+        Bd.Ejecutar("DELETE FROM Amenaza WHERE idAmenaza BETWEEN 138001 AND 138999")
+        Bd.Ejecutar("DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN 138001 AND 138999")
         Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (138001, 'Riesgo de crédito', 1), (138002, 'Riesgo operativo', 1), (138003, 'Riesgo legal', 1)")
-        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
-        Dim lista = Function() servicio.ConsultarCategoriasRiesgoEmpresa(1, 138000).TblEstudioCategoria.Cast(Of DsEstudioCategoria.TblEstudioCategoriaRow)().Where(Function(f) f.idCategoriaRiesgo >= 138000 AndAlso f.idCategoriaRiesgo < 139000).ToDictionary(Function(f) f.idCategoriaRiesgo, Function(f) f.idEstudioCategoria)
-        Assert.Equal({0, 0, 0}, lista().Values.ToArray())
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, detalleAmenaza, idEmpresa) VALUES (138001, 'Fraude interno', 'Empleados', 1), (138002, 'Suplantación', 'Terceros', 1)")
+        Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (138001, 138001, 138001), (138002, 138002, 138001), (138003, 138001, 138002)")
+    End Sub
 
-        ' como la página: una fila por categoría marcada o ya guardada
-        Dim guardar = Sub(marcadas As Integer(), guardadas As Dictionary(Of Integer, Integer))
-                          Dim ds As New DsEstudioCategoria
-                          For Each id In guardadas.Keys.Where(Function(k) marcadas.Contains(k) OrElse guardadas(k) <> 0)
-                              Dim fila = ds.TblEstudioCategoria.NewTblEstudioCategoriaRow()
-                              fila.idEstudioCategoria = guardadas(id) : fila.idEmpresa = 1 : fila.idCategoriaRiesgo = id
-                              fila.idEstudio = 138000 : fila.seleccionado = marcadas.Contains(id) : fila.idUsuario = 1
-                              ds.TblEstudioCategoria.AddTblEstudioCategoriaRow(fila)
-                          Next
-                          servicio.GuardarRiesgosAplicables(ds)
-                      End Sub
-        guardar({138001, 138002}, lista())
-        Dim primera = lista()
-        Assert.True(primera(138001) > 0 AndAlso primera(138002) > 0)
-        Assert.Equal(0, primera(138003))
+    <Fact>
+    Public Sub LosRiesgosAplicablesYCriticosSeEligenYElPrimeroRecibeSusAmenazas()
+        Preparar(138000)
+        Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("SeleccionRiesgosAplicables.aspx", 138000, "04040301")).SinFalla()
+        b.Enviar(boton:="btnGuardar").SinFalla()
+        Assert.Contains("lblNoSeleccion", b.Html)
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaCategoria", "138001", "chkCategoria"), "on"},
+                                                         {AuditoriaPrueba.Casilla(b, "gvListaCategoria", "138002", "chkCategoria"), "on"}}, "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM EstudioCategoria WHERE idEstudio = 138000")))
 
-        guardar({138002, 138003}, primera)
-        Dim segunda = lista()
-        Assert.Equal(0, segunda(138001))
-        Assert.Equal(primera(138002), segunda(138002))
-        Assert.True(segunda(138003) > 0)
-        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM EstudioCategoria WHERE idEstudio = 138000")))
+        b.Abrir(AuditoriaPrueba.Ruta("SeleccionRiesgosCriticos.aspx", 138000, "04040303")).SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaCategoriaCricica", "Riesgo de crédito", "chkCategoriaCritica"), "on"},
+                                                         {AuditoriaPrueba.Casilla(b, "gvListaCategoriaCricica", "Riesgo operativo", "chkCategoriaCritica"), "on"}}, "btnGuardar").SinFalla()
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM EstudioCategoria WHERE idEstudio = 138000 AND seleccionCategoria")))
+
+        b.Abrir(AuditoriaPrueba.Ruta("ListarRiesgosEstudio.aspx", 138000, "04040304")).SinFalla()
+        b.Pulsar("lnkEditar", "", AuditoriaPrueba.Fila(b, "gvListaRiesgos", "138001 Riesgo de crédito")).SinFalla()
+        Assert.Equal({"Fraude interno", "Suplantación"}, b.Filas("gvListaAmenazasRiesgo").Skip(1).Select(Function(f) f(2)))
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaAmenazasRiesgo", "138001", "chkSeleccionarAmenaza"), "on"},
+                                                         {AuditoriaPrueba.Casilla(b, "gvListaAmenazasRiesgo", "138002", "chkSeleccionarAmenaza"), "on"}}, "btnAsignarAmenaza").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal({"Fraude interno", "Suplantación"}, b.Filas("gvCategoriaAmenazaEstudio").Skip(1).Select(Function(f) f(2)))
+        b.Abrir(AuditoriaPrueba.Ruta("ListarRiesgosEstudio.aspx", 138000, "04040304")).SinFalla()
+        Dim riesgos = b.Filas("gvListaRiesgos").Skip(1).ToList()
+        Assert.NotEqual(riesgos(0)(1), riesgos(1)(1))
+    End Sub
+
+    ' Tres participantes comparan las dos categorías del estudio; un número par no se acepta y los
+    ' votos de la pareja dan los puntajes y porcentajes.
+    <Fact>
+    Public Sub ElMetodoDelphiPideParticipantesImparesYCalculaLosPorcentajes()
+        Preparar(138300)
+        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio) VALUES (138301, 138001, 138300), (138302, 138002, 138300)")
+        Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("MetodoDelphy.aspx", 138300, "04040302")).SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"txtNumeroParticipantes", "4"}}, "btnEvaluar").SinFalla()
+        Assert.Contains("debe ser impar", b.Texto())
+        Assert.DoesNotContain("btnCalcularDatos", b.Html)
+        b.Enviar(New Dictionary(Of String, String) From {{"txtNumeroParticipantes", "3"}}, "btnEvaluar").SinFalla()
+        Dim votos = b.Campos().Keys.Where(Function(k) k.Contains("gvDelphy")).ToList()
+        Assert.Equal(2, votos.Count)
+        b.Enviar(New Dictionary(Of String, String) From {{votos(0), "2"}, {votos(1), "2"}}, "btnCalcularDatos").SinFalla()
+        Assert.Contains("no suman el número de participantes", b.Texto())
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM Delphy WHERE idEstudio = 138300")))
+        b.Enviar(New Dictionary(Of String, String) From {{votos(0), "2"}, {votos(1), "1"}}, "btnCalcularDatos").SinFalla()
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM Delphy WHERE idEstudio = 138300")))
+        Assert.Equal(100D, CDec(Bd.Valor("SELECT ROUND(SUM(porcentajeObtenido), 4) FROM EstudioCategoria WHERE idEstudio = 138300")))
+        Assert.Equal(66.67D, CDec(Bd.Valor("SELECT ROUND(MAX(porcentajeObtenido), 2) FROM EstudioCategoria WHERE idEstudio = 138300")))
+        Assert.True(CBool(Bd.Valor("SELECT evaluacionDelphy FROM Estudio WHERE idEstudio = 138300")))
     End Sub
 
     <Fact>
@@ -216,7 +380,42 @@ Public Class J38_RiesgosAplicablesYDelphi
 End Class
 
 ' J39 Etapa 3: documentación de amenazas (incidentes, segmentos, tipos de riesgo)
+<Collection("Sitio")>
 Public Class J39_DocumentarAmenazas
+
+    ' Las dos amenazas del riesgo crítico 139201 del estudio 139200; la primera se documenta con
+    ' dos activos impactados, y sin ninguno marcado la página lo pide.
+    <Fact>
+    Public Sub LaAmenazaDelEstudioSeDocumentaConSusActivosImpactados()
+        Bd.Ejecutar("DELETE FROM EstudioAmenazaActivo WHERE idEstudioAmenaza BETWEEN 139201 AND 139202")
+        Bd.Ejecutar("DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenazaEstudio BETWEEN 139201 AND 139202")
+        For Each tabla In {"RiesgoAmenaza WHERE idRiesgoAmenaza", "Amenaza WHERE idAmenaza", "CategoriaRiesgo WHERE idCategoriaRiesgo", "ActivoImpactado WHERE idActivo"}
+            Bd.Ejecutar("DELETE FROM " & tabla & " BETWEEN 139201 AND 139202")
+        Next
+        AuditoriaPrueba.Crear(139200, 1, "EstudioAmenaza", "EstudioCategoria")
+        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (139201, 'Riesgo de fraude', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (139201, 139201, 139200, true)")
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (139201, 'Fraude interno', 1), (139202, 'Suplantación', 1)")
+        Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (139201, 139201, 139201), (139202, 139202, 139201)")
+        Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (139201, 139201, 139201), (139202, 139201, 139202)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (139201, 139200, 139201, 1, true), (139202, 139200, 139202, 1, true)")
+        Bd.Ejecutar("INSERT INTO ActivoImpactado (idActivo, descripcionActivo, idEmpresa, valorActivo) VALUES (139201, 'Base de clientes', 1, 5000000), (139202, 'Efectivo en caja', 1, 2000000)")
+
+        Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("ListarAmenazasEstudio.aspx", 139200, "04040305")).SinFalla()
+        Assert.Equal({"Fraude interno", "Suplantación"}, b.Filas("gvListaAmenaza").Skip(1).Select(Function(f) f(1)))
+        b.Pulsar("lnkDocumentar", "", 0).SinFalla()
+        Assert.Contains("IdEstudioAmenaza=139201", b.Url.ToString())
+        b.Enviar(boton:="btnGuardaActivo").SinFalla()
+        Assert.Contains("lblFalta", b.Html)
+        Assert.DoesNotContain("lblExito", b.Html)
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaActivos", "139201", "chkActivo"), "on"},
+                                                         {AuditoriaPrueba.Casilla(b, "gvListaActivos", "139202", "chkActivo"), "on"}}, "btnGuardaActivo").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM EstudioAmenazaActivo WHERE idEstudioAmenaza = 139201 AND idActivo IN (139201, 139202)")))
+        Assert.Equal(7000000D, CDec(Bd.Valor("SELECT valorTotalActivo FROM EstudioAmenaza WHERE idEstudioAmenaza = 139201")))
+        ' con activos, la pestaña de vulnerabilidades se abre
+        Assert.Contains(Tuple.Create("ctl00$ContenidoPrincipal$MenuPestanas", "1"), b.PostBacks())
+    End Sub
 
     ' Estudio 139000 con la amenaza 139001 de la empresa 1, una vulnerabilidad, una frecuencia
     ' (probabilidad 4) y un rango de pérdida (impacto 5) propios.
@@ -285,5 +484,75 @@ Public Class J39_DocumentarAmenazas
         Assert.Equal(1, quedan.Count)
         Assert.Equal("Retiro no autorizado", quedan(0).descripcionIncidente)
     End Sub
+
+End Class
+
+' Auditorías de prueba de las etapas 1 a 3: el estudio con los estados de etapa y de menú que
+' ListarAuditoriasE1 le da al crearlo, la ruta con que el menú abre cada paso y las casillas de
+' las grillas por el texto de su fila.
+Friend NotInheritable Class AuditoriaPrueba
+
+    Friend Shared Sub Crear(ByVal idEstudio As Integer, ByVal idTipoEstudio As Integer, ByVal ParamArray tablas() As String)
+        Bd.Ejecutar("DELETE FROM MenuEstados WHERE idEstudio = @p0", idEstudio)
+        EstudiosPrueba.Crear(idEstudio, idTipoEstudio, tablas)
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', terminado = false WHERE idEstudio = @p0", idEstudio)
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, idEstudio, "T", "0404", "0404010101")
+    End Sub
+
+    ' El tipo de escenario de un tipo de auditoría (la semilla puede no traerlo aún: los de
+    ' procesos son los escenarios propios del estudio, tipo 4).
+    Friend Shared Function TipoEscenario(ByVal idTipoAuditoria As Integer) As Integer
+        Bd.Ejecutar("UPDATE TipoAuditoria SET idTipoEscenario = 4 WHERE idTipoAuditoria = 2 AND idTipoEscenario IS NULL")
+        Return CInt(Bd.Valor("SELECT idTipoEscenario FROM TipoAuditoria WHERE idTipoAuditoria = @p0", idTipoAuditoria))
+    End Function
+
+    Friend Shared Function Ruta(ByVal pagina As String, ByVal idEstudio As Integer, ByVal idMenu As String) As String
+        Return "/" & pagina & "?idEmpresa=1&idUsuario=1&idEstudio=" & idEstudio & "&id=" & idMenu
+    End Function
+
+    ' La fila (desde 0, sin el encabezado) de la grilla que tiene una celda con ese texto.
+    Friend Shared Function Fila(ByVal b As Navegador, ByVal grilla As String, ByVal texto As String) As Integer
+        Dim i = b.Filas(grilla).FindIndex(Function(f) f.Contains(texto))
+        Assert.True(i > 0, texto & " no está en " & grilla)
+        Return i - 1
+    End Function
+
+    ' El control de esa fila, como lo nombra el formulario.
+    Friend Shared Function Casilla(ByVal b As Navegador, ByVal grilla As String, ByVal texto As String, ByVal control As String) As String
+        Return grilla & "$ctl" & (Fila(b, grilla, texto) + 2).ToString("00") & "$" & control
+    End Function
+
+    ' Envía el formulario con un archivo en el control de carga, como lo hace un navegador.
+    Friend Shared Function EnviarArchivo(ByVal b As Navegador, ByVal boton As String, ByVal campo As String, ByVal nombre As String, ByVal contenido As String) As Navegador
+        Const prefijo As String = "ctl00$ContenidoPrincipal$"
+        Dim galletas = CType(GetType(Navegador).GetField("galletas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(b), CookieContainer)
+        Dim datos = b.Campos()
+        datos("__EVENTTARGET") = "" : datos("__EVENTARGUMENT") = "" : datos(prefijo & boton) = "x"
+        Dim limite = "j36" & Guid.NewGuid().ToString("N")
+        Dim cuerpo As New Text.StringBuilder
+        For Each d In datos
+            cuerpo.Append("--" & limite & vbCrLf & "Content-Disposition: form-data; name=""" & d.Key & """" & vbCrLf & vbCrLf & d.Value & vbCrLf)
+        Next
+        cuerpo.Append("--" & limite & vbCrLf & "Content-Disposition: form-data; name=""" & prefijo & campo & """; filename=""" & nombre & """" & vbCrLf &
+                      "Content-Type: text/plain" & vbCrLf & vbCrLf & contenido & vbCrLf & "--" & limite & "--" & vbCrLf)
+        Dim accion = WebUtility.HtmlDecode(Regex.Match(b.Html, "<form[^>]*action=""([^""]*)""").Groups(1).Value)
+        Dim pedido = CType(WebRequest.Create(New Uri(b.Url, accion)), HttpWebRequest)
+        pedido.CookieContainer = galletas : pedido.Method = "POST" : pedido.ContentType = "multipart/form-data; boundary=" & limite
+        Dim bytes = Text.Encoding.UTF8.GetBytes(cuerpo.ToString())
+        Using flujo = pedido.GetRequestStream()
+            flujo.Write(bytes, 0, bytes.Length)
+        End Using
+        Dim respuesta As HttpWebResponse
+        Try
+            respuesta = CType(pedido.GetResponse(), HttpWebResponse)
+        Catch ex As WebException When ex.Response IsNot Nothing
+            respuesta = CType(ex.Response, HttpWebResponse)
+        End Try
+        Using respuesta
+            b.Codigo = CInt(respuesta.StatusCode) : b.Url = respuesta.ResponseUri
+            b.Html = New IO.StreamReader(respuesta.GetResponseStream()).ReadToEnd()
+        End Using
+        Return b
+    End Function
 
 End Class
