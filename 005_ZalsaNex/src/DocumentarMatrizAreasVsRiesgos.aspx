@@ -1,12 +1,12 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.DocumentarMatrizAreasVsRiesgos" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblNomEmpresa" runat="server" Text="Nom empresa" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblNomEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
-<asp:Label ID="lblVerMatrizAreasVsRiesgos" runat="server" Text="Ver matriz areas vs riesgos" />
+<asp:Label ID="lblNombreEstudio" runat="server" />
+<asp:Label ID="lblVerMatrizAreasVsRiesgos" runat="server" Text="Localización de amenazas: áreas y categorías de riesgo" />
 <asp:Label ID="lblCategoria" runat="server" Text="<%$ Resources:Idioma, lblCategoria %>" />
 <asp:Label ID="lblArea" runat="server" Text="<%$ Resources:Idioma, lblArea %>" />
 <asp:GridView ID="gvMatriz" runat="server" AutoGenerateColumns="true">

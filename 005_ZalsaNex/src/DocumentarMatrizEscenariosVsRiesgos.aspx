@@ -1,11 +1,11 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.DocumentarMatrizEscenariosVsRiesgos" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblNomEmpresa" runat="server" Text="Nom empresa" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblNomEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
+<asp:Label ID="lblNombreEstudio" runat="server" />
 <asp:Label ID="lnkRiesgosVsEscenarios" runat="server" Text="<%$ Resources:Idioma, lnkRiesgosVsEscenarios %>" />
 <asp:Label ID="lblCategoria" runat="server" Text="<%$ Resources:Idioma, lblCategoria %>" />
 <asp:Label ID="lblEscenario" runat="server" Text="<%$ Resources:Idioma, lblEscenario %>" />

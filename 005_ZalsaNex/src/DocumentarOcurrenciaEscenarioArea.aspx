@@ -1,25 +1,25 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.DocumentarOcurrenciaEscenarioArea" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEstudioEscenario" runat="server" />
-<asp:Label ID="lblIdEstudioArea" runat="server" />
-<asp:Label ID="lblIdEscenarioArea" runat="server" />
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblIdEscenario" runat="server" />
-<asp:Label ID="lblIdArea" runat="server" />
-<asp:Label ID="lblNomEmpresa" runat="server" Text="Nom empresa" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblIdEstudioEscenario" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudioArea" runat="server" Visible="false" />
+<asp:Label ID="lblIdEscenarioArea" runat="server" Visible="false" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblIdEscenario" runat="server" Visible="false" />
+<asp:Label ID="lblIdArea" runat="server" Visible="false" />
+<asp:Label ID="lblNomEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
-<asp:Label ID="lblDocumentarOcurrenciaEscenarioArea" runat="server" Text="Documentar ocurrencia escenario area" />
-<asp:Label ID="lblExito" runat="server" Text="<%$ Resources:Idioma, lblExito %>" />
-<asp:Label ID="lblEscenario" runat="server" Text="<%$ Resources:Idioma, lblEscenario %>" />
-<asp:Label ID="lblNombreEscenario" runat="server" Text="Nombre escenario" />
-<asp:Label ID="lblArea" runat="server" Text="<%$ Resources:Idioma, lblArea %>" />
-<asp:Label ID="lblDescripcionArea" runat="server" Text="Descripcion area" />
-<asp:Label ID="lblPreguntaOcurencia" runat="server" Text="Pregunta ocurencia" />
-<asp:TextBox ID="txtOcurrencia" runat="server" />
+<asp:Label ID="lblNombreEstudio" runat="server" />
+<asp:Label ID="lblDocumentarOcurrenciaEscenarioArea" runat="server" Text="Ocurrencia de amenazas del escenario en el área" />
+<asp:Label ID="lblExito" runat="server" Visible="false" />
+<asp:Label ID="lblEscenario" runat="server" />
+<asp:Label ID="lblNombreEscenario" runat="server" />
+<asp:Label ID="lblArea" runat="server" />
+<asp:Label ID="lblDescripcionArea" runat="server" />
+<asp:Label ID="lblPreguntaOcurencia" runat="server" />
+<asp:TextBox ID="txtOcurrencia" runat="server" MaxLength="9" />
 <asp:CustomValidator ID="cvOcurrencia" runat="server" ControlToValidate="txtOcurrencia" ValidateEmptyText="true" ErrorMessage="*" Display="Dynamic" />
 <asp:Button ID="btnAgregar" runat="server" Text="<%$ Resources:Idioma, btnAgregar %>" />
-<asp:Button ID="btnModificar" runat="server" Text="Modificar" />
+<asp:Button ID="btnModificar" runat="server" Text="Modificar" CausesValidation="false" Visible="false" />
 </asp:Content>
