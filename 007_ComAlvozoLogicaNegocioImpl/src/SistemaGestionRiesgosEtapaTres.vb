@@ -337,6 +337,9 @@ Public Class SistemaGestionRiesgosEtapaTres
     ''' </summary>
     Public Function ConsultarEscenariosPorIdEstudioEnRelacionObjetivosAmenazas(ByVal idEstudio As Integer, ByVal actualizarEstado As Boolean) As DsEstudioEscenario Implements ISistemaGestionRiesgosEtapaTres.ConsultarEscenariosPorIdEstudioEnRelacionObjetivosAmenazas
         Dim escenarios As DsEstudioEscenario = GestorEstudioEscenario.getInstance.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(idEstudio)
+        For Each fila As DsEstudioEscenario.TblEstudioEscenarioRow In escenarios.TblEstudioEscenario
+            fila.estado_descripcionEscenario = fila.idEscenario & " - " & fila.descripcionEscenario
+        Next
         Return escenarios
     End Function
 
@@ -395,7 +398,12 @@ Public Class SistemaGestionRiesgosEtapaTres
     ''' Todos los escenarios del estudio, tengan o no amenazas.
     ''' </summary>
     Public Function ConsultarEscenariosPorIdEstudioParaEstablecerRelacionConObjetivos(ByVal idEstudio As Integer) As DsEstudioEscenario Implements ISistemaGestionRiesgosEtapaTres.ConsultarEscenariosPorIdEstudioParaEstablecerRelacionConObjetivos
-        Return GestorEstudioEscenario.getInstance.ConsultarEscenariosPorIdEstudio(idEstudio)
+        Dim escenarios As DsEstudioEscenario = GestorEstudioEscenario.getInstance.ConsultarEscenariosPorIdEstudio(idEstudio)
+        ' seleccionado: el escenario ya tiene objetivos de control en el estudio
+        For Each fila As DsEstudioEscenario.TblEstudioEscenarioRow In escenarios.TblEstudioEscenario
+            fila.seleccionado = ConsultarObjetivosPorIdEstudioEscenario(fila.idEstudioEscenario).TblEscenarioObjetivoEstudio.Count > 0
+        Next
+        Return escenarios
     End Function
 
     Public Function ConsultarAreasPorIdEstudioQuePasanDeEtapaTresEnAdelante(ByVal idEstudio As Integer) As DsEstudioArea Implements ISistemaGestionRiesgosEtapaTres.ConsultarAreasPorIdEstudioQuePasanDeEtapaTresEnAdelante

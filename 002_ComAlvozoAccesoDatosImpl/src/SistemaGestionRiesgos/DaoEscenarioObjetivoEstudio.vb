@@ -94,7 +94,8 @@ Namespace SistemaGestionRiesgos
         End Function
 
         Private Const SelectEscenarioObjetivoEstudio As String = "SELECT eoe.idEscenarioObjetivoEstudio, eoe.idEscenarioObjetivo, eoe.idEstudioEscenario, " & _
-            " eo.idObjetivo, oc.descripcionObjetivo " & _
+            " eo.idObjetivo, oc.descripcionObjetivo, " & _
+            " CAST(CASE WHEN EXISTS (SELECT 1 FROM EstudioAmenazaObjetivo eao WHERE eao.idEscenarioObjetivoEstudio = eoe.idEscenarioObjetivoEstudio) THEN 1 ELSE 0 END AS BIT) AS relacionado " & _
             " FROM EscenarioObjetivoEstudio eoe " & _
             " INNER JOIN EscenarioObjetivo eo ON eo.idEscenarioObjetivo = eoe.idEscenarioObjetivo " & _
             " INNER JOIN ObjetivoControl oc ON oc.idObjetivo = eo.idObjetivo "
