@@ -1,31 +1,34 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.ListarAmenazasPorEscenario" %>
 <%@ Register Src="~/UCErroresLogicaNegocio.ascx" TagName="UCErroresLogicaNegocio" TagPrefix="uc1" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblIdEstudioEscenario" runat="server" />
-<asp:Label ID="lblContador" runat="server" Text="Contador" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudioEscenario" runat="server" Visible="false" />
+<asp:Label ID="lblContador" runat="server" Visible="false" />
 <asp:Label ID="lblEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
-<asp:Label ID="lblEvaluarProteccion" runat="server" Text="Evaluar proteccion" />
+<asp:Label ID="lblNombreEstudio" runat="server" />
+<asp:Label ID="lblEvaluarProteccion" runat="server" Text="Evaluar la protección ofrecida por escenario" />
 <uc1:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
-<asp:GridView ID="gvListaEscenarios" runat="server" AutoGenerateColumns="true">
+<asp:GridView ID="gvListaEscenarios" runat="server" AutoGenerateColumns="false">
 <Columns>
-<asp:TemplateField><ItemTemplate><asp:Label ID="lblEstado" runat="server" /><asp:Label ID="lblTerminado" runat="server" /></ItemTemplate></asp:TemplateField>
+<asp:BoundField DataField="idEscenario" HeaderText="<%$ Resources:Idioma, lblCodigo %>" />
+<asp:BoundField DataField="descripcionEscenario" HeaderText="<%$ Resources:Idioma, lblEscenario %>" />
+<asp:TemplateField HeaderText="<%$ Resources:Idioma, lblTerminado %>"><ItemTemplate><asp:Label ID="lblTerminado" runat="server" /><asp:Label ID="lblEstado" runat="server" Visible="false" Text='<%# Eval("terminado") %>' /><asp:Label ID="lblIdEstudioEscenario" runat="server" Visible="false" Text='<%# Eval("idEstudioEscenario") %>' /></ItemTemplate></asp:TemplateField>
+<asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkVer" runat="server" CommandName="VER" CommandArgument='<%# Eval("idEstudioEscenario") %>' Text="<%$ Resources:Idioma, lblAmenazas %>" /></ItemTemplate></asp:TemplateField>
 </Columns>
 </asp:GridView>
-<asp:Label ID="lblDatosEscenario" runat="server" Text="<%$ Resources:Idioma, lblDatosEscenario %>" />
-<asp:Label ID="lblNoAmenaza" runat="server" Text="No amenaza" />
-<asp:GridView ID="gvLitaAmenazas" runat="server" AutoGenerateColumns="true">
+<asp:Label ID="lblDatosEscenario" runat="server" />
+<asp:Label ID="lblNoAmenaza" runat="server" Visible="false" />
+<asp:GridView ID="gvLitaAmenazas" runat="server" AutoGenerateColumns="false">
 <Columns>
-<asp:TemplateField><ItemTemplate><asp:Label ID="lblTerminado" runat="server" /><asp:Label ID="lblEstadoAmenaza" runat="server" /><asp:Label ID="lblidEstudioAmenaza" runat="server" /></ItemTemplate></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
+<asp:BoundField DataField="idAmenaza" HeaderText="<%$ Resources:Idioma, lblCodigo %>" />
+<asp:BoundField DataField="descripcionAmenaza" HeaderText="<%$ Resources:Idioma, lblAmenaza %>" />
+<asp:TemplateField HeaderText="<%$ Resources:Idioma, lblProteccionExistente %>"><ItemTemplate><asp:Label ID="lblTerminado" runat="server" /><asp:Label ID="lblEstadoAmenaza" runat="server" Visible="false" Text='<%# Eval("seleccionado") %>' /><asp:Label ID="lblidEstudioAmenaza" runat="server" Visible="false" Text='<%# Eval("idEstudioAmenaza") %>' /></ItemTemplate></asp:TemplateField>
+<asp:TemplateField><ItemTemplate><asp:LinkButton ID="lnkVer" runat="server" CommandName="VER" CommandArgument='<%# Eval("idEstudioAmenaza") %>' Text="<%$ Resources:Idioma, lblEvaluacion %>" /></ItemTemplate></asp:TemplateField>
 </Columns>
 </asp:GridView>
 <asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" />
-<asp:Button ID="btnAgregarToDos" runat="server" Text="Agregar to dos" />
+<asp:Button ID="btnAgregarToDos" runat="server" Text="Notas del auditor" />
 </asp:Content>

@@ -1,37 +1,37 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.VerSAPEporEscenario" %>
 <%@ Register Src="~/UCErroresLogicaNegocio.ascx" TagName="UCErroresLogicaNegocio" TagPrefix="uc1" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblEscenarioSinOpinion" runat="server" Text="Escenario sin opinion" />
-<asp:Label ID="lblEscenarioSeleccionado" runat="server" Text="Escenario seleccionado" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblEscenarioSinOpinion" runat="server" Visible="false" />
+<asp:Label ID="lblEscenarioSeleccionado" runat="server" Visible="false" />
 <asp:Label ID="lblEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
-<asp:Label ID="lblVerSAPE" runat="server" Text="Ver SAPE" />
+<asp:Label ID="lblNombreEstudio" runat="server" />
+<asp:Label ID="lblVerSAPE" runat="server" Text="<%$ Resources:Idioma, lblReporteSAPEPorEscenario %>" />
 <uc1:UCErroresLogicaNegocio ID="ucErroresLN" runat="server" />
 <asp:Label ID="lblSeleccionUnEscenario" runat="server" Text="<%$ Resources:Idioma, lblSeleccionUnEscenario %>" />
 <asp:DropDownList ID="drpEscenarios" runat="server" AutoPostBack="true" />
-<asp:Label ID="lblopinionAuditor0" runat="server" Text="Opinion auditor" />
-<asp:Label ID="lblExito" runat="server" Text="<%$ Resources:Idioma, lblExito %>" />
-<asp:TextBox ID="txtopinionAuditor" runat="server" />
+<asp:Label ID="lblopinionAuditor0" runat="server" Text="Opinión del auditor" />
+<asp:Label ID="lblExito" runat="server" Visible="false" />
+<asp:TextBox ID="txtopinionAuditor" runat="server" TextMode="MultiLine" />
 <asp:RequiredFieldValidator ID="rfvtxtopinionAuditor" runat="server" ControlToValidate="txtopinionAuditor" ErrorMessage="*" Display="Dynamic" />
-<asp:Label ID="lblDescripcionObligatoria" runat="server" Text="Descripcion obligatoria" />
-<asp:Button ID="btnguardar" runat="server" Text="Guardar" />
-<asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" />
+<asp:Label ID="lblDescripcionObligatoria" runat="server" Text="(obligatoria)" />
+<asp:Button ID="btnguardar" runat="server" Text="<%$ Resources:Idioma, btnGuardar %>" />
+<asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" CausesValidation="false" />
 <asp:Label ID="lblAmenaza" runat="server" Text="<%$ Resources:Idioma, lblAmenaza %>" />
-<asp:GridView ID="gvListaAmenaza" runat="server" AutoGenerateColumns="true">
+<asp:GridView ID="gvListaAmenaza" runat="server" AutoGenerateColumns="false" ShowFooter="true">
 <Columns>
-<asp:TemplateField><ItemTemplate><asp:Label ID="lblColorRI" runat="server" /><asp:Label ID="lblColorRR" runat="server" /></ItemTemplate></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
+<asp:BoundField DataField="idAmenaza" HeaderText="<%$ Resources:Idioma, lblCodigo %>" />
+<asp:BoundField DataField="descripcionAmenaza" HeaderText="<%$ Resources:Idioma, lblAmenaza %>" />
+<asp:BoundField DataField="valorRiesgoInherente" HeaderText="RI" />
+<asp:BoundField DataField="TextoriesgoInherente" HeaderText="Riesgo inherente" />
+<asp:TemplateField><ItemTemplate><asp:Label ID="lblColorRI" runat="server" Visible="false" Text='<%# Eval("colorNivel") %>' /><asp:Label ID="lblColorRR" runat="server" Visible="false" Text='<%# Eval("colorNivelRR") %>' /></ItemTemplate></asp:TemplateField>
+<asp:BoundField DataField="valorProteccion" HeaderText="PE" />
+<asp:BoundField DataField="textoProteccionExistente" HeaderText="<%$ Resources:Idioma, lblProteccionExistente %>" />
+<asp:BoundField DataField="valorriesgoresidual" HeaderText="RR" />
+<asp:BoundField DataField="textoRiesgoResidual" HeaderText="Riesgo residual" />
 </Columns>
 </asp:GridView>
 <telerik:ReportViewer ID="rvSemaforo" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.ReporteGraficaProteccionExistenteYRiesgoResidualSAPEPorEscenario, ComAlvozoReportes" />

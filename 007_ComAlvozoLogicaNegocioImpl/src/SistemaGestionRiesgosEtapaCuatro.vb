@@ -92,7 +92,13 @@ Public Class SistemaGestionRiesgosEtapaCuatro
 
 #Region "EVALUAR PROTECCION OFRECIDA"
     Public Function ConsultarEscenariosDeEstudioParaEvaluacionProteccionOfrecida(ByVal idEstudio As Integer) As DsEstudioEscenario Implements ISistemaGestionRiesgosEtapaCuatro.ConsultarEscenariosDeEstudioParaEvaluacionProteccionOfrecida
-        Return GestorEstudioEscenario.getInstance.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(idEstudio)
+        Dim escenarios As DsEstudioEscenario = GestorEstudioEscenario.getInstance.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(idEstudio)
+        ' terminado: cada amenaza elegida del escenario tiene evaluada su protección
+        escenarios.TblEstudioEscenario.Columns.Add("terminado", GetType(Boolean))
+        For Each fila As DsEstudioEscenario.TblEstudioEscenarioRow In escenarios.TblEstudioEscenario
+            fila("terminado") = ConsultarAmenazasPorEscenarioConSeleccion(fila.idEstudioEscenario).TblEstudioAmenazaEscenario.Select("seleccionado = false").Length = 0
+        Next
+        Return escenarios
     End Function
 
     Public Function ConsultarAmenazasPorEscenarioConSeleccion(ByVal idEstudioEscenario As Integer) As DsEstudioAmenazaEscenario Implements ISistemaGestionRiesgosEtapaCuatro.ConsultarAmenazasPorEscenarioConSeleccion
@@ -101,7 +107,13 @@ Public Class SistemaGestionRiesgosEtapaCuatro
     End Function
 
     Public Function ConsultarEvaluacionAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEstudioEscenario As Integer) As DsEstudioAmenazaEscenario Implements ISistemaGestionRiesgosEtapaCuatro.ConsultarEvaluacionAmenaza
-        Return GestorEstudioAmenazaEscenario.getInstance.ConsultarEstudioAmenazaEscenarioPoridEstudioAmenazaAndidEstudioEscenario(idEstudioAmenaza, idEstudioEscenario)
+        Dim evaluacion As DsEstudioAmenazaEscenario = GestorEstudioAmenazaEscenario.getInstance.ConsultarEstudioAmenazaEscenarioPoridEstudioAmenazaAndidEstudioEscenario(idEstudioAmenaza, idEstudioEscenario)
+        ' la amenaza tiene evaluación cuando ya se le calculó la protección existente
+        For Each fila As DataRow In evaluacion.TblEstudioAmenazaEscenario.Select("idProteccionEmpresa IS NULL")
+            fila.Delete()
+        Next
+        evaluacion.AcceptChanges()
+        Return evaluacion
     End Function
 
     Public Function ConsultarCostoControles() As DsEficiencia.TblCostoDataTable Implements ISistemaGestionRiesgosEtapaCuatro.ConsultarCostoControles

@@ -12,7 +12,7 @@ Namespace SistemaGestionRiesgos
             " eae.criterio1, eae.criterio2, eae.criterio3, eae.criterio4, " & _
             " eae.idCosto, eae.idBeneficio, ef.relacionBeneficioCosto AS eficiencia, ea.tieneControl, " & _
             " dpe.texto AS proteccionExistente, nr.colorNivel, " & _
-            " (SELECT CAST(AVG(cc.valorClase) AS FLOAT) FROM EstudioEscenarioAmenazaControl eeac " & _
+            " (SELECT CAST(ISNULL(AVG(cc.valorClase), 0) AS FLOAT) FROM EstudioEscenarioAmenazaControl eeac " & _
             "   INNER JOIN Control c ON c.idControl = eeac.idControl INNER JOIN ClaseControl cc ON cc.idClase = c.idClase " & _
             "   WHERE eeac.idEstudioAmenazaEscenario = eae.idEstudioAmenazaEscenario) AS promedioClaseControl " & _
             " FROM EstudioAmenazaEscenario eae " & _

@@ -17,14 +17,23 @@ Namespace audEjecutarAuditoria
         End Sub
 
         ''' <summary>
-        ''' The controls applied to the threat in the scenario, with their frequency of application.
+        ''' The controls identified for the threat in the scenario (ByPass_EstudioEscenarioAmenazaControl), with
+        ''' their type and class; tieneControl, idEstudioAmenazaEscenario (else 0) and the frequency of application
+        ''' of those the evaluation already applies (EstudioEscenarioAmenazaControl).
         ''' </summary>
         Public Function ConsultarControlesEscenarioPorIdEstudioAmenaza(ByVal idEstudioAmenaza As Integer, ByVal idEstudioEscenario As Integer) As DsEstudioEscenarioAmenazaControl Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioEscenarioAmenazaControl.ConsultarControlesEscenarioPorIdEstudioAmenaza
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-            Dim sql As String = "SELECT eeac.idEstudioAmenazaEscenario, eeac.idControl, eeac.idFrecuenciaAplicacion " & _
-                " FROM EstudioEscenarioAmenazaControl eeac " & _
-                " INNER JOIN EstudioAmenazaEscenario eae ON eae.idEstudioAmenazaEscenario = eeac.idEstudioAmenazaEscenario " & _
-                " WHERE eae.idEstudioAmenaza = @idEstudioAmenaza AND eae.idEstudioEscenario = @idEstudioEscenario ORDER BY eeac.idControl"
+            Dim sql As String = "SELECT DISTINCT bp.idEstudioAmenaza, ISNULL(eeac.idEstudioAmenazaEscenario, 0) AS idEstudioAmenazaEscenario, c.idControl, c.descripcionControl, " & _
+                " dt.texto AS tipoControl, dc.texto AS claseControl, c.idTipo, cl.valorClase, eeac.idFrecuenciaAplicacion, " & _
+                " CAST(CASE WHEN eeac.idControl IS NULL THEN 0 ELSE 1 END AS BIT) AS tieneControl, bp.idEstudioEscenarioAmenazaControl AS idEstudioAmenazaControl " & _
+                " FROM ByPass_EstudioEscenarioAmenazaControl bp " & _
+                " INNER JOIN EstudioAmenazaEscenario eae ON eae.idEstudioAmenaza = bp.idEstudioAmenaza AND eae.idEstudioEscenario = bp.idEstudioEscenario " & _
+                " INNER JOIN AmenazaControl ac ON ac.idAmenazaControl = bp.idAmenazaControl " & _
+                " INNER JOIN Control c ON c.idControl = ac.idControl " & _
+                " INNER JOIN TipoControl tc ON tc.idTipo = c.idTipo INNER JOIN DescripcionModificada dt ON dt.idDescripcion = tc.idDescripcion " & _
+                " INNER JOIN ClaseControl cl ON cl.idClase = c.idClase INNER JOIN DescripcionModificada dc ON dc.idDescripcion = cl.idDescripcion " & _
+                " LEFT JOIN EstudioEscenarioAmenazaControl eeac ON eeac.idEstudioAmenazaEscenario = eae.idEstudioAmenazaEscenario AND eeac.idControl = c.idControl " & _
+                " WHERE bp.idEstudioAmenaza = @idEstudioAmenaza AND bp.idEstudioEscenario = @idEstudioEscenario ORDER BY c.idControl"
             Dim params() As CmdParameter = New CmdParameter(1) {}
             params(0) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
             params(1) = New CmdParameter("@idEstudioEscenario", idEstudioEscenario)
