@@ -234,14 +234,6 @@ End Class
 ' What the page tests of J25-J33 share: field values by short control id, whether a control was rendered.
 Friend Module PaginasJ25J33
 
-    Friend Function V(ByVal ParamArray pares() As String) As Dictionary(Of String, String)
-        Dim valores As New Dictionary(Of String, String)
-        For i As Integer = 0 To pares.Length - 1 Step 2
-            valores(pares(i)) = pares(i + 1)
-        Next
-        Return valores
-    End Function
-
     ' A control with Visible false is not rendered at all.
     Friend Function Visible(ByVal b As Navegador, ByVal id As String) As Boolean
         Return b.Html.Contains("_" & id & """")
