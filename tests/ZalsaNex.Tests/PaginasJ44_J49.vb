@@ -109,41 +109,46 @@ Public Class J45_ConsolidadoProteccionExistente
 End Class
 
 ' J46 Delivery letters and internal-control reports (stages 5-7)
+<Collection("Sitio")>
 Public Class J46_CartasDeEntrega
 
+    ' The stage-5 letter is written tab by tab (each tab opens once the one before is saved): sender,
+    ' addressee (a post searched by a code that is no number is refused), text and validation; the
+    ' letter's print button then shows it with its city, date, period and validation paragraph.
     <Fact>
-    Public Sub LaCartaDeCadaSitioGuardaSuRemitenteDestinoYValidacionYElReporteLaRedacta()
+    Public Sub LaCartaSeRedactaPestanaPorPestanaYSeImprimeValidada()
         Const estudio As Integer = 146001
-        Bd.Ejecutar("DELETE FROM CartadeEntrega WHERE idEstudio = @p0", estudio)
-        EtapasFinales.BorrarRango(146000, "Cargo", "idCargo", "AreaOrganizacional", "idArea")
-        EtapasFinales.NuevoEstudio(estudio, "Auditoria J46")
-        Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (@p0, @p1, 1)", 146001, "Auditoria interna")
-        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (@p0, @p1, @p0, 1)", 146001, "Jefe de auditoria")
+        Etapas5y6.AuditoriaConHallazgos(146000)
+        Etapas5y6.AuditorYFrases(146001, estudio)
+        Dim carta = Etapas5y6.Ruta("audEjecutarAuditoria/EjecutarAuditoriaE5/CartadeEntrega.aspx", estudio, "0404050501")
+        Dim b = New Navegador().Entrar().Abrir(carta).SinFalla()
+        Assert.Equal({"0"}, b.PostBacks().Where(Function(p) p.Item1.EndsWith("MenuPestanas")).Select(Function(p) p.Item2))
+        Assert.Contains(Tuple.Create("146001", "Ana Rojas"), b.Opciones("drpAuditor"))
+        b.Enviar(New Dictionary(Of String, String) From {{"txtCiudadOrigen", "Bogota"}, {"txtFechaorigen", "10/03/2026"}, {"drpAuditor", "146001"}, {"txtNombreGrupoAuditor", "Grupo A"}}, "btnGuardarDatosOrigen").SinFalla()
+        Assert.Contains("lblExito", b.Html)
 
-        Dim dao As New audDaoCartaAuditoria
-        Dim nivel = CStr(dao.ConsultarNivelCartaEntrega("040406020501").Tables(0).Rows(0)("NivelInforme"))
-        Assert.Equal("SA", nivel)
-        ' one letter per test site; saving the first site's sender again updates it
-        Assert.Equal(1, dao.GuardarCartaAuditoriaControlInterno("040406", "Cali", New Date(2026, 3, 9, 15, 45, 0), "Ana", 146001, 1, estudio, "Grupo A", nivel, 146001, 0, 0))
-        Assert.Equal(1, dao.GuardarCartaAuditoriaControlInterno("040406", "Bogota", New Date(2026, 3, 10), "Ana", 146001, 1, estudio, "Grupo A", nivel, 146001, 0, 0))
-        Assert.Equal(1, dao.GuardarCartaAuditoriaControlInterno("040406", "Medellin", New Date(2026, 3, 11), "Luis", 146001, 1, estudio, "Grupo B", nivel, 146002, 0, 0))
-        Assert.Equal(1, dao.GuardarCartaAuditoriaDestinoControlInterno("040406", "1", 0, 146001, "Bogota", "2", 1, estudio, nivel, 146001, 0, 0))
-        Assert.Equal(1, dao.GuardarTextoCartaAuditoriaControlInterno("040406", 0, "Presentamos", "Evaluar el control", 0, 1, estudio, "Enero a marzo", nivel, 146001, 0, 0))
-        Assert.Equal(1, dao.GuardarValidacionInformeCartaAuditoriaControlInterno("040406", "146001", New Date(2026, 3, 20), 1, estudio, nivel, 146001, 0, 0))
-        Dim carta = dao.ConsultardatosGeneralCartaEntrega("040406", 1, estudio, 146001, 0, nivel).Tables(0)
-        Assert.Equal(1, carta.Rows.Count)
-        Assert.Equal("Enero a marzo", CStr(carta.Rows(0)("periodoRevisado")))
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"rblCriterio", "codigo"}, {"txtCriterio", "Tesorero"}}, "btnBuscarCargos").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblCodigoNoValido"))
+        b.Enviar(New Dictionary(Of String, String) From {{"drpCargo", "146001"}}, objetivo:="drpCargo").SinFalla()
+        Assert.Equal({"Marta Diaz"}, b.Opciones("drpNombresDestinatario").Select(Function(o) o.Item2))
+        b.Enviar(New Dictionary(Of String, String) From {{"drpPara", "1"}, {"txtCiudad", "Cali"}, {"drpEstadoInforme", "2"}}, "btnGuardarDatosDestino").SinFalla()
 
-        Dim reporte As New Com.Alvozo.Reportes.CartaEntrega()
-        reporte.IdEmpresa = 1 : reporte.IdEstudio = estudio : reporte.IdEtapa = "040406"
-        reporte.IdSitioSeleccionado = 146001 : reporte.IdEstudioArea = 0 : reporte.IdFechaCorte = 0 : reporte.NivelInforme = nivel
-        Dim html = EtapasFinales.Renderizar(reporte)
-        Dim fila = EtapasFinales.Filas(html).Single()
-        Assert.Equal(Com.Alvozo.Reportes.CartaEntrega.sennor(), fila("para"))
-        Assert.Equal(Com.Alvozo.Reportes.CartaEntrega.Final(), fila("EstadoInforme"))
-        Assert.Equal("Bogota", fila("ciudadorigen"))
-        Assert.Contains("Bogota, 10/03/2026", html)
-        Assert.Contains("Jefe de auditoria, " & Com.Alvozo.Reportes.CartaEntrega.ParrafoValidacionCentral() & " 20/03/2026", html)
+        b.Enviar(objetivo:="MenuPestanas", argumento:="2").SinFalla()
+        Assert.NotEqual("", b.Campos()("ctl00$ContenidoPrincipal$txtParrafoInicial").Trim())
+        b.Enviar(New Dictionary(Of String, String) From {{"txtPeriodoRevisado", "Enero a marzo de 2026"}}, "btnGuardarTextoCarta").SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="3").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"drpCargoValidacion", "146001"}, {"txtFechaValidacionInforme", "20/03/2026"}}, "btnGuardarValidacionInforme").SinFalla()
+
+        b.Abrir(carta).SinFalla()
+        Assert.Equal("Bogota", b.Campos()("ctl00$ContenidoPrincipal$txtCiudadOrigen"))
+        b.Enviar(boton:="btnImprimirCartaentrega").SinFalla()
+        Assert.Contains("Reportes/audEtapa5/CartaEntrega.aspx", b.Url.ToString())
+        Dim texto = b.Texto()
+        Assert.Contains("Bogota, 10/03/2026", texto)
+        Assert.Contains("Enero a marzo de 2026", texto)
+        Assert.Contains("Tesorero, ", texto)
+        Assert.Contains(" 20/03/2026", texto)
     End Sub
 
 End Class
@@ -373,6 +378,22 @@ Friend NotInheritable Class Etapas5y6
             Bd.Ejecutar("INSERT INTO EstudioEscenarioAmenazaControl (idControl, idEstudioAmenazaEscenario) VALUES (@p0, @p0)", c(0))
         Next
         Bd.Ejecutar("INSERT INTO EstudioAmenazaObjetivo (idEscenarioObjetivoEstudio, idEstudioAmenazaEscenario) VALUES (@p0, @p1)", id + 1, id + 2)
+    End Sub
+
+    ''' <summary>
+    ''' Auditor id ("Ana Rojas", profile 19) assigned to the study, and a courtesy and a farewell phrase
+    ''' for the delivery letters.
+    ''' </summary>
+    Public Shared Sub AuditorYFrases(ByVal idUsuario As Integer, ByVal idEstudio As Integer)
+        Bd.Ejecutar("DELETE FROM CartadeEntrega WHERE idEstudio = @p0", idEstudio)
+        Bd.Ejecutar("DELETE FROM asignarresponsabilidad WHERE idEstudio = @p0 OR idUsuario = @p1", idEstudio, idUsuario)
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario = @p0", idUsuario)
+        Bd.Ejecutar("DELETE FROM Usuario WHERE idUsuario = @p0", idUsuario)
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, idEmpresa, idPerfil, activo) VALUES (@p0, @p1, 'Ana', 'Rojas', 1, 19, TRUE)", idUsuario, "ana" & idUsuario)
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuario, idEmpresa, idPerfil) VALUES (@p0, 1, 19)", idUsuario)
+        Bd.Ejecutar("INSERT INTO asignarresponsabilidad (idEstudio, idEmpresa, idUsuario, porcentaje, costohora) VALUES (@p0, 1, @p1, 100, 0)", idEstudio, idUsuario)
+        Bd.Ejecutar("INSERT INTO fraseCortesia (fraseCortesia) SELECT 'Cordial saludo' WHERE NOT EXISTS (SELECT 1 FROM fraseCortesia)")
+        Bd.Ejecutar("INSERT INTO FrasesDespedida (frasedespedida) SELECT 'Atentamente' WHERE NOT EXISTS (SELECT 1 FROM FrasesDespedida)")
     End Sub
 
 End Class
