@@ -147,6 +147,7 @@ Public Class J46_CartasDeEntrega
         Dim texto = b.Texto()
         Assert.Contains("Bogota, 10/03/2026", texto)
         Assert.Contains("Enero a marzo de 2026", texto)
+        Assert.Contains(Com.Alvozo.Reportes.CartaEntrega.sennor(), texto)
         Assert.Contains("Tesorero, ", texto)
         Assert.Contains(" 20/03/2026", texto)
     End Sub
