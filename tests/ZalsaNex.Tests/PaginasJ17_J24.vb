@@ -283,7 +283,7 @@ Public Class J21_EscenariosYObjetivosControl
                "DELETE FROM Escenario WHERE descripcionEscenario LIKE 'J21 %'",
                "DELETE FROM ObjetivoControl WHERE descripcionObjetivo LIKE 'J21 %'",
                "DELETE FROM TipoAuditoria WHERE idTipoAuditoria = 121000")
-        ' the list offers the scenario types of the audit types and converts every one (the seed's may still be empty)
+        ' the list offers the scenario types of the audit types and converts every one (rows other tests insert lack it)
         Bd.Ejecutar("UPDATE TipoAuditoria SET idTipoEscenario = 4 WHERE idTipoEscenario IS NULL")
         Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, idTipoEscenario) VALUES (121000, 'J21 Auditoría de aplicaciones', 1)")
         Dim b = New Navegador().Entrar().SinFalla()
