@@ -53,7 +53,7 @@ Public Class Navegador
 
     ''' <summary>Opens a page of the site (a path from the site's root, e.g. "/ListarZonas.aspx?idEmpresa=1").</summary>
     Public Function Abrir(ByVal ruta As String) As Navegador
-        Return Pedir(New Uri(New Uri(Sitio.Base), ruta), Nothing)
+        Return Pedir(New Uri(New Uri(Sitio.Base), ruta))
     End Function
 
     ''' <summary>
@@ -82,9 +82,39 @@ Public Class Navegador
                 datos(nombre) = If(valor = "", "x", WebUtility.HtmlDecode(valor))
             End If
         End If
-        Dim accion = Regex.Match(Html, "<form[^>]*action=""([^""]*)""")
-        Dim destino = If(accion.Success, New Uri(Url, WebUtility.HtmlDecode(accion.Groups(1).Value)), Url)
-        Return Pedir(destino, String.Join("&", datos.Select(Function(d) Uri.EscapeDataString(d.Key) & "=" & Uri.EscapeDataString(d.Value))))
+        Return Pedir(Accion(), Text.Encoding.UTF8.GetBytes(String.Join("&", datos.Select(Function(d) Uri.EscapeDataString(d.Key) & "=" & Uri.EscapeDataString(d.Value)))),
+                     "application/x-www-form-urlencoded")
+    End Function
+
+    ''' <summary>Posts the form back as multipart/form-data with a file in its upload control (campoArchivo), pressing boton.</summary>
+    Public Function Subir(ByVal valores As IDictionary(Of String, String), ByVal boton As String, ByVal campoArchivo As String,
+                          ByVal nombreArchivo As String, ByVal contenido As Byte()) As Navegador
+        Dim datos = Campos()
+        datos("__EVENTTARGET") = "" : datos("__EVENTARGUMENT") = ""
+        For Each par In valores
+            datos(NombreDe(par.Key)) = par.Value
+        Next
+        datos(NombreDe(boton)) = "x"
+        Dim frontera = "----" & Guid.NewGuid().ToString("N")
+        Dim cuerpo As New MemoryStream
+        Dim escribir = Sub(texto As String)
+                           Dim bytes = Text.Encoding.UTF8.GetBytes(texto)
+                           cuerpo.Write(bytes, 0, bytes.Length)
+                       End Sub
+        For Each d In datos
+            escribir("--" & frontera & vbCrLf & "Content-Disposition: form-data; name=""" & d.Key & """" & vbCrLf & vbCrLf & d.Value & vbCrLf)
+        Next
+        escribir("--" & frontera & vbCrLf & "Content-Disposition: form-data; name=""" & NombreDe(campoArchivo) & """; filename=""" & nombreArchivo & """" & vbCrLf &
+                 "Content-Type: application/octet-stream" & vbCrLf & vbCrLf)
+        cuerpo.Write(contenido, 0, contenido.Length)
+        escribir(vbCrLf & "--" & frontera & "--" & vbCrLf)
+        Return Pedir(Accion(), cuerpo.ToArray(), "multipart/form-data; boundary=" & frontera)
+    End Function
+
+    ' where the page's form posts to
+    Private Function Accion() As Uri
+        Dim m = Regex.Match(Html, "<form[^>]*action=""([^""]*)""")
+        Return If(m.Success, New Uri(Url, WebUtility.HtmlDecode(m.Groups(1).Value)), Url)
     End Function
 
     ''' <summary>Clicks the n-th postback link or button (from 0) whose target contains the text, e.g. "gvZonas" with "EDITAR" in its argument.</summary>
@@ -184,15 +214,15 @@ Public Class Navegador
         Return If(p IsNot Nothing, p.Item1, "ctl00$ContenidoPrincipal$" & corto)
     End Function
 
-    Private Function Pedir(ByVal destino As Uri, ByVal formulario As String) As Navegador
+    Private Function Pedir(ByVal destino As Uri, Optional ByVal cuerpo As Byte() = Nothing, Optional ByVal tipo As String = Nothing) As Navegador
         Dim pedido = CType(WebRequest.Create(destino), HttpWebRequest)
         pedido.CookieContainer = galletas
         pedido.Timeout = 300000
-        If formulario IsNot Nothing Then
+        If cuerpo IsNot Nothing Then
             pedido.Method = "POST"
-            pedido.ContentType = "application/x-www-form-urlencoded"
-            Using escritor As New StreamWriter(pedido.GetRequestStream())
-                escritor.Write(formulario)
+            pedido.ContentType = tipo
+            Using salida = pedido.GetRequestStream()
+                salida.Write(cuerpo, 0, cuerpo.Length)
             End Using
         End If
         Dim respuesta As HttpWebResponse

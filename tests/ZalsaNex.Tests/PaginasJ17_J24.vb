@@ -65,7 +65,7 @@ Public Class J17_CargaMasiva
         b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoXML"), objetivo:="rdoXML").SinFalla()
         Dim xml = Text.Encoding.UTF8.GetBytes("<Cargos><Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Comprador</NombreCargo></Cargo>" &
                                               "<Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Jefe de compras</NombreCargo><DescripcionCargo>Aprueba</DescripcionCargo></Cargo></Cargos>")
-        PaginasJ17J24.Subir(b, PaginasJ17J24.V("TipoArchivo", "rdoXML"), "btnCargar", "fuArchivo", "cargos.xml", xml).SinFalla()
+        b.Subir(PaginasJ17J24.V("TipoArchivo", "rdoXML"), "btnCargar", "fuArchivo", "cargos.xml", xml).SinFalla()
         Assert.Contains("lblExito", b.Html)
 
         b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoExcel"), objetivo:="rdoExcel").SinFalla()
@@ -74,7 +74,7 @@ Public Class J17_CargaMasiva
         Assert.Equal({"Nombre hoja"}, PaginasJ17J24.Errores(b))
         Dim libro = LibroExcel("Hoja1", {New String() {"NombreEmpresa", "NombreArea", "NombreCargo", "DescripcionCargo"},
                                         New String() {"Empresa principal", "J17 Compras", "J17 Almacenista", "Recibe"}})
-        PaginasJ17J24.Subir(b, PaginasJ17J24.V("TipoArchivo", "rdoExcel", "txtNombreHoja", "Hoja1"), "btnCargar", "fuArchivo", "cargos.xlsx", IO.File.ReadAllBytes(libro)).SinFalla()
+        b.Subir(PaginasJ17J24.V("TipoArchivo", "rdoExcel", "txtNombreHoja", "Hoja1"), "btnCargar", "fuArchivo", "cargos.xlsx", IO.File.ReadAllBytes(libro)).SinFalla()
         IO.File.Delete(libro)
         Assert.Contains("lblExito", b.Html)
 
@@ -548,56 +548,6 @@ Friend Module PaginasJ17J24
         Dim lista = Text.RegularExpressions.Regex.Match(b.Html, "<ul[^>]*id=""[^""]*_ucErroresLN_blErrores""[^>]*>(.*?)</ul>", Text.RegularExpressions.RegexOptions.Singleline)
         Return Text.RegularExpressions.Regex.Matches(lista.Groups(1).Value, "<li>(.*?)</li>", Text.RegularExpressions.RegexOptions.Singleline) _
             .Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Net.WebUtility.HtmlDecode(m.Groups(1).Value).Trim()).ToList()
-    End Function
-
-    ' Envía el formulario de la página como multipart/form-data con un archivo, en la sesión del navegador.
-    Friend Function Subir(ByVal b As Navegador, ByVal valores As IDictionary(Of String, String), ByVal boton As String,
-                          ByVal campoArchivo As String, ByVal nombreArchivo As String, ByVal contenido As Byte()) As Navegador
-        Dim nombre = Function(corto As String) Text.RegularExpressions.Regex.Match(b.Html, "name=""([^""]*\$" & corto & ")""").Groups(1).Value
-        Dim datos = b.Campos()
-        datos("__EVENTTARGET") = "" : datos("__EVENTARGUMENT") = ""
-        For Each par In valores
-            datos(nombre(par.Key)) = par.Value
-        Next
-        datos(nombre(boton)) = "x"
-        Dim frontera = "----" & Guid.NewGuid().ToString("N")
-        Dim cuerpo As New IO.MemoryStream
-        Dim escribir = Sub(texto As String)
-                           Dim bytes = Text.Encoding.UTF8.GetBytes(texto)
-                           cuerpo.Write(bytes, 0, bytes.Length)
-                       End Sub
-        For Each d In datos
-            escribir("--" & frontera & vbCrLf & "Content-Disposition: form-data; name=""" & d.Key & """" & vbCrLf & vbCrLf & d.Value & vbCrLf)
-        Next
-        escribir("--" & frontera & vbCrLf & "Content-Disposition: form-data; name=""" & nombre(campoArchivo) & """; filename=""" & nombreArchivo & """" & vbCrLf &
-                 "Content-Type: application/octet-stream" & vbCrLf & vbCrLf)
-        cuerpo.Write(contenido, 0, contenido.Length)
-        escribir(vbCrLf & "--" & frontera & "--" & vbCrLf)
-
-        Dim accion = Text.RegularExpressions.Regex.Match(b.Html, "<form[^>]*action=""([^""]*)""")
-        Dim pedido = CType(Net.WebRequest.Create(New Uri(b.Url, Net.WebUtility.HtmlDecode(accion.Groups(1).Value))), Net.HttpWebRequest)
-        ' la sesión del navegador: sus galletas
-        pedido.CookieContainer = CType(GetType(Navegador).GetField("galletas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(b), Net.CookieContainer)
-        pedido.Method = "POST"
-        pedido.ContentType = "multipart/form-data; boundary=" & frontera
-        pedido.Timeout = 300000
-        Using salida = pedido.GetRequestStream()
-            cuerpo.WriteTo(salida)
-        End Using
-        Dim respuesta As Net.HttpWebResponse
-        Try
-            respuesta = CType(pedido.GetResponse(), Net.HttpWebResponse)
-        Catch ex As Net.WebException When ex.Response IsNot Nothing
-            respuesta = CType(ex.Response, Net.HttpWebResponse)
-        End Try
-        Using respuesta
-            b.Codigo = CInt(respuesta.StatusCode)
-            b.Url = respuesta.ResponseUri
-            Using lector As New IO.StreamReader(respuesta.GetResponseStream())
-                b.Html = lector.ReadToEnd()
-            End Using
-        End Using
-        Return b
     End Function
 
 End Module
