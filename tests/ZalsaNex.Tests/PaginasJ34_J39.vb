@@ -37,7 +37,7 @@ Public Class J34_PlaneacionEtapaUno
         AuditoriaPrueba.Crear(134100, 2, "EstudioEscenario")
         Bd.Ejecutar("INSERT INTO ObjetivoAuditoria (idObjetivoAuditoria, descripcionobjetivoaud, detalleobjetivoAud, IdEmpresa, IdEstudio, idtipoAuditoria) VALUES " &
                     "(134001, 'Verificar el otorgamiento', 'Políticas', 1, 134100, 2), (134002, 'Revisar la cartera vencida', 'Provisiones', 1, 134100, 2), (134003, 'De otro estudio', '', 1, 134101, 2)")
-        Dim tipoEscenario = AuditoriaPrueba.TipoEscenario(2)
+        Dim tipoEscenario = CInt(Bd.Valor("SELECT idTipoEscenario FROM TipoAuditoria WHERE idTipoAuditoria = 2"))
         Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, detalleEscenario, idEmpresa, idTipoEscenario, idEstudio) VALUES " &
                     "(134001, 'Originación', 'Solicitud a desembolso', 1, @p0, 134100), (134002, 'Cobranza', 'Mora', 1, @p0, 134100)", tipoEscenario)
 
@@ -400,6 +400,8 @@ Public Class J39_DocumentarAmenazas
         Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (139201, 139201, 139201), (139202, 139201, 139202)")
         Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (139201, 139200, 139201, 1, true), (139202, 139200, 139202, 1, true)")
         Bd.Ejecutar("INSERT INTO ActivoImpactado (idActivo, descripcionActivo, idEmpresa, valorActivo) VALUES (139201, 'Base de clientes', 1, 5000000), (139202, 'Efectivo en caja', 1, 2000000)")
+        ' la documentación lee el rango del impacto económico (tipo 1), que la empresa tiene configurado
+        Bd.Ejecutar("INSERT INTO TipoImpactoEmpresa (idEmpresa, idTipoImpacto, nombreTipoImpacto, seleccionado) SELECT 1, 1, 'Económico', true WHERE NOT EXISTS (SELECT 1 FROM TipoImpactoEmpresa WHERE idEmpresa = 1 AND idTipoImpacto = 1)")
 
         Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("ListarAmenazasEstudio.aspx", 139200, "04040305")).SinFalla()
         Assert.Equal({"Fraude interno", "Suplantación"}, b.Filas("gvListaAmenaza").Skip(1).Select(Function(f) f(1)))
@@ -498,13 +500,6 @@ Friend NotInheritable Class AuditoriaPrueba
         Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', terminado = false WHERE idEstudio = @p0", idEstudio)
         Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, idEstudio, "T", "0404", "0404010101")
     End Sub
-
-    ' El tipo de escenario de un tipo de auditoría (la semilla puede no traerlo aún: los de
-    ' procesos son los escenarios propios del estudio, tipo 4).
-    Friend Shared Function TipoEscenario(ByVal idTipoAuditoria As Integer) As Integer
-        Bd.Ejecutar("UPDATE TipoAuditoria SET idTipoEscenario = 4 WHERE idTipoAuditoria = 2 AND idTipoEscenario IS NULL")
-        Return CInt(Bd.Valor("SELECT idTipoEscenario FROM TipoAuditoria WHERE idTipoAuditoria = @p0", idTipoAuditoria))
-    End Function
 
     Friend Shared Function Ruta(ByVal pagina As String, ByVal idEstudio As Integer, ByVal idMenu As String) As String
         Return "/" & pagina & "?idEmpresa=1&idUsuario=1&idEstudio=" & idEstudio & "&id=" & idMenu
