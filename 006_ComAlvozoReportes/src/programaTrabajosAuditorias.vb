@@ -83,9 +83,9 @@ Partial Public Class programaTrabajosAuditorias
         Dim IdEmpresa As String = processingReport.Parameters("IdEmpresa").ToString()
         Dim AnnoFiscal As String = processingReport.Parameters("AnnoFiscal").ToString()
 
-        Dim dao As New audDaoTrabajoCandidatoAud
-        ' En el plan interno la empresa auditada es la misma empresa auditora.
-        Dim ds As DsTrabajoAudCandidato = dao.ReporteConsultarDatosBasicosTrabajoCandidatoAuditoria(CInt(IdEmpresa), CInt(AnnoFiscal), CInt(IdEmpresa))
+        ' Los trabajos del plan interno con sus responsables, como los lista GenerarPlan.
+        Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim ds As DsTrabajoAudCandidato = servicio.ConsultarProgramacionVisitasPorProceso(CInt(IdEmpresa), CInt(AnnoFiscal), CInt(IdEmpresa))
 
         Dim tabla As New DataTable("Table")
         tabla.Merge(ds.Tables(0))
