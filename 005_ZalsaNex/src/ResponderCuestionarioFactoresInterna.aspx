@@ -38,8 +38,8 @@
 <asp:Label ID="lblFactor" runat="server" Text="<%$ Resources:Idioma, lblFactor %>" />
 <asp:GridView ID="gvRespuestasFactor" runat="server" AutoGenerateColumns="false">
 <Columns>
-<asp:TemplateField><ItemTemplate><input type="radio" name="rbtRespuesta" value='<%# Eval("idRespuestaFactor") %>' <%# Eval("seleccionada") %> /></ItemTemplate></asp:TemplateField>
-<asp:TemplateField><ItemTemplate><input type="checkbox" name="chkRespuesta" value='<%# Eval("idRespuestaFactor") %>' <%# Eval("seleccionada") %> /></ItemTemplate></asp:TemplateField>
+<asp:TemplateField><ItemTemplate><input type="radio" name="rbtRespuesta" value="<%# Eval("idRespuestaFactor") %>" <%# Eval("seleccionada") %> /></ItemTemplate></asp:TemplateField>
+<asp:TemplateField><ItemTemplate><input type="checkbox" name="chkRespuesta" value="<%# Eval("idRespuestaFactor") %>" <%# Eval("seleccionada") %> /></ItemTemplate></asp:TemplateField>
 <asp:TemplateField HeaderText="<%$ Resources:Idioma, lblRespuesta %>">
 <ItemTemplate><asp:Label ID="lblIdFactorRiesgo" runat="server" Text='<%# Eval("idFactorRiesgo") %>' Visible="false" /><asp:Label ID="lblIdFactorRiesgoEntidad" runat="server" Text='<%# Eval("idFactorRiesgoProceso") %>' Visible="false" /><%# Eval("descripcionRespuesta") %></ItemTemplate>
 </asp:TemplateField>
