@@ -569,7 +569,8 @@ Public Class VerPriorizacionExterna
                                 Dim priorizaValor As String = ""
 
                                 For Each empresas As DsHistoricoPlan.TblHistoricoPlanRow In priorizaEmpresas.TblHistoricoPlan
-                                    priorizaValor = Math.Round(empresas.total, 2)
+                                    ' an entity of the plan with no exposure yet (a factor unanswered) has a NULL total: 0
+                                    priorizaValor = If(empresas.IstotalNull, 0D, Math.Round(empresas.total, 2))
                                     SumaRiesgo = SumaRiesgo + Convert.ToDecimal(priorizaValor)
                                 Next
 

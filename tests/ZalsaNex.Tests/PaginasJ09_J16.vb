@@ -1,12 +1,13 @@
 Imports Xunit
-Imports Com.Alvozo.AccesoDatos
+Imports System.Text.RegularExpressions
 Imports Com.Alvozo.LogicaNegocio
-Imports Com.Alvozo.LogicaNegocio.Configuracion
-Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
-Imports Com.Alvozo.AccesoDatosImpl.audConfiguracionEmpresa
 Imports Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria
 
+' Jobs J09-J16 (annual plan, external and internal): each job through its pages on a fiscal year of its own,
+' 1909..1916 of company 1 (the tests' session user's company), with rows of ids 1NN000..1NN999.
+
 ' J09 Priorización externa: responder los cuestionarios de las entidades
+<Collection("Sitio")>
 Public Class J09_CuestionariosEntidades
 
     Private Shared ReadOnly Servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
@@ -61,236 +62,231 @@ Public Class J09_CuestionariosEntidades
         Assert.Equal({109012}, guia.Rows.Cast(Of DsRespuestaFactor.TblRespuestaFactorRow)().Where(Function(r) Not r.IsseleccionNull AndAlso r.seleccion).Select(Function(r) r.idRespuestaFactor).ToArray())
     End Sub
 
+    ' ListarEmpresasAuditadas opens each entity's questionnaire; the entity answers its two factors there
+    ' (several answers to one, one to the other). Saving a factor with no answer ticked leaves it unanswered.
+    <Fact>
+    Public Sub LasEntidadesRespondenSusFactoresDesdeLaListaYUnFactorSinRespuestaQuedaPendiente()
+        Dim anno = PaginasJ09J16.PlanExterno(109)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010201", "ListarEmpresasAuditadas").SinFalla()
+        Assert.Equal({"Banco J09", "Cooperativa J09"}, PaginasJ17J24.Columna(b, "gvEmpresas", 0).OrderBy(Function(n) n))
+
+        For Each entidad In {New With {.fila = "Banco J09", .varias = {"109611", "109612"}, .unica = "109621"},
+                             New With {.fila = "Cooperativa J09", .varias = {"109611"}, .unica = "109622"}}
+            b.Abrir(PaginasJ09J16.Ruta(anno, "ListarEmpresasAuditadas", "0402010201", 2))
+            b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvEmpresas", 0).IndexOf(entidad.fila)).SinFalla()
+            Assert.Contains("ResponderCuestionarioFactores.aspx", b.Url.ToString())
+            If entidad.fila = "Banco J09" Then
+                ' the mistake: the factor of several answers saved with none ticked
+                b.Pulsar("lnkResponder", "", 0).SinFalla()
+                b.Enviar(boton:="btnVolverDos").SinFalla()
+                Assert.Contains("btnVolverDos", b.Html)
+            End If
+            b.Abrir(b.Url.PathAndQuery)
+            b.Pulsar("lnkResponder", "", 0).SinFalla()
+            PaginasJ09J16.Marcar(b, "chkRespuesta", entidad.varias)
+            b.Enviar(boton:="btnVolverDos").SinFalla()
+            b.Pulsar("lnkResponder", "", 1).SinFalla()
+            PaginasJ09J16.Marcar(b, "rbtRespuesta", entidad.unica)
+            b.Enviar(boton:="btnVolverDos").SinFalla()
+            Assert.DoesNotContain("btnVolverDos", b.Html)
+            Assert.Equal({"109601", "109602"}, PaginasJ17J24.Columna(b, "gvListaFactores", 0))
+        Next
+        ' 40 x (30 + 50) / 100 and 60 x 100 / 100; 40 x 30 / 100 and 60 x 20 / 100
+        Dim peso = Function(entidad As Integer, factor As Integer) CDec(Bd.Valor("SELECT pesoObtenidoFactor FROM FactorRiesgoEntidadAuditada WHERE idEmpresaAuditada = @p0 AND idFactorRiesgo = @p1 AND annoFiscal = @p2", entidad, factor, anno))
+        Assert.Equal({32D, 60D, 12D, 12D}, {peso(109501, 109601), peso(109501, 109602), peso(109502, 109601), peso(109502, 109602)})
+        b.Abrir(PaginasJ09J16.Ruta(anno, "ListarEmpresasAuditadas", "0402010201", 2)).SinFalla()
+        Assert.Equal(2, PaginasJ17J24.Columna(b, "gvEmpresas", 2).Where(Function(r) r = PaginasJ09J16.Si).Count())
+    End Sub
+
 End Class
 
 ' J10 Priorización externa: resultados, nivel de seguridad, exposición al riesgo, matriz del plan
+<Collection("Sitio")>
 Public Class J10_PriorizacionExterna
 
-    ' Three entities of sector 4: 110001 and 110002 answered every factor, 110003 did not.
-    Private Shared Function Preparar() As Integer
-        Dim anno = PlanAnualPruebas.AnnoActual()
-        For Each borrar In {"DELETE FROM HistoricoExpoARiesgos WHERE idEmpresaAuditora = 110000", "DELETE FROM HistoricoExpoARiesgosFactor WHERE idEmpresaAuditora = 110000",
-                            "DELETE FROM FactorRiesgoCategoria WHERE idEmpresaAuditora = 110000", "DELETE FROM ModeloCategoria WHERE idEmpresa = 110000",
-                            "DELETE FROM CategoriaRiesgo WHERE idEmpresa = 110000",
-                            "DELETE FROM HistoricoNivelSeguridad WHERE idEmpresaAuditora = 110000", "DELETE FROM RespuestaFactorRiesgoEntidadAud WHERE idEmpresa = 110000",
-                            "DELETE FROM FactorRiesgoEntidadAuditada WHERE idEmpresaAuditora = 110000", "DELETE FROM RespuestaFactor WHERE idRespuestaFactor BETWEEN 110000 AND 110999",
-                            "DELETE FROM factorRiesgoSector WHERE idEmpresa = 110000", "DELETE FROM FactorRiesgo WHERE idEmpresa = 110000",
-                            "DELETE FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 110000", "DELETE FROM Empresa WHERE idEmpresa BETWEEN 110000 AND 110999"}
-            Bd.Ejecutar(borrar)
-        Next
-        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (110000, 'Auditora J10', false)")
-        For Each e In {110001, 110002, 110003}
-            Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idSector, idEmpresaAuditora, pertenecePlan) VALUES (@p0, @p1, 4, 110000, true)", e, "Entidad J10 " & e)
-            Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnual (idEmpresa, idEmpresaSel, annoFiscal, idSector) VALUES (110000, @p0, @p1, 4)", e, anno)
-        Next
-        ' factor 110001 takes several answers (its maximum is its weight, 40); 110002 one (60 x best answer 100%)
-        For Each f In {New With {.id = 110001, .unica = False, .pond = 40}, New With {.id = 110002, .unica = True, .pond = 60}}
-            Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, unicaRespuesta) VALUES (@p0, 110000, 'Factor J10', @p1)", f.id, f.unica)
-            Bd.Ejecutar("INSERT INTO factorRiesgoSector (idFactorRiesgo, idSector, idEmpresa, annoFiscal, ponderacion) VALUES (@p0, 4, 110000, @p1, @p2)", f.id, anno, f.pond)
-        Next
-        For Each r In {New With {.id = 110011, .f = 110001, .peso = 30}, New With {.id = 110012, .f = 110001, .peso = 50},
-                       New With {.id = 110021, .f = 110002, .peso = 100}, New With {.id = 110022, .f = 110002, .peso = 20}}
-            Bd.Ejecutar("INSERT INTO RespuestaFactor (idRespuestaFactor, idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (@p0, @p1, 'R', @p2)", r.id, r.f, r.peso)
-        Next
-        ' the answers as the questionnaire stored them: entity, factor, weight obtained, answers ticked
+    ' Entities of sector 1 that answered every factor are ranked by security level, then by exposure in the
+    ' plan matrix; the one that left a factor unanswered is not ranked. The matrix's report of a category
+    ' lists the sector's entities with their weighting, and not the answered entity of sector 4.
+    <Fact>
+    Public Sub LasEntidadesRespondidasSePriorizanPorNivelYExposicionYElReporteDeCategoriaSeQuedaEnElSector()
+        Dim anno = PaginasJ09J16.PlanExterno(110)
+        ' the answers as the questionnaire stores them (J09): entity, factor, weight obtained, answers ticked
         Dim respondida = Sub(entidad As Integer, factor As Integer, peso As Decimal, respuestas As Integer())
-                             Dim id = entidad * 10 + factor Mod 10
-                             Bd.Ejecutar("INSERT INTO FactorRiesgoEntidadAuditada (idFactorRiesgoEntidad, idFactorRiesgo, idEmpresaAuditada, idEmpresaAuditora, annoFiscal, pesoObtenidoFactor) VALUES (@p0, @p1, @p2, 110000, @p3, @p4)", id, factor, entidad, anno, peso)
+                             Dim id = CInt(Bd.Valor("INSERT INTO FactorRiesgoEntidadAuditada (idFactorRiesgo, idEmpresaAuditada, idEmpresaAuditora, annoFiscal, pesoObtenidoFactor) VALUES (@p0, @p1, 1, @p2, @p3); SELECT SCOPE_IDENTITY()", factor, entidad, anno, peso))
                              For Each r In respuestas
-                                 Bd.Ejecutar("INSERT INTO RespuestaFactorRiesgoEntidadAud (idFactorRiesgoEntidad, idRespuestaFactor, annoFiscal, idEmpresa) VALUES (@p0, @p1, @p2, 110000)", id, r, anno)
+                                 Bd.Ejecutar("INSERT INTO RespuestaFactorRiesgoEntidadAud (idFactorRiesgoEntidad, idRespuestaFactor, annoFiscal, idEmpresa) VALUES (@p0, @p1, @p2, 1)", id, r, anno)
                              Next
                          End Sub
-        respondida(110001, 110001, 32, {110011, 110012})
-        respondida(110001, 110002, 60, {110021})
-        respondida(110002, 110001, 12, {110011})
-        respondida(110002, 110002, 12, {110022})
-        respondida(110003, 110001, 40, {110011, 110012})
-        respondida(110003, 110002, 0, {})
-        Return anno
-    End Function
+        respondida(110501, 110601, 32, {110611, 110612})
+        respondida(110501, 110602, 60, {110621})
+        respondida(110502, 110601, 12, {110611})
+        respondida(110502, 110602, 12, {110622})
+        respondida(110503, 110601, 25, {110612})
+        respondida(110503, 110602, 50, {110621})
+        respondida(110504, 110601, 40, {110611, 110612})
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010202", "VerPriorizacionEntidadSegunNivelSeguridad").SinFalla()
+        Dim filas = b.Filas("gvEmpresas").Skip(1).ToList()
+        Assert.Equal({"1", "2"}, filas.Select(Function(f) f(0)))
+        Assert.Equal({"Banco J10", "Cooperativa J10"}, filas.Select(Function(f) f(1)))
+        Assert.Equal({"92", "24"}, filas.Select(Function(f) f(4)))
+        Assert.Equal({"Alto", "Bajo"}, filas.Select(Function(f) f(5)))
 
-    <Fact>
-    Public Sub LasEntidadesConTodoRespondidoSeOrdenanPorPuntajeConSuNivelDeSeguridad()
-        Dim anno = Preparar()
-        Dim servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim resultado = servicio.ConsultarResultadosPriorizacionSegunNivelSeguridad(4, 110000, anno).TblHistoricoNivelSeguridad.Rows.Cast(Of DataRow)().ToList()
-        Assert.Equal({110001, 110002}, resultado.Select(Function(r) CInt(r("idEmpresa"))).ToArray())
-        Assert.Equal({92D, 24D}, resultado.Select(Function(r) CDec(r("porcentajeObtenido"))).ToArray())
-        Assert.Equal({"Alto", "Bajo"}, resultado.Select(Function(r) CStr(r("nivelSeguridad"))).ToArray())
-        Assert.Equal({1, 2}, resultado.Select(Function(r) CInt(r("ranking"))).ToArray())
-    End Sub
+        b.Pulsar("lnkVer", "", 0).SinFalla()
+        Assert.Contains("IdEmpresaAuditada=110501", b.Url.ToString())
+        Dim pie = b.Filas("gvFactores").Last()
+        Assert.Equal({"100", "92"}, {pie(2), pie(5)})
 
-    ' Exposure to risk: each factor's weight obtained is spread over the plan's categories by the
-    ' category weights; an entity's share is its total impact over the sector's total.
-    <Fact>
-    Public Sub LaExposicionAlRiesgoReparteLosPesosPorCategoriaYPriorizaPorParticipacion()
-        Dim anno = Preparar()
-        For i = 1 To 2
-            Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, idEmpresa, idModRiesgo, descripcionCategoria) VALUES (@p0, 110000, 110001, 'Categoría J10')", 110000 + i)
-            Bd.Ejecutar("INSERT INTO ModeloCategoria (idModeloCategoria, idCategoriaRiesgo, idModRiesgo, idEmpresa, annoFiscal, idModuloplaneacion) VALUES (@p0, @p0, 110001, 110000, @p1, 2)", 110000 + i, anno)
-        Next
-        For Each w In {New With {.f = 110001, .c = 110001, .peso = 50}, New With {.f = 110001, .c = 110002, .peso = 50},
-                       New With {.f = 110002, .c = 110001, .peso = 25}, New With {.f = 110002, .c = 110002, .peso = 75}}
-            Bd.Ejecutar("INSERT INTO FactorRiesgoCategoria (idFactorRiesgo, idModeloCategoria, pesoCategoriaFactor, idSector, annoFiscal, idEmpresaAuditora) VALUES (@p0, @p1, @p2, 4, @p3, 110000)", w.f, w.c, w.peso, anno)
-        Next
-        Dim servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        servicio.CalcularResultadosPriorizacionSegunExpoARiesgosPorFactor(4, 110000, anno, 2, 110000)
-        servicio.CalcularPriorizacionExpoRiesgosParaEntidadesAuditadas(4, 110000, anno, 110000)
-
-        ' 110001: factor 110001 32 x (50% + 50%) = 32, factor 110002 60 x (25% + 75%) = 60; 110002: 12 + 12
-        Dim factores = Bd.Nueva()
-        Dim porFactor As New DataSet
-        factores.ExecuteQuery(porFactor, "SELECT idFactorRiesgo, impactoExpoRiesgo, ranking FROM HistoricoExpoARiesgosFactor WHERE idEmpresaAuditada = 110001 AND idEmpresaAuditora = 110000 ORDER BY idFactorRiesgo", CommandType.Text, New CmdParameter() {})
-        factores.Close()
-        Assert.Equal({32D, 60D}, porFactor.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CDec(r("impactoExpoRiesgo"))).ToArray())
-        Assert.Equal({2, 1}, porFactor.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("ranking"))).ToArray())
-
-        Dim entidades = servicio.ConsultarResultadosPriorizacionSegunExpoARiesgos(4, 110000, anno).TblHistoricoExpoARiesgos.Rows.Cast(Of DataRow)().ToList()
-        Assert.Equal({110001, 110002}, entidades.Select(Function(r) CInt(r("idEmpresa"))).ToArray())
-        Assert.Equal({79.31D, 20.69D}, entidades.Select(Function(r) Math.Round(CDec(r("porcentajeObtenido")), 2)).ToArray())
-        Assert.All(entidades, Sub(r) Assert.Equal(116D, CDec(r("puntajeMaximoPosible"))))
+        ' the plan matrix: 32 x (50 % + 50 %) + 60 x (25 % + 75 %) = 92 of the sector's 116
+        b.Abrir(PaginasJ09J16.Ruta(anno, "VerPriorizacionExterna", "0402010203", 2)).SinFalla()
+        Dim matriz = b.Filas("gvMatriz")
+        Assert.Equal({"Banco J10", "31,00", "61,00", "92,00", "79,31", "1"}, matriz(1).Skip(1))
+        Assert.Equal({"Cooperativa J10", "9,00", "15,00", "24,00", "20,69", "2"}, matriz(2).Skip(1))
+        ' Financiera left a factor unanswered: in the matrix with no exposure, last
+        Assert.Equal({"Financiera J10", "0", "0", "0", "0", "3"}, matriz(3).Skip(1))
+        ' the matrix by category (MatrizPlanAnual): 702 = 61 + 15 = 76 and 701 = 31 + 9 = 40 of the 116
+        b.Enviar(PaginasJ17J24.V("drpReportes", "3"), "btnReporte").SinFalla()
+        Assert.Contains("MatrizPlanAnualporSectorCategoria.aspx", b.Url.ToString())
+        Assert.Equal({"Categoría 702", "Categoría 701"}, PaginasJ09J16.Reporte(b.Html, "descripcionCategoria"))
+        Assert.Equal({"76,00", "40,00"}, PaginasJ09J16.Reporte(b.Html, "total"))
+        Assert.Equal({"1", "2"}, PaginasJ09J16.Reporte(b.Html, "ranking"))
+        b.Abrir(PaginasJ09J16.Ruta(anno, "VerPriorizacionExterna", "0402010203", 2)).SinFalla()
+        b.Pulsar("MenuPestanas", "4").SinFalla()
+        b.Enviar(boton:="btnReportePerfilCategoria").SinFalla()
+        Assert.Contains("ReporteResultadosExpoARiesgosCategoriaPerfildosExternas.aspx", b.Url.ToString())
+        ' category 110701: 32 x 50 % + 60 x 25 % = 31 and 12 x 50 % + 12 x 25 % = 9 of 40
+        Dim reporte = PlanAnualPruebas.Filas(b.Html)
+        Assert.Equal({"Banco J10", "Cooperativa J10"}, reporte.Select(Function(f) f("nombreEmpresa")))
+        Assert.Equal({"31,00", "9,00"}, reporte.Select(Function(f) f("total")))
+        Assert.Equal({"77,5", "22,5"}, reporte.Select(Function(f) f("ponderacion")))
     End Sub
 
 End Class
 
 ' J11 Plan externo: seleccionar entidades, detallar el plan, programar y generar el plan
+<Collection("Sitio")>
 Public Class J11_PlanExterno
 
-    Private Shared Function Trabajo(ByVal nombre As String, ByVal entidad As Integer) As DsTrabajoAudCandidato
-        Dim ds As New DsTrabajoAudCandidato
-        Dim t = ds.TblTrabajoAudCandidato.NewTblTrabajoAudCandidatoRow()
-        t.idTrabajoAudCandidato = 0 : t.nombreTrabajo = nombre : t.alcance = "Cartera" : t.cantidadAuditores = 2
-        t.duracionEstimada = 160 : t.fechaInicio = New Date(2026, 3, 2) : t.horasDiariasLab = 8 : t.valorHora = 50
-        t.diasFeriados = 1 : t.idEmpresaAuditada = entidad : t.responsable = "Supervisor" : t.Accion = ""
-        ds.TblTrabajoAudCandidato.AddTblTrabajoAudCandidatoRow(t)
-        Return ds
-    End Function
-
+    ' Both entities of the plan are chosen for the programme; each gets a job, whose end date and cost the
+    ' detail page works out (160 h / 8 h a day / 2 auditors = 2 weeks: 14 days + 1 holiday; 160 h x 50). A job
+    ' estimated at fewer hours than a working day is refused. The programme report lists both jobs.
     <Fact>
-    Public Sub LasEntidadesElegidasSeProgramanYSuTrabajoCalculaFechaFinYCosto()
-        Dim anno = PlanAnualPruebas.AnnoActual()
-        For Each borrar In {"DELETE FROM TrabajoAudCandidato WHERE idEmpresaAuditora = 111000", "DELETE FROM EmpresasSeleccionadasPlanAnualprograma WHERE idEmpresa = 111000",
-                            "DELETE FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 111000", "DELETE FROM Empresa WHERE idEmpresa = 111000 OR idEmpresaAuditora = 111000"}
-            Bd.Ejecutar(borrar)
-        Next
-        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (111000, 'Auditora J11', false)")
-        ' the entities get ids the database gives (the selection column holds a small integer)
-        Dim e1, e2 As Integer
-        For Each nombre In {"Entidad J11 A", "Entidad J11 B"}
-            Dim e = CInt(Bd.Valor("INSERT INTO Empresa (nombreEmpresa, idSector, idEmpresaAuditora, pertenecePlan) VALUES (@p0, 2, 111000, true); SELECT SCOPE_IDENTITY()", nombre))
-            Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnual (idEmpresa, idEmpresaSel, annoFiscal, idSector) VALUES (111000, @p0, @p1, 2)", e, anno)
-            If e1 = 0 Then e1 = e Else e2 = e
-        Next
-        Dim dao As New audDaoTrabajoCandidatoAud
-        Dim sel = New DsEmpresaAuditoria().TblEmpresaAuditoria.NewTblEmpresaAuditoriaRow()
-        sel.idEmpresaSel = e1 : sel.idSector = 2 : sel.idEmpresa = 111000 : sel.annoFiscal = anno
-        dao.InsertarempresaAuditoriaSeleccionada(sel)
-        Dim programa = dao.ConsultarEmpresasAuditadasPorEntidadAndSectorPriorizaparprograma(2, 111000, anno).TblEmpresa.Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("idEmpresa")), Function(r) CInt(r("empresaseleccionplan")))
-        Assert.Equal(2, programa.Count)
-        Assert.Equal(e1, programa(e1))
-        Assert.Equal(0, programa(e2))
+    Public Sub LasEntidadesElegidasRecibenUnTrabajoConSuFechaFinYCostoYElProgramaLosLista()
+        Dim anno = PaginasJ09J16.PlanExterno(111)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010301", "SeleccionEmpresasPorAuditar").SinFalla()
+        Assert.Equal({"Cooperativa J11", "Banco J11"}, PaginasJ17J24.Columna(b, "gvEmpresas", 1))
+        b.Enviar(PaginasJ17J24.V("gvEmpresas$ctl02$ChkSeleccionaEmpresa", "on", "gvEmpresas$ctl03$ChkSeleccionaEmpresa", "on"), "btnGuardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM EmpresasSeleccionadasPlanAnualprograma WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
+        ' the report of the chosen entities, at the address its button opens (the button is enabled once a choice
+        ' is saved; reopening the page with these ids overflows DsEmpresa's Int16 idEmpresaSel, see requests-datos)
+        b.Abrir("/Reportes/audPlaneacionAuditoria/EmpresasporAuditarSeleccionadas.aspx?idEmpresa=1&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1").SinFalla()
+        Assert.Equal({"Banco J11", "Cooperativa J11"}, PaginasJ09J16.Reporte(b.Html, "nombreEmpresa").OrderBy(Function(n) n))
 
-        ' 160 h / 8 h a day / 2 auditors = 10 days = 2 weeks -> 14 calendar days + 1 holiday
-        Dim servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim id = servicio.GuardarDatosbasicosTrabajoCandidatoAud(Trabajo("Auditoría de cartera J11", e1), anno, 111000)
-        Dim guardado = servicio.ConsultarDatosBasicosTrabajoCandidatoAuditoria(id).TblTrabajoAudCandidato(0)
-        Assert.Equal(New Date(2026, 3, 17), guardado.fechaFin)
-        Assert.Equal(15, guardado.diasCalendario)
-        Assert.Equal(8000D, guardado.costosPersonal)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarDatosbasicosTrabajoCandidatoAud(Trabajo("Auditoría de cartera J11", e1), anno, 111000))
+        For Each trabajo In {New With {.entidad = "Banco J11", .nombre = "Auditoría de cartera J11"}, New With {.entidad = "Cooperativa J11", .nombre = "Auditoría de captaciones J11"}}
+            b.Abrir(PaginasJ09J16.Ruta(anno, "ProgramacionListarEmpresasAuditadas", "0402010302", 2)).SinFalla()
+            b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvEmpresas", 0).IndexOf(trabajo.entidad)).SinFalla()
+            b.Enviar(boton:="btnAgregar").SinFalla()
+            Assert.Contains("DetallarPlanExteno.aspx", b.Url.ToString())
+            If trabajo.entidad = "Banco J11" Then
+                b.Enviar(PaginasJ09J16.TrabajoExterno(anno, trabajo.nombre, "6"), "btnCalcularSemReq").SinFalla()
+                Assert.Contains("lblHoraslabmayordurest", b.Html)
+                Assert.Equal(0, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAudCandidato WHERE annofiscal = @p0 AND idEmpresaAuditora = 1", anno)))
+            End If
+            b.Enviar(PaginasJ09J16.TrabajoExterno(anno, trabajo.nombre, "160"), "btnCalcularSemReq").SinFalla()
+            Assert.Contains("texto=Editar", b.Url.ToString())
+            Assert.Equal({trabajo.nombre, "02/03/" & anno, "17/03/" & anno, "10", "2", "15", "8000"}, b.Filas("gvTiemposEstimados")(1))
+        Next
 
-        servicio.EliminarEmpresaAuditoriaSeleccionada(2, anno, 111000, e1)
-        Assert.Equal(0, CInt(dao.ConsultarEmpresasAuditadasPorEntidadAndSectorPriorizaparprograma(2, 111000, anno).TblEmpresa.Select("idEmpresa = " & e1)(0)("empresaseleccionplan")))
+        b.Abrir(PaginasJ09J16.Ruta(anno, "ProgramacionListarEmpresasAuditadas", "0402010302", 2)).SinFalla()
+        Assert.All(PaginasJ17J24.Columna(b, "gvEmpresas", 2), Sub(p) Assert.Equal(PaginasJ09J16.Si, p))
+        b.Abrir(PaginasJ09J16.Ruta(anno, "ProgramacionTrabajosAuditoriaporEmpresa", "0402010303", 2)).SinFalla()
+        Assert.Equal({"Banco J11", "Cooperativa J11"}, PlanAnualPruebas.Filas(b.Html).Select(Function(f) f("nombreEmpresa")).OrderBy(Function(n) n))
     End Sub
 
 End Class
 
 ' J12 Plan externo: seguimiento de las auditorías planeadas
+<Collection("Sitio")>
 Public Class J12_SeguimientoExterno
 
-    ' as the page saves a follow-up: the state comes from the percentage (0 I, 1-99 E, 100 T)
-    Private Shared Sub Seguimiento(ByVal anno As Integer, ByVal trabajo As Integer, ByVal entidad As Integer, ByVal avance As Integer, ByVal estado As String, ByVal fecha As Date)
-        Dim ds As New DsSeguimientoExternas
-        Dim s = ds.TblSeguimiento.NewTblSeguimientoRow()
-        s.idTrabajoAuditoria = trabajo : s.idEmpresa = entidad : s.fechaseguimiento = fecha : s.porcentajeAvance = avance
-        s.descripcionAvance = "Avance " & avance : s.comentarios = "" : s.idSupervisor = 1 : s.estado = estado
-        ds.TblSeguimiento.AddTblSeguimientoRow(s)
-        Call New audDaoSeguimiento().GuardarSeguimientoExternas(ds, 112000, anno)
-    End Sub
-
+    ' Each entity's planned job gets a follow-up (40 % and 100 %); a lower percentage than the last one is
+    ' refused. The finished job can no longer be followed up, and the state report shows both states.
     <Fact>
-    Public Sub ElEstadoDeCadaTrabajoEsElDeSuUltimoSeguimiento()
-        Dim anno = PlanAnualPruebas.AnnoActual()
-        Bd.Ejecutar("DELETE FROM seguimientoEmpresas WHERE idEmpresaAuditora = 112000")
-        Bd.Ejecutar("DELETE FROM TrabajoAudCandidato WHERE idEmpresaAuditora = 112000")
-        Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresa BETWEEN 112000 AND 112999")
-        For Each e In {112001, 112002}
-            Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idSector, idEmpresaAuditora, pertenecePlan) VALUES (@p0, @p1, 1, 112000, true)", e, "Entidad J12 " & e)
-            Bd.Ejecutar("INSERT INTO TrabajoAudCandidato (idTrabajoAudCandidato, idEmpresaAuditada, idEmpresaAuditora, annofiscal, nombreTrabajo) VALUES (@p0, @p0, 112000, @p1, @p2)", e, anno, "Trabajo J12 " & e)
+    Public Sub CadaTrabajoRecibeSuSeguimientoSinRetrocederYElReporteMuestraSuEstado()
+        Dim anno = PaginasJ09J16.PlanExterno(112)
+        For Each e In {112501, 112502}
+            Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnualprograma (idEmpresa, idEmpresaSel, annoFiscal, idSector, terminado) VALUES (1, @p0, @p1, 1, false)", e, anno)
+            Bd.Ejecutar("INSERT INTO TrabajoAudCandidato (idTrabajoAudCandidato, idEmpresaAuditada, idEmpresaAuditora, annofiscal, nombreTrabajo, fechaInicio, fechaFin) VALUES (@p0, @p1, 1, @p2, @p3, @p4, @p5)",
+                        e + 300, e, anno, "Trabajo " & e, New Date(anno, 3, 2), New Date(anno, 3, 17))
         Next
-        Dim hoy = Date.Today.AddHours(9)
-        Seguimiento(anno, 112001, 112001, 30, "E", hoy.AddDays(-2))
-        Seguimiento(anno, 112001, 112001, 100, "T", hoy)
-        Seguimiento(anno, 112002, 112002, 0, "I", hoy.AddDays(-1))
+        Dim b = New Navegador().Entrar()
+        For Each s In {New With {.entidad = "Banco J12", .avance = "40"}, New With {.entidad = "Cooperativa J12", .avance = "100"}, New With {.entidad = "Banco J12", .avance = "30"}}
+            PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010401", "ProgramacionListarEmpresasSupervisar").SinFalla()
+            b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvEmpresas", 0).IndexOf(s.entidad)).SinFalla()
+            b.Pulsar("lnkAgregar").SinFalla()
+            Assert.Contains("SeguimientoAuditoriasExternas.aspx", b.Url.ToString())
+            b.Enviar(PaginasJ17J24.V("txtPorcentajeAvance", s.avance, "txtDescripcionAvance", "Avance " & s.avance, "txtComentarios", ""), "btnGuardar").SinFalla()
+        Next
+        ' the last one: 30 % after 40 %
+        Assert.Contains("lblMayorPorcentaje", b.Html)
+        Assert.Equal("40", b.Campos()("ctl00$ContenidoPrincipal$txtPorcentajeAvanceAnterior"))
+        Assert.Equal({40, 100}, {112501, 112502}.Select(Function(e) CInt(Bd.Valor("SELECT MAX(porcentajeAvance) FROM seguimientoEmpresas WHERE idEmpresa = @p0 AND annoFiscal = @p1", e, anno))))
+        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM seguimientoEmpresas WHERE idEmpresaAuditora = 1 AND annoFiscal = @p0", anno)))
 
-        Dim dao As New audDaoSeguimiento
-        Dim primero = dao.ReporteEstadoSeguimientosExternas(anno, 112000, "112001").TblSeguimiento
-        Assert.Equal(1, primero.Count)
-        Assert.Equal("T", primero(0).estado)
-        Assert.Equal(100, CInt(primero(0).porcentajeAvance))
-        Dim todos = dao.ReporteEstadoSeguimientosExternas(anno, 112000).TblSeguimiento.Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r("nombreTrabajo")), Function(r) CStr(r("estado")))
-        Assert.Equal(2, todos.Count)
-        Assert.Equal("I", todos("Trabajo J12 112002"))
-        Assert.Empty(dao.ReporteEstadoSeguimientosExternas(anno, 112000, "112999").TblSeguimiento)
+        PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010401", "ProgramacionListarEmpresasSupervisar").SinFalla()
+        b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvEmpresas", 0).IndexOf("Cooperativa J12")).SinFalla()
+        Assert.DoesNotContain("lnkAgregar", b.Html)
+        b.Pulsar("lnkVer").SinFalla()
+        Assert.Equal({"100"}, PaginasJ17J24.Columna(b, "gvSeguimientos", 1))
+        b.Abrir(PaginasJ09J16.Ruta(anno, "ReporteEstadoSeguimientoExternas", "0402010402", 2)).SinFalla()
+        Assert.Equal({"E", "T"}, PaginasJ09J16.Reporte(b.Html, "estado").OrderBy(Function(x) x))
     End Sub
 
 End Class
 
 ' J13 Plan interno: trabajos de auditoría auditables
+<Collection("Sitio")>
 Public Class J13_TrabajosAuditoria
 
+    ' Two jobs of an audit type are entered from the list (a job without its process is not saved), chosen
+    ' for prioritizing, opened again for editing, and listed by the report.
     <Fact>
-    Public Sub LosTrabajosDelTipoSeEligenParaPriorizarYSalenEnElReporte()
-        Dim anno = PlanAnualPruebas.AnnoActual()
-        Bd.Ejecutar("DELETE FROM TrabajoAuditoriaSeleccionadoparaPriorizar WHERE idEmpresa = 113000")
-        Bd.Ejecutar("DELETE FROM TrabajoAuditoria WHERE idEmpresa = 113000")
-        Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresa = 113000")
-        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (113000, 'Empresa J13', false)")
-        Dim servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim guardar = Function(id As Integer, nombre As String)
-                          Dim ds As New DsTrabajosAuditoria
-                          Dim t = ds.TblTrabajosAuditoria.NewTblTrabajosAuditoriaRow()
-                          t.idTrabajoAuditoria = id : t.idEmpresa = 113000 : t.NombreTrabajoAuditoria = nombre : t.DetalleTrabajoAuditoria = ""
-                          t.idTipoAuditoria = 1 : t.AnnoFiscal = anno : t.idProcesoEmpresa = 0
-                          ds.TblTrabajosAuditoria.AddTblTrabajosAuditoriaRow(t)
-                          Return CInt(servicio.GuardarTrabajoAuditoria(ds))
-                      End Function
-        Dim ids = {"Compras", "Nómina", "Tesorería"}.Select(Function(n) guardar(0, n)).ToList()
-        Dim dao As New audDaoTrabajoAuditoria
-        Dim lista = dao.ConsultarTrabajosAuditoriaPoridTipoAuditoria(1, 113000, anno).TblTrabajosAuditoria
-        Assert.Equal(3, lista.Count)
-        For Each fila In lista.Rows.Cast(Of DsTrabajosAuditoria.TblTrabajosAuditoriaRow)().Where(Function(f) f.idTrabajoAuditoria <> ids(2))
-            dao.GuardartrabajosSeleccionados(fila, anno, 113000)
-        Next
-        guardar(ids(0), "Compras y pagos")
+    Public Sub LosTrabajosDelTipoSeIngresanSeEligenYSalenEnElReporte()
+        Dim anno = PaginasJ09J16.PlanInterno(113)
+        Bd.Ejecutar("INSERT INTO ProcesoEmpresa (idProcesoEmpresa, descripcionProceso, idEmpresa) VALUES (113501, 'J13 Tesorería', 1), (113502, 'J13 Talento humano', 1)")
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020101", "IngresarTrabajosAuditoria").SinFalla()
+        b.Enviar(PaginasJ17J24.V("drpTipoAuditoria", "113500"), objetivo:="drpTipoAuditoria").SinFalla()
+        b.Enviar(boton:="btnMantenimiento").SinFalla()
+        Assert.Contains("EditarTrabajosInternos.aspx", b.Url.ToString())
+        b.Enviar(PaginasJ17J24.V("txtTrabajoAuditoria", "J13 Arqueo de caja", "txtDetalleTrabajoAuditoria", "Caja y bancos", "drpTipoProceso", ""), "btnAceptar").SinFalla()
+        Assert.DoesNotContain("btnAdicionarOtro", b.Html)
+        Assert.Equal(0, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAuditoria WHERE idTipoAuditoria = 113500")))
+        b.Enviar(PaginasJ17J24.V("txtTrabajoAuditoria", "J13 Arqueo de caja", "txtDetalleTrabajoAuditoria", "Caja y bancos", "drpTipoProceso", "113501"), "btnAceptar").SinFalla()
+        b.Enviar(boton:="btnAdicionarOtro").SinFalla()
+        b.Enviar(PaginasJ17J24.V("txtTrabajoAuditoria", "J13 Nómina", "txtDetalleTrabajoAuditoria", "Pagos de nómina", "drpTipoProceso", "113502"), "btnAceptar").SinFalla()
 
-        Dim elegidos = dao.ConsultarTrabajosAuditoriaPoridTipoAuditoria(1, 113000, anno).TblTrabajosAuditoria.Select("trabajoseleccionplan <> 0", "idTrabajoAuditoria")
-        Assert.Equal({ids(0), ids(1)}, elegidos.Select(Function(r) CInt(r("idTrabajoAuditoria"))).ToArray())
-        Assert.Equal("Compras y pagos", CStr(elegidos(0)("NombreTrabajoAuditoria")))
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020101", "IngresarTrabajosAuditoria").SinFalla()
+        b.Enviar(PaginasJ17J24.V("drpTipoAuditoria", "113500"), objetivo:="drpTipoAuditoria").SinFalla()
+        Assert.Equal({"J13 Arqueo de caja", "J13 Nómina"}, PaginasJ17J24.Columna(b, "gvListaTrabajosAuditoria", 2).OrderBy(Function(n) n))
+        b.Enviar(PaginasJ17J24.V("gvListaTrabajosAuditoria$ctl02$chkSeleccion", "on", "gvListaTrabajosAuditoria$ctl03$chkSeleccion", "on"), "btnGuardar").SinFalla()
+        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAuditoriaSeleccionadoparaPriorizar WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
+        Dim nomina = PaginasJ17J24.Columna(b, "gvListaTrabajosAuditoria", 2).IndexOf("J13 Nómina")
+        b.Pulsar("lnkModificar", "", nomina).SinFalla()
+        Assert.Equal("J13 Nómina", b.Campos()("ctl00$ContenidoPrincipal$txtTrabajoAuditoria"))
+        Assert.Equal("113502", b.Campos()("ctl00$ContenidoPrincipal$drpTipoProceso"))
 
-        Dim reporte As New Com.Alvozo.Reportes.TrabajoAuditoria()
-        reporte.IdEmpresa = 113000 : reporte.AnnoFiscal = anno
-        Dim filas = PlanAnualPruebas.Filas(PlanAnualPruebas.Renderizar(reporte))
-        Assert.Equal({"Compras y pagos", "Nómina"}, filas.Select(Function(f) f("NombreTrabajoAuditoria")).OrderBy(Function(n) n).ToArray())
-
-        dao.EliminarTrabajosSeleccionados(113000, anno, 1, ids(1))
-        Assert.Single(dao.ConsultarTrabajosAuditoriaPoridTipoAuditoria(1, 113000, anno).TblTrabajosAuditoria.Select("trabajoseleccionplan <> 0"))
+        b.Abrir("/Reportes/audPlaneacionAuditoria/TrabajoAuditoria.aspx?IdEmpresa=1&IdTipoAuditoria=113500&PeriodoFiscal=" & anno & "&idUsuario=1").SinFalla()
+        Assert.Equal({"J13 Arqueo de caja", "J13 Nómina"}, PlanAnualPruebas.Filas(b.Html).Select(Function(f) f("NombreTrabajoAuditoria")).OrderBy(Function(n) n))
     End Sub
 
 End Class
 
-' J14 Internal prioritization: security-level questionnaires, risk exposure results, plan matrix
-<Collection("TrabajosJ14_J31")>
+' J14 Priorización interna: cuestionarios de nivel de seguridad, resultados de exposición, matriz del plan
+<Collection("Sitio")>
 Public Class J14_PriorizacionInterna
 
     ' ResponderCuestionarioFactoresInterna: the rows the page builds for one factor and its chosen answers
@@ -331,124 +327,274 @@ Public Class J14_PriorizacionInterna
         Assert.False(servicio.ConsultarFactoresRiesgoporTipoAuditoriaCuestionarioInterna(114999, 114000, 1, 2114).TblFactorRiesgoProceso.Rows.Cast(Of DataRow)().Any(Function(f) CBool(f("respondido"))))
     End Sub
 
+    ' The two chosen jobs answer their questionnaires (a factor saved with no answer stays unanswered); the
+    ' results page gives a job's weights by factor, and the plan matrix ranks the jobs: Tesorería 60 % of
+    ' (30 + 50) + 40 % of 100 = 88, Nómina 60 % of 30 + 40 % of 0 = 18, of 106.
     <Fact>
-    Public Sub LaMatrizDelPlanPorTrabajoOrdenaLosTrabajosYDaSuParticipacion()
-        ' the year of the seed's fiscal year, which the report header shows
-        Dim anno = Date.Today.Year
-        J14J31.MatrizInterna(114000, anno)
-        Dim reporte As New Com.Alvozo.Reportes.MatizPlanAnualporTipoAuditoriaTrabajo()
-        reporte.AnnoFiscal = anno : reporte.IdTipoAuditoria = 114000 : reporte.IdEmpresa = 1
-        Dim filas = J14J31.FilasReporte(J14J31.Renderizar(reporte))
-        Assert.Equal(2, filas.Count)
-        ' Nomina 88 points, Tesoreria 18, each against the 106 of the type (the report's share column); Compras has no answers
-        Assert.Contains("<td>Nomina 114000</td><td>106</td>", filas(0))
-        Assert.Contains("<td>88.00</td>", filas(0))
-        Assert.Contains("<td>Tesoreria 114000</td><td>106</td>", filas(1))
-        Assert.Contains("<td>18.00</td>", filas(1))
+    Public Sub LosTrabajosRespondenSusCuestionariosYLaMatrizLosOrdenaPorExposicion()
+        Dim anno = PaginasJ09J16.PlanInterno(114)
+        PaginasJ09J16.Cuestionario(114, anno)
+        Dim b = New Navegador().Entrar()
+        For Each t In {New With {.nombre = "Tesorería J14", .varias = {"114611", "114612"}, .unica = "114621"}, New With {.nombre = "Nómina J14", .varias = {"114611"}, .unica = "114622"}}
+            PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020201", "ListarTrabajosAuditoriaEstimaSeguridad").SinFalla()
+            b.Pulsar("lnkRespuestas", "", PaginasJ17J24.Columna(b, "gvListaTrabajosAudInterna", 1).IndexOf(t.nombre)).SinFalla()
+            Assert.Contains("ResponderCuestionarioFactoresInterna.aspx", b.Url.ToString())
+            If t.nombre = "Tesorería J14" Then
+                b.Pulsar("lnkResponder", "", 0).SinFalla()
+                b.Enviar(boton:="btnVolverDos").SinFalla()
+                Assert.Contains("btnVolverDos", b.Html)
+                b.Abrir(b.Url.PathAndQuery)
+            End If
+            b.Pulsar("lnkResponder", "", 0).SinFalla()
+            PaginasJ09J16.Marcar(b, "chkRespuesta", t.varias)
+            b.Enviar(boton:="btnVolverDos").SinFalla()
+            b.Pulsar("lnkResponder", "", 1).SinFalla()
+            PaginasJ09J16.Marcar(b, "rbtRespuesta", t.unica)
+            b.Enviar(boton:="btnVolverDos").SinFalla()
+            Assert.All(PaginasJ17J24.Columna(b, "gvListaFactores", 3), Sub(r) Assert.Equal(PaginasJ09J16.Si, r))
+        Next
 
-        ' ReporteResultadosExpoARiesgosFactor: Nomina's points by factor, 60% of 80 and 40% of 100
-        Dim factores As New Com.Alvozo.Reportes.ReporteResultadosExpoARiesgosFactor()
-        factores.IdEmpresa = 1 : factores.IdTrabajoAuditoria = 114002 : factores.IdTipoAuditoria = 114000 : factores.AnnoFiscal = anno
-        filas = J14J31.FilasReporte(J14J31.Renderizar(factores))
-        Assert.Equal(2, filas.Count)
-        Assert.Contains("<td>Factor 114101</td><td></td><td>48.00</td>", filas(0))
-        Assert.Contains("<td>Factor 114102</td><td></td><td>40.00</td>", filas(1))
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020202", "ListaTrabajosAuditoriaResultadosEstimaSeguridad").SinFalla()
+        b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvListaTrabajosAudInterna", 1).IndexOf("Tesorería J14")).SinFalla()
+        Dim pesos = b.Filas("gvListaFactoresProceso").Skip(1).Where(Function(f) f(0) <> "").ToDictionary(Function(f) f(0), Function(f) f(5))
+        Assert.Equal("48,00", pesos("114601"))
+        Assert.Equal("40,00", pesos("114602"))
+        Assert.Equal("88", b.Filas("gvListaFactoresProceso").Last()(5).Replace(",00", ""))
+
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020203", "VerPriorizacionInterna").SinFalla()
+        b.Pulsar("MenuPestanas", "1").SinFalla()
+        Assert.Equal({New List(Of String) From {"1", "Tesorería J14", "88,00", "83"}, New List(Of String) From {"2", "Nómina J14", "18,00", "17"}}, b.Filas("gvListaTrabajos").Skip(1))
+        b.Abrir(PaginasJ09J16.Ruta(anno, "VerPriorizacionInterna", "0402020203", 1))
+        b.Enviar(PaginasJ17J24.V("drpReportes", "2"), "btnReporte").SinFalla()
+        Assert.Equal({"Tesorería J14", "Nómina J14"}, PaginasJ09J16.Reporte(b.Html, "nombreTrabajoAuditoria"))
     End Sub
 
 End Class
 
-' J15 Internal plan: select jobs, detail plan, annual schedule, programme and generate plan
-<Collection("TrabajosJ14_J31")>
+' J15 Plan interno: seleccionar trabajos, detallar el plan, cronograma anual, programar y generar el plan
+<Collection("Sitio")>
 Public Class J15_PlanInterno
 
+    ' The jobs come in order of exposure (Nomina 88, Tesoreria 18) and both are chosen; the annual schedule
+    ' opens one's detail, where 80 h at 8 a day from Thursday 4 February with 2 holidays end on the 18th (20th
+    ' with the holidays) and fewer hours than a working day are refused; the plan lists the detailed job.
     <Fact>
-    Public Sub LosTrabajosElegidosSeDetallanConSusFechasYSoloElQueNoTieneDetalleSeQuita()
-        J14J31.Borrar("DELETE FROM TrabajoAudCandidatoInternas WHERE idTrabajoAudCandidato BETWEEN 115000 AND 115999",
-               "DELETE FROM TrabajoAuditoriaSeleccionado WHERE idTrabajoAuditoria BETWEEN 115000 AND 115999",
-               "DELETE FROM TrabajoAuditoria WHERE idTrabajoAuditoria BETWEEN 115000 AND 115999")
-        Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (115001, 1, 115000, 'J15 Tesoreria'), (115002, 1, 115000, 'J15 Nomina')")
-        ' SeleccionTrabajo: the checked jobs
-        Dim candidato As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoTrabajoCandidatoAud()
-        Dim elegidos As New DsTrabajosAuditoria
-        For Each id In {115001, 115002}
-            Dim fila = elegidos.TblTrabajosAuditoria.NewTblTrabajosAuditoriaRow()
-            fila.idTrabajoAuditoria = id : fila.idTipoAuditoria = 115000 : fila.idEmpresa = 1 : fila.seleccionado = True : fila.trabajoSeleccionado = 0
-            elegidos.TblTrabajosAuditoria.AddTblTrabajosAuditoriaRow(fila)
-            candidato.InsertarTrabajoAuditoriaSeleccionado(fila, 2115)
+    Public Sub LosTrabajosElegidosSeDetallanEnElCronogramaConSusFechasYElPlanLosMuestra()
+        Dim anno = PaginasJ09J16.PlanInterno(115)
+        J14J31.MatrizInterna(115500, anno)
+        For Each t In {115501, 115502}
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionadoparaPriorizar (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria) VALUES (@p0, 1, @p1, 115500)", t, anno)
         Next
-        Dim trabajos As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoTrabajoAuditoria()
-        Assert.Equal({"J15 Nomina", "J15 Tesoreria"}, trabajos.ConsultartrabajosSeleccionados(1, 2115).TblTrabajosAuditoria.Rows.Cast(Of DataRow)().Select(Function(t) CStr(t("NombreTrabajoAuditoria"))).OrderBy(Function(n) n).ToArray())
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020301", "SeleccionTrabajo").SinFalla()
+        Assert.Equal({"Nomina 115500", "Tesoreria 115500"}, PaginasJ17J24.Columna(b, "gvListaCategoria", 2))
+        Assert.Equal({"88,00", "18,00"}, PaginasJ17J24.Columna(b, "gvListaCategoria", 3))
+        b.Enviar(PaginasJ17J24.V("gvListaCategoria$ctl02$ChkSeleccionaTrabajo", "on", "gvListaCategoria$ctl03$ChkSeleccionaTrabajo", "on"), "btnGuardar").SinFalla()
+        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAuditoriaSeleccionado WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
 
-        ' DetallarPlanInterno: 80 hours at 8 a day from Monday 2115-02-04 and 2 holidays
-        Dim servicio As Com.Alvozo.LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim detalle = J14J31.ConFila(New DsTrabajoAudCandidato, "idTrabajoAudCandidato", 115001, "nombreTrabajo", "J15 Tesoreria", "alcance", "Caja y bancos", "cantidadAuditores", 2,
-                                     "duracionEstimada", 80D, "fechaInicio", New DateTime(2115, 2, 4), "horasDiariasLab", 8D, "diasFeriados", 2, "responsable", "", "Accion", "Insertar")
-        servicio.GuardarDatosbasicosTrabajoCandidatoAudInternas(detalle, 2115, 1)
-        Dim guardado = candidato.ConsultarDatosBasicosTrabajoCandidatoAuditoriaPorProceso(115001, 2115, 1).TblTrabajoAudCandidato(0)
-        Assert.Equal(10, guardado.duracionDias)
-        Assert.Equal(14, guardado.diasCalendario)
-        Assert.Equal(New DateTime(2115, 2, 18), guardado.fechaFin)
-        Assert.Equal(New DateTime(2115, 2, 20), guardado.fechaFinConFeriados)
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020302", "ListarTrabajosParaCronograma").SinFalla()
+        b.Pulsar("lnkResponder", "", PaginasJ17J24.Columna(b, "gvListaTrabajosAuditoriaCronograma", 0).IndexOf("Tesoreria 115500")).SinFalla()
+        Assert.Contains("DetallarPlanInterno.aspx", b.Url.ToString())
+        Dim detalle = Function(horas As String) PaginasJ17J24.V("txtAlcance", "Caja y bancos", "txtFechaInicio", "04/02/" & anno, "txtDurEstimada", horas, "txtCantAuditores", "2", "txtHorasLab", "8", "txtDiasFeriados", "2")
+        b.Enviar(detalle("6"), "btnCalcularSemReq").SinFalla()
+        Assert.Contains("lblHoraslabmayordurest", b.Html)
+        b.Enviar(detalle("80"), "btnCalcularSemReq").SinFalla()
+        Assert.Contains("texto=Modificar", b.Url.ToString())
+        Assert.Equal({"10", "14"}, {PaginasJ09J16.Etiqueta(b, "lblDiasHabilesSinFeriadosBD"), PaginasJ09J16.Etiqueta(b, "lblDiasCalendarioSinFeriadosBD")})
+        Assert.StartsWith("18/02/" & anno, PaginasJ09J16.Etiqueta(b, "lblFechaFinSinFeriadosBD"))
+        Assert.StartsWith("20/02/" & anno, PaginasJ09J16.Etiqueta(b, "lblFechaFinConFeriadosBD"))
 
-        ' the job with detail stays selected; the other one is taken out of the plan
-        Assert.Equal(0, candidato.ConsultarDatosBasicosTrabajoCandidatoAuditoriaPorProceso(115002, 2115, 1).TblTrabajoAudCandidato.Count)
-        servicio.EliminarTrabajosAuditoriaSeleccionados(115000, 1, 2115, 115002)
-        Assert.Equal({"J15 Tesoreria"}, trabajos.ConsultartrabajosSeleccionados(1, 2115).TblTrabajosAuditoria.Rows.Cast(Of DataRow)().Select(Function(t) CStr(t("NombreTrabajoAuditoria"))).ToArray())
-    End Sub
-
-    ' SeleccionTrabajo: the jobs of the type in order of their risk exposure, from the answers and the category weights
-    <Fact>
-    Public Sub LosTrabajosSeOrdenanPorSuExposicionSegunRespuestasYPesosDeCategoria()
-        J14J31.MatrizInterna(115000, 2115)
-        Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionado (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria, terminado) VALUES (115001, 1, 2115, 115000, false)")
-
-        Dim dao As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoHistoricoExpoARiesgosFactor
-        Dim filas = dao.SeleccionDeTrabajosporPrioridad(115000, 2115, 1).TblHistoricoPlan.Rows.Cast(Of DataRow)().ToList()
-        Assert.Equal({115002, 115001}, filas.Select(Function(f) CInt(f("idTrabajoAuditoria"))).ToArray())
-        ' Nomina: 60% of 80 + 40% of 100 = 88, Tesoreria: 60% of 30 = 18 (half in each of two categories)
-        Assert.Equal({88D, 18D}, filas.Select(Function(f) CDec(f("Total"))).ToArray())
-        Assert.Equal({1, 2}, filas.Select(Function(f) CInt(f("ranking"))).ToArray())
-        Assert.Equal({0, 115001}, filas.Select(Function(f) CInt(f("trabajoSeleccionado"))).ToArray())
-        Assert.Equal("Financiera 115000", CStr(filas(0)("nombreAuditoria")))
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020303", "GenerarPlan").SinFalla()
+        Assert.Equal({"Tesoreria 115500", "04/02/" & anno, "18/02/" & anno, "2"}, b.Filas("gvTrabajos")(1).Take(4))
     End Sub
 
 End Class
 
-' J16 Internal plan: follow-up of planned audits
-<Collection("TrabajosJ14_J31")>
+' J16 Plan interno: seguimiento de las auditorías planeadas
+<Collection("Sitio")>
 Public Class J16_SeguimientoPlanInterno
 
-    Private Shared Sub Seguir(ByVal idTrabajo As Integer, ByVal fecha As DateTime, ByVal avance As Integer, ByVal estado As String)
-        Dim servicio As Com.Alvozo.LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        servicio.GuardarSeguimientos(J14J31.ConFila(New DsSeguimiento, "idTrabajoAuditoria", idTrabajo, "fechaseguimiento", fecha, "porcentajeAvance", avance,
-                                                    "descripcionAvance", "Avance " & avance, "comentarios", "", "idSupervisor", 1, "estado", estado), 1, 2116)
-    End Sub
-
+    ' Each chosen job gets a follow-up (40 % and 100 %); a lower percentage than the last one is refused.
+    ' The finished job can no longer be followed up and the counts report gives one job in each state.
     <Fact>
-    Public Sub ElEstadoDeCadaTrabajoEsElDeSuUltimoSeguimientoYLosSinSeguimientoCuentanPorIniciar()
-        J14J31.Borrar("DELETE FROM seguimientoTrabajosAuditoria WHERE idTrabajoAuditoria BETWEEN 116000 AND 116999",
-               "DELETE FROM TrabajoAudCandidatoInternas WHERE idTrabajoAudCandidato BETWEEN 116000 AND 116999",
-               "DELETE FROM TrabajoAuditoria WHERE idTrabajoAuditoria BETWEEN 116000 AND 116999")
-        For i As Integer = 1 To 3
-            Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (@p0, 1, 116000, @p1)", 116000 + i, "J16 Trabajo " & i)
-            Bd.Ejecutar("INSERT INTO TrabajoAudCandidatoInternas (idTrabajoAudCandidato, nombreTrabajo, annoFiscal, idEmpresaAuditora) VALUES (@p0, @p1, 2116, 1)", 116000 + i, "J16 Trabajo " & i)
+    Public Sub CadaTrabajoRecibeSuSeguimientoSinRetrocederYElReporteCuentaSusEstados()
+        Dim anno = PaginasJ09J16.PlanInterno(116)
+        For Each t In {116501, 116502}
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (@p0, 1, 116500, @p1)", t, "Trabajo " & t)
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionado (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria, terminado) VALUES (@p0, 1, @p1, 116500, false)", t, anno)
+            ' detailed in the annual schedule (J15): the list reads its dates
+            Bd.Ejecutar("INSERT INTO TrabajoAudCandidatoInternas (idTrabajoAudCandidato, nombreTrabajo, annoFiscal, idEmpresaAuditora, fechaInicio, fechaFin, fechaFinConFeriados) VALUES (@p0, @p1, @p2, 1, @p3, @p4, @p4)",
+                        t, "Trabajo " & t, anno, New Date(anno, 2, 4), New Date(anno, 2, 18))
         Next
-        Seguir(116001, New DateTime(2116, 3, 1), 40, "E")
-        Seguir(116001, New DateTime(2116, 4, 1), 100, "T")
-        Seguir(116002, New DateTime(2116, 3, 15), 30, "E")
+        Dim b = New Navegador().Entrar()
+        For Each s In {New With {.trabajo = "Trabajo 116501", .avance = "40"}, New With {.trabajo = "Trabajo 116502", .avance = "100"}, New With {.trabajo = "Trabajo 116501", .avance = "30"}}
+            PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020401", "ListarTrabajosASupervisar").SinFalla()
+            b.Pulsar("lnkAgregar", "", PaginasJ17J24.Columna(b, "gvListaTrabajos", 0).IndexOf(s.trabajo)).SinFalla()
+            Assert.Contains("SeguimientoAuditorias.aspx", b.Url.ToString())
+            b.Enviar(PaginasJ17J24.V("txtPorcentajeAvance", s.avance, "txtDescripcionAvance", "Avance " & s.avance, "txtComentarios", ""), "btnGuardar").SinFalla()
+        Next
+        Assert.Contains("lblMayorPorcentaje", b.Html)
+        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM seguimientoTrabajosAuditoria WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
 
-        Dim dao As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoSeguimiento
-        Dim ultimos = dao.ReporteEstadoSeguimientos(1, 2116).TblSeguimiento.Rows.Cast(Of DataRow)().Where(Function(s) CInt(s("idTrabajoAuditoria")) \ 1000 = 116).ToDictionary(Function(s) CInt(s("idTrabajoAuditoria")), Function(s) CStr(s("estado")))
-        Assert.Equal(2, ultimos.Count)
-        Assert.Equal("T", ultimos(116001))
-        Assert.Equal("E", ultimos(116002))
-        Assert.Equal(30, dao.ReporteEstadoSeguimientos(1, 2116, "116002").TblSeguimiento.Rows.Cast(Of DataRow)().Select(Function(s) CInt(s("porcentajeAvance"))).Single())
-        Assert.Equal(2, dao.ConsultarSeguimientos(116001, 1, 2116).TblSeguimiento.Count)
-
-        Dim cantidades = dao.reportecantidadTrabajoAuditoria(1, 2116).TblSeguimiento.Rows.Cast(Of DataRow)().ToDictionary(Function(s) CStr(s("estado")), Function(s) CInt(s("cantidadauditorias")))
-        Assert.Equal(1, cantidades("T"))
-        Assert.Equal(1, cantidades("E"))
-        Assert.Equal(1, cantidades("I"))
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020401", "ListarTrabajosASupervisar").SinFalla()
+        Assert.Equal(1, b.PostBacks().Where(Function(p) p.Item1.Contains("lnkAgregar")).Count())
+        b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvListaTrabajos", 0).IndexOf("Trabajo 116501")).SinFalla()
+        Assert.Equal({"40"}, PaginasJ17J24.Columna(b, "gvSeguimientos", 1))
+        b.Abrir(PaginasJ09J16.Ruta(anno, "ReporteCantidadesSeguimientoPlan", "0402020403", 1)).SinFalla()
+        Dim cantidades = PlanAnualPruebas.Filas(b.Html).ToDictionary(Function(f) f("estado"), Function(f) f("cantidadauditorias"))
+        Assert.Equal("1", cantidades("E"))
+        Assert.Equal("1", cantidades("T"))
     End Sub
+
+End Class
+
+' Helpers of the J09-J16 page tests.
+Friend NotInheritable Class PaginasJ09J16
+    Private Sub New()
+    End Sub
+
+    ' The plan's year of job n (1800 + n: 1909 for J09), fresh: no planning states, no rows of the test's range, an anofiscal row.
+    Private Shared Function Anno(ByVal n As Integer, ByVal ParamArray borrar() As String) As Integer
+        Dim a = 1800 + n, b = n * 1000
+        For Each sentencia In borrar
+            Bd.Ejecutar(sentencia.Replace("@anno", CStr(a)).Replace("@desde", CStr(b)).Replace("@hasta", CStr(b + 999)))
+        Next
+        Bd.Ejecutar("DELETE FROM anofiscal WHERE AnnoFiscal = @p0", a)
+        Bd.Ejecutar("INSERT INTO anofiscal (AnnoFiscal, Estado, FechaInicio, FechaFin) VALUES (@p0, 'A', @p1, @p2)", a, New Date(a, 1, 1), New Date(a, 12, 31, 23, 59, 59))
+        Return a
+    End Function
+
+    ' An external plan of job n: entities Banco and Cooperativa (sector 1) chosen for the year, and for J10 also
+    ' Comercial (sector 4) and Financiera (sector 1); factor 601 of several answers (weight 40 in sector 1, 50 in sector 4) and
+    ' 602 of one (60, 50), answers 611 (30), 612 (50), 621 (100), 622 (20); categories 701 and 702 with the
+    ' factors' weights (sector 1: 601 50/50, 602 25/75; sector 4: 601 80/20, 602 50/50).
+    Friend Shared Function PlanExterno(ByVal n As Integer) As Integer
+        Dim a = Anno(n, "DELETE FROM seguimientoEmpresas WHERE annoFiscal = @anno AND idEmpresaAuditora = 1",
+                     "DELETE FROM TrabajoAudCandidato WHERE annofiscal = @anno AND idEmpresaAuditora = 1",
+                     "DELETE FROM HistoricoNivelSeguridad WHERE idPlanAnualAuditoria = @anno AND idEmpresaAuditora = 1",
+                     "DELETE FROM HistoricoExpoARiesgos WHERE idPlanAnualAuditoria = @anno AND idEmpresaAuditora = 1",
+                     "DELETE FROM HistoricoExpoARiesgosFactor WHERE idPlanAnualAuditoria = @anno AND idEmpresaAuditora = 1",
+                     "DELETE FROM RespuestaFactorRiesgoEntidadAud WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM FactorRiesgoEntidadAuditada WHERE annoFiscal = @anno AND idEmpresaAuditora = 1",
+                     "DELETE FROM FactorRiesgoCategoria WHERE annoFiscal = @anno AND idEmpresaAuditora = 1",
+                     "DELETE FROM ModeloCategoria WHERE idModeloCategoria BETWEEN @desde AND @hasta",
+                     "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN @desde AND @hasta",
+                     "DELETE FROM factorRiesgoSector WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM RespuestaFactor WHERE idFactorRiesgo BETWEEN @desde AND @hasta",
+                     "DELETE FROM FactorRiesgo WHERE idFactorRiesgo BETWEEN @desde AND @hasta",
+                     "DELETE FROM EmpresasSeleccionadasPlanAnualprograma WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM EmpresasSeleccionadasPlanAnual WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM MenuEstadosPlaneacionAnualExternas WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM Empresa WHERE idEmpresa BETWEEN @desde AND @hasta")
+        Dim b = n * 1000
+        For Each e In {New With {.id = 501, .nombre = "Banco", .sector = 1}, New With {.id = 502, .nombre = "Cooperativa", .sector = 1},
+                       New With {.id = 503, .nombre = "Comercial", .sector = 4}, New With {.id = 504, .nombre = "Financiera", .sector = 1}}
+            If n <> 110 AndAlso e.id > 502 Then Continue For
+            Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idSector, idEmpresaAuditora, pertenecePlan, idMetodo, idTipoEmpresa) VALUES (@p0, @p1, @p2, 1, true, 1, 3)", b + e.id, e.nombre & " J" & (n - 100).ToString("00"), e.sector)
+            Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnual (idEmpresa, idEmpresaSel, annoFiscal, idSector) VALUES (1, @p0, @p1, @p2)", b + e.id, a, e.sector)
+        Next
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, unicaRespuesta) VALUES (@p0, 1, 'Controles de acceso', false), (@p1, 1, 'Rotación de personal', true)", b + 601, b + 602)
+        Bd.Ejecutar("INSERT INTO factorRiesgoSector (idFactorRiesgo, idSector, idEmpresa, annoFiscal, ponderacion) VALUES (@p0, 1, 1, @p2, 40), (@p1, 1, 1, @p2, 60), (@p0, 4, 1, @p2, 50), (@p1, 4, 1, @p2, 50)", b + 601, b + 602, a)
+        Bd.Ejecutar("INSERT INTO RespuestaFactor (idRespuestaFactor, idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (@p1, @p0, 'Claves', 30), (@p2, @p0, 'Biometría', 50), (@p4, @p3, 'Baja', 100), (@p5, @p3, 'Alta', 20)",
+                    b + 601, b + 611, b + 612, b + 602, b + 621, b + 622)
+        For Each c In {701, 702}
+            Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, idEmpresa, idModRiesgo, descripcionCategoria) VALUES (@p0, 1, @p1, @p2)", b + c, b + 700, "Categoría " & c)
+            Bd.Ejecutar("INSERT INTO ModeloCategoria (idModeloCategoria, idCategoriaRiesgo, idModRiesgo, idEmpresa, annoFiscal, idModuloplaneacion) VALUES (@p0, @p0, @p1, 1, @p2, 2)", b + c, b + 700, a)
+        Next
+        For Each w In {({601, 701, 1, 50}), ({601, 702, 1, 50}), ({602, 701, 1, 25}), ({602, 702, 1, 75}), ({601, 701, 4, 80}), ({601, 702, 4, 20}), ({602, 701, 4, 50}), ({602, 702, 4, 50})}
+            Bd.Ejecutar("INSERT INTO FactorRiesgoCategoria (idFactorRiesgo, idModeloCategoria, idSector, pesoCategoriaFactor, annoFiscal, idEmpresaAuditora) VALUES (@p0, @p1, @p2, @p3, @p4, 1)", b + w(0), b + w(1), w(2), w(3), a)
+        Next
+        Return a
+    End Function
+
+    ' An internal plan of job n: audit type n500 of its own (no jobs, answers or selections left from before).
+    Friend Shared Function PlanInterno(ByVal n As Integer) As Integer
+        Dim a = Anno(n, "DELETE FROM seguimientoTrabajosAuditoria WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM ResponsableTrabajoAudCandidatoInternas WHERE annofiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM TrabajoAudCandidatoInternas WHERE annoFiscal = @anno AND idEmpresaAuditora = 1",
+                     "DELETE FROM RespuestaFactorRiesgoTrabajoAud WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM FactorRiesgoCategoriaInternas WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM FactorRiesgoTipoAuditoria WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM ModeloCategoria WHERE idModeloCategoria BETWEEN @desde AND @hasta",
+                     "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN @desde AND @hasta",
+                     "DELETE FROM RespuestaFactor WHERE idFactorRiesgo BETWEEN @desde AND @hasta",
+                     "DELETE FROM FactorRiesgo WHERE idFactorRiesgo BETWEEN @desde AND @hasta",
+                     "DELETE FROM TrabajoAuditoriaSeleccionado WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM TrabajoAuditoriaSeleccionadoparaPriorizar WHERE annoFiscal = @anno AND idEmpresa = 1",
+                     "DELETE FROM TrabajoAuditoria WHERE idTrabajoAuditoria BETWEEN @desde AND @hasta OR idTipoAuditoria BETWEEN @desde AND @hasta",
+                     "DELETE FROM TipoAuditoria WHERE idTipoAuditoria BETWEEN @desde AND @hasta",
+                     "DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa BETWEEN @desde AND @hasta",
+                     "DELETE FROM MenuEstadosPlaneacionAnualInternas WHERE annoFiscal = @anno AND idEmpresa = 1")
+        Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria, proceso, seguimiento, idTipoEscenario) VALUES (@p0, @p1, 'Prueba', true, true, 4)", n * 1000 + 500, "J" & (n - 100).ToString("00") & " Financiera")
+        Return a
+    End Function
+
+    ' The questionnaire of the internal plan of job n: jobs Tesorería (501) and Nómina (502) of type n500 chosen
+    ' for prioritizing; factor 601 of several answers (weight 60) and 602 of one (40), answers 611 (30), 612 (50),
+    ' 621 (100), 622 (0); each factor half in each of categories 701 and 702.
+    Friend Shared Sub Cuestionario(ByVal n As Integer, ByVal anno As Integer)
+        Dim b = n * 1000
+        For Each t In {New With {.id = 501, .nombre = "Tesorería"}, New With {.id = 502, .nombre = "Nómina"}}
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (@p0, 1, @p1, @p2)", b + t.id, b + 500, t.nombre & " J" & (n - 100).ToString("00"))
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionadoparaPriorizar (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria) VALUES (@p0, 1, @p1, @p2)", b + t.id, anno, b + 500)
+        Next
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, ponderacionFactor, unicaRespuesta) VALUES (@p0, 1, 'Controles de acceso', 60, false), (@p1, 1, 'Rotación de personal', 40, true)", b + 601, b + 602)
+        Bd.Ejecutar("INSERT INTO FactorRiesgoTipoAuditoria (annoFiscal, idEmpresa, idFactorRiesgo, idTipoAuditoria, ponderacionFactor) VALUES (@p2, 1, @p0, @p3, 60), (@p2, 1, @p1, @p3, 40)", b + 601, b + 602, anno, b + 500)
+        Bd.Ejecutar("INSERT INTO RespuestaFactor (idRespuestaFactor, idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (@p1, @p0, 'Claves', 30), (@p2, @p0, 'Biometría', 50), (@p4, @p3, 'Baja', 100), (@p5, @p3, 'Alta', 0)",
+                    b + 601, b + 611, b + 612, b + 602, b + 621, b + 622)
+        For Each c In {701, 702}
+            Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, idEmpresa, idModRiesgo, descripcionCategoria) VALUES (@p0, 1, @p1, @p2)", b + c, b + 700, "Categoría " & c)
+            Bd.Ejecutar("INSERT INTO ModeloCategoria (idModeloCategoria, idCategoriaRiesgo, idModRiesgo, idEmpresa, annoFiscal, idModuloplaneacion) VALUES (@p0, @p0, @p1, 1, @p2, 1)", b + c, b + 700, anno)
+            For Each f In {601, 602}
+                Bd.Ejecutar("INSERT INTO FactorRiesgoCategoriaInternas (annoFiscal, idEmpresa, idTipoAuditoria, idFactorRiesgo, idModelocategoria, pesoCategoriaFactor) VALUES (@p0, 1, @p1, @p2, @p3, 50)", anno, b + 500, b + f, b + c)
+            Next
+        Next
+    End Sub
+
+    ' The planning menu of the year (MenuPlaneacionAnual or ...Interna, as MenuPlaneaciones opens it) and then the
+    ' page of the menu entry id.
+    Friend Shared Function AbrirPlan(ByVal b As Navegador, ByVal anno As Integer, ByVal menu As String, ByVal id As String, ByVal pagina As String) As Navegador
+        Dim modulo = If(menu = "040201", 2, 1)
+        b.Abrir(Ruta(anno, If(modulo = 2, "MenuPlaneacionAnual", "MenuPlaneacionAnualInterna"), menu, modulo)).SinFalla()
+        Return b.Abrir(Ruta(anno, pagina, id, modulo))
+    End Function
+
+    ' A planning page's address as the planning menu links it.
+    Friend Shared Function Ruta(ByVal anno As Integer, ByVal pagina As String, ByVal id As String, ByVal modulo As Integer) As String
+        Return "/" & pagina & ".aspx?idEmpresa=1&moduloplaneacion=" & modulo & "&PeriodoFiscal=" & anno & "&idUsuario=1&id=" & id
+    End Function
+
+    ' DetallarPlanExteno's job: starts 2 March, 2 auditors, 8 h a day, 1 holiday, 50 an hour.
+    Friend Shared Function TrabajoExterno(ByVal anno As Integer, ByVal nombre As String, ByVal horas As String) As Dictionary(Of String, String)
+        Return PaginasJ17J24.V("txtTrabajo", nombre, "txtAlcance", "Cartera", "txtDurEstimada", horas, "txtHorasLab", "8", "txtFechaInicio", "02/03/" & anno,
+                               "txtCantAuditores", "2", "txtDiasFeriados", "1", "txtValorHora", "50", "txtSupervisor", "Supervisor")
+    End Function
+
+    ' Ticks a questionnaire's answers: plain radio buttons or check boxes that the page reads from the request.
+    ' A browser posts each ticked box under the name; ASP.NET reads them joined by commas, as one value here.
+    Friend Shared Sub Marcar(ByVal b As Navegador, ByVal nombre As String, ByVal ParamArray valores() As String)
+        b.Html = Regex.Replace(b.Html, "<input type=""(\w+)"" name=""" & nombre & """ value=""" & valores(0) & """",
+                               "<input type=""$1"" name=""" & nombre & """ value=""" & String.Join(",", valores) & """ checked=""checked""")
+    End Sub
+
+    ' The text of a label of the page.
+    Friend Shared Function Etiqueta(ByVal b As Navegador, ByVal id As String) As String
+        Return Net.WebUtility.HtmlDecode(Regex.Match(b.Html, "<span id=""[^""]*_" & id & """[^>]*>(.*?)</span>").Groups(1).Value)
+    End Function
+
+    ' A column of the rows a report wrote, by the column's name (the first of that name: some reports repeat one).
+    Friend Shared Function Reporte(ByVal html As String, ByVal columna As String) As List(Of String)
+        Dim celdas = Function(fila As String) Regex.Matches(fila, "<t[hd]>(.*?)</t[hd]>").Cast(Of Match)().Select(Function(c) Net.WebUtility.HtmlDecode(c.Groups(1).Value)).ToList()
+        Dim n = celdas(Regex.Match(html, "<tr class=""columnas"">(.*?)</tr>").Groups(1).Value).FindIndex(Function(c) String.Equals(c, columna, StringComparison.OrdinalIgnoreCase))
+        Return Regex.Matches(html, "<tr class=""fila"">(.*?)</tr>").Cast(Of Match)().Select(Function(m) celdas(m.Groups(1).Value)(n)).ToList()
+    End Function
+
+    ' The "yes" the lists show (Idioma lblSi).
+    Friend Shared ReadOnly Property Si As String
+        Get
+            Dim resx = XDocument.Load(IO.Path.Combine(SitioPrueba.Raiz, "005_ZalsaNex", "src", "App_GlobalResources", "Idioma.resx"))
+            Return resx.Root.Elements("data").First(Function(d) d.Attribute("name").Value = "lblSi").Element("value").Value
+        End Get
+    End Property
 
 End Class
