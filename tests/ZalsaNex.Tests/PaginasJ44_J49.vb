@@ -155,52 +155,53 @@ Public Class J46_CartasDeEntrega
 End Class
 
 ' J47 Audit stage 6 (compliance tests): test sites, threats/controls to verify, techniques, scope, test design, checklist
+<Collection("Sitio")>
 Public Class J47_PreparacionPruebasCumplimiento
 
+    ' The areas whose threats go to compliance tests are chosen as test sites (choosing none is refused);
+    ' an area with offices is tested in two of its offices instead. Then two techniques are chosen (none
+    ' ticked is refused) and each is given the control it verifies, which closes the technique.
     <Fact>
-    Public Sub LasOficinasElegidasSonSitiosDePruebaYLasTecnicasElegidasDejanDeOfrecerse()
+    Public Sub LasAreasYOficinasElegidasSonSitiosYCadaTecnicaElegidaVerificaSuControl()
         Const estudio As Integer = 147001
-        Bd.Ejecutar("DELETE FROM Sitio WHERE idEstudio = @p0", estudio)
-        Bd.Ejecutar("DELETE FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = @p0", estudio)
-        EtapasFinales.BorrarRango(147000, "TecnicaAuditoria", "id")
-        Dim sitios As New DaoSitio
-        ' AsignarOficinas: each checked office of the area becomes a test site of stage 6
-        Dim ds As New Com.Alvozo.LogicaNegocio.DsSitio
-        For Each oficina In {147001, 147002}
-            Dim fila = ds.tblSitio.NewtblSitioRow()
-            fila.idArea = 147001 : fila.idEstudio = estudio : fila.idEstudioArea = 147001
-            fila.idOficina = oficina : fila.idZona = 0 : fila.idEtapa = "040406"
-            ds.tblSitio.AddtblSitioRow(fila)
-            Assert.True(sitios.AgregaSitio(fila) > 0)
-        Next
-        Assert.Equal(1, sitios.ConsultarOficinasDePruebaPoridOficina(CStr(estudio), "040406", "147002").Tables(0).Rows.Count)
-        Assert.Equal(0, sitios.ConsultarOficinasDePruebaPoridOficina(CStr(estudio), "040407", "147002").Tables(0).Rows.Count)
-        Assert.True(IsDBNull(Bd.Valor("SELECT idZona FROM Sitio WHERE idEstudio = @p0 AND idOficina = 147001", estudio)))
-        ' unchecking an office removes its site
-        For Each sitio As DataRow In sitios.ConsultarSitioPoridAreayEstudio(estudio, 147001, "040406", "147002").Tables(0).Rows
-            sitios.EliminaSitio(CInt(sitio("idSitio")))
-        Next
-        Dim quedan = sitios.ConsultarSitioPoridAreayEstudio(estudio, 147001, "040406").Tables(0)
-        Assert.Equal(1, quedan.Rows.Count)
-        Assert.Equal(147001, CInt(quedan.Rows(0)("idOficina")))
+        Etapas5y6.PruebasCumplimiento(147000)
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("SitioPrueba.aspx", estudio, "0404060101")).SinFalla()
+        Assert.Equal({"147001", "147002"}, b.Filas("gvListaAreaElegibles").Skip(1).Select(Function(f) f(1)))
+        b.Enviar(boton:="btnSelUno").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblAreaSeleccionObligatorio"))
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaAreaElegibles$ctl02$chkAreaSeleccionada", "on"}, {"gvListaAreaElegibles$ctl03$chkAreaSeleccionada", "on"}}, "btnSelUno").SinFalla()
+        Assert.Empty(b.Filas("gvListaAreaElegibles"))
+        ' Tesoreria is tested in its offices
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaAreasOrganizacionales$ctl03$ChkSeleccionarOficinas", "on"}}, "btnAgregar").SinFalla()
+        b.Pulsar("lnkAsignar").SinFalla()
+        Assert.Contains("AsignarOficinas.aspx", b.Url.ToString())
+        Assert.Contains("idArea=147002", b.Url.ToString())
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaOficinasporArea$ctl02$ChkSeleccionarOficinas", "on"}, {"gvListaOficinasporArea$ctl03$ChkSeleccionarOficinas", "on"}}, "btnAgregar").SinFalla()
+        Assert.Contains("SitioPrueba.aspx", b.Url.ToString())
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        Assert.Equal({"Cartera", "Tesoreria Oficina Centro", "Tesoreria Oficina Norte"},
+                     b.Filas("gvAreasYOficinasPruebas").Skip(1).Select(Function(f) (f(1) & " " & f(2)).Trim()).OrderBy(Function(s) s))
 
-        ' SeleccionTecnica: compliance tests offer the C and D techniques not yet chosen for the stage
-        For Each t In {({147001, "C"}), ({147002, "D"}), ({147003, "S"})}
-            Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, tipo, idEmpresa) VALUES (@p0, @p1, @p2, 1)", t(0), "Tecnica " & CStr(t(1)), t(1))
+        b.Abrir(Etapas5y6.Ruta("SeleccionTecnica.aspx", estudio, "0404060103")).SinFalla()
+        b.Enviar(boton:="btnPasarUna").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblTecnicaSeleccionObligatorio"))
+        Dim elegibles = b.Filas("gvTecnicaElegible").Skip(1).Select(Function(f) f(1)).ToList()
+        Dim marcas As New Dictionary(Of String, String)
+        For Each t In {"147001", "147002"}
+            marcas.Add("gvTecnicaElegible$ctl" & (elegibles.IndexOf(t) + 2).ToString("00") & "$chkTecnicaElegible", "on")
         Next
-        Dim tecnicas As New Com.Alvozo.AccesoDatosImpl.audConfiguracionAuditoria.DaoTecnicaAuditoria
-        Dim ofrecidas = Function() tecnicas.ConsultarTecnicaPorSeleccionar(1, estudio, "C", "040406").Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("id"))).Where(Function(id) id >= 147000 AndAlso id < 148000).OrderBy(Function(id) id).ToList()
-        Assert.Equal({147001, 147002}, ofrecidas())
-        Assert.Equal(0, tecnicas.ConsultarExistenciadeTecnicaSeleccionadaEnEtapa6(estudio, 147002, 1, "040406").Tables(0).Rows.Count)
-        tecnicas.AdicionarTecnicaSeleccionada(estudio, 147002, "040406")
-        Assert.Equal(1, tecnicas.ConsultarExistenciadeTecnicaSeleccionadaEnEtapa6(estudio, 147002, 1, "040406").Tables(0).Rows.Count)
-        Assert.Equal({147001}, ofrecidas())
-        Dim elegida = tecnicas.ConsultarTecnicaSeleccionada(1, estudio, "C", "040406").Tables(0).Rows.Cast(Of DataRow)().Single()
-        Assert.Equal("147002 - Tecnica D", CStr(elegida("descripcionLista")))
-        ' chosen for stage 6, it is still offered for stage 7's substantive tests
-        Assert.Contains(147002, tecnicas.ConsultarTecnicaPorSeleccionar(1, estudio, "S", "040407").Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("id"))))
-        tecnicas.QuitarTecnicaAuditoriaSeleccionada(CInt(elegida("idTecnicaAuditoriaSeleccionada")))
-        Assert.Equal({147001, 147002}, ofrecidas())
+        b.Enviar(marcas, "btnPasarUna").SinFalla()
+        Assert.Equal({"Inspeccion", "Observacion"}, b.Filas("gvTecnicaElegida").Skip(1).Select(Function(f) f(2)))
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        For Each tecnica In b.Opciones("drpTecnica").Where(Function(o) o.Item2.StartsWith("1470"))
+            b.Enviar(New Dictionary(Of String, String) From {{"drpTecnica", tecnica.Item1}}, objetivo:="drpTecnica").SinFalla()
+            Dim control = If(tecnica.Item2.Contains("Inspeccion"), "147001", "147002")
+            Dim fila = b.Filas("gvControlElegible").Skip(1).ToList().FindIndex(Function(f) f(1) = control)
+            b.Enviar(New Dictionary(Of String, String) From {{"gvControlElegible$ctl" & (fila + 2).ToString("00") & "$chkControlElegible", "on"}}, "btnControlPasaUno").SinFalla()
+            Assert.Equal({control}, b.Filas("gvControlElegido").Skip(1).Select(Function(f) f(1)))
+        Next
+        Assert.All(b.Opciones("drpTecnica").Where(Function(o) o.Item2.StartsWith("1470")), Sub(o) Assert.DoesNotContain("En estudio", o.Item2))
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM tecnicaAuditoriaControl tc JOIN TecnicasAuditoriaSeleccionada ts ON ts.idTecnicaAuditoriaSeleccionada = tc.idTecnicaAuditoriaSeleccionada WHERE ts.idEstudio = @p0", estudio)))
     End Sub
 
 End Class
@@ -395,6 +396,57 @@ Friend NotInheritable Class Etapas5y6
         Bd.Ejecutar("INSERT INTO asignarresponsabilidad (idEstudio, idEmpresa, idUsuario, porcentaje, costohora) VALUES (@p0, 1, @p1, 100, 0)", idEstudio, idUsuario)
         Bd.Ejecutar("INSERT INTO fraseCortesia (fraseCortesia) SELECT 'Cordial saludo' WHERE NOT EXISTS (SELECT 1 FROM fraseCortesia)")
         Bd.Ejecutar("INSERT INTO FrasesDespedida (frasedespedida) SELECT 'Atentamente' WHERE NOT EXISTS (SELECT 1 FROM FrasesDespedida)")
+    End Sub
+
+    ''' <summary>
+    ''' An audit (base + 1) past stage 5 whose threats go to compliance tests: "Fraude interno" (base + 1,
+    ''' risk 3, protection 1) in area "Cartera" and "Pagos duplicados" (base + 2, risk 4, protection 2) in
+    ''' area "Tesoreria", which has offices "Oficina Centro" and "Oficina Norte"; each threat has one
+    ''' control ("Arqueo de caja", "Conciliacion bancaria") in scenario "Cobranza"; techniques "Inspeccion" and
+    ''' "Observacion" (type C), post "Auditor de sistemas", auditor "Ana Rojas" and reviewer "Luis Mora".
+    ''' </summary>
+    Public Shared Sub PruebasCumplimiento(ByVal baseId As Integer)
+        Dim estudio As Integer = baseId + 1, id As Integer = baseId + 1
+        For Each sentencia In {"DELETE FROM CargosPlanEjecucionPruebas WHERE idDisennoyPlanPruebas IN (SELECT idDisennoyPlanPruebas FROM DisennoyPlanEjecucionPruebas WHERE idEstudio = @p0)",
+                         "DELETE FROM DisennoyPlanEjecucionPruebas WHERE idEstudio = @p0",
+                         "DELETE FROM tecnicaAuditoriaControl WHERE idTecnicaAuditoriaSeleccionada IN (SELECT idTecnicaAuditoriaSeleccionada FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = @p0)",
+                         "DELETE FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = @p0", "DELETE FROM AreasConOficinasPruebas WHERE idEstudio = @p0",
+                         "DELETE FROM SitioCheckList WHERE idSitio IN (SELECT idSitio FROM Sitio WHERE idEstudio = @p0)", "DELETE FROM Sitio WHERE idEstudio = @p0",
+                         "DELETE FROM asignarresponsabilidad WHERE idEstudio = @p0"}
+            Bd.Ejecutar(sentencia, estudio)
+        Next
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario BETWEEN @p0 AND @p1", baseId, baseId + 999)
+        EtapasFinales.BorrarRango(baseId, "Usuario", "idUsuario", "TecnicaAuditoria", "id", "EstudioEscenarioAmenazaControl", "idControl", "Control", "idControl",
+                                  "EstudioAmenazaArea", "idEstudioAmenazaArea", "EstudioAmenazaEscenario", "idEstudioAmenazaEscenario", "EstudioAmenaza", "idEstudioAmenaza",
+                                  "EstudioEscenario", "idEstudioEscenario", "EstudioArea", "idEstudioArea", "Amenaza", "idAmenaza", "Escenario", "idEscenario",
+                                  "Oficina", "idOficina", "ZonaGeografica", "idZona", "Cargo", "idCargo", "AreaOrganizacional", "idArea")
+        EtapasFinales.NuevoEstudio(estudio, "Auditoria " & baseId)
+        NuevaAuditoria(estudio, "0404050803")
+        For Each u In {({id, "Ana", "Rojas", 19}), ({id + 1, "Luis", "Mora", 16})}
+            Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, idEmpresa, idPerfil, activo) VALUES (@p0, @p1, @p2, @p3, 1, @p4, TRUE)", u(0), "u" & CStr(u(0)), u(1), u(2), u(3))
+            Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuario, idEmpresa, idPerfil) VALUES (@p0, 1, @p1)", u(0), u(3))
+            Bd.Ejecutar("INSERT INTO asignarresponsabilidad (idEstudio, idEmpresa, idUsuario, porcentaje, costohora) VALUES (@p0, 1, @p1, 50, 0)", estudio, u(0))
+        Next
+        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, 'Cobranza', 1)", id)
+        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, @p1)", id, estudio)
+        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (@p0, 'Auditor de sistemas', @p0, 1)", id)
+        Bd.Ejecutar("INSERT INTO ZonaGeografica (idZona, nombreZona, idEmpresa) VALUES (@p0, 'Norte', 1)", id)
+        For Each a In {({id, "Cartera", "Fraude interno", 3, 1, "Arqueo de caja"}), ({id + 1, "Tesoreria", "Pagos duplicados", 4, 2, "Conciliacion bancaria"})}
+            Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (@p0, @p1, 1)", a(0), a(1))
+            Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (@p0, @p0, @p1)", a(0), estudio)
+            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a(0), a(2))
+            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idAmenaza, idEstudio, idEmpresa, seleccion, idRiesgoInherente, idProteccionEmpresa) VALUES (@p0, @p0, @p1, 1, TRUE, @p2, @p3)", a(0), estudio, a(3), a(4))
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (@p0, @p0, @p1, @p2)", a(0), id, a(4))
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0, @p0)", a(0))
+            Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (@p0, @p1, '', 1, 1, 1)", a(0), a(5))
+            Bd.Ejecutar("INSERT INTO EstudioEscenarioAmenazaControl (idControl, idEstudioAmenazaEscenario, idFrecuenciaAplicacion) VALUES (@p0, @p0, 1)", a(0))
+        Next
+        For Each o In {({id, "Oficina Centro"}), ({id + 1, "Oficina Norte"})}
+            Bd.Ejecutar("INSERT INTO Oficina (idOficina, nombreOficina, idArea, idZona, creadaPorUsuario) VALUES (@p0, @p1, @p2, @p3, TRUE)", o(0), o(1), id + 1, id)
+        Next
+        For Each t In {({id, "Inspeccion"}), ({id + 1, "Observacion"})}
+            Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, descripcion, tipo, idEmpresa) VALUES (@p0, @p1, @p1, 'C', 1)", t(0), t(1))
+        Next
     End Sub
 
 End Class
