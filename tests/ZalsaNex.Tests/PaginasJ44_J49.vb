@@ -207,56 +207,55 @@ Public Class J47_PreparacionPruebasCumplimiento
 End Class
 
 ' J48 Audit stage 6: execute tests - checklists, non-compliance reasons, evaluation, test findings
+<Collection("Sitio")>
 Public Class J48_EjecucionPruebasCumplimiento
 
+    ' Two non-compliance reasons are entered; the site's checklist is answered control by control: "always"
+    ' is saved at once, "sometimes" asks for its reasons (saving none is refused). The answered site is
+    ' finished, a reason in use cannot be deleted, and the evaluation gives the site's threat 80 % with a
+    ' finding, which the test findings list offers to document.
     <Fact>
-    Public Sub LaListaRespondidaDaElPorcentajeDeCumplimientoYElHallazgoConLosMotivos()
+    Public Sub LaListaRespondidaConSusMotivosDaElCumplimientoYElHallazgoDelSitio()
         Dim sitio = EtapasFinales.NuevaPruebaCumplimiento(148000, "040406")
         Const estudio As Integer = 148001
-        Dim lista As New audDaoCheckList
-        Dim controles = lista.ControlCheckListPruebasCumplimiento(estudio, "040406", "", CStr(sitio)).Tables(0)
-        Assert.Equal({148001, 148002}, controles.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("idControl"))).ToArray())
-        Assert.All(controles.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(0, CInt(r("idRespuestaContestada"))))
-
-        ' ResponderCuestionario / AsignarMotivos: "S" (5) for the first control; the second, first "SAV", then "NS" (0)
-        Dim respuestas As New Com.Alvozo.LogicaNegocio.DsRespuestasCkeckListPruebas
-        For Each r In {({148001, 1}), ({148002, 3}), ({148002, 4})}
-            Dim fila = respuestas.TblRespuestasCheckListPruebas.NewTblRespuestasCheckListPruebasRow()
-            fila.idSitioSeleccionado = sitio : fila.idTecnicaAuditoriaControl = r(0) : fila.idRespuestaEmpresa = r(1) : fila.Comentario = ""
-            Assert.Equal(1, lista.GuardarRespuestasPruebasCumplimiento(fila))
+        Etapas5y6.NuevaAuditoria(estudio, "0404060106")
+        Dim motivos = Etapas5y6.Ruta("audEjecutarAuditoria/EjecutarAuditoriaE6/ListarMotivosIncumplimiento.aspx", estudio, "0404060201")
+        Dim b = New Navegador().Entrar().Abrir(motivos).SinFalla()
+        For Each motivo In {"Falta de personal", "Sin procedimiento escrito"}
+            b.Enviar(boton:="btnAgregarMotivo").SinFalla()
+            b.Enviar(New Dictionary(Of String, String) From {{"txtDescripcion", motivo}}, "btnGuardar").SinFalla()
         Next
-        controles = lista.ControlCheckListPruebasCumplimiento(estudio, "040406", "", CStr(sitio)).Tables(0)
-        Assert.Equal({1, 4}, controles.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("idRespuestaContestada"))).ToArray())
-        Dim motivos As New audDaoMotivosIncumplimiento
-        Dim idMotivo = motivos.AgregarMotivosdeincumplimientoporEstudioyEtapa(estudio, "040406", "Falta de personal")
-        Dim seleccion = New Com.Alvozo.LogicaNegocio.DsMotivosIncumplimientoPruebas().TblMotivosIncumplimiento.NewTblMotivosIncumplimientoRow()
-        seleccion.idMotivoIoNC = idMotivo : seleccion.idSitioSeleccionado = sitio : seleccion.idTecnicaAuditoriaControl = 148002
-        Assert.True(motivos.AgregarMotivosdeincumplimientoSeleccionados(seleccion) > 0)
-        Dim sitios As New DaoSitio
-        sitios.ActualizaEstadoSitio(sitio, "T")
+        Assert.Equal({"Falta de personal", "Sin procedimiento escrito"}, b.Filas("gvListaMotivosIncumplimiento").Skip(1).Select(Function(f) f(1)))
 
-        ' EvaluarResultadosCumplimientoEtapaSeis: the site's threat, its verified controls and their answers
-        Dim evaluacion As New audDaoEvaluacionCumplimiento
-        Assert.Equal(sitio, CInt(sitios.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(estudio, "040406").Tables(0).Rows(0)("idSitioSeleccionado")))
-        Dim amenaza = evaluacion.AmenazasporSitio(estudio, "040406", "", "", CStr(sitio)).Tables(0).Rows.Cast(Of DataRow)().Single()
-        Assert.Equal(148001, CInt(amenaza("idEstudioAmenaza")))
-        Dim verificados = evaluacion.ControlesporSitioyAmenazaVerificados(estudio, "040406", "", CStr(sitio), "148001").Tables(0)
-        Assert.Equal(2, verificados.Rows.Count)
-        Assert.Equal(5, CInt(verificados.Compute("sum(valorRespuesta)", "").ToString()))
-        Dim ev = New Com.Alvozo.LogicaNegocio.DsEvaluacionCumplimiento().TblEvaluacionCumplimiento.NewTblEvaluacionCumplimientoRow()
-        ev.idSitioSeleccionado = sitio : ev.idEstudioAmenaza = 148001 : ev.puntajeMaximoposible = 10 : ev.puntajeobtenido = 4
-        ev.porcentajeCumplimiento = 40 : ev.idRangoPorcentaje = 4 : ev.idEtapa = "040406"
-        Assert.Equal(1, evaluacion.GuardarEvaluacion(ev))
-        ev.puntajeobtenido = 5 : ev.porcentajeCumplimiento = 50 : ev.idRangoPorcentaje = 3
-        Assert.Equal(1, evaluacion.GuardarEvaluacion(ev))
-        Assert.Equal(50D, CDec(Bd.Valor("SELECT SUM(porcentajeCumplimiento) FROM EvaluacionCumplimientoporAmenazaySitio WHERE idSitioSeleccionado = @p0", sitio)))
-        Dim causas = evaluacion.MotivosconIdyNombreporSitioyAmenaza(estudio, "040406", CStr(sitio), "148001").Tables(0)
-        Assert.Equal("Falta de personal", CStr(causas.Rows.Cast(Of DataRow)().Single()("Motivo")))
+        Dim lista = Etapas5y6.Ruta("ResponderCuestionario.aspx", estudio, "0404060201")
+        b.Abrir(lista).SinFalla()
+        Assert.Equal({"148001", "148002"}, b.Filas("gvControlesRespuesta").Skip(1).Select(Function(f) f(0)))
+        Assert.Contains("148001-Cartera", b.Opciones("drpSitio").Single().Item2)
+        b.Enviar(New Dictionary(Of String, String) From {{"gvControlesRespuesta$ctl02$drpRespuesta", "1"}}, objetivo:="gvControlesRespuesta$ctl02$drpRespuesta").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"gvControlesRespuesta$ctl03$drpRespuesta", "3"}}, objetivo:="gvControlesRespuesta$ctl03$drpRespuesta").SinFalla()
+        Assert.Contains("AsignarMotivos.aspx", b.Url.ToString())
+        b.Enviar(boton:="btnAgregar").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblNoMotivosseleccionados"))
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaMotivos$ctl02$chkSeleccionMotivo", "on"}}, "btnAgregar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
 
-        Dim hallazgos As New audDaoHallazgos
-        Assert.Equal(1, hallazgos.GuardarHallazgoPruebas(148001, estudio, sitio, "Cumplimiento 50%", "PC", "040406", vbCrLf & "1) Falta de personal", 1))
-        Dim hallazgo = hallazgos.ConsultarHallazgosporSitioyAmenaza(sitio, estudio, "040406", "148001").Tables(0).Rows.Cast(Of DataRow)().Single()
-        Assert.Equal("Cumplimiento 50%", CStr(hallazgo("descripcionHallazgo")))
+        b.Abrir(lista).SinFalla()
+        Assert.Equal({"1", "3"}, {"02", "03"}.Select(Function(n) b.Campos()("ctl00$ContenidoPrincipal$gvControlesRespuesta$ctl" & n & "$drpRespuesta")))
+        Assert.Equal("T", CStr(Bd.Valor("SELECT EstadoRespondidoCheck FROM SitioCheckList WHERE idSitioSeleccionado = @p0", sitio)))
+        b.Abrir(motivos).Pulsar("lnkEliminar", "", 0).SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblNoquitaMotivo"))
+        Assert.Equal(2, b.Filas("gvListaMotivosIncumplimiento").Count - 1)
+
+        b.Abrir(Etapas5y6.Ruta("EvaluarResultadosCumplimientoEtapaSeis.aspx", estudio, "0404060202")).SinFalla()
+        Assert.Equal({"10", "8", "80,00"}, b.Filas("gvResultadosEvaluacion")(1).Take(3))
+        Assert.Contains("Fraude interno", Etapas5y6.Mensaje(b, "lblDescribeHallazgo"))
+        b.Abrir(Etapas5y6.Ruta("ListarHallazgosdePruebas.aspx", estudio, "0404060203")).SinFalla()
+        Dim hallazgo = b.Filas("gvListaHallazgosPruebas").Skip(1).Single()
+        Assert.Equal("148001", hallazgo(2))
+        b.Pulsar("lnkResponder").SinFalla()
+        Assert.Contains("EjecutarAuditoriaE5/DocumentarHallazgos.aspx", b.Url.ToString())
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        Assert.Equal("1) Falta de personal", b.Campos()("ctl00$ContenidoPrincipal$txtCausasHallazgo").Trim())
     End Sub
 
 End Class
