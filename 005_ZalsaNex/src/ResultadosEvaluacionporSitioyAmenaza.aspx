@@ -1,56 +1,56 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.ResultadosEvaluacionporSitioyAmenaza" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblSitiosSinOpinion" runat="server" Text="Sitios sin opinion" />
-<asp:Label ID="lblSitioSeleccionado" runat="server" Text="Sitio seleccionado" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblSitiosSinOpinion" runat="server" Visible="false" />
+<asp:Label ID="lblSitioSeleccionado" runat="server" Visible="false" />
 <asp:Label ID="lblEmpresa" runat="server" Text="<%$ Resources:Idioma, lblEmpresa %>" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
-<asp:Label ID="lblVerSAPE" runat="server" Text="Ver SAPE" />
-<asp:Label ID="lblSeleccionUnSitio" runat="server" Text="Seleccion un sitio" />
+<asp:Label ID="lblNombreEstudio" runat="server" />
+<asp:Label ID="lblVerSAPE" runat="server" Text="Resultados de la evaluación por sitio y amenaza" />
+<asp:Label ID="lblSeleccionUnSitio" runat="server" Text="<%$ Resources:Idioma, SitioPrueba %>" />
 <asp:DropDownList ID="drpSitioSeleccionado" runat="server" AutoPostBack="true" />
-<asp:Label ID="lblopinionAuditor" runat="server" Text="Opinion auditor" />
-<asp:Label ID="lblExito" runat="server" Text="<%$ Resources:Idioma, lblExito %>" />
-<asp:TextBox ID="txtopinionAuditor" runat="server" />
+<asp:Label ID="lblopinionAuditor" runat="server" Text="Opinión del auditor" />
+<asp:Label ID="lblExito" runat="server" Visible="false" />
+<asp:TextBox ID="txtopinionAuditor" runat="server" TextMode="MultiLine" />
 <asp:RequiredFieldValidator ID="rfvtxtopinionAuditor" runat="server" ControlToValidate="txtopinionAuditor" ErrorMessage="*" Display="Dynamic" />
-<asp:Label ID="lblDescripcionObligatoria" runat="server" Text="Descripcion obligatoria" />
-<asp:Button ID="btnguardar" runat="server" Text="Guardar" />
-<asp:Menu ID="MenuPestanas" runat="server" Orientation="Horizontal"><Items><asp:MenuItem Text="Resultadospor amenaza" Value="0" /><asp:MenuItem Text="Motivos incumplimiento" Value="1" /></Items></asp:Menu>
+<asp:Label ID="lblDescripcionObligatoria" runat="server" Visible="false" />
+<asp:Button ID="btnguardar" runat="server" Text="<%$ Resources:Idioma, btnGuardar %>" />
+<asp:Menu ID="MenuPestanas" runat="server" Orientation="Horizontal"><Items><asp:MenuItem Text="Resultados por amenaza" Value="0" /><asp:MenuItem Text="Motivos de incumplimiento" Value="1" /></Items></asp:Menu>
 <asp:MultiView ID="mvResultadoEvaluacionporSitioAmenaza" runat="server" ActiveViewIndex="0">
 <asp:View ID="vwResultadosporAmenaza" runat="server">
-<asp:Label ID="lblResumencumplimiento" runat="server" Text="Resumencumplimiento" />
-<asp:GridView ID="gvListaAmenaza" runat="server" AutoGenerateColumns="true">
+<asp:Label ID="lblResumencumplimiento" runat="server" Text="Resumen del cumplimiento" />
+<asp:GridView ID="gvListaAmenaza" runat="server" AutoGenerateColumns="false" ShowFooter="true">
 <Columns>
-<asp:TemplateField><ItemTemplate><asp:Label ID="lblColorPE" runat="server" /><asp:Label ID="lblColorRR" runat="server" /></ItemTemplate></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
+<asp:TemplateField HeaderText="Id"><ItemTemplate><%# Eval("idAmenaza") %><asp:Label ID="lblColorPE" runat="server" Visible="false" Text='<%# Eval("ColorProteccion") %>' /><asp:Label ID="lblColorRR" runat="server" Visible="false" Text='<%# Eval("ColorRiesgoResidual") %>' /></ItemTemplate></asp:TemplateField>
+<asp:BoundField DataField="descripcionAmenaza" HeaderText="<%$ Resources:Idioma, lblAmenaza %>" />
+<asp:BoundField DataField="ValorProteccion" HeaderText="Valor PE etapa 5" />
+<asp:BoundField DataField="PEEtapa5" HeaderText="PE etapa 5" />
+<asp:BoundField DataField="puntajeMaximoposible" HeaderText="Puntaje máximo" />
+<asp:BoundField DataField="porcentajecumplimiento" HeaderText="% cumplimiento" />
+<asp:BoundField DataField="idProteccionExistente" HeaderText="Valor PE" />
+<asp:BoundField DataField="descripcionProteccionexistente" HeaderText="Protección existente" />
+<asp:BoundField DataField="Hallazgo" HeaderText="<%$ Resources:Idioma, lblHallazgo %>" />
+<asp:BoundField DataField="idRiesgoResidual" HeaderText="Valor RR" />
+<asp:BoundField DataField="descripcionRiesgoResidual" HeaderText="Riesgo residual" />
 </Columns>
 </asp:GridView>
 <telerik:ReportViewer ID="rvAmenazasCumplimiento" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.ReporteGraficaAmenazasCumplimiento, ComAlvozoReportes" />
-<asp:Button ID="btnReporteResultadosAmenazasySitio" runat="server" Text="Reporte resultados amenazasy sitio" />
+<asp:Button ID="btnReporteResultadosAmenazasySitio" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" CausesValidation="false" />
 </asp:View>
 <asp:View ID="vwMotivosIncumplimiento" runat="server">
 <asp:Label ID="lblMotivosIncumplimiento" runat="server" Text="<%$ Resources:Idioma, lblMotivosIncumplimiento %>" />
-<asp:GridView ID="gvMotivos" runat="server" AutoGenerateColumns="true">
+<asp:GridView ID="gvMotivos" runat="server" AutoGenerateColumns="false" ShowFooter="true">
 <Columns>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
+<asp:BoundField DataField="idMotivoIoNC" HeaderText="Id" />
+<asp:BoundField DataField="Motivo" HeaderText="Motivo" />
+<asp:BoundField DataField="numeroveces" HeaderText="Veces" />
+<asp:BoundField DataField="porcentaje" HeaderText="%" />
 </Columns>
 </asp:GridView>
 <telerik:ReportViewer ID="rvMotivos" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.ReporteGraficaMotivosSitioyAmenaza, ComAlvozoReportes" />
-<asp:Button ID="btnreporteEstadisticaMotivos" runat="server" Text="Reporte estadistica motivos" />
+<asp:Button ID="btnreporteEstadisticaMotivos" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" CausesValidation="false" />
 </asp:View>
 </asp:MultiView>
 </asp:Content>
