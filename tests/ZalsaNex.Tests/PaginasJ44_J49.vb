@@ -261,21 +261,24 @@ Public Class J48_EjecucionPruebasCumplimiento
 End Class
 
 ' J49 Audit stage 6: results by site/threat, by area/site, consolidated by area, comparisons, compliance reports
+<Collection("Sitio")>
 Public Class J49_ResultadosPruebasCumplimiento
 
+    ' The results by site and threat list the finished sites; each shows its threat's compliance with the
+    ' protection and residual risk it gives, and takes the auditor's opinion, which finishes the site. The
+    ' detailed report's site list refuses to print with no site chosen.
     <Fact>
-    Public Sub ElResumenPorSitioYAmenazaMuestraElRangoDeCadaSitioTerminado()
+    Public Sub CadaSitioTerminadoMuestraSuCumplimientoYGuardaLaOpinionDelAuditor()
         Dim sitioA = EtapasFinales.NuevaPruebaCumplimiento(149000, "040406")
         Const estudio As Integer = 149001
-        ' two more sites of the same area; the third never finished its checklist
+        Etapas5y6.NuevaAuditoria(estudio, "0404060203")
+        Bd.Ejecutar("DELETE FROM OpinionPruebas WHERE idEstudio = @p0", estudio)
+        ' a second finished site of the area and a third that never finished its checklist
         For Each s In {149002, 149003}
             Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa) VALUES (@p0, 149001, @p1, 149001, '040406')", s, estudio)
-            Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio) VALUES (@p0, @p0)", s)
+            Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio, EstadoRespondidoCheck) VALUES (@p0, @p0, @p1)", s, If(s = 149002, "T", "E"))
         Next
-        Dim sitios As New DaoSitio
-        sitios.ActualizaEstadoSitio(149001, "T")
-        sitios.ActualizaEstadoSitio(149002, "T")
-        sitios.ActualizaEstadoSitio(149003, "E")
+        Bd.Ejecutar("UPDATE SitioCheckList SET EstadoRespondidoCheck = 'T' WHERE idSitioSeleccionado = @p0", sitioA)
         Dim evaluacion As New audDaoEvaluacionCumplimiento
         For Each e In {({149001, 30, 4}), ({149002, 90, 1}), ({149003, 10, 5})}
             Dim ev = New Com.Alvozo.LogicaNegocio.DsEvaluacionCumplimiento().TblEvaluacionCumplimiento.NewTblEvaluacionCumplimientoRow()
@@ -284,16 +287,25 @@ Public Class J49_ResultadosPruebasCumplimiento
             evaluacion.GuardarEvaluacion(ev)
         Next
 
-        Dim reporte As New Com.Alvozo.Reportes.ReporteResultadosEvaluacionporSitioyAmenaza()
-        reporte.IdEmpresa = 1 : reporte.IdEstudio = estudio : reporte.IdEtapa = "040406" : reporte.NivelInforme = "SA"
-        Dim filas = EtapasFinales.Filas(EtapasFinales.Renderizar(reporte)).ToDictionary(Function(f) CInt(f("idSitioSeleccionado")))
-        Assert.Equal({149001, 149002}, filas.Keys.OrderBy(Function(k) k).ToArray())
-        Assert.Equal("149001-Cartera", filas(149001)("nombresitio"))
-        Assert.Equal("21 - 40 %", filas(149001)("DescripcionRangoPorcentajeCumplimiento"))
-        Assert.Equal("4-Deficiente", filas(149001)("descripcionProteccionexistente"))
-        Assert.Equal("verde", filas(149002)("ColorProteccion"))
-        Assert.Equal(90D, CDec(filas(149002)("porcentajecumplimiento")))
-        Assert.Equal("149001 - Fraude interno", filas(149002)("descripcionLista"))
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("ResultadosEvaluacionporSitioyAmenaza.aspx", estudio, "0404060204")).SinFalla()
+        Assert.Equal({"149001", "149002"}, b.Opciones("drpSitioSeleccionado").Select(Function(o) o.Item1))
+        Dim terminado = b.Opciones("drpSitioSeleccionado")(0).Item2.Substring("149001-Cartera - ".Length)
+        Dim fila = b.Filas("gvListaAmenaza")(1)
+        Assert.Equal({"149001", "Fraude interno", "30", "4-Deficiente"}, {fila(0), fila(1), fila(5).Split(","c)(0), fila(7)})
+        b.Enviar(New Dictionary(Of String, String) From {{"txtopinionAuditor", "Controles de cartera deficientes"}}, "btnguardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(New Dictionary(Of String, String) From {{"drpSitioSeleccionado", "149002"}}, objetivo:="drpSitioSeleccionado").SinFalla()
+        fila = b.Filas("gvListaAmenaza")(1)
+        Assert.Equal({"90", "1-Excelente"}, {fila(5).Split(","c)(0), fila(7)})
+        Assert.Equal("", b.Campos()("ctl00$ContenidoPrincipal$txtopinionAuditor"))
+        b.Enviar(New Dictionary(Of String, String) From {{"txtopinionAuditor", "Cumple"}}, "btnguardar").SinFalla()
+        Assert.All(b.Opciones("drpSitioSeleccionado"), Sub(o) Assert.NotEqual(terminado, o.Item2.Substring(o.Item2.LastIndexOf(" - ") + 3)))
+        Assert.Equal("Controles de cartera deficientes", CStr(Bd.Valor("SELECT opinion FROM OpinionPruebas WHERE idEstudio = @p0 AND idSitioSeleccionado = 149001", estudio)).Trim())
+
+        b.Abrir(Etapas5y6.Ruta("ListaSitiosInFormeE6porSitioAmenazaDetallado.aspx", estudio, "040406020502")).SinFalla()
+        Assert.Equal({"149001", "149002"}, b.Filas("gvAreasYOficinasPruebas").Skip(1).Select(Function(f) f(1)).OrderBy(Function(s) s))
+        b.Enviar(boton:="btnReporte").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblNoSitiosSel"))
     End Sub
 
 End Class
