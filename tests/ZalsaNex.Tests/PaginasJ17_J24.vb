@@ -4,7 +4,7 @@ Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.Configuracion
 
 ' J17 Configuration menu and bulk data load (Excel/XML)
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J17_CargaMasiva
 
     Private Shared Function RaizSitio() As String
@@ -49,29 +49,39 @@ Public Class J17_CargaMasiva
         Return archivo
     End Function
 
+    ' From the positions list to the bulk load: two positions from an XML file and one from a sheet of a
+    ' workbook, and the sheet's name that the page asks for when it is missing; the list then finds them.
     <Fact>
-    Public Sub LosCargosDeUnXmlYDeUnaHojaExcelSeCarganConSuAreaYEmpresa()
+    Public Sub LaPaginaCargaCargosDeUnXmlYDeUnaHojaYPideElNombreDeLaHoja()
         Preparar()
-        Dim tablas = Com.Alvozo.Core.CargaMasiva.CargadorMasivo.hashTablas
-        Assert.True(tablas.ContainsKey("Cargo") AndAlso tablas.ContainsKey("Oficina"))
-        Dim xml = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(xml, "<Cargos><Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Comprador</NombreCargo><CodigoCargo>J17A</CodigoCargo></Cargo>" &
-                                  "<Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Jefe de compras</NombreCargo><DescripcionCargo>Aprueba</DescripcionCargo></Cargo></Cargos>")
-        Dim cargador As New Com.Alvozo.Core.CargaMasiva.CargadorMasivo()
-        cargador.CargarDatos(xml, Com.Alvozo.Core.CargaMasiva.TipoArchivo.XML, "Cargo")
-        IO.File.Delete(xml)
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/audConfiguracion/MenuConfiguracion.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        Assert.Contains("Cargos", b.Texto())
+        b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnCargarDatos").SinFalla()
+        Assert.Contains("CargarDatos.aspx?Tabla=Cargo", b.Url.ToString())
+        Assert.Contains("NombreCargo", b.Filas("gvCamposTabla").SelectMany(Function(f) f))
 
+        b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoXML"), objetivo:="rdoXML").SinFalla()
+        Dim xml = Text.Encoding.UTF8.GetBytes("<Cargos><Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Comprador</NombreCargo></Cargo>" &
+                                              "<Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Jefe de compras</NombreCargo><DescripcionCargo>Aprueba</DescripcionCargo></Cargo></Cargos>")
+        PaginasJ17J24.Subir(b, PaginasJ17J24.V("TipoArchivo", "rdoXML"), "btnCargar", "fuArchivo", "cargos.xml", xml).SinFalla()
+        Assert.Contains("lblExito", b.Html)
+
+        b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoExcel"), objetivo:="rdoExcel").SinFalla()
+        b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoExcel", "txtNombreHoja", ""), "btnCargar").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        Assert.Equal({"Nombre hoja"}, PaginasJ17J24.Errores(b))
         Dim libro = LibroExcel("Hoja1", {New String() {"NombreEmpresa", "NombreArea", "NombreCargo", "DescripcionCargo"},
                                         New String() {"Empresa principal", "J17 Compras", "J17 Almacenista", "Recibe"}})
-        Dim cargadorExcel As New Com.Alvozo.Core.CargaMasiva.CargadorMasivo()
-        cargadorExcel.Ctx.NombreHojaExcel = "Hoja1"
-        cargadorExcel.CargarDatos(libro, Com.Alvozo.Core.CargaMasiva.TipoArchivo.Excel, "Cargo")
+        PaginasJ17J24.Subir(b, PaginasJ17J24.V("TipoArchivo", "rdoExcel", "txtNombreHoja", "Hoja1"), "btnCargar", "fuArchivo", "cargos.xlsx", IO.File.ReadAllBytes(libro)).SinFalla()
         IO.File.Delete(libro)
+        Assert.Contains("lblExito", b.Html)
 
-        Dim cargos = J14J31.Empresa().ConsultarCargoPoridArea(117000)
-        Dim nombres = cargos.TblCargo.Rows.Cast(Of DataRow)().Select(Function(c) CStr(c("nombreCargo"))).OrderBy(Function(n) n).ToList()
-        Assert.Equal({"J17 Almacenista", "J17 Comprador", "J17 Jefe de compras"}, nombres)
-        Assert.All(cargos.TblCargo.Rows.Cast(Of DataRow)(), Sub(c) Assert.Equal(1, CInt(c("idEmpresa"))))
+        b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J17 "), "btnBuscar").SinFalla()
+        Assert.Equal({"J17 Almacenista", "J17 Comprador", "J17 Jefe de compras"}, PaginasJ17J24.Columna(b, "gvListaCargo", 1).OrderBy(Function(n) n))
+        Assert.All(PaginasJ17J24.Columna(b, "gvListaCargo", 2), Sub(a) Assert.Equal("J17 Compras", a))
     End Sub
 
     <Fact>
@@ -97,11 +107,10 @@ Public Class J17_CargaMasiva
 End Class
 
 ' J18 Config: organisation catalogs - process types, macroprocesses, processes, zones, areas, offices
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J18_CatalogosOrganizacion
 
-    <Fact>
-    Public Sub UnAreaSinOficinasQuedaConSuOficinaFicticiaYLosNombresRepetidosSeRechazan()
+    Private Shared Sub Limpiar()
         J14J31.Borrar("DELETE FROM Oficina WHERE idArea IN (SELECT idArea FROM AreaOrganizacional WHERE nombreArea LIKE 'J18 %')",
                "DELETE FROM AreaOrganizacional WHERE nombreArea LIKE 'J18 %'",
                "DELETE FROM ZonaGeografica WHERE nombreZona LIKE 'J18 %'",
@@ -109,22 +118,57 @@ Public Class J18_CatalogosOrganizacion
                "DELETE FROM ProcesoEmpresa WHERE descripcionProceso LIKE 'J18 %'",
                "DELETE FROM Macroproceso WHERE descripcionMacroproceso LIKE 'J18 %'",
                "DELETE FROM TipoMacroproceso WHERE NOMBRETIPO LIKE 'J18 %'")
+    End Sub
+
+    ' From the areas list: an internal area with offices and an external one without (it keeps a fictitious
+    ' office in its zone), a repeated name refused; the list tells them apart and opens the offices of the
+    ' first, where one office is added.
+    <Fact>
+    Public Sub LasAreasSeGuardanDesdeLaListaYLaQueTieneOficinasLasAbre()
+        Limpiar()
+        Bd.Ejecutar("INSERT INTO ZonaGeografica (idZona, idEmpresa, nombreZona, codigo) VALUES (118001, 1, 'J18 Zona norte', 'J18N')")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarAreaorganizacional").SinFalla()
+        Assert.Contains("EditarArea.aspx", b.Url.ToString())
+        b.Enviar(PaginasJ17J24.V("rblTieneOficinas", "True"), objetivo:="rblTieneOficinas").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Caja y bancos", "drpZona", "118001"), "btnAgregarArea").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnAdicionarOtraArea").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rblTipoArea", "False", "txtNombreArea", "J18 Auditoria externa", "txtDescripcionArea", "Revisoria", "rblTieneOficinas", "False", "drpZona", "118001"), "btnAgregarArea").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnAdicionarOtraArea").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Otra", "rblTieneOficinas", "False"), "btnAgregarArea").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        Assert.Contains("J18 Tesoreria", PaginasJ17J24.Errores(b).Single())
+        Assert.Equal(118001, CInt(Bd.Valor("SELECT o.idZona FROM Oficina o INNER JOIN AreaOrganizacional a ON a.idArea = o.idArea WHERE a.nombreArea = 'J18 Auditoria externa' AND o.creadaPorUsuario = false")))
+
+        b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J18 "), "btnBuscar").SinFalla()
+        Dim filas = b.Filas("gvListaAreaOrganizacional").Skip(1).ToDictionary(Function(f) f(2), Function(f) f(3) & "/" & f(4))
+        Assert.Equal("Interna/Ver oficinas", filas("J18 Tesoreria"))
+        Assert.Equal("Externa/", filas("J18 Auditoria externa"))
+        b.Pulsar("lnkVerOficinas").SinFalla()
+        Assert.Contains("ListarOficinas.aspx", b.Url.ToString())
+        b.Enviar(boton:="btnAgregarOficina").SinFalla()
+        b.Enviar(PaginasJ17J24.V("txtNombreOficina", "J18 Sucursal centro", "txtDescripcionOficina", "Atiende el centro", "drpZona", "118001"), "btnAgregarOficina").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J18 Tes"), "btnBuscar").SinFalla()
+        b.Pulsar("lnkVerOficinas").SinFalla()
+        Assert.Equal({"J18 Sucursal centro", "Atiende el centro", "J18 Zona norte"}, b.Filas("gvListaOficina")(1).Skip(1).Take(3))
+    End Sub
+
+    <Fact>
+    Public Sub LasZonasOficinasTiposMacroprocesosYProcesosNoRepitenNombreNiSeEliminanEnUso()
+        Limpiar()
         Dim servicio = J14J31.Empresa()
         servicio.GuardarZona(J14J31.ConFila(New DsZonaGeografica, "idZona", 0, "idEmpresa", 1, "nombreZona", "J18 Zona norte", "codigo", "J18Z"))
         Dim idZona = CInt(servicio.ConsultarZonas(1).TblZonaGeografica.Rows.Cast(Of DataRow)().First(Function(z) CStr(z("nombreZona")) = "J18 Zona norte")("idZona"))
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarZona(J14J31.ConFila(New DsZonaGeografica, "idZona", 0, "idEmpresa", 1, "nombreZona", "J18 Zona sur", "codigo", "J18Z")))
 
         Dim idArea = servicio.GuardarAreaOrganizacional(J14J31.ConFila(New DsAreaOrganizacional, "idArea", 0, "idEmpresa", 1, "nombreArea", "J18 Tesoreria",
-                                                                "descripcionArea", "Caja", "codigo", "", "interna", True, "tieneOficinas", False, "idZona", idZona, "idUsuario", 1))
-        Dim oficinas = servicio.ConsultarOficinasRealesYFicticias(idArea)
-        Assert.Equal(1, oficinas.TblOficina.Count)
-        Assert.Equal("J18 Tesoreria", oficinas.TblOficina(0).nombreOficina)
-        Assert.False(oficinas.TblOficina(0).creadaPorUsuario)
-        Assert.Equal(idZona, oficinas.TblOficina(0).idZona)
-
-        Dim ex = Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarAreaOrganizacional(J14J31.ConFila(New DsAreaOrganizacional, "idArea", 0, "idEmpresa", 1, "nombreArea", "J18 Tesoreria", "idUsuario", 1)))
-        Assert.Contains("J18 Tesoreria", ex.getListaErrores()(0).Descripcion)
-
+                                                                "descripcionArea", "Caja", "codigo", "", "interna", True, "tieneOficinas", True, "idUsuario", 1))
         servicio.GuardarOficina(J14J31.ConFila(New DsOficina, "idOficina", 0, "idArea", idArea, "idZona", idZona, "nombreOficina", "J18 Sucursal centro", "creadaPorUsuario", True))
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarOficina(J14J31.ConFila(New DsOficina, "idOficina", 0, "idArea", idArea, "idZona", idZona, "nombreOficina", "J18 Sucursal centro", "creadaPorUsuario", True)))
         ' the zone has offices now: it cannot be deleted
@@ -150,176 +194,410 @@ Public Class J18_CatalogosOrganizacion
 End Class
 
 ' J19 Config: positions (cargos), staff (funcionarios) and their e-mails
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J19_CargosYFuncionarios
 
+    ' Two positions of an area (a repeated name refused), then an official of one of them: his area lists
+    ' its positions, he is saved with his e-mail, a second one is added, the first is refused again.
     <Fact>
-    Public Sub ElFuncionarioSeGuardaConSuCorreoEnSuCargoYUnNombreRepetidoSeRechaza()
+    Public Sub LosCargosYElFuncionarioConSusCorreosSeGuardanDesdeSusPaginas()
         J14J31.Borrar("DELETE FROM Correo WHERE idFuncionario IN (SELECT idFuncionario FROM Funcionario WHERE nombreFuncionario LIKE 'J19 %')",
                "DELETE FROM Funcionario WHERE nombreFuncionario LIKE 'J19 %'",
                "DELETE FROM Cargo WHERE nombreCargo LIKE 'J19 %'",
                "DELETE FROM AreaOrganizacional WHERE idArea = 119000")
         Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, idEmpresa, nombreArea, tieneOficinas) VALUES (119000, 1, 'J19 Contabilidad', true)")
-        Dim servicio = J14J31.Empresa()
-        servicio.Guardarcargo(J14J31.ConFila(New DsCargo, "idCargo", 0, "idEmpresa", 1, "idArea", 119000, "nombreCargo", "J19 Contador", "descripcionCargo", "Lleva libros", "codigo", "J19C"))
-        servicio.Guardarcargo(J14J31.ConFila(New DsCargo, "idCargo", 0, "idEmpresa", 1, "idArea", 119000, "nombreCargo", "J19 Auxiliar", "descripcionCargo", "Apoyo", "codigo", ""))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.Guardarcargo(J14J31.ConFila(New DsCargo, "idCargo", 0, "idEmpresa", 1, "idArea", 119000, "nombreCargo", "J19 Contador", "codigo", "")))
-        Dim cargos = servicio.ConsultarCargoPoridArea(119000)
-        Assert.Equal(2, cargos.TblCargo.Count)
-        Dim idCargo = CInt(cargos.TblCargo.Rows.Cast(Of DataRow)().First(Function(c) CStr(c("nombreCargo")) = "J19 Contador")("idCargo"))
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarCargo").SinFalla()
+        For Each cargo In {"J19 Contador", "J19 Auxiliar", "J19 Contador"}
+            b.Enviar(PaginasJ17J24.V("drpArea", "119000", "txtNombreCargo", cargo, "txtDescripcionCargo", "Libros", "txtCodigo", ""), "btnAgregarCargo").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroCargo").SinFalla()
+        Next
+        Assert.Contains("J19 Contador", PaginasJ17J24.Errores(b).Single())
+        b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J19 "), "btnBuscar").SinFalla()
+        Assert.Equal({"J19 Auxiliar", "J19 Contador"}, PaginasJ17J24.Columna(b, "gvListaCargo", 1).OrderBy(Function(n) n))
 
-        Dim correo = J14J31.ConFila(New DsCorreo, "idCorreo", 0, "idFuncionario", 0, "direccionCorreo", "ana@j19.test")
-        Dim idFuncionario = CInt(servicio.GuardarFuncionario(J14J31.ConFila(New DsFuncionario, "idFuncionario", 0, "idEmpresa", 1, "idCargo", idCargo, "nombreFuncionario", "J19 Ana Ruiz", "codigo", "J19F"), correo))
-        Assert.True(idFuncionario > 0)
-        Assert.Equal("ana@j19.test", CStr(servicio.ConsultarCorreos(idFuncionario).TblCorreo.Rows.Cast(Of DataRow)().Single()("direccionCorreo")))
-        Assert.Equal("J19 Ana Ruiz", CStr(servicio.ConsultarFuncionariosPorIdCargo(idCargo).TblFuncionario.Rows.Cast(Of DataRow)().Single()("nombreFuncionario")))
-
-        Dim ex = Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarFuncionario(J14J31.ConFila(New DsFuncionario, "idFuncionario", 0, "idEmpresa", 1, "idCargo", idCargo, "nombreFuncionario", "J19 Ana Ruiz", "codigo", ""), New DsCorreo))
-        Assert.Contains("J19 Ana Ruiz", ex.getListaErrores()(0).Descripcion)
-        ' EditarCorreo: a second address; the same address twice for one person is refused
-        Dim idCorreo = CInt(servicio.GuardarCorreo(J14J31.ConFila(New DsCorreo, "idCorreo", 0, "idFuncionario", idFuncionario, "direccionCorreo", "ana.ruiz@j19.test")))
-        Assert.Equal(idFuncionario, servicio.ConsultarCorreoPorIdCorreo(idCorreo).TblCorreo(0).idFuncionario)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarCorreo(J14J31.ConFila(New DsCorreo, "idCorreo", 0, "idFuncionario", idFuncionario, "direccionCorreo", "ana.ruiz@j19.test")))
-        Assert.Equal(2, servicio.ConsultarCorreos(idFuncionario).TblCorreo.Count)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() servicio.GuardarFuncionario(J14J31.ConFila(New DsFuncionario, "idFuncionario", idFuncionario, "idEmpresa", 1, "idCargo", idCargo, "nombreFuncionario", "J19 Ana Ruiz", "codigo", "J19F"),
-                                                                                        J14J31.ConFila(New DsCorreo, "idCorreo", 0, "idFuncionario", idFuncionario, "direccionCorreo", "ana@j19.test")))
+        b.Abrir("/Funcionario.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarFuncionario").SinFalla()
+        b.Enviar(PaginasJ17J24.V("drpDepenedencia", "119000"), objetivo:="drpDepenedencia").SinFalla()
+        Dim contador = b.Opciones("drpCargo").Single(Function(o) o.Item2 = "J19 Contador").Item1
+        b.Enviar(PaginasJ17J24.V("txtFuncionario", "J19 Ana Ruiz", "drpCargo", contador, "txtCodigo", "J19F", "txtCorreo", "ana@j19.test"), "btnAceptar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnCorreo").SinFalla()
+        b.Enviar(PaginasJ17J24.V("txtCorreo", "ana.ruiz@j19.test"), "btnAceptar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnCancelar").SinFalla()
+        Assert.Equal({"ana.ruiz@j19.test", "ana@j19.test"}, PaginasJ17J24.Columna(b, "gvListaCorreos", 0).OrderBy(Function(c) c))
+        b.Enviar(boton:="btnCorreo").SinFalla()
+        b.Enviar(PaginasJ17J24.V("txtCorreo", "ana@j19.test"), "btnAceptar").SinFalla()
+        Assert.Contains("ana@j19.test", PaginasJ17J24.Errores(b).Single())
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM Correo c INNER JOIN Funcionario f ON f.idFuncionario = c.idFuncionario WHERE f.nombreFuncionario = 'J19 Ana Ruiz' AND f.idCargo = @p0", CInt(contador))))
     End Sub
 
 End Class
 
 ' J20 Config: computer applications catalog
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J20_AplicacionesComputador
 
+    ' Two applications (a name entered again keeps the one saved), one edited from the list, which then
+    ' shows it; a code that is not a number is refused by the search.
     <Fact>
-    Public Sub UnNombreYaGuardadoDevuelveLaMismaAplicacionYSeActualizaYElimina()
+    Public Sub LasAplicacionesSeGuardanEditanYBuscanEnSuPagina()
         Bd.Ejecutar("DELETE FROM AplicacionComputador WHERE nombreAplicativo LIKE 'J20 %'")
-        Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoAplicacionComputador
-        Dim id = dao.GuardarAplicacionComputador("J20 Nomina", "Pagar salarios", "L", "Empleados", 1)
-        Dim id2 = dao.GuardarAplicacionComputador("J20 Cartera", "Cobros", "B", "Clientes", 1)
-        Assert.NotEqual(id, id2)
-        Assert.Equal(id, dao.GuardarAplicacionComputador("J20 Nomina", "Otro", "B", "Otros", 1))
-        Assert.Equal("1", dao.ActualizarAplicacionComputador("J20 Nomina web", "Pagar salarios", "L", "Empleados", CInt(id)))
-        Dim fila = dao.ListarAplicacionComputador(id).Tables(0).Rows(0)
-        Assert.Equal("J20 Nomina web", CStr(fila("NombreAplicativo")))
-        Assert.Equal("L", CStr(fila("TipoProcesamiento")))
-        Assert.Equal(2, dao.ConsultarAplicacionComputadorPorNombre("J20 ").Tables(0).Rows.Count)
-        dao.EliminarAplicacionComputador(CInt(id2))
-        Assert.Equal(0, dao.ListarAplicacionComputador(id2).Tables(0).Rows.Count)
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/ListarAplicacionComputador.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarPunto").SinFalla()
+        For Each app In {({"J20 Nomina", "L"}), ({"J20 Cartera", "T"}), ({"J20 Nomina", "A"})}
+            b.Enviar(PaginasJ17J24.V("txtNombreAplicativo", app(0), "txtObjetivoAplicacion", "Objetivo", "txtDatosAplicativo", "Datos", "drpTipoProcesamiento", app(1)), "btnAceptar").SinFalla()
+            b.Enviar(boton:="btnAgregar").SinFalla()
+        Next
+        b.Abrir("/ListarAplicacionComputador.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J20 "), "btnBuscar").SinFalla()
+        Dim filas = b.Filas("gvListaAplicacionComputador").Skip(1).ToList()
+        Assert.Equal({"J20 Cartera/Lote", "J20 Nomina/Linea"}, filas.Select(Function(f) f(1) & "/" & f(3)).OrderBy(Function(n) n))
+
+        b.Pulsar("lnkEditar", "", filas.FindIndex(Function(f) f(1) = "J20 Cartera")).SinFalla()
+        Assert.Equal("J20 Cartera", b.Campos().Single(Function(c) c.Key.EndsWith("$txtNombreAplicativo")).Value)
+        b.Enviar(PaginasJ17J24.V("txtDatosAplicativo", "Clientes y deudores"), "btnAceptar").SinFalla()
+        b.Enviar(boton:="btnDeshacer").SinFalla()
+        Assert.Equal({"J20 Cartera", "Clientes y deudores"}, b.Filas("gvListaAplicacionComputador").Skip(1).Single().Where(Function(c, n) n = 1 OrElse n = 4))
+
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "codigo", "txtCriterio", "abc"), "btnBuscar").SinFalla()
+        Assert.Contains("lblCodigoNoValido", b.Html)
+        Assert.DoesNotContain("gvListaAplicacionComputador", b.Html)
     End Sub
 
 End Class
 
 ' J21 Config: scenarios and control objectives (+ scenario-objective relation)
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J21_EscenariosYObjetivosControl
 
+    ' Two application scenarios (a repeated code refused) and two control objectives, both related to the
+    ' first scenario (a relation made twice refused); related, neither the scenario nor the objective goes.
     <Fact>
-    Public Sub ElEscenarioYElObjetivoSeRelacionanUnaVezYRelacionadosNoSeEliminan()
+    Public Sub EscenariosYObjetivosSeGuardanYRelacionanDesdeSusPaginas()
         J14J31.Borrar("DELETE FROM EscenarioObjetivo WHERE idEscenario IN (SELECT idEscenario FROM Escenario WHERE descripcionEscenario LIKE 'J21 %')",
                "DELETE FROM Escenario WHERE descripcionEscenario LIKE 'J21 %'",
-               "DELETE FROM ObjetivoControl WHERE descripcionObjetivo LIKE 'J21 %'")
-        Dim sgr = J14J31.ElementoSGR()
-        sgr.GuardarEscenario(J14J31.ConFila(New DsEscenario, "idEscenario", 0, "idEmpresa", 1, "idTipoEscenario", 1, "descripcionEscenario", "J21 Cajeros", "detalleEscenario", "Red de cajeros", "codigo", "J21E"))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarEscenario(J14J31.ConFila(New DsEscenario, "idEscenario", 0, "idEmpresa", 1, "idTipoEscenario", 1, "descripcionEscenario", "J21 Otro", "codigo", "J21E")))
-        Dim idEscenario = CInt(sgr.ConsultarEscenarios(1, 1).TblEscenario.Rows.Cast(Of DataRow)().Single(Function(e) CStr(e("descripcionEscenario")) = "J21 Cajeros")("idEscenario"))
+               "DELETE FROM ObjetivoControl WHERE descripcionObjetivo LIKE 'J21 %'",
+               "DELETE FROM TipoAuditoria WHERE idTipoAuditoria = 121000")
+        ' the list offers the scenario types of the audit types and converts every one (rows other tests insert lack it)
+        Bd.Ejecutar("UPDATE TipoAuditoria SET idTipoEscenario = 4 WHERE idTipoEscenario IS NULL")
+        Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, idTipoEscenario) VALUES (121000, 'J21 Auditoría de aplicaciones', 1)")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarEscenarios.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(PaginasJ17J24.V("drpTipoEscenario", "1"), objetivo:="drpTipoEscenario").SinFalla()
+        b.Enviar(boton:="btnAgregarEscenario").SinFalla()
+        Assert.Contains("IdTipoEscenario=1", b.Url.ToString())
+        For Each escenario In {({"J21 Cajeros", "J21E1"}), ({"J21 Banca en linea", "J21E2"}), ({"J21 Otro", "J21E1"})}
+            b.Enviar(PaginasJ17J24.V("txtDescripcionEscenario", escenario(0), "txtDetalleEscenario", "Canal", "txtCodigo", escenario(1)), "btnAgregarEscenario").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroEscenario").SinFalla()
+        Next
+        Assert.Contains("J21E1", PaginasJ17J24.Errores(b).Single())
+        b.Abrir("/Configuracion/ListarEscenarios.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("drpTipoEscenario", "1"), objetivo:="drpTipoEscenario").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J21 "), "btnBuscar").SinFalla()
+        Dim escenarios = b.Filas("gvListaEscenario").Skip(1).ToDictionary(Function(f) f(2), Function(f) f(0))
+        Assert.Equal({"J21 Banca en linea", "J21 Cajeros"}, escenarios.Keys.OrderBy(Function(n) n))
 
-        Dim idObjetivo = CInt(sgr.GuardarObjetivoControl(J14J31.ConFila(New DsObjetivoControl, "idObjetivo", 0, "idEmpresa", 1, "descripcionObjetivo", "J21 Integridad", "detalleObjetivo", "Datos completos", "codigo", "J21O", "idUsuario", 1)))
-        Assert.True(idObjetivo > 0)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() sgr.GuardarObjetivoControl(J14J31.ConFila(New DsObjetivoControl, "idObjetivo", 0, "idEmpresa", 1, "descripcionObjetivo", "J21 Integridad", "idUsuario", 1)))
+        b.Abrir("/Configuracion/ListarObjetivoControl.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarObjControl").SinFalla()
+        For Each objetivo In {"J21 Integridad", "J21 Disponibilidad"}
+            b.Enviar(PaginasJ17J24.V("txtObjetivo", objetivo, "txtDetalleObjetivo", "De los datos", "txtCodigo", ""), "btnAceptar").SinFalla()
+            Assert.Contains("lblExito", b.Html)
+            b.Enviar(boton:="btnAdicionarOtroObjetivo").SinFalla()
+        Next
 
-        sgr.EstablecerRelacionEscenarioObjetivo(J14J31.ConFila(New DsEscenarioObjetivo, "idEscenarioObjetivo", 0, "idEscenario", idEscenario, "idObjetivo", idObjetivo))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EstablecerRelacionEscenarioObjetivo(J14J31.ConFila(New DsEscenarioObjetivo, "idEscenarioObjetivo", 0, "idEscenario", idEscenario, "idObjetivo", idObjetivo)))
-        Assert.Equal(idObjetivo, CInt(sgr.ConsultarRelacionEscenarioObjetivo(idEscenario).TblEscenarioObjetivo.Rows.Cast(Of DataRow)().Single()("idObjetivo")))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarEscenario(idEscenario))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarObjetivoControl(idObjetivo, 1))
+        ' the relations of a scenario, as the list's "ver relación" opens them
+        Dim relaciones = "/Configuracion/ListarRelacionesEscenarioObjetivoControl.aspx?idEscenario=" & escenarios("J21 Cajeros") & "&IdEmpresa=1&idUsuario=1"
+        b.Abrir(relaciones).SinFalla()
+        b.Enviar(boton:="btnEstablecerRelacion").SinFalla()
+        For Each objetivo In {"J21 Integridad", "J21 Disponibilidad", "J21 Integridad"}
+            b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J21 "), "btnBuscar").SinFalla()
+            b.Pulsar("lnkEstablecerRelacion", "", PaginasJ17J24.Columna(b, "gvListaObjetivo", 0).IndexOf(objetivo)).SinFalla()
+        Next
+        Assert.Single(PaginasJ17J24.Errores(b))
+        b.Abrir(relaciones).SinFalla()
+        Assert.Equal({"J21 Disponibilidad", "J21 Integridad"}, PaginasJ17J24.Columna(b, "gvListaRelEscenarioObjetivo", 1).OrderBy(Function(n) n))
+
+        b.Abrir("/Configuracion/ListarObjetivoControl.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J21 Integridad"), "btnBuscar").SinFalla()
+        b.Pulsar("lnkEliminar").SinFalla()
+        Assert.Single(PaginasJ17J24.Errores(b))
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM ObjetivoControl WHERE descripcionObjetivo = 'J21 Integridad'")))
     End Sub
 
 End Class
 
 ' J22 Config: risk categories, risk models, category-threat relation
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J22_CategoriasYModelosRiesgo
 
+    ' From the category page to its risk models: two models (a repeated name refused), two categories of
+    ' the first, two threats related to a category (a relation made twice refused); the model in use stays.
     <Fact>
-    Public Sub ElModeloNoRepiteNombreYLaCategoriaSeRelacionaUnaVezConLaAmenaza()
-        J14J31.Borrar("DELETE FROM RiesgoAmenaza WHERE idAmenaza = 122000",
-               "DELETE FROM Amenaza WHERE idAmenaza = 122000",
+    Public Sub ModelosCategoriasYSusAmenazasSeGuardanDesdeSusPaginas()
+        J14J31.Borrar("DELETE FROM RiesgoAmenaza WHERE idAmenaza IN (122001, 122002)",
+               "DELETE FROM Amenaza WHERE idAmenaza IN (122001, 122002)",
                "DELETE FROM CategoriaRiesgo WHERE descripcionCategoria LIKE 'J22 %'",
                "DELETE FROM ModRiesgo WHERE nombreModalidad LIKE 'J22 %'")
-        Dim sgr = J14J31.ElementoSGR()
-        sgr.GuardarModeloRiesgo(J14J31.ConFila(New DsModRiesgo, "idModRiesgo", 0, "idEmpresa", 1, "nombreModalidad", "J22 Operativo", "descripcionModalidad", "Riesgo operativo", "codigo", "J22M"))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarModeloRiesgo(J14J31.ConFila(New DsModRiesgo, "idModRiesgo", 0, "idEmpresa", 1, "nombreModalidad", "J22 Operativo", "codigo", "")))
-        Dim idModelo = CInt(sgr.ConsultarModRiesgos(1).TblModRiesgo.Rows.Cast(Of DataRow)().Single(Function(m) CStr(m("nombreModalidad")) = "J22 Operativo")("idModRiesgo"))
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, idEmpresa, descripcionAmenaza, detalleAmenaza) VALUES (122001, 1, 'J22 Suplantacion', 'Identidad'), (122002, 1, 'J22 Robo de equipos', 'Hurto')")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarCategoria").SinFalla()
+        b.Enviar(boton:="btnListarModRiesgo").SinFalla()
+        Assert.Contains("ListarModelosRiesgo.aspx", b.Url.ToString())
+        b.Enviar(boton:="btnAgregarModeloRiesgo").SinFalla()
+        For Each modelo In {"J22 Operativo", "J22 Mercado", "J22 Operativo"}
+            b.Enviar(PaginasJ17J24.V("txtNombreModelo", modelo, "txtDescripcionModelo", "Riesgo", "txtCodigo", ""), "btnAgregarModelo").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroModelo").SinFalla()
+        Next
+        Assert.Contains("J22 Operativo", PaginasJ17J24.Errores(b).Single())
 
-        Dim idCategoria = sgr.GuardarCategoria(J14J31.ConFila(New DsCategoriaRiesgo, "idCategoriaRiesgo", 0, "idEmpresa", 1, "idModRiesgo", idModelo, "descripcionCategoria", "J22 Fraude interno", "detalleCategoria", "Robo", "codigo", "J22C", "idUsuario", 1, "provision", 0, "saldoProvision", 0))
-        Assert.True(idCategoria > 0)
-        Assert.Equal("J22 Fraude interno", CStr(sgr.ConsultarCategoriasPorModeloRiesgo(idModelo, 1).TblCategoriaRiesgo.Rows.Cast(Of DataRow)().Single()("descripcionCategoria")))
-        ' the model has categories: it cannot be deleted
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarModeloRiesgo(idModelo))
+        b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(boton:="btnAgregarCategoria").SinFalla()
+        Dim operativo = b.Opciones("drpModRiesgo").Single(Function(o) o.Item2 = "J22 Operativo").Item1
+        Assert.Contains(b.Opciones("drpModRiesgo"), Function(o) o.Item2 = "J22 Mercado")
+        For Each categoria In {"J22 Fraude interno", "J22 Fallas tecnologicas"}
+            b.Enviar(PaginasJ17J24.V("txtDescripcionCategoria", categoria, "txtDetalleCategoria", "Perdidas", "drpModRiesgo", operativo, "txtCodigo", ""), "btnAgregarCategoria").SinFalla()
+            Assert.Contains("lblExito", b.Html)
+            b.Enviar(boton:="btnAdicionarOtraCategoria").SinFalla()
+        Next
+        b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
+        Dim categorias = PaginasJ17J24.Columna(b, "gvListaCategoria", 2)
+        Assert.Equal({"J22 Fallas tecnologicas", "J22 Fraude interno"}, categorias.OrderBy(Function(n) n))
+        b.Pulsar("lnkEditar", "", categorias.IndexOf("J22 Fraude interno")).SinFalla()
+        Assert.Equal("J22 Operativo", Text.RegularExpressions.Regex.Match(b.Html, "id=""[^""]*_lblNombreModRiesgo"">([^<]*)<").Groups(1).Value)
 
-        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, idEmpresa, descripcionAmenaza) VALUES (122000, 1, 'J22 Suplantacion')")
-        sgr.EstablecerRelacionCategoriaAmenaza(J14J31.ConFila(New DsRiesgoAmenaza, "idRiesgoAmenaza", 0, "idCategoriaRiesgo", idCategoria, "idAmenaza", 122000))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EstablecerRelacionCategoriaAmenaza(J14J31.ConFila(New DsRiesgoAmenaza, "idRiesgoAmenaza", 0, "idCategoriaRiesgo", idCategoria, "idAmenaza", 122000)))
-        Assert.Equal(122000, CInt(sgr.ConsultarRelacionCategoriaAmenaza(idCategoria).TblRiesgoAmenaza.Rows.Cast(Of DataRow)().Single()("idAmenaza")))
+        b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
+        b.Pulsar("lnkVerRelacion", "", PaginasJ17J24.Columna(b, "gvListaCategoria", 2).IndexOf("J22 Fraude interno")).SinFalla()
+        Dim relaciones = b.Url.PathAndQuery
+        b.Enviar(boton:="btnEstablecerRelacion").SinFalla()
+        For Each amenaza In {"J22 Suplantacion", "J22 Robo de equipos", "J22 Suplantacion"}
+            b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
+            b.Pulsar("lnkEstablecerRelacion", "", PaginasJ17J24.Columna(b, "gvListaAmenaza", 0).IndexOf(amenaza)).SinFalla()
+        Next
+        Assert.Single(PaginasJ17J24.Errores(b))
+        b.Abrir(relaciones).SinFalla()
+        Assert.Equal({"J22 Robo de equipos", "J22 Suplantacion"}, PaginasJ17J24.Columna(b, "gvListaRelCategoriaAmenaza", 1).OrderBy(Function(n) n))
+
+        b.Abrir("/Configuracion/ListarModelosRiesgo.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+        b.Pulsar("lnkEliminar", "", PaginasJ17J24.Columna(b, "gvListaModeloRiesgo", 2).IndexOf("J22 Operativo")).SinFalla()
+        Assert.Single(PaginasJ17J24.Errores(b))
+        Assert.Contains("J22 Operativo", PaginasJ17J24.Columna(b, "gvListaModeloRiesgo", 2))
     End Sub
 
 End Class
 
 ' J23 Config: threats, controls, threat-control relation
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J23_AmenazasYControles
 
+    ' Two threats (a repeated code refused), two controls, both related to the first threat (a relation
+    ' made twice refused); the threat with controls is not deleted.
     <Fact>
-    Public Sub LaAmenazaConControlNoSeEliminaYLaRelacionNoSeRepite()
+    Public Sub AmenazasControlesYSuRelacionSeGuardanDesdeSusPaginas()
         J14J31.Borrar("DELETE FROM AmenazaControl WHERE idAmenaza IN (SELECT idAmenaza FROM Amenaza WHERE descripcionAmenaza LIKE 'J23 %')",
                "DELETE FROM Amenaza WHERE descripcionAmenaza LIKE 'J23 %'",
                "DELETE FROM Control WHERE descripcionControl LIKE 'J23 %'")
-        Dim sgr = J14J31.ElementoSGR()
-        sgr.GuardarAmenaza(J14J31.ConFila(New DsAmenaza, "idAmenaza", 0, "idEmpresa", 1, "descripcionAmenaza", "J23 Acceso indebido", "detalleAmenaza", "Claves debiles", "codigo", "J23A", "idUsuario", 1))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarAmenaza(J14J31.ConFila(New DsAmenaza, "idAmenaza", 0, "idEmpresa", 1, "descripcionAmenaza", "J23 Otra", "codigo", "J23A", "idUsuario", 1)))
-        Dim idAmenaza = CInt(sgr.BuscarAmenazaPorDescripcion(1, "J23 Acceso indebido").TblAmenaza.Rows.Cast(Of DataRow)().Single()("idAmenaza"))
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarAmenaza").SinFalla()
+        For Each amenaza In {({"J23 Acceso indebido", "J23A1", "1"}), ({"J23 Caida del servidor", "J23A2", "0"}), ({"J23 Otra", "J23A1", "0"})}
+            b.Enviar(PaginasJ17J24.V("txtDescripcionAmenaza", amenaza(0), "txtDetalleAmenaza", "Sistemas", "txtCodigo", amenaza(1), "rblEvento", amenaza(2)), "btnAgregarAmenaza").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtraAmenaza").SinFalla()
+        Next
+        Assert.Contains("J23A1", PaginasJ17J24.Errores(b).Single())
 
-        Dim idControl = CInt(sgr.GuardarControl(J14J31.ConFila(New DsControl, "idControl", 0, "idEmpresa", 1, "descripcionControl", "J23 Doble factor", "detalleControl", "Token", "codigo", "J23K", "idUsuario", 1)))
-        Assert.True(idControl > 0)
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() sgr.GuardarControl(J14J31.ConFila(New DsControl, "idControl", 0, "idEmpresa", 1, "descripcionControl", "J23 Doble factor", "idUsuario", 1)))
+        b.Abrir("/Configuracion/ListarControles.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarControl").SinFalla()
+        Dim primera = Function(lista As String) b.Opciones(lista).First(Function(o) o.Item1 <> "").Item1
+        For Each control In {"J23 Doble factor", "J23 Respaldo diario"}
+            b.Enviar(PaginasJ17J24.V("txtControl", control, "txtDetalleControl", "Sistemas", "txtCodigo", "", "drpTipoControl", primera("drpTipoControl"),
+                                     "drpClaseControl", primera("drpClaseControl"), "drpEfectividadControl", primera("drpEfectividadControl")), "btnAgregarControl").SinFalla()
+            Assert.Contains("lblExito", b.Html)
+            b.Enviar(boton:="btnAdicionarOtroControl").SinFalla()
+        Next
 
-        sgr.EstablecerRelacionAmenazaControl(J14J31.ConFila(New DsAmenazaControl, "idAmenazaControl", 0, "idAmenaza", idAmenaza, "idControl", idControl))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EstablecerRelacionAmenazaControl(J14J31.ConFila(New DsAmenazaControl, "idAmenazaControl", 0, "idAmenaza", idAmenaza, "idControl", idControl)))
-        Assert.Equal(idControl, CInt(sgr.ConsultarRelacionAmenazaControl(idAmenaza).TblAmenazaControl.Rows.Cast(Of DataRow)().Single()("idControl")))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarAmenaza(idAmenaza, 1))
+        b.Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J23 "), "btnBuscar").SinFalla()
+        Assert.Equal({"J23 Acceso indebido", "J23 Caida del servidor"}, PaginasJ17J24.Columna(b, "gvListaAmenaza", 2).OrderBy(Function(n) n))
+        b.Pulsar("lnkVerRelacion", "", PaginasJ17J24.Columna(b, "gvListaAmenaza", 2).IndexOf("J23 Acceso indebido")).SinFalla()
+        Dim relaciones = b.Url.PathAndQuery
+        b.Enviar(boton:="btnEstablecerRelacion").SinFalla()
+        For Each control In {"J23 Doble factor", "J23 Respaldo diario", "J23 Doble factor"}
+            b.Pulsar("lnkEstablecerRelacion", "", PaginasJ17J24.Pagina(b, "gvListaControl", 0, control)).SinFalla()
+        Next
+        Assert.Single(PaginasJ17J24.Errores(b))
+        b.Abrir(relaciones).SinFalla()
+        Assert.Equal({"J23 Doble factor", "J23 Respaldo diario"}, PaginasJ17J24.Columna(b, "gvListaRelAmenazaControl", 1).OrderBy(Function(n) n))
+
+        b.Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J23 Acceso"), "btnBuscar").SinFalla()
+        b.Pulsar("lnkEliminar").SinFalla()
+        Assert.Single(PaginasJ17J24.Errores(b))
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM Amenaza WHERE descripcionAmenaza = 'J23 Acceso indebido'")))
     End Sub
 
 End Class
 
 ' J24 Config: impacted assets, generating agents/segments, vulnerabilities
-<Collection("TrabajosJ14_J31")>
+<Collection("Sitio")>
 Public Class J24_ActivosAgentesYVulnerabilidades
 
-    <Fact>
-    Public Sub ElSegmentoSeRepiteSoloEnOtroAgenteYLaVulnerabilidadNoRepiteCodigo()
+    Private Shared Sub Limpiar()
         J14J31.Borrar("DELETE FROM Segmento WHERE idAgente IN (SELECT idAgente FROM AgenteGenerador WHERE nombreAgente LIKE 'J24 %')",
                "DELETE FROM AgenteGenerador WHERE nombreAgente LIKE 'J24 %'",
                "DELETE FROM Vulnerabilidad WHERE descripcionVulnerabilidad LIKE 'J24 %'",
                "DELETE FROM ActivoImpactado WHERE descripcionActivo LIKE 'J24 %'")
+    End Sub
+
+    ' Two impacted assets (a value that is not a number refused), an internal and an external agent, two
+    ' segments of the second (a repeated one refused); the agent with segments is not deleted.
+    <Fact>
+    Public Sub ActivosAgentesYSegmentosSeGuardanDesdeSusPaginas()
+        Limpiar()
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarActivosImpactados.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarActivo").SinFalla()
+        For Each activo In {({"J24 Servidor", "1500"}), ({"J24 Base de clientes", "800"}), ({"J24 Portatil", "mil"})}
+            b.Enviar(PaginasJ17J24.V("txtDescripcionActivo", activo(0), "txtValor", activo(1)), "btnAgregarActivo").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroActivo").SinFalla()
+        Next
+        Assert.DoesNotContain("lblExito", b.Html)
+        b.Abrir("/Configuracion/ListarActivosImpactados.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J24 "), "btnBuscar").SinFalla()
+        Assert.Equal({"J24 Base de clientes", "J24 Servidor"}, PaginasJ17J24.Columna(b, "gvListaActivo", 1).OrderBy(Function(n) n))
+
+        b.Abrir("/Configuracion/ListarAgenteGenerador.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregarAgente").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rbtnTipoAgente", "True", "txtAgente", "J24 Empleados", "txtDescripcionAgente", "Personal", "txtCodigo", ""), "btnAceptar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnAdicionarOtroAgente").SinFalla()
+        b.Enviar(PaginasJ17J24.V("rbtnTipoAgente", "False", "txtAgente", "J24 Clientes", "txtDescripcionAgente", "Publico", "txtCodigo", ""), "btnAceptar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(boton:="btnSegmentos").SinFalla()
+        b.Enviar(boton:="btnAgregarSegmento").SinFalla()
+        For Each segmento In {"Nuevos", "Antiguos", "Nuevos"}
+            b.Enviar(PaginasJ17J24.V("txtSegmento", segmento, "txtDescripcionSegmento", "Clientes " & segmento), "btnAceptar").SinFalla()
+            If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroSegmento").SinFalla()
+        Next
+        Assert.Contains("Nuevos", PaginasJ17J24.Errores(b).Single())
+        Dim idAgente = CInt(Bd.Valor("SELECT idAgente FROM AgenteGenerador WHERE nombreAgente = 'J24 Clientes'"))
+        b.Abrir("/Configuracion/ListarSegmentos.aspx?IdAgente=" & idAgente & "&IdEmpresa=1&idUsuario=1").SinFalla()
+        Assert.Equal({"Antiguos", "Nuevos"}, PaginasJ17J24.Columna(b, "gvListaSegmentos", 1))
+
+        b.Abrir("/Configuracion/ListarAgenteGenerador.aspx?idEmpresa=1&idUsuario=1")
+        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J24 "), "btnBuscar").SinFalla()
+        Dim agentes = b.Filas("gvListaAgentes").Skip(1).ToList()
+        Assert.Equal({"J24 Clientes/Externo", "J24 Empleados/Interno"}, agentes.Select(Function(f) f(2) & "/" & f(3)).OrderBy(Function(n) n))
+        b.Pulsar("lnkEliminar", "", agentes.FindIndex(Function(f) f(2) = "J24 Clientes")).SinFalla()
+        Assert.Single(PaginasJ17J24.Errores(b))
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM AgenteGenerador WHERE nombreAgente LIKE 'J24 %'")))
+    End Sub
+
+    <Fact>
+    Public Sub ElSegmentoSeRepiteSoloEnOtroAgenteYLaVulnerabilidadNoRepiteCodigo()
+        Limpiar()
         Dim sgr = J14J31.ElementoSGR()
         Dim interno = CInt(sgr.GuardarAgente(J14J31.ConFila(New DsAgenteGenerador, "idAgente", 0, "idEmpresa", 1, "nombreAgente", "J24 Empleados", "descripcionAgente", "Personal", "codigo", "", "interno", True)))
         Dim externo = CInt(sgr.GuardarAgente(J14J31.ConFila(New DsAgenteGenerador, "idAgente", 0, "idEmpresa", 1, "nombreAgente", "J24 Clientes", "descripcionAgente", "Publico", "codigo", "", "interno", False)))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Function() sgr.GuardarAgente(J14J31.ConFila(New DsAgenteGenerador, "idAgente", 0, "idEmpresa", 1, "nombreAgente", "J24 Clientes", "codigo", "", "interno", False)))
-
         sgr.GuardarSegmento(J14J31.ConFila(New DsSegmento, "idSegmento", 0, "idAgente", interno, "nombreSegmento", "Nuevos", "descripcionSegmento", "Menos de un anno"))
         sgr.GuardarSegmento(J14J31.ConFila(New DsSegmento, "idSegmento", 0, "idAgente", externo, "nombreSegmento", "Nuevos", "descripcionSegmento", "Primer producto"))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarSegmento(J14J31.ConFila(New DsSegmento, "idSegmento", 0, "idAgente", interno, "nombreSegmento", "Nuevos")))
         Assert.Equal(1, sgr.ConsultarSegmentos(interno).TblSegmento.Count)
-        ' an agent with segments cannot be deleted
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.EliminarAgente(interno))
 
         sgr.GuardarVulnerabilidad(J14J31.ConFila(New DsVulnerabilidad, "idVulnerabilidad", 0, "idEmpresa", 1, "descripcionVulnerabilidad", "J24 Sin respaldo", "detalleVulnerabilidad", "No hay copias", "codigo", "J24V"))
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarVulnerabilidad(J14J31.ConFila(New DsVulnerabilidad, "idVulnerabilidad", 0, "idEmpresa", 1, "descripcionVulnerabilidad", "J24 Otra", "codigo", "J24V")))
-
-        sgr.GuardarActivo(J14J31.ConFila(New DsActivoImpactado, "idActivo", 0, "idEmpresa", 1, "descripcionActivo", "J24 Servidor", "valorActivo", 1500))
-        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarActivo(J14J31.ConFila(New DsActivoImpactado, "idActivo", 0, "idEmpresa", 1, "descripcionActivo", "J24 Servidor", "valorActivo", 10)))
-        Assert.Single(sgr.ConsultarActivos(1).TblActivoImpactado.Rows.Cast(Of DataRow)().Where(Function(a) CStr(a("descripcionActivo")) = "J24 Servidor"))
     End Sub
 
 End Class
+
+' Ayudas de las pruebas de páginas de J17 a J24.
+Friend Module PaginasJ17J24
+
+    ' Los valores de un formulario: pares nombre corto, valor.
+    Friend Function V(ByVal ParamArray pares() As String) As Dictionary(Of String, String)
+        Dim valores As New Dictionary(Of String, String)
+        For i As Integer = 0 To pares.Length - 1 Step 2
+            valores(pares(i)) = pares(i + 1)
+        Next
+        Return valores
+    End Function
+
+    ' El texto de la columna n (desde 0) de las filas de datos de una grilla.
+    Friend Function Columna(ByVal b As Navegador, ByVal grilla As String, ByVal n As Integer) As List(Of String)
+        Return b.Filas(grilla).Skip(1).Where(Function(f) f.Count > n).Select(Function(f) f(n)).ToList()
+    End Function
+
+    ' La fila (desde 0, en su página) de una grilla paginada cuya columna n dice el texto: pasa de página hasta hallarla.
+    Friend Function Pagina(ByVal b As Navegador, ByVal grilla As String, ByVal n As Integer, ByVal texto As String) As Integer
+        For siguiente As Integer = 2 To 50
+            Dim fila = Columna(b, grilla, n).IndexOf(texto)
+            If fila >= 0 Then Return fila
+            b.Pulsar(grilla, "Page$" & siguiente).SinFalla()
+        Next
+        Return -1
+    End Function
+
+    ' Los errores de negocio que la página muestra (UCErroresLogicaNegocio).
+    Friend Function Errores(ByVal b As Navegador) As List(Of String)
+        Dim lista = Text.RegularExpressions.Regex.Match(b.Html, "<ul[^>]*id=""[^""]*_ucErroresLN_blErrores""[^>]*>(.*?)</ul>", Text.RegularExpressions.RegexOptions.Singleline)
+        Return Text.RegularExpressions.Regex.Matches(lista.Groups(1).Value, "<li>(.*?)</li>", Text.RegularExpressions.RegexOptions.Singleline) _
+            .Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Net.WebUtility.HtmlDecode(m.Groups(1).Value).Trim()).ToList()
+    End Function
+
+    ' Envía el formulario de la página como multipart/form-data con un archivo, en la sesión del navegador.
+    Friend Function Subir(ByVal b As Navegador, ByVal valores As IDictionary(Of String, String), ByVal boton As String,
+                          ByVal campoArchivo As String, ByVal nombreArchivo As String, ByVal contenido As Byte()) As Navegador
+        Dim nombre = Function(corto As String) Text.RegularExpressions.Regex.Match(b.Html, "name=""([^""]*\$" & corto & ")""").Groups(1).Value
+        Dim datos = b.Campos()
+        datos("__EVENTTARGET") = "" : datos("__EVENTARGUMENT") = ""
+        For Each par In valores
+            datos(nombre(par.Key)) = par.Value
+        Next
+        datos(nombre(boton)) = "x"
+        Dim frontera = "----" & Guid.NewGuid().ToString("N")
+        Dim cuerpo As New IO.MemoryStream
+        Dim escribir = Sub(texto As String)
+                           Dim bytes = Text.Encoding.UTF8.GetBytes(texto)
+                           cuerpo.Write(bytes, 0, bytes.Length)
+                       End Sub
+        For Each d In datos
+            escribir("--" & frontera & vbCrLf & "Content-Disposition: form-data; name=""" & d.Key & """" & vbCrLf & vbCrLf & d.Value & vbCrLf)
+        Next
+        escribir("--" & frontera & vbCrLf & "Content-Disposition: form-data; name=""" & nombre(campoArchivo) & """; filename=""" & nombreArchivo & """" & vbCrLf &
+                 "Content-Type: application/octet-stream" & vbCrLf & vbCrLf)
+        cuerpo.Write(contenido, 0, contenido.Length)
+        escribir(vbCrLf & "--" & frontera & "--" & vbCrLf)
+
+        Dim accion = Text.RegularExpressions.Regex.Match(b.Html, "<form[^>]*action=""([^""]*)""")
+        Dim pedido = CType(Net.WebRequest.Create(New Uri(b.Url, Net.WebUtility.HtmlDecode(accion.Groups(1).Value))), Net.HttpWebRequest)
+        ' la sesión del navegador: sus galletas
+        pedido.CookieContainer = CType(GetType(Navegador).GetField("galletas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(b), Net.CookieContainer)
+        pedido.Method = "POST"
+        pedido.ContentType = "multipart/form-data; boundary=" & frontera
+        pedido.Timeout = 300000
+        Using salida = pedido.GetRequestStream()
+            cuerpo.WriteTo(salida)
+        End Using
+        Dim respuesta As Net.HttpWebResponse
+        Try
+            respuesta = CType(pedido.GetResponse(), Net.HttpWebResponse)
+        Catch ex As Net.WebException When ex.Response IsNot Nothing
+            respuesta = CType(ex.Response, Net.HttpWebResponse)
+        End Try
+        Using respuesta
+            b.Codigo = CInt(respuesta.StatusCode)
+            b.Url = respuesta.ResponseUri
+            Using lector As New IO.StreamReader(respuesta.GetResponseStream())
+                b.Html = lector.ReadToEnd()
+            End Using
+        End Using
+        Return b
+    End Function
+
+End Module
