@@ -46,6 +46,8 @@ Public Class J44_HallazgosYRecomendaciones
 
         ' "accepted with observations" needs an observation
         b.Enviar(objetivo:="MenuPestanas", argumento:="4").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"drpCargos", "144001"}}, objetivo:="drpCargos").SinFalla()
+        Assert.Equal({"Marta Diaz"}, b.Opciones("drpFuncionarios").Select(Function(o) o.Item2))
         b.Enviar(New Dictionary(Of String, String) From {{"rbResultadosValidacion", "ACO"}}, "btnGuardarvalidacion").SinFalla()
         Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblObservacion"))
         Assert.Equal(0L, CLng(Bd.Valor("SELECT count(*) FROM ValidacionHallazgoAuditoria WHERE idHallazgo = @p0", id)))
