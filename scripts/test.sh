@@ -8,13 +8,13 @@ dotnet build ZalsaNex.slnx -nologo -v q -clp:NoSummary
 trap 'bash scripts/stop.sh --keep-db >/dev/null 2>&1 || true' EXIT
 bash scripts/start.sh
 set +e
-dotnet test tests/ZalsaNex.Tests/ZalsaNex.Tests.vbproj --no-build -nologo --logger "console;verbosity=normal" > /tmp/zalsanex-tests.log 2>&1
+dotnet test tests/ZalsaNex.Tests/ZalsaNex.Tests.vbproj --no-build -nologo --logger "console;verbosity=normal" > "${ZALSANEX_RUN:-/tmp/zalsanex-host}/tests.log" 2>&1
 resultado=$?
 set -e
-grep -E "^\s+(Passed|Failed) |Error Message|Assert|Expected|Actual|^Failed!|^Passed!" /tmp/zalsanex-tests.log || cat /tmp/zalsanex-tests.log
+grep -E "^\s+(Passed|Failed) |Error Message|Assert|Expected|Actual|^Failed!|^Passed!" "${ZALSANEX_RUN:-/tmp/zalsanex-host}/tests.log" || cat "${ZALSANEX_RUN:-/tmp/zalsanex-host}/tests.log"
 bash scripts/check-site.sh
 # the closing line in plain words
-pasaron=$(sed -n 's/^ *Passed: *\([0-9]*\).*/\1/p' /tmp/zalsanex-tests.log | tail -1)
-fallaron=$(sed -n 's/^ *Failed: *\([0-9]*\).*/\1/p' /tmp/zalsanex-tests.log | tail -1)
+pasaron=$(sed -n 's/^ *Passed: *\([0-9]*\).*/\1/p' "${ZALSANEX_RUN:-/tmp/zalsanex-host}/tests.log" | tail -1)
+fallaron=$(sed -n 's/^ *Failed: *\([0-9]*\).*/\1/p' "${ZALSANEX_RUN:-/tmp/zalsanex-host}/tests.log" | tail -1)
 echo "${pasaron:-0} passed, ${fallaron:-0} failed"
 exit $resultado

@@ -181,7 +181,7 @@ Public Class J36_ArchivoPermanente
             For Each contenido In {"Manual de crédito, versión 2", "Otra copia"}
                 b.Abrir(lista).SinFalla().Pulsar("lnkAgregar", "", AuditoriaPrueba.Fila(b, "gvRequerimientosArchivoPermanente", "136202")).SinFalla()
                 b.Enviar(New Dictionary(Of String, String) From {{"drpMedio", "Magnetico"}}, objetivo:="drpMedio").SinFalla()
-                AuditoriaPrueba.EnviarArchivo(b, "btnagregar", "MyFile", Archivo, contenido).SinFalla()
+                b.Subir(New Dictionary(Of String, String), "btnagregar", "MyFile", Archivo, Text.Encoding.UTF8.GetBytes(contenido)).SinFalla()
             Next
             ' el segundo archivo con el mismo nombre se queda en la página con su aviso
             Assert.Contains("lblExisteArchivoIgualNombre", b.Html)
@@ -515,39 +515,6 @@ Friend NotInheritable Class AuditoriaPrueba
     ' El control de esa fila, como lo nombra el formulario.
     Friend Shared Function Casilla(ByVal b As Navegador, ByVal grilla As String, ByVal texto As String, ByVal control As String) As String
         Return grilla & "$ctl" & (Fila(b, grilla, texto) + 2).ToString("00") & "$" & control
-    End Function
-
-    ' Envía el formulario con un archivo en el control de carga, como lo hace un navegador.
-    Friend Shared Function EnviarArchivo(ByVal b As Navegador, ByVal boton As String, ByVal campo As String, ByVal nombre As String, ByVal contenido As String) As Navegador
-        Const prefijo As String = "ctl00$ContenidoPrincipal$"
-        Dim galletas = CType(GetType(Navegador).GetField("galletas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(b), CookieContainer)
-        Dim datos = b.Campos()
-        datos("__EVENTTARGET") = "" : datos("__EVENTARGUMENT") = "" : datos(prefijo & boton) = "x"
-        Dim limite = "j36" & Guid.NewGuid().ToString("N")
-        Dim cuerpo As New Text.StringBuilder
-        For Each d In datos
-            cuerpo.Append("--" & limite & vbCrLf & "Content-Disposition: form-data; name=""" & d.Key & """" & vbCrLf & vbCrLf & d.Value & vbCrLf)
-        Next
-        cuerpo.Append("--" & limite & vbCrLf & "Content-Disposition: form-data; name=""" & prefijo & campo & """; filename=""" & nombre & """" & vbCrLf &
-                      "Content-Type: text/plain" & vbCrLf & vbCrLf & contenido & vbCrLf & "--" & limite & "--" & vbCrLf)
-        Dim accion = WebUtility.HtmlDecode(Regex.Match(b.Html, "<form[^>]*action=""([^""]*)""").Groups(1).Value)
-        Dim pedido = CType(WebRequest.Create(New Uri(b.Url, accion)), HttpWebRequest)
-        pedido.CookieContainer = galletas : pedido.Method = "POST" : pedido.ContentType = "multipart/form-data; boundary=" & limite
-        Dim bytes = Text.Encoding.UTF8.GetBytes(cuerpo.ToString())
-        Using flujo = pedido.GetRequestStream()
-            flujo.Write(bytes, 0, bytes.Length)
-        End Using
-        Dim respuesta As HttpWebResponse
-        Try
-            respuesta = CType(pedido.GetResponse(), HttpWebResponse)
-        Catch ex As WebException When ex.Response IsNot Nothing
-            respuesta = CType(ex.Response, HttpWebResponse)
-        End Try
-        Using respuesta
-            b.Codigo = CInt(respuesta.StatusCode) : b.Url = respuesta.ResponseUri
-            b.Html = New IO.StreamReader(respuesta.GetResponseStream()).ReadToEnd()
-        End Using
-        Return b
     End Function
 
 End Class
