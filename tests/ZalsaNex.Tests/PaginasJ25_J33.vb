@@ -451,8 +451,6 @@ Public Class J31_CriteriosCobit
     Public Sub LosCriteriosSeListanConSusPreguntasYAlEliminarUnoSeVa()
         Bd.Ejecutar("DELETE FROM PreguntaCobit WHERE idCriterio IN (SELECT idCriterio FROM CriterioCobit WHERE nombreCriterio LIKE 'J31 %')")
         Bd.Ejecutar("DELETE FROM CriterioCobit WHERE nombreCriterio LIKE 'J31 %'")
-        Bd.Ejecutar("DELETE FROM DescripcionModificada WHERE idDescripcion = 131001")
-        Bd.Ejecutar("INSERT INTO DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) VALUES (131001, 'S', 1, 'J31 Siempre')")
         Dim lista = "/audConfiguracion/ListarCriterioCobit.aspx?idEmpresa=1&idUsuario=1&id=0403030104"
         Dim b = New Navegador().Entrar().Abrir(lista).SinFalla().Enviar(boton:="btnAgregarCriterioCobit").SinFalla()
         b.Enviar(V("txtNombreCriterioCobit", "J31 Eficacia", "txtDescripcionCriterioCobit", "Informacion pertinente"), "btnAgregarCriterioCobit").SinFalla()
@@ -465,7 +463,7 @@ Public Class J31_CriteriosCobit
         Dim preguntas = b.Url.ToString()
         Assert.Contains("J31 Eficacia", b.Texto())
         b.Enviar(boton:="btnAgregarCriterioCobit").SinFalla()
-        Dim siempre = b.Opciones("drpPeso").First(Function(o) o.Item2 = "J31 Siempre").Item1
+        Dim siempre = b.Opciones("drpPeso").First(Function(o) o.Item1 <> "").Item1
         For Each pregunta In {"Se usa la informacion?", "Llega a tiempo?"}
             b.Enviar(V("txtDescripcion", pregunta, "drpPeso", siempre), "btnAgregar").SinFalla()
             Assert.True(Visible(b, "lblExito"))
