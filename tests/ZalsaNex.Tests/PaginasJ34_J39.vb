@@ -37,7 +37,7 @@ Public Class J34_PlaneacionEtapaUno
         AuditoriaPrueba.Crear(134100, 2, "EstudioEscenario")
         Bd.Ejecutar("INSERT INTO ObjetivoAuditoria (idObjetivoAuditoria, descripcionobjetivoaud, detalleobjetivoAud, IdEmpresa, IdEstudio, idtipoAuditoria) VALUES " &
                     "(134001, 'Verificar el otorgamiento', 'Políticas', 1, 134100, 2), (134002, 'Revisar la cartera vencida', 'Provisiones', 1, 134100, 2), (134003, 'De otro estudio', '', 1, 134101, 2)")
-        Dim tipoEscenario = AuditoriaPrueba.TipoEscenario(2)
+        Dim tipoEscenario = CInt(Bd.Valor("SELECT idTipoEscenario FROM TipoAuditoria WHERE idTipoAuditoria = 2"))
         Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, detalleEscenario, idEmpresa, idTipoEscenario, idEstudio) VALUES " &
                     "(134001, 'Originación', 'Solicitud a desembolso', 1, @p0, 134100), (134002, 'Cobranza', 'Mora', 1, @p0, 134100)", tipoEscenario)
 
@@ -181,7 +181,7 @@ Public Class J36_ArchivoPermanente
             For Each contenido In {"Manual de crédito, versión 2", "Otra copia"}
                 b.Abrir(lista).SinFalla().Pulsar("lnkAgregar", "", AuditoriaPrueba.Fila(b, "gvRequerimientosArchivoPermanente", "136202")).SinFalla()
                 b.Enviar(New Dictionary(Of String, String) From {{"drpMedio", "Magnetico"}}, objetivo:="drpMedio").SinFalla()
-                AuditoriaPrueba.EnviarArchivo(b, "btnagregar", "MyFile", Archivo, contenido).SinFalla()
+                b.Subir(New Dictionary(Of String, String), "btnagregar", "MyFile", Archivo, Text.Encoding.UTF8.GetBytes(contenido)).SinFalla()
             Next
             ' el segundo archivo con el mismo nombre se queda en la página con su aviso
             Assert.Contains("lblExisteArchivoIgualNombre", b.Html)
@@ -400,6 +400,8 @@ Public Class J39_DocumentarAmenazas
         Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (139201, 139201, 139201), (139202, 139201, 139202)")
         Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (139201, 139200, 139201, 1, true), (139202, 139200, 139202, 1, true)")
         Bd.Ejecutar("INSERT INTO ActivoImpactado (idActivo, descripcionActivo, idEmpresa, valorActivo) VALUES (139201, 'Base de clientes', 1, 5000000), (139202, 'Efectivo en caja', 1, 2000000)")
+        ' la documentación lee el rango del impacto económico (tipo 1), que la empresa tiene configurado
+        Bd.Ejecutar("INSERT INTO TipoImpactoEmpresa (idEmpresa, idTipoImpacto, nombreTipoImpacto, seleccionado) SELECT 1, 1, 'Económico', true WHERE NOT EXISTS (SELECT 1 FROM TipoImpactoEmpresa WHERE idEmpresa = 1 AND idTipoImpacto = 1)")
 
         Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("ListarAmenazasEstudio.aspx", 139200, "04040305")).SinFalla()
         Assert.Equal({"Fraude interno", "Suplantación"}, b.Filas("gvListaAmenaza").Skip(1).Select(Function(f) f(1)))
@@ -499,13 +501,6 @@ Friend NotInheritable Class AuditoriaPrueba
         Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, idEstudio, "T", "0404", "0404010101")
     End Sub
 
-    ' El tipo de escenario de un tipo de auditoría (la semilla puede no traerlo aún: los de
-    ' procesos son los escenarios propios del estudio, tipo 4).
-    Friend Shared Function TipoEscenario(ByVal idTipoAuditoria As Integer) As Integer
-        Bd.Ejecutar("UPDATE TipoAuditoria SET idTipoEscenario = 4 WHERE idTipoAuditoria = 2 AND idTipoEscenario IS NULL")
-        Return CInt(Bd.Valor("SELECT idTipoEscenario FROM TipoAuditoria WHERE idTipoAuditoria = @p0", idTipoAuditoria))
-    End Function
-
     Friend Shared Function Ruta(ByVal pagina As String, ByVal idEstudio As Integer, ByVal idMenu As String) As String
         Return "/" & pagina & "?idEmpresa=1&idUsuario=1&idEstudio=" & idEstudio & "&id=" & idMenu
     End Function
@@ -520,39 +515,6 @@ Friend NotInheritable Class AuditoriaPrueba
     ' El control de esa fila, como lo nombra el formulario.
     Friend Shared Function Casilla(ByVal b As Navegador, ByVal grilla As String, ByVal texto As String, ByVal control As String) As String
         Return grilla & "$ctl" & (Fila(b, grilla, texto) + 2).ToString("00") & "$" & control
-    End Function
-
-    ' Envía el formulario con un archivo en el control de carga, como lo hace un navegador.
-    Friend Shared Function EnviarArchivo(ByVal b As Navegador, ByVal boton As String, ByVal campo As String, ByVal nombre As String, ByVal contenido As String) As Navegador
-        Const prefijo As String = "ctl00$ContenidoPrincipal$"
-        Dim galletas = CType(GetType(Navegador).GetField("galletas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(b), CookieContainer)
-        Dim datos = b.Campos()
-        datos("__EVENTTARGET") = "" : datos("__EVENTARGUMENT") = "" : datos(prefijo & boton) = "x"
-        Dim limite = "j36" & Guid.NewGuid().ToString("N")
-        Dim cuerpo As New Text.StringBuilder
-        For Each d In datos
-            cuerpo.Append("--" & limite & vbCrLf & "Content-Disposition: form-data; name=""" & d.Key & """" & vbCrLf & vbCrLf & d.Value & vbCrLf)
-        Next
-        cuerpo.Append("--" & limite & vbCrLf & "Content-Disposition: form-data; name=""" & prefijo & campo & """; filename=""" & nombre & """" & vbCrLf &
-                      "Content-Type: text/plain" & vbCrLf & vbCrLf & contenido & vbCrLf & "--" & limite & "--" & vbCrLf)
-        Dim accion = WebUtility.HtmlDecode(Regex.Match(b.Html, "<form[^>]*action=""([^""]*)""").Groups(1).Value)
-        Dim pedido = CType(WebRequest.Create(New Uri(b.Url, accion)), HttpWebRequest)
-        pedido.CookieContainer = galletas : pedido.Method = "POST" : pedido.ContentType = "multipart/form-data; boundary=" & limite
-        Dim bytes = Text.Encoding.UTF8.GetBytes(cuerpo.ToString())
-        Using flujo = pedido.GetRequestStream()
-            flujo.Write(bytes, 0, bytes.Length)
-        End Using
-        Dim respuesta As HttpWebResponse
-        Try
-            respuesta = CType(pedido.GetResponse(), HttpWebResponse)
-        Catch ex As WebException When ex.Response IsNot Nothing
-            respuesta = CType(ex.Response, HttpWebResponse)
-        End Try
-        Using respuesta
-            b.Codigo = CInt(respuesta.StatusCode) : b.Url = respuesta.ResponseUri
-            b.Html = New IO.StreamReader(respuesta.GetResponseStream()).ReadToEnd()
-        End Using
-        Return b
     End Function
 
 End Class
