@@ -55,7 +55,8 @@ Public Class ConfiguracionElementoSGR
     Public Sub GuardarRango(ByVal rango As DsRangoPerdida) Implements IConfiguracionElementoSGR.GuardarRango
         Dim dao As IDaoRangoPerdida = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoRangoPerdida)
         Dim fila As DsRangoPerdida.TblRangoPerdidaRow = rango.TblRangoPerdida(0)
-        If fila.valorInicial >= fila.valorFinal Then
+        ' only the monetary type (1) has values; the page hides them for the others
+        If fila.idTipoImpacto = 1 AndAlso fila.valorInicial >= fila.valorFinal Then
             LanzarErrorNegocio(String.Format(My.Resources.DescripcionErrores.ErrorValInicialMayorqValFinal, fila.valorInicial, fila.valorFinal))
         End If
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)

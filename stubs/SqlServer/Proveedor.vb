@@ -197,7 +197,10 @@ Public Class ComandoSqlServer
     Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As DbDataReader
         Dim lote As Lote = Nothing
         Dim cmd As NpgsqlCommand = Preparar(lote)
-        Return New LectorSqlServer(cmd, cmd.ExecuteReader(behavior), lote)
+        Dim r As NpgsqlDataReader = cmd.ExecuteReader(behavior)
+        ' a procedure that returns a cursor: its rows come after the row that names the cursor
+        If cmd.CommandText.Contains("; FETCH ALL FROM ") Then r.NextResult()
+        Return New LectorSqlServer(cmd, r, lote)
     End Function
 
     ''' <summary>An Npgsql command with the PostgreSQL text of this command and its parameters.</summary>
@@ -256,13 +259,16 @@ Public Class ComandoSqlServer
         Return cmd
     End Function
 
-    ''' <summary>A stored procedure is a PostgreSQL function (or procedure) of the same name; arguments go by name.</summary>
+    ''' <summary>
+    ''' A stored procedure is a PostgreSQL function (or procedure) of the same name; arguments go by name.
+    ''' A function returning refcursor opens a cursor named as the function, whose rows are the result.
+    ''' </summary>
     Private Function Llamada(ByVal nombre As String) As String
         Dim partes As String() = nombre.Replace("[", "").Replace("]", "").Split("."c)
         Dim proc As String = partes(partes.Length - 1).ToLowerInvariant()
         Dim firma As String = Nothing
         If Not procedimientos.TryGetValue(proc, firma) Then
-            Using cat As New NpgsqlCommand("SELECT p.prokind::text || '|' || (p.prorettype = 'void'::regtype)::text || '|' || coalesce(array_to_string(p.proargnames, ',', ''), '') || '|' || coalesce(array_to_string(p.proargmodes, ','), '') || '|' || p.pronargs::text FROM pg_proc p JOIN pg_namespace n ON n.oid = p.pronamespace WHERE n.nspname = current_schema() AND p.proname = @n LIMIT 1", conexion.Interna)
+            Using cat As New NpgsqlCommand("SELECT p.prokind::text || '|' || (p.prorettype = 'void'::regtype)::text || '|' || coalesce(array_to_string(p.proargnames, ',', ''), '') || '|' || coalesce(array_to_string(p.proargmodes, ','), '') || '|' || p.pronargs::text || '|' || (p.prorettype = 'refcursor'::regtype)::text FROM pg_proc p JOIN pg_namespace n ON n.oid = p.pronamespace WHERE n.nspname = current_schema() AND p.proname = @n LIMIT 1", conexion.Interna)
                 If transaccion IsNot Nothing Then cat.Transaction = transaccion.Interna
                 cat.Parameters.AddWithValue("n", proc)
                 firma = TryCast(cat.ExecuteScalar(), String)
@@ -294,6 +300,8 @@ Public Class ComandoSqlServer
         Dim lista As String = proc & "(" & String.Join(", ", args) & ")"
         If f(0) = "p" Then Return "CALL " & lista
         If f(1) = "true" Then Return "SELECT " & lista
+        ' a function that returns a cursor opens it under its own name (its result columns vary)
+        If f(5) = "true" Then Return "SELECT " & lista & "; FETCH ALL FROM " & proc
         Return "SELECT * FROM " & lista
     End Function
 

@@ -433,7 +433,10 @@ Friend NotInheritable Class Traductor
         Return res
     End Function
 
-    ''' <summary>The ORDER BY of a UNION names output columns: SQL Server lets them carry a table qualifier.</summary>
+    ''' <summary>
+    ''' The ORDER BY of a UNION names output columns: SQL Server lets them carry a table qualifier, and
+    ''' takes a qualified column that the first SELECT lists under an alias as that alias.
+    ''' </summary>
     Private Shared Sub OrdenUnion(ByVal t As List(Of Token))
         If BuscarNivel0(t, 0, "UNION") < 0 Then Return
         Dim pOrder As Integer = -1
@@ -445,8 +448,18 @@ Friend NotInheritable Class Traductor
             If nivel = 0 AndAlso t(j).Es("ORDER") Then pOrder = j
         Next
         If pOrder < 0 Then Return
+        Dim pFrom As Integer = BuscarNivel0(t, 0, "FROM")
         For j As Integer = t.Count - 2 To pOrder + 1 Step -1
             If j < t.Count - 1 AndAlso t(j).EsSimbolo(".") AndAlso t(j - 1).EsIdentificador AndAlso t(j + 1).EsIdentificador Then
+                For k As Integer = 2 To pFrom - 1
+                    Dim pAs As Integer = Sig(t, k)
+                    Dim pAlias As Integer = Sig(t, pAs)
+                    If t(k - 1).EsSimbolo(".") AndAlso t(k - 2).NombreEscrito.Equals(t(j - 1).NombreEscrito, StringComparison.OrdinalIgnoreCase) AndAlso
+                       t(k).NombreEscrito.Equals(t(j + 1).NombreEscrito, StringComparison.OrdinalIgnoreCase) AndAlso pAlias < pFrom AndAlso
+                       t(pAs).Es("AS") AndAlso t(pAlias).EsIdentificador Then
+                        t(j + 1) = t(pAlias)
+                    End If
+                Next
                 t.RemoveRange(j - 1, 2)
                 j -= 1
             End If

@@ -183,4 +183,32 @@ Public Class DatosPruebas
         Return Text.RegularExpressions.Regex.IsMatch(codigo, "[/""]" & clase & "\.aspx", Text.RegularExpressions.RegexOptions.IgnoreCase)
     End Function
 
+    ' SP_SitioAmenaza places each critical figure of a stage-7 technique at the stage-7 sites of its
+    ' threat's areas, marked with the stage the site comes from (5, or 6 for a weakness site), as the
+    ' checklist and the questionnaire of stage 7 read them.
+    <Fact>
+    Public Sub LasCifrasDeLasTecnicasDeLaEtapaSieteLleganALosSitiosDeEtapaCincoYSeis()
+        Dim sitio = EtapasFinales.NuevaPruebaCumplimiento(9100, "040407")
+        Const estudio As Integer = 9101
+        Bd.Ejecutar("DELETE FROM SitioAmenaza WHERE idEstudio = @p0", estudio)
+        EtapasFinales.BorrarRango(9100, "TecnicaAuditoriaCifraCritica", "idCifraAmenazaEstudio", "CifrasCriticasPorAmenaza", "idCifraCriticaAmenaza", "CifrasCriticas", "idCifra")
+        Bd.Ejecutar("UPDATE TecnicaAuditoria SET tipo = 'S' WHERE id = 9101")
+        For Each c In {9101, 9102}
+            Bd.Ejecutar("INSERT INTO CifrasCriticas (idCifra, descripcion, idEmpresa, idEstudio, tipoDato) VALUES (@p0, @p1, 1, @p2, 'N')", c, "Cifra " & c, estudio)
+            Bd.Ejecutar("INSERT INTO CifrasCriticasPorAmenaza (idCifraCriticaAmenaza, idCifraCritica, idAmenaza) VALUES (@p0, @p0, 9101)", c)
+            Bd.Ejecutar("INSERT INTO TecnicaAuditoriaCifraCritica (idCifraAmenazaEstudio, idTecnicaAuditoriaSeleccionada) VALUES (@p0, 9101)", c)
+        Next
+        ' a second stage-7 site of the same area, chosen from a stage-6 weakness
+        Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa, idSitioDebilidad) VALUES (9102, 9101, @p0, 9101, '040407', 9101)", estudio)
+        Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio) VALUES (9102, 9102)")
+
+        Call New Com.Alvozo.AccesoDatosImpl.audEtapaSiete.audCifra().AgregaEstudioAmenaza(estudio)
+
+        Dim cuestionario As New Com.Alvozo.AccesoDatosImpl.audEtapaSiete.audDaoCuestionario
+        For Each s In {sitio, 9102}
+            Assert.Equal(2, cuestionario.SitioTecnicaCifraSinMotivo(1, estudio, CStr(s)).Tables(0).Rows.Count)
+        Next
+        Assert.Equal({"040405", "040406"}, Bd.Valor("SELECT string_agg(DISTINCT idEtapa, ',') FROM SitioAmenaza WHERE idEstudio = @p0", estudio).ToString().Split(","c))
+    End Sub
+
 End Class

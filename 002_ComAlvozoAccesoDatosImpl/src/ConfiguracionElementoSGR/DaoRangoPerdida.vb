@@ -142,11 +142,15 @@ Namespace ConfiguracionElementoSGR
         End Function
 
         ''' <summary>
-        ''' Adds an impact type to the company's configured ones, not yet selected.
+        ''' Adds an impact type to the company's configured ones, not yet selected, with one loss range
+        ''' per impact level (empty, for the user to edit) where the type has none yet.
         ''' </summary>
         Public Sub AgregaTipoImpacto(ByVal idEmpresa As Integer, ByVal nombreTipoImpacto As String, ByVal idTipoImpacto As Integer)
             Dim sql As String = "INSERT INTO TipoImpactoEmpresa (idEmpresa, idTipoImpacto, nombreTipoImpacto, seleccionado) " & _
-                                " VALUES (@idEmpresa, @idTipoImpacto, @nombreTipoImpacto, 0)"
+                                " VALUES (@idEmpresa, @idTipoImpacto, @nombreTipoImpacto, 0); " & _
+                                " INSERT INTO RangoPerdidaEmpresa (idEmpresa, idImpacto, idTipoImpacto, descripcion, valorInicial, valorFinal) " & _
+                                " SELECT @idEmpresa, i.idImpacto, @idTipoImpacto, '', 0, 0 FROM Impacto i WHERE NOT EXISTS (SELECT 1 FROM RangoPerdidaEmpresa rp " & _
+                                " WHERE rp.idEmpresa = @idEmpresa AND rp.idTipoImpacto = @idTipoImpacto AND rp.idImpacto = i.idImpacto)"
             Dim params() As CmdParameter = New CmdParameter(2) {}
             params(0) = New CmdParameter("@idEmpresa", idEmpresa)
             params(1) = New CmdParameter("@idTipoImpacto", idTipoImpacto)

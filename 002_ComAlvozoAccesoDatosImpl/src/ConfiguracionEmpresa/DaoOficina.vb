@@ -27,8 +27,8 @@ Namespace ConfiguracionEmpresa
         ''' mark the offices chosen for tests.
         ''' </summary>
         Public Function ConsultarOficinasPoridArea(ByVal idArea As Integer) As DsOficina Implements Com.Alvozo.AccesoDatos.ConfiguracionEmpresa.IDaoOficina.ConsultarOficinasPoridArea
-            Dim sql As String = "SELECT " & CamposOficina & ", z.nombreZona, 0 AS oficinaSeleccionPruebas " & _
-                                " FROM Oficina o LEFT JOIN ZonaGeografica z ON z.idZona = o.idZona " & _
+            Dim sql As String = "SELECT " & CamposOficina & ", z.nombreZona, a.nombreArea, 0 AS oficinaSeleccionPruebas " & _
+                                " FROM Oficina o LEFT JOIN ZonaGeografica z ON z.idZona = o.idZona LEFT JOIN AreaOrganizacional a ON a.idArea = o.idArea " & _
                                 " WHERE o.idArea = @idArea AND o.creadaPorUsuario = 1 ORDER BY o.nombreOficina"
             Dim params() As CmdParameter = New CmdParameter(0) {}
             params(0) = New CmdParameter("@idArea", idArea)

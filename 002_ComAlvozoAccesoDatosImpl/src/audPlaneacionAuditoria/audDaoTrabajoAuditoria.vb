@@ -177,7 +177,7 @@ Public Class audDaoTrabajoAuditoria
         Dim bd As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim consulta As String
 
-        consulta = " SELECT es.idEmpresaSel,e.NombreEmpresa" & _
+        consulta = " SELECT es.idEmpresaSel,e.idEmpresa,e.NombreEmpresa" & _
                     " FROM  empresasseleccionadasplanAnual  es " & _
                     " INNER JOIN empresa e " & _
                     " ON e.idempresa=es.idempresaSel "

@@ -24,7 +24,9 @@ language sql stable as $$
 $$;
 
 -- Sets estado for the options from mnDesde to mnHasta (string order, both included) of one
--- company and study, adding the MenuEstados rows that are missing.
+-- company and study, adding the MenuEstados rows that are missing. Estado 'I' from '00' (a new
+-- audit, ListarAuditoriasE1) initialises the study: a pending ('P') row for every option that has
+-- none yet, so the steps open one by one as the audit advances.
 create or replace function SP_ActualizaEstadosMenu(idEmpresa integer, idEstudio integer, mnDesde citext, mnHasta citext, Estado citext)
 returns void
 language plpgsql as $$
@@ -33,6 +35,14 @@ declare
     vEmpresa integer := idEmpresa;
     vEstudio integer := coalesce(idEstudio, 0);
 begin
+    if Estado = 'I' and mnDesde = '00' then
+        insert into MenuEstados (idMenu, idEmpresa, idEstudio, estado, activo)
+        select m.idMenu, vEmpresa, vEstudio, 'P', true
+        from menu m
+        where not exists (select 1 from MenuEstados me
+                          where me.idMenu = m.idMenu and me.idEmpresa = vEmpresa and me.idEstudio = vEstudio);
+        return;
+    end if;
     update MenuEstados me set estado = Estado
     where me.idEmpresa = vEmpresa and me.idEstudio = vEstudio
       and me.idMenu between mnDesde and mnHasta;
@@ -435,8 +445,12 @@ declare
     v integer := idEstudio;
 begin
     delete from SitioAmenaza t where t.idEstudio = v;
+    -- idEtapa: the stage a stage-7 site comes from, as the checklist and questionnaire read it:
+    -- '040405' for a site of stage 5 (no stage-6 weakness), '040406' for a weakness site of stage 6.
     insert into SitioAmenaza (idArea, idCifra, idEstudio, idEtapa, idTecnica)
-    select distinct s.idArea, cpa.idCifraCritica, v, '040407', tas.idTecnicaAuditoriaSeleccionada
+    select distinct s.idArea, cpa.idCifraCritica, v,
+           case when coalesce(s.idSitioDebilidad, 0) = 0 then '040405' else '040406' end,
+           tas.idTecnicaAuditoriaSeleccionada
     from TecnicasAuditoriaSeleccionada tas
     join TecnicaAuditoriaCifraCritica tcc on tcc.idTecnicaAuditoriaSeleccionada = tas.idTecnicaAuditoriaSeleccionada
     join CifrasCriticasPorAmenaza cpa on cpa.idCifraCriticaAmenaza = tcc.idCifraAmenazaEstudio
@@ -660,41 +674,57 @@ language sql stable as $$
     order by p.idArea
 $$;
 
--- Non-conformity reasons of the stage-7 substantive tests of the study: how many times each
--- was recorded and its share of all of them (in percent). The matrix reports place the areas
--- or sites after these four columns.
-create or replace function sp_motivosnoconformidad(idEstudio integer, idEstudioArea integer)
-returns table (idMotivo integer, Motivo text, cantidad integer, porcentaje numeric)
-language sql stable as $$
-    with veces as (
-        select m.idMotivoIoNC, m.Motivo::text as Motivo, count(nc.idMotivo)::integer as n
-        from Sitio s
-        join SitioCheckList scl on scl.idSitio = s.idSitio
-        join RespuestaPruebaSustantiva rps on rps.idSitioSeleccionado = scl.idSitioSeleccionado
-        join NoConformidadPruebaSustantiva nc on nc.idRespuesta = rps.idRespuesta
-        join MotivosIncumplimientooNoConformidad m on m.idMotivoIoNC = nc.idMotivo
-        where s.idEstudio = $1 and s.idEtapa = '040407'
-          and m.idEstudio = $1 and m.idEtapa = '040407'
-          and ($2 is null or s.idEstudioArea = $2)
-        group by m.idMotivoIoNC, m.Motivo)
-    select v.idMotivoIoNC, v.Motivo, v.n,
-           round(v.n * 100.0 / nullif(sum(v.n) over (), 0), 2)
-    from veces v
-    order by v.idMotivoIoNC
-$$;
+-- The reasons of nonconformity of the study's stage-7 tests (rows: idMotivo, Motivo, cantidad,
+-- porcentaje), with one more column per area (SP_IAAreaSitioMotivo, headed by the area's name) or
+-- per site (SP_IASitioMotivo, headed by the site's name) holding the reason's count there, as the
+-- audit report's matrices read them. idEstudioArea '' or NULL = every area. The columns vary, so
+-- the result is a cursor named as the procedure.
+create or replace function sp_matrizmotivos(nombreCursor text, idEstudio integer, idEstudioArea integer, porSitio boolean)
+returns refcursor
+language plpgsql as $$
+declare
+    c refcursor := nombreCursor;
+    columnas text := '';
+    x record;
+begin
+    for x in select case when porSitio then s.idSitio else s.idEstudioArea end as id,
+                    min(case when porSitio then s.idArea || ' - ' || ao.nombreArea || coalesce(' - ' || o.nombreOficina, '') || coalesce(' - ' || z.nombreZona, '')
+                             else ao.nombreArea::text end) as nombre
+             from Sitio s
+             join AreaOrganizacional ao on ao.idArea = s.idArea
+             left join Oficina o on o.idOficina = s.idOficina
+             left join ZonaGeografica z on z.idZona = s.idZona
+             where s.idEstudio = $2 and s.idEtapa = '040407' and ($3 is null or s.idEstudioArea = $3)
+             group by 1 order by 1 loop
+        columnas := columnas || format(', count(nc.idMotivo) filter (where %s = %s)::integer as %I',
+                                       case when porSitio then 's.idSitio' else 's.idEstudioArea' end, x.id, x.nombre);
+    end loop;
+    open c for execute format(
+        'select m.idMotivoIoNC as "idMotivo", m.Motivo::text as "Motivo", count(nc.idMotivo)::integer as cantidad,
+                round(count(nc.idMotivo) * 100.0 / nullif(sum(count(nc.idMotivo)) over (), 0), 2) as porcentaje %s
+         from Sitio s
+         join SitioCheckList scl on scl.idSitio = s.idSitio
+         join RespuestaPruebaSustantiva rps on rps.idSitioSeleccionado = scl.idSitioSeleccionado
+         join NoConformidadPruebaSustantiva nc on nc.idRespuesta = rps.idRespuesta
+         join MotivosIncumplimientooNoConformidad m on m.idMotivoIoNC = nc.idMotivo
+         where s.idEstudio = $1 and s.idEtapa = ''040407''
+           and m.idEstudio = $1 and m.idEtapa = ''040407''
+           and ($2 is null or s.idEstudioArea = $2)
+         group by m.idMotivoIoNC, m.Motivo
+         order by m.idMotivoIoNC', columnas) using $2, $3;
+    return c;
+end $$;
 
--- Reasons by area (idEstudioArea '' or NULL = every area).
 create or replace function SP_IAAreaSitioMotivo(idEstudio integer, idEstudioArea text)
-returns table (idMotivo integer, Motivo text, cantidad integer, porcentaje numeric)
-language sql stable as $$
-    select * from sp_motivosnoconformidad($1, nullif($2, '')::integer)
+returns refcursor
+language sql as $$
+    select sp_matrizmotivos('sp_iaareasitiomotivo', $1, nullif($2, '')::integer, false)
 $$;
 
--- Reasons by site of one area (idEstudioArea '' or NULL = every area).
 create or replace function SP_IASitioMotivo(idEstudio integer, idEstudioArea text)
-returns table (idMotivo integer, Motivo text, cantidad integer, porcentaje numeric)
-language sql stable as $$
-    select * from sp_motivosnoconformidad($1, nullif($2, '')::integer)
+returns refcursor
+language sql as $$
+    select sp_matrizmotivos('sp_iasitiomotivo', $1, nullif($2, '')::integer, true)
 $$;
 
 -------------------------------------------------------------------------------
