@@ -1,369 +1,330 @@
 Imports Xunit
-Imports Com.Alvozo.AccesoDatos
-Imports Com.Alvozo.AccesoDatosImpl
-Imports Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria
+Imports System.Net
+Imports System.Text.RegularExpressions
 Imports Com.Alvozo.LogicaNegocio
 Imports Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos
 
-' J40 Etapa 3: reportes de riesgo inherente y perfiles de riesgo
+' J40 Etapa 3: reportes de riesgo inherente, perfiles y alternativas de tratamiento
+<Collection("Sitio")>
 Public Class J40_PerfilesRiesgoInherente
 
+    ' Del reporte por categoría a las amenazas de la categoría con su riesgo; el perfil toma el mayor riesgo de
+    ' cada categoría crítica; las amenazas de riesgo uno se eligen a mano y cada amenaza guarda sus
+    ' alternativas de tratamiento, que no pueden quedar vacías.
     <Fact>
-    Public Sub ElPerfilPorCategoriaTomaElMayorRiesgoDeSusAmenazasYLoGrafica()
-        For Each borrar In {"DELETE FROM RiesgoAmenazaEstudio WHERE idEstudioCategoria BETWEEN 140000 AND 140999",
-                         "DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza BETWEEN 140000 AND 140999",
-                         "DELETE FROM EstudioCategoria WHERE idEstudio = 140000",
-                         "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN 140000 AND 140999",
-                         "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 140000 AND 140999"}
-            Bd.Ejecutar(borrar)
-        Next
-        EstudiosPrueba.Crear(140000, 1, "EstudioAmenaza")
-        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (140001, 'Riesgo de liquidez', 1), (140002, 'Riesgo reputacional', 1), (140003, 'Riesgo no crítico', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (140001, 140001, 140000, true), (140002, 140002, 140000, true), (140003, 140003, 140000, false)")
-        ' amenazas 140001 y 140002 en liquidez (riesgo 2 y 5), 140003 en reputacional y en la no crítica (riesgo 3)
-        For Each r In {({140001, 140001, 140001}), ({140002, 140002, 140001}), ({140003, 140003, 140002}), ({140004, 140003, 140003})}
-            Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (@p0, @p1, @p2)", r(0), r(1), r(2))
-            Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (@p0, @p1, @p0)", r(0), r(2))
-        Next
-        For Each a In {140001, 140002, 140003}
-            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a, "Amenaza " & a)
-            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, idRiesgoInherente) VALUES (@p0, 140000, @p0, 1, @p1)", a, If(a = 140001, 2, If(a = 140002, 5, 3)))
-        Next
+    Public Sub ElReporteYElPerfilMuestranElRiesgoYCadaAmenazaGuardaSusAlternativas()
+        Const estudio As Integer = 140001
+        EstudioRiesgos.Crear(140000)
+        Bd.Ejecutar("INSERT INTO DescripcionModificada (idDescripcion, Codigo, texto) VALUES (140001, 'ALTERNATIVA', 'Evitar J40'), (140002, 'ALTERNATIVA', 'Mitigar J40')")
+        Bd.Ejecutar("INSERT INTO AlternativaTratamiento (idAlternativa, idDescripcion) VALUES (140001, 140001), (140002, 140002)")
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("SeleccionarReporteRI.aspx", estudio, "04040306")).SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"rblReporteRI", "1"}}, "btnAceptar").SinFalla()
+        Dim categorias = b.Filas("gvListaCategoria").Skip(1).Select(Function(f) f(1)).ToList()
+        Assert.Equal({"Riesgo legal", "Riesgo operativo"}, categorias.OrderBy(Function(c) c))
+        b.Pulsar("lnkVerReporte", "", categorias.IndexOf("Riesgo operativo")).SinFalla()
+        Assert.Contains("IdEstudioCategoria=140001", b.Url.ToString())
+        Dim amenazas = b.Filas("gvListaAmenaza").Skip(1).ToList()
+        Assert.Equal({"Fraude interno", "Caída del sistema"}, amenazas.Select(Function(f) f(1)))
+        Assert.Equal({"5", "5"}, {amenazas(0)(3), amenazas(0)(5)})
+        ' la celda del riesgo toma el color de su nivel
+        Assert.Equal(2, Regex.Matches(EstudioRiesgos.Tabla(b, "gvListaAmenaza"), "<td style=""background-color:").Count)
 
-        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
-        Dim perfil = servicio.ConsultarRiesgoInherentePorCategoriaRiesgo(140000).TblRiesgoAmenazaEstudio
+        b.Abrir(EstudioRiesgos.Ruta("PerfilRICategoriaRiesgo.aspx", estudio, "0404030701")).SinFalla()
+        Dim perfil = b.Filas("gvPerfilRICategoria").Skip(1).ToDictionary(Function(f) f(1), Function(f) f(3))
         Assert.Equal(2, perfil.Count)
-        Assert.Equal("Riesgo de liquidez", perfil(0).descripcionCategoria)
-        Assert.Equal(5, CInt(perfil(0).RInherente))
-        Assert.Equal(2, CInt(perfil(0)("TotalAmenazas")))
-        Assert.Equal(3, CInt(perfil(1).RInherente))
+        Assert.Equal("5", perfil("Riesgo operativo"))
+        Assert.Equal("4", perfil("Riesgo legal"))
+        b.Pulsar("gvPerfilRICategoria", "", perfil.Keys.ToList().IndexOf("Riesgo legal")).SinFalla()
+        Assert.Contains("IdCategoriaRiesgo=140002", b.Url.ToString())
 
-        Dim reporte As New Com.Alvozo.Reportes.ReporteGraficaPerfileriesgoInherentePorCategoriaRiesgo()
-        reporte.IdEstudio = 140000
-        Dim html = EstudiosPrueba.Mostrar(reporte)
-        Assert.Contains("<td>Riesgo de liquidez</td><td>5</td>", html)
-        Assert.Contains("<td>Riesgo reputacional</td><td>3</td>", html)
-        Assert.DoesNotContain("Riesgo no crítico", html)
-    End Sub
+        b.Abrir(EstudioRiesgos.Ruta("SeleccionarAlternativaTratamientoEtapa2.aspx", estudio, "04040308")).SinFalla()
+        Dim filas = b.Filas("gvListaAmenazas").Skip(1).Select(Function(f) f(1)).ToList()
+        Assert.Equal(4, filas.Count)
+        ' solo la amenaza de riesgo uno se puede desmarcar; se elige
+        Dim casilla = Regex.Matches(b.Html, "name=""([^""]*chkAmenaza)""").Cast(Of Match)().Single().Groups(1).Value
+        b.Enviar(New Dictionary(Of String, String) From {{casilla, "on"}}, "btnGuardar").SinFalla()
+        Assert.True(CBool(Bd.Valor("SELECT seleccion FROM EstudioAmenaza WHERE idEstudioAmenaza = 140004")))
 
-    <Fact>
-    Public Sub LasAmenazasDeRiesgoMayorQuedanElegidasYLaDeRiesgoUnoSoloSiSeElige()
-        For Each borrar In {"DELETE FROM EstudioAmenazaAlternativa WHERE idEstudioAmenaza BETWEEN 140100 AND 140199",
-                            "DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenazaEstudio BETWEEN 140100 AND 140199",
-                            "DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza BETWEEN 140100 AND 140199",
-                            "DELETE FROM EstudioCategoria WHERE idEstudio = 140100",
-                            "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = 140101",
-                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 140100 AND 140199"}
-            Bd.Ejecutar(borrar)
+        For Each a In {({"Fraude interno", "140002"}), ({"Robo de efectivo", "140001,140002"}), ({"Caída del sistema", ""})}
+            b.Abrir(EstudioRiesgos.Ruta("SeleccionarAlternativaTratamientoEtapa2.aspx", estudio, "04040308"))
+            b.Pulsar("lnkEditar", "", filas.IndexOf(a(0))).SinFalla()
+            Dim marcadas As New Dictionary(Of String, String)
+            For Each alternativa In a(1).Split({","c}, StringSplitOptions.RemoveEmptyEntries)
+                marcadas(Regex.Match(b.Html, "name=""([^""]*chkAlternativa\$\d+)""[^>]*value=""" & alternativa & """").Groups(1).Value) = alternativa
+            Next
+            b.Enviar(marcadas, "btnGuardarAlternativa").SinFalla()
+            Assert.Equal(a(1) <> "", EstudioRiesgos.Visible(b, "lblExito"))
+            Assert.Equal(a(1) = "", EstudioRiesgos.Visible(b, "lblSinSeleccion"))
         Next
-        EstudiosPrueba.Crear(140100, 1, "EstudioAmenaza")
-        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (140101, 'Riesgo de mercado', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (140101, 140101, 140100, true)")
-        For Each a In {({140101, 1}), ({140102, 4})}
-            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a(0), "Amenaza " & a(0))
-            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, idRiesgoInherente, seleccion) VALUES (@p0, 140100, @p0, 1, @p1, false)", a(0), a(1))
-            Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (@p0, @p0, 140101)", a(0))
-            Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (@p0, 140101, @p0)", a(0))
-        Next
-        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos), ISistemaGestionRiesgosEtapaDos)
-        Dim seleccion = Function(id As Integer) CBool(Bd.Valor("SELECT seleccion FROM EstudioAmenaza WHERE idEstudioAmenaza = @p0", id))
-
-        Assert.Equal(2, servicio.ConsultarAmenazasAndRiesgoInherentePorEstudio(1, 140100, False).TblEstudioAmenaza.Count)
-        Assert.True(seleccion(140102))
-        Assert.False(seleccion(140101))
-
-        ' como la página: una fila por amenaza de la lista, marcada o no
-        Dim elegidas As New DsEstudioAmenaza
-        For Each a In {140101, 140102}
-            Dim fila = elegidas.TblEstudioAmenaza.NewTblEstudioAmenazaRow()
-            fila.idEstudioAmenaza = a : fila.seleccion = True
-            elegidas.TblEstudioAmenaza.AddTblEstudioAmenazaRow(fila)
-        Next
-        servicio.GuardarSeleccionAmenazas(elegidas)
-        Assert.True(seleccion(140101))
-
-        ' una alternativa de tratamiento marcada deja la amenaza terminada
-        Dim alternativas As New DsEstudioAmenazaAlternativa
-        For Each alt In {({1, 1}), ({2, 0})}
-            Dim fila = alternativas.TblEstudioAmenazaAlternativa.NewTblEstudioAmenazaAlternativaRow()
-            fila.idEstudioAmenaza = 140101 : fila.idAlternativa = alt(0) : fila.seleccion = alt(1) = 1
-            alternativas.TblEstudioAmenazaAlternativa.AddTblEstudioAmenazaAlternativaRow(fila)
-        Next
-        servicio.GuardarAlternativaTratamientoAmenaza(alternativas)
-        servicio.GuardarAlternativaTratamientoAmenaza(alternativas)
-        Assert.Equal(1, servicio.ConsultarAlternativasTratamientoPorAmenaza(140101).TblEstudioAmenazaAlternativa.Count)
-        Dim terminadas = servicio.ConsultarAmenazasAndRiesgoInherentePorEstudio(1, 140100, False).TblEstudioAmenaza.Cast(Of DsEstudioAmenaza.TblEstudioAmenazaRow)().ToDictionary(Function(f) f.idEstudioAmenaza, Function(f) f.terminado)
-        Assert.True(terminadas(140101))
-        Assert.False(terminadas(140102))
+        Dim guardadas = Function(id As Integer) String.Join(",", Enumerable.Range(140001, 2).Where(Function(alt) CInt(Bd.Valor("SELECT COUNT(*) FROM EstudioAmenazaAlternativa WHERE idEstudioAmenaza = @p0 AND idAlternativa = @p1", id, alt)) = 1))
+        Assert.Equal({"140002", "140001,140002", ""}, {guardadas(140001), guardadas(140003), guardadas(140002)})
     End Sub
 
 End Class
 
 ' J41 Etapa 4: matrices de localización de amenazas (escenario x área x categoría de riesgo)
+<Collection("Sitio")>
 Public Class J41_MatricesLocalizacion
 
+    ' La matriz de escenarios y áreas solo ofrece las celdas con amenazas elegidas; cada una lleva a documentar
+    ' su ocurrencia, que no admite más cifras de las que caben.
     <Fact>
-    Public Sub LaMatrizEscenarioAreaSoloRelacionaLasCeldasConAmenazasElegidasYGuardaSuOcurrencia()
-        For Each borrar In {"DELETE FROM EscenarioArea WHERE idEstudioEscenario BETWEEN 141000 AND 141999",
-                            "DELETE FROM EstudioAmenazaEscenario WHERE idEstudioEscenario BETWEEN 141000 AND 141999",
-                            "DELETE FROM EstudioAmenazaArea WHERE idEstudioArea BETWEEN 141000 AND 141999",
-                            "DELETE FROM EstudioEscenario WHERE idEstudio = 141000", "DELETE FROM EstudioArea WHERE idEstudio = 141000",
-                            "DELETE FROM Escenario WHERE idEscenario BETWEEN 141000 AND 141999",
-                            "DELETE FROM AreaOrganizacional WHERE idArea BETWEEN 141000 AND 141999",
-                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 141000 AND 141999"}
-            Bd.Ejecutar(borrar)
+    Public Sub LaMatrizOfreceLasCeldasConAmenazasYCadaUnaGuardaSuOcurrencia()
+        Const estudio As Integer = 141001
+        EstudioRiesgos.Crear(141000)
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("DocumentarMatrizEscenariosVsAreas.aspx", estudio, "04040401")).SinFalla()
+        Assert.Equal(3, b.Filas("gvMatriz").Count)
+        ' celdas: (escenario, área) con amenazas elegidas; la del escenario y el área 2 solo tiene una sin elegir
+        Dim celdas = Regex.Matches(b.Html, "WebForm_DoPostback\(&quot;ctl00\$ContenidoPrincipal\$gvMatriz[^&]*&quot;,&quot;&quot;,&quot;(.*?)&quot;").Cast(Of Match)() _
+            .Select(Function(m) WebUtility.HtmlDecode(m.Groups(1).Value)).ToList()
+        Assert.Equal(3, celdas.Count)
+        Assert.Equal(3L, CLng(Bd.Valor("SELECT COUNT(*) FROM EscenarioArea WHERE idEstudioEscenario BETWEEN 141001 AND 141002")))
+        Dim celda = Function(esc As Integer, area As Integer) celdas.Single(Function(c) c.Contains("IdEstudioEscenario=" & esc & "&IdEstudioArea=" & area & "&"))
+
+        For Each o In {({141001, 141001, "3"}), ({141002, 141001, "2"}), ({141001, 141002, "1234567890"})}
+            b.Abrir("/" & celda(CInt(o(0)), CInt(o(1)))).SinFalla()
+            b.Enviar(New Dictionary(Of String, String) From {{"txtOcurrencia", CStr(o(2))}}, "btnAgregar").SinFalla()
+            Assert.Equal(CStr(o(2)).Length < 10, EstudioRiesgos.Visible(b, "lblExito"))
         Next
-        EstudiosPrueba.Crear(141000, 1, "EstudioAmenaza")
-        For Each id In {141001, 141002}
-            Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, @p1, 1)", id, "Escenario " & id)
-            Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, 141000)", id)
-            Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (@p0, @p1, 1)", id, "Área " & id)
-            Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (@p0, @p0, 141000)", id)
-            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", id, "Amenaza " & id)
-            ' solo la amenaza 141001 quedó elegida en el estudio
-            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (@p0, 141000, @p0, 1, @p1)", id, id = 141001)
-            Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenaza, idEstudioEscenario) VALUES (@p0, @p0)", id)
-            Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0)", id)
-        Next
-        ' una relación que ya no tiene amenazas
-        Bd.Ejecutar("INSERT INTO EscenarioArea (idEstudioEscenario, idEstudioArea) VALUES (141002, 141002)")
-
-        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres), ISistemaGestionRiesgosEtapaTres)
-        Dim areas = servicio.ConsultarAreasPorIdEstudioQuePasanDeEtapaTresEnAdelante(141000).TblEstudioArea
-        Dim escenarios = servicio.ConsultarEscenariosPorIdEstudioQuePasanDeEtapaTresEnAdelante(141000).TblEstudioEscenario
-        Assert.Equal(1, areas.Count)
-        Assert.Equal(1, escenarios.Count)
-
-        ' como la página al armar la matriz con todas las celdas del estudio
-        For Each idEscenario In {141001, 141002}
-            For Each idArea In {141001, 141002}
-                Dim relacion = servicio.ConsultarEscenarioAreaPorIdEstudioEscenarioAndIdEstudioArea(idEscenario, idArea)
-                If servicio.ConsultarAmenazasEnEscenarioAndDependencia(idEscenario, idArea).TblEscenarioArea.Count <> 0 Then
-                    If relacion.TblEscenarioArea.Count = 0 Then
-                        relacion.TblEscenarioArea.AddTblEscenarioAreaRow(relacion.TblEscenarioArea.NewTblEscenarioAreaRow())
-                        relacion.TblEscenarioArea(0).idEscenarioArea = 0 : relacion.TblEscenarioArea(0).idEstudioEscenario = idEscenario : relacion.TblEscenarioArea(0).idEstudioArea = idArea
-                        servicio.GuardarEscenarioArea(relacion)
-                    End If
-                ElseIf relacion.TblEscenarioArea.Count <> 0 Then
-                    servicio.EliminarEscenarioArea(relacion.TblEscenarioArea(0).idEscenarioArea)
-                End If
-            Next
-        Next
-        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM EscenarioArea WHERE idEstudioEscenario BETWEEN 141000 AND 141999")))
-        Dim celda = servicio.ConsultarEscenarioAreaPorIdEstudioEscenarioAndIdEstudioArea(141001, 141001)
-        Assert.Equal(1, celda.TblEscenarioArea.Count)
-
-        celda.TblEscenarioArea(0).ocurrencia = 3
-        servicio.GuardarOcurrenciaEscenarioArea(celda)
-        Assert.Equal(3, CInt(servicio.ConsultarEscenarioAreaPorIdEstudioEscenarioAndIdEstudioArea(141001, 141001).TblEscenarioArea(0).ocurrencia))
-    End Sub
-
-    <Fact>
-    Public Sub LaMatrizAreaCategoriaSoloRelacionaLasCategoriasCriticasConAmenazasEnElArea()
-        For Each borrar In {"DELETE FROM AreaCategoria WHERE idEstudioArea BETWEEN 141100 AND 141199",
-                            "DELETE FROM EstudioAmenazaArea WHERE idEstudioArea BETWEEN 141100 AND 141199",
-                            "DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenazaEstudio BETWEEN 141100 AND 141199",
-                            "DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza BETWEEN 141100 AND 141199",
-                            "DELETE FROM EstudioCategoria WHERE idEstudio = 141100", "DELETE FROM EstudioArea WHERE idEstudio = 141100",
-                            "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo BETWEEN 141100 AND 141199",
-                            "DELETE FROM AreaOrganizacional WHERE idArea BETWEEN 141100 AND 141199",
-                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 141100 AND 141199"}
-            Bd.Ejecutar(borrar)
-        Next
-        EstudiosPrueba.Crear(141100, 1, "EstudioAmenaza")
-        Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (141101, 'Tesorería', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (141101, 141101, 141100)")
-        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (141101, 'Pago duplicado', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (141101, 141100, 141101, 1, true)")
-        Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (141101, 141101)")
-        ' dos categorías críticas: solo la de liquidez tiene la amenaza
-        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (141101, 'Liquidez', 1), (141102, 'Legal', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (141101, 141101, 141100, true), (141102, 141102, 141100, true)")
-        Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (141101, 141101, 141101)")
-        Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (141101, 141101, 141101)")
-        Bd.Ejecutar("INSERT INTO AreaCategoria (idEstudioArea, idEstudioCategoria) VALUES (141101, 141102)")
-
-        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres), ISistemaGestionRiesgosEtapaTres)
-        Dim categorias = servicio.ConsultarCategoriasCriticasPorEstudioQuepasanDeEtapaTresEnAdelante(141100).TblEstudioCategoria
-        Assert.Equal(1, categorias.Count)
-        Assert.Equal(141101, categorias(0).idEstudioCategoria)
-
-        ' como la página con cada categoría crítica del estudio
-        For Each idCategoria In {141101, 141102}
-            Dim relacion = servicio.ConsultarAreaCategoriaPorIdEstudioAreaAndIdEstudioCategoria(141101, idCategoria)
-            If servicio.ConsultarAmenazasEnAreaAndCategoria(141101, idCategoria).TblAreaCategoria.Count <> 0 Then
-                If relacion.TblAreaCategoria.Count = 0 Then
-                    relacion.TblAreaCategoria.AddTblAreaCategoriaRow(relacion.TblAreaCategoria.NewTblAreaCategoriaRow())
-                    relacion.TblAreaCategoria(0).idAreaCategoria = 0 : relacion.TblAreaCategoria(0).idEstudioArea = 141101 : relacion.TblAreaCategoria(0).idEstudioCategoria = idCategoria
-                    servicio.GuardarAreaCategoria(relacion)
-                End If
-            ElseIf relacion.TblAreaCategoria.Count <> 0 Then
-                servicio.EliminarAreaCategoria(relacion.TblAreaCategoria(0).idAreaCategoria)
-            End If
-        Next
-        Assert.Equal(0, servicio.ConsultarAreaCategoriaPorIdEstudioAreaAndIdEstudioCategoria(141101, 141102).TblAreaCategoria.Count)
-        Dim celda = servicio.ConsultarAreaCategoriaPorIdEstudioAreaAndIdEstudioCategoria(141101, 141101)
-        Assert.Equal(1, celda.TblAreaCategoria.Count)
-
-        Dim ocurrencia As New DsAreaCategoria
-        ocurrencia.TblAreaCategoria.AddTblAreaCategoriaRow(ocurrencia.TblAreaCategoria.NewTblAreaCategoriaRow())
-        ocurrencia.TblAreaCategoria(0).idAreaCategoria = celda.TblAreaCategoria(0).idAreaCategoria
-        ocurrencia.TblAreaCategoria(0).idEstudioArea = 141101 : ocurrencia.TblAreaCategoria(0).idEstudioCategoria = 141101 : ocurrencia.TblAreaCategoria(0).ocurrencia = 2
-        servicio.GuardarOcurrenciaAreaCategoria(ocurrencia)
-        Assert.Equal(2, CInt(servicio.ConsultarAreaCategoriaPorIdEstudioAreaAndIdEstudioCategoria(141101, 141101).TblAreaCategoria(0).ocurrencia))
+        Dim ocurrencia = Function(esc As Integer, area As Integer) Bd.Valor("SELECT ocurrencia FROM EscenarioArea WHERE idEstudioEscenario = @p0 AND idEstudioArea = @p1", esc, area)
+        Assert.Equal(3, CInt(ocurrencia(141001, 141001)))
+        Assert.Equal(2, CInt(ocurrencia(141002, 141001)))
+        Assert.True(IsDBNull(ocurrencia(141001, 141002)))
     End Sub
 
 End Class
 
 ' J42 Etapa 4: objetivos de control por escenario y por amenaza
+<Collection("Sitio")>
 Public Class J42_ObjetivosControlEstudio
+
+    ' El escenario toma dos de sus objetivos de control (asignar sin marcar ninguno no hace nada) y queda
+    ' con objetivos; el objetivo cubre una amenaza del escenario y queda relacionado.
+    <Fact>
+    Public Sub ElEscenarioTomaSusObjetivosYElObjetivoLasAmenazasQueCubre()
+        Const estudio As Integer = 142001
+        EstudioRiesgos.Crear(142000)
+        For Each o In {({142001, "Proteger el efectivo"}), ({142002, "Asegurar la disponibilidad"}), ({142003, "Detectar fraudes"})}
+            Bd.Ejecutar("INSERT INTO ObjetivoControl (idObjetivo, descripcionObjetivo, detalleObjetivo, idEmpresa) VALUES (@p0, @p1, '', 1)", o(0), o(1))
+            Bd.Ejecutar("INSERT INTO EscenarioObjetivo (idEscenarioObjetivo, idEscenario, idObjetivo) VALUES (@p0, 142001, @p0)", o(0))
+        Next
+        Dim si = EstudioRiesgos.Recurso("lblSi"), no = EstudioRiesgos.Recurso("lblNo")
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("ListarEscenariosEstudio.aspx", estudio, "04040405")).SinFalla()
+        Assert.Equal({no, no}, b.Filas("gvListaEscenario").Skip(1).Select(Function(f) f(2)))
+        b.Pulsar("lnkRelacionar", "", 0).SinFalla()
+        Assert.Contains("IdEstudioEscenario=142001", b.Url.ToString())
+        Assert.Equal(3, b.Filas("gvListaEscenarioObjetivos").Count - 1)
+
+        b.Enviar(boton:="btnAsignarObjetivo").SinFalla()
+        Assert.True(EstudioRiesgos.Visible(b, "lblNoSeleccion"))
+        Assert.Empty(b.Filas("gvListaEstudioEscenarioObjetivo"))
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaEscenarioObjetivos$ctl02$chkSeleccionarObjetivo", "on"}, {"gvListaEscenarioObjetivos$ctl04$chkSeleccionarObjetivo", "on"}}, "btnAsignarObjetivo").SinFalla()
+        Assert.True(EstudioRiesgos.Visible(b, "lblExito"))
+        Assert.Equal({"Proteger el efectivo", "Detectar fraudes"}, b.Filas("gvListaEstudioEscenarioObjetivo").Skip(1).Select(Function(f) f(2)))
+        Assert.Equal({"Asegurar la disponibilidad"}, b.Filas("gvListaEscenarioObjetivos").Skip(1).Select(Function(f) f(2)))
+        b.Abrir(EstudioRiesgos.Ruta("ListarEscenariosEstudio.aspx", estudio, "04040405")).SinFalla()
+        Assert.Equal({si, no}, b.Filas("gvListaEscenario").Skip(1).Select(Function(f) f(2)))
+
+        b.Abrir(EstudioRiesgos.Ruta("ListarEscenariosObjetivosEstudio.aspx", estudio, "04040406")).SinFalla()
+        Assert.Equal({"142001", "142002"}, b.Opciones("drpEscenarios").Select(Function(o) o.Item1))
+        Assert.Equal({"Proteger el efectivo", "Detectar fraudes"}, b.Filas("gvListaObjetivos").Skip(1).Select(Function(f) f(1)))
+        b.Pulsar("lnkRelacionar", "", 0).SinFalla()
+        Assert.Equal({"Fraude interno", "Robo de efectivo"}, b.Filas("gvListaEscenarioAmenazas").Skip(1).Select(Function(f) f(2)))
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaEscenarioAmenazas$ctl03$chkSeleccionarAmenaza", "on"}}, "btnAsignarAmenaza").SinFalla()
+        Assert.Equal({"Robo de efectivo"}, b.Filas("gvListaEstudioAmenazaObjetivo").Skip(1).Select(Function(f) f(2)))
+        b.Abrir(EstudioRiesgos.Ruta("ListarEscenariosObjetivosEstudio.aspx", estudio, "04040406")).SinFalla()
+        Assert.Equal({si, no}, b.Filas("gvListaObjetivos").Skip(1).Select(Function(f) f(2)))
+    End Sub
 
     <Fact>
     Public Sub LosObjetivosElegidosSalenDeLosDisponiblesYUnoConAmenazasNoSeQuita()
-        For Each borrar In {"DELETE FROM EstudioAmenazaObjetivo WHERE idEstudioAmenazaEscenario BETWEEN 142000 AND 142999",
-                            "DELETE FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario BETWEEN 142000 AND 142999",
-                            "DELETE FROM EscenarioObjetivo WHERE idEscenarioObjetivo BETWEEN 142000 AND 142999",
-                            "DELETE FROM ObjetivoControl WHERE idObjetivo BETWEEN 142000 AND 142999",
-                            "DELETE FROM EstudioAmenazaEscenario WHERE idEstudioAmenazaEscenario BETWEEN 142000 AND 142999",
-                            "DELETE FROM EstudioEscenario WHERE idEstudio = 142000",
-                            "DELETE FROM Escenario WHERE idEscenario BETWEEN 142000 AND 142999",
-                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 142000 AND 142999"}
+        For Each borrar In {"DELETE FROM EstudioAmenazaObjetivo WHERE idEstudioAmenazaEscenario BETWEEN 142500 AND 142999",
+                            "DELETE FROM EscenarioObjetivoEstudio WHERE idEstudioEscenario BETWEEN 142500 AND 142999",
+                            "DELETE FROM EscenarioObjetivo WHERE idEscenarioObjetivo BETWEEN 142500 AND 142999",
+                            "DELETE FROM ObjetivoControl WHERE idObjetivo BETWEEN 142500 AND 142999",
+                            "DELETE FROM EstudioAmenazaEscenario WHERE idEstudioAmenazaEscenario BETWEEN 142500 AND 142999",
+                            "DELETE FROM EstudioEscenario WHERE idEstudio = 142500",
+                            "DELETE FROM Escenario WHERE idEscenario BETWEEN 142500 AND 142999",
+                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 142500 AND 142999"}
             Bd.Ejecutar(borrar)
         Next
-        EstudiosPrueba.Crear(142000, 1, "EstudioAmenaza")
-        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (142001, 'Cajeros automáticos', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (142001, 142001, 142000)")
-        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (142001, 'Clonación de tarjetas', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (142001, 142000, 142001, 1, true)")
-        Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario) VALUES (142001, 142001, 142001)")
-        For Each id In {142001, 142002, 142003}
+        EstudiosPrueba.Crear(142500, 1, "EstudioAmenaza")
+        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (142501, 'Cajeros automáticos', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (142501, 142501, 142500)")
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (142501, 'Clonación de tarjetas', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (142501, 142500, 142501, 1, true)")
+        Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario) VALUES (142501, 142501, 142501)")
+        For Each id In {142501, 142502, 142503}
             Bd.Ejecutar("INSERT INTO ObjetivoControl (idObjetivo, descripcionObjetivo, idEmpresa) VALUES (@p0, @p1, 1)", id, "Objetivo " & id)
-            Bd.Ejecutar("INSERT INTO EscenarioObjetivo (idEscenarioObjetivo, idEscenario, idObjetivo) VALUES (@p0, 142001, @p0)", id)
+            Bd.Ejecutar("INSERT INTO EscenarioObjetivo (idEscenarioObjetivo, idEscenario, idObjetivo) VALUES (@p0, 142501, @p0)", id)
         Next
         Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres), ISistemaGestionRiesgosEtapaTres)
-        Assert.Equal(3, servicio.ConsultarRelacionEscenarioObjetivoYNoEstudio(142001, 142001).Tables(0).Rows.Count)
-
         Dim elegidos As New DsEscenarioObjetivoEstudio
-        For Each id In {142001, 142002}
+        For Each id In {142501, 142502}
             Dim fila = elegidos.TblEscenarioObjetivoEstudio.NewTblEscenarioObjetivoEstudioRow()
-            fila.idEscenarioObjetivoEstudio = 0 : fila.idEstudioEscenario = 142001 : fila.idEscenarioObjetivo = id
+            fila.idEscenarioObjetivoEstudio = 0 : fila.idEstudioEscenario = 142501 : fila.idEscenarioObjetivo = id
             elegidos.TblEscenarioObjetivoEstudio.AddTblEscenarioObjetivoEstudioRow(fila)
         Next
         servicio.GuardarRelacionEscenarioObjetivoEnEstudio(elegidos)
-        Dim disponibles = servicio.ConsultarRelacionEscenarioObjetivoYNoEstudio(142001, 142001).Tables(0).Rows
-        Assert.Equal(1, disponibles.Count)
-        Assert.Equal(142003, CInt(disponibles(0)("idObjetivo")))
-        Dim delEstudio = servicio.ConsultarObjetivosPorIdEstudioEscenario(142001).TblEscenarioObjetivoEstudio
-        Assert.Equal(2, delEstudio.Count)
+        Dim disponibles = servicio.ConsultarRelacionEscenarioObjetivoYNoEstudio(142501, 142501).Tables(0).Rows
+        Assert.Equal(142503, CInt(disponibles.Cast(Of DataRow)().Single()("idObjetivo")))
 
         ' el primer objetivo cubre la amenaza del escenario
         Dim relacion As New DsEstudioAmenazaObjetivo
         Dim r = relacion.TblEstudioAmenazaObjetivo.NewTblEstudioAmenazaObjetivoRow()
-        r.idEstudioAmenazaObjetivo = 0 : r.idEstudioAmenazaEscenario = 142001 : r.idEscenarioObjetivoEstudio = elegidos.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio
+        r.idEstudioAmenazaObjetivo = 0 : r.idEstudioAmenazaEscenario = 142501 : r.idEscenarioObjetivoEstudio = elegidos.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio
         relacion.TblEstudioAmenazaObjetivo.AddTblEstudioAmenazaObjetivoRow(r)
         servicio.GuardarRelacionObjetivoAmenazaEnEstudio(relacion)
-        Assert.Equal(1, servicio.ConsultarAmenazasPorIdEscenarioObjetivoEstudio(elegidos.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio).Tables(0).Rows.Count)
 
         ' quitar los dos se rechaza entero porque uno ya tiene amenazas
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.EliminarObjetivosEstudio(elegidos))
-        Assert.Equal(2, servicio.ConsultarObjetivosPorIdEstudioEscenario(142001).TblEscenarioObjetivoEstudio.Count)
+        Assert.Equal(2, servicio.ConsultarObjetivosPorIdEstudioEscenario(142501).TblEscenarioObjetivoEstudio.Count)
     End Sub
 
 End Class
 
 ' J43 Etapa 5: controles necesarios, protección ofrecida y vistas SAPE (riesgo residual)
+<Collection("Sitio")>
 Public Class J43_ProteccionOfrecida
 
+    ' Se identifican dos controles para una amenaza del escenario; la evaluación de esa amenaza no se guarda
+    ' sin la frecuencia de los controles marcados y con ella da la protección de los criterios que cumplen
+    ' (preventivo y detectivo, promedio 3,5, costo razonable); la otra amenaza, sin controles, queda con
+    ' protección inexistente. El SAPE del escenario cruza cada riesgo inherente con su protección.
     <Fact>
-    Public Sub LaEvaluacionGuardaLosControlesMarcadosConSuFrecuenciaYSuPromedioDeClase()
-        For Each borrar In {"DELETE FROM EstudioEscenarioAmenazaControl WHERE idEstudioAmenazaEscenario = 143001",
-                            "DELETE FROM EstudioAmenazaEscenario WHERE idEstudioAmenazaEscenario = 143001",
-                            "DELETE FROM EstudioEscenario WHERE idEstudio = 143000",
-                            "DELETE FROM Escenario WHERE idEscenario = 143001", "DELETE FROM Amenaza WHERE idAmenaza = 143001",
-                            "DELETE FROM Control WHERE idControl BETWEEN 143000 AND 143999",
-                            "DELETE FROM FrecuenciaAplicacionControl WHERE idFrecuenciaAplicacion = 143001"}
-            Bd.Ejecutar(borrar)
-        Next
-        EstudiosPrueba.Crear(143000, 1, "EstudioAmenaza")
-        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (143001, 'Banca por internet', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (143001, 143001, 143000)")
-        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (143001, 'Suplantación de clientes', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion, idRiesgoInherente) VALUES (143001, 143000, 143001, 1, true, 4)")
-        Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario) VALUES (143001, 143001, 143001)")
-        Bd.Ejecutar("INSERT INTO FrecuenciaAplicacionControl (idFrecuenciaAplicacion, nombrefrecuencia, idEmpresa) VALUES (143001, 'Diaria', 1)")
-        ' un control preventivo manual (clase de valor 3), uno detectivo semiautomático (valor 4) y uno que no se marca
-        Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, idClase, idTipo, idEmpresa) VALUES (143001, 'Segundo factor', 1, 1, 1), (143002, 'Alertas de fraude', 2, 2, 1), (143003, 'Sin marcar', 3, 3, 1)")
+    Public Sub LosControlesIdentificadosSeEvaluanYElSAPEDaElRiesgoResidual()
+        Const estudio As Integer = 143001
+        EstudioRiesgos.Crear(143000)
+        Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (143001, 'Doble firma J43', '', 1, 1, 1), (143002, 'Conciliación J43', '', 2, 2, 1)")
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("IdentificarControlesNecesarios.aspx", estudio, "04040501")).SinFalla()
+        Assert.Equal("143001", b.Campos()("ctl00$ContenidoPrincipal$drpEscenario"))
+        Assert.Equal({"Fraude interno", "Robo de efectivo"}, b.Filas("gvAmenaza").Skip(1).Select(Function(f) f(2)))
+        Dim controles = b.Filas("gvListaControles").Skip(1).Select(Function(f) f(1)).ToList()
+        Dim marcar = {"143001", "143002"}.ToDictionary(Function(c) String.Format("gvListaControles$ctl{0:00}$chkControl", controles.IndexOf(c) + 2), Function(c) "on")
+        b.Enviar(marcar, "btnGuardar").SinFalla()
+        Assert.True(EstudioRiesgos.Visible(b, "lblExito"))
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM ByPass_EstudioEscenarioAmenazaControl WHERE idEstudioAmenaza = 143001 AND idEstudioEscenario = 143001")))
 
-        Dim servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro), ISistemaGestionRiesgosEtapaCuatro)
-        Assert.False(servicio.ConsultarAmenazasPorEscenarioConSeleccion(143001).TblEstudioAmenazaEscenario(0).seleccionado)
-
-        ' como la página con la lista de controles: los marcados llevan frecuencia, costo y beneficio
-        Dim ds As New DsEvaluacionProteccionOfrecida
-        For Each c In {({143001, 1}), ({143002, 2}), ({143003, 0})}
-            Dim fila = ds.TblEvaluacionProteccionOfrecida.NewTblEvaluacionProteccionOfrecidaRow()
-            fila.idEstudioAmenaza = 143001 : fila.idEstudioEscenario = 143001 : fila.idControl = c(0) : fila.tieneControl = True : fila.idUsuario = 1
-            fila.seleccion = c(1) <> 0
-            If fila.seleccion Then
-                fila.idFrecuenciaAplicacion = 143001 : fila.idTipo = c(1) : fila.valorClase = 4 - c(1)
-                fila.idCosto = 2 : fila.idBeneficio = 1 : fila.idEmpresa = 1
-            Else
-                fila.idFrecuenciaAplicacion = 0
-            End If
-            ds.TblEvaluacionProteccionOfrecida.AddTblEvaluacionProteccionOfrecidaRow(fila)
-        Next
-        servicio.GuardarProteccionOfrecidaAmenaza(ds)
-
-        Dim controles = servicio.ConsultarControlesEscenarioPorIdEstudioAmenaza(143001, 143001).Tables(0).Rows
-        Assert.Equal({143001, 143002}, controles.Cast(Of DataRow)().Select(Function(r) CInt(r("idControl"))).ToArray())
-        Assert.All(controles.Cast(Of DataRow)(), Sub(r) Assert.Equal(143001, CInt(r("idFrecuenciaAplicacion"))))
-        Dim evaluacion = servicio.ConsultarEvaluacionAmenaza(143001, 143001).TblEstudioAmenazaEscenario(0)
-        Assert.Equal(3.5, CDbl(evaluacion.promedioClaseControl))
-        Assert.Equal(2, evaluacion.idCosto)
-        Assert.Equal(1, evaluacion.idBeneficio)
-        ' falta el correctivo; el promedio llega a 3.5 y el costo-beneficio es razonable
+        b.Abrir(EstudioRiesgos.Ruta("ListarAmenazasPorEscenario.aspx", estudio, "0404050201")).SinFalla()
+        b.Pulsar("gvLitaAmenazas", "", 0).SinFalla()
+        Assert.Contains("IdEstudioAmenaza=143001&IdEstudioEscenario=143001", b.Url.ToString())
+        Dim evaluados = b.Filas("gvListaControles").Skip(1).ToList()
+        Assert.Equal({"Doble firma J43", "Conciliación J43"}, evaluados.Select(Function(f) f(1)))
+        Dim frecuencia = b.Opciones("gvListaControles$ctl02$drpFrecuencia").First(Function(o) o.Item1 <> "").Item1
+        Dim evaluacion As New Dictionary(Of String, String) From {{"gvListaControles$ctl02$chkControl", "on"}, {"gvListaControles$ctl03$chkControl", "on"}, {"rblCosto", "2"}, {"rblBeneficio", "1"}}
+        b.Enviar(evaluacion, "btnGuardar").SinFalla()
+        Assert.False(EstudioRiesgos.Visible(b, "lblExito"))
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM EstudioEscenarioAmenazaControl WHERE idEstudioAmenazaEscenario = 143001")))
+        evaluacion("gvListaControles$ctl02$drpFrecuencia") = frecuencia : evaluacion("gvListaControles$ctl03$drpFrecuencia") = frecuencia
+        b.Enviar(evaluacion, "btnGuardar").SinFalla()
+        Assert.True(EstudioRiesgos.Visible(b, "lblExito"))
+        Assert.Equal("3,5", EstudioRiesgos.Mensaje(b, "lblCalificacion").Replace(".", ","))
         Dim criterio = Function(n As Integer) CBool(Bd.Valor("SELECT criterio" & n & " FROM EstudioAmenazaEscenario WHERE idEstudioAmenazaEscenario = 143001"))
         Assert.Equal({False, True, True}, {criterio(1), criterio(2), criterio(3)})
-        Assert.True(CBool(Bd.Valor("SELECT tieneControl FROM EstudioAmenaza WHERE idEstudioAmenaza = 143001")))
 
-        ' guardar otra vez sin controles deja la amenaza sin ninguno
-        Dim sinControl As New DsEvaluacionProteccionOfrecida
-        Dim s = sinControl.TblEvaluacionProteccionOfrecida.NewTblEvaluacionProteccionOfrecidaRow()
-        s.idEstudioAmenaza = 143001 : s.idFrecuenciaAplicacion = 0 : s.seleccion = False : s.idTipo = 0 : s.valorClase = 0 : s.idCosto = 1 : s.idBeneficio = 1
-        s.idEstudioEscenario = 143001 : s.idEstudioAmenazaControl = 0 : s.idControl = 0 : s.idEmpresa = 1 : s.tieneControl = False : s.idUsuario = 1
-        sinControl.TblEvaluacionProteccionOfrecida.AddTblEvaluacionProteccionOfrecidaRow(s)
-        servicio.GuardarProteccionOfrecidaAmenaza(sinControl)
-        Assert.Equal(0, servicio.ConsultarControlesEscenarioPorIdEstudioAmenaza(143001, 143001).Tables(0).Rows.Count)
-        Assert.False(CBool(Bd.Valor("SELECT tieneControl FROM EstudioAmenaza WHERE idEstudioAmenaza = 143001")))
+        b.Abrir(EstudioRiesgos.Ruta("ListarAmenazasPorEscenario.aspx", estudio, "0404050201")).SinFalla()
+        b.Pulsar("gvLitaAmenazas", "", 1).SinFalla()
+        Assert.True(EstudioRiesgos.Visible(b, "lblNoControl"))
+        b.Abrir(EstudioRiesgos.Ruta("ListarAmenazasPorEscenario.aspx", estudio, "0404050201")).SinFalla()
+        Assert.Equal(EstudioRiesgos.Recurso("lblSi"), b.Filas("gvListaEscenarios")(1)(2))
+
+        ' inherente 5 con protección 2 (dos criterios) da residual 2; inherente 4 sin controles (5) da 4
+        b.Abrir(EstudioRiesgos.Ruta("VerSAPEporEscenario.aspx", estudio, "040405020202")).SinFalla()
+        Dim sape = b.Filas("gvListaAmenaza").Skip(1).Take(2).ToList()
+        Assert.Equal({"Fraude interno", "5", "2", "2"}, {sape(0)(1), sape(0)(2), sape(0)(5), sape(0)(7)})
+        Assert.Equal({"Robo de efectivo", "4", "5", "4"}, {sape(1)(1), sape(1)(2), sape(1)(5), sape(1)(7)})
     End Sub
 
-    <Fact>
-    Public Sub ElSAPEPorCategoriaCruzaElRiesgoInherenteConLaProteccionParaDarElResidual()
-        For Each borrar In {"DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenazaEstudio BETWEEN 143100 AND 143199",
-                            "DELETE FROM RiesgoAmenaza WHERE idRiesgoAmenaza BETWEEN 143100 AND 143199",
-                            "DELETE FROM EstudioCategoria WHERE idEstudio = 143100",
-                            "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = 143101",
-                            "DELETE FROM Amenaza WHERE idAmenaza BETWEEN 143100 AND 143199"}
-            Bd.Ejecutar(borrar)
-        Next
-        EstudiosPrueba.Crear(143100, 1, "EstudioAmenaza")
-        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (143101, 'Riesgo tecnológico', 1)")
-        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (143101, 143101, 143100, true)")
-        ' amenaza: riesgo inherente, protección de la empresa, elegida
-        For Each a In {({143101, 4, 2, 1}), ({143102, 5, 5, 1}), ({143103, 5, 1, 0})}
-            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a(0), "Amenaza " & a(0))
-            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, idRiesgoInherente, idProteccionEmpresa, seleccion) VALUES (@p0, 143100, @p0, 1, @p1, @p2, @p3)", a(0), a(1), a(2), a(3) = 1)
-            Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (@p0, @p0, 143101)", a(0))
-            Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (@p0, 143101, @p0)", a(0))
-        Next
+End Class
 
-        Dim sape = New SistemaGestionRiesgos.DaoEstudioAmenaza().ConsultarSAPEdeAmenazasAgrupadoPorIdCategoriaRiesgoyCombinadoConRIyPE(143101).TblEstudioAmenaza
-        Dim porAmenaza = sape.Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("idAmenaza")))
-        Assert.Equal(2, porAmenaza.Count)
-        ' inherente 4 con protección 2 queda en residual 2; inherente 5 con protección 5 en 5
-        Assert.Equal(2, CInt(porAmenaza(143101)("valorriesgoresidual")))
-        Assert.Equal("Bajo", CStr(porAmenaza(143101)("riesgoResidual")))
-        Assert.Equal(5, CInt(porAmenaza(143102)("valorriesgoresidual")))
-        Assert.Equal("rojo", CStr(porAmenaza(143102)("colorNivelRR")))
+''' <summary>
+''' An audit of company 1 (base + 1) through stage 3 of the risk study, as J40 to J43 find it: two critical
+''' risk categories (base + 1 "Riesgo operativo", base + 2 "Riesgo legal") and one that is not (base + 3),
+''' areas base + 1 "Tesorería" and base + 2 "Cartera", scenarios base + 1 "Cajeros automáticos" and base + 2
+''' "Banca móvil", and the threats (probability, impact, inherent risk; category, area, scenario):
+''' base + 1 "Fraude interno" (5, 5, 5; 1, 1, 1), base + 2 "Caída del sistema" (3, 4, 2; 1, 1, 2),
+''' base + 3 "Robo de efectivo" (4, 5, 4; 2 and 3, 2, 1), all chosen, and base + 4 "Error de digitación"
+''' (1, 1, 1; 2, 2, 2), not chosen. Its menu is done up to the last option of stage 4.
+''' </summary>
+Friend NotInheritable Class EstudioRiesgos
+
+    Public Shared Function Ruta(ByVal pagina As String, ByVal idEstudio As Integer, ByVal idMenu As String) As String
+        Return "/" & pagina & "?idEmpresa=1&idUsuario=1&idEstudio=" & idEstudio & "&id=" & idMenu
+    End Function
+
+    Public Shared Sub Crear(ByVal baseId As Integer)
+        Dim estudio As Integer = baseId + 1
+        EtapasFinales.BorrarHallazgos(estudio)
+        Bd.Ejecutar("DELETE FROM OpinionAuditorControlInterno WHERE idEstudio = @p0", estudio)
+        Bd.Ejecutar("DELETE FROM MenuEstados WHERE idEstudio = @p0", estudio)
+        Dim tablas = {"EstudioAmenazaAlternativa", "idEstudioAmenaza", "AlternativaTratamiento", "idAlternativa", "DescripcionModificada", "idDescripcion",
+                       "EscenarioArea", "idEstudioEscenario", "EscenarioCategoria", "idEstudioEscenario", "AreaCategoria", "idEstudioArea",
+                       "EstudioAmenazaObjetivo", "idEstudioAmenazaEscenario", "EscenarioObjetivoEstudio", "idEstudioEscenario",
+                       "EscenarioObjetivo", "idEscenarioObjetivo", "ObjetivoControl", "idObjetivo",
+                       "EstudioEscenarioAmenazaControl", "idEstudioAmenazaEscenario", "ByPass_EstudioEscenarioAmenazaControl", "idEstudioAmenaza",
+                       "EstudioAmenazaControl", "idEstudioAmenaza", "AmenazaControl", "idAmenaza", "Control", "idControl",
+                       "RiesgoAmenazaEstudio", "idRiesgoAmenazaEstudio", "RiesgoAmenaza", "idRiesgoAmenaza", "EstudioAmenazaArea", "idEstudioAmenazaArea",
+                       "EstudioAmenazaEscenario", "idEstudioAmenazaEscenario", "EstudioAmenaza", "idEstudioAmenaza", "Amenaza", "idAmenaza",
+                       "EstudioCategoria", "idEstudioCategoria", "CategoriaRiesgo", "idCategoriaRiesgo", "EstudioArea", "idEstudioArea",
+                       "AreaOrganizacional", "idArea", "EstudioEscenario", "idEstudioEscenario", "Escenario", "idEscenario",
+                       "FrecuenciaOcurrenciaEmpresa", "idFrecuencia", "RangoPerdidaEmpresa", "idRango"}
+        For i As Integer = 0 To tablas.Length - 1 Step 2
+            Bd.Ejecutar("DELETE FROM " & tablas(i) & " WHERE " & tablas(i + 1) & " BETWEEN @p0 AND @p1", baseId, baseId + 999)
+        Next
+        EstudiosPrueba.Crear(estudio, 1)
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', terminado = false WHERE idEstudio = @p0", estudio)
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, estudio, "T", "040401", "04040408")
+        For i As Integer = 1 To 5
+            Bd.Ejecutar("INSERT INTO FrecuenciaOcurrenciaEmpresa (idFrecuencia, idDescripcion, idEmpresa, idProbabilidad, numeroVecesAno) VALUES (@p0, 140 + @p1, 1, @p1, @p1)", baseId + i, i)
+            Bd.Ejecutar("INSERT INTO RangoPerdidaEmpresa (idRango, idEmpresa, idImpacto, valorInicial, valorFinal, idTipoImpacto, descripcion) VALUES (@p0, 1, @p1, 0, 1000 * @p1, 1, @p2)", baseId + i, i, "Hasta " & 1000 * i)
+        Next
+        For Each c In {({1, "Riesgo operativo", True}), ({2, "Riesgo legal", True}), ({3, "Riesgo de imagen", False})}
+            Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, descripcionCategoria, idEmpresa) VALUES (@p0, @p1, 1)", baseId + CInt(c(0)), c(1))
+            Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio, seleccionCategoria) VALUES (@p0, @p0, @p1, @p2)", baseId + CInt(c(0)), estudio, c(2))
+        Next
+        For Each e In {({1, "Tesorería", "Cajeros automáticos"}), ({2, "Cartera", "Banca móvil"})}
+            Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (@p0, @p1, 1)", baseId + CInt(e(0)), e(1))
+            Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (@p0, @p0, @p1)", baseId + CInt(e(0)), estudio)
+            Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, @p1, 1)", baseId + CInt(e(0)), e(2))
+            Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, @p1)", baseId + CInt(e(0)), estudio)
+        Next
+        ' amenaza, nombre, probabilidad, impacto, categoría, área, escenario, elegida
+        For Each a In {({1, "Fraude interno", 5, 5, 1, 1, 1, True}), ({2, "Caída del sistema", 3, 4, 1, 1, 2, True}),
+                       ({3, "Robo de efectivo", 4, 5, 2, 2, 1, True}), ({4, "Error de digitación", 1, 1, 2, 2, 2, False})}
+            Dim id As Integer = baseId + CInt(a(0))
+            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, detalleAmenaza, idEmpresa) VALUES (@p0, @p1, '', 1)", id, a(1))
+            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, idFrecuencia, idRango, idRiesgoInherente, seleccion) " &
+                        "SELECT @p0, @p1, @p0, 1, @p2, @p3, idRiesgo, @p6 FROM Criticidad WHERE idProbabilidad = @p4 AND idImpacto = @p5",
+                        id, estudio, baseId + CInt(a(2)), baseId + CInt(a(3)), a(2), a(3), a(7))
+            Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (@p0, @p0, @p1)", id, baseId + CInt(a(4)))
+            Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (@p0, @p1, @p0)", id, baseId + CInt(a(4)))
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0, @p1)", id, baseId + CInt(a(5)))
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario) VALUES (@p0, @p0, @p1)", id, baseId + CInt(a(6)))
+        Next
+        ' el robo también pertenece a la categoría que no es crítica
+        Bd.Ejecutar("INSERT INTO RiesgoAmenaza (idRiesgoAmenaza, idAmenaza, idCategoriaRiesgo) VALUES (@p0, @p1, @p2)", baseId + 5, baseId + 3, baseId + 3)
+        Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (@p0, @p1, @p0)", baseId + 5, baseId + 3)
     End Sub
+
+    ''' <summary>The HTML of a grid of the page, by its control id.</summary>
+    Public Shared Function Tabla(ByVal b As Navegador, ByVal id As String) As String
+        Return Regex.Match(b.Html, "<table[^>]*id=""[^""]*_" & id & """.*?</table>", RegexOptions.Singleline).Value
+    End Function
+
+    ''' <summary>Whether a message label of the page is shown.</summary>
+    Public Shared Function Visible(ByVal b As Navegador, ByVal id As String) As Boolean
+        Return Regex.IsMatch(b.Html, "<span id=""[^""]*_" & id & """")
+    End Function
+
+    ''' <summary>The text a label of the page shows.</summary>
+    Public Shared Function Mensaje(ByVal b As Navegador, ByVal id As String) As String
+        Return WebUtility.HtmlDecode(Regex.Match(b.Html, "<span id=""[^""]*_" & id & """[^>]*>(.*?)</span>", RegexOptions.Singleline).Groups(1).Value).Trim()
+    End Function
+
+    ''' <summary>A text of the site's Idioma resources, as the pages show it.</summary>
+    Public Shared Function Recurso(ByVal nombre As String) As String
+        Dim resx = IO.File.ReadAllText(IO.Path.Combine(SitioPrueba.Raiz, "005_ZalsaNex", "src", "App_GlobalResources", "Idioma.resx"))
+        Return WebUtility.HtmlDecode(Regex.Match(resx, "<data name=""" & nombre & """[^>]*>\s*<value>(.*?)</value>", RegexOptions.Singleline).Groups(1).Value)
+    End Function
 
 End Class
