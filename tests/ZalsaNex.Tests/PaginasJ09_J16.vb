@@ -9,6 +9,7 @@ Imports Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria
 ' J09 Priorización externa: responder los cuestionarios de las entidades
 <Collection("Sitio")>
 Public Class J09_CuestionariosEntidades
+    Inherits PruebaDePlan
 
     Private Shared ReadOnly Servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
 
@@ -104,6 +105,7 @@ End Class
 ' J10 Priorización externa: resultados, nivel de seguridad, exposición al riesgo, matriz del plan
 <Collection("Sitio")>
 Public Class J10_PriorizacionExterna
+    Inherits PruebaDePlan
 
     ' Entities of sector 1 that answered every factor are ranked by security level, then by exposure in the
     ' plan matrix; the one that left a factor unanswered is not ranked. The matrix's report of a category
@@ -167,6 +169,7 @@ End Class
 ' J11 Plan externo: seleccionar entidades, detallar el plan, programar y generar el plan
 <Collection("Sitio")>
 Public Class J11_PlanExterno
+    Inherits PruebaDePlan
 
     ' Both entities of the plan are chosen for the programme; each gets a job, whose end date and cost the
     ' detail page works out (160 h / 8 h a day / 2 auditors = 2 weeks: 14 days + 1 holiday; 160 h x 50). A job
@@ -211,6 +214,7 @@ End Class
 ' J12 Plan externo: seguimiento de las auditorías planeadas
 <Collection("Sitio")>
 Public Class J12_SeguimientoExterno
+    Inherits PruebaDePlan
 
     ' Each entity's planned job gets a follow-up (40 % and 100 %); a lower percentage than the last one is
     ' refused. The finished job can no longer be followed up, and the state report shows both states.
@@ -250,6 +254,7 @@ End Class
 ' J13 Plan interno: trabajos de auditoría auditables
 <Collection("Sitio")>
 Public Class J13_TrabajosAuditoria
+    Inherits PruebaDePlan
 
     ' Two jobs of an audit type are entered from the list (a job without its process is not saved), chosen
     ' for prioritizing, opened again for editing, and listed by the report.
@@ -288,6 +293,7 @@ End Class
 ' J14 Priorización interna: cuestionarios de nivel de seguridad, resultados de exposición, matriz del plan
 <Collection("Sitio")>
 Public Class J14_PriorizacionInterna
+    Inherits PruebaDePlan
 
     ' ResponderCuestionarioFactoresInterna: the rows the page builds for one factor and its chosen answers
     Private Shared Function Respuestas(ByVal idFactor As Integer, ByVal ponderacion As Integer, ByVal ParamArray idsRespuesta() As Integer) As DsFactorRiesgoProcesoAuditado
@@ -374,6 +380,7 @@ End Class
 ' J15 Plan interno: seleccionar trabajos, detallar el plan, cronograma anual, programar y generar el plan
 <Collection("Sitio")>
 Public Class J15_PlanInterno
+    Inherits PruebaDePlan
 
     ' The jobs come in order of exposure (Nomina 88, Tesoreria 18) and both are chosen; the annual schedule
     ' opens one's detail, where 80 h at 8 a day from Thursday 4 February with 2 holidays end on the 18th (20th
@@ -413,6 +420,7 @@ End Class
 ' J16 Plan interno: seguimiento de las auditorías planeadas
 <Collection("Sitio")>
 Public Class J16_SeguimientoPlanInterno
+    Inherits PruebaDePlan
 
     ' Each chosen job gets a follow-up (40 % and 100 %); a lower percentage than the last one is refused.
     ' The finished job can no longer be followed up and the counts report gives one job in each state.
@@ -444,6 +452,16 @@ Public Class J16_SeguimientoPlanInterno
         Dim cantidades = PlanAnualPruebas.Filas(b.Html).ToDictionary(Function(f) f("estado"), Function(f) f("cantidadauditorias"))
         Assert.Equal("1", cantidades("E"))
         Assert.Equal("1", cantidades("T"))
+    End Sub
+
+End Class
+
+' Each J09-J16 test leaves no fiscal year behind: ListarAnnoFiscales (J04) lists every year, ten a page.
+Public MustInherit Class PruebaDePlan
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Bd.Ejecutar("DELETE FROM anofiscal WHERE AnnoFiscal BETWEEN 1909 AND 1916")
     End Sub
 
 End Class
