@@ -235,7 +235,7 @@ Friend Module EtapasFinales
         Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, tipo, idEmpresa) VALUES (@p0, 'Inspeccion', 'C', 1)", id)
         Bd.Ejecutar("INSERT INTO TecnicasAuditoriaSeleccionada (idTecnicaAuditoriaSeleccionada, idEstudio, idTecnica, Etapa) VALUES (@p0, @p1, @p0, @p2)", id, estudio, idEtapa)
         For Each control In {id, id + 1}
-            Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, idClase, idTipo, idEmpresa) VALUES (@p0, @p1, 1, 1, 1)", control, "Control " & control)
+            Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (@p0, @p1, '', 1, 1, 1)", control, "Control " & control)
             Bd.Ejecutar("INSERT INTO EstudioEscenarioAmenazaControl (idControl, idEstudioAmenazaEscenario) VALUES (@p0, @p1)", control, id)
             Bd.Ejecutar("INSERT INTO tecnicaAuditoriaControl (idTecnicaAuditoriaControl, idControl, idTecnicaauditoriaseleccionada) VALUES (@p0, @p0, @p1)", control, id)
         Next
