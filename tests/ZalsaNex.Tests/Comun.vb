@@ -13,27 +13,6 @@ Imports System.Text.RegularExpressions
 ' Helpers the job tests share. Rows with explicit ids use 100000 + job*1000 .. +999.
 Friend NotInheritable Class PlanAnualPruebas
 
-    ' The HTML the page's ReportViewer writes for the report.
-    Public Shared Function Renderizar(ByVal reporte As Telerik.Reporting.Report) As String
-        Dim visor As New Telerik.ReportViewer.WebForms.ReportViewer()
-        visor.Report = reporte
-        Dim texto As New IO.StringWriter()
-        visor.RenderControl(New System.Web.UI.HtmlTextWriter(texto))
-        Return texto.ToString()
-    End Function
-
-    ' The data rows the report wrote, each by its column names.
-    Public Shared Function Filas(ByVal html As String) As List(Of Dictionary(Of String, String))
-        Dim columnas = Text.RegularExpressions.Regex.Matches(html, "<tr class=""columnas"">(.*?)</tr>")
-        Dim nombres = Celdas(columnas(0).Groups(1).Value)
-        Return Text.RegularExpressions.Regex.Matches(html, "<tr class=""fila"">(.*?)</tr>").Cast(Of Text.RegularExpressions.Match)() _
-            .Select(Function(m) Celdas(m.Groups(1).Value).Select(Function(v, i) New With {.k = nombres(i), .v = v}).ToDictionary(Function(x) x.k, Function(x) x.v, StringComparer.OrdinalIgnoreCase)).ToList()
-    End Function
-
-    Private Shared Function Celdas(ByVal fila As String) As List(Of String)
-        Return Text.RegularExpressions.Regex.Matches(fila, "<t[hd]>(.*?)</t[hd]>").Cast(Of Text.RegularExpressions.Match)().Select(Function(c) Net.WebUtility.HtmlDecode(c.Groups(1).Value)).ToList()
-    End Function
-
     Public Shared Function AnnoActual() As Integer
         ' the seed's year, the one that holds today (MenuPlaneaciones rewrites every year's Estado when it opens)
         Return CInt(Bd.Valor("SELECT MAX(AnnoFiscal) FROM anofiscal WHERE @p0 BETWEEN FechaInicio AND FechaFin", Date.Now))
@@ -64,15 +43,6 @@ Friend NotInheritable Class J14J31
 
     Public Shared Function ElementoSGR() As IConfiguracionElementoSGR
         Return LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
-    End Function
-
-    ' The report as the page's viewer renders it (the Telerik stand-in writes one <tr class="fila"> per data row)
-    Public Shared Function Renderizar(ByVal reporte As Telerik.Reporting.Report) As String
-        Dim visor As New Telerik.ReportViewer.WebForms.ReportViewer()
-        visor.Report = reporte
-        Dim texto As New IO.StringWriter()
-        visor.RenderControl(New System.Web.UI.HtmlTextWriter(texto))
-        Return texto.ToString()
     End Function
 
     Public Shared Function FilasReporte(ByVal html As String) As List(Of String)
@@ -133,14 +103,6 @@ Friend Module EstudiosPrueba
         Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio, idTipoEstudio, fechaCreacion) VALUES (@p0, 1, @p1, @p2, getdate())", idEstudio, "Estudio " & idEstudio, idTipoEstudio)
         Call New SistemaGestionRiesgos.DaoAuditoriaEstudio().InsertarAuditoriaEstudio(1, "C", idEstudio, "", "")
     End Sub
-
-    ' El HTML que el visor de la página da para el reporte.
-    Friend Function Mostrar(ByVal reporte As Telerik.Reporting.Report) As String
-        Dim visor As New Telerik.ReportViewer.WebForms.ReportViewer With {.Report = reporte}
-        Dim texto As New IO.StringWriter()
-        visor.RenderControl(New Web.UI.HtmlTextWriter(texto))
-        Return texto.ToString()
-    End Function
 
 End Module
 

@@ -158,7 +158,7 @@ Public Class J10_PriorizacionExterna
         b.Enviar(boton:="btnReportePerfilCategoria").SinFalla()
         Assert.Contains("ReporteResultadosExpoARiesgosCategoriaPerfildosExternas.aspx", b.Url.ToString())
         ' category 110701: 32 x 50 % + 60 x 25 % = 31 and 12 x 50 % + 12 x 25 % = 9 of 40
-        Dim reporte = PlanAnualPruebas.Filas(b.Html)
+        Dim reporte = EtapasFinales.Filas(b.Html)
         Assert.Equal({"Banco J10", "Cooperativa J10"}, reporte.Select(Function(f) f("nombreEmpresa")))
         Assert.Equal({"31,00", "9,00"}, reporte.Select(Function(f) f("total")))
         Assert.Equal({"77,5", "22,5"}, reporte.Select(Function(f) f("ponderacion")))
@@ -206,7 +206,7 @@ Public Class J11_PlanExterno
         b.Abrir(PaginasJ09J16.Ruta(anno, "ProgramacionListarEmpresasAuditadas", "0402010302", 2)).SinFalla()
         Assert.All(PaginasJ17J24.Columna(b, "gvEmpresas", 2), Sub(p) Assert.Equal(PaginasJ09J16.Si, p))
         b.Abrir(PaginasJ09J16.Ruta(anno, "ProgramacionTrabajosAuditoriaporEmpresa", "0402010303", 2)).SinFalla()
-        Assert.Equal({"Banco J11", "Cooperativa J11"}, PlanAnualPruebas.Filas(b.Html).Select(Function(f) f("nombreEmpresa")).OrderBy(Function(n) n))
+        Assert.Equal({"Banco J11", "Cooperativa J11"}, EtapasFinales.Filas(b.Html).Select(Function(f) f("nombreEmpresa")).OrderBy(Function(n) n))
     End Sub
 
 End Class
@@ -285,7 +285,7 @@ Public Class J13_TrabajosAuditoria
         Assert.Equal("113502", b.Campos()("ctl00$ContenidoPrincipal$drpTipoProceso"))
 
         b.Abrir("/Reportes/audPlaneacionAuditoria/TrabajoAuditoria.aspx?IdEmpresa=1&IdTipoAuditoria=113500&PeriodoFiscal=" & anno & "&idUsuario=1").SinFalla()
-        Assert.Equal({"J13 Arqueo de caja", "J13 Nómina"}, PlanAnualPruebas.Filas(b.Html).Select(Function(f) f("NombreTrabajoAuditoria")).OrderBy(Function(n) n))
+        Assert.Equal({"J13 Arqueo de caja", "J13 Nómina"}, EtapasFinales.Filas(b.Html).Select(Function(f) f("NombreTrabajoAuditoria")).OrderBy(Function(n) n))
     End Sub
 
 End Class
@@ -449,7 +449,7 @@ Public Class J16_SeguimientoPlanInterno
         b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvListaTrabajos", 0).IndexOf("Trabajo 116501")).SinFalla()
         Assert.Equal({"40"}, PaginasJ17J24.Columna(b, "gvSeguimientos", 1))
         b.Abrir(PaginasJ09J16.Ruta(anno, "ReporteCantidadesSeguimientoPlan", "0402020403", 1)).SinFalla()
-        Dim cantidades = PlanAnualPruebas.Filas(b.Html).ToDictionary(Function(f) f("estado"), Function(f) f("cantidadauditorias"))
+        Dim cantidades = EtapasFinales.Filas(b.Html).ToDictionary(Function(f) f("estado"), Function(f) f("cantidadauditorias"))
         Assert.Equal("1", cantidades("E"))
         Assert.Equal("1", cantidades("T"))
     End Sub

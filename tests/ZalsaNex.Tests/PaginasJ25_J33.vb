@@ -55,13 +55,13 @@ Public Class J27_RastrosCambios
         Next
         Dim reporte As New Com.Alvozo.Reportes.ReporteRastrosCambios()
         reporte.IdEmpresa = 1 : reporte.tabla = "J27Zona" : reporte.tipoOperacion = "U" : reporte.IdEstudio = 0
-        Dim filas = J14J31.FilasReporte(J14J31.Renderizar(reporte))
+        Dim filas = J14J31.FilasReporte(EtapasFinales.Renderizar(reporte))
         Assert.Equal(2, filas.Count)
 
         reporte = New Com.Alvozo.Reportes.ReporteRastrosCambios()
         reporte.IdEmpresa = 1 : reporte.tabla = "J27Zona" : reporte.tipoOperacion = "U" : reporte.IdEstudio = 0
         reporte.opcionFecha = True : reporte.fechaDe = New DateTime(2026, 2, 1) : reporte.fechaHasta = New DateTime(2026, 2, 28)
-        filas = J14J31.FilasReporte(J14J31.Renderizar(reporte))
+        filas = J14J31.FilasReporte(EtapasFinales.Renderizar(reporte))
         Assert.Single(filas)
         Assert.Contains("Norte J27 febrero", filas(0))
     End Sub
