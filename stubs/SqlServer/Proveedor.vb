@@ -208,6 +208,7 @@ Public Class ComandoSqlServer
         Dim cmd As NpgsqlCommand = Nuevo("")
         If CommandType = CommandType.StoredProcedure Then
             cmd.CommandText = Llamada(CommandText.Trim())
+            Vacios(cmd)
             Return cmd
         End If
         lote = Traductor.Traducir(CommandText)
@@ -219,7 +220,50 @@ Public Class ComandoSqlServer
         lote = New Lote With {.Apodos = lote.Apodos, .Nombres = lote.Nombres}
         lote.Sentencias.Add(New Sentencia With {.Columnas = columnas})
         cmd.CommandText = String.Join(";" & vbLf, textos)
+        Vacios(cmd)
         Return cmd
+    End Function
+
+    ''' <summary>
+    ''' SQL Server takes an empty string as 0 where a number is expected (a column compared with or
+    ''' set to it); PostgreSQL refuses it. The types PostgreSQL infers for the statement's parameters
+    ''' (PREPARE, under a savepoint in a transaction) say which empty strings go as 0.
+    ''' </summary>
+    Private Sub Vacios(ByVal cmd As NpgsqlCommand)
+        If Not cmd.Parameters.Cast(Of NpgsqlParameter)().Any(Function(p) "".Equals(p.Value)) Then Return
+        For Each parte As String In cmd.CommandText.Split(New String() {";" & vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim nombres As New List(Of String)
+            Dim texto As String = Text.RegularExpressions.Regex.Replace(parte, "@(\w+)", Function(m)
+                                                                                              If Not nombres.Contains(m.Groups(1).Value) Then nombres.Add(m.Groups(1).Value)
+                                                                                              Return "$" & (nombres.IndexOf(m.Groups(1).Value) + 1)
+                                                                                          End Function)
+            Dim tipos As String = Nothing
+            Try
+                If transaccion IsNot Nothing Then Sonda("SAVEPOINT compat_sonda")
+                Sonda("PREPARE compat_sonda AS " & texto)
+                tipos = CStr(Sonda("SELECT array_to_string(parameter_types, ',') FROM pg_prepared_statements WHERE name = 'compat_sonda'"))
+                Sonda("DEALLOCATE compat_sonda")
+                If transaccion IsNot Nothing Then Sonda("RELEASE SAVEPOINT compat_sonda")
+            Catch ex As PostgresException
+                If transaccion IsNot Nothing Then Sonda("ROLLBACK TO SAVEPOINT compat_sonda")
+            End Try
+            If tipos Is Nothing Then Continue For
+            Dim t As String() = tipos.Split(","c)
+            For k As Integer = 0 To Math.Min(t.Length, nombres.Count) - 1
+                Dim par As NpgsqlParameter = cmd.Parameters.Cast(Of NpgsqlParameter)().FirstOrDefault(Function(p) String.Equals(p.ParameterName, nombres(k), StringComparison.OrdinalIgnoreCase))
+                If par IsNot Nothing AndAlso "".Equals(par.Value) AndAlso {"integer", "bigint", "smallint", "numeric", "double precision", "real"}.Contains(t(k)) Then
+                    par.Value = 0
+                    par.NpgsqlDbType = NpgsqlDbType.Integer
+                End If
+            Next
+        Next
+    End Sub
+
+    Private Function Sonda(ByVal texto As String) As Object
+        Using c As New NpgsqlCommand(texto, conexion.Interna)
+            If transaccion IsNot Nothing Then c.Transaction = transaccion.Interna
+            Return c.ExecuteScalar()
+        End Using
     End Function
 
     ''' <summary>Adds the statements to run; an IF is decided here, on the same connection and transaction.</summary>

@@ -847,9 +847,46 @@ insert into DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) valu
 insert into FrecuenciaOcurrenciaEmpresa (idFrecuencia, idDescripcion, idEmpresa, idProbabilidad, numeroVecesAno) values
     (1, 221, 1, 1, 0.1), (2, 222, 1, 2, 0.5), (3, 223, 1, 3, 1), (4, 224, 1, 4, 12), (5, 225, 1, 5, 52);
 
--- The monetary impact type, which the loss-range pages treat as type 1.
+-- The monetary impact type, which the loss-range pages treat as type 1, chosen by company 1 with
+-- its loss ranges (in millions) by impact level.
 insert into TipoImpacto (idTipoImpacto, descripcion, detalleDescripcion) values
     (1, 'Económico', 'Pérdida económica en dinero');
+insert into TipoImpactoEmpresa (idEmpresa, idTipoImpacto, nombreTipoImpacto, seleccionado) values
+    (1, 1, 'Económico', true);
+insert into RangoPerdidaEmpresa (idRango, idEmpresa, idImpacto, idTipoImpacto, descripcion, valorInicial, valorFinal) values
+    (1, 1, 1, 1, '', 0, 1), (2, 1, 2, 1, '', 1, 10), (3, 1, 3, 1, '', 10, 100), (4, 1, 4, 1, '', 100, 1000), (5, 1, 5, 1, '', 1000, 10000);
+
+-- Models of the control objectives (EditarEscenario: 2 application, 1 TI, 3 IT scenarios).
+insert into Modelo (idModelo, descripcionModelo) values
+    (1, 'Tecnología de información'), (2, 'Aplicación'), (3, 'Infraestructura tecnológica');
+
+-- Auditors' responsibilities in the external plan (jerarquia orders them) and the internal plan's
+-- auditor levels, by the number of auditors of a job, with the share of work of each position.
+insert into Responsabilidades (idresponsabilidad, nombreResponsabilidad, jerarquia) values
+    (1, 'Gerente', 3), (2, 'Supervisor', 2), (3, 'Auditor', 1);
+insert into NivelesAuditorPlaneacion (idNivel, DescripcionNivel, numeroAuditores) values
+    (1, 'Supervisor', 1), (2, 'Auditor', 2);
+insert into CargosNivelesAuditorPlaneacion (idCargoNivel, DescripcionCargoNivel, idNivel, porcentajeTrabajo) values
+    (1, 'Supervisor', 1, 20), (2, 'Auditor', 2, 80);
+
+-- The working papers of each audit stage: its reports (ListarPapelesdeTrabajo opens them).
+insert into PapelesdeTrabajo (idPapel, idEtapa, descripcionpapelTrabajo, enlace) values
+    (10, '040401', 'Objetivos de la auditoría', '~/Reportes/audEtapa1/objetivosdeAuditoria.aspx'),
+    (11, '040401', 'Recursos de tiempo', '~/Reportes/audEtapa1/RecursosdeTiempo.aspx'),
+    (12, '040401', 'Costos de personal', '~/Reportes/audEtapa1/CostosPersonal.aspx'),
+    (13, '040401', 'Otros recursos', '~/Reportes/audEtapa1/OtrosRecursos.aspx'),
+    (14, '040402', 'Requerimientos del archivo permanente', '~/Reportes/audEtapa2/ReqArchivoPermanenteSeleccionado.aspx'),
+    (15, '040402', 'Cifras críticas', '~/Reportes/audEtapa2/CifrasCriticas.aspx'),
+    (16, '040403', 'Riesgos críticos', '~/Reportes/Etapa2/ReporteRiesgosCriticosAplicablesAlEGR.aspx'),
+    (17, '040403', 'Documentación de amenazas', '~/Reportes/Etapa2/ReporteDocumentacionAmenazas.aspx'),
+    (18, '040404', 'Escenarios y áreas', '~/Reportes/Etapa3/ReporteRelacionEscenariosAreasOrganizacionales.aspx'),
+    (19, '040404', 'Objetivos de control por escenario', '~/Reportes/Etapa3/ReporteEscenariosObjetivosControl.aspx'),
+    (20, '040405', 'Hallazgos', '~/Reportes/audEtapa5/Hallazgos.aspx'),
+    (21, '040405', 'Protección existente por escenario', '~/Reportes/audEtapa5/ReporteConsolidadoPEporEscenario.aspx'),
+    (22, '040406', 'Sitios de prueba', '~/Reportes/audEtapa6/SitioPruebaSeleccionado.aspx'),
+    (23, '040406', 'Lista de comprobación diligenciada', '~/Reportes/audEtapa6/ListaComprobacionDiligenciada.aspx'),
+    (24, '040407', 'Sitios de prueba', '~/Reportes/audEtapa7/SitioPruebaSeleccionadoE7.aspx'),
+    (25, '040407', 'Resultados de la evaluación', '~/Reportes/audEtapa7/ResultadoEvaluacion.aspx');
 
 insert into Usuario (idUsuario, login, password, nombreUsuario, apellidoUsuario, cedula, email, activo, debeCambiarPassword,
                      fechaUltimoCambioPassword, vencimientoPassword, idEmpresa, idArea, idOficina, idPerfil)
