@@ -50,21 +50,21 @@ CREATE OR REPLACE FUNCTION "right"(numeric, integer) RETURNS text LANGUAGE sql I
 $$ SELECT right($1::text, $2) $$;
 
 -- ISNULL(x, y): y where x is NULL. Like COALESCE for values of one kind; a BIT compared with 0/1, and
--- a number or date with '' (which SQL Server reads as 0 and 1900-01-01), have their own forms.
+-- a number or date with '' or blanks (which SQL Server reads as 0 and 1900-01-01), have their own forms.
 CREATE OR REPLACE FUNCTION isnull(anycompatible, anycompatible) RETURNS anycompatible LANGUAGE sql IMMUTABLE AS
 $$ SELECT coalesce($1, $2) $$;
 CREATE OR REPLACE FUNCTION isnull(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS
 $$ SELECT coalesce($1, $2 <> 0) $$;
 CREATE OR REPLACE FUNCTION isnull(integer, text) RETURNS integer LANGUAGE sql IMMUTABLE AS
-$$ SELECT coalesce($1, CASE WHEN $2 = '' THEN 0 ELSE $2::integer END) $$;
+$$ SELECT coalesce($1, CASE WHEN trim($2) = '' THEN 0 ELSE $2::integer END) $$;
 CREATE OR REPLACE FUNCTION isnull(bigint, text) RETURNS bigint LANGUAGE sql IMMUTABLE AS
-$$ SELECT coalesce($1, CASE WHEN $2 = '' THEN 0 ELSE $2::bigint END) $$;
+$$ SELECT coalesce($1, CASE WHEN trim($2) = '' THEN 0 ELSE $2::bigint END) $$;
 CREATE OR REPLACE FUNCTION isnull(numeric, text) RETURNS numeric LANGUAGE sql IMMUTABLE AS
-$$ SELECT coalesce($1, CASE WHEN $2 = '' THEN 0 ELSE $2::numeric END) $$;
+$$ SELECT coalesce($1, CASE WHEN trim($2) = '' THEN 0 ELSE $2::numeric END) $$;
 CREATE OR REPLACE FUNCTION isnull(double precision, text) RETURNS double precision LANGUAGE sql IMMUTABLE AS
-$$ SELECT coalesce($1, CASE WHEN $2 = '' THEN 0 ELSE $2::double precision END) $$;
+$$ SELECT coalesce($1, CASE WHEN trim($2) = '' THEN 0 ELSE $2::double precision END) $$;
 CREATE OR REPLACE FUNCTION isnull(timestamp, text) RETURNS timestamp LANGUAGE sql IMMUTABLE AS
-$$ SELECT coalesce($1, CASE WHEN $2 = '' THEN '1900-01-01'::timestamp ELSE $2::timestamp END) $$;
+$$ SELECT coalesce($1, CASE WHEN trim($2) = '' THEN '1900-01-01'::timestamp ELSE $2::timestamp END) $$;
 -- a whole number as a date counts days from 1900-01-01
 CREATE OR REPLACE FUNCTION isnull(timestamp, integer) RETURNS timestamp LANGUAGE sql IMMUTABLE AS
 $$ SELECT coalesce($1, '1900-01-01'::timestamp + $2 * interval '1 day') $$;
