@@ -1,22 +1,26 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.AsignarOficinaE7" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblIdArea" runat="server" />
-<asp:Label ID="lblNomEmpresa" runat="server" Text="Nom empresa" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblIdArea" runat="server" Visible="false" />
+<asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
-<asp:Label ID="lblSelelccionsitios" runat="server" Text="Selelccionsitios" />
-<asp:Label ID="lblAreasseleccion" runat="server" Text="Areasseleccion" />
-<asp:Label ID="lblSeleccioneOficinas" runat="server" Text="Seleccione oficinas" />
-<asp:Label ID="lblExito" runat="server" Text="<%$ Resources:Idioma, lblExito %>" />
-<asp:GridView ID="gvListaOficinasporArea" runat="server" AutoGenerateColumns="true">
+<asp:Label ID="lblNombreEstudio" runat="server" />
+<asp:Label ID="lblSelelccionsitios" runat="server" Text="Selección de sitios de prueba" />
+<asp:Label ID="lblAreasseleccion" runat="server" />
+<asp:Label ID="lblSeleccioneOficinas" runat="server" Text="Seleccione las oficinas" />
+<asp:Label ID="lblExito" runat="server" Text="<%$ Resources:Idioma, lblExito %>" Visible="false" />
+<asp:GridView ID="gvListaOficinasporArea" runat="server" AutoGenerateColumns="false">
 <Columns>
-<asp:TemplateField><ItemTemplate><asp:CheckBox ID="ChkSeleccionarOficinas" runat="server" /><asp:Label ID="lblTieneoficinaPrueba" runat="server" /><asp:Label ID="lblAreadeoficina" runat="server" /></ItemTemplate></asp:TemplateField>
+<asp:BoundField DataField="idOficina" HeaderText="Id" />
+<asp:BoundField DataField="nombreOficina" HeaderText="Oficina" />
+<asp:BoundField DataField="idZona" HeaderText="Zona" />
+<asp:BoundField DataField="nombreZona" HeaderText="Nombre de la zona" />
+<asp:TemplateField><ItemTemplate><asp:CheckBox ID="ChkSeleccionarOficinas" runat="server" /><asp:Label ID="lblTieneoficinaPrueba" runat="server" Visible="false" Text='<%# Eval("oficinaSeleccionPruebas") %>' /><asp:Label ID="lblAreadeoficina" runat="server" Visible="false" Text='<%# Eval("idArea") %>' /></ItemTemplate></asp:TemplateField>
 </Columns>
 </asp:GridView>
-<asp:Label ID="lblNoOficinas" runat="server" Text="No oficinas" />
+<asp:Label ID="lblNoOficinas" runat="server" Visible="false" />
 <asp:Button ID="btnAgregar" runat="server" Text="<%$ Resources:Idioma, btnAgregar %>" />
-<asp:Button ID="btnMantenimientoOficinas" runat="server" Text="Mantenimiento oficinas" />
+<asp:Button ID="btnMantenimientoOficinas" runat="server" Text="Oficinas del área" CausesValidation="false" />
 </asp:Content>

@@ -23,9 +23,9 @@ Public Class SitioPruebaSeleccionadoE6
 
 #Region "Funciones"
     Protected Sub ExisteInfo(ByVal IdEstudio As Integer)
-        Dim objReportes As Com.Alvozo.Reportes.SitioPruebaSeleccionadoE5 = rvSitioPruebaSeleccionado.Report
+        Dim objReportes As Com.Alvozo.Reportes.SitioPruebaSeleccionadoE6 = rvSitioPruebaSeleccionado.Report
         Dim blnExisteInfo As Boolean
-        blnExisteInfo = Com.Alvozo.Reportes.SitioPruebaSeleccionadoE5.ExisteInfo(IdEstudio)
+        blnExisteInfo = Com.Alvozo.Reportes.SitioPruebaSeleccionadoE6.ExisteInfo(IdEstudio)
         If Not blnExisteInfo Then
             lblNoInfo.Visible = True
             rvSitioPruebaSeleccionado.Visible = False
