@@ -1,21 +1,23 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.CuestionarioCriterio" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblIdEmpresa" runat="server" />
-<asp:Label ID="lblIdEstudio" runat="server" />
-<asp:Label ID="lblIdRespuesta" runat="server" />
-<asp:Label ID="lblNomEmpresa" runat="server" Text="Nom empresa" />
-<asp:Label ID="lblNombreEmpresa" runat="server" Text="Nombre empresa" />
+<asp:Label ID="lblIdEmpresa" runat="server" Visible="false" />
+<asp:Label ID="lblIdEstudio" runat="server" Visible="false" />
+<asp:Label ID="lblIdRespuesta" runat="server" Visible="false" />
+<asp:Label ID="lblNomEmpresa" runat="server" Text="Empresa" />
+<asp:Label ID="lblNombreEmpresa" runat="server" />
 <asp:Label ID="lblEstudio" runat="server" Text="<%$ Resources:Idioma, lblEstudio %>" />
-<asp:Label ID="lblNombreEstudio" runat="server" Text="Nombre estudio" />
+<asp:Label ID="lblNombreEstudio" runat="server" />
 <asp:Label ID="lblResponderCuestionario" runat="server" Text="<%$ Resources:Idioma, lblResponderCuestionario %>" />
 <asp:DropDownList ID="drpCaracteristica" runat="server" AutoPostBack="true" />
-<asp:Label ID="SinRespuesta" runat="server" Text="Sin respuesta" />
-<asp:GridView ID="gvCuestionario" runat="server" AutoGenerateColumns="true" DataKeyNames="idCuestionario">
+<asp:Label ID="SinRespuesta" runat="server" Visible="false" />
+<asp:GridView ID="gvCuestionario" runat="server" AutoGenerateColumns="false" DataKeyNames="idCuestionarioCriterio">
 <Columns>
-<asp:TemplateField><ItemTemplate><asp:DropDownList ID="drpRespuesta" runat="server" /><asp:Label ID="lblRespuesta" runat="server" /><asp:TextBox ID="txtComentario" runat="server" /></ItemTemplate></asp:TemplateField>
-<asp:TemplateField></asp:TemplateField>
+<asp:BoundField DataField="idPregunta" HeaderText="Id" />
+<asp:BoundField DataField="descripcionPregunta" HeaderText="Pregunta" />
+<asp:TemplateField HeaderText="Respuesta"><ItemTemplate><asp:DropDownList ID="drpRespuesta" runat="server" /><asp:Label ID="lblRespuesta" runat="server" Visible="false" Text='<%# Eval("idRespuesta") %>' /></ItemTemplate></asp:TemplateField>
+<asp:TemplateField HeaderText="Comentario"><ItemTemplate><asp:TextBox ID="txtComentario" runat="server" MaxLength="4000" Text='<%# Eval("Comentario") %>' /></ItemTemplate></asp:TemplateField>
 </Columns>
 </asp:GridView>
-<asp:Button ID="btnGuardarRespuesta" runat="server" Text="Guardar respuesta" />
-<asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" />
+<asp:Button ID="btnGuardarRespuesta" runat="server" Text="<%$ Resources:Idioma, btnGuardar %>" />
+<asp:Button ID="btnReporte" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" CausesValidation="false" />
 </asp:Content>
