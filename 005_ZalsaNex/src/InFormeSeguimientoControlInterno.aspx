@@ -1,6 +1,6 @@
 <%@ Page Language="C#" MasterPageFile="~/EncabezadoAudap.Master" AutoEventWireup="false" Inherits="ZalsaNex.InFormeSeguimientoControlInterno" %>
 <asp:Content ID="Contenido" ContentPlaceHolderID="ContenidoPrincipal" runat="server">
-<asp:Label ID="lblEtapa" runat="server" Text="<%$ Resources:Idioma, lblEtapa %>" />
-<asp:Label ID="lblTipoSeguimiento" runat="server" Text="Tipo seguimiento" />
+<asp:Label ID="lblEtapa" runat="server" Visible="false" />
+<asp:Label ID="lblTipoSeguimiento" runat="server" Visible="false" />
 <telerik:ReportViewer ID="rvInformeConsolidadoAreasDetallado" runat="server" Width="100%" Height="600px" Report="Com.Alvozo.Reportes.InFormeSeguimientoControlInterno, ComAlvozoReportes" />
 </asp:Content>
