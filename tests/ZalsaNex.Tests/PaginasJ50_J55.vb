@@ -3,242 +3,352 @@ Imports System.Text.RegularExpressions
 Imports Com.Alvozo.AccesoDatos
 Imports Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria
 
+' Audits of J50-J55 worked through their pages: an audit of company 1 whose stages 5 and 6 are done.
+Friend NotInheritable Class Sustantivas
+    Private Sub New()
+    End Sub
+
+    ''' <summary>The path of a stage page of the audit, with the query its menu link carries.</summary>
+    Public Shared Function Ruta(ByVal pagina As String, ByVal idEstudio As Integer, ByVal idMenu As String, Optional ByVal mas As String = "") As String
+        Return "/" & pagina & "?idEmpresa=1&idUsuario=1&idEstudio=" & idEstudio & "&id=" & idMenu & mas
+    End Function
+
+    ''' <summary>Form values from pairs of short control id and value.</summary>
+    Public Shared Function V(ByVal ParamArray pares() As String) As Dictionary(Of String, String)
+        Dim d As New Dictionary(Of String, String)
+        For i As Integer = 0 To pares.Length - 1 Step 2
+            d(pares(i)) = pares(i + 1)
+        Next
+        Return d
+    End Function
+
+    ''' <summary>The text of a label of the page, "" if it is not shown.</summary>
+    Public Shared Function Mensaje(ByVal b As Navegador, ByVal id As String) As String
+        Return Regex.Match(b.Html, "<span id=""[^""]*_" & id & """[^>]*>(.*?)</span>", RegexOptions.Singleline).Groups(1).Value.Trim()
+    End Function
+
+    ''' <summary>The naming container (ctl02 for the first) of the data row of the grid that holds the text.</summary>
+    Public Shared Function Fila(ByVal b As Navegador, ByVal grid As String, ByVal texto As String) As String
+        Dim i = b.Filas(grid).FindIndex(Function(f) f.Contains(texto))
+        Assert.True(i > 0, texto & " is not in " & grid & " on " & b.Url.ToString())
+        Return grid & "$ctl" & (i + 1).ToString("00")
+    End Function
+
+    ''' <summary>
+    ''' An audit (base + 1, stages 5 and 6 done, its menu done up to the given option) of the areas base + 1
+    ''' "Cartera" (by offices: base + 1 "Oficina Norte" and base + 2 "Oficina Sur" of zone base + 1 "Norte") and
+    ''' base + 2 "Tesoreria", whose threats go to substantive tests: base + 1 "Saldos alterados" (risk 4,
+    ''' protection 3) in Cartera and scenario base + 1 "Tesoreria", base + 2 "Pagos sin soporte" (risk 3,
+    ''' protection 4) in Tesoreria. Critical figures base + 1 "Saldo de cartera" and base + 2 "Pagos del mes",
+    ''' S techniques base + 1 "Confirmacion de saldos" and base + 2 "Recalculo"; post and official base + 1
+    ''' ("Contador", "Marta Diaz") in Cartera.
+    ''' </summary>
+    Public Shared Sub NuevaAuditoria(ByVal baseId As Integer, ByVal hasta As String)
+        Dim estudio As Integer = baseId + 1, id As Integer = baseId + 1
+        Dim seleccionados = "(SELECT sc.idSitioSeleccionado FROM SitioCheckList sc JOIN Sitio s ON s.idSitio = sc.idSitio WHERE s.idEstudio = @p0)"
+        For Each sentencia In {"DELETE FROM NoConformidadPruebaSustantiva WHERE idRespuesta IN (SELECT idRespuesta FROM RespuestaPruebaSustantiva WHERE idSitioSeleccionado IN " & seleccionados & ")",
+                         "DELETE FROM RespuestaPruebaSustantiva WHERE idSitioSeleccionado IN " & seleccionados,
+                         "DELETE FROM EvaluacionCumplimientoporAmenazaySitio WHERE idSitioSeleccionado IN " & seleccionados,
+                         "DELETE FROM SitioCheckList WHERE idSitio IN (SELECT idSitio FROM Sitio WHERE idEstudio = @p0)",
+                         "DELETE FROM TecnicaAuditoriaCifraCritica WHERE idTecnicaAuditoriaSeleccionada IN (SELECT idTecnicaAuditoriaSeleccionada FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = @p0)",
+                         "DELETE FROM CifrasCriticasPorAmenaza WHERE idCifraCritica IN (SELECT idCifra FROM CifrasCriticas WHERE idEstudio = @p0)",
+                         "DELETE FROM ConclusionesCriteriosCobit WHERE idCriterioEstudio IN (SELECT idCriterioEstudio FROM CriteriosPorEstudio WHERE idEstudio = @p0)",
+                         "DELETE FROM MotivosSeguimientoSeleccionados WHERE idMotivo IN (SELECT idMotivo FROM MotivosSeguimiento WHERE idEstudio = @p0)",
+                         "DELETE FROM EjecucionSeguimiento WHERE idPlanResponsablesSeguimiento IN (SELECT idPlanResponsableSeguimiento FROM PlanResponsablesSeguimiento WHERE idEstudio = @p0)"}
+            Bd.Ejecutar(sentencia, estudio)
+        Next
+        For Each tabla In {"Sitio", "AreasConOficinasPruebas", "SitioAmenaza", "TecnicasAuditoriaSeleccionada", "CifrasCriticas", "MotivosIncumplimientooNoConformidad",
+                           "OpinionPruebas", "CartadeEntrega", "CuestionarioCriterioCobit", "CriteriosPorEstudio", "PlanResponsablesSeguimiento", "FechaCorte",
+                           "MotivosSeguimiento", "EstudioRegional", "MenuEstados"}
+            Bd.Ejecutar("DELETE FROM " & tabla & " WHERE idEstudio = @p0", estudio)
+        Next
+        EtapasFinales.BorrarHallazgos(estudio)
+        EtapasFinales.BorrarRango(baseId, "Oficina", "idOficina", "ZonaGeografica", "idZona", "TecnicaAuditoria", "id", "PreguntaCobit", "idPregunta", "CriterioCobit", "idCriterio",
+                                  "Funcionario", "idFuncionario", "Cargo", "idCargo", "EstudioAmenazaArea", "idEstudioAmenazaArea", "EstudioAmenazaEscenario", "idEstudioAmenazaEscenario",
+                                  "EstudioAmenaza", "idEstudioAmenaza", "EstudioEscenario", "idEstudioEscenario", "EstudioArea", "idEstudioArea", "Amenaza", "idAmenaza",
+                                  "Escenario", "idEscenario", "AreaOrganizacional", "idArea")
+        EtapasFinales.NuevoEstudio(estudio, "Auditoria " & baseId)
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'T', EstadoE6 = 'T', EstadoE7 = 'PI' WHERE idEstudio = @p0", estudio)
+        Dim menu As New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao
+        menu.ActualizarEstados(1, estudio, "I", "0404", "04049")
+        menu.ActualizarEstados(1, estudio, "T", "0404", hasta)
+        Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa, tieneOficinas) VALUES (@p0, 'Cartera', 1, true), (@p1, 'Tesoreria', 1, false)", id, id + 1)
+        Bd.Ejecutar("INSERT INTO ZonaGeografica (idZona, nombreZona, idEmpresa) VALUES (@p0, 'Norte', 1)", id)
+        Bd.Ejecutar("INSERT INTO Oficina (idOficina, idArea, idZona, nombreOficina, creadaPorUsuario) VALUES (@p0, @p0, @p0, 'Oficina Norte', true), (@p1, @p0, @p0, 'Oficina Sur', true)", id, id + 1)
+        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, 'Tesoreria', 1)", id)
+        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, @p1)", id, estudio)
+        For Each a In {({id, "Saldos alterados", 4, 3}), ({id + 1, "Pagos sin soporte", 3, 4})}
+            Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (@p0, @p0, @p1)", a(0), estudio)
+            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a(0), a(1))
+            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idAmenaza, idEstudio, idEmpresa, seleccion, idRiesgoInherente, idProteccionEmpresa) VALUES (@p0, @p0, @p1, 1, TRUE, @p2, @p3)", a(0), estudio, a(2), a(3))
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0, @p0)", a(0))
+        Next
+        Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (@p0, @p0, @p0, 3)", id)
+        Bd.Ejecutar("INSERT INTO CifrasCriticas (idCifra, descripcion, detalle, idEmpresa, idEstudio, tipoDato) VALUES (@p0, 'Saldo de cartera', 'Saldo al cierre', 1, @p2, 'N'), (@p1, 'Pagos del mes', 'Pagos aprobados', 1, @p2, 'N')", id, id + 1, estudio)
+        Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, descripcion, tipo, idEmpresa) VALUES (@p0, 'Confirmacion de saldos', 'Confirmar con terceros', 'S', 1), (@p1, 'Recalculo', 'Recalcular valores', 'S', 1)", id, id + 1)
+        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (@p0, 'Contador', @p0, 1)", id)
+        Bd.Ejecutar("INSERT INTO Funcionario (idFuncionario, nombreFuncionario, idCargo, idEmpresa) VALUES (@p0, 'Marta Diaz', @p0, 1)", id)
+    End Sub
+
+    ''' <summary>
+    ''' The test sites of NuevaAuditoria ready to be answered (as J50 leaves them): site base + 1 in Cartera and
+    ''' base + 2 in Tesoreria (both checklist ids the same), each area's figure tied to its threat and to its own
+    ''' technique, and the checklist rows of both (SitioAmenaza).
+    ''' </summary>
+    Public Shared Sub SitiosListos(ByVal baseId As Integer)
+        Dim estudio As Integer = baseId + 1
+        For Each s In {baseId + 1, baseId + 2}
+            Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa) VALUES (@p0, @p0, @p1, @p0, '040407')", s, estudio)
+            Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio) VALUES (@p0, @p0)", s)
+            Bd.Ejecutar("INSERT INTO CifrasCriticasPorAmenaza (idCifraCriticaAmenaza, idCifraCritica, idAmenaza) VALUES (@p0, @p0, @p0)", s)
+            Bd.Ejecutar("INSERT INTO TecnicasAuditoriaSeleccionada (idTecnicaAuditoriaSeleccionada, idEstudio, idTecnica, Etapa) VALUES (@p0, @p1, @p0, '040407')", s, estudio)
+            Bd.Ejecutar("INSERT INTO TecnicaAuditoriaCifraCritica (idCifraAmenazaEstudio, idTecnicaAuditoriaSeleccionada) VALUES (@p0, @p0)", s)
+            Bd.Ejecutar("INSERT INTO SitioAmenaza (idArea, idCifra, idEstudio, idEtapa, idTecnica) VALUES (@p0, @p0, @p1, '040405', @p0)", s, estudio)
+        Next
+    End Sub
+
+    ''' <summary>A stage-5 finding base + 1 "Saldos sin conciliar" of threat and scenario base + 1 with its recommendations base + 1 "Conciliar saldos" (high) and base + 2 "Capacitar" (medium).</summary>
+    Public Shared Sub HallazgoConRecomendaciones(ByVal baseId As Integer)
+        Dim id As Integer = baseId + 1
+        Bd.Ejecutar("INSERT INTO HallazgosAuditoria (idHallazgo, idEstudio, idEscenario, idAmenaza, descripcionHallazgo, detalleHallazgo, causas, DescripcionImpacto, idImpacto, idMenu, TipoHallazgo) " &
+                    "VALUES (@p0, @p0, @p0, @p0, 'Saldos sin conciliar', 'Diferencias en bancos', 'Falta de control', 'Perdidas', 1, '040405', 'C')", id)
+        Bd.Ejecutar("INSERT INTO RecomendacionesHallazgosAuditoria (idRecomendacion, idHallazgo, descripcion, detalle, idPrioridad, idEmpresa, idUsuario) " &
+                    "VALUES (@p0, @p0, 'Conciliar saldos', 'Conciliar cada mes', 1, 1, 1), (@p1, @p0, 'Capacitar', 'Capacitar al personal', 2, 1, 1)", id, id + 1)
+    End Sub
+
+End Class
+
 ' J50 Audit stage 7 (substantive tests): sites, threats/critical figures, techniques, scope, test design, checklist
+<Collection("Sitio")>
 Public Class J50_PreparacionPruebasSustantivas
 
+    ' SitioPruebaE7 takes both areas of stage 5 (pressing ">" with none ticked moves nothing), Cartera by its
+    ' two offices through AsignarOficinaE7, so three sites are chosen. Each threat then gets its figure
+    ' (SeleccionAmenaza) and each figure its technique (SeleccionTecnicaE7), which gives the checklist its rows.
     <Fact>
-    Public Sub SoloLosSitiosConHallazgoEnCumplimientoPasanUnaVezALasPruebasSustantivas()
-        Dim sitioDebil = EtapasFinales.NuevaPruebaCumplimiento(150000, "040406")
+    Public Sub LosSitiosDeAreasYOficinasRecibenSusCifrasYTecnicasEnLaListaDeChequeo()
         Const estudio As Integer = 150001
-        Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa) VALUES (150002, 150001, @p0, 150001, '040406')", estudio)
-        Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio, EstadoRespondidoCheck) VALUES (150002, 150002, 'T')")
-        Dim sitios As New DaoSitio
-        sitios.ActualizaEstadoSitio(sitioDebil, "T")
-        Call New audDaoHallazgos().GuardarHallazgoPruebas(150001, estudio, sitioDebil, "Cumplimiento 30%", "PC", "040406", "", 1)
+        Sustantivas.NuevaAuditoria(150000, "04040605")
+        Dim b = New Navegador().Entrar().Abrir(Sustantivas.Ruta("SitioPruebaE7.aspx", estudio, "0404070101")).SinFalla()
+        Assert.Equal({"150001", "150002"}, b.Filas("gvListaAreaElegibles").Skip(1).Select(Function(f) f(1)))
+        b.Enviar(boton:="btnSelUno").SinFalla()
+        Assert.Equal("", Sustantivas.Mensaje(b, "lblExito"))
+        Assert.Equal(3, b.Filas("gvListaAreaElegibles").Count)
+        b.Enviar(Sustantivas.V("gvListaAreaElegibles$ctl02$chkAreaSeleccionada", "on", "gvListaAreaElegibles$ctl03$chkAreaSeleccionada", "on"), "btnSelUno").SinFalla()
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblExito"))
+        Assert.Equal({"Cartera", "Tesoreria"}, b.Filas("gvListaAreasOrganizacionales").Skip(1).Select(Function(f) f(2)))
 
-        ' what EvaluarResultadosCumplimientoEtapaSeis does after evaluating, run twice
-        Dim evaluacion As New audDaoEvaluacionCumplimiento
-        For vez As Integer = 1 To 2
-            For Each s As DataRow In sitios.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(estudio, "040406").Tables(0).Rows
-                If evaluacion.ConsultarExistenciadeSitioConDebilidad(CInt(s("idSitioSeleccionado"))).Tables(0).Rows.Count = 0 Then
-                    evaluacion.InsertarSitioCondebilidad(CInt(s("idSitioSeleccionado")))
-                End If
-            Next
-            For Each d As DataRow In evaluacion.ConsultarSitiosConDebilidad("040406", estudio).Tables(0).Rows
-                If evaluacion.ConsultarExistenciaSitiosConDebilidadenTablaSitio(CInt(d("idSitioDebilidad"))).Tables(0).Rows.Count = 0 Then
-                    Assert.Equal(1, evaluacion.InsertarSitioCondebilidad("040406", estudio, CInt(d("idSitioDebilidad"))))
-                End If
-            Next
+        b.Enviar(Sustantivas.V(Sustantivas.Fila(b, "gvListaAreasOrganizacionales", "Cartera") & "$ChkSeleccionarOficinas", "on"), "btnAgregar").SinFalla()
+        b.Pulsar("lnkAsignar").SinFalla()
+        Assert.Contains("AsignarOficinaE7.aspx", b.Url.ToString())
+        Assert.Contains("idArea=150001", b.Url.ToString())
+        b.Enviar(Sustantivas.V("gvListaOficinasporArea$ctl02$ChkSeleccionarOficinas", "on", "gvListaOficinasporArea$ctl03$ChkSeleccionarOficinas", "on"), "btnAgregar").SinFalla()
+        Assert.Contains("SitioPruebaE7.aspx", b.Url.ToString())
+        b.Enviar(objetivo:="MenuPestanas", argumento:="2").SinFalla()
+        Dim sitios = b.Filas("gvAreasYOficinasPruebas").Skip(1).Select(Function(f) Regex.Replace(f(0), "^\d+-", "")).OrderBy(Function(s) s).ToList()
+        Assert.Equal({"Cartera-Oficina Norte-Norte", "Cartera-Oficina Sur-Norte", "Tesoreria"}, sitios)
+
+        b.Abrir(Sustantivas.Ruta("SeleccionAmenaza.aspx", estudio, "0404070102")).SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="2").SinFalla()
+        b.Enviar(Sustantivas.V("gvCifraElegible$ctl02$chkSeleccionarCifra", "on"), objetivo:="gvCifraElegible$ctl02$chkSeleccionarCifra").SinFalla()
+        Assert.Equal("Saldo al cierre", b.Campos()("ctl00$ContenidoPrincipal$txtDetalleCifra"))
+        For Each amenaza In {"150001", "150002"}
+            b.Enviar(Sustantivas.V("drpAmenaza", amenaza), objetivo:="drpAmenaza").SinFalla()
+            b.Enviar(Sustantivas.V("gvCifraElegible$ctl02$chkSeleccionarCifra", "on"), "btnAsignarUno").SinFalla()
         Next
+        Assert.Equal({"150002"}, b.Filas("gvCifraElegida").Skip(1).Select(Function(f) f(1)))
 
-        ' SitioPruebaE7 lists them as the weak sites of stage 6
-        Dim debiles = New audDaoAreasE6yE7().ConsultarAreaEtapa6(estudio).Tables(0).Rows.Cast(Of DataRow)().ToList()
-        Assert.Single(debiles)
-        Assert.Equal("150001 - Cartera", CStr(debiles(0)("identificadorNombre")))
-        Assert.Equal(0, CInt(debiles(0)("idSitioSeleccionado")))
-        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM Sitio WHERE idEstudio = @p0 AND idEtapa = '040407'", estudio)))
+        b.Abrir(Sustantivas.Ruta("SeleccionTecnicaE7.aspx", estudio, "0404070103")).SinFalla()
+        b.Enviar(Sustantivas.V(Sustantivas.Fila(b, "gvTecnicaElegible", "150001") & "$chkTecnicaElegible", "on", Sustantivas.Fila(b, "gvTecnicaElegible", "150002") & "$chkTecnicaElegible", "on"), "btnPasarUna").SinFalla()
+        Assert.Equal({"150001", "150002"}, b.Filas("gvTecnicaElegida").Skip(1).Select(Function(f) f(2)))
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        For Each tecnica In b.Opciones("drpTecnica").Select(Function(o) o.Item1).ToList()
+            b.Enviar(Sustantivas.V("drpTecnica", tecnica), objetivo:="drpTecnica").SinFalla()
+            b.Enviar(Sustantivas.V("gvCifraElegible$ctl02$chkCifraElegible", "on"), "btnCifraPasaUno").SinFalla()
+        Next
+        b.Abrir(Sustantivas.Ruta("SeleccionTecnicaE7.aspx", estudio, "0404070103")).SinFalla()
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM SitioAmenaza WHERE idEstudio = @p0", estudio)))
+        b.Abrir(Sustantivas.Ruta("CheckListE7.aspx", estudio, "0404070106")).SinFalla()
+        Assert.Equal(4, b.Filas("gvAreasYOficinasPruebas").Count)
     End Sub
 
 End Class
 
 ' J51 Audit stage 7: execute substantive tests, accuracy evaluation by threat/area, residual-risk comparison
+<Collection("Sitio")>
 Public Class J51_EjecucionPruebasSustantivas
 
+    ' Cuestionario: Cartera's figure is right (S); Tesoreria's is not (NS) and asks for its reason, refused
+    ' until one is ticked. EvaluarExactitud then rates Tesoreria 0 % (protection 5, a finding) and the
+    ' results by site show Cartera at 100 %.
     <Fact>
-    Public Sub LasCifrasRespondidasYJustificadasDanLaExactitudDelSitioEnElReporte()
-        Dim sitio = EtapasFinales.NuevaPruebaCumplimiento(151000, "040407")
+    Public Sub LaCifraErradaPideSuMotivoYLaExactitudDelSitioSaleEnLaEvaluacion()
         Const estudio As Integer = 151001
-        Bd.Ejecutar("DELETE FROM NoConformidadPruebaSustantiva WHERE idRespuesta IN (SELECT idRespuesta FROM RespuestaPruebaSustantiva WHERE idSitioSeleccionado = @p0)", sitio)
-        Bd.Ejecutar("DELETE FROM RespuestaPruebaSustantiva WHERE idSitioSeleccionado = @p0", sitio)
-        Bd.Ejecutar("DELETE FROM SitioAmenaza WHERE idEstudio = @p0", estudio)
-        EtapasFinales.BorrarRango(151000, "TecnicaAuditoriaCifraCritica", "idCifraAmenazaEstudio", "CifrasCriticasPorAmenaza", "idCifraCriticaAmenaza", "CifrasCriticas", "idCifra")
-        Bd.Ejecutar("UPDATE TecnicaAuditoria SET tipo = 'S' WHERE id = 151001")
-        For Each c In {({151001, "Saldo de cartera"}), ({151002, "Intereses causados"})}
-            Bd.Ejecutar("INSERT INTO CifrasCriticas (idCifra, descripcion, idEmpresa, idEstudio, tipoDato) VALUES (@p0, @p1, 1, @p2, 'N')", c(0), c(1), estudio)
-            Bd.Ejecutar("INSERT INTO CifrasCriticasPorAmenaza (idCifraCriticaAmenaza, idCifraCritica, idAmenaza) VALUES (@p0, @p0, 151001)", c(0))
-            Bd.Ejecutar("INSERT INTO TecnicaAuditoriaCifraCritica (idCifraAmenazaEstudio, idTecnicaAuditoriaSeleccionada) VALUES (@p0, 151001)", c(0))
-            Bd.Ejecutar("INSERT INTO SitioAmenaza (idArea, idCifra, idEstudio, idEtapa, idTecnica) VALUES (151001, @p0, @p1, '040405', 151001)", c(0), estudio)
+        Sustantivas.NuevaAuditoria(151000, "0404070106")
+        Sustantivas.SitiosListos(151000)
+        For Each motivo In {"Soporte faltante", "Registro tardio"}
+            Call New audDaoMotivosIncumplimiento().AgregarMotivosdeincumplimientoporEstudioyEtapa(estudio, "040407", motivo)
         Next
-        Dim cuestionario As New Com.Alvozo.AccesoDatosImpl.audEtapaSiete.audDaoCuestionario
-        Dim pendientes = Function() cuestionario.SitioTecnicaCifraSinMotivo(1, estudio, CStr(sitio)).Tables(0).Rows.Count
-        Assert.Equal(2, pendientes())
+        Dim b = New Navegador().Entrar().Abrir(Sustantivas.Ruta("Cuestionario.aspx", estudio, "0404070201")).SinFalla()
+        Assert.Equal({"151001", "151002"}, b.Opciones("drpSitio").Select(Function(o) o.Item1))
+        b.Enviar(Sustantivas.V("gvCifra$ctl02$drpRespuesta", "1"), objetivo:="gvCifra$ctl02$drpRespuesta").SinFalla()
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblExito"))
+        b.Enviar(Sustantivas.V("drpSitio", "151002"), objetivo:="drpSitio").SinFalla()
+        Assert.Equal("Pagos del mes", b.Filas("gvCifra")(1)(1))
+        b.Enviar(Sustantivas.V("gvCifra$ctl02$drpRespuesta", "4"), objetivo:="gvCifra$ctl02$drpRespuesta").SinFalla()
+        b.Enviar(boton:="btnAgregar").SinFalla()
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblDebeSeleccionarMotivo"))
+        b.Enviar(Sustantivas.V(Sustantivas.Fila(b, "gvListaMotivos", "Registro tardio") & "$chkSeleccionMotivo", "on"), "btnAgregar").SinFalla()
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblExito"))
+        Assert.Equal("Registro tardio", CStr(Bd.Valor("SELECT m.Motivo FROM NoConformidadPruebaSustantiva n JOIN MotivosIncumplimientooNoConformidad m ON m.idMotivoIoNC = n.idMotivo " &
+                                                       "JOIN RespuestaPruebaSustantiva r ON r.idRespuesta = n.idRespuesta WHERE r.idSitioSeleccionado = 151002")))
 
-        ' Cuestionario: the first figure is right ("S", 5); the second is not ("NS", 0) and needs its reason
-        Dim respuestas As New Com.Alvozo.LogicaNegocio.DSRespuestaPruebaSustantiva
-        For Each r In {({151001, 1}), ({151002, 4})}
-            Dim fila = respuestas.TblRespuestaPruebaSustantiva.NewTblRespuestaPruebaSustantivaRow()
-            fila.idTecnicaAuditoria = 151001 : fila.idCifraCritica = r(0) : fila.idSitio = sitio : fila.idRespuestaEmpresa = r(1) : fila.Comentario = ""
-            cuestionario.AgregaRespuesta(fila)
-        Next
-        Assert.Equal(1, pendientes())
-        Dim idMotivo = New audDaoMotivosIncumplimiento().AgregarMotivosdeincumplimientoporEstudioyEtapa(estudio, "040407", "Registro tardio")
-        Assert.Equal("Registro tardio", CStr(cuestionario.ConsultaMotivoNoConformidad(estudio).Tables(0).Rows(0)("Motivo")))
-        Dim idRespuesta = CInt(cuestionario.ConsultaRespuestaSustantiva(151001, 151002, sitio).Tables(0).Rows(0)("idRespuesta"))
-        cuestionario.AgregaNoConformidad(idMotivo, idRespuesta)
-        Assert.Equal(0, pendientes())
-        Call New DaoSitio().ActualizaEstadoSitio(sitio, "T")
-
-        ' EvaluarExactitud
-        Dim amenaza = cuestionario.AmenazaPorSitio(1, estudio, CStr(sitio)).Tables(0).Rows.Cast(Of DataRow)().Single()
-        Dim cifras = cuestionario.CifraPorAmenaza(1, estudio, CStr(sitio), CStr(amenaza("idEstudioAmenaza"))).Tables(0)
-        Assert.Equal(2, cifras.Rows.Count)
-        Assert.Equal(5, CInt(cifras.Compute("Sum(valorRespuesta)", "").ToString()))
-        Dim ev = New Com.Alvozo.LogicaNegocio.DsEvaluacionCumplimiento().TblEvaluacionCumplimiento.NewTblEvaluacionCumplimientoRow()
-        ev.idSitioSeleccionado = sitio : ev.idEstudioAmenaza = CInt(amenaza("idEstudioAmenaza")) : ev.puntajeMaximoposible = 10 : ev.puntajeobtenido = 5
-        ev.porcentajeCumplimiento = 50 : ev.idRangoPorcentaje = 3 : ev.idEtapa = "040407"
-        Assert.Equal(1, New audDaoEvaluacionCumplimiento().GuardarEvaluacion(ev))
-
-        Dim reporte As New Com.Alvozo.Reportes.ResultadoEvaluacion()
-        reporte.IdEmpresa = 1 : reporte.IdEstudio = estudio
-        Dim filas = EtapasFinales.Filas(EtapasFinales.Renderizar(reporte))
-        Assert.Equal(2, filas.Count)
-        Assert.All(filas, Sub(f)
-                              Assert.Equal(50D, CDec(f("porcentajeCumplimiento")))
-                              Assert.Equal("Aceptable", f("descripcionPE"))
-                              Assert.Equal("151001 - Cartera", f("nombreSitio"))
-                          End Sub)
-        Assert.Equal({0, 5}, filas.Select(Function(f) CInt(f("valorRespuesta"))).OrderBy(Function(v) v).ToArray())
+        b.Abrir(Sustantivas.Ruta("EvaluarExactitud.aspx", estudio, "0404070702")).SinFalla()
+        b.Enviar(Sustantivas.V("drpSitio", "151002"), objetivo:="drpSitio").SinFalla()
+        Assert.Equal({"5", "0", "0,00", "5-Inexistente"}, b.Filas("gvResultadosEvaluacion")(1).Take(4))
+        Assert.Contains("Pagos sin soporte", Sustantivas.Mensaje(b, "lblDescribeHallazgo"))
+        b.Abrir(Sustantivas.Ruta("ResultadoEvaluacionExactitud.aspx", estudio, "0404070204")).SinFalla()
+        Dim cartera = b.Filas("gvListaAmenaza")(1)
+        Assert.Equal({"151001", "Saldos alterados", "3"}, cartera.Take(3))
+        Assert.Equal("100,00", cartera(5))
     End Sub
 
 End Class
 
 ' J52 Audit stage 7: COBIT information-criteria evaluation
+<Collection("Sitio")>
 Public Class J52_EvaluacionCriteriosCobit
 
+    ' SeleccionCriterio takes both characteristics and their questions; CuestionarioCriterio answers them
+    ' (S and CS for the first, NS for the second); the results grade them 90 % and 0 %, and a conclusion left
+    ' empty keeps its characteristic unconcluded.
     <Fact>
-    Public Sub CadaCriterioElegidoSeCalificaPorElPuntajeDeSusPreguntasRespondidas()
+    Public Sub LasCaracteristicasElegidasSeCalificanPorSusRespuestasYSeConcluyen()
         Const estudio As Integer = 152001
-        Bd.Ejecutar("DELETE FROM CuestionarioCriterioCobit WHERE idEstudio = @p0", estudio)
-        Bd.Ejecutar("DELETE FROM CriteriosPorEstudio WHERE idEstudio = @p0", estudio)
-        EtapasFinales.BorrarRango(152000, "PreguntaCobit", "idPregunta", "CriterioCobit", "idCriterio")
-        EtapasFinales.NuevoEstudio(estudio, "Auditoria J52")
-        For Each c In {({152001, "Confidencialidad"}), ({152002, "Integridad"})}
-            Bd.Ejecutar("INSERT INTO CriterioCobit (idCriterio, nombreCriterio, idEmpresa) VALUES (@p0, @p1, 1)", c(0), c(1))
+        Sustantivas.NuevaAuditoria(152000, "0404070303")
+        Bd.Ejecutar("INSERT INTO CriterioCobit (idCriterio, nombreCriterio, descripcionCriterio, idEmpresa) VALUES (152001, 'Confidencialidad', 'Proteccion de la informacion', 1), (152002, 'Integridad', 'Exactitud y completitud', 1)")
+        Bd.Ejecutar("INSERT INTO PreguntaCobit (idPregunta, descripcionPregunta, idCriterio, idEmpresa) VALUES (152001, 'Se cifran los datos?', 152001, 1), (152002, 'Hay control de acceso?', 152001, 1), (152003, 'Se concilian los saldos?', 152002, 1)")
+        Dim b = New Navegador().Entrar().Abrir(Sustantivas.Ruta("SeleccionCriterio.aspx", estudio, "0404070401")).SinFalla()
+        Dim a = Sustantivas.Fila(b, "gvCaracteristicaElegible", "152001"), i = Sustantivas.Fila(b, "gvCaracteristicaElegible", "152002")
+        b.Enviar(Sustantivas.V(a & "$chkCaracteristicaElegible", "on", i & "$chkCaracteristicaElegible", "on"), "btnPasarUna").SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        For Each caracteristica In b.Opciones("drpCaracteristica").Select(Function(o) o.Item1).ToList()
+            b.Enviar(Sustantivas.V("drpCaracteristica", caracteristica), objetivo:="drpCaracteristica").SinFalla()
+            b.Enviar(boton:="btnCriterioPasa").SinFalla()
         Next
-        For Each p In {({152001, 152001}), ({152002, 152001}), ({152003, 152002})}
-            Bd.Ejecutar("INSERT INTO PreguntaCobit (idPregunta, descripcionPregunta, idCriterio, idEmpresa) VALUES (@p0, @p1, @p2, 1)", p(0), "Pregunta " & p(0), p(1))
-        Next
-        Dim dao As New Com.Alvozo.AccesoDatosImpl.audConfiguracionAuditoria.audDaoCriterioCobit
+        Assert.Equal({"152003"}, b.Filas("gvCriterioElegido").Skip(1).Select(Function(f) f(2)))
 
-        ' SeleccionCriterio: both characteristics, then their questions; choosing one twice keeps one
-        Dim criterios As New Dictionary(Of Integer, Integer)
-        For Each idCriterio In {152001, 152002}
-            criterios(idCriterio) = dao.AgregarCaracteristicaEstudio(1, estudio, idCriterio)
-        Next
-        Assert.Equal(152001, dao.AgregarCaracteristicaEstudio(1, estudio, 152001))
-        Assert.DoesNotContain(dao.ConsultarCaracteristicaPorSeleccionar(1, estudio).Tables(0).Rows.Cast(Of DataRow)(), Function(r) CInt(r("idCriterio")) >= 152000 AndAlso CInt(r("idCriterio")) < 153000)
-        Assert.Equal(2, dao.CriterioElegible(1, estudio, "152001").Tables(0).Rows.Count)
-        Dim cuestionario As New Dictionary(Of Integer, Integer)
-        For Each p In {({152001, 152001}), ({152002, 152001}), ({152003, 152002})}
-            cuestionario(p(0)) = dao.AgregarCriterioEstudio(1, estudio, criterios(p(1)), p(0))
-        Next
-        Assert.Equal(cuestionario(152002), dao.AgregarCriterioEstudio(1, estudio, criterios(152001), 152002))
-        Assert.Equal(0, dao.CriterioElegible(1, estudio, "152001").Tables(0).Rows.Count)
-        Assert.Equal(0, dao.ConsultarCaracteristicaSinPregunta(estudio).Tables(0).Rows.Count)
+        b.Abrir(Sustantivas.Ruta("CuestionarioCriterio.aspx", estudio, "0404070402")).SinFalla()
+        b.Enviar(Sustantivas.V("gvCuestionario$ctl02$drpRespuesta", "1", "gvCuestionario$ctl03$drpRespuesta", "2", "gvCuestionario$ctl03$txtComentario", "Parcial"), "btnGuardarRespuesta").SinFalla()
+        b.Enviar(Sustantivas.V("drpCaracteristica", b.Opciones("drpCaracteristica")(1).Item1), objetivo:="drpCaracteristica").SinFalla()
+        b.Enviar(Sustantivas.V("gvCuestionario$ctl02$drpRespuesta", "4"), "btnGuardarRespuesta").SinFalla()
+        Assert.Equal("Parcial", CStr(Bd.Valor("SELECT Comentario FROM CuestionarioCriterioCobit WHERE idEstudio = @p0 AND idPregunta = 152002", estudio)))
 
-        ' CuestionarioCriterio: answers S (5) and CS (4) for the first, NS (0) for the second
-        Assert.Equal(3, dao.PreguntaSinRespuesta(1, CStr(estudio)).Tables(0).Rows.Count)
-        dao.ActualizaCuestionario(1, "", cuestionario(152001))
-        dao.ActualizaCuestionario(2, "Parcial", cuestionario(152002))
-        dao.ActualizaCuestionario(4, "", cuestionario(152003))
-        Assert.Equal(0, dao.PreguntaSinRespuesta(1, CStr(estudio)).Tables(0).Rows.Count)
+        b.Abrir(Sustantivas.Ruta("ResultadoEvaluacionCriterio.aspx", estudio, "0404070403")).SinFalla()
+        Dim resultados = b.Filas("gvListaCriterio").Skip(1).ToList()
+        Assert.Equal({"152001", "Confidencialidad", "10", "9"}, resultados(0).Take(4))
+        Assert.StartsWith("90", resultados(0)(4))
+        Assert.Equal({"1", "Excelente"}, resultados(0).Skip(5).Take(2))
+        Assert.Equal({"5", "0"}, resultados(1).Skip(2).Take(2))
 
-        ' ResultadoEvaluacionCriterio
-        Dim resultado = dao.ResultadoEvaluacion(1, CStr(estudio)).Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("idCriterio")))
-        Assert.Equal(10, CInt(resultado(152001)("Pmp")))
-        Assert.Equal(9, CInt(resultado(152001)("Puntos")))
-        Assert.Equal(90D, CDec(resultado(152001)("Porcentaje")))
-        Assert.Equal("1", CStr(resultado(152001)("valorProteccion")))
-        Assert.Equal("Excelente", CStr(resultado(152001)("descripcionProteccion")))
-        Assert.Equal(0D, CDec(resultado(152002)("Porcentaje")))
-        Assert.Equal("rojo", CStr(resultado(152002)("colorProteccion")))
+        b.Abrir(Sustantivas.Ruta("ConclusionCriterio.aspx", estudio, "0404070404")).SinFalla()
+        b.Enviar(Sustantivas.V("txtOpinionAuditor", "Confidencialidad adecuada"), "btnGuardar").SinFalla()
+        b.Enviar(objetivo:="gvListaCriterio", argumento:="Select$1").SinFalla()
+        Assert.Equal("Exactitud y completitud", b.Campos()("ctl00$ContenidoPrincipal$txtDescribeCaracteristica"))
+        b.Enviar(Sustantivas.V("txtOpinionAuditor", ""), "btnGuardar").SinFalla()
+        Dim concluidas = b.Filas("gvListaCriterio").Skip(1).Select(Function(f) f(10)).ToList()
+        Assert.NotEqual(concluidas(0), concluidas(1))
+        Assert.Equal("Confidencialidad adecuada", CStr(Bd.Valor("SELECT c.Conclusion FROM ConclusionesCriteriosCobit c JOIN CriteriosPorEstudio e ON e.idCriterioEstudio = c.idCriterioEstudio WHERE e.idEstudio = @p0 AND e.idCriterio = 152001", estudio)))
     End Sub
 
 End Class
 
 ' J53 Audit report (informe de auditoria) and cover pages
+<Collection("Sitio")>
 Public Class J53_InformeAuditoria
 
+    ' InformeAuditoria lists the finished test sites; printing with none ticked is refused; the report of
+    ' the ticked site carries its own delivery letter and not the other's.
     <Fact>
-    Public Sub ElInformeDeLosSitiosElegidosLlevaSuCartaDeEntregaYSusHallazgos()
-        Dim sitio = EtapasFinales.NuevaPruebaCumplimiento(153000, "040407")
+    Public Sub ElInformeDelSitioMarcadoLlevaSuCartaDeEntrega()
         Const estudio As Integer = 153001
-        Bd.Ejecutar("DELETE FROM CartadeEntrega WHERE idEstudio = @p0", estudio)
-        Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa) VALUES (153002, 153001, @p0, 153001, '040407')", estudio)
-        Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio, EstadoRespondidoCheck) VALUES (153002, 153002, 'T')")
-        Call New DaoSitio().ActualizaEstadoSitio(sitio, "T")
+        Sustantivas.NuevaAuditoria(153000, "0404070204")
+        Sustantivas.SitiosListos(153000)
         Dim carta As New audDaoCartaAuditoria
-        For Each s In {sitio, 153002}
-            carta.GuardarCartaAuditoriaControlInterno("040407", "Ciudad " & s, New Date(2026, 4, 1), "1", 0, 1, estudio, "Grupo A", "SA", s, 0, 0)
+        For Each s In {153001, 153002}
+            Call New DaoSitio().ActualizaEstadoSitio(s, "T")
+            carta.GuardarCartaAuditoriaControlInterno("040407", "Ciudad " & s, New Date(2026, 4, 1), "0", 0, 1, estudio, "Grupo A", "SA", s, 0, 0)
             carta.GuardarCartaAuditoriaDestinoControlInterno("040407", "2", 0, 0, "Cali", "1", 1, estudio, "SA", s, 0, 0)
         Next
-        Dim hallazgos As New audDaoHallazgos
-        hallazgos.GuardarHallazgoPruebas(153001, estudio, sitio, "Exactitud 50%", "PS", "040407", "", 1)
-        Dim idHallazgo = CInt(hallazgos.ConsultarHallazgosporSitioyAmenaza(sitio, estudio, "040407").Tables(0).Rows(0)("idHallazgo"))
-        hallazgos.GuardarAnalisisdeHallazgoControlInterno("", 2, "Saldos errados", "", "", "1", Today, idHallazgo, "")
-        Call New audDaoRecomendacionesHallazgos().GuardarRecomendacionHallazgoAuditoria(0, idHallazgo, "Conciliar", "Conciliar los saldos", 1, 1, 1)
-
-        ' InformeAuditoria: both finished sites are offered; the report takes the chosen one
-        Assert.Equal(2, carta.ConsultarSitiosParaInforme(estudio, "040407").Tables(0).Rows.Count)
-        Dim reporte As New Com.Alvozo.Reportes.ReporteInformeAuditoria()
-        reporte.IdEmpresa = 1 : reporte.IdEstudio = estudio : reporte.IdEtapa = "040407" : reporte.NivelInforme = "SA"
-        reporte.IdSitioSeleccionado = CStr(sitio)
-        Dim html = EtapasFinales.Renderizar(reporte)
-        Dim filas = EtapasFinales.Filas(html)
-        Assert.Equal("153001-Cartera", filas.First(Function(f) f.ContainsKey("nombresitio"))("nombresitio"))
-        Assert.Contains(Com.Alvozo.Reportes.CartaEntrega.doctor(), html)
-        Assert.Contains("Ciudad 153001, 01/04/2026", html)
-        Assert.DoesNotContain("Ciudad 153002", html)
-        Assert.Contains("Exactitud 50%", html)
-        Assert.Contains(vbCrLf & "1) Conciliar los saldos", html)
+        Dim b = New Navegador().Entrar().Abrir(Sustantivas.Ruta("InformeAuditoria.aspx", estudio, "040407020502")).SinFalla()
+        Assert.Equal({"153001", "153002"}, b.Filas("gvSitio").Skip(1).Select(Function(f) f(1)))
+        b.Enviar(boton:="btnImprimirSitio").SinFalla()
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblNoSitiosSel"))
+        b.Enviar(Sustantivas.V("gvSitio$ctl03$chkSitio", "on"), "btnImprimirSitio").SinFalla()
+        Assert.Contains("PortadaInformeAuditoria.aspx", b.Url.ToString())
+        Assert.Contains("Sitio=153002", b.Url.ToString())
+        Assert.Contains("Ciudad 153002, 01/04/2026", b.Texto())
+        Assert.DoesNotContain("Ciudad 153001", b.Texto())
     End Sub
 
 End Class
 
 ' J54 Audit stage 8: follow-up plan and execution of findings/recommendations
+<Collection("Sitio")>
 Public Class J54_PlanYEjecucionSeguimiento
 
+    ' The findings list opens the plan of a finding: its first recommendation gets who implants it (refused
+    ' without a date) and its auditor, the second a later date. At a cut-off only the first is due; marked
+    ' "in process" it asks for its reasons; a later cut-off before the last one is refused.
     <Fact>
-    Public Sub CadaCorteSigueLasRecomendacionesVencidasHastaQueSeImplantan()
-        Dim ids = EtapasFinales.NuevoSeguimiento(154000)
+    Public Sub ElPlanDeLaRecomendacionSeSigueEnCadaFechaDeCorteConSusMotivos()
         Const estudio As Integer = 154001
-        Dim plan As New audDaoPlanSeguimiento
-        ' PlanSeguimiento: who implants each recommendation and by when; saving again only moves the date
-        Assert.Equal(1, plan.GuardarresponsablesPlanEjecucion(estudio, ids(1), 154001, 154001, 0, New Date(2026, 2, 1), "RI", "CI"))
-        Assert.Equal(1, plan.GuardarresponsablesPlanEjecucion(estudio, ids(1), 154001, 154001, 0, New Date(2026, 2, 10), "RI", "CI"))
-        Assert.Equal(1, plan.GuardarresponsablesPlanEjecucion(estudio, ids(2), 154001, 154001, 0, New Date(2026, 6, 30), "RI", "CI"))
-        Assert.Equal(1, plan.GuardarresponsablesPlanEjecucion(estudio, ids(1), 0, 0, 1, New Date(2026, 3, 15), "AA", "CI"))
-        Dim encargado = plan.ConsultarEncargadosImplantarRecomendacion(CStr(estudio), CStr(ids(1)), "CI", "RI").Tables(0).Rows.Cast(Of DataRow)().Single()
-        Assert.Equal(New Date(2026, 2, 10), CDate(encargado("fechaCompromiso")))
-        Assert.Equal(154001, CInt(encargado("idCargo")))
+        Sustantivas.NuevaAuditoria(154000, "0404070703")
+        Sustantivas.HallazgoConRecomendaciones(154000)
+        Bd.Ejecutar("INSERT INTO MotivosSeguimiento (idMotivo, descripcion, idEstudio, idEtapa) VALUES (154001, 'Falta de presupuesto', @p0, '040405'), (154002, 'Cambio de personal', @p0, '040405')", estudio)
+        Dim b = New Navegador().Entrar().Abrir(Sustantivas.Ruta("ListarHallazgosdeAuditoriaporEscenario.aspx", estudio, "0404080101")).SinFalla()
+        Dim planear = b.Filas("gvListaHallazgosControlInterno")(1)
+        Assert.Equal({"154001", "Saldos sin conciliar", "154001"}, planear.Take(3))
+        b.Pulsar("lnkResponder").SinFalla()
+        Assert.Contains("PlanSeguimienotHallazgosyRecomendacionesControInterno.aspx", b.Url.ToString())
+        Assert.Contains("idHallazgo=154001", b.Url.ToString())
+        Assert.Equal({"154001", "154002"}, b.Filas("gvListaRecomendacionesSeleccionar").Skip(1).Select(Function(f) f(1)))
 
-        ' EjecucionSeguimiento at the first cut-off: only the first recommendation is due
-        Dim ejecucion As New audDaoEjecucionSeguimiento
-        Dim corte1 As New Date(2026, 3, 31)
-        Assert.Equal(1, ejecucion.GuardarFechadeCorte(estudio, corte1, "I", "040405"))
-        Dim idCorte1 = CInt(ejecucion.ConsultarMaximaFechadeCorte(estudio, "040405").Tables(0).Rows(0)("idFechaCorte"))
-        Assert.Equal("154001 - Tesoreria", CStr(ejecucion.ConsultarEscenariosConRecomendacionespendientes(estudio, "RI", "CI", corte1, idCorte1).Tables(0).Rows(0)("descripcionLista")))
-        Dim pendientes = ejecucion.ConsultarDatosSeguimiento(154001, estudio, "RI", "CI", corte1, idCorte1).Tables(0).Rows.Cast(Of DataRow)().ToList()
-        Assert.Equal({ids(1)}, pendientes.Select(Function(r) CInt(r("idRecomendacion"))).ToArray())
-        Assert.Equal(0, CInt(pendientes(0)("Respuesta")))
-        ' AsignarMotivosE8: in process, then implanted at the same cut-off
-        Dim respuesta = New Com.Alvozo.LogicaNegocio.DsRespuestasSeguimiento().TblRespuestasSeguimiento.NewTblRespuestasSeguimientoRow()
-        respuesta.idPlanResponsablesSeguimiento = CInt(pendientes(0)("idPlanResponsableSeguimiento")) : respuesta.idFechaCorte = idCorte1
-        respuesta.EstadoAtencion = 3 : respuesta.comentario = "Avanza"
-        Assert.Equal(1, ejecucion.GuardarRespuestaEstadoAtencion(respuesta))
-        respuesta.EstadoAtencion = 1 : respuesta.comentario = "Lista"
-        Assert.Equal(1, ejecucion.GuardarRespuestaEstadoAtencion(respuesta))
-        Assert.Equal(1, CInt(ejecucion.ConsultarDatosSeguimiento(154001, estudio, "RI", "CI", corte1, idCorte1).Tables(0).Rows(0)("Respuesta")))
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        Assert.Contains(b.Opciones("drpFuncionarioResponsableImplantar"), Function(o) o.Item1 = "154001")
+        b.Enviar(Sustantivas.V("txtFechaCompromisoResponsableImplantar", ""), "btnGuardarResponsableImplantar").SinFalla()
+        Assert.Equal("", Sustantivas.Mensaje(b, "lblExito"))
+        b.Enviar(Sustantivas.V("txtFechaCompromisoResponsableImplantar", "10/02/2026"), "btnGuardarResponsableImplantar").SinFalla()
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblExito"))
+        b.Enviar(objetivo:="MenuPestanas", argumento:="2").SinFalla()
+        b.Enviar(Sustantivas.V("txtFechaCompromisoAuditorSeguimiento", "15/03/2026"), "btnGuardarAuditorSeguimiento").SinFalla()
+        b.Enviar(objetivo:="gvListaRecomendacionesSeleccionar", argumento:="Select$1").SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        b.Enviar(Sustantivas.V("txtFechaCompromisoResponsableImplantar", "30/06/2026"), "btnGuardarResponsableImplantar").SinFalla()
+        Dim plan = Function(tipo As String) Bd.Valor("SELECT string_agg(idRecomendacion || ' ' || to_char(fechaCompromiso, 'YYYY-MM-DD'), ', ' ORDER BY idRecomendacion) FROM PlanResponsablesSeguimiento WHERE idEstudio = @p0 AND TipoResponsabilidad = @p1", estudio, tipo)
+        Assert.Equal("154001 2026-02-10, 154002 2026-06-30", CStr(plan("RI")))
+        Assert.Equal("154001 2026-03-15", CStr(plan("AA")))
 
-        ' the next cut-off also asks for the second one; the first shows when it was last followed
-        Dim corte2 As New Date(2026, 7, 31)
-        ejecucion.GuardarFechadeCorte(estudio, corte2, "I", "040405")
-        Dim idCorte2 = CInt(ejecucion.ConsultarMaximaFechadeCorte(estudio, "040405").Tables(0).Rows(0)("idFechaCorte"))
-        Assert.NotEqual(idCorte1, idCorte2)
-        Dim siguientes = ejecucion.ConsultarDatosSeguimiento(154001, estudio, "RI", "CI", corte2, idCorte2).Tables(0).Rows.Cast(Of DataRow)()
-        Assert.Equal({ids(1), ids(2)}, siguientes.Select(Function(r) CInt(r("idRecomendacion"))).OrderBy(Function(i) i).ToArray())
-        Assert.Single(ejecucion.ConsultarEscenariosConRecomendacionespendientes(estudio, "RI", "CI", corte2, idCorte2).Tables(0).Rows)
-        Assert.Equal(corte1, CDate(siguientes.First(Function(r) CInt(r("idRecomendacion")) = ids(1))("FechaUltimoSeguimiento")))
+        b.Abrir(Sustantivas.Ruta("EjecucionSeguimienotHallazgosyRecomendacionesControInterno.aspx", estudio, "0404080102")).SinFalla()
+        b.Enviar(boton:="btnNuevaFechaCorte").SinFalla()
+        b.Enviar(Sustantivas.V("txtFechaCompromisoResponsableImplantar", "31/03/2026"), "btnGuardar").SinFalla()
+        Dim vencidas = b.Filas("gvRecomendacionesRespuesta").Skip(1).ToList()
+        Assert.Equal({"154001"}, vencidas.Select(Function(f) f(0)))
+        Assert.NotEqual("31/03/2026", vencidas(0)(3))
+        b.Enviar(Sustantivas.V("gvRecomendacionesRespuesta$ctl02$drpRespuesta", "3"), objetivo:="gvRecomendacionesRespuesta$ctl02$drpRespuesta").SinFalla()
+        Assert.Contains("AsignarMotivosE8.aspx", b.Url.ToString())
+        b.Enviar(Sustantivas.V("txtopinionAuditor", "Avanza"), "btnAgregar").SinFalla()
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblNoMotivosseleccionados"))
+        b.Enviar(Sustantivas.V("txtopinionAuditor", "Avanza", Sustantivas.Fila(b, "gvListaMotivos", "Cambio de personal") & "$chkSeleccionMotivo", "on"), "btnAgregar").SinFalla()
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblExito"))
+        Assert.Equal("Cambio de personal", CStr(Bd.Valor("SELECT m.descripcion FROM MotivosSeguimientoSeleccionados s JOIN MotivosSeguimiento m ON m.idMotivo = s.idMotivo WHERE m.idEstudio = @p0", estudio)))
+
+        b.Abrir(Sustantivas.Ruta("EjecucionSeguimienotHallazgosyRecomendacionesControInterno.aspx", estudio, "0404080102")).SinFalla()
+        Assert.Equal("31/03/2026", b.Filas("gvRecomendacionesRespuesta")(1)(3))
+        b.Enviar(boton:="btnNuevaFechaCorte").SinFalla()
+        b.Enviar(Sustantivas.V("txtFechaCompromisoResponsableImplantar", "15/03/2026"), "btnGuardar").SinFalla()
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblFechaCorteultima"))
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM FechaCorte WHERE idEstudio = @p0", estudio)))
     End Sub
 
 End Class
@@ -353,7 +463,44 @@ Friend Class ReceptorSmtp
 End Class
 
 ' J55 Audit stage 8: recommendation status/statistics, overdue items, responsible persons, e-mail alerts
+<Collection("Sitio")>
 Public Class J55_AlertasYEstadoRecomendaciones
+
+    ' From the findings list, the responsible persons due within 30 days (the overdue one too); the assigned
+    ' auditors' report, asked before any auditor is assigned, says it has nothing to show. From the execution
+    ' page at today's cut-off, the status statistics and the recommendation overdue at the cut-off.
+    <Fact>
+    Public Sub LosResponsablesPorVencerYLasRecomendacionesVencidasSalenEnSusReportes()
+        Const estudio As Integer = 155001
+        Sustantivas.NuevaAuditoria(155000, "0404070703")
+        Sustantivas.HallazgoConRecomendaciones(155000)
+        Dim plan As New audDaoPlanSeguimiento
+        plan.GuardarresponsablesPlanEjecucion(estudio, 155001, 155001, 155001, 0, Today.AddDays(10), "RI", "CI")
+        plan.GuardarresponsablesPlanEjecucion(estudio, 155002, 155001, 155001, 0, Today.AddDays(-20), "RI", "CI")
+        Call New audDaoEjecucionSeguimiento().GuardarFechadeCorte(estudio, Today, "I", "040405")
+
+        Dim lista = Sustantivas.Ruta("ListarHallazgosdeAuditoriaporEscenario.aspx", estudio, "0404080101")
+        Dim b = New Navegador().Entrar().Abrir(lista).SinFalla()
+        b.Enviar(Sustantivas.V("drpReportes", "3"), "btnReporte").SinFalla()
+        Assert.Contains("ResponsablesdeImplantarVenceTreintadias.aspx", b.Url.ToString())
+        Dim responsables = EtapasFinales.Filas(b.Html).ToDictionary(Function(f) f("idRecomendacion"))
+        Assert.Equal({"155001", "155002"}, responsables.Keys.OrderBy(Function(k) k))
+        Assert.Equal({"Marta Diaz", "Contador"}, {responsables("155001")("nombreFuncionario"), responsables("155001")("NombreCargo")})
+        Assert.StartsWith(Today.AddDays(10).ToString("d/MM/yyyy"), responsables("155001")("FechaCompromiso"))
+        Assert.Equal("", Sustantivas.Mensaje(b, "lblNoInfo"))
+        b.Abrir(lista).SinFalla()
+        b.Enviar(Sustantivas.V("drpReportes", "4"), "btnReporte").SinFalla()
+        Assert.Contains("AuditorAsignadoVenceTreintadias.aspx", b.Url.ToString())
+        Assert.NotEqual("", Sustantivas.Mensaje(b, "lblNoInfo"))
+
+        b.Abrir(Sustantivas.Ruta("EjecucionSeguimienotHallazgosyRecomendacionesControInterno.aspx", estudio, "0404080102")).SinFalla()
+        Assert.Equal({"155002"}, b.Filas("gvRecomendacionesRespuesta").Skip(1).Select(Function(f) f(0)))
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        Assert.Equal({"155001", "Tesoreria", "0", "2", "0", "0", "0", "2"}, b.Filas("gvEstadisticasRecomendaciones")(1))
+        b.Enviar(boton:="btnReporteRecomendacionesVencidas").SinFalla()
+        Assert.Contains("RecomendacionesVencidasFechaCorteEscenario.aspx", b.Url.ToString())
+        Assert.Equal({"155002"}, EtapasFinales.Filas(b.Html).Select(Function(f) f("idRecomendacion")).Distinct())
+    End Sub
 
     <Fact>
     Public Sub ElRecordatorioVencidoLlegaPorCorreoALasDireccionesDelFuncionarioUnaSolaVez()
@@ -387,24 +534,6 @@ Public Class J55_AlertasYEstadoRecomendaciones
         Assert.True(CBool(enviadas(155001)))
         Assert.True(IsDBNull(enviadas(155002)))
         Assert.True(IsDBNull(enviadas(155003)))
-    End Sub
-
-    <Fact>
-    Public Sub LosResponsablesQueVencenEnTreintaDiasSalenConLaFechaDelAuditorAsignado()
-        Dim ids = EtapasFinales.NuevoSeguimiento(155500)
-        Const estudio As Integer = 155501
-        Dim plan As New audDaoPlanSeguimiento
-        plan.GuardarresponsablesPlanEjecucion(estudio, ids(1), 155501, 155501, 0, Today.AddDays(10), "RI", "CI")
-        plan.GuardarresponsablesPlanEjecucion(estudio, ids(1), 0, 0, 1, Today.AddDays(5), "AA", "CI")
-        plan.GuardarresponsablesPlanEjecucion(estudio, ids(2), 155501, 155501, 0, Today.AddDays(60), "RI", "CI")
-
-        Dim reporte As New Com.Alvozo.Reportes.ResponsablesdeImplantarVenceTreintadias()
-        reporte.IdEmpresa = 1 : reporte.IdEstudio = estudio : reporte.TipoSeguimiento = "CI" : reporte.TipoResponsabilidad = "RI"
-        Dim fila = EtapasFinales.Filas(EtapasFinales.Renderizar(reporte)).Single()
-        Assert.Equal(ids(1), CInt(fila("idRecomendacion")))
-        Assert.Equal("Marta Diaz", fila("nombreFuncionario"))
-        Assert.Equal("Contador", fila("NombreCargo"))
-        Assert.Equal(Today.AddDays(5), CDate(fila("FechaCompromisoAuditorAsignado")).Date)
     End Sub
 
 End Class
