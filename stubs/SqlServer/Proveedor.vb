@@ -197,7 +197,10 @@ Public Class ComandoSqlServer
     Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As DbDataReader
         Dim lote As Lote = Nothing
         Dim cmd As NpgsqlCommand = Preparar(lote)
-        Return New LectorSqlServer(cmd, cmd.ExecuteReader(behavior), lote)
+        Dim r As NpgsqlDataReader = cmd.ExecuteReader(behavior)
+        ' a procedure that returns a cursor: its rows come after the row that names the cursor
+        If cmd.CommandText.Contains("; FETCH ALL FROM ") Then r.NextResult()
+        Return New LectorSqlServer(cmd, r, lote)
     End Function
 
     ''' <summary>An Npgsql command with the PostgreSQL text of this command and its parameters.</summary>
@@ -205,6 +208,7 @@ Public Class ComandoSqlServer
         Dim cmd As NpgsqlCommand = Nuevo("")
         If CommandType = CommandType.StoredProcedure Then
             cmd.CommandText = Llamada(CommandText.Trim())
+            Vacios(cmd)
             Return cmd
         End If
         lote = Traductor.Traducir(CommandText)
@@ -216,7 +220,50 @@ Public Class ComandoSqlServer
         lote = New Lote With {.Apodos = lote.Apodos, .Nombres = lote.Nombres}
         lote.Sentencias.Add(New Sentencia With {.Columnas = columnas})
         cmd.CommandText = String.Join(";" & vbLf, textos)
+        Vacios(cmd)
         Return cmd
+    End Function
+
+    ''' <summary>
+    ''' SQL Server takes an empty string as 0 where a number is expected (a column compared with or
+    ''' set to it); PostgreSQL refuses it. The types PostgreSQL infers for the statement's parameters
+    ''' (PREPARE, under a savepoint in a transaction) say which empty strings go as 0.
+    ''' </summary>
+    Private Sub Vacios(ByVal cmd As NpgsqlCommand)
+        If Not cmd.Parameters.Cast(Of NpgsqlParameter)().Any(Function(p) "".Equals(p.Value)) Then Return
+        For Each parte As String In cmd.CommandText.Split(New String() {";" & vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim nombres As New List(Of String)
+            Dim texto As String = Text.RegularExpressions.Regex.Replace(parte, "@(\w+)", Function(m)
+                                                                                              If Not nombres.Contains(m.Groups(1).Value) Then nombres.Add(m.Groups(1).Value)
+                                                                                              Return "$" & (nombres.IndexOf(m.Groups(1).Value) + 1)
+                                                                                          End Function)
+            Dim tipos As String = Nothing
+            Try
+                If transaccion IsNot Nothing Then Sonda("SAVEPOINT compat_sonda")
+                Sonda("PREPARE compat_sonda AS " & texto)
+                tipos = CStr(Sonda("SELECT array_to_string(parameter_types, ',') FROM pg_prepared_statements WHERE name = 'compat_sonda'"))
+                Sonda("DEALLOCATE compat_sonda")
+                If transaccion IsNot Nothing Then Sonda("RELEASE SAVEPOINT compat_sonda")
+            Catch ex As PostgresException
+                If transaccion IsNot Nothing Then Sonda("ROLLBACK TO SAVEPOINT compat_sonda")
+            End Try
+            If tipos Is Nothing Then Continue For
+            Dim t As String() = tipos.Split(","c)
+            For k As Integer = 0 To Math.Min(t.Length, nombres.Count) - 1
+                Dim par As NpgsqlParameter = cmd.Parameters.Cast(Of NpgsqlParameter)().FirstOrDefault(Function(p) String.Equals(p.ParameterName, nombres(k), StringComparison.OrdinalIgnoreCase))
+                If par IsNot Nothing AndAlso "".Equals(par.Value) AndAlso {"integer", "bigint", "smallint", "numeric", "double precision", "real"}.Contains(t(k)) Then
+                    par.Value = 0
+                    par.NpgsqlDbType = NpgsqlDbType.Integer
+                End If
+            Next
+        Next
+    End Sub
+
+    Private Function Sonda(ByVal texto As String) As Object
+        Using c As New NpgsqlCommand(texto, conexion.Interna)
+            If transaccion IsNot Nothing Then c.Transaction = transaccion.Interna
+            Return c.ExecuteScalar()
+        End Using
     End Function
 
     ''' <summary>Adds the statements to run; an IF is decided here, on the same connection and transaction.</summary>
@@ -256,13 +303,16 @@ Public Class ComandoSqlServer
         Return cmd
     End Function
 
-    ''' <summary>A stored procedure is a PostgreSQL function (or procedure) of the same name; arguments go by name.</summary>
+    ''' <summary>
+    ''' A stored procedure is a PostgreSQL function (or procedure) of the same name; arguments go by name.
+    ''' A function returning refcursor opens a cursor named as the function, whose rows are the result.
+    ''' </summary>
     Private Function Llamada(ByVal nombre As String) As String
         Dim partes As String() = nombre.Replace("[", "").Replace("]", "").Split("."c)
         Dim proc As String = partes(partes.Length - 1).ToLowerInvariant()
         Dim firma As String = Nothing
         If Not procedimientos.TryGetValue(proc, firma) Then
-            Using cat As New NpgsqlCommand("SELECT p.prokind::text || '|' || (p.prorettype = 'void'::regtype)::text || '|' || coalesce(array_to_string(p.proargnames, ',', ''), '') || '|' || coalesce(array_to_string(p.proargmodes, ','), '') || '|' || p.pronargs::text FROM pg_proc p JOIN pg_namespace n ON n.oid = p.pronamespace WHERE n.nspname = current_schema() AND p.proname = @n LIMIT 1", conexion.Interna)
+            Using cat As New NpgsqlCommand("SELECT p.prokind::text || '|' || (p.prorettype = 'void'::regtype)::text || '|' || coalesce(array_to_string(p.proargnames, ',', ''), '') || '|' || coalesce(array_to_string(p.proargmodes, ','), '') || '|' || p.pronargs::text || '|' || (p.prorettype = 'refcursor'::regtype)::text FROM pg_proc p JOIN pg_namespace n ON n.oid = p.pronamespace WHERE n.nspname = current_schema() AND p.proname = @n LIMIT 1", conexion.Interna)
                 If transaccion IsNot Nothing Then cat.Transaction = transaccion.Interna
                 cat.Parameters.AddWithValue("n", proc)
                 firma = TryCast(cat.ExecuteScalar(), String)
@@ -294,6 +344,8 @@ Public Class ComandoSqlServer
         Dim lista As String = proc & "(" & String.Join(", ", args) & ")"
         If f(0) = "p" Then Return "CALL " & lista
         If f(1) = "true" Then Return "SELECT " & lista
+        ' a function that returns a cursor opens it under its own name (its result columns vary)
+        If f(5) = "true" Then Return "SELECT " & lista & "; FETCH ALL FROM " & proc
         Return "SELECT * FROM " & lista
     End Function
 

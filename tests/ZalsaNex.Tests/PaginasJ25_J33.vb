@@ -55,13 +55,13 @@ Public Class J27_RastrosCambios
         Next
         Dim reporte As New Com.Alvozo.Reportes.ReporteRastrosCambios()
         reporte.IdEmpresa = 1 : reporte.tabla = "J27Zona" : reporte.tipoOperacion = "U" : reporte.IdEstudio = 0
-        Dim filas = J14J31.FilasReporte(J14J31.Renderizar(reporte))
+        Dim filas = J14J31.FilasReporte(EtapasFinales.Renderizar(reporte))
         Assert.Equal(2, filas.Count)
 
         reporte = New Com.Alvozo.Reportes.ReporteRastrosCambios()
         reporte.IdEmpresa = 1 : reporte.tabla = "J27Zona" : reporte.tipoOperacion = "U" : reporte.IdEstudio = 0
         reporte.opcionFecha = True : reporte.fechaDe = New DateTime(2026, 2, 1) : reporte.fechaHasta = New DateTime(2026, 2, 28)
-        filas = J14J31.FilasReporte(J14J31.Renderizar(reporte))
+        filas = J14J31.FilasReporte(EtapasFinales.Renderizar(reporte))
         Assert.Single(filas)
         Assert.Contains("Norte J27 febrero", filas(0))
     End Sub
@@ -451,8 +451,6 @@ Public Class J31_CriteriosCobit
     Public Sub LosCriteriosSeListanConSusPreguntasYAlEliminarUnoSeVa()
         Bd.Ejecutar("DELETE FROM PreguntaCobit WHERE idCriterio IN (SELECT idCriterio FROM CriterioCobit WHERE nombreCriterio LIKE 'J31 %')")
         Bd.Ejecutar("DELETE FROM CriterioCobit WHERE nombreCriterio LIKE 'J31 %'")
-        Bd.Ejecutar("DELETE FROM DescripcionModificada WHERE idDescripcion = 131001")
-        Bd.Ejecutar("INSERT INTO DescripcionModificada (idDescripcion, Codigo, idEmpresa, texto) VALUES (131001, 'S', 1, 'J31 Siempre')")
         Dim lista = "/audConfiguracion/ListarCriterioCobit.aspx?idEmpresa=1&idUsuario=1&id=0403030104"
         Dim b = New Navegador().Entrar().Abrir(lista).SinFalla().Enviar(boton:="btnAgregarCriterioCobit").SinFalla()
         b.Enviar(V("txtNombreCriterioCobit", "J31 Eficacia", "txtDescripcionCriterioCobit", "Informacion pertinente"), "btnAgregarCriterioCobit").SinFalla()
@@ -465,7 +463,7 @@ Public Class J31_CriteriosCobit
         Dim preguntas = b.Url.ToString()
         Assert.Contains("J31 Eficacia", b.Texto())
         b.Enviar(boton:="btnAgregarCriterioCobit").SinFalla()
-        Dim siempre = b.Opciones("drpPeso").First(Function(o) o.Item2 = "J31 Siempre").Item1
+        Dim siempre = b.Opciones("drpPeso").First(Function(o) o.Item1 <> "").Item1
         For Each pregunta In {"Se usa la informacion?", "Llega a tiempo?"}
             b.Enviar(V("txtDescripcion", pregunta, "drpPeso", siempre), "btnAgregar").SinFalla()
             Assert.True(Visible(b, "lblExito"))

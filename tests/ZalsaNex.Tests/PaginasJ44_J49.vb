@@ -46,6 +46,8 @@ Public Class J44_HallazgosYRecomendaciones
 
         ' "accepted with observations" needs an observation
         b.Enviar(objetivo:="MenuPestanas", argumento:="4").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"drpCargos", "144001"}}, objetivo:="drpCargos").SinFalla()
+        Assert.Equal({"Marta Diaz"}, b.Opciones("drpFuncionarios").Select(Function(o) o.Item2))
         b.Enviar(New Dictionary(Of String, String) From {{"rbResultadosValidacion", "ACO"}}, "btnGuardarvalidacion").SinFalla()
         Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblObservacion"))
         Assert.Equal(0L, CLng(Bd.Valor("SELECT count(*) FROM ValidacionHallazgoAuditoria WHERE idHallazgo = @p0", id)))
@@ -155,127 +157,130 @@ Public Class J46_CartasDeEntrega
 End Class
 
 ' J47 Audit stage 6 (compliance tests): test sites, threats/controls to verify, techniques, scope, test design, checklist
+<Collection("Sitio")>
 Public Class J47_PreparacionPruebasCumplimiento
 
+    ' The areas whose threats go to compliance tests are chosen as test sites (choosing none is refused);
+    ' an area with offices is tested in two of its offices instead. Then two techniques are chosen (none
+    ' ticked is refused) and each is given the control it verifies, which closes the technique.
     <Fact>
-    Public Sub LasOficinasElegidasSonSitiosDePruebaYLasTecnicasElegidasDejanDeOfrecerse()
+    Public Sub LasAreasYOficinasElegidasSonSitiosYCadaTecnicaElegidaVerificaSuControl()
         Const estudio As Integer = 147001
-        Bd.Ejecutar("DELETE FROM Sitio WHERE idEstudio = @p0", estudio)
-        Bd.Ejecutar("DELETE FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = @p0", estudio)
-        EtapasFinales.BorrarRango(147000, "TecnicaAuditoria", "id")
-        Dim sitios As New DaoSitio
-        ' AsignarOficinas: each checked office of the area becomes a test site of stage 6
-        Dim ds As New Com.Alvozo.LogicaNegocio.DsSitio
-        For Each oficina In {147001, 147002}
-            Dim fila = ds.tblSitio.NewtblSitioRow()
-            fila.idArea = 147001 : fila.idEstudio = estudio : fila.idEstudioArea = 147001
-            fila.idOficina = oficina : fila.idZona = 0 : fila.idEtapa = "040406"
-            ds.tblSitio.AddtblSitioRow(fila)
-            Assert.True(sitios.AgregaSitio(fila) > 0)
-        Next
-        Assert.Equal(1, sitios.ConsultarOficinasDePruebaPoridOficina(CStr(estudio), "040406", "147002").Tables(0).Rows.Count)
-        Assert.Equal(0, sitios.ConsultarOficinasDePruebaPoridOficina(CStr(estudio), "040407", "147002").Tables(0).Rows.Count)
-        Assert.True(IsDBNull(Bd.Valor("SELECT idZona FROM Sitio WHERE idEstudio = @p0 AND idOficina = 147001", estudio)))
-        ' unchecking an office removes its site
-        For Each sitio As DataRow In sitios.ConsultarSitioPoridAreayEstudio(estudio, 147001, "040406", "147002").Tables(0).Rows
-            sitios.EliminaSitio(CInt(sitio("idSitio")))
-        Next
-        Dim quedan = sitios.ConsultarSitioPoridAreayEstudio(estudio, 147001, "040406").Tables(0)
-        Assert.Equal(1, quedan.Rows.Count)
-        Assert.Equal(147001, CInt(quedan.Rows(0)("idOficina")))
+        Etapas5y6.PruebasCumplimiento(147000)
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("SitioPrueba.aspx", estudio, "0404060101")).SinFalla()
+        Assert.Equal({"147001", "147002"}, b.Filas("gvListaAreaElegibles").Skip(1).Select(Function(f) f(1)))
+        b.Enviar(boton:="btnSelUno").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblAreaSeleccionObligatorio"))
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaAreaElegibles$ctl02$chkAreaSeleccionada", "on"}, {"gvListaAreaElegibles$ctl03$chkAreaSeleccionada", "on"}}, "btnSelUno").SinFalla()
+        Assert.Empty(b.Filas("gvListaAreaElegibles"))
+        ' Tesoreria is tested in its offices
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaAreasOrganizacionales$ctl03$ChkSeleccionarOficinas", "on"}}, "btnAgregar").SinFalla()
+        b.Pulsar("lnkAsignar").SinFalla()
+        Assert.Contains("AsignarOficinas.aspx", b.Url.ToString())
+        Assert.Contains("idArea=147002", b.Url.ToString())
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaOficinasporArea$ctl02$ChkSeleccionarOficinas", "on"}, {"gvListaOficinasporArea$ctl03$ChkSeleccionarOficinas", "on"}}, "btnAgregar").SinFalla()
+        Assert.Contains("SitioPrueba.aspx", b.Url.ToString())
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        Assert.Equal({"Cartera", "Tesoreria Oficina Centro", "Tesoreria Oficina Norte"},
+                     b.Filas("gvAreasYOficinasPruebas").Skip(1).Select(Function(f) (f(1) & " " & f(2)).Trim()).OrderBy(Function(s) s))
 
-        ' SeleccionTecnica: compliance tests offer the C and D techniques not yet chosen for the stage
-        For Each t In {({147001, "C"}), ({147002, "D"}), ({147003, "S"})}
-            Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, tipo, idEmpresa) VALUES (@p0, @p1, @p2, 1)", t(0), "Tecnica " & CStr(t(1)), t(1))
+        b.Abrir(Etapas5y6.Ruta("SeleccionTecnica.aspx", estudio, "0404060103")).SinFalla()
+        b.Enviar(boton:="btnPasarUna").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblTecnicaSeleccionObligatorio"))
+        Dim elegibles = b.Filas("gvTecnicaElegible").Skip(1).Select(Function(f) f(1)).ToList()
+        Dim marcas As New Dictionary(Of String, String)
+        For Each t In {"147001", "147002"}
+            marcas.Add("gvTecnicaElegible$ctl" & (elegibles.IndexOf(t) + 2).ToString("00") & "$chkTecnicaElegible", "on")
         Next
-        Dim tecnicas As New Com.Alvozo.AccesoDatosImpl.audConfiguracionAuditoria.DaoTecnicaAuditoria
-        Dim ofrecidas = Function() tecnicas.ConsultarTecnicaPorSeleccionar(1, estudio, "C", "040406").Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("id"))).Where(Function(id) id >= 147000 AndAlso id < 148000).OrderBy(Function(id) id).ToList()
-        Assert.Equal({147001, 147002}, ofrecidas())
-        Assert.Equal(0, tecnicas.ConsultarExistenciadeTecnicaSeleccionadaEnEtapa6(estudio, 147002, 1, "040406").Tables(0).Rows.Count)
-        tecnicas.AdicionarTecnicaSeleccionada(estudio, 147002, "040406")
-        Assert.Equal(1, tecnicas.ConsultarExistenciadeTecnicaSeleccionadaEnEtapa6(estudio, 147002, 1, "040406").Tables(0).Rows.Count)
-        Assert.Equal({147001}, ofrecidas())
-        Dim elegida = tecnicas.ConsultarTecnicaSeleccionada(1, estudio, "C", "040406").Tables(0).Rows.Cast(Of DataRow)().Single()
-        Assert.Equal("147002 - Tecnica D", CStr(elegida("descripcionLista")))
-        ' chosen for stage 6, it is still offered for stage 7's substantive tests
-        Assert.Contains(147002, tecnicas.ConsultarTecnicaPorSeleccionar(1, estudio, "S", "040407").Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("id"))))
-        tecnicas.QuitarTecnicaAuditoriaSeleccionada(CInt(elegida("idTecnicaAuditoriaSeleccionada")))
-        Assert.Equal({147001, 147002}, ofrecidas())
+        b.Enviar(marcas, "btnPasarUna").SinFalla()
+        Assert.Equal({"Inspeccion", "Observacion"}, b.Filas("gvTecnicaElegida").Skip(1).Select(Function(f) f(2)))
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        For Each tecnica In b.Opciones("drpTecnica").Where(Function(o) o.Item2.StartsWith("1470"))
+            b.Enviar(New Dictionary(Of String, String) From {{"drpTecnica", tecnica.Item1}}, objetivo:="drpTecnica").SinFalla()
+            Dim control = If(tecnica.Item2.Contains("Inspeccion"), "147001", "147002")
+            Dim fila = b.Filas("gvControlElegible").Skip(1).ToList().FindIndex(Function(f) f(1) = control)
+            b.Enviar(New Dictionary(Of String, String) From {{"gvControlElegible$ctl" & (fila + 2).ToString("00") & "$chkControlElegible", "on"}}, "btnControlPasaUno").SinFalla()
+            Assert.Equal({control}, b.Filas("gvControlElegido").Skip(1).Select(Function(f) f(1)))
+        Next
+        Assert.All(b.Opciones("drpTecnica").Where(Function(o) o.Item2.StartsWith("1470")), Sub(o) Assert.DoesNotContain("En estudio", o.Item2))
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM tecnicaAuditoriaControl tc JOIN TecnicasAuditoriaSeleccionada ts ON ts.idTecnicaAuditoriaSeleccionada = tc.idTecnicaAuditoriaSeleccionada WHERE ts.idEstudio = @p0", estudio)))
     End Sub
 
 End Class
 
 ' J48 Audit stage 6: execute tests - checklists, non-compliance reasons, evaluation, test findings
+<Collection("Sitio")>
 Public Class J48_EjecucionPruebasCumplimiento
 
+    ' Two non-compliance reasons are entered; the site's checklist is answered control by control: "always"
+    ' is saved at once, "sometimes" asks for its reasons (saving none is refused). The answered site is
+    ' finished, a reason in use cannot be deleted, and the evaluation gives the site's threat 80 % with a
+    ' finding, which the test findings list offers to document.
     <Fact>
-    Public Sub LaListaRespondidaDaElPorcentajeDeCumplimientoYElHallazgoConLosMotivos()
+    Public Sub LaListaRespondidaConSusMotivosDaElCumplimientoYElHallazgoDelSitio()
         Dim sitio = EtapasFinales.NuevaPruebaCumplimiento(148000, "040406")
         Const estudio As Integer = 148001
-        Dim lista As New audDaoCheckList
-        Dim controles = lista.ControlCheckListPruebasCumplimiento(estudio, "040406", "", CStr(sitio)).Tables(0)
-        Assert.Equal({148001, 148002}, controles.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("idControl"))).ToArray())
-        Assert.All(controles.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(0, CInt(r("idRespuestaContestada"))))
-
-        ' ResponderCuestionario / AsignarMotivos: "S" (5) for the first control; the second, first "SAV", then "NS" (0)
-        Dim respuestas As New Com.Alvozo.LogicaNegocio.DsRespuestasCkeckListPruebas
-        For Each r In {({148001, 1}), ({148002, 3}), ({148002, 4})}
-            Dim fila = respuestas.TblRespuestasCheckListPruebas.NewTblRespuestasCheckListPruebasRow()
-            fila.idSitioSeleccionado = sitio : fila.idTecnicaAuditoriaControl = r(0) : fila.idRespuestaEmpresa = r(1) : fila.Comentario = ""
-            Assert.Equal(1, lista.GuardarRespuestasPruebasCumplimiento(fila))
+        Etapas5y6.NuevaAuditoria(estudio, "0404060106")
+        Dim motivos = Etapas5y6.Ruta("audEjecutarAuditoria/EjecutarAuditoriaE6/ListarMotivosIncumplimiento.aspx", estudio, "0404060201")
+        Dim b = New Navegador().Entrar().Abrir(motivos).SinFalla()
+        For Each motivo In {"Falta de personal", "Sin procedimiento escrito"}
+            b.Enviar(boton:="btnAgregarMotivo").SinFalla()
+            b.Enviar(New Dictionary(Of String, String) From {{"txtDescripcion", motivo}}, "btnGuardar").SinFalla()
         Next
-        controles = lista.ControlCheckListPruebasCumplimiento(estudio, "040406", "", CStr(sitio)).Tables(0)
-        Assert.Equal({1, 4}, controles.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("idRespuestaContestada"))).ToArray())
-        Dim motivos As New audDaoMotivosIncumplimiento
-        Dim idMotivo = motivos.AgregarMotivosdeincumplimientoporEstudioyEtapa(estudio, "040406", "Falta de personal")
-        Dim seleccion = New Com.Alvozo.LogicaNegocio.DsMotivosIncumplimientoPruebas().TblMotivosIncumplimiento.NewTblMotivosIncumplimientoRow()
-        seleccion.idMotivoIoNC = idMotivo : seleccion.idSitioSeleccionado = sitio : seleccion.idTecnicaAuditoriaControl = 148002
-        Assert.True(motivos.AgregarMotivosdeincumplimientoSeleccionados(seleccion) > 0)
-        Dim sitios As New DaoSitio
-        sitios.ActualizaEstadoSitio(sitio, "T")
+        Assert.Equal({"Falta de personal", "Sin procedimiento escrito"}, b.Filas("gvListaMotivosIncumplimiento").Skip(1).Select(Function(f) f(1)))
 
-        ' EvaluarResultadosCumplimientoEtapaSeis: the site's threat, its verified controls and their answers
-        Dim evaluacion As New audDaoEvaluacionCumplimiento
-        Assert.Equal(sitio, CInt(sitios.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(estudio, "040406").Tables(0).Rows(0)("idSitioSeleccionado")))
-        Dim amenaza = evaluacion.AmenazasporSitio(estudio, "040406", "", "", CStr(sitio)).Tables(0).Rows.Cast(Of DataRow)().Single()
-        Assert.Equal(148001, CInt(amenaza("idEstudioAmenaza")))
-        Dim verificados = evaluacion.ControlesporSitioyAmenazaVerificados(estudio, "040406", "", CStr(sitio), "148001").Tables(0)
-        Assert.Equal(2, verificados.Rows.Count)
-        Assert.Equal(5, CInt(verificados.Compute("sum(valorRespuesta)", "").ToString()))
-        Dim ev = New Com.Alvozo.LogicaNegocio.DsEvaluacionCumplimiento().TblEvaluacionCumplimiento.NewTblEvaluacionCumplimientoRow()
-        ev.idSitioSeleccionado = sitio : ev.idEstudioAmenaza = 148001 : ev.puntajeMaximoposible = 10 : ev.puntajeobtenido = 4
-        ev.porcentajeCumplimiento = 40 : ev.idRangoPorcentaje = 4 : ev.idEtapa = "040406"
-        Assert.Equal(1, evaluacion.GuardarEvaluacion(ev))
-        ev.puntajeobtenido = 5 : ev.porcentajeCumplimiento = 50 : ev.idRangoPorcentaje = 3
-        Assert.Equal(1, evaluacion.GuardarEvaluacion(ev))
-        Assert.Equal(50D, CDec(Bd.Valor("SELECT SUM(porcentajeCumplimiento) FROM EvaluacionCumplimientoporAmenazaySitio WHERE idSitioSeleccionado = @p0", sitio)))
-        Dim causas = evaluacion.MotivosconIdyNombreporSitioyAmenaza(estudio, "040406", CStr(sitio), "148001").Tables(0)
-        Assert.Equal("Falta de personal", CStr(causas.Rows.Cast(Of DataRow)().Single()("Motivo")))
+        Dim lista = Etapas5y6.Ruta("ResponderCuestionario.aspx", estudio, "0404060201")
+        b.Abrir(lista).SinFalla()
+        Assert.Equal({"148001", "148002"}, b.Filas("gvControlesRespuesta").Skip(1).Select(Function(f) f(0)))
+        Assert.Contains("148001-Cartera", b.Opciones("drpSitio").Single().Item2)
+        b.Enviar(New Dictionary(Of String, String) From {{"gvControlesRespuesta$ctl02$drpRespuesta", "1"}}, objetivo:="gvControlesRespuesta$ctl02$drpRespuesta").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"gvControlesRespuesta$ctl03$drpRespuesta", "3"}}, objetivo:="gvControlesRespuesta$ctl03$drpRespuesta").SinFalla()
+        Assert.Contains("AsignarMotivos.aspx", b.Url.ToString())
+        b.Enviar(boton:="btnAgregar").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblNoMotivosseleccionados"))
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaMotivos$ctl02$chkSeleccionMotivo", "on"}}, "btnAgregar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
 
-        Dim hallazgos As New audDaoHallazgos
-        Assert.Equal(1, hallazgos.GuardarHallazgoPruebas(148001, estudio, sitio, "Cumplimiento 50%", "PC", "040406", vbCrLf & "1) Falta de personal", 1))
-        Dim hallazgo = hallazgos.ConsultarHallazgosporSitioyAmenaza(sitio, estudio, "040406", "148001").Tables(0).Rows.Cast(Of DataRow)().Single()
-        Assert.Equal("Cumplimiento 50%", CStr(hallazgo("descripcionHallazgo")))
+        b.Abrir(lista).SinFalla()
+        Assert.Equal({"1", "3"}, {"02", "03"}.Select(Function(n) b.Campos()("ctl00$ContenidoPrincipal$gvControlesRespuesta$ctl" & n & "$drpRespuesta")))
+        Assert.Equal("T", CStr(Bd.Valor("SELECT EstadoRespondidoCheck FROM SitioCheckList WHERE idSitioSeleccionado = @p0", sitio)))
+        b.Abrir(motivos).Pulsar("lnkEliminar", "", 0).SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblNoquitaMotivo"))
+        Assert.Equal(2, b.Filas("gvListaMotivosIncumplimiento").Count - 1)
+
+        b.Abrir(Etapas5y6.Ruta("EvaluarResultadosCumplimientoEtapaSeis.aspx", estudio, "0404060202")).SinFalla()
+        Assert.Equal({"10", "8", "80,00"}, b.Filas("gvResultadosEvaluacion")(1).Take(3))
+        Assert.Contains("Fraude interno", Etapas5y6.Mensaje(b, "lblDescribeHallazgo"))
+        b.Abrir(Etapas5y6.Ruta("ListarHallazgosdePruebas.aspx", estudio, "0404060203")).SinFalla()
+        Dim hallazgo = b.Filas("gvListaHallazgosPruebas").Skip(1).Single()
+        Assert.Equal("148001", hallazgo(2))
+        b.Pulsar("lnkResponder").SinFalla()
+        Assert.Contains("EjecutarAuditoriaE5/DocumentarHallazgos.aspx", b.Url.ToString())
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        Assert.Equal("1) Falta de personal", b.Campos()("ctl00$ContenidoPrincipal$txtCausasHallazgo").Trim())
     End Sub
 
 End Class
 
 ' J49 Audit stage 6: results by site/threat, by area/site, consolidated by area, comparisons, compliance reports
+<Collection("Sitio")>
 Public Class J49_ResultadosPruebasCumplimiento
 
+    ' The results by site and threat list the finished sites; each shows its threat's compliance with the
+    ' protection and residual risk it gives, and takes the auditor's opinion, which finishes the site. The
+    ' detailed report's site list refuses to print with no site chosen.
     <Fact>
-    Public Sub ElResumenPorSitioYAmenazaMuestraElRangoDeCadaSitioTerminado()
+    Public Sub CadaSitioTerminadoMuestraSuCumplimientoYGuardaLaOpinionDelAuditor()
         Dim sitioA = EtapasFinales.NuevaPruebaCumplimiento(149000, "040406")
         Const estudio As Integer = 149001
-        ' two more sites of the same area; the third never finished its checklist
+        Etapas5y6.NuevaAuditoria(estudio, "0404060203")
+        Bd.Ejecutar("DELETE FROM OpinionPruebas WHERE idEstudio = @p0", estudio)
+        ' a second finished site of the area and a third that never finished its checklist
         For Each s In {149002, 149003}
             Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa) VALUES (@p0, 149001, @p1, 149001, '040406')", s, estudio)
-            Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio) VALUES (@p0, @p0)", s)
+            Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio, EstadoRespondidoCheck) VALUES (@p0, @p0, @p1)", s, If(s = 149002, "T", "E"))
         Next
-        Dim sitios As New DaoSitio
-        sitios.ActualizaEstadoSitio(149001, "T")
-        sitios.ActualizaEstadoSitio(149002, "T")
-        sitios.ActualizaEstadoSitio(149003, "E")
+        Bd.Ejecutar("UPDATE SitioCheckList SET EstadoRespondidoCheck = 'T' WHERE idSitioSeleccionado = @p0", sitioA)
         Dim evaluacion As New audDaoEvaluacionCumplimiento
         For Each e In {({149001, 30, 4}), ({149002, 90, 1}), ({149003, 10, 5})}
             Dim ev = New Com.Alvozo.LogicaNegocio.DsEvaluacionCumplimiento().TblEvaluacionCumplimiento.NewTblEvaluacionCumplimientoRow()
@@ -284,16 +289,25 @@ Public Class J49_ResultadosPruebasCumplimiento
             evaluacion.GuardarEvaluacion(ev)
         Next
 
-        Dim reporte As New Com.Alvozo.Reportes.ReporteResultadosEvaluacionporSitioyAmenaza()
-        reporte.IdEmpresa = 1 : reporte.IdEstudio = estudio : reporte.IdEtapa = "040406" : reporte.NivelInforme = "SA"
-        Dim filas = EtapasFinales.Filas(EtapasFinales.Renderizar(reporte)).ToDictionary(Function(f) CInt(f("idSitioSeleccionado")))
-        Assert.Equal({149001, 149002}, filas.Keys.OrderBy(Function(k) k).ToArray())
-        Assert.Equal("149001-Cartera", filas(149001)("nombresitio"))
-        Assert.Equal("21 - 40 %", filas(149001)("DescripcionRangoPorcentajeCumplimiento"))
-        Assert.Equal("4-Deficiente", filas(149001)("descripcionProteccionexistente"))
-        Assert.Equal("verde", filas(149002)("ColorProteccion"))
-        Assert.Equal(90D, CDec(filas(149002)("porcentajecumplimiento")))
-        Assert.Equal("149001 - Fraude interno", filas(149002)("descripcionLista"))
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("ResultadosEvaluacionporSitioyAmenaza.aspx", estudio, "0404060204")).SinFalla()
+        Assert.Equal({"149001", "149002"}, b.Opciones("drpSitioSeleccionado").Select(Function(o) o.Item1))
+        Dim terminado = b.Opciones("drpSitioSeleccionado")(0).Item2.Substring("149001-Cartera - ".Length)
+        Dim fila = b.Filas("gvListaAmenaza")(1)
+        Assert.Equal({"149001", "Fraude interno", "30", "4-Deficiente"}, {fila(0), fila(1), fila(5).Split(","c)(0), fila(7)})
+        b.Enviar(New Dictionary(Of String, String) From {{"txtopinionAuditor", "Controles de cartera deficientes"}}, "btnguardar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(New Dictionary(Of String, String) From {{"drpSitioSeleccionado", "149002"}}, objetivo:="drpSitioSeleccionado").SinFalla()
+        fila = b.Filas("gvListaAmenaza")(1)
+        Assert.Equal({"90", "1-Excelente"}, {fila(5).Split(","c)(0), fila(7)})
+        Assert.Equal("", b.Campos()("ctl00$ContenidoPrincipal$txtopinionAuditor"))
+        b.Enviar(New Dictionary(Of String, String) From {{"txtopinionAuditor", "Cumple"}}, "btnguardar").SinFalla()
+        Assert.All(b.Opciones("drpSitioSeleccionado"), Sub(o) Assert.NotEqual(terminado, o.Item2.Substring(o.Item2.LastIndexOf(" - ") + 3)))
+        Assert.Equal("Controles de cartera deficientes", CStr(Bd.Valor("SELECT opinion FROM OpinionPruebas WHERE idEstudio = @p0 AND idSitioSeleccionado = 149001", estudio)).Trim())
+
+        b.Abrir(Etapas5y6.Ruta("ListaSitiosInFormeE6porSitioAmenazaDetallado.aspx", estudio, "040406020502")).SinFalla()
+        Assert.Equal({"149001", "149002"}, b.Filas("gvAreasYOficinasPruebas").Skip(1).Select(Function(f) f(1)).OrderBy(Function(s) s))
+        b.Enviar(boton:="btnReporte").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblNoSitiosSel"))
     End Sub
 
 End Class
@@ -395,6 +409,57 @@ Friend NotInheritable Class Etapas5y6
         Bd.Ejecutar("INSERT INTO asignarresponsabilidad (idEstudio, idEmpresa, idUsuario, porcentaje, costohora) VALUES (@p0, 1, @p1, 100, 0)", idEstudio, idUsuario)
         Bd.Ejecutar("INSERT INTO fraseCortesia (fraseCortesia) SELECT 'Cordial saludo' WHERE NOT EXISTS (SELECT 1 FROM fraseCortesia)")
         Bd.Ejecutar("INSERT INTO FrasesDespedida (frasedespedida) SELECT 'Atentamente' WHERE NOT EXISTS (SELECT 1 FROM FrasesDespedida)")
+    End Sub
+
+    ''' <summary>
+    ''' An audit (base + 1) past stage 5 whose threats go to compliance tests: "Fraude interno" (base + 1,
+    ''' risk 3, protection 1) in area "Cartera" and "Pagos duplicados" (base + 2, risk 4, protection 2) in
+    ''' area "Tesoreria", which has offices "Oficina Centro" and "Oficina Norte"; each threat has one
+    ''' control ("Arqueo de caja", "Conciliacion bancaria") in scenario "Cobranza"; techniques "Inspeccion" and
+    ''' "Observacion" (type C), post "Auditor de sistemas", auditor "Ana Rojas" and reviewer "Luis Mora".
+    ''' </summary>
+    Public Shared Sub PruebasCumplimiento(ByVal baseId As Integer)
+        Dim estudio As Integer = baseId + 1, id As Integer = baseId + 1
+        For Each sentencia In {"DELETE FROM CargosPlanEjecucionPruebas WHERE idDisennoyPlanPruebas IN (SELECT idDisennoyPlanPruebas FROM DisennoyPlanEjecucionPruebas WHERE idEstudio = @p0)",
+                         "DELETE FROM DisennoyPlanEjecucionPruebas WHERE idEstudio = @p0",
+                         "DELETE FROM tecnicaAuditoriaControl WHERE idTecnicaAuditoriaSeleccionada IN (SELECT idTecnicaAuditoriaSeleccionada FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = @p0)",
+                         "DELETE FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = @p0", "DELETE FROM AreasConOficinasPruebas WHERE idEstudio = @p0",
+                         "DELETE FROM SitioCheckList WHERE idSitio IN (SELECT idSitio FROM Sitio WHERE idEstudio = @p0)", "DELETE FROM Sitio WHERE idEstudio = @p0",
+                         "DELETE FROM asignarresponsabilidad WHERE idEstudio = @p0"}
+            Bd.Ejecutar(sentencia, estudio)
+        Next
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario BETWEEN @p0 AND @p1", baseId, baseId + 999)
+        EtapasFinales.BorrarRango(baseId, "Usuario", "idUsuario", "TecnicaAuditoria", "id", "EstudioEscenarioAmenazaControl", "idControl", "Control", "idControl",
+                                  "EstudioAmenazaArea", "idEstudioAmenazaArea", "EstudioAmenazaEscenario", "idEstudioAmenazaEscenario", "EstudioAmenaza", "idEstudioAmenaza",
+                                  "EstudioEscenario", "idEstudioEscenario", "EstudioArea", "idEstudioArea", "Amenaza", "idAmenaza", "Escenario", "idEscenario",
+                                  "Oficina", "idOficina", "ZonaGeografica", "idZona", "Cargo", "idCargo", "AreaOrganizacional", "idArea")
+        EtapasFinales.NuevoEstudio(estudio, "Auditoria " & baseId)
+        NuevaAuditoria(estudio, "0404050803")
+        For Each u In {({id, "Ana", "Rojas", 19}), ({id + 1, "Luis", "Mora", 16})}
+            Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, idEmpresa, idPerfil, activo) VALUES (@p0, @p1, @p2, @p3, 1, @p4, TRUE)", u(0), "u" & CStr(u(0)), u(1), u(2), u(3))
+            Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuario, idEmpresa, idPerfil) VALUES (@p0, 1, @p1)", u(0), u(3))
+            Bd.Ejecutar("INSERT INTO asignarresponsabilidad (idEstudio, idEmpresa, idUsuario, porcentaje, costohora) VALUES (@p0, 1, @p1, 50, 0)", estudio, u(0))
+        Next
+        Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, 'Cobranza', 1)", id)
+        Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, @p1)", id, estudio)
+        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (@p0, 'Auditor de sistemas', @p0, 1)", id)
+        Bd.Ejecutar("INSERT INTO ZonaGeografica (idZona, nombreZona, idEmpresa) VALUES (@p0, 'Norte', 1)", id)
+        For Each a In {({id, "Cartera", "Fraude interno", 3, 1, "Arqueo de caja"}), ({id + 1, "Tesoreria", "Pagos duplicados", 4, 2, "Conciliacion bancaria"})}
+            Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (@p0, @p1, 1)", a(0), a(1))
+            Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (@p0, @p0, @p1)", a(0), estudio)
+            Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, @p1, 1)", a(0), a(2))
+            Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idAmenaza, idEstudio, idEmpresa, seleccion, idRiesgoInherente, idProteccionEmpresa) VALUES (@p0, @p0, @p1, 1, TRUE, @p2, @p3)", a(0), estudio, a(3), a(4))
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (@p0, @p0, @p1, @p2)", a(0), id, a(4))
+            Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0, @p0)", a(0))
+            Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (@p0, @p1, '', 1, 1, 1)", a(0), a(5))
+            Bd.Ejecutar("INSERT INTO EstudioEscenarioAmenazaControl (idControl, idEstudioAmenazaEscenario, idFrecuenciaAplicacion) VALUES (@p0, @p0, 1)", a(0))
+        Next
+        For Each o In {({id, "Oficina Centro"}), ({id + 1, "Oficina Norte"})}
+            Bd.Ejecutar("INSERT INTO Oficina (idOficina, nombreOficina, idArea, idZona, creadaPorUsuario) VALUES (@p0, @p1, @p2, @p3, TRUE)", o(0), o(1), id + 1, id)
+        Next
+        For Each t In {({id, "Inspeccion"}), ({id + 1, "Observacion"})}
+            Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, descripcion, tipo, idEmpresa) VALUES (@p0, @p1, @p1, 'C', 1)", t(0), t(1))
+        Next
     End Sub
 
 End Class
