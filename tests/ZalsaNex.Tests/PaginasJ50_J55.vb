@@ -170,6 +170,8 @@ Public Class J50_PreparacionPruebasSustantivas
         Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM SitioAmenaza WHERE idEstudio = @p0", estudio)))
         b.Abrir(Sustantivas.Ruta("CheckListE7.aspx", estudio, "0404070106")).SinFalla()
         Assert.Equal(4, b.Filas("gvAreasYOficinasPruebas").Count)
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        Assert.Equal({"150001", "Saldo de cartera"}, b.Filas("gvCifra")(1).Take(2))
     End Sub
 
 End Class
