@@ -39,9 +39,7 @@ Friend NotInheritable Class Sustantivas
     ''' "Cartera" (by offices: base + 1 "Oficina Norte" and base + 2 "Oficina Sur" of zone base + 1 "Norte") and
     ''' base + 2 "Tesoreria", whose threats go to substantive tests: base + 1 "Saldos alterados" (risk 4,
     ''' protection 3) in Cartera and scenario base + 1 "Tesoreria", base + 2 "Pagos sin soporte" (risk 3,
-    ''' protection 4) in Tesoreria. Critical figures base + 1 "Saldo de cartera" and base + 2 "Pagos del mes",
-    ''' S techniques base + 1 "Confirmacion de saldos" and base + 2 "Recalculo"; post and official base + 1
-    ''' ("Contador", "Marta Diaz") in Cartera.
+    ''' protection 4) in Tesoreria, and the critical figures base + 1 "Saldo de cartera" and base + 2 "Pagos del mes".
     ''' </summary>
     Public Shared Sub NuevaAuditoria(ByVal baseId As Integer, ByVal hasta As String)
         Dim estudio As Integer = baseId + 1, id As Integer = baseId + 1
@@ -85,18 +83,21 @@ Friend NotInheritable Class Sustantivas
         Next
         Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (@p0, @p0, @p0, 3)", id)
         Bd.Ejecutar("INSERT INTO CifrasCriticas (idCifra, descripcion, detalle, idEmpresa, idEstudio, tipoDato) VALUES (@p0, 'Saldo de cartera', 'Saldo al cierre', 1, @p2, 'N'), (@p1, 'Pagos del mes', 'Pagos aprobados', 1, @p2, 'N')", id, id + 1, estudio)
-        Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, descripcion, tipo, idEmpresa) VALUES (@p0, 'Confirmacion de saldos', 'Confirmar con terceros', 'S', 1), (@p1, 'Recalculo', 'Recalcular valores', 'S', 1)", id, id + 1)
-        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (@p0, 'Contador', @p0, 1)", id)
-        Bd.Ejecutar("INSERT INTO Funcionario (idFuncionario, nombreFuncionario, idCargo, idEmpresa) VALUES (@p0, 'Marta Diaz', @p0, 1)", id)
+    End Sub
+
+    ''' <summary>The audit's S techniques base + 1 "Verificacion de saldos" and base + 2 "Recalculo".</summary>
+    Public Shared Sub Tecnicas(ByVal baseId As Integer)
+        Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, descripcion, tipo, idEmpresa) VALUES (@p0, 'Verificacion de saldos', 'Verificar con terceros', 'S', 1), (@p1, 'Recalculo', 'Recalcular valores', 'S', 1)", baseId + 1, baseId + 2)
     End Sub
 
     ''' <summary>
-    ''' The test sites of NuevaAuditoria ready to be answered (as J50 leaves them): site base + 1 in Cartera and
-    ''' base + 2 in Tesoreria (both checklist ids the same), each area's figure tied to its threat and to its own
-    ''' technique, and the checklist rows of both (SitioAmenaza).
+    ''' The test sites of NuevaAuditoria ready to be answered (as J50 leaves them), with its Tecnicas: site
+    ''' base + 1 in Cartera and base + 2 in Tesoreria (both checklist ids the same), each area's figure tied to its
+    ''' threat and to its own technique, and the checklist rows of both (SitioAmenaza).
     ''' </summary>
     Public Shared Sub SitiosListos(ByVal baseId As Integer)
         Dim estudio As Integer = baseId + 1
+        Tecnicas(baseId)
         For Each s In {baseId + 1, baseId + 2}
             Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa) VALUES (@p0, @p0, @p1, @p0, '040407')", s, estudio)
             Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio) VALUES (@p0, @p0)", s)
@@ -107,9 +108,15 @@ Friend NotInheritable Class Sustantivas
         Next
     End Sub
 
-    ''' <summary>A stage-5 finding base + 1 "Saldos sin conciliar" of threat and scenario base + 1 with its recommendations base + 1 "Conciliar saldos" (high) and base + 2 "Capacitar" (medium).</summary>
+    ''' <summary>
+    ''' A stage-5 finding base + 1 "Saldos sin conciliar" of threat and scenario base + 1 with its recommendations
+    ''' base + 1 "Conciliar saldos" (high) and base + 2 "Capacitar" (medium); post and official base + 1
+    ''' ("Contador", "Marta Diaz") in Cartera answer for them.
+    ''' </summary>
     Public Shared Sub HallazgoConRecomendaciones(ByVal baseId As Integer)
         Dim id As Integer = baseId + 1
+        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (@p0, 'Contador', @p0, 1)", id)
+        Bd.Ejecutar("INSERT INTO Funcionario (idFuncionario, nombreFuncionario, idCargo, idEmpresa) VALUES (@p0, 'Marta Diaz', @p0, 1)", id)
         Bd.Ejecutar("INSERT INTO HallazgosAuditoria (idHallazgo, idEstudio, idEscenario, idAmenaza, descripcionHallazgo, detalleHallazgo, causas, DescripcionImpacto, idImpacto, idMenu, TipoHallazgo) " &
                     "VALUES (@p0, @p0, @p0, @p0, 'Saldos sin conciliar', 'Diferencias en bancos', 'Falta de control', 'Perdidas', 1, '040405', 'C')", id)
         Bd.Ejecutar("INSERT INTO RecomendacionesHallazgosAuditoria (idRecomendacion, idHallazgo, descripcion, detalle, idPrioridad, idEmpresa, idUsuario) " &
@@ -129,6 +136,7 @@ Public Class J50_PreparacionPruebasSustantivas
     Public Sub LosSitiosDeAreasYOficinasRecibenSusCifrasYTecnicasEnLaListaDeChequeo()
         Const estudio As Integer = 150001
         Sustantivas.NuevaAuditoria(150000, "04040605")
+        Sustantivas.Tecnicas(150000)
         Dim b = New Navegador().Entrar().Abrir(Sustantivas.Ruta("SitioPruebaE7.aspx", estudio, "0404070101")).SinFalla()
         Assert.Equal({"150001", "150002"}, b.Filas("gvListaAreaElegibles").Skip(1).Select(Function(f) f(1)))
         b.Enviar(boton:="btnSelUno").SinFalla()
