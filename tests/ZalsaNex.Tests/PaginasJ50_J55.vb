@@ -85,9 +85,16 @@ Friend NotInheritable Class Sustantivas
         Bd.Ejecutar("INSERT INTO CifrasCriticas (idCifra, descripcion, detalle, idEmpresa, idEstudio, tipoDato) VALUES (@p0, 'Saldo de cartera', 'Saldo al cierre', 1, @p2, 'N'), (@p1, 'Pagos del mes', 'Pagos aprobados', 1, @p2, 'N')", id, id + 1, estudio)
     End Sub
 
-    ''' <summary>The audit's S techniques base + 1 "Verificacion de saldos" and base + 2 "Recalculo".</summary>
+    ''' <summary>
+    ''' The audit's S techniques base + 1 "Verificacion de saldos" and base + 2 "Recalculo". They join company 1's
+    ''' catalog, which J26 reads on the first page of its list: the tests that add them take them out at the end.
+    ''' </summary>
     Public Shared Sub Tecnicas(ByVal baseId As Integer)
         Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, descripcion, tipo, idEmpresa) VALUES (@p0, 'Verificacion de saldos', 'Verificar con terceros', 'S', 1), (@p1, 'Recalculo', 'Recalcular valores', 'S', 1)", baseId + 1, baseId + 2)
+    End Sub
+
+    Public Shared Sub QuitarTecnicas(ByVal baseId As Integer)
+        EtapasFinales.BorrarRango(baseId, "TecnicaAuditoria", "id")
     End Sub
 
     ''' <summary>
@@ -180,6 +187,7 @@ Public Class J50_PreparacionPruebasSustantivas
         Assert.Equal(4, b.Filas("gvAreasYOficinasPruebas").Count)
         b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
         Assert.Equal({"150001", "Saldo de cartera"}, b.Filas("gvCifra")(1).Take(2))
+        Sustantivas.QuitarTecnicas(150000)
     End Sub
 
 End Class
@@ -221,6 +229,7 @@ Public Class J51_EjecucionPruebasSustantivas
         Dim cartera = b.Filas("gvListaAmenaza")(1)
         Assert.Equal({"151001", "Saldos alterados", "3"}, cartera.Take(3))
         Assert.Equal("100,00", cartera(5))
+        Sustantivas.QuitarTecnicas(151000)
     End Sub
 
 End Class
@@ -299,6 +308,7 @@ Public Class J53_InformeAuditoria
         Assert.Contains("Sitio=153002", b.Url.ToString())
         Assert.Contains("Ciudad 153002, 01/04/2026", b.Texto())
         Assert.DoesNotContain("Ciudad 153001", b.Texto())
+        Sustantivas.QuitarTecnicas(153000)
     End Sub
 
 End Class
