@@ -94,7 +94,7 @@ Partial Class ReporteIAConsolidadoArea
         Me.SubReport3.Parameters.Add(New Telerik.Reporting.Parameter("IdEtapa", "=Parameters.IdEtapa"))
         Me.SubReport3.Parameters.Add(New Telerik.Reporting.Parameter("NivelInforme", "=Parameters.NivelInforme"))
         Me.SubReport3.Parameters.Add(New Telerik.Reporting.Parameter("IdSitioSeleccionado", "=0"))
-        Me.SubReport3.Parameters.Add(New Telerik.Reporting.Parameter("IdEstudioArea", "=Parameters.IdEstudioArea"))
+        Me.SubReport3.Parameters.Add(New Telerik.Reporting.Parameter("IdEstudioArea", "=0"))
         Me.SubReport3.Parameters.Add(New Telerik.Reporting.Parameter("IdFechaCorte", "=0"))
         Me.SubReport3.ReportSource = Me.CartaEntrega1
         Me.SubReport3.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(24.0R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.2R, Telerik.Reporting.Drawing.UnitType.Cm))
