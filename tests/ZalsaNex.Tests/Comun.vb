@@ -193,6 +193,8 @@ Friend Module EtapasFinales
         Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (@p0, @p0, @p0, 1)", id)
         Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0, @p0)", id)
         Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa) VALUES (@p0, @p0, @p1, @p0, @p2)", id, estudio, idEtapa)
+        ' a stage-6 site has its checklist row from the schema already; the test numbers it as the site
+        Bd.Ejecutar("DELETE FROM SitioCheckList WHERE idSitio = @p0", id)
         Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio) VALUES (@p0, @p0)", id)
         Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, tipo, idEmpresa) VALUES (@p0, 'Inspeccion', 'C', 1)", id)
         Bd.Ejecutar("INSERT INTO TecnicasAuditoriaSeleccionada (idTecnicaAuditoriaSeleccionada, idEstudio, idTecnica, Etapa) VALUES (@p0, @p1, @p0, @p2)", id, estudio, idEtapa)

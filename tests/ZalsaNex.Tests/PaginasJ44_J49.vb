@@ -183,6 +183,8 @@ Public Class J47_PreparacionPruebasCumplimiento
         b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
         Assert.Equal({"Cartera", "Tesoreria Oficina Centro", "Tesoreria Oficina Norte"},
                      b.Filas("gvAreasYOficinasPruebas").Skip(1).Select(Function(f) (f(1) & " " & f(2)).Trim()).OrderBy(Function(s) s))
+        ' each site is on the stage's checklist once
+        Assert.Equal(3L, CLng(Bd.Valor("SELECT count(*) FROM SitioCheckList c JOIN Sitio s ON s.idSitio = c.idSitio WHERE s.idEstudio = @p0", estudio)))
 
         b.Abrir(Etapas5y6.Ruta("SeleccionTecnica.aspx", estudio, "0404060103")).SinFalla()
         b.Enviar(boton:="btnPasarUna").SinFalla()
@@ -278,6 +280,7 @@ Public Class J49_ResultadosPruebasCumplimiento
         ' a second finished site of the area and a third that never finished its checklist
         For Each s In {149002, 149003}
             Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa) VALUES (@p0, 149001, @p1, 149001, '040406')", s, estudio)
+            Bd.Ejecutar("DELETE FROM SitioCheckList WHERE idSitio = @p0", s)
             Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio, EstadoRespondidoCheck) VALUES (@p0, @p0, @p1)", s, If(s = 149002, "T", "E"))
         Next
         Bd.Ejecutar("UPDATE SitioCheckList SET EstadoRespondidoCheck = 'T' WHERE idSitioSeleccionado = @p0", sitioA)

@@ -2135,3 +2135,23 @@ begin
         execute format('create trigger trRastroCambios after insert or update or delete on %s for each row execute function fn_RastroCambios()', t);
     end loop;
 end $$;
+
+-- Stage 6 (compliance tests): SitioPrueba and AsignarOficinas store only the test site, while the
+-- stage's checklist, answers and results read the site through SitioCheckList (the stage-7 pages write
+-- that row themselves). A new stage-6 site gets its checklist row here; the caller's SCOPE_IDENTITY
+-- (lastval) still gives the site's key.
+create or replace function fn_SitioCheckList() returns trigger
+language plpgsql as $$
+declare
+    secuencia text := pg_get_serial_sequence('Sitio', 'idsitio');
+    ultimo bigint;
+    usado boolean;
+begin
+    insert into SitioCheckList (idSitio) values (new.idSitio);
+    execute format('select last_value, is_called from %s', secuencia) into ultimo, usado;
+    perform nextval(secuencia);
+    perform setval(secuencia, ultimo, usado);
+    return null;
+end $$;
+
+create trigger trSitioCheckList after insert on Sitio for each row when (new.idEtapa = '040406') execute function fn_SitioCheckList();
