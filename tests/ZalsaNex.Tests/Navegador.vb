@@ -259,3 +259,17 @@ Public Class Navegador
     End Function
 
 End Class
+
+' What the page tests share besides the browser.
+Public Module Formulario
+
+    ''' <summary>The values of a form: pairs of short control id and value.</summary>
+    Public Function V(ByVal ParamArray pares() As String) As Dictionary(Of String, String)
+        Dim valores As New Dictionary(Of String, String)
+        For i As Integer = 0 To pares.Length - 1 Step 2
+            valores(pares(i)) = pares(i + 1)
+        Next
+        Return valores
+    End Function
+
+End Module

@@ -148,7 +148,7 @@ Public Class J10_PriorizacionExterna
         ' Financiera left a factor unanswered: in the matrix with no exposure, last
         Assert.Equal({"Financiera J10", "0", "0", "0", "0", "3"}, matriz(3).Skip(1))
         ' the matrix by category (MatrizPlanAnual): 702 = 61 + 15 = 76 and 701 = 31 + 9 = 40 of the 116
-        b.Enviar(PaginasJ17J24.V("drpReportes", "3"), "btnReporte").SinFalla()
+        b.Enviar(V("drpReportes", "3"), "btnReporte").SinFalla()
         Assert.Contains("MatrizPlanAnualporSectorCategoria.aspx", b.Url.ToString())
         Assert.Equal({"Categoría 702", "Categoría 701"}, PaginasJ09J16.Reporte(b.Html, "descripcionCategoria"))
         Assert.Equal({"76,00", "40,00"}, PaginasJ09J16.Reporte(b.Html, "total"))
@@ -180,7 +180,7 @@ Public Class J11_PlanExterno
         Dim b = New Navegador().Entrar()
         PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010301", "SeleccionEmpresasPorAuditar").SinFalla()
         Assert.Equal({"Cooperativa J11", "Banco J11"}, PaginasJ17J24.Columna(b, "gvEmpresas", 1))
-        b.Enviar(PaginasJ17J24.V("gvEmpresas$ctl02$ChkSeleccionaEmpresa", "on", "gvEmpresas$ctl03$ChkSeleccionaEmpresa", "on"), "btnGuardar").SinFalla()
+        b.Enviar(V("gvEmpresas$ctl02$ChkSeleccionaEmpresa", "on", "gvEmpresas$ctl03$ChkSeleccionaEmpresa", "on"), "btnGuardar").SinFalla()
         Assert.Contains("lblExito", b.Html)
         Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM EmpresasSeleccionadasPlanAnualprograma WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
         ' the report of the chosen entities, at the address its button opens (the button is enabled once a choice
@@ -232,7 +232,7 @@ Public Class J12_SeguimientoExterno
             b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvEmpresas", 0).IndexOf(s.entidad)).SinFalla()
             b.Pulsar("lnkAgregar").SinFalla()
             Assert.Contains("SeguimientoAuditoriasExternas.aspx", b.Url.ToString())
-            b.Enviar(PaginasJ17J24.V("txtPorcentajeAvance", s.avance, "txtDescripcionAvance", "Avance " & s.avance, "txtComentarios", ""), "btnGuardar").SinFalla()
+            b.Enviar(V("txtPorcentajeAvance", s.avance, "txtDescripcionAvance", "Avance " & s.avance, "txtComentarios", ""), "btnGuardar").SinFalla()
         Next
         ' the last one: 30 % after 40 %
         Assert.Contains("lblMayorPorcentaje", b.Html)
@@ -264,20 +264,20 @@ Public Class J13_TrabajosAuditoria
         Bd.Ejecutar("INSERT INTO ProcesoEmpresa (idProcesoEmpresa, descripcionProceso, idEmpresa) VALUES (113501, 'J13 Tesorería', 1), (113502, 'J13 Talento humano', 1)")
         Dim b = New Navegador().Entrar()
         PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020101", "IngresarTrabajosAuditoria").SinFalla()
-        b.Enviar(PaginasJ17J24.V("drpTipoAuditoria", "113500"), objetivo:="drpTipoAuditoria").SinFalla()
+        b.Enviar(V("drpTipoAuditoria", "113500"), objetivo:="drpTipoAuditoria").SinFalla()
         b.Enviar(boton:="btnMantenimiento").SinFalla()
         Assert.Contains("EditarTrabajosInternos.aspx", b.Url.ToString())
-        b.Enviar(PaginasJ17J24.V("txtTrabajoAuditoria", "J13 Arqueo de caja", "txtDetalleTrabajoAuditoria", "Caja y bancos", "drpTipoProceso", ""), "btnAceptar").SinFalla()
+        b.Enviar(V("txtTrabajoAuditoria", "J13 Arqueo de caja", "txtDetalleTrabajoAuditoria", "Caja y bancos", "drpTipoProceso", ""), "btnAceptar").SinFalla()
         Assert.DoesNotContain("btnAdicionarOtro", b.Html)
         Assert.Equal(0, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAuditoria WHERE idTipoAuditoria = 113500")))
-        b.Enviar(PaginasJ17J24.V("txtTrabajoAuditoria", "J13 Arqueo de caja", "txtDetalleTrabajoAuditoria", "Caja y bancos", "drpTipoProceso", "113501"), "btnAceptar").SinFalla()
+        b.Enviar(V("txtTrabajoAuditoria", "J13 Arqueo de caja", "txtDetalleTrabajoAuditoria", "Caja y bancos", "drpTipoProceso", "113501"), "btnAceptar").SinFalla()
         b.Enviar(boton:="btnAdicionarOtro").SinFalla()
-        b.Enviar(PaginasJ17J24.V("txtTrabajoAuditoria", "J13 Nómina", "txtDetalleTrabajoAuditoria", "Pagos de nómina", "drpTipoProceso", "113502"), "btnAceptar").SinFalla()
+        b.Enviar(V("txtTrabajoAuditoria", "J13 Nómina", "txtDetalleTrabajoAuditoria", "Pagos de nómina", "drpTipoProceso", "113502"), "btnAceptar").SinFalla()
 
         PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020101", "IngresarTrabajosAuditoria").SinFalla()
-        b.Enviar(PaginasJ17J24.V("drpTipoAuditoria", "113500"), objetivo:="drpTipoAuditoria").SinFalla()
+        b.Enviar(V("drpTipoAuditoria", "113500"), objetivo:="drpTipoAuditoria").SinFalla()
         Assert.Equal({"J13 Arqueo de caja", "J13 Nómina"}, PaginasJ17J24.Columna(b, "gvListaTrabajosAuditoria", 2).OrderBy(Function(n) n))
-        b.Enviar(PaginasJ17J24.V("gvListaTrabajosAuditoria$ctl02$chkSeleccion", "on", "gvListaTrabajosAuditoria$ctl03$chkSeleccion", "on"), "btnGuardar").SinFalla()
+        b.Enviar(V("gvListaTrabajosAuditoria$ctl02$chkSeleccion", "on", "gvListaTrabajosAuditoria$ctl03$chkSeleccion", "on"), "btnGuardar").SinFalla()
         Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAuditoriaSeleccionadoparaPriorizar WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
         Dim nomina = PaginasJ17J24.Columna(b, "gvListaTrabajosAuditoria", 2).IndexOf("J13 Nómina")
         b.Pulsar("lnkModificar", "", nomina).SinFalla()
@@ -371,7 +371,7 @@ Public Class J14_PriorizacionInterna
         b.Pulsar("MenuPestanas", "1").SinFalla()
         Assert.Equal({New List(Of String) From {"1", "Tesorería J14", "88,00", "83"}, New List(Of String) From {"2", "Nómina J14", "18,00", "17"}}, b.Filas("gvListaTrabajos").Skip(1))
         b.Abrir(PaginasJ09J16.Ruta(anno, "VerPriorizacionInterna", "0402020203", 1))
-        b.Enviar(PaginasJ17J24.V("drpReportes", "2"), "btnReporte").SinFalla()
+        b.Enviar(V("drpReportes", "2"), "btnReporte").SinFalla()
         Assert.Equal({"Tesorería J14", "Nómina J14"}, PaginasJ09J16.Reporte(b.Html, "nombreTrabajoAuditoria"))
     End Sub
 
@@ -396,13 +396,13 @@ Public Class J15_PlanInterno
         PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020301", "SeleccionTrabajo").SinFalla()
         Assert.Equal({"Nomina 115500", "Tesoreria 115500"}, PaginasJ17J24.Columna(b, "gvListaCategoria", 2))
         Assert.Equal({"88,00", "18,00"}, PaginasJ17J24.Columna(b, "gvListaCategoria", 3))
-        b.Enviar(PaginasJ17J24.V("gvListaCategoria$ctl02$ChkSeleccionaTrabajo", "on", "gvListaCategoria$ctl03$ChkSeleccionaTrabajo", "on"), "btnGuardar").SinFalla()
+        b.Enviar(V("gvListaCategoria$ctl02$ChkSeleccionaTrabajo", "on", "gvListaCategoria$ctl03$ChkSeleccionaTrabajo", "on"), "btnGuardar").SinFalla()
         Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAuditoriaSeleccionado WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
 
         PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020302", "ListarTrabajosParaCronograma").SinFalla()
         b.Pulsar("lnkResponder", "", PaginasJ17J24.Columna(b, "gvListaTrabajosAuditoriaCronograma", 0).IndexOf("Tesoreria 115500")).SinFalla()
         Assert.Contains("DetallarPlanInterno.aspx", b.Url.ToString())
-        Dim detalle = Function(horas As String) PaginasJ17J24.V("txtAlcance", "Caja y bancos", "txtFechaInicio", "04/02/" & anno, "txtDurEstimada", horas, "txtCantAuditores", "2", "txtHorasLab", "8", "txtDiasFeriados", "2")
+        Dim detalle = Function(horas As String) V("txtAlcance", "Caja y bancos", "txtFechaInicio", "04/02/" & anno, "txtDurEstimada", horas, "txtCantAuditores", "2", "txtHorasLab", "8", "txtDiasFeriados", "2")
         b.Enviar(detalle("6"), "btnCalcularSemReq").SinFalla()
         Assert.Contains("lblHoraslabmayordurest", b.Html)
         b.Enviar(detalle("80"), "btnCalcularSemReq").SinFalla()
@@ -439,7 +439,7 @@ Public Class J16_SeguimientoPlanInterno
             PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020401", "ListarTrabajosASupervisar").SinFalla()
             b.Pulsar("lnkAgregar", "", PaginasJ17J24.Columna(b, "gvListaTrabajos", 0).IndexOf(s.trabajo)).SinFalla()
             Assert.Contains("SeguimientoAuditorias.aspx", b.Url.ToString())
-            b.Enviar(PaginasJ17J24.V("txtPorcentajeAvance", s.avance, "txtDescripcionAvance", "Avance " & s.avance, "txtComentarios", ""), "btnGuardar").SinFalla()
+            b.Enviar(V("txtPorcentajeAvance", s.avance, "txtDescripcionAvance", "Avance " & s.avance, "txtComentarios", ""), "btnGuardar").SinFalla()
         Next
         Assert.Contains("lblMayorPorcentaje", b.Html)
         Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM seguimientoTrabajosAuditoria WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
@@ -584,7 +584,7 @@ Friend NotInheritable Class PaginasJ09J16
 
     ' DetallarPlanExteno's job: starts 2 March, 2 auditors, 8 h a day, 1 holiday, 50 an hour.
     Friend Shared Function TrabajoExterno(ByVal anno As Integer, ByVal nombre As String, ByVal horas As String) As Dictionary(Of String, String)
-        Return PaginasJ17J24.V("txtTrabajo", nombre, "txtAlcance", "Cartera", "txtDurEstimada", horas, "txtHorasLab", "8", "txtFechaInicio", "02/03/" & anno,
+        Return V("txtTrabajo", nombre, "txtAlcance", "Cartera", "txtDurEstimada", horas, "txtHorasLab", "8", "txtFechaInicio", "02/03/" & anno,
                                "txtCantAuditores", "2", "txtDiasFeriados", "1", "txtValorHora", "50", "txtSupervisor", "Supervisor")
     End Function
 

@@ -62,24 +62,24 @@ Public Class J17_CargaMasiva
         Assert.Contains("CargarDatos.aspx?Tabla=Cargo", b.Url.ToString())
         Assert.Contains("NombreCargo", b.Filas("gvCamposTabla").SelectMany(Function(f) f))
 
-        b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoXML"), objetivo:="rdoXML").SinFalla()
+        b.Enviar(V("TipoArchivo", "rdoXML"), objetivo:="rdoXML").SinFalla()
         Dim xml = Text.Encoding.UTF8.GetBytes("<Cargos><Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Comprador</NombreCargo></Cargo>" &
                                               "<Cargo><NombreEmpresa>Empresa principal</NombreEmpresa><NombreArea>J17 Compras</NombreArea><NombreCargo>J17 Jefe de compras</NombreCargo><DescripcionCargo>Aprueba</DescripcionCargo></Cargo></Cargos>")
-        b.Subir(PaginasJ17J24.V("TipoArchivo", "rdoXML"), "btnCargar", "fuArchivo", "cargos.xml", xml).SinFalla()
+        b.Subir(V("TipoArchivo", "rdoXML"), "btnCargar", "fuArchivo", "cargos.xml", xml).SinFalla()
         Assert.Contains("lblExito", b.Html)
 
-        b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoExcel"), objetivo:="rdoExcel").SinFalla()
-        b.Enviar(PaginasJ17J24.V("TipoArchivo", "rdoExcel", "txtNombreHoja", ""), "btnCargar").SinFalla()
+        b.Enviar(V("TipoArchivo", "rdoExcel"), objetivo:="rdoExcel").SinFalla()
+        b.Enviar(V("TipoArchivo", "rdoExcel", "txtNombreHoja", ""), "btnCargar").SinFalla()
         Assert.DoesNotContain("lblExito", b.Html)
         Assert.Equal({"Nombre hoja"}, PaginasJ17J24.Errores(b))
         Dim libro = LibroExcel("Hoja1", {New String() {"NombreEmpresa", "NombreArea", "NombreCargo", "DescripcionCargo"},
                                         New String() {"Empresa principal", "J17 Compras", "J17 Almacenista", "Recibe"}})
-        b.Subir(PaginasJ17J24.V("TipoArchivo", "rdoExcel", "txtNombreHoja", "Hoja1"), "btnCargar", "fuArchivo", "cargos.xlsx", IO.File.ReadAllBytes(libro)).SinFalla()
+        b.Subir(V("TipoArchivo", "rdoExcel", "txtNombreHoja", "Hoja1"), "btnCargar", "fuArchivo", "cargos.xlsx", IO.File.ReadAllBytes(libro)).SinFalla()
         IO.File.Delete(libro)
         Assert.Contains("lblExito", b.Html)
 
         b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J17 "), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J17 "), "btnBuscar").SinFalla()
         Assert.Equal({"J17 Almacenista", "J17 Comprador", "J17 Jefe de compras"}, PaginasJ17J24.Columna(b, "gvListaCargo", 1).OrderBy(Function(n) n))
         Assert.All(PaginasJ17J24.Columna(b, "gvListaCargo", 2), Sub(a) Assert.Equal("J17 Compras", a))
     End Sub
@@ -131,30 +131,30 @@ Public Class J18_CatalogosOrganizacion
         b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1").SinFalla()
         b.Enviar(boton:="btnAgregarAreaorganizacional").SinFalla()
         Assert.Contains("EditarArea.aspx", b.Url.ToString())
-        b.Enviar(PaginasJ17J24.V("rblTieneOficinas", "True"), objetivo:="rblTieneOficinas").SinFalla()
-        b.Enviar(PaginasJ17J24.V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Caja y bancos", "drpZona", "118001"), "btnAgregarArea").SinFalla()
+        b.Enviar(V("rblTieneOficinas", "True"), objetivo:="rblTieneOficinas").SinFalla()
+        b.Enviar(V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Caja y bancos", "drpZona", "118001"), "btnAgregarArea").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Enviar(boton:="btnAdicionarOtraArea").SinFalla()
-        b.Enviar(PaginasJ17J24.V("rblTipoArea", "False", "txtNombreArea", "J18 Auditoria externa", "txtDescripcionArea", "Revisoria", "rblTieneOficinas", "False", "drpZona", "118001"), "btnAgregarArea").SinFalla()
+        b.Enviar(V("rblTipoArea", "False", "txtNombreArea", "J18 Auditoria externa", "txtDescripcionArea", "Revisoria", "rblTieneOficinas", "False", "drpZona", "118001"), "btnAgregarArea").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Enviar(boton:="btnAdicionarOtraArea").SinFalla()
-        b.Enviar(PaginasJ17J24.V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Otra", "rblTieneOficinas", "False"), "btnAgregarArea").SinFalla()
+        b.Enviar(V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Otra", "rblTieneOficinas", "False"), "btnAgregarArea").SinFalla()
         Assert.DoesNotContain("lblExito", b.Html)
         Assert.Contains("J18 Tesoreria", PaginasJ17J24.Errores(b).Single())
         Assert.Equal(118001, CInt(Bd.Valor("SELECT o.idZona FROM Oficina o INNER JOIN AreaOrganizacional a ON a.idArea = o.idArea WHERE a.nombreArea = 'J18 Auditoria externa' AND o.creadaPorUsuario = false")))
 
         b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J18 "), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 "), "btnBuscar").SinFalla()
         Dim filas = b.Filas("gvListaAreaOrganizacional").Skip(1).ToDictionary(Function(f) f(2), Function(f) f(3) & "/" & f(4))
         Assert.Equal("Interna/Ver oficinas", filas("J18 Tesoreria"))
         Assert.Equal("Externa/", filas("J18 Auditoria externa"))
         b.Pulsar("lnkVerOficinas").SinFalla()
         Assert.Contains("ListarOficinas.aspx", b.Url.ToString())
         b.Enviar(boton:="btnAgregarOficina").SinFalla()
-        b.Enviar(PaginasJ17J24.V("txtNombreOficina", "J18 Sucursal centro", "txtDescripcionOficina", "Atiende el centro", "drpZona", "118001"), "btnAgregarOficina").SinFalla()
+        b.Enviar(V("txtNombreOficina", "J18 Sucursal centro", "txtDescripcionOficina", "Atiende el centro", "drpZona", "118001"), "btnAgregarOficina").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J18 Tes"), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 Tes"), "btnBuscar").SinFalla()
         b.Pulsar("lnkVerOficinas").SinFalla()
         Assert.Equal({"J18 Sucursal centro", "Atiende el centro", "J18 Zona norte"}, b.Filas("gvListaOficina")(1).Skip(1).Take(3))
     End Sub
@@ -210,27 +210,27 @@ Public Class J19_CargosYFuncionarios
         b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1").SinFalla()
         b.Enviar(boton:="btnAgregarCargo").SinFalla()
         For Each cargo In {"J19 Contador", "J19 Auxiliar", "J19 Contador"}
-            b.Enviar(PaginasJ17J24.V("drpArea", "119000", "txtNombreCargo", cargo, "txtDescripcionCargo", "Libros", "txtCodigo", ""), "btnAgregarCargo").SinFalla()
+            b.Enviar(V("drpArea", "119000", "txtNombreCargo", cargo, "txtDescripcionCargo", "Libros", "txtCodigo", ""), "btnAgregarCargo").SinFalla()
             If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroCargo").SinFalla()
         Next
         Assert.Contains("J19 Contador", PaginasJ17J24.Errores(b).Single())
         b.Abrir("/Configuracion/ListarCargos.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J19 "), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J19 "), "btnBuscar").SinFalla()
         Assert.Equal({"J19 Auxiliar", "J19 Contador"}, PaginasJ17J24.Columna(b, "gvListaCargo", 1).OrderBy(Function(n) n))
 
         b.Abrir("/Funcionario.aspx?idEmpresa=1&idUsuario=1").SinFalla()
         b.Enviar(boton:="btnAgregarFuncionario").SinFalla()
-        b.Enviar(PaginasJ17J24.V("drpDepenedencia", "119000"), objetivo:="drpDepenedencia").SinFalla()
+        b.Enviar(V("drpDepenedencia", "119000"), objetivo:="drpDepenedencia").SinFalla()
         Dim contador = b.Opciones("drpCargo").Single(Function(o) o.Item2 = "J19 Contador").Item1
-        b.Enviar(PaginasJ17J24.V("txtFuncionario", "J19 Ana Ruiz", "drpCargo", contador, "txtCodigo", "J19F", "txtCorreo", "ana@j19.test"), "btnAceptar").SinFalla()
+        b.Enviar(V("txtFuncionario", "J19 Ana Ruiz", "drpCargo", contador, "txtCodigo", "J19F", "txtCorreo", "ana@j19.test"), "btnAceptar").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Enviar(boton:="btnCorreo").SinFalla()
-        b.Enviar(PaginasJ17J24.V("txtCorreo", "ana.ruiz@j19.test"), "btnAceptar").SinFalla()
+        b.Enviar(V("txtCorreo", "ana.ruiz@j19.test"), "btnAceptar").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Enviar(boton:="btnCancelar").SinFalla()
         Assert.Equal({"ana.ruiz@j19.test", "ana@j19.test"}, PaginasJ17J24.Columna(b, "gvListaCorreos", 0).OrderBy(Function(c) c))
         b.Enviar(boton:="btnCorreo").SinFalla()
-        b.Enviar(PaginasJ17J24.V("txtCorreo", "ana@j19.test"), "btnAceptar").SinFalla()
+        b.Enviar(V("txtCorreo", "ana@j19.test"), "btnAceptar").SinFalla()
         Assert.Contains("ana@j19.test", PaginasJ17J24.Errores(b).Single())
         Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM Correo c INNER JOIN Funcionario f ON f.idFuncionario = c.idFuncionario WHERE f.nombreFuncionario = 'J19 Ana Ruiz' AND f.idCargo = @p0", CInt(contador))))
     End Sub
@@ -250,21 +250,21 @@ Public Class J20_AplicacionesComputador
         b.Abrir("/ListarAplicacionComputador.aspx?idEmpresa=1&idUsuario=1").SinFalla()
         b.Enviar(boton:="btnAgregarPunto").SinFalla()
         For Each app In {({"J20 Nomina", "L"}), ({"J20 Cartera", "T"}), ({"J20 Nomina", "A"})}
-            b.Enviar(PaginasJ17J24.V("txtNombreAplicativo", app(0), "txtObjetivoAplicacion", "Objetivo", "txtDatosAplicativo", "Datos", "drpTipoProcesamiento", app(1)), "btnAceptar").SinFalla()
+            b.Enviar(V("txtNombreAplicativo", app(0), "txtObjetivoAplicacion", "Objetivo", "txtDatosAplicativo", "Datos", "drpTipoProcesamiento", app(1)), "btnAceptar").SinFalla()
             b.Enviar(boton:="btnAgregar").SinFalla()
         Next
         b.Abrir("/ListarAplicacionComputador.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J20 "), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J20 "), "btnBuscar").SinFalla()
         Dim filas = b.Filas("gvListaAplicacionComputador").Skip(1).ToList()
         Assert.Equal({"J20 Cartera/Lote", "J20 Nomina/Linea"}, filas.Select(Function(f) f(1) & "/" & f(3)).OrderBy(Function(n) n))
 
         b.Pulsar("lnkEditar", "", filas.FindIndex(Function(f) f(1) = "J20 Cartera")).SinFalla()
         Assert.Equal("J20 Cartera", b.Campos().Single(Function(c) c.Key.EndsWith("$txtNombreAplicativo")).Value)
-        b.Enviar(PaginasJ17J24.V("txtDatosAplicativo", "Clientes y deudores"), "btnAceptar").SinFalla()
+        b.Enviar(V("txtDatosAplicativo", "Clientes y deudores"), "btnAceptar").SinFalla()
         b.Enviar(boton:="btnDeshacer").SinFalla()
         Assert.Equal({"J20 Cartera", "Clientes y deudores"}, b.Filas("gvListaAplicacionComputador").Skip(1).Single().Where(Function(c, n) n = 1 OrElse n = 4))
 
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "codigo", "txtCriterio", "abc"), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "codigo", "txtCriterio", "abc"), "btnBuscar").SinFalla()
         Assert.Contains("lblCodigoNoValido", b.Html)
         Assert.DoesNotContain("gvListaAplicacionComputador", b.Html)
     End Sub
@@ -288,24 +288,24 @@ Public Class J21_EscenariosYObjetivosControl
         Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, idTipoEscenario) VALUES (121000, 'J21 Auditoría de aplicaciones', 1)")
         Dim b = New Navegador().Entrar().SinFalla()
         b.Abrir("/Configuracion/ListarEscenarios.aspx?idEmpresa=1&idUsuario=1").SinFalla()
-        b.Enviar(PaginasJ17J24.V("drpTipoEscenario", "1"), objetivo:="drpTipoEscenario").SinFalla()
+        b.Enviar(V("drpTipoEscenario", "1"), objetivo:="drpTipoEscenario").SinFalla()
         b.Enviar(boton:="btnAgregarEscenario").SinFalla()
         Assert.Contains("IdTipoEscenario=1", b.Url.ToString())
         For Each escenario In {({"J21 Cajeros", "J21E1"}), ({"J21 Banca en linea", "J21E2"}), ({"J21 Otro", "J21E1"})}
-            b.Enviar(PaginasJ17J24.V("txtDescripcionEscenario", escenario(0), "txtDetalleEscenario", "Canal", "txtCodigo", escenario(1)), "btnAgregarEscenario").SinFalla()
+            b.Enviar(V("txtDescripcionEscenario", escenario(0), "txtDetalleEscenario", "Canal", "txtCodigo", escenario(1)), "btnAgregarEscenario").SinFalla()
             If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroEscenario").SinFalla()
         Next
         Assert.Contains("J21E1", PaginasJ17J24.Errores(b).Single())
         b.Abrir("/Configuracion/ListarEscenarios.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("drpTipoEscenario", "1"), objetivo:="drpTipoEscenario").SinFalla()
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J21 "), "btnBuscar").SinFalla()
+        b.Enviar(V("drpTipoEscenario", "1"), objetivo:="drpTipoEscenario").SinFalla()
+        b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J21 "), "btnBuscar").SinFalla()
         Dim escenarios = b.Filas("gvListaEscenario").Skip(1).ToDictionary(Function(f) f(2), Function(f) f(0))
         Assert.Equal({"J21 Banca en linea", "J21 Cajeros"}, escenarios.Keys.OrderBy(Function(n) n))
 
         b.Abrir("/Configuracion/ListarObjetivoControl.aspx?idEmpresa=1&idUsuario=1").SinFalla()
         b.Enviar(boton:="btnAgregarObjControl").SinFalla()
         For Each objetivo In {"J21 Integridad", "J21 Disponibilidad"}
-            b.Enviar(PaginasJ17J24.V("txtObjetivo", objetivo, "txtDetalleObjetivo", "De los datos", "txtCodigo", ""), "btnAceptar").SinFalla()
+            b.Enviar(V("txtObjetivo", objetivo, "txtDetalleObjetivo", "De los datos", "txtCodigo", ""), "btnAceptar").SinFalla()
             Assert.Contains("lblExito", b.Html)
             b.Enviar(boton:="btnAdicionarOtroObjetivo").SinFalla()
         Next
@@ -315,7 +315,7 @@ Public Class J21_EscenariosYObjetivosControl
         b.Abrir(relaciones).SinFalla()
         b.Enviar(boton:="btnEstablecerRelacion").SinFalla()
         For Each objetivo In {"J21 Integridad", "J21 Disponibilidad", "J21 Integridad"}
-            b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J21 "), "btnBuscar").SinFalla()
+            b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J21 "), "btnBuscar").SinFalla()
             b.Pulsar("lnkEstablecerRelacion", "", PaginasJ17J24.Columna(b, "gvListaObjetivo", 0).IndexOf(objetivo)).SinFalla()
         Next
         Assert.Single(PaginasJ17J24.Errores(b))
@@ -323,7 +323,7 @@ Public Class J21_EscenariosYObjetivosControl
         Assert.Equal({"J21 Disponibilidad", "J21 Integridad"}, PaginasJ17J24.Columna(b, "gvListaRelEscenarioObjetivo", 1).OrderBy(Function(n) n))
 
         b.Abrir("/Configuracion/ListarObjetivoControl.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J21 Integridad"), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J21 Integridad"), "btnBuscar").SinFalla()
         b.Pulsar("lnkEliminar").SinFalla()
         Assert.Single(PaginasJ17J24.Errores(b))
         Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM ObjetivoControl WHERE descripcionObjetivo = 'J21 Integridad'")))
@@ -351,7 +351,7 @@ Public Class J22_CategoriasYModelosRiesgo
         Assert.Contains("ListarModelosRiesgo.aspx", b.Url.ToString())
         b.Enviar(boton:="btnAgregarModeloRiesgo").SinFalla()
         For Each modelo In {"J22 Operativo", "J22 Mercado", "J22 Operativo"}
-            b.Enviar(PaginasJ17J24.V("txtNombreModelo", modelo, "txtDescripcionModelo", "Riesgo", "txtCodigo", ""), "btnAgregarModelo").SinFalla()
+            b.Enviar(V("txtNombreModelo", modelo, "txtDescripcionModelo", "Riesgo", "txtCodigo", ""), "btnAgregarModelo").SinFalla()
             If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroModelo").SinFalla()
         Next
         Assert.Contains("J22 Operativo", PaginasJ17J24.Errores(b).Single())
@@ -361,24 +361,24 @@ Public Class J22_CategoriasYModelosRiesgo
         Dim operativo = b.Opciones("drpModRiesgo").Single(Function(o) o.Item2 = "J22 Operativo").Item1
         Assert.Contains(b.Opciones("drpModRiesgo"), Function(o) o.Item2 = "J22 Mercado")
         For Each categoria In {"J22 Fraude interno", "J22 Fallas tecnologicas"}
-            b.Enviar(PaginasJ17J24.V("txtDescripcionCategoria", categoria, "txtDetalleCategoria", "Perdidas", "drpModRiesgo", operativo, "txtCodigo", ""), "btnAgregarCategoria").SinFalla()
+            b.Enviar(V("txtDescripcionCategoria", categoria, "txtDetalleCategoria", "Perdidas", "drpModRiesgo", operativo, "txtCodigo", ""), "btnAgregarCategoria").SinFalla()
             Assert.Contains("lblExito", b.Html)
             b.Enviar(boton:="btnAdicionarOtraCategoria").SinFalla()
         Next
         b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
         Dim categorias = PaginasJ17J24.Columna(b, "gvListaCategoria", 2)
         Assert.Equal({"J22 Fallas tecnologicas", "J22 Fraude interno"}, categorias.OrderBy(Function(n) n))
         b.Pulsar("lnkEditar", "", categorias.IndexOf("J22 Fraude interno")).SinFalla()
         Assert.Equal("J22 Operativo", Text.RegularExpressions.Regex.Match(b.Html, "id=""[^""]*_lblNombreModRiesgo"">([^<]*)<").Groups(1).Value)
 
         b.Abrir("/Configuracion/ListarCategorias.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
         b.Pulsar("lnkVerRelacion", "", PaginasJ17J24.Columna(b, "gvListaCategoria", 2).IndexOf("J22 Fraude interno")).SinFalla()
         Dim relaciones = b.Url.PathAndQuery
         b.Enviar(boton:="btnEstablecerRelacion").SinFalla()
         For Each amenaza In {"J22 Suplantacion", "J22 Robo de equipos", "J22 Suplantacion"}
-            b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
+            b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J22 "), "btnBuscar").SinFalla()
             b.Pulsar("lnkEstablecerRelacion", "", PaginasJ17J24.Columna(b, "gvListaAmenaza", 0).IndexOf(amenaza)).SinFalla()
         Next
         Assert.Single(PaginasJ17J24.Errores(b))
@@ -408,7 +408,7 @@ Public Class J23_AmenazasYControles
         b.Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=1").SinFalla()
         b.Enviar(boton:="btnAgregarAmenaza").SinFalla()
         For Each amenaza In {({"J23 Acceso indebido", "J23A1", "1"}), ({"J23 Caida del servidor", "J23A2", "0"}), ({"J23 Otra", "J23A1", "0"})}
-            b.Enviar(PaginasJ17J24.V("txtDescripcionAmenaza", amenaza(0), "txtDetalleAmenaza", "Sistemas", "txtCodigo", amenaza(1), "rblEvento", amenaza(2)), "btnAgregarAmenaza").SinFalla()
+            b.Enviar(V("txtDescripcionAmenaza", amenaza(0), "txtDetalleAmenaza", "Sistemas", "txtCodigo", amenaza(1), "rblEvento", amenaza(2)), "btnAgregarAmenaza").SinFalla()
             If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtraAmenaza").SinFalla()
         Next
         Assert.Contains("J23A1", PaginasJ17J24.Errores(b).Single())
@@ -417,14 +417,14 @@ Public Class J23_AmenazasYControles
         b.Enviar(boton:="btnAgregarControl").SinFalla()
         Dim primera = Function(lista As String) b.Opciones(lista).First(Function(o) o.Item1 <> "").Item1
         For Each control In {"J23 Doble factor", "J23 Respaldo diario"}
-            b.Enviar(PaginasJ17J24.V("txtControl", control, "txtDetalleControl", "Sistemas", "txtCodigo", "", "drpTipoControl", primera("drpTipoControl"),
+            b.Enviar(V("txtControl", control, "txtDetalleControl", "Sistemas", "txtCodigo", "", "drpTipoControl", primera("drpTipoControl"),
                                      "drpClaseControl", primera("drpClaseControl"), "drpEfectividadControl", primera("drpEfectividadControl")), "btnAgregarControl").SinFalla()
             Assert.Contains("lblExito", b.Html)
             b.Enviar(boton:="btnAdicionarOtroControl").SinFalla()
         Next
 
         b.Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J23 "), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J23 "), "btnBuscar").SinFalla()
         Assert.Equal({"J23 Acceso indebido", "J23 Caida del servidor"}, PaginasJ17J24.Columna(b, "gvListaAmenaza", 2).OrderBy(Function(n) n))
         b.Pulsar("lnkVerRelacion", "", PaginasJ17J24.Columna(b, "gvListaAmenaza", 2).IndexOf("J23 Acceso indebido")).SinFalla()
         Dim relaciones = b.Url.PathAndQuery
@@ -437,7 +437,7 @@ Public Class J23_AmenazasYControles
         Assert.Equal({"J23 Doble factor", "J23 Respaldo diario"}, PaginasJ17J24.Columna(b, "gvListaRelAmenazaControl", 1).OrderBy(Function(n) n))
 
         b.Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J23 Acceso"), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J23 Acceso"), "btnBuscar").SinFalla()
         b.Pulsar("lnkEliminar").SinFalla()
         Assert.Single(PaginasJ17J24.Errores(b))
         Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM Amenaza WHERE descripcionAmenaza = 'J23 Acceso indebido'")))
@@ -465,25 +465,25 @@ Public Class J24_ActivosAgentesYVulnerabilidades
         b.Abrir("/Configuracion/ListarActivosImpactados.aspx?idEmpresa=1&idUsuario=1").SinFalla()
         b.Enviar(boton:="btnAgregarActivo").SinFalla()
         For Each activo In {({"J24 Servidor", "1500"}), ({"J24 Base de clientes", "800"}), ({"J24 Portatil", "mil"})}
-            b.Enviar(PaginasJ17J24.V("txtDescripcionActivo", activo(0), "txtValor", activo(1)), "btnAgregarActivo").SinFalla()
+            b.Enviar(V("txtDescripcionActivo", activo(0), "txtValor", activo(1)), "btnAgregarActivo").SinFalla()
             If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroActivo").SinFalla()
         Next
         Assert.DoesNotContain("lblExito", b.Html)
         b.Abrir("/Configuracion/ListarActivosImpactados.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "nombre", "txtCriterio", "J24 "), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J24 "), "btnBuscar").SinFalla()
         Assert.Equal({"J24 Base de clientes", "J24 Servidor"}, PaginasJ17J24.Columna(b, "gvListaActivo", 1).OrderBy(Function(n) n))
 
         b.Abrir("/Configuracion/ListarAgenteGenerador.aspx?idEmpresa=1&idUsuario=1").SinFalla()
         b.Enviar(boton:="btnAgregarAgente").SinFalla()
-        b.Enviar(PaginasJ17J24.V("rbtnTipoAgente", "True", "txtAgente", "J24 Empleados", "txtDescripcionAgente", "Personal", "txtCodigo", ""), "btnAceptar").SinFalla()
+        b.Enviar(V("rbtnTipoAgente", "True", "txtAgente", "J24 Empleados", "txtDescripcionAgente", "Personal", "txtCodigo", ""), "btnAceptar").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Enviar(boton:="btnAdicionarOtroAgente").SinFalla()
-        b.Enviar(PaginasJ17J24.V("rbtnTipoAgente", "False", "txtAgente", "J24 Clientes", "txtDescripcionAgente", "Publico", "txtCodigo", ""), "btnAceptar").SinFalla()
+        b.Enviar(V("rbtnTipoAgente", "False", "txtAgente", "J24 Clientes", "txtDescripcionAgente", "Publico", "txtCodigo", ""), "btnAceptar").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Enviar(boton:="btnSegmentos").SinFalla()
         b.Enviar(boton:="btnAgregarSegmento").SinFalla()
         For Each segmento In {"Nuevos", "Antiguos", "Nuevos"}
-            b.Enviar(PaginasJ17J24.V("txtSegmento", segmento, "txtDescripcionSegmento", "Clientes " & segmento), "btnAceptar").SinFalla()
+            b.Enviar(V("txtSegmento", segmento, "txtDescripcionSegmento", "Clientes " & segmento), "btnAceptar").SinFalla()
             If b.Html.Contains("lblExito") Then b.Enviar(boton:="btnAdicionarOtroSegmento").SinFalla()
         Next
         Assert.Contains("Nuevos", PaginasJ17J24.Errores(b).Single())
@@ -492,7 +492,7 @@ Public Class J24_ActivosAgentesYVulnerabilidades
         Assert.Equal({"Antiguos", "Nuevos"}, PaginasJ17J24.Columna(b, "gvListaSegmentos", 1))
 
         b.Abrir("/Configuracion/ListarAgenteGenerador.aspx?idEmpresa=1&idUsuario=1")
-        b.Enviar(PaginasJ17J24.V("rblCriterio", "descripcion", "txtCriterio", "J24 "), "btnBuscar").SinFalla()
+        b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J24 "), "btnBuscar").SinFalla()
         Dim agentes = b.Filas("gvListaAgentes").Skip(1).ToList()
         Assert.Equal({"J24 Clientes/Externo", "J24 Empleados/Interno"}, agentes.Select(Function(f) f(2) & "/" & f(3)).OrderBy(Function(n) n))
         b.Pulsar("lnkEliminar", "", agentes.FindIndex(Function(f) f(2) = "J24 Clientes")).SinFalla()
@@ -518,15 +518,6 @@ End Class
 
 ' Ayudas de las pruebas de páginas de J17 a J24.
 Friend Module PaginasJ17J24
-
-    ' Los valores de un formulario: pares nombre corto, valor.
-    Friend Function V(ByVal ParamArray pares() As String) As Dictionary(Of String, String)
-        Dim valores As New Dictionary(Of String, String)
-        For i As Integer = 0 To pares.Length - 1 Step 2
-            valores(pares(i)) = pares(i + 1)
-        Next
-        Return valores
-    End Function
 
     ' El texto de la columna n (desde 0) de las filas de datos de una grilla.
     Friend Function Columna(ByVal b As Navegador, ByVal grilla As String, ByVal n As Integer) As List(Of String)
