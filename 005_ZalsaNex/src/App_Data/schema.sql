@@ -809,6 +809,7 @@ create table EventoOperativo (
     idEmpresa integer,
     idLineaOperativa integer,
     idOficina integer,
+    idProcesoEmpresa integer,
     idTipoPerdida integer,
     inactivo boolean
 );
@@ -1851,7 +1852,7 @@ create table TrabajoAudCandidato (
     idEmpresaAuditada integer,
     idEmpresaAuditora integer,
     nombreTrabajo citext,
-    otrosGastos numeric,
+    otrosGastos numeric default 0,
     responsable citext,
     valorHora numeric
 );
@@ -1874,7 +1875,7 @@ create table TrabajoAudCandidatoInternas (
     idEmpresaAuditora integer,
     idTrabajoAudCandidato integer,
     nombreTrabajo citext,
-    otrosGastos numeric,
+    otrosGastos numeric default 0,
     valorHora numeric
 );
 

@@ -158,6 +158,10 @@ insert into Impacto (idImpacto, valorImpacto) values
     (4, 4),
     (5, 5);
 
+-- Impact levels of a risk category, whose ranges the Delphi method gives each study (RangoImpacto).
+insert into ImpactoCategoriaRiesgo (idImpactoCategoria, textoImpactoCategoria, valor) values
+    (1, 'Insignificante', 1), (2, 'Menor', 2), (3, 'Moderado', 3), (4, 'Mayor', 4), (5, 'Catastrófico', 5);
+
 insert into Probabilidad (idProbabilidad, valorProbabilidad) values
     (1, 1),
     (2, 2),
