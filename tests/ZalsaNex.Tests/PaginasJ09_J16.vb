@@ -173,7 +173,7 @@ Public Class J11_PlanExterno
 
     ' Both entities of the plan are chosen for the programme; each gets a job, whose end date and cost the
     ' detail page works out (160 h / 8 h a day / 2 auditors = 2 weeks: 14 days + 1 holiday; 160 h x 50). A job
-    ' estimated at fewer hours than a working day is refused. The programme report lists both jobs.
+    ' estimated at fewer hours than a working day is refused. The programme report lists both jobs and their cost.
     <Fact>
     Public Sub LasEntidadesElegidasRecibenUnTrabajoConSuFechaFinYCostoYElProgramaLosLista()
         Dim anno = PaginasJ09J16.PlanExterno(111)
@@ -206,7 +206,9 @@ Public Class J11_PlanExterno
         b.Abrir(PaginasJ09J16.Ruta(anno, "ProgramacionListarEmpresasAuditadas", "0402010302", 2)).SinFalla()
         Assert.All(PaginasJ17J24.Columna(b, "gvEmpresas", 2), Sub(p) Assert.Equal(PaginasJ09J16.Si, p))
         b.Abrir(PaginasJ09J16.Ruta(anno, "ProgramacionTrabajosAuditoriaporEmpresa", "0402010303", 2)).SinFalla()
-        Assert.Equal({"Banco J11", "Cooperativa J11"}, EtapasFinales.Filas(b.Html).Select(Function(f) f("nombreEmpresa")).OrderBy(Function(n) n))
+        Dim programa = EtapasFinales.Filas(b.Html).OrderBy(Function(f) f("nombreEmpresa")).ToList()
+        Assert.Equal({"Banco J11", "Cooperativa J11"}, programa.Select(Function(f) f("nombreEmpresa")))
+        Assert.Equal({"8000", "8000"}, programa.Select(Function(f) f("costosestimados")))
     End Sub
 
 End Class

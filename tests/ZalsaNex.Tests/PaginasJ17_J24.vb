@@ -189,6 +189,13 @@ Public Class J18_CatalogosOrganizacion
         Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio, idProcesoEmpresa) VALUES (118000, 1, 'J18 Estudio', @p0)", idProceso)
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.EliminarProcesoDeEmpresa(idProceso))
         Assert.Equal("J18 Pagos", servicio.ConsultarProcesoPorIdProcesoEmpresa(idProceso).TblProcesoEmpresa(0).descripcionProceso)
+        ' once no study uses it, its list deletes it
+        Bd.Ejecutar("DELETE FROM Estudio WHERE idEstudio = 118000")
+        Dim b = New Navegador().Entrar()
+        b.Abrir("/Configuracion/ListarProcesos.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J18 Pagos"), "btnBuscar").SinFalla()
+        b.Pulsar("lnkEliminar").SinFalla()
+        Assert.Equal(0, CInt(Bd.Valor("SELECT COUNT(*) FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p0", idProceso)))
     End Sub
 
 End Class
