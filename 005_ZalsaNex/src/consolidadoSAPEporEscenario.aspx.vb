@@ -259,17 +259,17 @@ Partial Public Class ConsolidadoSAPEporEscenario
 
     Function calculodepromedioriesgoinherente(ByVal TotalRiesgoInherente As Decimal, ByVal Totalfilas As Integer) As Integer
         Dim DaoConsultarConsolidadoPorControlyEscenario As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoConsolidadoProteccionExistente
-        Dim DaoConsultarConsolidadoPorControlyEscenarioImp As DataSet = DaoConsultarConsolidadoPorControlyEscenario.ConsolidadoProteccionExistentePorEscenario(CInt(Request("idEstudio")), "")
+        Dim DaoConsultarConsolidadoPorControlyEscenarioImp As DataSet = DaoConsultarConsolidadoPorControlyEscenario.TotalPromedioConsolidadoProteccionExistentePorEscenarioRiesgo(CInt(Request("idEstudio")))
         Return DaoConsultarConsolidadoPorControlyEscenarioImp.Tables(0).Rows(0).Item("valorRiesgoInherente")
     End Function
     Function calculodepromedioproteccionexistente(ByVal TotalPE As Decimal, ByVal Totalfilas As Integer) As Integer
         Dim DaoConsultarConsolidadoPorControlyEscenario As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoConsolidadoProteccionExistente
-        Dim DaoConsultarConsolidadoPorControlyEscenarioImp As DataSet = DaoConsultarConsolidadoPorControlyEscenario.ConsolidadoProteccionExistentePorEscenario(CInt(Request("idEstudio")), "")
+        Dim DaoConsultarConsolidadoPorControlyEscenarioImp As DataSet = DaoConsultarConsolidadoPorControlyEscenario.TotalPromedioConsolidadoProteccionExistentePorEscenarioRiesgo(CInt(Request("idEstudio")))
         Return DaoConsultarConsolidadoPorControlyEscenarioImp.Tables(0).Rows(0).Item("valorProteccion")
     End Function
     Function calculodepromedioriesgoresidual(ByVal TotalriesgoResidual As Decimal, ByVal Totalfilas As Integer) As Integer
         Dim DaoConsultarConsolidadoPorControlyEscenario As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoConsolidadoProteccionExistente
-        Dim DaoConsultarConsolidadoPorControlyEscenarioImp As DataSet = DaoConsultarConsolidadoPorControlyEscenario.ConsolidadoProteccionExistentePorEscenario(CInt(Request("idEstudio")), "")
+        Dim DaoConsultarConsolidadoPorControlyEscenarioImp As DataSet = DaoConsultarConsolidadoPorControlyEscenario.TotalPromedioConsolidadoProteccionExistentePorEscenarioRiesgo(CInt(Request("idEstudio")))
         Return DaoConsultarConsolidadoPorControlyEscenarioImp.Tables(0).Rows(0).Item("valorriesgoresidual")
     End Function
 
