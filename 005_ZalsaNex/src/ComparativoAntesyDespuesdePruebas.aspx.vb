@@ -273,7 +273,7 @@ Partial Public Class ComparativoAntesyDespuesdePruebas
         ElseIf PromedioCumplimiento > 20 And PromedioCumplimiento <= 40 Then
             idRiesgorResidual = 4
         ElseIf PromedioCumplimiento >= 0 And PromedioCumplimiento <= 20 Then
-            idRiesgorResidual = 4
+            idRiesgorResidual = 5
 
         End If
 

@@ -365,7 +365,7 @@ Public Class ResultadosEvaluacionporAreaConsolidado
         ElseIf ((PromedioCumplimiento > 20) And (PromedioCumplimiento <= 40)) Then
             Return 4
         ElseIf ((PromedioCumplimiento >= 0) And (PromedioCumplimiento <= 20)) Then
-            Return 4
+            Return 5
         End If
 
 

@@ -344,7 +344,7 @@ Public Class ResultadosEvaluacionporAreaySitio
         ElseIf PromedioCumplimiento > 20 And PromedioCumplimiento <= 40 Then
             ResultadoRR = 4
         ElseIf PromedioCumplimiento >= 0 And PromedioCumplimiento <= 20 Then
-            ResultadoRR = 4
+            ResultadoRR = 5
         End If
 
         Return ResultadoRR

@@ -415,7 +415,7 @@ Public Class ResultadosEvaluacionporSitioyAmenaza
 
         ElseIf (PromedioCumplimiento >= 0 And PromedioCumplimiento <= 20) Then
 
-            riesgoResidual = 4
+            riesgoResidual = 5
 
         End If
 

@@ -242,7 +242,7 @@ Partial Public Class SubReporteResultadosEvaluacionConsolidadoporArea
     ''' <remarks></remarks>
     Public Shared Function CalcularPromedioRiesgoResidualPruebas(ByVal PromedioCumplimiento As Integer) As Integer
         ' Maps an average compliance percentage to a residual-risk band, best first: above 80 is
-        ' 1, 61–80 is 2, 41–60 is 3, and everything from 0 to 40 is 4, so 5 is never returned. A
+        ' 1, 61–80 is 2, 41–60 is 3, 21–40 is 4 and 0–20 is 5. A
         ' value below 0 or above 100 matches no branch and returns 0. Example: 75 gives 2.
         If PromedioCumplimiento > 80 And PromedioCumplimiento <= 100 Then
             CalcularPromedioRiesgoResidualPruebas = 1
@@ -253,7 +253,7 @@ Partial Public Class SubReporteResultadosEvaluacionConsolidadoporArea
         ElseIf PromedioCumplimiento > 20 And PromedioCumplimiento <= 40 Then
             CalcularPromedioRiesgoResidualPruebas = 4
         ElseIf PromedioCumplimiento >= 0 And PromedioCumplimiento <= 20 Then
-            CalcularPromedioRiesgoResidualPruebas = 4
+            CalcularPromedioRiesgoResidualPruebas = 5
         End If
     End Function
     ''' <summary>
