@@ -90,6 +90,8 @@ Public Class J45_ConsolidadoProteccionExistente
         Assert.Equal(2, pagos(4).Split("-"c).Length)
         Dim cobros = filas.Single(Function(f) f(1) = "Cobros")
         Assert.Equal({"2", "", "4", "2"}, {cobros(2), cobros(4), cobros(5), cobros(7)})
+        ' the average row is the scenarios' mean: (5 + 2) / 2 and (3 + 4) / 2 rounded, and their residual risk
+        Assert.Equal({"4", "4", "3"}, {filas(3)(2), filas(3)(5), filas(3)(7)})
 
         b.Enviar(New Dictionary(Of String, String) From {{"txtopinionAuditor", "Riesgo residual medio en pagos"}}, "btnguardarOpinionAuditor").SinFalla()
         Assert.Contains("lblExito", b.Html)
@@ -285,7 +287,7 @@ Public Class J49_ResultadosPruebasCumplimiento
         Next
         Bd.Ejecutar("UPDATE SitioCheckList SET EstadoRespondidoCheck = 'T' WHERE idSitioSeleccionado = @p0", sitioA)
         Dim evaluacion As New audDaoEvaluacionCumplimiento
-        For Each e In {({149001, 30, 4}), ({149002, 90, 1}), ({149003, 10, 5})}
+        For Each e In {({149001, 30, 4}), ({149002, 0, 5}), ({149003, 10, 5})}
             Dim ev = New Com.Alvozo.LogicaNegocio.DsEvaluacionCumplimiento().TblEvaluacionCumplimiento.NewTblEvaluacionCumplimientoRow()
             ev.idSitioSeleccionado = e(0) : ev.idEstudioAmenaza = 149001 : ev.puntajeMaximoposible = 10 : ev.puntajeobtenido = e(1) \ 10
             ev.porcentajeCumplimiento = e(1) : ev.idRangoPorcentaje = e(2) : ev.idEtapa = "040406"
@@ -300,8 +302,9 @@ Public Class J49_ResultadosPruebasCumplimiento
         b.Enviar(New Dictionary(Of String, String) From {{"txtopinionAuditor", "Controles de cartera deficientes"}}, "btnguardar").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Enviar(New Dictionary(Of String, String) From {{"drpSitioSeleccionado", "149002"}}, objetivo:="drpSitioSeleccionado").SinFalla()
+        ' a 0 % average gives residual risk 5, as the 0-20 % band does for the site's rows
         fila = b.Filas("gvListaAmenaza")(1)
-        Assert.Equal({"90", "1-Excelente"}, {fila(5).Split(","c)(0), fila(7)})
+        Assert.Equal({"0", "5-Inexistente", "5", "5"}, {fila(5).Split(","c)(0), fila(7), fila(9), b.Filas("gvListaAmenaza").Last()(9)})
         Assert.Equal("", b.Campos()("ctl00$ContenidoPrincipal$txtopinionAuditor"))
         b.Enviar(New Dictionary(Of String, String) From {{"txtopinionAuditor", "Cumple"}}, "btnguardar").SinFalla()
         Assert.All(b.Opciones("drpSitioSeleccionado"), Sub(o) Assert.NotEqual(terminado, o.Item2.Substring(o.Item2.LastIndexOf(" - ") + 3)))
