@@ -388,8 +388,9 @@ Public Class J39_DocumentarAmenazas
     <Fact>
     Public Sub LaAmenazaDelEstudioSeDocumentaConSusActivosImpactados()
         Bd.Ejecutar("DELETE FROM EstudioAmenazaActivo WHERE idEstudioAmenaza BETWEEN 139201 AND 139202")
+        Bd.Ejecutar("DELETE FROM EstudioAmenazaVulnerabilidad WHERE idEstudioAmenaza BETWEEN 139201 AND 139202")
         Bd.Ejecutar("DELETE FROM RiesgoAmenazaEstudio WHERE idRiesgoAmenazaEstudio BETWEEN 139201 AND 139202")
-        For Each tabla In {"RiesgoAmenaza WHERE idRiesgoAmenaza", "Amenaza WHERE idAmenaza", "CategoriaRiesgo WHERE idCategoriaRiesgo", "ActivoImpactado WHERE idActivo"}
+        For Each tabla In {"RiesgoAmenaza WHERE idRiesgoAmenaza", "Amenaza WHERE idAmenaza", "CategoriaRiesgo WHERE idCategoriaRiesgo", "ActivoImpactado WHERE idActivo", "Vulnerabilidad WHERE idVulnerabilidad"}
             Bd.Ejecutar("DELETE FROM " & tabla & " BETWEEN 139201 AND 139202")
         Next
         AuditoriaPrueba.Crear(139200, 1, "EstudioAmenaza", "EstudioCategoria")
@@ -400,6 +401,7 @@ Public Class J39_DocumentarAmenazas
         Bd.Ejecutar("INSERT INTO RiesgoAmenazaEstudio (idRiesgoAmenazaEstudio, idEstudioCategoria, idRiesgoAmenaza) VALUES (139201, 139201, 139201), (139202, 139201, 139202)")
         Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idEstudio, idAmenaza, idEmpresa, seleccion) VALUES (139201, 139200, 139201, 1, true), (139202, 139200, 139202, 1, true)")
         Bd.Ejecutar("INSERT INTO ActivoImpactado (idActivo, descripcionActivo, idEmpresa, valorActivo) VALUES (139201, 'Base de clientes', 1, 5000000), (139202, 'Efectivo en caja', 1, 2000000)")
+        Bd.Ejecutar("INSERT INTO Vulnerabilidad (idVulnerabilidad, descripcionVulnerabilidad, idEmpresa) VALUES (139201, 'Caja sin arqueo', 1)")
         ' la documentación lee el rango del impacto económico (tipo 1), que la empresa tiene configurado
         Bd.Ejecutar("INSERT INTO TipoImpactoEmpresa (idEmpresa, idTipoImpacto, nombreTipoImpacto, seleccionado) SELECT 1, 1, 'Económico', true WHERE NOT EXISTS (SELECT 1 FROM TipoImpactoEmpresa WHERE idEmpresa = 1 AND idTipoImpacto = 1)")
 
@@ -417,6 +419,11 @@ Public Class J39_DocumentarAmenazas
         Assert.Equal(7000000D, CDec(Bd.Valor("SELECT valorTotalActivo FROM EstudioAmenaza WHERE idEstudioAmenaza = 139201")))
         ' con activos, la pestaña de vulnerabilidades se abre
         Assert.Contains(Tuple.Create("ctl00$ContenidoPrincipal$MenuPestanas", "1"), b.PostBacks())
+        ' guardar la pestaña siguiente en la misma visita vuelve a enviar los activos marcados: cada uno queda una vez
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaVulnerabilidades", "139201", "chkVulnerabilidad"), "on"}, {"drpFrecuencia", "4"}}, "btnGuardarVulnerabilidad").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal({2L, 1L}, {CLng(Bd.Valor("SELECT COUNT(*) FROM EstudioAmenazaActivo WHERE idEstudioAmenaza = 139201")), CLng(Bd.Valor("SELECT COUNT(*) FROM EstudioAmenazaVulnerabilidad WHERE idEstudioAmenaza = 139201"))})
     End Sub
 
     ' Estudio 139000 con la amenaza 139001 de la empresa 1, una vulnerabilidad, una frecuencia

@@ -40,7 +40,7 @@ Namespace SistemaGestionRiesgos
             Dim params() As CmdParameter = New CmdParameter(1) {}
             params(0) = New CmdParameter("@idEstudioAmenaza", fila.idEstudioAmenaza)
             params(1) = New CmdParameter("@idActivo", fila.idActivo)
-            Return CInt(db.ExecuteScalar("INSERT INTO EstudioAmenazaActivo (idEstudioAmenaza, idActivo) VALUES (@idEstudioAmenaza, @idActivo); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params))
+            Return CInt(db.ExecuteScalar("IF NOT EXISTS (SELECT 1 FROM EstudioAmenazaActivo WHERE idEstudioAmenaza = @idEstudioAmenaza AND idActivo = @idActivo) INSERT INTO EstudioAmenazaActivo (idEstudioAmenaza, idActivo) VALUES (@idEstudioAmenaza, @idActivo); SELECT idEstudioAmenazaActivo FROM EstudioAmenazaActivo WHERE idEstudioAmenaza = @idEstudioAmenaza AND idActivo = @idActivo", CommandType.Text, params))
         End Function
 
         Public Sub EliminarEstudioAmenazaActivo(ByVal idEstudioAmenazaActivo As Integer, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaActivo.EliminarEstudioAmenazaActivo

@@ -40,7 +40,7 @@ Namespace SistemaGestionRiesgos
             Dim params() As CmdParameter = New CmdParameter(1) {}
             params(0) = New CmdParameter("@idEstudioAmenaza", fila.idEstudioAmenaza)
             params(1) = New CmdParameter("@idAgente", fila.idAgente)
-            Return CInt(db.ExecuteScalar("INSERT INTO EstudioAmenazaAgente (idEstudioAmenaza, idAgente) VALUES (@idEstudioAmenaza, @idAgente); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params))
+            Return CInt(db.ExecuteScalar("IF NOT EXISTS (SELECT 1 FROM EstudioAmenazaAgente WHERE idEstudioAmenaza = @idEstudioAmenaza AND idAgente = @idAgente) INSERT INTO EstudioAmenazaAgente (idEstudioAmenaza, idAgente) VALUES (@idEstudioAmenaza, @idAgente); SELECT idEstudioAmenazaAgente FROM EstudioAmenazaAgente WHERE idEstudioAmenaza = @idEstudioAmenaza AND idAgente = @idAgente", CommandType.Text, params))
         End Function
 
         Public Sub EliminarEstudioAmenazaAgente(ByVal idEstudioAmenazaAgente As Integer, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaAgente.EliminarEstudioAmenazaAgente

@@ -76,7 +76,7 @@ Namespace SistemaGestionRiesgos
             Dim params() As CmdParameter = New CmdParameter(1) {}
             params(0) = New CmdParameter("@idEstudioAmenaza", fila.idEstudioAmenaza)
             params(1) = New CmdParameter("@idEstudioArea", fila.idEstudioArea)
-            Return CInt(db.ExecuteScalar("INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@idEstudioAmenaza, @idEstudioArea); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params))
+            Return CInt(db.ExecuteScalar("IF NOT EXISTS (SELECT 1 FROM EstudioAmenazaArea WHERE idEstudioAmenaza = @idEstudioAmenaza AND idEstudioArea = @idEstudioArea) INSERT INTO EstudioAmenazaArea (idEstudioAmenaza, idEstudioArea) VALUES (@idEstudioAmenaza, @idEstudioArea); SELECT idEstudioAmenazaArea FROM EstudioAmenazaArea WHERE idEstudioAmenaza = @idEstudioAmenaza AND idEstudioArea = @idEstudioArea", CommandType.Text, params))
         End Function
 
         Public Sub EliminarEstudioAmenazaArea(ByVal idEstudioAmenazaArea As Integer, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaArea.EliminarEstudioAmenazaArea

@@ -154,7 +154,7 @@ Namespace SistemaGestionRiesgos
             Dim params() As CmdParameter = New CmdParameter(1) {}
             params(0) = New CmdParameter("@idEstudioAmenaza", fila.idEstudioAmenaza)
             params(1) = New CmdParameter("@idEstudioEscenario", fila.idEstudioEscenario)
-            Return CInt(db.ExecuteScalar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenaza, idEstudioEscenario) VALUES (@idEstudioAmenaza, @idEstudioEscenario); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params))
+            Return CInt(db.ExecuteScalar("IF NOT EXISTS (SELECT 1 FROM EstudioAmenazaEscenario WHERE idEstudioAmenaza = @idEstudioAmenaza AND idEstudioEscenario = @idEstudioEscenario) INSERT INTO EstudioAmenazaEscenario (idEstudioAmenaza, idEstudioEscenario) VALUES (@idEstudioAmenaza, @idEstudioEscenario); SELECT idEstudioAmenazaEscenario FROM EstudioAmenazaEscenario WHERE idEstudioAmenaza = @idEstudioAmenaza AND idEstudioEscenario = @idEstudioEscenario", CommandType.Text, params))
         End Function
 
         Public Sub EliminarEstudioAmenazaEscenario(ByVal idEstudioAmenazaEscenario As Integer, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaEscenario.EliminarEstudioAmenazaEscenario

@@ -29,7 +29,7 @@ Namespace SistemaGestionRiesgos
             Dim params() As CmdParameter = New CmdParameter(1) {}
             params(0) = New CmdParameter("@idEstudioAmenaza", fila.idEstudioAmenaza)
             params(1) = New CmdParameter("@idVulnerabilidad", fila.idVulnerabilidad)
-            Return CInt(db.ExecuteScalar("INSERT INTO EstudioAmenazaVulnerabilidad (idEstudioAmenaza, idVulnerabilidad) VALUES (@idEstudioAmenaza, @idVulnerabilidad); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params))
+            Return CInt(db.ExecuteScalar("IF NOT EXISTS (SELECT 1 FROM EstudioAmenazaVulnerabilidad WHERE idEstudioAmenaza = @idEstudioAmenaza AND idVulnerabilidad = @idVulnerabilidad) INSERT INTO EstudioAmenazaVulnerabilidad (idEstudioAmenaza, idVulnerabilidad) VALUES (@idEstudioAmenaza, @idVulnerabilidad); SELECT idEstudioAmenazaVulnerabilidad FROM EstudioAmenazaVulnerabilidad WHERE idEstudioAmenaza = @idEstudioAmenaza AND idVulnerabilidad = @idVulnerabilidad", CommandType.Text, params))
         End Function
 
         Public Sub EliminarEstudioAmenazaVulnerabilidad(ByVal idEstudioAmenazaVulnerabilidad As Integer, ByVal db As IDataBase) Implements Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaVulnerabilidad.EliminarEstudioAmenazaVulnerabilidad
