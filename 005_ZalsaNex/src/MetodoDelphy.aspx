@@ -21,6 +21,7 @@
 <Columns>
 <asp:TemplateField><ItemTemplate><asp:Label ID="lblContadorRiesgo" runat="server" /><asp:Label ID="lblIdEstudioCategoria" runat="server" Text='<%# Eval("idEstudioCategoria") %>' Visible="false" /></ItemTemplate></asp:TemplateField>
 <asp:BoundField DataField="descripcionCategoria" HeaderText="Categoría de riesgo" />
+<asp:BoundField DataField="textoImpactoCategoria" HeaderText="Impacto" />
 </Columns>
 </asp:GridView>
 <asp:GridView ID="gvDelphy" runat="server" AutoGenerateColumns="true" ShowHeader="false" />

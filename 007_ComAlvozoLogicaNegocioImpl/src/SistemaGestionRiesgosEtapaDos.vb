@@ -97,16 +97,35 @@ Public Class SistemaGestionRiesgosEtapaDos
 
 #Region "Delphy"
     ''' <summary>
-    ''' Guarda la evaluación Delphy y deja marcado el estudio como evaluado por Delphy.
+    ''' Guarda la evaluación Delphy, da al estudio sus rangos de impacto y a cada categoría el
+    ''' rango en que cae su puntaje, y deja marcado el estudio como evaluado por Delphy.
     ''' </summary>
     Public Function GuardarDelphy(ByVal delphy As Modelo.DsDelphy) As Integer Implements ISistemaGestionRiesgosEtapaDos.GuardarDelphy
         Dim dao As IDaoPriorizaCategoria = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoPriorizaCategoria), IDaoPriorizaCategoria)
+        Dim daoCategoria As IDaoCategoriaRiesgoEstudio = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoCategoriaRiesgoEstudio), IDaoCategoriaRiesgoEstudio)
         Dim daoEstudio As IDaoEstudio = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudio), IDaoEstudio)
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
         Dim id As Integer
+        Dim idEstudio As Integer = delphy.TblDelphy(0).idEstudio
+        ' Puntaje máximo como lo calcula la página: (categorías - 1) x participantes (los votos de una pareja).
+        Dim puntajeMaximo As Integer = (delphy.TblEstudioCategoria.Count - 1) * CInt(delphy.TblDelphy(0).valorHorizontal + delphy.TblDelphy(0).valorVertical)
+        Dim rangos(4) As Integer
         Try
             db.BeginTran()
             id = dao.GuardarDelphy(delphy, db)
+            ' Niveles de impacto 1 a 5 (idImpactoCategoria = valor): la escala de 0 al máximo en
+            ' partes iguales; el último rango termina en el máximo.
+            daoCategoria.EliminarRangosImpactoPorEstudio(idEstudio, db)
+            For nivel As Integer = 1 To 5
+                rangos(nivel - 1) = daoCategoria.InsertarRangoImpacto(idEstudio, nivel, puntajeMaximo * nivel \ 5, db)
+            Next
+            For Each categoria As DsDelphy.TblEstudioCategoriaRow In delphy.TblEstudioCategoria
+                Dim nivel As Integer = 1
+                While nivel < 5 AndAlso categoria.puntajeObtenido > puntajeMaximo * nivel \ 5
+                    nivel += 1
+                End While
+                daoCategoria.ActualizarConIdRangoImpactoUnEstudioCategoria(categoria.idEstudioCategoria, rangos(nivel - 1), db)
+            Next
             daoEstudio.ActualizarCampoEvaluacionDelphy(delphy.TblDelphy(0).idEstudio, True, db)
             db.CommitTran()
         Catch ex As Exception

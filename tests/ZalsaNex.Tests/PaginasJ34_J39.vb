@@ -327,10 +327,11 @@ Public Class J38_RiesgosAplicablesYDelphi
     End Sub
 
     ' Tres participantes comparan las dos categorías del estudio; un número par no se acepta y los
-    ' votos de la pareja dan los puntajes y porcentajes.
+    ' votos de la pareja dan los puntajes, porcentajes e impactos (puntajes 2 y 1 de 3: Mayor y
+    ' Menor), con que los riesgos críticos se listan por posición.
     <Fact>
     Public Sub ElMetodoDelphiPideParticipantesImparesYCalculaLosPorcentajes()
-        Preparar(138300)
+        Preparar(138300, "RangoImpacto")
         Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio) VALUES (138301, 138001, 138300), (138302, 138002, 138300)")
         Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("MetodoDelphy.aspx", 138300, "04040302")).SinFalla()
         b.Enviar(New Dictionary(Of String, String) From {{"txtNumeroParticipantes", "4"}}, "btnEvaluar").SinFalla()
@@ -347,11 +348,15 @@ Public Class J38_RiesgosAplicablesYDelphi
         Assert.Equal(100D, CDec(Bd.Valor("SELECT ROUND(SUM(porcentajeObtenido), 4) FROM EstudioCategoria WHERE idEstudio = 138300")))
         Assert.Equal(66.67D, CDec(Bd.Valor("SELECT ROUND(MAX(porcentajeObtenido), 2) FROM EstudioCategoria WHERE idEstudio = 138300")))
         Assert.True(CBool(Bd.Valor("SELECT evaluacionDelphy FROM Estudio WHERE idEstudio = 138300")))
+        Assert.Equal({"Mayor", "Menor"}, b.Filas("gvRiesgos").Skip(1).Select(Function(f) f(2)))
+        b.Abrir(AuditoriaPrueba.Ruta("SeleccionRiesgosCriticos.aspx", 138300, "04040303")).SinFalla()
+        Assert.Equal({"1 Riesgo de crédito Mayor", "2 Riesgo operativo Menor"}, b.Filas("gvListaCategoriaCricica").Skip(1).Select(Function(f) String.Join(" ", f.Skip(1))))
     End Sub
 
     <Fact>
     Public Sub ElDelphiGuardadoDaLosPorcentajesDeLasCategoriasYSeReemplazaAlGuardarOtraVez()
         Bd.Ejecutar("DELETE FROM Delphy WHERE idEstudio = 138100")
+        Bd.Ejecutar("DELETE FROM RangoImpacto WHERE idEstudio = 138100")
         Bd.Ejecutar("DELETE FROM EstudioCategoria WHERE idEstudio = 138100")
         EstudiosPrueba.Crear(138100, 1)
         Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio) VALUES (138101, 138001, 138100), (138102, 138002, 138100)")
@@ -374,6 +379,7 @@ Public Class J38_RiesgosAplicablesYDelphi
         Assert.Equal(1, guardado.Count)
         Assert.Equal(3D, guardado(0).valorHorizontal)
         Assert.Equal(75D, CDec(Bd.Valor("SELECT porcentajeObtenido FROM EstudioCategoria WHERE idEstudioCategoria = 138101")))
+        Assert.Equal(5L, CLng(Bd.Valor("SELECT COUNT(*) FROM RangoImpacto WHERE idEstudio = 138100")))
         Assert.True(CBool(Bd.Valor("SELECT evaluacionDelphy FROM Estudio WHERE idEstudio = 138100")))
     End Sub
 

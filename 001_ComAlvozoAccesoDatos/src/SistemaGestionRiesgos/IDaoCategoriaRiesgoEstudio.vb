@@ -47,6 +47,8 @@ Namespace SistemaGestionRiesgos
         Function ConsultarAmenazasPorIdEstudioCategoriaAndValorProbabilidadAndValorImpacto(ByVal idEstudioCategoria, ByVal valorProbabilidad, ByVal valorImpacto)
         Function ConsultarDatosMonitoreoDeAmenazaPorCategoria(ByVal idEstudioCategoria As Integer) As LogicaNegocio.DsEstudioAmenaza
         Function ConsultaReporteDelphyUno(ByVal idEstudio As Integer) As DsRangoImpacto
+        Function InsertarRangoImpacto(ByVal idEstudio As Integer, ByVal idImpactoCategoria As Integer, ByVal valorHasta As Integer, ByVal db As IDataBase) As Integer
+        Sub EliminarRangosImpactoPorEstudio(ByVal idEstudio As Integer, ByVal db As IDataBase)
 
     End Interface
 End Namespace

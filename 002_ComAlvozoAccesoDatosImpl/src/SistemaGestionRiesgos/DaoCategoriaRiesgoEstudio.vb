@@ -1350,5 +1350,25 @@ Namespace SistemaGestionRiesgos
             Return rangos
         End Function
 
+        ''' <summary>
+        ''' One impact range of the study, up to valorHasta. Runs on the caller's db. Returns its id.
+        ''' </summary>
+        Public Function InsertarRangoImpacto(ByVal idEstudio As Integer, ByVal idImpactoCategoria As Integer, ByVal valorHasta As Integer, ByVal db As IDataBase) As Integer Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.InsertarRangoImpacto
+            Dim params() As CmdParameter = New CmdParameter(2) {}
+            params(0) = New CmdParameter("@idEstudio", idEstudio)
+            params(1) = New CmdParameter("@idImpactoCategoria", idImpactoCategoria)
+            params(2) = New CmdParameter("@valorHasta", valorHasta)
+            Return CType(db.ExecuteScalar("INSERT INTO RangoImpacto (idEstudio, idImpactoCategoria, valorHasta) VALUES (@idEstudio, @idImpactoCategoria, @valorHasta); SELECT SCOPE_IDENTITY(); ", CommandType.Text, params), Integer)
+        End Function
+
+        ''' <summary>
+        ''' Deletes the impact ranges of the study. Runs on the caller's db.
+        ''' </summary>
+        Public Sub EliminarRangosImpactoPorEstudio(ByVal idEstudio As Integer, ByVal db As IDataBase) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.EliminarRangosImpactoPorEstudio
+            Dim params() As CmdParameter = New CmdParameter(0) {}
+            params(0) = New CmdParameter("@idEstudio", idEstudio)
+            db.ExecuteCommand("DELETE FROM RangoImpacto WHERE idEstudio = @idEstudio", CommandType.Text, params)
+        End Sub
+
     End Class
 End Namespace
