@@ -25,11 +25,11 @@
 <asp:Button ID="btnGuardarFiltroFechas" runat="server" Text="<%$ Resources:Idioma, btnGuardar %>" />
 <asp:Label ID="lblExito" runat="server" Text="<%$ Resources:Idioma, lblExito %>" Visible="false" />
 <asp:Menu ID="MenuPestanas" runat="server" Orientation="Horizontal"><Items><asp:MenuItem Text="Responsables de implantar" Value="0" /><asp:MenuItem Text="Auditores asignados" Value="1" /></Items></asp:Menu>
-<asp:MultiView ID="mvEnvioAlertas" runat="server" ActiveViewIndex="0">
-<asp:View ID="vwEnvioAlertasRI" runat="server">
 <asp:Label ID="lblSeleccioneEtapa" runat="server" Text="Seleccione la etapa" />
 <asp:DropDownList ID="drpEtapa" runat="server" />
-<asp:DropDownList ID="drpReportesRPorTipoAuditoria" runat="server" />
+<asp:DropDownList ID="drpReportesRPorTipoAuditoria" runat="server"><asp:ListItem Value="1">Responsables con recomendaciones por vencer</asp:ListItem><asp:ListItem Value="2">Correos enviados</asp:ListItem></asp:DropDownList>
+<asp:MultiView ID="mvEnvioAlertas" runat="server" ActiveViewIndex="0">
+<asp:View ID="vwEnvioAlertasRI" runat="server">
 <asp:Button ID="btnReportesRI" runat="server" Text="<%$ Resources:Idioma, btnReporte %>" CausesValidation="false" />
 </asp:View>
 <asp:View ID="vwEnvioAlertasAA" runat="server">

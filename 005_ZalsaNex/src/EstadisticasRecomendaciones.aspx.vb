@@ -42,8 +42,72 @@ Public Class EstadisticasRecomendaciones
                 CargarNombreEmpresa(idEmpresa)
 
             End If
+            CargarRangoFechasyEtapas()
         End If
         validarPermisos()
+    End Sub
+
+    ' El rango de fechas guardado de la empresa y las etapas con seguimiento (040405 a 040407)
+    Private Sub CargarRangoFechasyEtapas()
+        Dim daoEnvioCorreos As New audEjecutarAuditoria.audDaoEnvioCorreos()
+        Dim dsRangos As DataSet = daoEnvioCorreos.ConsultarRangosDefechaporEmpresa(CInt(Request("IdEmpresa")))
+        If dsRangos.Tables(0).Rows.Count > 0 Then
+            txtFechainicial.Text = CDate(dsRangos.Tables(0).Rows(0)("FechaInicial")).ToShortDateString()
+            txtFechaFinal.Text = CDate(dsRangos.Tables(0).Rows(0)("FechaFinal")).ToShortDateString()
+        End If
+        drpEtapa.DataSource = daoEnvioCorreos.consultarIdMenuEtapasSeguimiento().Tables(0)
+        drpEtapa.DataTextField = "descripcionLista"
+        drpEtapa.DataValueField = "idMenu"
+        drpEtapa.DataBind()
+    End Sub
+
+    Protected Sub btnCalendarioinicial_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCalendarioinicial.Click
+        Calendarinicial.Visible = True
+    End Sub
+
+    Protected Sub Calendarinicial_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Calendarinicial.SelectionChanged
+        txtFechainicial.Text = Calendarinicial.SelectedDate.ToShortDateString()
+        Calendarinicial.Visible = False
+    End Sub
+
+    Protected Sub btnCalendarioFinal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCalendarioFinal.Click
+        Calendariofinal.Visible = True
+    End Sub
+
+    Protected Sub Calendariofinal_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Calendariofinal.SelectionChanged
+        txtFechaFinal.Text = Calendariofinal.SelectedDate.ToShortDateString()
+        Calendariofinal.Visible = False
+    End Sub
+
+    ' Guarda el rango de fechas de la empresa: lo inserta la primera vez y lo actualiza después
+    Protected Sub btnGuardarFiltroFechas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGuardarFiltroFechas.Click
+        lblExito.Visible = False
+        If Not Page.IsValid Then Exit Sub
+        Dim daoEnvioCorreos As New audEjecutarAuditoria.audDaoEnvioCorreos()
+        Dim idEmpresaRango As Integer = CInt(Request("IdEmpresa"))
+        If daoEnvioCorreos.ConsultarRangosDefechaporEmpresa(idEmpresaRango).Tables(0).Rows.Count = 0 Then
+            daoEnvioCorreos.InsertarRangoFechaInicial(CDate(txtFechainicial.Text), CDate(txtFechaFinal.Text), idEmpresaRango)
+        Else
+            daoEnvioCorreos.ActualizarRangoFecha(CDate(txtFechainicial.Text), CDate(txtFechaFinal.Text), idEmpresaRango)
+        End If
+        lblExito.Visible = True
+    End Sub
+
+    ' Responsables de implantar (RI) y auditores asignados (AA): el reporte elegido de la pestaña, de la etapa elegida
+    Protected Sub btnReportesRI_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReportesRI.Click
+        lblTipoResponsabilidad.Text = "RI"
+        AbrirReporte("ResponsablerporRecomendacionparaEnvioCorreo", "CorreosEnviadosResponsablesdeImplantaroSupervisar")
+    End Sub
+
+    Protected Sub btnReportesRI0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReportesRI0.Click
+        lblTipoResponsabilidad.Text = "AA"
+        AbrirReporte("ResponsableSeguimientoporRecomendacionparaEnvioCorreo", "CorreosEnviadosResponsablesSeguimiento")
+    End Sub
+
+    Private Sub AbrirReporte(ByVal paginaPorVencer As String, ByVal paginaCorreosEnviados As String)
+        Dim pagina As String = If(drpReportesRPorTipoAuditoria.SelectedValue = "1", paginaPorVencer, paginaCorreosEnviados)
+        Response.Redirect("~/" & pagina & ".aspx?IdEmpresa=" & Request("IdEmpresa") & "&idUsuario=" & Request("idUsuario") _
+            & "&Etapa=" & drpEtapa.SelectedValue & "&TipoResponsabilidad=" & lblTipoResponsabilidad.Text)
     End Sub
     Sub validarPermisos()
         Dim daousuario As ConfiguracionEmpresa.DaoUsuario
