@@ -469,15 +469,19 @@ Public Class J55_AlertasYEstadoRecomendaciones
 
     ' From the findings list, the responsible persons due within 30 days (the overdue one too); the assigned
     ' auditors' report, asked before any auditor is assigned, says it has nothing to show. From the execution
-    ' page at today's cut-off, the status statistics and the recommendation overdue at the cut-off.
+    ' page at today's cut-off, the status statistics and the recommendation overdue at the cut-off. From the
+    ' audit list's reminders page, the company's date range (which those reports need) saved, changed and read
+    ' back, and the officials due at stage 5 (its delivery letter given), none at stage 6.
     <Fact>
     Public Sub LosResponsablesPorVencerYLasRecomendacionesVencidasSalenEnSusReportes()
         Const estudio As Integer = 155001
         Sustantivas.NuevaAuditoria(155000, "0404070703")
         Sustantivas.HallazgoConRecomendaciones(155000)
+        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (155002, 'Tesorero', 155001, 1)")
+        Bd.Ejecutar("INSERT INTO Funcionario (idFuncionario, nombreFuncionario, idCargo, idEmpresa) VALUES (155002, 'Luis Pardo', 155002, 1)")
         Dim plan As New audDaoPlanSeguimiento
         plan.GuardarresponsablesPlanEjecucion(estudio, 155001, 155001, 155001, 0, Today.AddDays(10), "RI", "CI")
-        plan.GuardarresponsablesPlanEjecucion(estudio, 155002, 155001, 155001, 0, Today.AddDays(-20), "RI", "CI")
+        plan.GuardarresponsablesPlanEjecucion(estudio, 155002, 155001, 155002, 0, Today.AddDays(-20), "RI", "CI")
         Call New audDaoEjecucionSeguimiento().GuardarFechadeCorte(estudio, Today, "I", "040405")
 
         Dim lista = Etapas5y6.Ruta("ListarHallazgosdeAuditoriaporEscenario.aspx", estudio, "0404080101")
@@ -501,6 +505,30 @@ Public Class J55_AlertasYEstadoRecomendaciones
         b.Enviar(boton:="btnReporteRecomendacionesVencidas").SinFalla()
         Assert.Contains("RecomendacionesVencidasFechaCorteEscenario.aspx", b.Url.ToString())
         Assert.Equal({"155002"}, EtapasFinales.Filas(b.Html).Select(Function(f) f("idRecomendacion")).Distinct())
+
+        Bd.Ejecutar("DELETE FROM RangosFechaEnvioRecordatorios WHERE idEmpresa = 1")
+        Bd.Ejecutar("INSERT INTO CartadeEntrega (idEstudio, idMenu, NivelInforme, idEmpresa) VALUES (@p0, '040405', 'CI', 1)", estudio)
+        Try
+            Dim alertas = Function() b.Abrir("/audEjecutarAuditoria/ListarAuditoriasE1.aspx?idEmpresa=1&idUsuario=1&id=0404").SinFalla().Enviar(boton:="btnEnvioRecordatorios").SinFalla()
+            alertas()
+            Assert.Contains("/audEjecutarAuditoria/EjecutarAuditoriaE8/EnvioAlertasSeguimiento.aspx", b.Url.ToString())
+            Assert.Equal({"040405", "040406", "040407"}, b.Opciones("drpEtapa").Select(Function(o) o.Item1))
+            b.Enviar(V("txtFechainicial", "1/01/2026", "txtFechaFinal", "30/06/2026"), "btnGuardarFiltroFechas").SinFalla()
+            Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblExito"))
+            b.Enviar(V("txtFechaFinal", "31/12/2026"), "btnGuardarFiltroFechas").SinFalla()
+            alertas()
+            Assert.Equal({"1/01/2026", "31/12/2026"}, {b.Campos()("ctl00$ContenidoPrincipal$txtFechainicial"), b.Campos()("ctl00$ContenidoPrincipal$txtFechaFinal")})
+            Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM RangosFechaEnvioRecordatorios WHERE idEmpresa = 1")))
+            b.Enviar(V("drpEtapa", "040405", "drpReportesRPorTipoAuditoria", "1"), "btnReportesRI").SinFalla()
+            Assert.Contains("ResponsablerporRecomendacionparaEnvioCorreo.aspx", b.Url.ToString())
+            Assert.Equal({"Luis Pardo", "Marta Diaz"}, EtapasFinales.Filas(b.Html).Where(Function(f) f("idEstudio") = "155001").Select(Function(f) f("nombreFuncionario")).Distinct().OrderBy(Function(n) n))
+            alertas()
+            b.Enviar(V("drpEtapa", "040406", "drpReportesRPorTipoAuditoria", "1"), "btnReportesRI").SinFalla()
+            Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblNoInfo"))
+        Finally
+            Bd.Ejecutar("DELETE FROM RangosFechaEnvioRecordatorios WHERE idEmpresa = 1")
+            Bd.Ejecutar("DELETE FROM CartadeEntrega WHERE idEstudio = @p0", estudio)
+        End Try
     End Sub
 
     <Fact>
