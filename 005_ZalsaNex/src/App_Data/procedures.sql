@@ -24,9 +24,11 @@ language sql stable as $$
 $$;
 
 -- Sets estado for the options from mnDesde to mnHasta (string order, both included) of one
--- company and study, adding the MenuEstados rows that are missing. Estado 'I' from '00' (a new
--- audit, ListarAuditoriasE1) initialises the study: a pending ('P') row for every option that has
--- none yet, so the steps open one by one as the audit advances.
+-- company and study, adding the MenuEstados rows that are missing. Estado 'T' finishes the steps
+-- before mnHasta and opens mnHasta itself as the current step ('I': a link in the menu, not yet
+-- finished for the pages' "highest finished step" guards), unless it is finished already.
+-- Estado 'I' from '00' (a new audit, ListarAuditoriasE1) initialises the study: a pending ('P')
+-- row for every option that has none yet, so the steps open one by one as the audit advances.
 create or replace function SP_ActualizaEstadosMenu(idEmpresa integer, idEstudio integer, mnDesde citext, mnHasta citext, Estado citext)
 returns void
 language plpgsql as $$
@@ -43,11 +45,11 @@ begin
                           where me.idMenu = m.idMenu and me.idEmpresa = vEmpresa and me.idEstudio = vEstudio);
         return;
     end if;
-    update MenuEstados me set estado = Estado
+    update MenuEstados me set estado = case when Estado = 'T' and me.idMenu = mnHasta and me.estado is distinct from 'T' then 'I' else Estado end
     where me.idEmpresa = vEmpresa and me.idEstudio = vEstudio
       and me.idMenu between mnDesde and mnHasta;
     insert into MenuEstados (idMenu, idEmpresa, idEstudio, estado, activo)
-    select m.idMenu, vEmpresa, vEstudio, Estado, true
+    select m.idMenu, vEmpresa, vEstudio, case when Estado = 'T' and m.idMenu = mnHasta then 'I' else Estado end, true
     from menu m
     where m.idMenu between mnDesde and mnHasta
       and not exists (select 1 from MenuEstados me
@@ -62,11 +64,11 @@ declare
     vEmpresa integer := idEmpresa;
     vAnno integer := coalesce(annoFiscal, 0);
 begin
-    update MenuEstadosPlaneacionAnualExternas me set estado = Estado
+    update MenuEstadosPlaneacionAnualExternas me set estado = case when Estado = 'T' and me.idMenu = mnHasta and me.estado is distinct from 'T' then 'I' else Estado end
     where me.idEmpresa = vEmpresa and me.annoFiscal = vAnno
       and me.idMenu between mnDesde and mnHasta;
     insert into MenuEstadosPlaneacionAnualExternas (idMenu, idEmpresa, annoFiscal, estado)
-    select m.idMenu, vEmpresa, vAnno, Estado
+    select m.idMenu, vEmpresa, vAnno, case when Estado = 'T' and m.idMenu = mnHasta then 'I' else Estado end
     from menu m
     where m.idMenu between mnDesde and mnHasta
       and not exists (select 1 from MenuEstadosPlaneacionAnualExternas me
@@ -81,11 +83,11 @@ declare
     vEmpresa integer := idEmpresa;
     vAnno integer := coalesce(annoFiscal, 0);
 begin
-    update MenuEstadosPlaneacionAnualInternas me set estado = Estado
+    update MenuEstadosPlaneacionAnualInternas me set estado = case when Estado = 'T' and me.idMenu = mnHasta and me.estado is distinct from 'T' then 'I' else Estado end
     where me.idEmpresa = vEmpresa and me.annoFiscal = vAnno
       and me.idMenu between mnDesde and mnHasta;
     insert into MenuEstadosPlaneacionAnualInternas (idMenu, idEmpresa, annoFiscal, estado)
-    select m.idMenu, vEmpresa, vAnno, Estado
+    select m.idMenu, vEmpresa, vAnno, case when Estado = 'T' and m.idMenu = mnHasta then 'I' else Estado end
     from menu m
     where m.idMenu between mnDesde and mnHasta
       and not exists (select 1 from MenuEstadosPlaneacionAnualInternas me
