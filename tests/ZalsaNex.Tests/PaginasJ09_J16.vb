@@ -216,17 +216,28 @@ End Class
 Public Class J12_SeguimientoExterno
     Inherits PruebaDePlan
 
-    ' Each entity's planned job gets a follow-up (40 % and 100 %); a lower percentage than the last one is
-    ' refused. The finished job can no longer be followed up, and the state report shows both states.
+    ' A new year's plan whose data is all in place (answered, chosen, programmed) is walked from the start page
+    ' through the planning menu: each step's page opens the next step's link. Each entity's planned job gets a
+    ' follow-up (40 % and 100 %); a lower percentage than the last one is refused. The finished job can no
+    ' longer be followed up, and the state report, linked once every entity is followed up, shows both states.
     <Fact>
     Public Sub CadaTrabajoRecibeSuSeguimientoSinRetrocederYElReporteMuestraSuEstado()
-        Dim anno = PaginasJ09J16.PlanExterno(112)
-        For Each e In {112501, 112502}
+        Dim anno = PaginasJ09J16.PlanExterno(112, 12000)
+        For Each e In {12501, 12502}
             Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnualprograma (idEmpresa, idEmpresaSel, annoFiscal, idSector, terminado) VALUES (1, @p0, @p1, 1, false)", e, anno)
             Bd.Ejecutar("INSERT INTO TrabajoAudCandidato (idTrabajoAudCandidato, idEmpresaAuditada, idEmpresaAuditora, annofiscal, nombreTrabajo, fechaInicio, fechaFin) VALUES (@p0, @p1, 1, @p2, @p3, @p4, @p5)",
                         e + 300, e, anno, "Trabajo " & e, New Date(anno, 3, 2), New Date(anno, 3, 17))
+            For Each r In {({112601, 112611}), ({112602, 112621})}
+                Dim id = CInt(Bd.Valor("INSERT INTO FactorRiesgoEntidadAuditada (idFactorRiesgo, idEmpresaAuditada, idEmpresaAuditora, annoFiscal, pesoObtenidoFactor) VALUES (@p0, @p1, 1, @p2, 10); SELECT SCOPE_IDENTITY()", r(0), e, anno))
+                Bd.Ejecutar("INSERT INTO RespuestaFactorRiesgoEntidadAud (idFactorRiesgoEntidad, idRespuestaFactor, annoFiscal, idEmpresa) VALUES (@p0, @p1, @p2, 1)", id, r(1), anno)
+            Next
         Next
-        Dim b = New Navegador().Entrar()
+        Dim b = PaginasJ09J16.PorMenu(New Navegador().Entrar(), "0402")
+        b.Enviar(V("drpAnnoFiscal", CStr(anno)), objetivo:="drpAnnoFiscal").SinFalla()
+        For Each paso In {"040201", "0402010101", "0402010102", "0402010103", "0402010104", "0402010201", "0402010202", "0402010203", "0402010301", "0402010302", "0402010303", "0402010304", "0402010401"}
+            PaginasJ09J16.PorMenu(b, paso)
+            If paso = "0402010101" Then b.Enviar(boton:="btnGuardar").SinFalla()   ' the entities stay chosen
+        Next
         For Each s In {New With {.entidad = "Banco J12", .avance = "40"}, New With {.entidad = "Cooperativa J12", .avance = "100"}, New With {.entidad = "Banco J12", .avance = "30"}}
             PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010401", "ProgramacionListarEmpresasSupervisar").SinFalla()
             b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvEmpresas", 0).IndexOf(s.entidad)).SinFalla()
@@ -237,7 +248,7 @@ Public Class J12_SeguimientoExterno
         ' the last one: 30 % after 40 %
         Assert.Contains("lblMayorPorcentaje", b.Html)
         Assert.Equal("40", b.Campos()("ctl00$ContenidoPrincipal$txtPorcentajeAvanceAnterior"))
-        Assert.Equal({40, 100}, {112501, 112502}.Select(Function(e) CInt(Bd.Valor("SELECT MAX(porcentajeAvance) FROM seguimientoEmpresas WHERE idEmpresa = @p0 AND annoFiscal = @p1", e, anno))))
+        Assert.Equal({40, 100}, {12501, 12502}.Select(Function(e) CInt(Bd.Valor("SELECT MAX(porcentajeAvance) FROM seguimientoEmpresas WHERE idEmpresa = @p0 AND annoFiscal = @p1", e, anno))))
         Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM seguimientoEmpresas WHERE idEmpresaAuditora = 1 AND annoFiscal = @p0", anno)))
 
         PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010401", "ProgramacionListarEmpresasSupervisar").SinFalla()
@@ -245,8 +256,9 @@ Public Class J12_SeguimientoExterno
         Assert.DoesNotContain("lnkAgregar", b.Html)
         b.Pulsar("lnkVer").SinFalla()
         Assert.Equal({"100"}, PaginasJ17J24.Columna(b, "gvSeguimientos", 1))
-        b.Abrir(PaginasJ09J16.Ruta(anno, "ReporteEstadoSeguimientoExternas", "0402010402", 2)).SinFalla()
+        PaginasJ09J16.PorMenu(b, "0402010402")
         Assert.Equal({"E", "T"}, PaginasJ09J16.Reporte(b.Html, "estado").OrderBy(Function(x) x))
+        PaginasJ09J16.PorMenu(b, "0402010403")
     End Sub
 
 End Class
@@ -422,19 +434,28 @@ End Class
 Public Class J16_SeguimientoPlanInterno
     Inherits PruebaDePlan
 
-    ' Each chosen job gets a follow-up (40 % and 100 %); a lower percentage than the last one is refused.
-    ' The finished job can no longer be followed up and the counts report gives one job in each state.
+    ' A new year's internal plan whose data is all in place (answered, chosen, detailed) is walked through the
+    ' planning menu: each step's page opens the next step's link. Each chosen job gets a follow-up (40 % and
+    ' 100 %); a lower percentage than the last one is refused. The finished job can no longer be followed up
+    ' and the counts report gives one job in each state.
     <Fact>
     Public Sub CadaTrabajoRecibeSuSeguimientoSinRetrocederYElReporteCuentaSusEstados()
         Dim anno = PaginasJ09J16.PlanInterno(116)
+        PaginasJ09J16.Cuestionario(116, anno)
         For Each t In {116501, 116502}
-            Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (@p0, 1, 116500, @p1)", t, "Trabajo " & t)
+            Bd.Ejecutar("UPDATE TrabajoAuditoria SET NombreTrabajoAuditoria = @p1 WHERE idTrabajoAuditoria = @p0", t, "Trabajo " & t)
+            Bd.Ejecutar("INSERT INTO RespuestaFactorRiesgoTrabajoAud (idTrabajoAuditoria, idFactorRiesgoProceso, idRespuestaFactor, idEmpresa, annoFiscal, idTipoAuditoria, pesoRespuestas) VALUES (@p0, 116601, 116611, 1, @p1, 116500, 30), (@p0, 116602, 116621, 1, @p1, 116500, 100)", t, anno)
             Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionado (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria, terminado) VALUES (@p0, 1, @p1, 116500, false)", t, anno)
-            ' detailed in the annual schedule (J15): the list reads its dates
-            Bd.Ejecutar("INSERT INTO TrabajoAudCandidatoInternas (idTrabajoAudCandidato, nombreTrabajo, annoFiscal, idEmpresaAuditora, fechaInicio, fechaFin, fechaFinConFeriados) VALUES (@p0, @p1, @p2, 1, @p3, @p4, @p4)",
+            ' detailed in the annual schedule (J15), with its one auditor: the list reads its dates
+            Bd.Ejecutar("INSERT INTO TrabajoAudCandidatoInternas (idTrabajoAudCandidato, nombreTrabajo, annoFiscal, idEmpresaAuditora, fechaInicio, fechaFin, fechaFinConFeriados, cantidadAuditores) VALUES (@p0, @p1, @p2, 1, @p3, @p4, @p4, 1)",
                         t, "Trabajo " & t, anno, New Date(anno, 2, 4), New Date(anno, 2, 18))
+            Bd.Ejecutar("INSERT INTO ResponsableTrabajoAudCandidatoInternas (idTrabajoAudCandidato, annoFiscal, idEmpresa, nombreResponsable, idResponsabilidad, idCargo, NoHoras, vlHora) VALUES (@p0, @p1, 1, 'Ana', 1, 1, 100, 50)", t, anno)
         Next
-        Dim b = New Navegador().Entrar()
+        Dim b = PaginasJ09J16.PorMenu(New Navegador().Entrar(), "0402")
+        b.Enviar(V("drpAnnoFiscal", CStr(anno)), objetivo:="drpAnnoFiscal").SinFalla()
+        For Each paso In {"040202", "0402020101", "0402020102", "0402020103", "0402020104", "0402020201", "0402020202", "0402020203", "0402020301", "0402020302", "0402020303", "0402020401", "0402020402"}
+            PaginasJ09J16.PorMenu(b, paso)
+        Next
         For Each s In {New With {.trabajo = "Trabajo 116501", .avance = "40"}, New With {.trabajo = "Trabajo 116502", .avance = "100"}, New With {.trabajo = "Trabajo 116501", .avance = "30"}}
             PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020401", "ListarTrabajosASupervisar").SinFalla()
             b.Pulsar("lnkAgregar", "", PaginasJ17J24.Columna(b, "gvListaTrabajos", 0).IndexOf(s.trabajo)).SinFalla()
@@ -448,7 +469,7 @@ Public Class J16_SeguimientoPlanInterno
         Assert.Equal(1, b.PostBacks().Where(Function(p) p.Item1.Contains("lnkAgregar")).Count())
         b.Pulsar("lnkVer", "", PaginasJ17J24.Columna(b, "gvListaTrabajos", 0).IndexOf("Trabajo 116501")).SinFalla()
         Assert.Equal({"40"}, PaginasJ17J24.Columna(b, "gvSeguimientos", 1))
-        b.Abrir(PaginasJ09J16.Ruta(anno, "ReporteCantidadesSeguimientoPlan", "0402020403", 1)).SinFalla()
+        PaginasJ09J16.PorMenu(b, "0402020403")
         Dim cantidades = EtapasFinales.Filas(b.Html).ToDictionary(Function(f) f("estado"), Function(f) f("cantidadauditorias"))
         Assert.Equal("1", cantidades("E"))
         Assert.Equal("1", cantidades("T"))
@@ -485,8 +506,10 @@ Friend NotInheritable Class PaginasJ09J16
     ' An external plan of job n: entities Banco and Cooperativa (sector 1) chosen for the year, and for J10 also
     ' Comercial (sector 4) and Financiera (sector 1); factor 601 of several answers (weight 40 in sector 1, 50 in sector 4) and
     ' 602 of one (60, 50), answers 611 (30), 612 (50), 621 (100), 622 (20); categories 701 and 702 with the
-    ' factors' weights (sector 1: 601 50/50, 602 25/75; sector 4: 601 80/20, 602 50/50).
-    Friend Shared Function PlanExterno(ByVal n As Integer) As Integer
+    ' factors' weights (sector 1: 601 50/50, 602 25/75; sector 4: 601 80/20, 602 50/50). The entities are numbered
+    ' from entidades + 501 (default the job's range); audListarEmpresas holds their ids in DsEmpresa's Int16 columns.
+    Friend Shared Function PlanExterno(ByVal n As Integer, Optional ByVal entidades As Integer = 0) As Integer
+        Dim ent = If(entidades > 0, entidades, n * 1000)
         Dim a = Anno(n, "DELETE FROM seguimientoEmpresas WHERE annoFiscal = @anno AND idEmpresaAuditora = 1",
                      "DELETE FROM TrabajoAudCandidato WHERE annofiscal = @anno AND idEmpresaAuditora = 1",
                      "DELETE FROM HistoricoNivelSeguridad WHERE idPlanAnualAuditoria = @anno AND idEmpresaAuditora = 1",
@@ -503,13 +526,13 @@ Friend NotInheritable Class PaginasJ09J16
                      "DELETE FROM EmpresasSeleccionadasPlanAnualprograma WHERE annoFiscal = @anno AND idEmpresa = 1",
                      "DELETE FROM EmpresasSeleccionadasPlanAnual WHERE annoFiscal = @anno AND idEmpresa = 1",
                      "DELETE FROM MenuEstadosPlaneacionAnualExternas WHERE annoFiscal = @anno AND idEmpresa = 1",
-                     "DELETE FROM Empresa WHERE idEmpresa BETWEEN @desde AND @hasta")
+                     "DELETE FROM Empresa WHERE idEmpresa BETWEEN " & ent & " + 500 AND " & ent & " + 599")
         Dim b = n * 1000
         For Each e In {New With {.id = 501, .nombre = "Banco", .sector = 1}, New With {.id = 502, .nombre = "Cooperativa", .sector = 1},
                        New With {.id = 503, .nombre = "Comercial", .sector = 4}, New With {.id = 504, .nombre = "Financiera", .sector = 1}}
             If n <> 110 AndAlso e.id > 502 Then Continue For
-            Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idSector, idEmpresaAuditora, pertenecePlan, idMetodo, idTipoEmpresa) VALUES (@p0, @p1, @p2, 1, true, 1, 3)", b + e.id, e.nombre & " J" & (n - 100).ToString("00"), e.sector)
-            Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnual (idEmpresa, idEmpresaSel, annoFiscal, idSector) VALUES (1, @p0, @p1, @p2)", b + e.id, a, e.sector)
+            Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idSector, idEmpresaAuditora, pertenecePlan, idMetodo, idTipoEmpresa) VALUES (@p0, @p1, @p2, 1, true, 1, 3)", ent + e.id, e.nombre & " J" & (n - 100).ToString("00"), e.sector)
+            Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnual (idEmpresa, idEmpresaSel, annoFiscal, idSector) VALUES (1, @p0, @p1, @p2)", ent + e.id, a, e.sector)
         Next
         Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, unicaRespuesta) VALUES (@p0, 1, 'Controles de acceso', false), (@p1, 1, 'Rotación de personal', true)", b + 601, b + 602)
         Bd.Ejecutar("INSERT INTO factorRiesgoSector (idFactorRiesgo, idSector, idEmpresa, annoFiscal, ponderacion) VALUES (@p0, 1, 1, @p2, 40), (@p1, 1, 1, @p2, 60), (@p0, 4, 1, @p2, 50), (@p1, 4, 1, @p2, 50)", b + 601, b + 602, a)
@@ -575,6 +598,13 @@ Friend NotInheritable Class PaginasJ09J16
         Dim modulo = If(menu = "040201", 2, 1)
         b.Abrir(Ruta(anno, If(modulo = 2, "MenuPlaneacionAnual", "MenuPlaneacionAnualInterna"), menu, modulo)).SinFalla()
         Return b.Abrir(Ruta(anno, pagina, id, modulo))
+    End Function
+
+    ' Follows the menu's link to step id (a step still pending shows as no link).
+    Friend Shared Function PorMenu(ByVal b As Navegador, ByVal id As String) As Navegador
+        Dim enlace = Regex.Match(b.Html, "<a class=""level\d+"" href=""([^""]*[?;]id=" & id & ")""")
+        Assert.True(enlace.Success, "no link to step " & id & " on " & b.Url.ToString())
+        Return b.Abrir(New Uri(b.Url, Net.WebUtility.HtmlDecode(enlace.Groups(1).Value)).PathAndQuery).SinFalla()
     End Function
 
     ' A planning page's address as the planning menu links it.

@@ -28,13 +28,16 @@ Public Class J34_PlaneacionEtapaUno
     End Sub
 
     ' Auditoría de procesos 134100: sus dos objetivos propios y dos escenarios del proceso, y un
-    ' objetivo de otro estudio que la página no ofrece.
+    ' objetivo de otro estudio que la página no ofrece. Cada paso hecho abre en el menú el siguiente:
+    ' escenarios, puntos de interés (que en su primera visita, vacía, siguen siendo el paso en curso),
+    ' duración y responsabilidades.
     <Fact>
     Public Sub LosObjetivosYEscenariosDelEstudioSeEligenEnSusPaginas()
         Bd.Ejecutar("DELETE FROM ObjetivoSeleccionados WHERE idEstudio = 134100")
         Bd.Ejecutar("DELETE FROM ObjetivoAuditoria WHERE idObjetivoAuditoria BETWEEN 134001 AND 134003")
         Bd.Ejecutar("DELETE FROM Escenario WHERE idEscenario BETWEEN 134001 AND 134002")
-        AuditoriaPrueba.Crear(134100, 2, "EstudioEscenario")
+        AuditoriaPrueba.Crear(134100, 2, "EstudioEscenario", "PuntoInteres", "DuracionEstimadaAuditoria")
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, 134100, "I", "00", "00")
         Bd.Ejecutar("INSERT INTO ObjetivoAuditoria (idObjetivoAuditoria, descripcionobjetivoaud, detalleobjetivoAud, IdEmpresa, IdEstudio, idtipoAuditoria) VALUES " &
                     "(134001, 'Verificar el otorgamiento', 'Políticas', 1, 134100, 2), (134002, 'Revisar la cartera vencida', 'Provisiones', 1, 134100, 2), (134003, 'De otro estudio', '', 1, 134101, 2)")
         Dim tipoEscenario = CInt(Bd.Valor("SELECT idTipoEscenario FROM TipoAuditoria WHERE idTipoAuditoria = 2"))
@@ -51,7 +54,7 @@ Public Class J34_PlaneacionEtapaUno
         Assert.Equal({"Verificar el otorgamiento", "Revisar la cartera vencida"}, b.Filas("gvListaSeleccionObjetivos").Skip(1).Select(Function(f) f(2)))
         Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM ObjetivoSeleccionados WHERE idEstudio = 134100")))
 
-        b.Abrir(AuditoriaPrueba.Ruta("SeleccionEscenariosAuditoria.aspx", 134100, "0404010102")).SinFalla()
+        PaginasJ09J16.PorMenu(b, "0404010102")
         b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaEscenario", "134001", "chkEscenario"), "on"},
                                                          {AuditoriaPrueba.Casilla(b, "gvListaEscenario", "134002", "chkEscenario"), "on"}}, "btnGuardar").SinFalla()
         Assert.Contains("lblExito", b.Html)
@@ -62,6 +65,16 @@ Public Class J34_PlaneacionEtapaUno
         Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM EstudioEscenario WHERE idEstudio = 134100")))
         b.Enviar(New Dictionary(Of String, String) From {{AuditoriaPrueba.Casilla(b, "gvListaEscenario", "134002", "chkEscenario"), "on"}}, "btnGuardar").SinFalla()
         Assert.Equal(134002, CInt(Bd.Valor("SELECT idEscenario FROM EstudioEscenario WHERE idEstudio = 134100")))
+
+        PaginasJ09J16.PorMenu(b, "0404010103")
+        Assert.DoesNotContain("id=0404010104""", b.Html)
+        For Each punto In {"Claves de acceso", "Copias de respaldo"}
+            b.Enviar(boton:="btnAgregarPuntoInteres").SinFalla()
+            b.Enviar(V("txtDescripcion", punto), "btnGuardar").SinFalla()
+        Next
+        PaginasJ09J16.PorMenu(PaginasJ09J16.PorMenu(b, "0404010103"), "0404010104")
+        b.Enviar(V("txtFechaInicial", "02/03/2026", "txtFechaFinal", "30/04/2026", "txtHoras", "120"), "btnAceptar").SinFalla()
+        PaginasJ09J16.PorMenu(b, "0404010105")
     End Sub
 
     ' Dos auditores de la empresa se asignan al estudio y cada uno se edita con su porcentaje; el
