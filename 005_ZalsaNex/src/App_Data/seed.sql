@@ -280,7 +280,7 @@ insert into anofiscal (AnnoFiscal, Estado, FechaInicio, FechaFin) values
 insert into menu (idMenu, descripcion, Enlace, opcional) values
     ('0001', 'Tiempo asignado a los auditores', '~/TiempoAsignadoAuditores.aspx', true),
     ('0002', 'Estadísticas de hallazgos', '~/EstadisticasHallazgosAuditoria.aspx', true),
-    ('0003', 'Estadísticas de recomendaciones', '~/EstadisticasRecomendaciones.aspx', true),
+    ('0003', 'Estadísticas de recomendaciones', '~/audEjecutarAuditoria/EjecutarAuditoriaE8/EnvioAlertasSeguimiento.aspx', true),
     ('03', 'Ayuda', NULL, true),
     ('04', 'Empresas', '~/Configuracion/ListarEmpresas.aspx', true),
     ('0401', 'Seguridad', '~/MenuSeguridad.aspx', true),
