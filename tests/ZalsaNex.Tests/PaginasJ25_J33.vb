@@ -323,21 +323,27 @@ Public Class J26_TecnicasAuditoria
 
 End Class
 
-' J27: the audits whose change trail can be followed, and the trail report from the menu (no table chosen) and for one table
+' J27: the audits whose change trail can be followed (each its own), and the trail report from the menu (no table chosen) and for one table
 <Collection("Sitio")>
 Public Class J27_RastrosCambiosPaginas
 
     <Fact>
     Public Sub ElRastroDesdeElMenuMuestraLosCambiosDeTodasLasTablasYConTablaSoloLosDeEsa()
         EstudiosPrueba.Crear(127001, 1)
-        Bd.Ejecutar("DELETE FROM RastroCambios WHERE nombreTabla IN ('J27Zona', 'J27Area')")
-        For Each c In {New Object() {"J27Zona", "I", "", "Norte J27"}, New Object() {"J27Zona", "U", "Norte J27", "Norte J27 febrero"}, New Object() {"J27Area", "D", "Centro J27", ""}}
-            Bd.Ejecutar("INSERT INTO RastroCambios (nombreTabla, tipoOperacion, fechaCambio, idUsuario, idEmpresa, idRegistro, valoresAnteriores, valoresNuevos) VALUES (@p0, @p1, getdate(), 1, 1, 7, @p2, @p3)", c)
+        Bd.Ejecutar("DELETE FROM RastroCambios WHERE nombreTabla IN ('J27Zona', 'J27Area', 'J27Escenario')")
+        For Each c In {New Object() {"J27Zona", "I", "", "Norte J27", DBNull.Value}, New Object() {"J27Zona", "U", "Norte J27", "Norte J27 febrero", DBNull.Value},
+                       New Object() {"J27Area", "D", "Centro J27", "", DBNull.Value}, New Object() {"J27Escenario", "U", "Arqueo", "Arqueo J27", 127001},
+                       New Object() {"J27Escenario", "U", "Cartera", "Cartera J27", 127002}}
+            Bd.Ejecutar("INSERT INTO RastroCambios (nombreTabla, tipoOperacion, fechaCambio, idUsuario, idEmpresa, idRegistro, valoresAnteriores, valoresNuevos, idEstudio) VALUES (@p0, @p1, getdate(), 1, 1, 7, @p2, @p3, @p4)", c)
         Next
         Dim b = New Navegador().Entrar().Abrir("/RastrosCambiosBD.aspx?idEmpresa=1&idUsuario=1&id=0403020302").SinFalla()
-        ' each audit opens its own trail (RastrosCambiosEGR, a page the first commit does not have)
-        b.Pulsar("lnkConsultar", "", b.Filas("gvListaEstudios").Skip(1).ToList().FindIndex(Function(f) f(1) = "Estudio 127001"))
+        ' each audit opens its own trail (RastrosCambiosEGR: the trail report of that audit)
+        b.Pulsar("lnkConsultar", "", b.Filas("gvListaEstudios").Skip(1).ToList().FindIndex(Function(f) f(1) = "Estudio 127001")).SinFalla()
         Assert.Contains("RastrosCambiosEGR.aspx?IdEstudio=127001&IdEmpresa=1", b.Url.ToString())
+        Dim auditoria = b.Texto()
+        Assert.Contains("Arqueo J27", auditoria)
+        Assert.DoesNotContain("Cartera J27", auditoria)
+        Assert.DoesNotContain("Norte J27", auditoria)
 
         Dim todo = b.Abrir("/ReporteRastrosCambios.aspx?idEmpresa=1&idUsuario=1&id=0403020301").SinFalla().Texto()
         Assert.Contains("Norte J27 febrero", todo)
