@@ -152,8 +152,9 @@ Partial Class Funcionario
 
             End If
             If e.CommandName = "ELIMINAR" Then
-
-
+                Dim cnfg As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+                cnfg.EliminarFuncionario(CInt(e.CommandArgument))
+                LlenarDatosFuncionarios(Me.lblIdEmpresa.Text)
             End If
 
 

@@ -218,7 +218,8 @@ Public Class J19_CargosYFuncionarios
         b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J19 "), "btnBuscar").SinFalla()
         Assert.Equal({"J19 Auxiliar", "J19 Contador"}, PaginasJ17J24.Columna(b, "gvListaCargo", 1).OrderBy(Function(n) n))
 
-        b.Abrir("/Funcionario.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        Dim lista = "/Configuracion/ListarFuncionario.aspx?idEmpresa=1&idUsuario=1"
+        b.Abrir(lista).SinFalla()
         b.Enviar(boton:="btnAgregarFuncionario").SinFalla()
         b.Enviar(V("drpDepenedencia", "119000"), objetivo:="drpDepenedencia").SinFalla()
         Dim contador = b.Opciones("drpCargo").Single(Function(o) o.Item2 = "J19 Contador").Item1
@@ -233,6 +234,16 @@ Public Class J19_CargosYFuncionarios
         b.Enviar(V("txtCorreo", "ana@j19.test"), "btnAceptar").SinFalla()
         Assert.Contains("ana@j19.test", PaginasJ17J24.Errores(b).Single())
         Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM Correo c INNER JOIN Funcionario f ON f.idFuncionario = c.idFuncionario WHERE f.nombreFuncionario = 'J19 Ana Ruiz' AND f.idCargo = @p0", CInt(contador))))
+
+        ' the list's Eliminar: the official with e-mails stays (the service's refusal is shown), one without goes
+        Bd.Ejecutar("INSERT INTO Funcionario (idCargo, nombreFuncionario, codigo, idEmpresa) VALUES (@p0, 'J19 Luis Mora', 'J19L', 1)", CInt(contador))
+        Dim eliminar = Sub(nombre As String) b.Abrir(lista).Enviar(V("rblCriterio", "nombreFuncionario", "txtCriterio", "J19 "), "btnBuscar") _
+                           .Pulsar("lnkEliminar", "", PaginasJ17J24.Columna(b, "gvListaFuncionario", 2).IndexOf(nombre)).SinFalla()
+        eliminar("J19 Ana Ruiz")
+        Assert.Single(PaginasJ17J24.Errores(b))
+        eliminar("J19 Luis Mora")
+        Assert.Empty(PaginasJ17J24.Errores(b))
+        Assert.Equal("J19 Ana Ruiz", CStr(Bd.Valor("SELECT string_agg(nombreFuncionario, ',') FROM Funcionario WHERE nombreFuncionario LIKE 'J19 %'")))
     End Sub
 
 End Class
