@@ -254,12 +254,12 @@ Friend Module PaginasJ25J33
 
 End Module
 
-' J25: the control frequencies' list (menu 0403020209) and its edit page
+' J25: the control frequencies' list (menu 0403020209), the impacted factors' list (menu 0403020212) and their edit pages
 <Collection("Sitio")>
 Public Class J25_FrecuenciasPaginas
 
     <Fact>
-    Public Sub LasFrecuenciasDeAplicacionSeAgreganYEditanDesdeSuListaYUnaRepetidaSeRechaza()
+    Public Sub LasFrecuenciasYLosFactoresSeAgreganYEditanDesdeSusListasYUnoRepetidoSeRechaza()
         Bd.Ejecutar("DELETE FROM FrecuenciaAplicacionControl WHERE nombrefrecuencia LIKE 'J25 %'")
         Dim lista = "/Configuracion/ListarFrecuenciaEjecucionControl.aspx?idEmpresa=1&idUsuario=1"
         Dim b = New Navegador().Entrar()
@@ -281,6 +281,21 @@ Public Class J25_FrecuenciasPaginas
         Assert.Contains("j25 bimestral", b.Texto())
         Dim nombres = b.Abrir(lista).Filas("gvListaFrecuenciaAplicacion").Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J25 ")).ToList()
         Assert.Equal({"J25 Cada quince dias", "J25 Bimestral"}, nombres)
+
+        ' the impacted factors (menu 0403020212, EditarFactorImpactado): two added and one edited from their list, another's name refused
+        Bd.Ejecutar("DELETE FROM FactorImpactado WHERE descripcionFactor LIKE 'J25F %'")
+        Dim factores = "/ListarFactorImpactado.aspx?IdEmpresa=1&idUsuario=1"
+        Dim fila = Function(nombre As String) b.Abrir(factores).Filas("gvListaFactorI").Skip(1).ToList().FindIndex(Function(f) f(0) = nombre)
+        For Each factor In {"J25F Imagen", "J25F Clientes"}
+            b.Abrir(factores).Enviar(boton:="btnAceptar").Enviar(V("txtDescripcion", factor), "btnAceptar").SinFalla()
+        Next
+        b.Pulsar("lnkEditar", "", fila("J25F Imagen")).SinFalla()
+        Assert.Equal("J25F Imagen", Campo(b, "txtDescripcion"))
+        b.Enviar(V("txtDescripcion", "J25F Imagen publica"), "btnAceptar").SinFalla()
+        b.Pulsar("lnkEditar", "", fila("J25F Clientes")).Enviar(V("txtDescripcion", "j25f imagen publica"), "btnAceptar").SinFalla()
+        Assert.Contains("j25f imagen publica", b.Texto())
+        Assert.True(fila("J25F Imagen publica") >= 0 AndAlso fila("J25F Clientes") >= 0)
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM FactorImpactado WHERE descripcionFactor LIKE 'J25F %'")))
     End Sub
 
 End Class
