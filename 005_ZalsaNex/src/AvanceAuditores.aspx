@@ -12,7 +12,7 @@
 <asp:Label ID="lblAuditoriaTerminada" runat="server" />
 <asp:Label ID="lblEtapasAuditoria" runat="server" Text="Horas por auditor y etapa" />
 <asp:Label ID="lblAuditores" runat="server" Text="<%$ Resources:Idioma, lblAuditores %>" />
-<asp:GridView ID="gvListaAvanceAuditor" runat="server" AutoGenerateColumns="true">
+<asp:GridView ID="gvListaAvanceAuditor" runat="server" AutoGenerateColumns="true" SelectedIndex="0">
 <Columns>
 <asp:CommandField ShowSelectButton="true" SelectText="<%$ Resources:Idioma, lblSeleccionar %>" />
 </Columns>

@@ -177,11 +177,11 @@ End Class
 Public Class J33_AvanceYMotivosSobretiempo
 
     ' Two overtime reasons entered from the progress page; hours above the stage's estimate without a
-    ' reason are saved with a warning, which goes once a reason is chosen.
+    ' reason are saved with a warning, which goes once a reason is chosen; an auditor's own hours.
     <Fact>
     Public Sub LasHorasDeMasPidenUnMotivoYElegidoUnoElAvisoSeVa()
         Const estudio As Integer = 133001
-        EstudiosPrueba.Crear(estudio, 1, "Etapa", "DuracionEstimadaAuditoria", "AvanceAuditoria", "MotivosAuditoria")
+        EstudiosPrueba.Crear(estudio, 1, "Etapa", "DuracionEstimadaAuditoria", "AvanceAuditoria", "MotivosAuditoria", "asignarresponsabilidad", "AvanceAuditor")
         Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', EstadoFinalAuditoria = 'IA' WHERE idEstudio = @p0", estudio)
         Bd.Ejecutar("INSERT INTO Etapa (horas, idEmpresa, idEstudio, idEtapa, nombreEtapa, porcentaje) VALUES (10, 1, @p0, '040401', 'Planeacion', 20)", estudio)
         Bd.Ejecutar("INSERT INTO DuracionEstimadaAuditoria (horasestimadas, idEmpresa, idEstudio) VALUES (50, 1, @p0)", estudio)
@@ -201,6 +201,12 @@ Public Class J33_AvanceYMotivosSobretiempo
         b.Enviar(V("gvListaAvanceAuditoria$ctl02$txtHorasReales", "15", "gvMotivosSobretiempo$ctl" & (motivo + 2).ToString("00") & "$chkSeleccionaMotivo", "on"), "btnGuardar").SinFalla()
         Assert.False(Visible(b, "lblNoMotivosSobretiempo"))
         Assert.Equal("J33 Falta de informacion", CStr(Bd.Valor("SELECT m.descripcion FROM MotivosAuditoria a JOIN MotivosSobretiempo m ON m.idMotivo = a.idMotivo WHERE a.idEstudio = @p0", estudio)))
+
+        ' AvanceAuditores opens on its first auditor: the hours typed for him are saved and shown back
+        Bd.Ejecutar("INSERT INTO asignarresponsabilidad (idEmpresa, idEstudio, idUsuario, porcentaje, costohora) VALUES (1, @p0, 1, 100, 1000)", estudio)
+        b.Abrir("/AvanceAuditores.aspx?idEmpresa=1&idEstudio=" & estudio & "&id=0404010402&idUsuario=1").Enviar(V("gvListaEtapas$ctl02$txtHorasReales", "8"), "btnGuardar").SinFalla()
+        Assert.Equal(8, CInt(Bd.Valor("SELECT horasReales FROM AvanceAuditor WHERE idEstudio = @p0 AND idAuditor = 1", estudio)))
+        Assert.Equal("8", Campo(b, "gvListaEtapas$ctl02$txtHorasReales"))
     End Sub
 
     <Fact>
