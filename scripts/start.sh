@@ -28,9 +28,10 @@ bash scripts/db.sh
 /usr/bin/python3 -m aiosmtpd -n -l "$SMTP" >"$RUN/smtp.log" 2>&1 &
 echo $! >"$RUN/smtp.pid"
 
-# ASP.NET under Mono, as a FastCGI server
-fastcgi-mono-server4 --applications="/:$WEB" --socket="tcp:127.0.0.1:$FCGI_PORT" \
-    --logfile="$RUN/fastcgi.log" --loglevels=Standard >"$RUN/fastcgi.out" 2>&1 &
+# ASP.NET under Mono, as a FastCGI server, working in the web root: Mono takes the relative path of
+# Web.config's trace listener (App_Data/zalsanex.log) from the working directory
+(cd "$WEB" && exec fastcgi-mono-server4 --applications="/:$WEB" --socket="tcp:127.0.0.1:$FCGI_PORT" \
+    --logfile="$RUN/fastcgi.log" --loglevels=Standard) >"$RUN/fastcgi.out" 2>&1 &
 echo $! >"$RUN/fastcgi.pid"
 
 # nginx
