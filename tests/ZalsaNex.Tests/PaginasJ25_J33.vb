@@ -177,11 +177,11 @@ End Class
 Public Class J33_AvanceYMotivosSobretiempo
 
     ' Two overtime reasons entered from the progress page; hours above the stage's estimate without a
-    ' reason are saved with a warning, which goes once a reason is chosen.
+    ' reason are saved with a warning, which goes once a reason is chosen; an auditor's own hours.
     <Fact>
     Public Sub LasHorasDeMasPidenUnMotivoYElegidoUnoElAvisoSeVa()
         Const estudio As Integer = 133001
-        EstudiosPrueba.Crear(estudio, 1, "Etapa", "DuracionEstimadaAuditoria", "AvanceAuditoria", "MotivosAuditoria")
+        EstudiosPrueba.Crear(estudio, 1, "Etapa", "DuracionEstimadaAuditoria", "AvanceAuditoria", "MotivosAuditoria", "asignarresponsabilidad", "AvanceAuditor")
         Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', EstadoFinalAuditoria = 'IA' WHERE idEstudio = @p0", estudio)
         Bd.Ejecutar("INSERT INTO Etapa (horas, idEmpresa, idEstudio, idEtapa, nombreEtapa, porcentaje) VALUES (10, 1, @p0, '040401', 'Planeacion', 20)", estudio)
         Bd.Ejecutar("INSERT INTO DuracionEstimadaAuditoria (horasestimadas, idEmpresa, idEstudio) VALUES (50, 1, @p0)", estudio)
@@ -201,6 +201,12 @@ Public Class J33_AvanceYMotivosSobretiempo
         b.Enviar(V("gvListaAvanceAuditoria$ctl02$txtHorasReales", "15", "gvMotivosSobretiempo$ctl" & (motivo + 2).ToString("00") & "$chkSeleccionaMotivo", "on"), "btnGuardar").SinFalla()
         Assert.False(Visible(b, "lblNoMotivosSobretiempo"))
         Assert.Equal("J33 Falta de informacion", CStr(Bd.Valor("SELECT m.descripcion FROM MotivosAuditoria a JOIN MotivosSobretiempo m ON m.idMotivo = a.idMotivo WHERE a.idEstudio = @p0", estudio)))
+
+        ' AvanceAuditores opens on its first auditor: the hours typed for him are saved and shown back
+        Bd.Ejecutar("INSERT INTO asignarresponsabilidad (idEmpresa, idEstudio, idUsuario, porcentaje, costohora) VALUES (1, @p0, 1, 100, 1000)", estudio)
+        b.Abrir("/AvanceAuditores.aspx?idEmpresa=1&idEstudio=" & estudio & "&id=0404010402&idUsuario=1").Enviar(V("gvListaEtapas$ctl02$txtHorasReales", "8"), "btnGuardar").SinFalla()
+        Assert.Equal(8, CInt(Bd.Valor("SELECT horasReales FROM AvanceAuditor WHERE idEstudio = @p0 AND idAuditor = 1", estudio)))
+        Assert.Equal("8", Campo(b, "gvListaEtapas$ctl02$txtHorasReales"))
     End Sub
 
     <Fact>
@@ -254,12 +260,12 @@ Friend Module PaginasJ25J33
 
 End Module
 
-' J25: the control frequencies' list (menu 0403020209) and its edit page
+' J25: the control frequencies' list (menu 0403020209), the impacted factors' list (menu 0403020212) and their edit pages
 <Collection("Sitio")>
 Public Class J25_FrecuenciasPaginas
 
     <Fact>
-    Public Sub LasFrecuenciasDeAplicacionSeAgreganYEditanDesdeSuListaYUnaRepetidaSeRechaza()
+    Public Sub LasFrecuenciasYLosFactoresSeAgreganYEditanDesdeSusListasYUnoRepetidoSeRechaza()
         Bd.Ejecutar("DELETE FROM FrecuenciaAplicacionControl WHERE nombrefrecuencia LIKE 'J25 %'")
         Dim lista = "/Configuracion/ListarFrecuenciaEjecucionControl.aspx?idEmpresa=1&idUsuario=1"
         Dim b = New Navegador().Entrar()
@@ -281,6 +287,21 @@ Public Class J25_FrecuenciasPaginas
         Assert.Contains("j25 bimestral", b.Texto())
         Dim nombres = b.Abrir(lista).Filas("gvListaFrecuenciaAplicacion").Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J25 ")).ToList()
         Assert.Equal({"J25 Cada quince dias", "J25 Bimestral"}, nombres)
+
+        ' the impacted factors (menu 0403020212, EditarFactorImpactado): two added and one edited from their list, another's name refused
+        Bd.Ejecutar("DELETE FROM FactorImpactado WHERE descripcionFactor LIKE 'J25F %'")
+        Dim factores = "/ListarFactorImpactado.aspx?IdEmpresa=1&idUsuario=1"
+        Dim fila = Function(nombre As String) b.Abrir(factores).Filas("gvListaFactorI").Skip(1).ToList().FindIndex(Function(f) f(0) = nombre)
+        For Each factor In {"J25F Imagen", "J25F Clientes"}
+            b.Abrir(factores).Enviar(boton:="btnAceptar").Enviar(V("txtDescripcion", factor), "btnAceptar").SinFalla()
+        Next
+        b.Pulsar("lnkEditar", "", fila("J25F Imagen")).SinFalla()
+        Assert.Equal("J25F Imagen", Campo(b, "txtDescripcion"))
+        b.Enviar(V("txtDescripcion", "J25F Imagen publica"), "btnAceptar").SinFalla()
+        b.Pulsar("lnkEditar", "", fila("J25F Clientes")).Enviar(V("txtDescripcion", "j25f imagen publica"), "btnAceptar").SinFalla()
+        Assert.Contains("j25f imagen publica", b.Texto())
+        Assert.True(fila("J25F Imagen publica") >= 0 AndAlso fila("J25F Clientes") >= 0)
+        Assert.Equal(2L, CLng(Bd.Valor("SELECT COUNT(*) FROM FactorImpactado WHERE descripcionFactor LIKE 'J25F %'")))
     End Sub
 
 End Class
@@ -323,21 +344,27 @@ Public Class J26_TecnicasAuditoria
 
 End Class
 
-' J27: the audits whose change trail can be followed, and the trail report from the menu (no table chosen) and for one table
+' J27: the audits whose change trail can be followed (each its own), and the trail report from the menu (no table chosen) and for one table
 <Collection("Sitio")>
 Public Class J27_RastrosCambiosPaginas
 
     <Fact>
     Public Sub ElRastroDesdeElMenuMuestraLosCambiosDeTodasLasTablasYConTablaSoloLosDeEsa()
         EstudiosPrueba.Crear(127001, 1)
-        Bd.Ejecutar("DELETE FROM RastroCambios WHERE nombreTabla IN ('J27Zona', 'J27Area')")
-        For Each c In {New Object() {"J27Zona", "I", "", "Norte J27"}, New Object() {"J27Zona", "U", "Norte J27", "Norte J27 febrero"}, New Object() {"J27Area", "D", "Centro J27", ""}}
-            Bd.Ejecutar("INSERT INTO RastroCambios (nombreTabla, tipoOperacion, fechaCambio, idUsuario, idEmpresa, idRegistro, valoresAnteriores, valoresNuevos) VALUES (@p0, @p1, getdate(), 1, 1, 7, @p2, @p3)", c)
+        Bd.Ejecutar("DELETE FROM RastroCambios WHERE nombreTabla IN ('J27Zona', 'J27Area', 'J27Escenario')")
+        For Each c In {New Object() {"J27Zona", "I", "", "Norte J27", DBNull.Value}, New Object() {"J27Zona", "U", "Norte J27", "Norte J27 febrero", DBNull.Value},
+                       New Object() {"J27Area", "D", "Centro J27", "", DBNull.Value}, New Object() {"J27Escenario", "U", "Arqueo", "Arqueo J27", 127001},
+                       New Object() {"J27Escenario", "U", "Cartera", "Cartera J27", 127002}}
+            Bd.Ejecutar("INSERT INTO RastroCambios (nombreTabla, tipoOperacion, fechaCambio, idUsuario, idEmpresa, idRegistro, valoresAnteriores, valoresNuevos, idEstudio) VALUES (@p0, @p1, getdate(), 1, 1, 7, @p2, @p3, @p4)", c)
         Next
         Dim b = New Navegador().Entrar().Abrir("/RastrosCambiosBD.aspx?idEmpresa=1&idUsuario=1&id=0403020302").SinFalla()
-        ' each audit opens its own trail (RastrosCambiosEGR, a page the first commit does not have)
-        b.Pulsar("lnkConsultar", "", b.Filas("gvListaEstudios").Skip(1).ToList().FindIndex(Function(f) f(1) = "Estudio 127001"))
+        ' each audit opens its own trail (RastrosCambiosEGR: the trail report of that audit)
+        b.Pulsar("lnkConsultar", "", b.Filas("gvListaEstudios").Skip(1).ToList().FindIndex(Function(f) f(1) = "Estudio 127001")).SinFalla()
         Assert.Contains("RastrosCambiosEGR.aspx?IdEstudio=127001&IdEmpresa=1", b.Url.ToString())
+        Dim auditoria = b.Texto()
+        Assert.Contains("Arqueo J27", auditoria)
+        Assert.DoesNotContain("Cartera J27", auditoria)
+        Assert.DoesNotContain("Norte J27", auditoria)
 
         Dim todo = b.Abrir("/ReporteRastrosCambios.aspx?idEmpresa=1&idUsuario=1&id=0403020301").SinFalla().Texto()
         Assert.Contains("Norte J27 febrero", todo)
