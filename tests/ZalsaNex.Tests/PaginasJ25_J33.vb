@@ -315,7 +315,7 @@ Public Class J26_TecnicasAuditoria
         J14J31.Borrar("DELETE FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = 126000", "DELETE FROM TecnicaAuditoria WHERE nombre LIKE 'J26 %'",
                       "DELETE FROM Estudio WHERE idEstudio = 126000")
         Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio) VALUES (126000, 1, 'J26 Auditoria de caja')")
-        Dim pagina = "/TecanicaAuditoria.aspx?IdEmpresa=1&idUsuario=1"
+        Dim pagina = "/audConfiguracion/TecnicaAuditoria.aspx?IdEmpresa=1&idUsuario=1"
         Dim b = New Navegador().Entrar().Abrir(pagina).SinFalla().Enviar(boton:="btnAdiciona").SinFalla()
         For Each t In {({"J26 Arqueo de caja", "C"}), ({"J26 Confirmacion", "S"})}
             b.Enviar(V("txtDescripcion", t(0), "txtDetalle", "Detalle " & t(0), "rblTipo", t(1)), "btnGuardar").SinFalla()
@@ -366,10 +366,10 @@ Public Class J27_RastrosCambiosPaginas
         Assert.DoesNotContain("Cartera J27", auditoria)
         Assert.DoesNotContain("Norte J27", auditoria)
 
-        Dim todo = b.Abrir("/ReporteRastrosCambios.aspx?idEmpresa=1&idUsuario=1&id=0403020301").SinFalla().Texto()
+        Dim todo = b.Abrir("/RastrosCambiosEGR.aspx?idEmpresa=1&idUsuario=1&id=0403020301").SinFalla().Texto()
         Assert.Contains("Norte J27 febrero", todo)
         Assert.Contains("Centro J27", todo)
-        Dim zona = b.Abrir("/ReporteRastrosCambios.aspx?idEmpresa=1&idUsuario=1&tabla=J27Zona&tipoOperacion=U").SinFalla().Texto()
+        Dim zona = b.Abrir("/RastrosCambiosEGR.aspx?idEmpresa=1&idUsuario=1&tabla=J27Zona&tipoOperacion=U").SinFalla().Texto()
         Assert.Contains("Norte J27 febrero", zona)
         Assert.DoesNotContain("Centro J27", zona)
     End Sub
