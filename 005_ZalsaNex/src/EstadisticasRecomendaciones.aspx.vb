@@ -42,23 +42,9 @@ Public Class EstadisticasRecomendaciones
                 CargarNombreEmpresa(idEmpresa)
 
             End If
-            CargarRangoFechasyEtapas()
+            CargarRangoFechasyEtapas(CInt(Request("IdEmpresa")), txtFechainicial, txtFechaFinal, drpEtapa)
         End If
         validarPermisos()
-    End Sub
-
-    ' El rango de fechas guardado de la empresa y las etapas con seguimiento (040405 a 040407)
-    Private Sub CargarRangoFechasyEtapas()
-        Dim daoEnvioCorreos As New audEjecutarAuditoria.audDaoEnvioCorreos()
-        Dim dsRangos As DataSet = daoEnvioCorreos.ConsultarRangosDefechaporEmpresa(CInt(Request("IdEmpresa")))
-        If dsRangos.Tables(0).Rows.Count > 0 Then
-            txtFechainicial.Text = CDate(dsRangos.Tables(0).Rows(0)("FechaInicial")).ToShortDateString()
-            txtFechaFinal.Text = CDate(dsRangos.Tables(0).Rows(0)("FechaFinal")).ToShortDateString()
-        End If
-        drpEtapa.DataSource = daoEnvioCorreos.consultarIdMenuEtapasSeguimiento().Tables(0)
-        drpEtapa.DataTextField = "descripcionLista"
-        drpEtapa.DataValueField = "idMenu"
-        drpEtapa.DataBind()
     End Sub
 
     Protected Sub btnCalendarioinicial_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCalendarioinicial.Click
@@ -79,17 +65,10 @@ Public Class EstadisticasRecomendaciones
         Calendariofinal.Visible = False
     End Sub
 
-    ' Guarda el rango de fechas de la empresa: lo inserta la primera vez y lo actualiza después
     Protected Sub btnGuardarFiltroFechas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGuardarFiltroFechas.Click
         lblExito.Visible = False
         If Not Page.IsValid Then Exit Sub
-        Dim daoEnvioCorreos As New audEjecutarAuditoria.audDaoEnvioCorreos()
-        Dim idEmpresaRango As Integer = CInt(Request("IdEmpresa"))
-        If daoEnvioCorreos.ConsultarRangosDefechaporEmpresa(idEmpresaRango).Tables(0).Rows.Count = 0 Then
-            daoEnvioCorreos.InsertarRangoFechaInicial(CDate(txtFechainicial.Text), CDate(txtFechaFinal.Text), idEmpresaRango)
-        Else
-            daoEnvioCorreos.ActualizarRangoFecha(CDate(txtFechainicial.Text), CDate(txtFechaFinal.Text), idEmpresaRango)
-        End If
+        GuardarRangoFechas(CInt(Request("IdEmpresa")), CDate(txtFechainicial.Text), CDate(txtFechaFinal.Text))
         lblExito.Visible = True
     End Sub
 
@@ -105,9 +84,7 @@ Public Class EstadisticasRecomendaciones
     End Sub
 
     Private Sub AbrirReporte(ByVal paginaPorVencer As String, ByVal paginaCorreosEnviados As String)
-        Dim pagina As String = If(drpReportesRPorTipoAuditoria.SelectedValue = "1", paginaPorVencer, paginaCorreosEnviados)
-        Response.Redirect("~/" & pagina & ".aspx?IdEmpresa=" & Request("IdEmpresa") & "&idUsuario=" & Request("idUsuario") _
-            & "&Etapa=" & drpEtapa.SelectedValue & "&TipoResponsabilidad=" & lblTipoResponsabilidad.Text)
+        Response.Redirect(RutaReporte(Request, drpReportesRPorTipoAuditoria.SelectedValue, paginaPorVencer, paginaCorreosEnviados, drpEtapa.SelectedValue, lblTipoResponsabilidad.Text))
     End Sub
     Sub validarPermisos()
         Dim daousuario As ConfiguracionEmpresa.DaoUsuario
