@@ -154,6 +154,7 @@ Public Class EditarFuncionario
         Dim DsFuncionario As DsFuncionario
         DsFuncionario = configuracionServicio.ConsultarFuncionario(IdFuncionario)
         txtFuncionario.Text = DsFuncionario.TblFuncionario(0).nombreFuncionario
+        If Not DsFuncionario.TblFuncionario(0).IscodigoNull Then txtCodigo.Text = DsFuncionario.TblFuncionario(0).codigo
         Dim dsCreoCargo As DsCargo
         dsCreoCargo = Me.cargarCargoporid(DsFuncionario.TblFuncionario(0).idCargo)
 

@@ -36,7 +36,7 @@ Public Class ListarAreasOrganizacionales
                 encabezado.RutaPagina("0403020105", param)
             End If
 
-            If IsNothing(Request.Item("IdEstudio")) = False Then
+            If Not String.IsNullOrEmpty(Request.Item("IdEstudio")) Then
                 idEstudio = Request.Item("IdEstudio")
                 Me.ObtenerTipoEstudioPorIdEstudio(Request.Item("IdEstudio"))
             End If

@@ -154,6 +154,7 @@ Public Class audEditarCategoria
 
         Me.txtDescripcionCategoria.Text = ds.TblCategoriaRiesgo(0).descripcionCategoria
         Me.txtDetalleCategoria.Text = ds.TblCategoriaRiesgo(0).detalleCategoria
+        If ds.TblCategoriaRiesgo(0).IscodigoNull = False Then Me.txtCodigo.Text = ds.TblCategoriaRiesgo(0).codigo
 
         Try
             If ds.TblCategoriaRiesgo(0).idModRiesgo <> 0 Then
@@ -301,6 +302,7 @@ Public Class audEditarCategoria
         Me.drpModRiesgo.DataValueField = ds.TblModRiesgo.idModRiesgoColumn.ColumnName
 
         Me.drpModRiesgo.DataBind()
+        If lblIdModRiesgo.Text <> "" Then Me.drpModRiesgo.SelectedValue = lblIdModRiesgo.Text
     End Sub
 
 

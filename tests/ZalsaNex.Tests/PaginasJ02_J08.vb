@@ -323,8 +323,8 @@ Public Class J07_CategoriasAplicables
         Dim anno = PlanAnualPruebas.AnnoActual()
         Bd.Ejecutar("DELETE FROM ModeloCategoria WHERE idEmpresa = 107000")
         Bd.Ejecutar("DELETE FROM CategoriaRiesgo WHERE idEmpresa = 107000")
-        Bd.Ejecutar("DELETE FROM ModRiesgo WHERE idModRiesgo = 107001")
-        Bd.Ejecutar("INSERT INTO ModRiesgo (idModRiesgo, nombreModalidad, idEmpresa) VALUES (107001, 'Modelo J07', 107000)")
+        Bd.Ejecutar("DELETE FROM ModRiesgo WHERE idEmpresa = 107000")
+        Bd.Ejecutar("INSERT INTO ModRiesgo (idModRiesgo, nombreModalidad, idEmpresa) VALUES (107000, 'Modelo J07 A', 107000), (107001, 'Modelo J07', 107000)")
         Dim b = Paginas.PlanExterno(107000, anno)
         Dim q = "?idEmpresa=107000&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1"
         For Each c In {New String() {"J07 Crédito", "Detalle", "J07C1"}, New String() {"J07 Mercado", "Detalle", "J07C2"}, New String() {"J07 MERCADO", "Detalle", "J07C3"}, New String() {"J07 Liquidez", New String("x"c, 501), "J07C4"}}
@@ -335,6 +335,10 @@ Public Class J07_CategoriasAplicables
         Next
         Assert.Contains("audEditarCategoria.aspx", b.Url.ToString())
         Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM CategoriaRiesgo WHERE idEmpresa = 107000")))
+        ' edited with only its detail changed, a category keeps its code and its model (not the list's first)
+        b.Abrir("/audListarCategorias.aspx" & q).Pulsar("lnkEditar", "", Paginas.FilaCon(b, "gvListaCategoria", "J07 Crédito")).SinFalla()
+        b.Enviar(V("txtDetalleCategoria", "Otro detalle"), "btnAgregarCategoria").SinFalla()
+        Assert.Equal("J07C1/107001", CStr(Bd.Valor("SELECT concat(codigo, '/', idModRiesgo) FROM CategoriaRiesgo WHERE detalleCategoria = 'Otro detalle' AND idEmpresa = 107000")))
 
         Dim seleccion = "/SeleccionCategoriasRiesgosAplicables.aspx" & q & "&id=0402010103"
         b.Abrir(seleccion).SinFalla()

@@ -157,6 +157,11 @@ Public Class J18_CatalogosOrganizacion
         b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 Tes"), "btnBuscar").SinFalla()
         b.Pulsar("lnkVerOficinas").SinFalla()
         Assert.Equal({"J18 Sucursal centro", "Atiende el centro", "J18 Zona norte"}, b.Filas("gvListaOficina")(1).Skip(1).Take(3))
+        ' the list's Eliminar from the configuration menu: the list reopens without the deleted area
+        b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1").Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 "), "btnBuscar")
+        b.Pulsar("lnkEliminar", "", PaginasJ17J24.Columna(b, "gvListaAreaOrganizacional", 2).IndexOf("J18 Auditoria externa")).SinFalla()
+        Assert.DoesNotContain("J18 Auditoria externa", b.Html)
+        Assert.Equal({"J18 Tesoreria"}, PaginasJ17J24.Columna(b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 "), "btnBuscar"), "gvListaAreaOrganizacional", 2))
     End Sub
 
     <Fact>
@@ -251,6 +256,10 @@ Public Class J19_CargosYFuncionarios
         eliminar("J19 Luis Mora")
         Assert.Empty(PaginasJ17J24.Errores(b))
         Assert.Equal("J19 Ana Ruiz", CStr(Bd.Valor("SELECT string_agg(nombreFuncionario, ',') FROM Funcionario WHERE nombreFuncionario LIKE 'J19 %'")))
+        ' edited with only the name changed, the official keeps his code
+        b.Abrir(lista).Enviar(V("rblCriterio", "nombreFuncionario", "txtCriterio", "J19 "), "btnBuscar").Pulsar("lnkEditar").SinFalla()
+        b.Enviar(V("txtFuncionario", "J19 Ana Ruiz Paz"), "btnAceptar").SinFalla()
+        Assert.Equal("J19F", CStr(Bd.Valor("SELECT codigo FROM Funcionario WHERE nombreFuncionario = 'J19 Ana Ruiz Paz'")))
     End Sub
 
 End Class
