@@ -208,6 +208,21 @@ Public Class J47_PreparacionPruebasCumplimiento
         Next
         Assert.All(b.Opciones("drpTecnica").Where(Function(o) o.Item2.StartsWith("1470")), Sub(o) Assert.DoesNotContain("En estudio", o.Item2))
         Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM tecnicaAuditoriaControl tc JOIN TecnicasAuditoriaSeleccionada ts ON ts.idTecnicaAuditoriaSeleccionada = tc.idTecnicaAuditoriaSeleccionada WHERE ts.idEstudio = @p0", estudio)))
+
+        ' the checklist prints the sites ticked on it, each once, with its technique and control; the ticks stay
+        Dim lista = Etapas5y6.Ruta("ListaComprobacion.aspx", estudio, "0404060106")
+        b.Abrir(lista).SinFalla()
+        Dim sitios = b.Filas("gvAreasYOficinasPruebas").Skip(1).Select(Function(f) f(1)).ToList()
+        Dim marca = Function(s As String) "gvAreasYOficinasPruebas$ctl" & (sitios.FindIndex(Function(x) x.Contains(s)) + 2).ToString("00") & "$chkSitio"
+        Dim impreso = Function() PaginasJ09J16.Reporte(b.Html, "nombresitio").Zip(PaginasJ09J16.Reporte(b.Html, "Nombre"), Function(s, t) s.Substring(s.IndexOf("-") + 1) & " " & t) _
+                          .Zip(PaginasJ09J16.Reporte(b.Html, "descripcionControl"), Function(s, c) s & " " & c).OrderBy(Function(x) x)
+        b.Enviar(V(marca("Cartera"), "on", marca("Centro"), "on"), "btnReporte").SinFalla()
+        Assert.Equal({"Cartera Inspeccion Arqueo de caja", "Tesoreria-Oficina Centro-Norte Observacion Conciliacion bancaria"}, impreso())
+        b.Abrir(lista).SinFalla()
+        Assert.Equal({marca("Cartera"), marca("Centro")}, b.Campos().Keys.Where(Function(k) k.EndsWith("$chkSitio")).Select(Function(k) k.Substring(k.IndexOf("gvAreas"))))
+        b.Enviar(V(marca("Cartera"), Nothing), "btnReporte").SinFalla()
+        Assert.Equal({"Tesoreria-Oficina Centro-Norte Observacion Conciliacion bancaria"}, impreso())
+        Assert.Equal(sitios, b.Filas("gvAreasYOficinasPruebas").Skip(1).Select(Function(f) f(1)))
     End Sub
 
 End Class
