@@ -75,7 +75,9 @@ Public Class J45_ConsolidadoProteccionExistente
 
     ' The scenarios' consolidated page averages the risk and protection of each scenario's threats and
     ' lists its findings; the auditor's opinion saved there goes into the scenarios' report.
-    ' The distribution of controls shows each scenario's objectives and the controls that serve them.
+    ' The distribution of controls shows each scenario's objectives, with the rounded mean protection of
+    ' their threats, and the controls that serve them; its reports list the objectives with the same
+    ' values, and a threat evaluated again takes its objective's protection along.
     <Fact>
     Public Sub ElConsolidadoPorEscenarioGuardaLaOpinionYLaDistribucionMuestraLosControlesDeCadaObjetivo()
         Const estudio As Integer = 145001
@@ -100,14 +102,28 @@ Public Class J45_ConsolidadoProteccionExistente
         Assert.Contains("Riesgo residual medio en pagos", b.Texto())
         Assert.Contains("1) ", b.Texto())
 
-        b.Abrir(Etapas5y6.Ruta("DistribucionDeControlesEnObjetivos.aspx", estudio, "0404050404")).SinFalla()
-        Assert.Equal("Pagos autorizados", b.Filas("gvListaobjetivos")(1)(2))
+        ' Pagos autorizados: threats at 2 and 3 give 3; Cobro oportuno: 4
+        Dim distribucion = Etapas5y6.Ruta("DistribucionDeControlesEnObjetivos.aspx", estudio, "0404050404")
+        Dim objetivo = Function(f As List(Of String)) {f(2), f(3), f(4), f(6)}
+        b.Abrir(distribucion).SinFalla()
+        Assert.Equal({"Pagos autorizados", "3", "Aceptable", "Medio"}, objetivo(b.Filas("gvListaobjetivos")(1)))
         Assert.Equal({"145001", "145002"}, b.Filas("gvListaControles").Skip(1).Select(Function(f) f(1)))
         b.Enviar(New Dictionary(Of String, String) From {{"gvListaControles$ctl03$chkControl", "on"}}, objetivo:="gvListaControles$ctl03$chkControl").SinFalla()
         Assert.Equal("Doble firma", b.Campos()("ctl00$ContenidoPrincipal$txtDescripcionControl").Trim())
         b.Enviar(New Dictionary(Of String, String) From {{"drpEscenarios", "145002"}}, objetivo:="drpEscenarios").SinFalla()
-        Assert.Equal("Cobro oportuno", b.Filas("gvListaobjetivos")(1)(2))
+        Assert.Equal({"Cobro oportuno", "4", "Deficiente", "Alto"}, objetivo(b.Filas("gvListaobjetivos")(1)))
         Assert.Empty(b.Filas("gvListaControles"))
+        ' the three reports list them with the same values
+        Dim pagosPE = "Pagos autorizados 3 3 - Aceptable 3 - Medio", cobro = "Cobro oportuno 4 4 - Deficiente 4 - Alto"
+        For Each r In {({"1", pagosPE, cobro}), ({"2", "Pagos autorizados 3 Aceptable 3 Medio 145001", "Pagos autorizados 3 Aceptable 3 Medio 145002"}), ({"3", pagosPE, cobro})}
+            b.Abrir(distribucion).Enviar(New Dictionary(Of String, String) From {{"drpReportes", r(0)}}, "btnReporte").SinFalla()
+            Assert.Contains(r(1), b.Texto())
+            Assert.Contains(r(2), b.Texto())
+        Next
+        ' Cartera sin gestion evaluated again, without controls: protection 5
+        b.Abrir(Etapas5y6.Ruta("EvaluarProteccionOfrecida.aspx", estudio, "0404050201", "&IdEstudioAmenaza=145003&IdEstudioEscenario=145002")).Enviar(boton:="btnGuardar").SinFalla()
+        b.Abrir(distribucion).Enviar(New Dictionary(Of String, String) From {{"drpEscenarios", "145002"}}, objetivo:="drpEscenarios").SinFalla()
+        Assert.Equal({"Cobro oportuno", "5", "Inexistente", "Muy alto"}, objetivo(b.Filas("gvListaobjetivos")(1)))
     End Sub
 
 End Class
@@ -372,21 +388,22 @@ Friend NotInheritable Class Etapas5y6
     End Sub
 
     ''' <summary>
-    ''' Adds to AuditoriaConHallazgos a second scenario base + 2 "Cobros" with threat base + 3 (risk 2,
-    ''' protection 4), and one control objective per scenario: "Pagos autorizados", served by the controls
-    ''' of both threats of Pagos ("Conciliacion bancaria", "Doble firma"), and "Cobro oportuno", with none.
+    ''' Adds to AuditoriaConHallazgos a second scenario base + 2 "Cobros" with threat base + 3 "Cartera sin
+    ''' gestion" (risk 2, protection 4, control "Conciliacion bancaria" identified for it), and one control
+    ''' objective per scenario: "Pagos autorizados", over both threats of Pagos and served by their controls
+    ''' ("Conciliacion bancaria", "Doble firma"), and "Cobro oportuno", over Cartera sin gestion, with none.
     ''' </summary>
     Public Shared Sub ObjetivosYControles(ByVal baseId As Integer)
         Dim estudio As Integer = baseId + 1, id As Integer = baseId + 1
         Bd.Ejecutar("DELETE FROM EstudioAmenazaObjetivo WHERE idEstudioAmenazaEscenario BETWEEN @p0 AND @p1", baseId, baseId + 999)
         Bd.Ejecutar("DELETE FROM OpinionAuditorControlInterno WHERE idEstudio = @p0", estudio)
         EtapasFinales.BorrarRango(baseId, "EscenarioObjetivoEstudio", "idEscenarioObjetivoEstudio", "EscenarioObjetivo", "idEscenarioObjetivo", "ObjetivoControl", "idObjetivo",
-                                  "EstudioEscenarioAmenazaControl", "idControl", "Control", "idControl")
+                                  "EstudioEscenarioAmenazaControl", "idControl", "ByPass_EstudioEscenarioAmenazaControl", "idAmenazaControl", "AmenazaControl", "idAmenazaControl", "Control", "idControl")
         Bd.Ejecutar("INSERT INTO Escenario (idEscenario, descripcionEscenario, idEmpresa) VALUES (@p0, 'Cobros', 1)", id + 1)
         Bd.Ejecutar("INSERT INTO EstudioEscenario (idEstudioEscenario, idEscenario, idEstudio) VALUES (@p0, @p0, @p1)", id + 1, estudio)
         Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, idEmpresa) VALUES (@p0, 'Cartera sin gestion', 1)", id + 2)
         Bd.Ejecutar("INSERT INTO EstudioAmenaza (idEstudioAmenaza, idAmenaza, idEstudio, idEmpresa, seleccion, idRiesgoInherente, idProteccionEmpresa) VALUES (@p0, @p0, @p1, 1, TRUE, 2, 4)", id + 2, estudio)
-        Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (@p0, @p0, @p1, 4)", id + 2, id + 1)
+        Bd.Ejecutar("INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa, idCosto, idBeneficio, criterio1) VALUES (@p0, @p0, @p1, 4, 1, 1, FALSE)", id + 2, id + 1)
         Bd.Ejecutar("INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (@p0, @p0, @p1)", id + 2, id)
         For Each o In {({id, "Pagos autorizados"}), ({id + 1, "Cobro oportuno"})}
             Bd.Ejecutar("INSERT INTO ObjetivoControl (idObjetivo, descripcionObjetivo, idEmpresa) VALUES (@p0, @p1, 1)", o(0), o(1))
@@ -395,10 +412,12 @@ Friend NotInheritable Class Etapas5y6
         Next
         For Each c In {({id, "Conciliacion bancaria"}), ({id + 1, "Doble firma"})}
             Bd.Ejecutar("INSERT INTO EstudioAmenazaObjetivo (idEscenarioObjetivoEstudio, idEstudioAmenazaEscenario) VALUES (@p0, @p1)", id, c(0))
-            Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (@p0, @p1, '', 1, 1, 1)", c(0), c(1))
+            Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEfectividadControl, idEmpresa) VALUES (@p0, @p1, '', 1, 1, 1, 1)", c(0), c(1))
             Bd.Ejecutar("INSERT INTO EstudioEscenarioAmenazaControl (idControl, idEstudioAmenazaEscenario) VALUES (@p0, @p0)", c(0))
         Next
         Bd.Ejecutar("INSERT INTO EstudioAmenazaObjetivo (idEscenarioObjetivoEstudio, idEstudioAmenazaEscenario) VALUES (@p0, @p1)", id + 1, id + 2)
+        Bd.Ejecutar("INSERT INTO AmenazaControl (idAmenazaControl, idAmenaza, idControl) VALUES (@p0, @p0, @p1)", id + 2, id)
+        Bd.Ejecutar("INSERT INTO ByPass_EstudioEscenarioAmenazaControl (idAmenazaControl, idEstudioAmenaza, idEstudioEscenario) VALUES (@p0, @p0, @p1)", id + 2, id + 1)
     End Sub
 
     ''' <summary>

@@ -380,6 +380,49 @@ language sql as $$
 $$;
 
 -------------------------------------------------------------------------------
+-- Stage 5: protection of the control objectives
+-------------------------------------------------------------------------------
+
+-- Keeps the protection of each control objective of a study scenario (EscenarioObjetivoEstudio.
+-- idProteccionEmpresa, read by the stage-5 control-objective pages and reports): the level of the
+-- company and method of its threats' own levels whose value is the mean of the protections of the
+-- threats related to the objective, rounded as those reports round (2 and 3 give 3: round(float, 0)
+-- of compat.sql rounds half away from zero, round(float) alone would give 2); NULL while none of
+-- them has a protection. Runs for the objectives of a threat whose protection changes and
+-- for the objective a threat is related to or removed from.
+create or replace function tr_ProteccionObjetivo()
+returns trigger
+language plpgsql as $$
+declare
+    fila jsonb := to_jsonb(coalesce(new, old));
+begin
+    update EscenarioObjetivoEstudio eoe set idProteccionEmpresa =
+           (select n.idProteccionEmpresa
+              from ProtExistenteRiesgoResidualEmpresa n
+              join ProtExistenteRiesgoResidual p on p.idProteccion = n.idProteccion
+             where (n.idEmpresa, p.idmetodo, p.valorProteccion) =
+                   (select min(pee.idEmpresa), min(pe.idmetodo), round(avg(pe.valorProteccion::float), 0)
+                      from EstudioAmenazaObjetivo eao
+                      join EstudioAmenazaEscenario eae on eae.idEstudioAmenazaEscenario = eao.idEstudioAmenazaEscenario
+                      join EstudioAmenaza ea on ea.idEstudioAmenaza = eae.idEstudioAmenaza
+                      join ProtExistenteRiesgoResidualEmpresa pee on pee.idProteccionEmpresa = ea.idProteccionEmpresa
+                      join ProtExistenteRiesgoResidual pe on pe.idProteccion = pee.idProteccion
+                     where eao.idEscenarioObjetivoEstudio = eoe.idEscenarioObjetivoEstudio))
+     where eoe.idEscenarioObjetivoEstudio = (fila ->> 'idescenarioobjetivoestudio')::integer
+        or eoe.idEscenarioObjetivoEstudio in
+           (select eao.idEscenarioObjetivoEstudio
+              from EstudioAmenazaObjetivo eao
+              join EstudioAmenazaEscenario eae on eae.idEstudioAmenazaEscenario = eao.idEstudioAmenazaEscenario
+             where eae.idEstudioAmenaza = (fila ->> 'idestudioamenaza')::integer);
+    return null;
+end $$;
+
+create trigger tr_ProteccionObjetivo after update of idProteccionEmpresa on EstudioAmenaza
+    for each row execute function tr_ProteccionObjetivo();
+create trigger tr_ProteccionObjetivo after insert or delete on EstudioAmenazaObjetivo
+    for each row execute function tr_ProteccionObjetivo();
+
+-------------------------------------------------------------------------------
 -- Cascade deletes
 -------------------------------------------------------------------------------
 
