@@ -222,7 +222,7 @@ Public Class EditarEmpresa
                 Exit Sub
             End If
 
-        Else
+        ElseIf Me.lblLogoActual.Text <> "" Then
             datosEmpresa.TblEmpresa(0).logo = Me.lblLogoActual.Text
 
 
@@ -260,7 +260,7 @@ Public Class EditarEmpresa
     ''' <remarks></remarks>
     Protected Sub btnAdicionarTE_Click(sender As Object, e As EventArgs) Handles btnAdicionarTE.Click
 
-        Response.Redirect("EditarTipoE.aspx")
+        Response.Redirect("EditarTipoE.aspx?idUsuario=" & Request("idUsuario"))
 
 
     End Sub

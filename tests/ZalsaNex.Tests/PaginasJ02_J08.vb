@@ -50,12 +50,36 @@ Public Class J02_Empresas
         ' saved again from the page that just created it: the same company, edited
         b.Enviar(New Dictionary(Of String, String) From {{"txtTelefono", "777"}}, "btnAgregar").SinFalla()
         Assert.Equal("777", CStr(Bd.Valor("SELECT telefono FROM Empresa WHERE idEmpresa = @p0", ids(1))))
+        ' a company saved without a logo keeps none: its edit page opens and saves it, twice
+        For Each tel In {"801", "802"}
+            b.Abrir("/Configuracion/EditarEmpresa.aspx?idEmpresa=" & ids(0) & "&idUsuario=1").SinFalla()
+            b.Enviar(V("txtTelefono", tel), "btnAgregar").SinFalla()
+            Assert.Equal(tel, CStr(Bd.Valor("SELECT telefono FROM Empresa WHERE idEmpresa = @p0 AND logo IS NULL", ids(0))))
+        Next
 
         b.Abrir("/Configuracion/EditarEmpresa.aspx?idUsuario=1")
         b.Enviar(New Dictionary(Of String, String) From {{"txtNombreEmpresa", "J02 Alfa"}, {"drpTipoE", "2"}, {"drpSectorE", "1"}, {"drpMetodo", "1"}}, "btnAgregar").SinFalla()
         Assert.DoesNotContain("lblExito", b.Html)
         Assert.Contains("lblErrorCargueArchivos", b.Html)
         Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM Empresa WHERE nombreEmpresa LIKE 'J02 %'")))
+    End Sub
+
+    ' From the new-company form a company type (Adicionar tipo) and a sector (Ver sectores) are added on their
+    ' pages, a repeated name refused there, and each is in the form's list after Volver.
+    <Fact>
+    Public Sub ElFormularioDeEmpresaAgregaTiposYSectoresSinRepetirNombre()
+        Bd.Ejecutar("DELETE FROM TipoEmpresa WHERE nombreTipoEmpresa = 'J02 Nuevo'")
+        Bd.Ejecutar("DELETE FROM SectorEconomico WHERE nombreSector = 'J02 Nuevo'")
+        Dim b = New Navegador().Entrar().SinFalla()
+        For Each p In {Split("btnAdicionarTE txtNombreTipoE btnAgregarTE btnVolverTE drpTipoE Auditada"),
+                       Split("btnVerSE txtNombreSectorE btnAgregarSE btnVolverSE drpSectorE Financiero")}
+            b.Abrir("/Configuracion/EditarEmpresa.aspx?idUsuario=1").SinFalla()
+            b.Enviar(boton:=p(0)).SinFalla()
+            Assert.Contains("repetido", b.Enviar(V(p(1), p(5)), p(2)).SinFalla().Texto())
+            b.Enviar(V(p(1), "J02 Nuevo"), p(2)).SinFalla()
+            b.Enviar(boton:=p(3)).SinFalla()
+            Assert.Contains(b.Opciones(p(4)), Function(o) o.Item2 = "J02 Nuevo")
+        Next
     End Sub
 
     <Fact>

@@ -50,7 +50,7 @@ Namespace GestorConfiguracion
                 ' is copied in, so an edit without a new image keeps the old one. This runs before
                 ' the id comparison, so it also happens when the match is another company that is
                 ' then rejected.
-                If empresa.TblEmpresa(0).IslogoNull Then
+                If empresa.TblEmpresa(0).IslogoNull AndAlso Not empresaO(0).IslogoNull Then
                     empresa.TblEmpresa(0).logo = empresaO(0).logo
                 End If
                 If empresaO(0).idEmpresa <> empresa.TblEmpresa(0).idEmpresa Then
