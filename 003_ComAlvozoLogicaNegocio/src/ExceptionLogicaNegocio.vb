@@ -15,4 +15,13 @@ Public Class ExceptionLogicaNegocio
         Return listaErrores
     End Function
 
+    ''' <summary>
+    ''' El texto de la excepcion: las descripciones de sus errores, separadas por "; ".
+    ''' </summary>
+    Public Overrides ReadOnly Property Message() As String
+        Get
+            Return String.Join("; ", listaErrores.Select(Function(errorNegocio) errorNegocio.Descripcion))
+        End Get
+    End Property
+
 End Class

@@ -61,6 +61,7 @@ Public Class J02_Empresas
         b.Enviar(New Dictionary(Of String, String) From {{"txtNombreEmpresa", "J02 Alfa"}, {"drpTipoE", "2"}, {"drpSectorE", "1"}, {"drpMetodo", "1"}}, "btnAgregar").SinFalla()
         Assert.DoesNotContain("lblExito", b.Html)
         Assert.Contains("lblErrorCargueArchivos", b.Html)
+        Assert.Contains("Error: Empresa repetida por nombre: J02 Alfa", b.Texto())
         Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM Empresa WHERE nombreEmpresa LIKE 'J02 %'")))
     End Sub
 
