@@ -77,7 +77,8 @@ Public Class J45_ConsolidadoProteccionExistente
     ' lists its findings; the auditor's opinion saved there goes into the scenarios' report.
     ' The distribution of controls shows each scenario's objectives, with the rounded mean protection of
     ' their threats, and the controls that serve them; its reports list the objectives with the same
-    ' values, and a threat evaluated again takes its objective's protection along.
+    ' values (an objective whose threats have no controls is not in the controls report), and a threat
+    ' evaluated again in one scenario takes its objective's protection there along, not in another.
     <Fact>
     Public Sub ElConsolidadoPorEscenarioGuardaLaOpinionYLaDistribucionMuestraLosControlesDeCadaObjetivo()
         Const estudio As Integer = 145001
@@ -102,6 +103,14 @@ Public Class J45_ConsolidadoProteccionExistente
         Assert.Contains("Riesgo residual medio en pagos", b.Texto())
         Assert.Contains("1) ", b.Texto())
 
+        ' Cartera sin gestion is also in Pagos, at 4 there and without controls, under "Pagos conciliados"
+        For Each orden In {"INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (145004, 145003, 145001, 4)",
+                         "INSERT INTO ObjetivoControl (idObjetivo, descripcionObjetivo, idEmpresa) VALUES (145003, 'Pagos conciliados', 1)",
+                         "INSERT INTO EscenarioObjetivo (idEscenarioObjetivo, idEscenario, idObjetivo) VALUES (145003, 145001, 145003)",
+                         "INSERT INTO EscenarioObjetivoEstudio (idEscenarioObjetivoEstudio, idEscenarioObjetivo, idEstudioEscenario) VALUES (145003, 145003, 145001)",
+                         "INSERT INTO EstudioAmenazaObjetivo (idEscenarioObjetivoEstudio, idEstudioAmenazaEscenario) VALUES (145003, 145004)"}
+            Bd.Ejecutar(orden)
+        Next
         ' Pagos autorizados: threats at 2 and 3 give 3; Cobro oportuno: 4
         Dim distribucion = Etapas5y6.Ruta("DistribucionDeControlesEnObjetivos.aspx", estudio, "0404050404")
         Dim objetivo = Function(f As List(Of String)) {f(2), f(3), f(4), f(6)}
@@ -119,11 +128,13 @@ Public Class J45_ConsolidadoProteccionExistente
             b.Abrir(distribucion).Enviar(New Dictionary(Of String, String) From {{"drpReportes", r(0)}}, "btnReporte").SinFalla()
             Assert.Contains(r(1), b.Texto())
             Assert.Contains(r(2), b.Texto())
+            Assert.Equal(r(0) <> "2", b.Texto().Contains("Pagos conciliados 4"))
         Next
         ' Cartera sin gestion evaluated again, without controls: protection 5
         b.Abrir(Etapas5y6.Ruta("EvaluarProteccionOfrecida.aspx", estudio, "0404050201", "&IdEstudioAmenaza=145003&IdEstudioEscenario=145002")).Enviar(boton:="btnGuardar").SinFalla()
         b.Abrir(distribucion).Enviar(New Dictionary(Of String, String) From {{"drpEscenarios", "145002"}}, objetivo:="drpEscenarios").SinFalla()
         Assert.Equal({"Cobro oportuno", "5", "Inexistente", "Muy alto"}, objetivo(b.Filas("gvListaobjetivos")(1)))
+        Assert.Equal({"Pagos conciliados", "4", "Deficiente", "Alto"}, objetivo(b.Abrir(distribucion).Filas("gvListaobjetivos")(2)))
     End Sub
 
 End Class

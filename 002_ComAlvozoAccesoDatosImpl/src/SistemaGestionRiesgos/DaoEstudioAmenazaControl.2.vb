@@ -172,8 +172,8 @@ Namespace SistemaGestionRiesgos
         Public Function ReporteControlesQueSatisfacenObjetivosDeControl(ByVal IdEstudio As Integer) As System.Data.DataSet Implements AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteControlesQueSatisfacenObjetivosDeControl
             Dim db As AccesoDatos.IDataBase = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DataBase)
             ' Each scenario objective of the study takes its protection and the PE and RR texts
-            ' through EscenarioObjetivoEstudio. Its controls come from
-            ' EstudioEscenarioAmenazaControl rows of threats in the same study scenario. The
+            ' through EscenarioObjetivoEstudio. Its controls are the EstudioEscenarioAmenazaControl
+            ' rows of the objective's threats (EstudioAmenazaObjetivo) in its study scenario. The
             ' effectiveness text comes from EfectividadControl via c.idEfectividadControl, and in
             ' this query ec is EfectividadControl. DISTINCT collapses the repeats the threat joins
             ' cause.
@@ -198,7 +198,7 @@ Namespace SistemaGestionRiesgos
                                 vbTab & "AND perre.idProteccion=perr.idProteccion" & _
                                 vbTab & "AND perre.idDescripcionPE=dpe.idDescripcion" & _
                                 vbTab & "AND perre.idDescripcionRR=drr.idDescripcion" & _
-                                vbTab & "AND eao.idEscenarioObjetivoEstudio=eao.idEscenarioObjetivoEstudio" & _
+                                vbTab & "AND eao.idEscenarioObjetivoEstudio=eoe.idEscenarioObjetivoEstudio" & _
                                 vbTab & "AND eao.idEstudioAmenazaEscenario=eae.idEstudioAmenazaEscenario" & _
                                 vbTab & "AND eae.idEstudioEscenario= ee.idEstudioEscenario" & _
                                 vbTab & "AND eae.idEstudioAmenazaEscenario=eeac.idEstudioAmenazaEscenario" & _

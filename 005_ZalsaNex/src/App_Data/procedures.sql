@@ -388,8 +388,9 @@ $$;
 -- company and method of its threats' own levels whose value is the mean of the protections of the
 -- threats related to the objective, rounded as those reports round (2 and 3 give 3: round(float, 0)
 -- of compat.sql rounds half away from zero, round(float) alone would give 2); NULL while none of
--- them has a protection. Runs for the objectives of a threat whose protection changes and
--- for the objective a threat is related to or removed from.
+-- them has a protection. A threat's protection is the one it has in the objective's scenario
+-- (EstudioAmenazaEscenario). Runs for the objectives of a threat whose protection in a scenario
+-- changes and for the objective a threat is related to or removed from.
 create or replace function tr_ProteccionObjetivo()
 returns trigger
 language plpgsql as $$
@@ -404,20 +405,18 @@ begin
                    (select min(pee.idEmpresa), min(pe.idmetodo), round(avg(pe.valorProteccion::float), 0)
                       from EstudioAmenazaObjetivo eao
                       join EstudioAmenazaEscenario eae on eae.idEstudioAmenazaEscenario = eao.idEstudioAmenazaEscenario
-                      join EstudioAmenaza ea on ea.idEstudioAmenaza = eae.idEstudioAmenaza
-                      join ProtExistenteRiesgoResidualEmpresa pee on pee.idProteccionEmpresa = ea.idProteccionEmpresa
+                      join ProtExistenteRiesgoResidualEmpresa pee on pee.idProteccionEmpresa = eae.idProteccionEmpresa
                       join ProtExistenteRiesgoResidual pe on pe.idProteccion = pee.idProteccion
                      where eao.idEscenarioObjetivoEstudio = eoe.idEscenarioObjetivoEstudio))
      where eoe.idEscenarioObjetivoEstudio = (fila ->> 'idescenarioobjetivoestudio')::integer
         or eoe.idEscenarioObjetivoEstudio in
            (select eao.idEscenarioObjetivoEstudio
               from EstudioAmenazaObjetivo eao
-              join EstudioAmenazaEscenario eae on eae.idEstudioAmenazaEscenario = eao.idEstudioAmenazaEscenario
-             where eae.idEstudioAmenaza = (fila ->> 'idestudioamenaza')::integer);
+             where eao.idEstudioAmenazaEscenario = (fila ->> 'idestudioamenazaescenario')::integer);
     return null;
 end $$;
 
-create trigger tr_ProteccionObjetivo after update of idProteccionEmpresa on EstudioAmenaza
+create trigger tr_ProteccionObjetivo after update of idProteccionEmpresa on EstudioAmenazaEscenario
     for each row execute function tr_ProteccionObjetivo();
 create trigger tr_ProteccionObjetivo after insert or delete on EstudioAmenazaObjetivo
     for each row execute function tr_ProteccionObjetivo();
