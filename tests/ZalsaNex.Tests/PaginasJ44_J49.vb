@@ -239,6 +239,9 @@ Public Class J47_PreparacionPruebasCumplimiento
         b.Enviar(V(marca("Cartera"), Nothing), "btnReporte").SinFalla()
         Assert.Equal({"Tesoreria-Oficina Centro-Norte Observacion Conciliacion bancaria"}, impreso())
         Assert.Equal(sitios, b.Filas("gvAreasYOficinasPruebas").Skip(1).Select(Function(f) f(1)))
+        ' a postback that stays on the page (the breadcrumb's "Etapa 6") shows the same report again
+        b.Pulsar("lnkRuta3").SinFalla()
+        Assert.Equal({"Tesoreria-Oficina Centro-Norte Observacion Conciliacion bancaria"}, impreso())
     End Sub
 
 End Class

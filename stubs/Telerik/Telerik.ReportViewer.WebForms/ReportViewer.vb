@@ -1,5 +1,6 @@
 ' Stand-in for Telerik's web ReportViewer (Telerik.ReportViewer.WebForms.ReportViewer): a WebForms
-' control that shows its report as a plain HTML table (see Telerik.Reporting's ProcesadorHtml).
+' control that shows its report as a plain HTML table (see Telerik.Reporting's ProcesadorHtml) and, as
+' Telerik's viewer does, keeps the report it showed (in the session) for the page's postbacks.
 Imports System.ComponentModel
 Imports System.ComponentModel.Design.Serialization
 Imports System.Web.UI
@@ -21,9 +22,48 @@ Namespace Telerik.ReportViewer.WebForms
             End Get
         End Property
 
+        ''' <summary>La entrada de la sesión con el reporte de este visor en esta dirección (página y consulta).</summary>
+        Private ReadOnly Property Clave As String
+            Get
+                Return "ReportViewer|" & Page.Request.RawUrl & "|" & UniqueID
+            End Get
+        End Property
+
+        ''' <summary>En un postback de la página vuelve el reporte que se mostró, antes de que el código de la página lo use.</summary>
+        Protected Overrides Sub OnInit(ByVal e As EventArgs)
+            MyBase.OnInit(e)
+            If Page.IsPostBack AndAlso Page.Session(Clave) IsNot Nothing Then Report = Page.Session(Clave)
+        End Sub
+
         Protected Overrides Sub RenderContents(ByVal writer As HtmlTextWriter)
             Dim reporte As Telerik.Reporting.Report = TryCast(Report, Telerik.Reporting.Report)
-            If reporte IsNot Nothing Then writer.Write(Telerik.Reporting.Processing.ProcesadorHtml.Generar(reporte))
+            If Page IsNot Nothing Then Page.Session(Clave) = Report
+            If reporte Is Nothing Then Return
+            ' Los manejadores de NeedDataSource de los gráficos les añaden series y rótulos en cada generación;
+            ' después vuelven a tener los de antes, para que el reporte guardado se genere igual en un postback.
+            Dim devolver As New List(Of Action)
+            Graficos(reporte, devolver)
+            writer.Write(Telerik.Reporting.Processing.ProcesadorHtml.Generar(reporte))
+            devolver.ForEach(Sub(a) a())
+        End Sub
+
+        ''' <summary>Por cada gráfico del elemento (y de sus subreportes), lo que lo deja con las series y rótulos del eje X que tiene ahora.</summary>
+        Private Shared Sub Graficos(ByVal elemento As ReportItemBase, ByVal devolver As List(Of Action))
+            Dim grafico As Chart = TryCast(elemento, Chart)
+            If grafico IsNot Nothing Then
+                Dim series As New List(Of Charting.ChartSeries)(grafico.Series), rotulos As New List(Of String)(grafico.PlotArea.XAxis.Items)
+                devolver.Add(Sub()
+                                 grafico.Series.Clear()
+                                 series.ForEach(AddressOf grafico.Series.Add)
+                                 grafico.PlotArea.XAxis.Items.Clear()
+                                 grafico.PlotArea.XAxis.Items.AddRange(rotulos)
+                             End Sub)
+            End If
+            Dim subreporte As SubReport = TryCast(elemento, SubReport)
+            If subreporte IsNot Nothing AndAlso subreporte.ReportSource IsNot Nothing Then Graficos(subreporte.ReportSource, devolver)
+            For Each hijo As ReportItemBase In elemento.Items
+                Graficos(hijo, devolver)
+            Next
         End Sub
 
         ''' <summary>Crea el reporte a partir del nombre de su tipo, y se lo describe al compilador de páginas como New Clase().</summary>
