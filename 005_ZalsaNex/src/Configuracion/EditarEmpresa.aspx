@@ -19,7 +19,7 @@
 <asp:Label ID="lblDescripcionEmpresa" runat="server" Text="Descripcion empresa" />
 <asp:TextBox ID="txtDescripcionEmpresa" runat="server" MaxLength="500" TextMode="MultiLine" />
 <asp:CustomValidator ID="cvDescripcionEmpresa" runat="server" ControlToValidate="txtDescripcionEmpresa" ValidateEmptyText="true" ErrorMessage="*" Display="Dynamic" />
-<asp:Label ID="lblFechaC" runat="server" Text="Fecha c" />
+<asp:Label ID="lblFechaC" runat="server" Text="Fecha de constitución" />
 <asp:TextBox ID="txtFechaC" runat="server" MaxLength="10" />
 <asp:CustomValidator ID="cvFechaC" runat="server" ControlToValidate="txtFechaC" ValidateEmptyText="true" ErrorMessage="*" Display="Dynamic" />
 <asp:CustomValidator ID="cvValidadorFecha" runat="server" ControlToValidate="txtFechaC" ErrorMessage="*" Display="Dynamic" />
@@ -53,9 +53,9 @@
 </Columns>
 </asp:GridView>
 <asp:Button ID="btnAdicionar" runat="server" Text="Adicionar contacto" CausesValidation="false" />
-<asp:Label ID="lblTipoE" runat="server" Text="Tipo e" />
+<asp:Label ID="lblTipoE" runat="server" Text="Tipo de empresa" />
 <asp:DropDownList ID="drpTipoE" runat="server" />
-<asp:Label ID="lblSectorE" runat="server" Text="Sector e" />
+<asp:Label ID="lblSectorE" runat="server" Text="Sector económico" />
 <asp:DropDownList ID="drpSectorE" runat="server" />
 <asp:Label ID="lblMetodo" runat="server" Text="Metodo" />
 <asp:DropDownList ID="drpMetodo" runat="server" />

@@ -19,7 +19,7 @@
 <asp:Label ID="lblDescripcionEmpresa" runat="server" Text="Descripcion empresa" />
 <asp:TextBox ID="txtDescripcionEmpresa" runat="server" MaxLength="500" TextMode="MultiLine" />
 <asp:CustomValidator ID="cvDescripcionEmpresa" runat="server" ControlToValidate="txtDescripcionEmpresa" ValidateEmptyText="true" ErrorMessage="*" Display="Dynamic" />
-<asp:Label ID="lblFechaC" runat="server" Text="Fecha c" />
+<asp:Label ID="lblFechaC" runat="server" Text="Fecha de constitución" />
 <asp:TextBox ID="txtFechaC" runat="server" MaxLength="10" />
 <asp:CustomValidator ID="cvValidadorFecha" runat="server" ControlToValidate="txtFechaC" ErrorMessage="*" Display="Dynamic" />
 <asp:Label ID="lblFormatoFecha" runat="server" Text="dd/mm/aaaa" Visible="false" />
@@ -31,9 +31,9 @@
 <asp:TextBox ID="txtCodigo" runat="server" MaxLength="20" />
 <asp:Label ID="lblContacto" runat="server" Text="<%$ Resources:Idioma, lblContacto %>" />
 <asp:TextBox ID="txtContacto" runat="server" MaxLength="100" />
-<asp:Label ID="lblTipoE" runat="server" Text="Tipo e" />
+<asp:Label ID="lblTipoE" runat="server" Text="Tipo de empresa" />
 <asp:DropDownList ID="drpTipoE" runat="server" />
-<asp:Label ID="lblSectorE" runat="server" Text="Sector e" />
+<asp:Label ID="lblSectorE" runat="server" Text="Sector económico" />
 <asp:DropDownList ID="drpSectorE" runat="server" />
 <asp:RequiredFieldValidator ID="rvfTipoE" runat="server" ControlToValidate="drpTipoE" ErrorMessage="*" Display="Dynamic" />
 <asp:RequiredFieldValidator ID="rfvSectorE" runat="server" ControlToValidate="drpSectorE" ErrorMessage="*" Display="Dynamic" />
