@@ -103,6 +103,20 @@ Public Class J45_ConsolidadoProteccionExistente
         Assert.Contains("Riesgo residual medio en pagos", b.Texto())
         Assert.Contains("1) ", b.Texto())
 
+        ' areas: Tesoreria averages 4 and 3, Compras (Pagos duplicados, Cartera sin gestion) 3 and 3; the
+        ' average row rounds their mean, (4 + 3) / 2 to 4, and gives the residual risk of 4 and 3
+        For Each orden In {"INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (145002, 'Compras', 1)",
+                         "INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (145002, 145002, 145001)",
+                         "INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (145004, 145001, 145002)",
+                         "INSERT INTO EstudioAmenazaArea (idEstudioAmenazaArea, idEstudioAmenaza, idEstudioArea) VALUES (145005, 145003, 145002)"}
+            Bd.Ejecutar(orden)
+        Next
+        Dim areas = b.Abrir(Etapas5y6.Ruta("ConsolidadoSAPEporDependencia.aspx", estudio, "0404050402")).SinFalla().Filas("gvListaDependencias")
+        Assert.Equal(4, areas.Count)
+        Dim compras = areas.Single(Function(f) f(1) = "Compras")
+        Assert.Equal({"3", "3"}, {compras(2), compras(5)})
+        Assert.Equal({"4", "3", "2"}, {areas(3)(2), areas(3)(5), areas(3)(7)})
+
         ' Cartera sin gestion is also in Pagos, at 4 there and without controls, under "Pagos conciliados"
         For Each orden In {"INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (145004, 145003, 145001, 4)",
                          "INSERT INTO ObjetivoControl (idObjetivo, descripcionObjetivo, idEmpresa) VALUES (145003, 'Pagos conciliados', 1)",

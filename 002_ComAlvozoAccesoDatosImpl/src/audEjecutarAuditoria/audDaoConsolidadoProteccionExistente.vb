@@ -174,16 +174,15 @@ Public Class audDaoConsolidadoProteccionExistente
     ''' </summary>
     Public Function TotalPromedioConsolidadoProteccionExistentePorDependencia(ByVal idEstudio As Integer) As DataSet
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-        ' The two averaging levels round differently here. The inner cast to plain decimal (scale
-        ' 0) rounds each area's average to a whole number. The outer AVG over int truncates.
-        ' Example: areas averaging 3 and 4 give 3, where a decimal cast at that level, as in the
-        ' scenario and category totals, gives 4 (3.5 rounded).
+        ' The inner cast to plain decimal (scale 0) rounds each area's average to a whole number,
+        ' and the overall average is rounded through decimal(10,2) and decimal(10,0), as in the
+        ' scenario and category totals. Example: areas averaging 3 and 4 give 3.5, rounded to 4.
         Dim sql As String = " SELECT VALORFINAL.valorRiesgoInherente,valorRiesgoResidual,VALORFINAL.valorProteccion" & _
                             " FROM " & _
                             " (" & _
-                            "  SELECT  avg(cast(PromedioRI as int))  as valorRiesgoInherente    " & _
+                            "  SELECT  Cast(avg(cast(PromedioRI as decimal(10,2))) as decimal(10,0))  as valorRiesgoInherente    " & _
                             "  ,      " & _
-                            "  avg(cast(PromedioPE as int))  as valorProteccion    " & _
+                            "  Cast(avg(cast(PromedioPE as decimal(10,2))) as decimal(10,0))  as valorProteccion    " & _
                             "  FROM    " & _
                             "  (    " & _
                             "  	SELECT idArea,nombreArea,Cast(avg(Cast(ValorRiesgoinherente as decimal)) as decimal)  as promedioRI,Cast(avg(Cast(ValorProteccion as decimal)) as decimal) as promedioPE     " & _
