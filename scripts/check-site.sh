@@ -1,8 +1,8 @@
 #!/usr/bin/env bash
-# Checks the running site (scripts/start.sh): the login form, a wrong and a valid login (the licence
-# is in force, so a valid login ends on Public/LimiteSesionesAlcanzado.aspx), and that the markup of
-# every page compiles (a redirect or a run-time error of a page without its session is fine; a
-# compilation or parser error is not).
+# Checks the running site (scripts/start.sh): the login form and its charset, a wrong and a valid
+# login (the licence is in force, so a valid login ends on Public/LimiteSesionesAlcanzado.aspx), and
+# that the markup of every page compiles (a redirect or a run-time error of a page without its
+# session is fine; a compilation or parser error is not).
 set -uo pipefail
 cd "$(dirname "$0")/.."
 BASE=${ZALSANEX_URL:-http://127.0.0.1:${ZALSANEX_PORT:-8080}}
@@ -26,8 +26,10 @@ login() { # user password -> final URL; page in $tmp/resp.html
 ok() { echo "ok: $1"; }
 mal() { echo "FALLA: $1"; fallas=$((fallas+1)); }
 
-curl -s "$BASE/Login.aspx" -o "$tmp/login.html"
+curl -s -D "$tmp/login.hdr" "$BASE/Login.aspx" -o "$tmp/login.html"
 grep -q 'lgnLogin\$Password' "$tmp/login.html" && ok "Login.aspx shows the login form" || mal "Login.aspx has no login form"
+ct=$(grep -i '^Content-Type:' "$tmp/login.hdr" | tr -d '\r')
+case "$ct" in *charset=utf-8*) ok "Login.aspx comes as UTF-8 ($ct)";; *) mal "Login.aspx comes without charset=utf-8 ($ct)";; esac
 login admin clave-equivocada >/dev/null
 grep -q 'lblError' "$tmp/resp.html" && ok "a wrong password shows the login error" || mal "a wrong password does not show the login error"
 url=$(login admin Admin2026)
