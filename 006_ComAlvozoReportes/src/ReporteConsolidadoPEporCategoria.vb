@@ -119,15 +119,17 @@ Partial Public Class ReporteConsolidadoPEporCategoria
     End Function
 
     ''' <summary>
-    ''' The averages come from the first row of the same consolidated query NeedDataSource uses. The
-    ''' raw value is printed, but the description is looked up with CInt. For example, 2.5 becomes 2
-    ''' and 3.5 becomes 4, because CInt rounds halves to even.
+    ''' The averages come from the one row of
+    ''' TotalPromedioConsolidadoProteccionExistentePorCategoriaRiesgo, the study's average over its
+    ''' categories, as on the consolidated page. The raw value is printed, but the description is
+    ''' looked up with CInt. For example, 2.5 becomes 2 and 3.5 becomes 4, because CInt rounds
+    ''' halves to even.
     ''' </summary>
     Public Shared Function PromedioRI(ByVal IdEstudio As Integer, ByVal idEmpresa As Integer) As String
         Dim audDaoConsolidadoProteccionExistente As audDaoConsolidadoProteccionExistente
         audDaoConsolidadoProteccionExistente = New audDaoConsolidadoProteccionExistente
         Dim dsrrConsolidadoRiesgoInherente As DataSet
-        dsrrConsolidadoRiesgoInherente = audDaoConsolidadoProteccionExistente.ConsolidadoProteccionExistentePorCategoriaRiesgo(IdEstudio, "")
+        dsrrConsolidadoRiesgoInherente = audDaoConsolidadoProteccionExistente.TotalPromedioConsolidadoProteccionExistentePorCategoriaRiesgo(IdEstudio)
         Return dsrrConsolidadoRiesgoInherente.Tables(0).Rows(0).Item("valorRiesgoInherente") & " - " & TextopromedioRiesgoinherente(CInt(dsrrConsolidadoRiesgoInherente.Tables(0).Rows(0).Item("valorRiesgoInherente")), idEmpresa)
 
     End Function
@@ -140,7 +142,7 @@ Partial Public Class ReporteConsolidadoPEporCategoria
         Dim audDaoConsolidadoProteccionExistente As audDaoConsolidadoProteccionExistente
         audDaoConsolidadoProteccionExistente = New audDaoConsolidadoProteccionExistente
         Dim dsrrConsolidadoRiesgoInherente As DataSet
-        dsrrConsolidadoRiesgoInherente = audDaoConsolidadoProteccionExistente.ConsolidadoProteccionExistentePorCategoriaRiesgo(IdEstudio, "")
+        dsrrConsolidadoRiesgoInherente = audDaoConsolidadoProteccionExistente.TotalPromedioConsolidadoProteccionExistentePorCategoriaRiesgo(IdEstudio)
         Return dsrrConsolidadoRiesgoInherente.Tables(0).Rows(0).Item("valorProteccion") & " - " & TextopromedioproteccionExistente(CInt(dsrrConsolidadoRiesgoInherente.Tables(0).Rows(0).Item("valorProteccion")), idEmpresa)
     End Function
 
@@ -152,7 +154,7 @@ Partial Public Class ReporteConsolidadoPEporCategoria
         Dim audDaoConsolidadoProteccionExistente As audDaoConsolidadoProteccionExistente
         audDaoConsolidadoProteccionExistente = New audDaoConsolidadoProteccionExistente
         Dim dsrrConsolidadoRiesgoInherente As DataSet
-        dsrrConsolidadoRiesgoInherente = audDaoConsolidadoProteccionExistente.ConsolidadoProteccionExistentePorCategoriaRiesgo(IdEstudio, "")
+        dsrrConsolidadoRiesgoInherente = audDaoConsolidadoProteccionExistente.TotalPromedioConsolidadoProteccionExistentePorCategoriaRiesgo(IdEstudio)
         Return dsrrConsolidadoRiesgoInherente.Tables(0).Rows(0).Item("valorriesgoresidual") & " - " & TextopromedioRiesgoresidual(CInt(dsrrConsolidadoRiesgoInherente.Tables(0).Rows(0).Item("valorRiesgoInherente")), CInt(dsrrConsolidadoRiesgoInherente.Tables(0).Rows(0).Item("valorProteccion")))
     End Function
 

@@ -130,15 +130,16 @@ Public Class ReporteConsolidadoPEporDependencia
 
 
     ''' <summary>
-    ''' Uses only row 0 of the same per-department query that feeds the detail rows. With no
-    ''' departments, indexing row 0 fails. A value of 3 prints as "3 - " followed by the company's
-    ''' description for 3.
+    ''' Reads the one row of TotalPromedioConsolidadoProteccionExistentePorDependencia, the study's
+    ''' average over its departments, as the consolidated page's average row does. With no
+    ''' departments there is no row, and indexing row 0 fails. A value of 3 prints as "3 - "
+    ''' followed by the company's description for 3.
     ''' </summary>
     Shared Function PromedioRI(IdEstudio As Integer, idEmpresa As Integer) As String
         Dim objDao As New audDaoConsolidadoProteccionExistente
         Dim ds As DataSet
 
-        ds = objDao.ConsolidadoProteccionExistentePorDependencia(IdEstudio, "")
+        ds = objDao.TotalPromedioConsolidadoProteccionExistentePorDependencia(IdEstudio)
         ' The column value is converted to Integer on the call. A DBNull there throws rather than
         ' printing blank.
         Return ds.Tables(0).Rows(0)("valorRiesgoInherente") & " - " & TextopromedioRiesgoinherente(ds.Tables(0).Rows(0)("valorRiesgoInherente"), idEmpresa)
@@ -147,7 +148,7 @@ Public Class ReporteConsolidadoPEporDependencia
         Dim objDao As New audDaoConsolidadoProteccionExistente
         Dim ds As DataSet
 
-        ds = objDao.ConsolidadoProteccionExistentePorDependencia(IdEstudio, "")
+        ds = objDao.TotalPromedioConsolidadoProteccionExistentePorDependencia(IdEstudio)
         Return ds.Tables(0).Rows(0)("valorProteccion") & " - " & TextopromedioproteccionExistente(ds.Tables(0).Rows(0)("valorProteccion"), idEmpresa)
     End Function
     ''' <summary>
@@ -158,7 +159,7 @@ Public Class ReporteConsolidadoPEporDependencia
         Dim objDao As New audDaoConsolidadoProteccionExistente
         Dim ds As DataSet
 
-        ds = objDao.ConsolidadoProteccionExistentePorDependencia(IdEstudio, "")
+        ds = objDao.TotalPromedioConsolidadoProteccionExistentePorDependencia(IdEstudio)
         Return ds.Tables(0).Rows(0)("valorriesgoresidual") & " - " & TextopromedioRiesgoresidual(ds.Tables(0).Rows(0)("valorRiesgoInherente"), ds.Tables(0).Rows(0)("valorProteccion"))
     End Function
 

@@ -116,16 +116,17 @@ LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         Return My.Resources.Idioma.Promedio
     End Function
     ''' <summary>
-    ''' Only row 0 of the consolidated result is read. The Object passed to an Integer parameter is
-    ''' converted with VB rounding to even, so 2.5 becomes 2 and 3.5 becomes 4 before the
-    ''' descriptive text is looked up.
+    ''' Reads the one row of TotalPromedioConsolidadoProteccionExistentePorEscenarioRiesgo, the
+    ''' study's average over its scenarios, as the consolidated page's average row does. The Object
+    ''' passed to an Integer parameter is converted with VB rounding to even, so 2.5 becomes 2 and
+    ''' 3.5 becomes 4 before the descriptive text is looked up.
     ''' </summary>
     Public Shared Function PromedioRI(ByVal IdEstudio As Integer, ByVal idEmpresa As Integer) As String
 
         Dim cls As audDaoConsolidadoProteccionExistente
         cls = New audDaoConsolidadoProteccionExistente
         Dim ds As DataSet
-        ds = cls.ConsolidadoProteccionExistentePorEscenario(IdEstudio, "")
+        ds = cls.TotalPromedioConsolidadoProteccionExistentePorEscenarioRiesgo(IdEstudio)
         Return ds.Tables(0).Rows(0)("valorRiesgoInherente") & " - " & TextopromedioRiesgoinherente(ds.Tables(0).Rows(0)("valorRiesgoInherente"), idEmpresa)
 
     End Function
@@ -134,14 +135,14 @@ LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         Dim cls As audDaoConsolidadoProteccionExistente
         cls = New audDaoConsolidadoProteccionExistente
         Dim ds As DataSet
-        ds = cls.ConsolidadoProteccionExistentePorEscenario(IdEstudio, "")
+        ds = cls.TotalPromedioConsolidadoProteccionExistentePorEscenarioRiesgo(IdEstudio)
         Return ds.Tables(0).Rows(0)("valorProteccion") & " - " & TextopromedioproteccionExistente(ds.Tables(0).Rows(0)("valorProteccion"), idEmpresa)
     End Function
     Public Shared Function PromedioRR(ByVal IdEstudio As Integer) As String
         Dim cls As audDaoConsolidadoProteccionExistente
         cls = New audDaoConsolidadoProteccionExistente
         Dim ds As DataSet
-        ds = cls.ConsolidadoProteccionExistentePorEscenario(IdEstudio, "")
+        ds = cls.TotalPromedioConsolidadoProteccionExistentePorEscenarioRiesgo(IdEstudio)
         ' The number shown is valorriesgoresidual, but its text is derived from the inherent and
         ' protection values of the same row, not from the residual value.
         Return ds.Tables(0).Rows(0)("valorriesgoresidual") & " - " & TextopromedioRiesgoresidual(ds.Tables(0).Rows(0)("valorRiesgoInherente"), ds.Tables(0).Rows(0)("valorProteccion"))

@@ -116,6 +116,8 @@ Public Class J45_ConsolidadoProteccionExistente
         Dim compras = areas.Single(Function(f) f(1) = "Compras")
         Assert.Equal({"3", "3"}, {compras(2), compras(5)})
         Assert.Equal({"4", "3", "2"}, {areas(3)(2), areas(3)(5), areas(3)(7)})
+        ' the dependencies' report prints the same average row, not the first area's
+        Assert.Equal({"4 - Alto", "3 - Aceptable"}, {Com.Alvozo.Reportes.ReporteConsolidadoPEporDependencia.PromedioRI(estudio, 1), Com.Alvozo.Reportes.ReporteConsolidadoPEporDependencia.PromedioPE(estudio, 1)})
 
         ' Cartera sin gestion is also in Pagos, at 4 there and without controls, under "Pagos conciliados"
         For Each orden In {"INSERT INTO EstudioAmenazaEscenario (idEstudioAmenazaEscenario, idEstudioAmenaza, idEstudioEscenario, idProteccionEmpresa) VALUES (145004, 145003, 145001, 4)",
