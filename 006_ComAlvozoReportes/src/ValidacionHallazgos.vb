@@ -81,7 +81,7 @@ Partial Public Class ValidacionHallazgos
                 dataRow("idResultadoValidacion") = My.Resources.Idioma.Aceptadoconobservaciones
                 contador = contador + 1
             End If
-            If Trim(dataRow("idResultadoValidacion") = "ACO") Then
+            If Trim(CStr(dataRow("idResultadoValidacion"))) = "ASO" Then
                 dataRow("idResultadoValidacion") = My.Resources.Idioma.AceptadosinObservaciones
                 contador = contador + 1
             End If

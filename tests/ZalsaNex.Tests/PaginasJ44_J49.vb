@@ -10,7 +10,8 @@ Public Class J44_HallazgosYRecomendaciones
     ' The audit's findings list opens a finding to document: its analysis, two recommendations (one
     ' edited), and its validation, refused "with observations" until an observation is given. The
     ' documented finding is then answered in the list, and the findings report shows it with its numbered
-    ' recommendations while the finding left undocumented stays out.
+    ' recommendations while the finding left undocumented stays out. Saved again "without observations",
+    ' its one validation row changes, and the recommendations report prints that result in words, not "ASO".
     <Fact>
     Public Sub ElHallazgoDocumentadoEnSusPestanasSaleRespondidoYEnElReporteConSusRecomendaciones()
         Const estudio As Integer = 144001
@@ -53,6 +54,10 @@ Public Class J44_HallazgosYRecomendaciones
         Assert.Equal(0L, CLng(Bd.Valor("SELECT count(*) FROM ValidacionHallazgoAuditoria WHERE idHallazgo = @p0", id)))
         b.Enviar(New Dictionary(Of String, String) From {{"txtobservaciones", "Conciliacion semanal aceptada"}}, "btnGuardarvalidacion").SinFalla()
         Assert.Contains("lblExitoValidacion", b.Html)
+        ' saved again "accepted without observations": the same validation row changes, keeping its observation
+        b.Enviar(New Dictionary(Of String, String) From {{"rbResultadosValidacion", "ASO"}}, "btnGuardarvalidacion").SinFalla()
+        Assert.Contains("lblExitoValidacion", b.Html)
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM ValidacionHallazgoAuditoria WHERE idHallazgo = @p0", id)))
 
         ' answered now: the list offers to edit it
         b.Abrir(lista).SinFalla()
@@ -65,6 +70,13 @@ Public Class J44_HallazgosYRecomendaciones
         Assert.Contains("Pagos sin conciliar", reporte)
         Assert.Contains("1) Conciliar los pagos cada dia 2) Revisar cada pago antes de enviarlo", reporte)
         Assert.DoesNotContain("Transferencias sin doble firma", reporte)
+
+        b.Abrir(lista).SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"drpReportes", "3"}}, "btnReporte").SinFalla()
+        Assert.Contains("Reportes/audEtapa5/recomendacionesHallazgos.aspx", b.Url.ToString())
+        reporte = b.Texto()
+        Assert.Contains("Aceptado sin observaciones Conciliacion semanal aceptada", reporte)
+        Assert.DoesNotContain(" ASO ", reporte)
     End Sub
 
 End Class
