@@ -128,9 +128,12 @@ Namespace ConfiguracionEmpresa
         Public Function ConsultarUsuarioPoridUsuario(ByVal idUsuario As Integer) As DsUsuario Implements IDaoUsuario.ConsultarUsuarioPoridUsuario
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim consulta As String
-            ' idArea and idOficina appear both in Usuario.* and as IsNull aliases; the aliased 0
+            ' idArea and idOficina are selected only as IsNull aliases; the aliased 0
             ' replaces NULL for callers.
-            consulta = "SELECT DISTINCT Usuario.*, IsNull(Empresa.nombreEmpresa,'') nombreEmpresa, IsNull (Usuario.idArea,0) idArea, IsNull(Usuario.idOficina,0) idOficina, " & _
+            consulta = "SELECT DISTINCT Usuario.idUsuario, Usuario.login, Usuario.password, Usuario.nombreUsuario, Usuario.apellidoUsuario" & _
+                        ", Usuario.idEmpresa, Usuario.idPerfil, Usuario.email, Usuario.activo, Usuario.debeCambiarPassword" & _
+                        ", Usuario.fechaUltimoLogin, Usuario.fechaUltimoCambioPassword, Usuario.vencimientoPassword, Usuario.cedula" & _
+                        ", IsNull(Empresa.nombreEmpresa,'') nombreEmpresa, IsNull (Usuario.idArea,0) idArea, IsNull(Usuario.idOficina,0) idOficina, " & _
                         " dm.texto AS nombrePerfil," & _
                         " Usuario.nombreUsuario + ' ' + Usuario.apellidoUsuario AS nombreCompletoUsuario" & _
                         " FROM Usuario LEFT JOIN UsuarioEstudio ON UsuarioEstudio.idUsuario = Usuario.idUsuario" & _
@@ -452,7 +455,7 @@ Namespace ConfiguracionEmpresa
                        ", PaginaPerfil.idPerfil, Pagina.nombre AS nombrePagina" & _
                        ", DescripcionModificada.texto AS nombrePerfil" & _
                        " FROM Usuario INNER JOIN UsuarioEstudio ON UsuarioEstudio.idUsuario = Usuario.idUsuario" & _
-                       " INNER JOIN Perfil ON Perfil.idPerfil = Usuario.idPerfil" & _
+                       " INNER JOIN Perfil ON Perfil.idPerfil = UsuarioEstudio.idPerfil" & _
                        " INNER JOIN PaginaPerfil ON PaginaPerfil.idPerfil = Perfil.idPerfil" & _
                        " INNER JOIN Pagina ON Pagina.idPagina = PaginaPerfil.idPagina" & _
                        " INNER JOIN DescripcionModificada ON DescripcionModificada.idDescripcion" & _
