@@ -130,7 +130,8 @@ Namespace SistemaGestionRiesgos
             cmdParameters(2) = New CmdParameter("@ocurrencia", areaCategoria.TblAreaCategoria(0).ocurrencia)
             cmdParameters(3) = New CmdParameter("@idAreaCategoria", areaCategoria.TblAreaCategoria(0).idAreaCategoria)
 
-            Dim idAreaCategoria As Integer = CInt(db.ExecuteScalar(querySql, CommandType.Text, cmdParameters))
+            db.ExecuteScalar(querySql, CommandType.Text, cmdParameters)
+            Dim idAreaCategoria As Integer = areaCategoria.TblAreaCategoria(0).idAreaCategoria
             areaCategoria.TblAreaCategoria(0).idAreaCategoria = idAreaCategoria
             Return idAreaCategoria
 
