@@ -172,8 +172,8 @@ Namespace SistemaGestionRiesgos
         End Function
         Public Sub ActualizarEstudioCategoriaEliminacion(ByVal fila As LogicaNegocio.DsEstudioCategoria.TblEstudioCategoriaRow, ByVal db As AccesoDatos.IDataBase) Implements AccesoDatos.SistemaGestionRiesgos.IDaoCategoriaRiesgoEstudio.ActualizarEstudioCategoriaEliminacion
 
-            ' Any exception from this update is caught and only written to the console, so the
-            ' caller is not told whether the flag changed. The caller's db is closed in Finally on
+            ' Any exception from this update is passed on to the caller, so the caller is told
+            ' when the flag did not change. The caller's db is closed in Finally on
             ' both paths, so it must not be used afterwards without reopening.
             Dim commandSql As String = " UPDATE EstudioCategoria SET seleccionCategoria = @seleccionCategoria WHERE idEstudioCategoria = @idEstudioCategoria "
 
@@ -185,6 +185,7 @@ Namespace SistemaGestionRiesgos
                 db.ExecuteCommand(commandSql, CommandType.Text, parameters)
             Catch ex As Exception
                 Console.WriteLine("Error")
+                Throw
             Finally
                 db.Close()
             End Try
@@ -674,11 +675,9 @@ Namespace SistemaGestionRiesgos
             parameters(3) = New CmdParameter("@riesgoResidualMonitoreo", datosCategoria.riesgoResidualMonitoreo)
             parameters(4) = New CmdParameter("@idMonitoreo", datosCategoria.idMonitoreo)
 
-            ' The identity of the new EstudioCategoriaMonitoreo row is written into the row's
-            ' idEstudioCategoria field and returned. Code that reuses the row afterwards sees that
-            ' value in place of the category key.
+            ' The identity of the new EstudioCategoriaMonitoreo row is returned; the row keeps its
+            ' category key.
             Dim resultado As Integer = CType(db.ExecuteScalar(commandSql, CommandType.Text, parameters), Integer)
-            datosCategoria.idEstudioCategoria = resultado
             Return resultado
         End Function
 
@@ -910,8 +909,7 @@ Namespace SistemaGestionRiesgos
         Public Function InsertarPerfilRiesgoMonitoreoPorCategoria(ByVal datosCategoria As LogicaNegocio.DsEstudioCategoria.TblEstudioCategoriaRow, ByVal db As AccesoDatos.IDataBase)
 
             ' Same insert as InsertarDatosDePeYRrPorMonitoreoPorCategoria, but it reads the new
-            ' key with SCOPE_IDENTITY. That key is written into the row's idEstudioCategoria field
-            ' before being returned.
+            ' key with SCOPE_IDENTITY. That key is returned; the row keeps its idEstudioCategoria.
             Dim commandSql As String = "INSERT INTO EstudioCategoriaMonitoreo (" &
                                        "	idEstudioCategoria, idProteccionEmpresaMonitoreo, proteccionExistenteMonitoreo, riesgoResidualMonitoreo, idMonitoreo)" &
                                        " VALUES (" &
@@ -926,7 +924,6 @@ Namespace SistemaGestionRiesgos
             parameters(4) = New CmdParameter("@idMonitoreo", datosCategoria.idMonitoreo)
 
             Dim resultado As Integer = CType(db.ExecuteScalar(commandSql, CommandType.Text, parameters), Integer)
-            datosCategoria.idEstudioCategoria = resultado
             Return resultado
         End Function
         Public Sub ActualizacionDeUsuarioPorIdEstudioCategoria(ByVal idEstudioCategoria As Integer, ByVal idUsuario As Integer) _
@@ -1138,7 +1135,7 @@ Namespace SistemaGestionRiesgos
                         " FROM RiesgoAmenazaEstudio rae,CategoriaRiesgo cr, EstudioCategoria ec, EstudioAmenaza ea, RiesgoAmenaza ra" &
                           ", ProtExistenteRiesgoResidualEmpresa pee, ProtExistenteRiesgoResidual pe, RiesgoInherente ri" &
                           " WHERE ec.idEstudioCategoria = @idEstudioCategoria" &
-                          " AND ea.idProteccionEmpresaMonitoreo = pee.idProteccionEmpresa" &
+                          " AND ea.idProteccionEmpresaAuditoria = pee.idProteccionEmpresa" &
                           " AND pee.idProteccion = pe.idProteccion" &
                           " AND ea.idRiesgoInherente = ri.idRiesgo" &
                           " AND rae.idEstudioCategoria = ec.idEstudioCategoria" &
