@@ -596,7 +596,7 @@ Namespace SistemaGestionRiesgos
 
                 db.ExecuteCommand(cmd, CommandType.Text, parameters)
             Catch ex As Exception
-                Console.WriteLine("Error")
+                Throw
             Finally
                 ' The db passed in is closed here whether the update succeeds or not, so the
                 ' caller cannot go on using it afterwards.
@@ -672,8 +672,8 @@ Namespace SistemaGestionRiesgos
 
             Dim cmd As String = "SP_DuplicarEstudio"
 
-            Dim parameters(4) As CmdParameter
-            parameters(1) = New CmdParameter("@idEstudio", idEstudio)
+            Dim parameters(0) As CmdParameter
+            parameters(0) = New CmdParameter("@idEstudio", idEstudio)
 
             db.ExecuteNonQuery(cmd, CommandType.StoredProcedure, parameters)
         End Sub
