@@ -1073,7 +1073,7 @@ Namespace SistemaGestionRiesgos
                                 " Where pmg.idPlanMejoramientoGeneral = @idPlanMejoramientoGeneral AND pmg.idPlanMejoramientoGeneral = pma.idPlanMejoramientoGeneral" +
                                 " AND pma.idEstudioAmenaza = ea.idEstudioAmenaza AND ea.idRiesgoInherente = ri.idRiesgo AND ri.idRiesgo = rie.idRiesgo AND rie.idDescripcion = dm1.idDescripcion AND ea.idEmpresa = rie.idEmpresa" +
                                 " AND ea.idRiesgoDDControles = ri2.idRiesgo AND ri2.idRiesgo = rie2.idRiesgo AND rie2.idDescripcion = dm2.idDescripcion AND ea.idEmpresa = rie2.idEmpresa" +
-                                " AND ea.idProteccionEmpresaMonitoreo = pee.idProteccionEmpresa AND pee.idDescripcionRR = dm3.idDescripcion AND pee.idProteccion = pe.idProteccion" +
+                                " AND ea.idProteccionEmpresaMonitoreo = pee.idProteccionEmpresa AND pee.idDescripcionPE = dm3.idDescripcion AND pee.idProteccion = pe.idProteccion" +
                                 " AND ea.idProteccionEmpresaMonitoreo = pee1.idProteccionEmpresa AND pee1.idDescripcionRR = dm4.idDescripcion AND pee1.idProteccion = pe1.idProteccion" +
                                 " AND ea.idAmenaza = a.idAmenaza AND pe.valorProteccion <> 1 AND pe1.valorProteccion <> 1 ORDER BY ea.idAmenaza"
             Dim ds As New LogicaNegocio.DsEstudioAmenaza
