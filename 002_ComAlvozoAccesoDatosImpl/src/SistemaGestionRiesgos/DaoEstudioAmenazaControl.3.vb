@@ -183,7 +183,7 @@ Namespace SistemaGestionRiesgos
             'sentencia
             Dim sentencia As String = "SELECT ROUND(AVG(CONVERT(float,pe.valorProteccion)),0) as descripcionPE " & _
             "FROM EstudioArea eao, AreaOrganizacional ao, EscenarioArea esa, EstudioEscenario ee,  Escenario e, ProtExistenteRiesgoResidual pe, ProtExistenteRiesgoResidualEmpresa pee " & _
-            "WHERE  eao.idEstudio = @idEstudio AND eao.idArea = @idArea AND eao.idEstudioArea = esa.idEstudioArea AND esa.idEstudioEscenario = ee.idEstudioEscenario AND ee.idEscenario = e.idEscenario AND esa.idProteccionEmpresa = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion AND pee.idEmpresa = ao.idEmpresa"
+            "WHERE  eao.idEstudio = @idEstudio AND eao.idArea = @idArea AND eao.idArea = ao.idArea AND eao.idEstudioArea = esa.idEstudioArea AND esa.idEstudioEscenario = ee.idEstudioEscenario AND ee.idEscenario = e.idEscenario AND esa.idProteccionEmpresa = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion AND pee.idEmpresa = ao.idEmpresa"
 
             'Data
             Dim data As New DataSet
@@ -194,8 +194,10 @@ Namespace SistemaGestionRiesgos
             param(1) = New CmdParameter("@idArea", idArea)
 
             dataBase.ExecuteQuery(data, sentencia, CommandType.Text, param)
-            ' Same single-row rule: with no matching rows the value is DBNull and CInt throws.
-            Return CInt(data.Tables(0).Rows(0)(0))
+            ' Same single-row rule: with no matching rows the value is DBNull, returned as 0.
+            Dim valor As Object = data.Tables(0).Rows(0)(0)
+            If IsDBNull(valor) Then Return 0
+            Return CInt(valor)
         End Function
 
         ''' <summary>
@@ -361,8 +363,10 @@ Namespace SistemaGestionRiesgos
             param(2) = New CmdParameter("@idCategoriaRiesgo", IdCategoriaRiesgo)
             dataBase.ExecuteQuery(data, sentencia, CommandType.Text, param)
 
-            ' Same single-row rule: with no matching rows the value is DBNull and CInt throws.
-            Return CInt(data.Tables(0).Rows(0)(0))
+            ' Same single-row rule: with no matching rows the value is DBNull, returned as 0.
+            Dim valor As Object = data.Tables(0).Rows(0)(0)
+            If IsDBNull(valor) Then Return 0
+            Return CInt(valor)
         End Function
 
         ''' <summary>
