@@ -23,6 +23,7 @@ Partial Public Class DaoEstudioAmenazaControl
             "ProtExistenteRiesgoResidualEmpresa pee, RiesgoAmenazaEstudio rae, RiesgoAmenaza ra " & _
             "WHERE ec.idEstudio = @idEstudio " & _
             "AND eao.idArea = @idArea " & _
+            "AND eao.idArea = ao.idArea " & _
             "AND ec.idEstudioCategoria = ac.idEstudioCategoria " & _
             "AND ac.idEstudioArea = eao.idEstudioArea " & _
             "AND eaa.idEstudioArea = eao.idEstudioArea " & _
@@ -47,7 +48,9 @@ Partial Public Class DaoEstudioAmenazaControl
         ' An aggregate with no GROUP BY always returns exactly one row, so Rows(0) exists even
         ' when nothing matches. In that case its value is DBNull rather than a number. Otherwise
         ' the value is already whole after ROUND.
-        Return ds.Tables(0).Rows(0)(0)
+        Dim valor As Object = ds.Tables(0).Rows(0)(0)
+        If IsDBNull(valor) Then Return 0
+        Return valor
     End Function
     ''' <summary>
     ''' Returns one row per area and risk category of the study, ordered by area id and then
@@ -113,6 +116,7 @@ Partial Public Class DaoEstudioAmenazaControl
             "ProtExistenteRiesgoResidualEmpresa pee, RiesgoAmenazaEstudio rae, RiesgoAmenaza ra " & _
             "WHERE ec.idEstudio = @idEstudio " & _
             "AND eao.idArea = @idArea " & _
+            "AND eao.idArea = ao.idArea " & _
             "AND ec.idEstudioCategoria = ac.idEstudioCategoria " & _
             "AND ec.idCategoriaRiesgo = @idCategoriaRiesgo " & _
             "AND ac.idEstudioArea = eao.idEstudioArea " & _
@@ -135,7 +139,9 @@ Partial Public Class DaoEstudioAmenazaControl
         db.ExecuteQuery(ds, script, System.Data.CommandType.Text, params)
 
         ' The single aggregate row always exists; when nothing matches, its value is DBNull.
-        Return ds.Tables(0).Rows(0)(0)
+        Dim valor As Object = ds.Tables(0).Rows(0)(0)
+        If IsDBNull(valor) Then Return 0
+        Return valor
     End Function
     Public Function ReporteResumenPEyRRCategoriasAgrupadosPorAreasDetalle(ByVal IdEstudio As Integer) As System.Data.DataSet Implements AccesoDatos.SistemaGestionRiesgos.IDaoEstudioAmenazaControl.ReporteResumenPEyRRCategoriasAgrupadosPorAreasDetalle
         'Crear database
