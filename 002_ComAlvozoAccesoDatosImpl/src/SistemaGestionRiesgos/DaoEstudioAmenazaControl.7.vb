@@ -264,7 +264,7 @@ Namespace SistemaGestionRiesgos
             "RiesgoResidual.idDescripcionRR = descripcionmodificada.idDescripcion  " & _
             "INNER JOIN nivelriesgo ON             " & _
             "RiesgoResidual.idNivel = nivelriesgo.idNivel  " & _
-            "WHERE ValoresPEyRI.idAmenaza=@idAmenaza   " & _
+            "WHERE ValoresPEyRI.idAmenaza=IsNull(@idAmenaza, ValoresPEyRI.idAmenaza)   " & _
             "ORDER BY  ValoresPEyRI.idAmenaza  "
 
             dts = New DataSet
@@ -272,7 +272,7 @@ Namespace SistemaGestionRiesgos
             ReDim Preserve params(1)
             params(0) = New CmdParameter("@idEstudio", IdEstudio)
             If IdAmenaza = "" Then
-                params(1) = New CmdParameter("@idAmenaza", IdAmenaza)
+                params(1) = New CmdParameter("@idAmenaza", DBNull.Value)
             Else
                 params(1) = New CmdParameter("@idAmenaza", IdAmenaza)
             End If
