@@ -444,7 +444,6 @@ Namespace SistemaGestionRiesgos
 
             ' Ejecutar el escalar
             Dim id As Integer = db.ExecuteScalar(sql, CommandType.Text, parms)
-            datosEscenario.idEstudioEscenario = id
             Return id
         End Function
 
