@@ -146,15 +146,15 @@ Public Class DaoTecnicaAuditoria
 
     Public Function GuardarTecnicaAuditoria(ByVal nombre As String, ByVal descripcion As String, ByVal tipo As String, ByVal idEmpresa As Integer, ByVal idUsuario As Integer) As String
 
-        ' Any existing technique whose name begins with nombre counts as a duplicate, because the
-        ' lookup is a prefix LIKE. In that case its id is returned and nothing is inserted.
+        ' The lookup is a prefix LIKE, so only a returned row whose name equals nombre counts as a
+        ' duplicate. In that case its id is returned and nothing is inserted.
         Dim tecnicaAuditoria As DataSet = ConsultarTecnicaAuditoriaPorNombre(idEmpresa, nombre)
 
-        If tecnicaAuditoria.Tables(0).Rows.Count > 0 Then
-            ' With several prefix matches the query has no ORDER BY, so which id comes back is not
-            ' fixed.
-            Return tecnicaAuditoria.Tables(0).Rows(0)("id")
-        End If
+        For Each fila As DataRow In tecnicaAuditoria.Tables(0).Rows
+            If String.Equals(Convert.ToString(fila("nombre")), nombre, StringComparison.OrdinalIgnoreCase) Then
+                Return fila("id")
+            End If
+        Next
 
         Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim id As String
@@ -291,6 +291,7 @@ Public Class DaoTecnicaAuditoria
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw
         End Try
 
 
