@@ -25,13 +25,13 @@ Public Class audDaoTipoEmpresa
     End Function
 
     ''' <summary>
-    ''' Inserts only when the first row's id is 0; any other id is ignored. The function sets no
-    ''' return value, so it yields 0. The new id is found in the row instead.
+    ''' Inserts only when the first row's id is 0; any other id is ignored. The function returns
+    ''' the new id after an insert, and 0 otherwise. The new id is also written into the row.
     ''' </summary>
     Public Function GuardarTipoEmpresa(tipoE As DsTipoEmpresa, db As IDataBase) As Integer Implements IaudDaoTipoEmpresa.GuardarTipoEmpresa
 
         If tipoE.TblTipoEmpresa(0).idTipoEmpresa = 0 Then
-            Me.InsertarTipoEmpresa(tipoE, db)
+            Return Me.InsertarTipoEmpresa(tipoE, db)
         End If
     End Function
 
