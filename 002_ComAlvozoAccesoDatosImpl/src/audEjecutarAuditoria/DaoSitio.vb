@@ -42,14 +42,14 @@ Public Class DaoSitio
         ' once per SitioCheckList row. An empty idArea is sent as NULL, so isnull(@idArea,
         ' Sitio.idArea) compares the column with itself and every area matches. Example
         ' nombresitio: site 15 in area "Ventas" with office "Centro" and zone "Norte" gives
-        ' "15-Ventas-Centro-Norte". Without an office, '-'+NULL+'-' is NULL under SQL Server's
-        ' default null concatenation and drops out, giving "15-VentasNorte". Without a zone the
-        ' name ends in a dash: "15-Ventas-Centro-".
+        ' "15-Ventas-Centro-Norte". Without an office, '-'+NULL is NULL under SQL Server's
+        ' default null concatenation and drops out, giving "15-Ventas-Norte". Without a zone it
+        ' gives "15-Ventas-Centro".
         query = "SELECT Sitio.idSitio,SitioCheckList.idSitioSeleccionado, " & _
                    "  Sitio.idArea , AreaOrganizacional.nombreArea, " & _
                    " Oficina.idOficina, Oficina.nombreOficina, " & _
                    " ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                   " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+                   " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
                    " ,1 as SitioConArea " & _
                    " ,isnull(SitioCheckList.idSitio,0) as seleccionado " & _
                    " FROM Sitio " & _
@@ -348,6 +348,7 @@ Public Class DaoSitio
         Catch ex As Exception
             ' Any failure in the sequence rolls back the transaction opened above.
             db.RollbackTran()
+            Throw
 
         End Try
     End Sub
@@ -367,7 +368,7 @@ Public Class DaoSitio
                 " Sitio.idArea , AreaOrganizacional.nombreArea, " & _
                 " Oficina.idOficina, Oficina.nombreOficina, " & _
                 " ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
                 " ,1 as SitioConArea " & _
                 " ,isnull(SitioCheckList.idSitio,0) as seleccionado " & _
                 " FROM Sitio " & _
@@ -412,7 +413,7 @@ Public Class DaoSitio
                 " Sitio.idArea , AreaOrganizacional.nombreArea, " & _
                 " Oficina.idOficina, Oficina.nombreOficina, " & _
                 " ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
                 " ,1 as SitioConArea " & _
                 " ,isnull(SitioCheckList.idSitio,0) as seleccionado " & _
                 " FROM Sitio " & _
@@ -457,7 +458,7 @@ Public Class DaoSitio
                 " Sitio.idArea , AreaOrganizacional.nombreArea, " & _
                 " Oficina.idOficina, Oficina.nombreOficina, " & _
                 " ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
                 " ,1 as SitioConArea " & _
                 " ,isnull(SitioCheckList.idSitio,0) as seleccionado " & _
                 " FROM Sitio " & _
@@ -503,7 +504,7 @@ Public Class DaoSitio
                 " Sitio.idArea , AreaOrganizacional.nombreArea, " & _
                 " Oficina.idOficina, Oficina.nombreOficina, " & _
                 " ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
                 " ,1 as SitioConArea " & _
                 " ,isnull(SitioCheckList.idSitio,0) as seleccionado " & _
                 " FROM Sitio " & _
@@ -551,7 +552,7 @@ Public Class DaoSitio
                 " Sitio.idArea , AreaOrganizacional.nombreArea, " & _
                 " Oficina.idOficina, Oficina.nombreOficina, " & _
                 " ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
                 " ,1 as SitioConArea " & _
                 " ,isnull(SitioCheckList.idSitio,0) as seleccionado " & _
                 " , '' as selHallazgo" & _
@@ -612,8 +613,8 @@ Public Class DaoSitio
                 "Sitio.idArea, AreaOrganizacional.nombreArea, " & _
                 "Oficina.idOficina, Oficina.nombreOficina, " & _
                 "ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                "(Cast(Sitio.idSitio AS VarChar(50)) + '-' + AreaOrganizacional.nombreArea + IsNull('-' + Oficina.nombreOficina + '-', '') + " & _
-                "IsNull(ZonaGeografica.nombreZona, '')) AS nombreSitio, 1 AS SitioConArea, IsNull(SitioCheckList.idSitio, 0) AS seleccionado " & _
+                "(Cast(Sitio.idSitio AS VarChar(50)) + '-' + AreaOrganizacional.nombreArea + IsNull('-' + Oficina.nombreOficina, '') + " & _
+                "IsNull('-' + ZonaGeografica.nombreZona, '')) AS nombreSitio, 1 AS SitioConArea, IsNull(SitioCheckList.idSitio, 0) AS seleccionado " & _
                 "FROM Sitio INNER JOIN AreaOrganizacional ON Sitio.idArea = AreaOrganizacional.idArea INNER JOIN EstudioArea ON " & _
                 "Sitio.idEstudioArea = EstudioArea.idEstudioArea INNER JOIN SitioCheckList ON SitioCheckList.idSitio = Sitio.idSitio LEFT JOIN ZonaGeografica ON " & _
                 "Sitio.idZona = ZonaGeografica.idZona LEFT JOIN Oficina ON " & _
@@ -653,7 +654,7 @@ Public Class DaoSitio
                 "  Sitio.idArea , AreaOrganizacional.nombreArea, " & _
                 " Oficina.idOficina, Oficina.nombreOficina, " & _
                 " ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
                 " ,1 as SitioConArea " & _
                 " ,isnull(SitioCheckList.idSitio,0) as seleccionado " & _
                 " , '' as selHallazgo " & _
@@ -725,7 +726,7 @@ Public Class DaoSitio
                 "  Sitio.idArea , AreaOrganizacional.nombreArea, " & _
                 " Oficina.idOficina, Oficina.nombreOficina, " & _
                 " ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
                 " ,1 as SitioConArea " & _
                 " ,isnull(SitioCheckList.idSitio,0) as seleccionado " & _
                 " , '' as selHallazgo " & _
@@ -868,7 +869,7 @@ Public Class DaoSitio
         ReDim parameters(0)
         parameters(0) = New AccesoDatos.CmdParameter("@idSitio", fila.idSitio)
 
-        filasModificadas = db.ExecuteScalar(query, CommandType.Text, parameters)
+        filasModificadas = db.ExecuteNonQuery(query, CommandType.Text, parameters)
 
         Return filasModificadas
     End Function
@@ -894,6 +895,7 @@ Public Class DaoSitio
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw
 
         End Try
     End Sub
@@ -996,7 +998,7 @@ Public Class DaoSitio
         ' The WHERE on SitioCheckList drops the rows the LEFT JOIN would keep without a selection.
         ' This behaves as an inner join and returns rows only for an existing idSitioSeleccionado.
         query = " SELECT Sitio.idSitio,  " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio  " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio  " & _
                 " FROM Sitio " & _
                 " INNER JOIN AreaOrganizacional ON Sitio.idArea = AreaOrganizacional.idArea  " & _
                 " INNER JOIN EstudioArea ON Sitio.idEstudioArea = EstudioArea.idEstudioArea  " & _
@@ -1183,7 +1185,7 @@ Public Class DaoSitio
 
         resultado = db.ExecuteScalar(query, CommandType.Text, parameters)
 
-        Return resultado > 1
+        Return resultado > 0
     End Function
 
     Public Function ConsultaSitioPorId(ByVal idSitio As String, ByVal idSitioSeleccionado As String) As DataSet
