@@ -328,7 +328,7 @@ Public Class audDaoArchivoPermanente
             " FROM ArchivoPermanente " & _
             " WHERE idTipoAuditoria = @idTipoEstudio " & _
             " AND idRequerimiento NOT IN ( " & _
-            " SELECT r.idRequerimiento " & _
+            " SELECT rs.idRequerimiento " & _
             " FROM ArchivoPermanenteSeleccionado rs " & _
             " LEFT JOIN ArchivoPermanente r " & _
             " ON r.idRequerimiento = rs.idRequerimiento " & _
