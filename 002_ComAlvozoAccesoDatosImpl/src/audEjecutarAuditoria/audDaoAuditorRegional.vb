@@ -23,7 +23,7 @@ Public Class audDaoAuditorRegional
   "   )  "
    
 
-        Return db.ExecuteScalar(sql, CommandType.Text)
+        Return db.ExecuteNonQuery(sql, CommandType.Text)
     End Function
     
 
@@ -387,7 +387,7 @@ Public Class audDaoAuditorRegional
           sql = "  INSERT INTO AuditoresRegionalesporestudio (idEstudioRegional,idUsuario) " & _
           " SELECT RegionalesRepetidasE7.idEstudioRegional,AE.idUsuario " & _
           " FROM AuditoresRegionalesporestudio AE " & _
-          " INNER JOIN  EstudioRegional ER ON ER.idEstudioRegional=AE.idEstudioRegional         AND idEtapa='040406' " & _
+          " INNER JOIN  EstudioRegional ER ON ER.idEstudioRegional=AE.idEstudioRegional         AND idEtapa='040406' AND ER.idEstudio=@idEstudio " & _
           " INNER JOIN  (  " & _
           "	SELECT *  " & _
           "	FROM EstudioRegional    " & _
@@ -404,7 +404,7 @@ Public Class audDaoAuditorRegional
           " UNION " & _
           " SELECT RegionalesRepetidasE6.idEstudioRegional ,AE.idUsuario  " & _
           " FROM AuditoresRegionalesporestudio AE " & _
-          " INNER JOIN  EstudioRegional ER ON ER.idEstudioRegional=AE.idEstudioRegional         AND idEtapa='040407' " & _
+          " INNER JOIN  EstudioRegional ER ON ER.idEstudioRegional=AE.idEstudioRegional         AND idEtapa='040407' AND ER.idEstudio=@idEstudio " & _
           " INNER JOIN  (  " & _
           "	SELECT *  " & _
           "	FROM EstudioRegional     " & _
