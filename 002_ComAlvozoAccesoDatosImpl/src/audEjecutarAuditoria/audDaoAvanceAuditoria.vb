@@ -36,9 +36,9 @@ Namespace audEjecutarAuditoria
 
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
-            ' The NOT IN check filters by study only, so a menu row already stored for the same
-            ' study under any company counts as present.
-            Dim sql As String = "  INSERT INTO MenuEstados (idMenu,idEmpresa,idEstudio,estado,activo)  SELECT idMenu,@idEmpresa,@idEstudio,'P',1  FROM menu  WHERE idmenu  NOT IN (  " & vbTab & "SELECT idMenu  " & vbTab & "FROM  menuEstados  " & vbTab & "WHERE idEstudio= @idEstudio  )  AND idmenu LIKE '0404%' "
+            ' The NOT IN check filters by study and company, so only a menu row already stored for
+            ' this company's study counts as present.
+            Dim sql As String = "  INSERT INTO MenuEstados (idMenu,idEmpresa,idEstudio,estado,activo)  SELECT idMenu,@idEmpresa,@idEstudio,'P',1  FROM menu  WHERE idmenu  NOT IN (  " & vbTab & "SELECT idMenu  " & vbTab & "FROM  menuEstados  " & vbTab & "WHERE idEstudio= @idEstudio AND idEmpresa= @idEmpresa  )  AND idmenu LIKE '0404%' "
 
             Dim pm(1) As CmdParameter
             pm(0) = New CmdParameter("@idEstudio", IdEstudio)
@@ -94,12 +94,12 @@ Namespace audEjecutarAuditoria
         ''' </summary>
         Public Function ConsultarAvancedeAuditoriaporidEtapa(ByVal IdEmpresa As Int32, ByVal IdEstudio As Int32, ByVal idEtapa As String) As DsAvanceAuditoria
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
-            ' With no saved hours every derived column falls back to 0, so diferencia reads 0
-            ' rather than the full estimate. Without a duration row porcentajediferencia is also
+            ' With no saved hours the other derived columns fall back to 0, while diferencia reads
+            ' the full estimate. Without a duration row porcentajediferencia is also
             ' 0. Once hours are saved, etapa.horas must not be 0 or the division raises an error.
             Dim sql As String = "  SELECT DISTINCT convert(varchar(6),RIGHT(etapa.idEtapa,2)) as id ,etapa.idEtapa,menu.descripcion,etapa.porcentaje,etapa.horas as horasEstimadas" & _
                                 " ,ISNULL(avance.horasreales,0) AS horasreales,ISNULL(CONVERT(DECIMAL(10,2),(avance.horasreales*etapa.porcentaje)/etapa.horas) ,0) as porcentajehorasreales" & _
-                                " ,ISNULL((etapa.horas-avance.horasreales),0) as diferencia" & _
+                                " ,ISNULL((etapa.horas-ISNULL(avance.horasreales,0)),0) as diferencia" & _
                                 " ,ISNULL(CONVERT(DECIMAL(10,2),((etapa.horas-avance.horasreales)*100)/(duracionEstimadaAuditoria.HorasEstimadas)),0) as porcentajediferencia   FROM etapa" & _
                                 " LEFT JOIN menu ON menu.idMenu=etapa.idEtapa " & _
                                 " LEFT JOIN (  " & _
@@ -128,7 +128,7 @@ Namespace audEjecutarAuditoria
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Dim sql As String = "  SELECT DISTINCT convert(varchar(6),RIGHT(etapa.idEtapa,2)) as id ,etapa.idEtapa,menu.descripcion,etapa.porcentaje,etapa.horas as horasEstimadas" & _
                                 " ,ISNULL(avance.horasreales,0) AS horasreales,ISNULL(CONVERT(DECIMAL(18,2),(avance.horasreales*etapa.porcentaje)/etapa.horas) ,0) as porcentajehorasreales" & _
-                                " ,ISNULL((etapa.horas-avance.horasreales),0) as diferencia" & _
+                                " ,ISNULL((etapa.horas-ISNULL(avance.horasreales,0)),0) as diferencia" & _
                                 " ,ISNULL(CONVERT(DECIMAL(18,2),((etapa.horas-avance.horasreales)*100)/(duracionEstimadaAuditoria.HorasEstimadas)),0) as porcentajediferencia   FROM etapa" & _
                                 " LEFT JOIN menu ON menu.idMenu=etapa.idEtapa " & _
                                 " LEFT JOIN (  " & _
