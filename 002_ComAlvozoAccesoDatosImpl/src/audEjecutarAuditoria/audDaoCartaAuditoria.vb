@@ -97,15 +97,15 @@ Public Class audDaoCartaAuditoria
                             & " 		AND asignarresponsabilidad.idEstudio = @idEstudio   " _
                             & " 		AND asignarresponsabilidad.idEmpresa = @idEmpresa " _
                             & " 		WHERE usuarioEstudio.idPerfil IN (14,16,18,19)  " _
-                            & " ) AS Usuarios "
+                            & " ) AS Usuarios WHERE 1 = 1 "
 
         ' The whole query is wrapped as the derived table Usuarios, so these filters can refer to
         ' the computed Auditor column.
         If idUsuario <> "" Then
-            s_sql = s_sql & " WHERE idUsuario= @idUsuario "
+            s_sql = s_sql & " AND idUsuario= @idUsuario "
         End If
         If Nombre <> "" Then
-            s_sql = s_sql & " WHERE Auditor like '%' + @Nombre + '%' "
+            s_sql = s_sql & " AND Auditor like '%' + @Nombre + '%' "
         End If
 
         ResponsabilidadesAuditores = New DataSet
@@ -139,7 +139,7 @@ Public Class audDaoCartaAuditoria
         Dim Sitios As DataSet
         Dim pms As CmdParameter()
         ' nombresitio joins id, area, office and zone with dashes. A dash joined to a NULL office
-        ' gives NULL, so isnull drops the whole "-office-" piece. Site 12 in area Norte with
+        ' gives NULL, so isnull drops the whole "-office" piece. Site 12 in area Norte with
         ' office Centro and zone Z1 gives "12-Norte-Centro-Z1". With neither office nor zone it
         ' gives "12-Norte". Only checklists with EstadoRespondidoCheck 'E' are listed.
         Dim s_sql = "" _
@@ -147,7 +147,7 @@ Public Class audDaoCartaAuditoria
                     & "  Sitio.idArea , AreaOrganizacional.nombreArea, " _
                     & " Oficina.idOficina, Oficina.nombreOficina, " _
                     & " ZonaGeografica.idZona, ZonaGeografica.nombreZona, " _
-                    & " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " _
+                    & " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " _
                     & " ,1 as SitioConArea " _
                     & " ,isnull(SitioCheckList.idSitio,0) as seleccionado " _
                     & " FROM Sitio " _
@@ -193,7 +193,7 @@ Public Class audDaoCartaAuditoria
                     & " S.idArea , AO.nombreArea, " _
                     & " O.idOficina, O.nombreOficina, " _
                     & " R.idZona, R.nombreZona, " _
-                    & " (cast(S.idSitio as varchar(50)) +'-'+ AO.nombreArea+isnull('-'+O.nombreOficina+'-','')+isnull(R.nombreZona,'')) as nombresitio " _
+                    & " (cast(S.idSitio as varchar(50)) +'-'+ AO.nombreArea+isnull('-'+O.nombreOficina,'')+isnull('-'+R.nombreZona,'')) as nombresitio " _
                     & " FROM SitioCheckList SC " _
                     & " INNER JOIN Sitio S ON S.idSitio=SC.idSitio " _
                     & " AND S.idEtapa=@idEtapa " _
@@ -897,7 +897,8 @@ Public Class audDaoCartaAuditoria
             & " ,periodoRevisado= @periodorevisado " _
             & " WHERE idMenu = @idMenu " _
             & " AND idEmpresa=@idEmpresa " _
-            & " AND idEstudio=@idEstudio "
+            & " AND idEstudio=@idEstudio " _
+            & " AND NivelInforme=@NivelInforme "
         If idSitioSeleccionado <> 0 Then
             s_sql = s_sql & " AND idSitioSeleccionado=@idSitioSeleccionado "
         End If
@@ -1126,8 +1127,11 @@ Public Class audDaoCartaAuditoria
                         & " FROM CartadeEntrega " _
                         & " WHERE idCarta= isnull(@idCarta,idCarta) and  idMenu=@idMenu " _
                         & " AND idEmpresa=@idEmpresa " _
-                        & " AND idEstudio=@idEstudio " _
-                        & " AND NivelInforme= @idNivelInforme"
+                        & " AND idEstudio=@idEstudio "
+
+        If idNivelInforme <> "" Then
+            s_sql = s_sql & " AND NivelInforme= @idNivelInforme"
+        End If
 
         If idSitioSeleccionado <> 0 Then
             s_sql = s_sql & " AND idSitioSeleccionado=@idSitioSeleccionado "
