@@ -180,7 +180,7 @@ Public Class audDaoCheckList
                 "   Sitio.idArea , AreaOrganizacional.nombreArea, " & _
                 "   Oficina.idOficina, Oficina.nombreOficina, " & _
                 "   ZonaGeografica.idZona, ZonaGeografica.nombreZona, " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio  " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio  " & _
                 "   FROM Sitio   " & _
                 "    INNER JOIN AreaOrganizacional ON Sitio.idArea = AreaOrganizacional.idArea    " & _
                 "    INNER JOIN EstudioArea ON Sitio.idEstudioArea = EstudioArea.idEstudioArea   " & _
@@ -247,6 +247,7 @@ Public Class audDaoCheckList
                 "		  AND ri.valorRiesgoInherente in (3,4)   " & _
                 "		  AND Sitio.idEtapa=@idEtapa    " & _
                 "		  AND TecnicasAuditoriaSeleccionada.idEstudio=@idEstudio AND tipo  IN ('C', 'D')    " & _
+                "		  AND idRespuestaEstudio IS NOT NULL    " & _
                 "		 )  " & _
                 " ) " & _
                 " "
@@ -331,7 +332,8 @@ Public Class audDaoCheckList
     "           	  AND TecnicasAuditoriaSeleccionada.idEstudio=@idEstudio AND tipo  IN ('C', 'D')    " & _
     "     ) AS Amenazas ON Amenazas.idEstudioAmenaza= EvaluacionCumplimientoporAmenazaySitio.idEstudioAmenaza  " & _
     "AND   Amenazas.idSitioSeleccionado= EvaluacionCumplimientoporAmenazaySitio.idSitioSeleccionado  " & _
-    "where Amenazas.idSitioSeleccionado is NULL  and EvaluacionCumplimientoporAmenazaySitio.idEtapa='040406'  " & _
+    "where Amenazas.idSitioSeleccionado is NULL  and EvaluacionCumplimientoporAmenazaySitio.idEtapa=@idEtapa  " & _
+    "and EvaluacionCumplimientoporAmenazaySitio.idSitioSeleccionado in (select SitioCheckList.idSitioSeleccionado from SitioCheckList inner join Sitio on SitioCheckList.idSitio=Sitio.idSitio where Sitio.idEstudio=@idEstudio)  " & _
     ")  " & _
                 " " & _
                 " "
@@ -445,11 +447,11 @@ Public Class audDaoCheckList
         ' idRespuestaContestada and idRespuesta come back as 0, comentario as '' and
         ' valorRespuesta as NULL, so 0 means "no answer yet". nombresitio is built as
         ' id-area-office-zone. With site 12, area "Ventas", office "Centro" and zone "Sur" it
-        ' reads "12-Ventas-Centro-Sur". With no office the '-'+NULL+'-' part is NULL, isnull turns
-        ' it into '', and the result is "12-VentasSur". With no zone it reads "12-Ventas-Centro-".
+        ' reads "12-Ventas-Centro-Sur". With no office the '-'+NULL part is NULL, isnull turns
+        ' it into '', and the result is "12-Ventas-Sur". With no zone it reads "12-Ventas-Centro".
         Query = "   " & _
                "      SELECT DISTINCT idRespuestaEstudio, SitioCheckList.idSitioSeleccionado,Sitio.idSitio  " & _
-               "  	  ,(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio    " & _
+               "  	  ,(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio    " & _
                "       ,idTecnica,Nombre,descripcion,tecnicaAuditoriaControl.idControl,descripcionControl     " & _
                "   , isnull(RespuestasCkeckListPruebasCumplimiento.idRespuestaEmpresa,0) as idRespuestaContestada, tecnicaAuditoriaControl.idTecnicaAuditoriaControl     " & _
                "   ,isnull(RespuestasCkeckListPruebasCumplimiento.comentario,'') as comentario     " & _
@@ -505,11 +507,12 @@ Public Class audDaoCheckList
                "  		  AND Sitio.idEtapa=@idEtapa   " & _
                "  		   AND TecnicasAuditoriaSeleccionada.idEstudio=@idEstudio   " & _
                "    	    AND tecnicaAuditoriaControl.idTecnicaauditoriaseleccionada= isnull(@idTecnicaAuditoriaSeleccionada,tecnicaAuditoriaControl.idTecnicaauditoriaseleccionada)      " & _
-               "    AND SitioCheckList.idSitioSeleccionado=isnull(@idSitioSeleccionado,SitioCheckList.idSitioSeleccionado) "
+               "    AND SitioCheckList.idSitioSeleccionado=isnull(@idSitioSeleccionado,SitioCheckList.idSitioSeleccionado) " & _
+               "    AND ea.idEstudioAmenaza=isnull(@idEstudioAmenaza,ea.idEstudioAmenaza) "
         Dim ds As New DataSet
         ' ReDim parameters(4) gives five slots, indexes 0 to 4. The query text refers to
-        ' @idTecnicaAuditoriaSeleccionada and @idSitioSeleccionado as optional filters, and an
-        ' empty string becomes DBNull to disable each of them.
+        ' @idTecnicaAuditoriaSeleccionada, @idSitioSeleccionado and @idEstudioAmenaza as optional
+        ' filters, and an empty string becomes DBNull to disable each of them.
         ReDim parameters(4)
         parameters(0) = New CmdParameter("@idEstudio", IdEstudio)
         parameters(1) = New CmdParameter("@idEtapa", idEtapa)
@@ -523,8 +526,7 @@ Public Class audDaoCheckList
         Else
             parameters(3) = New CmdParameter("@idSitioSeleccionado", idSitioSeleccionado)
         End If
-        ' The query text contains no @idEstudioAmenaza, so this parameter does not narrow the rows
-        ' returned.
+        ' The same empty-means-no-filter rule applies to idEstudioAmenaza.
         If idEstudioAmenaza = "" Then
             parameters(4) = New CmdParameter("@idEstudioAmenaza", DBNull.Value)
         Else
@@ -547,7 +549,7 @@ Public Class audDaoCheckList
         ' stay together and controls stay grouped under their technique. It carries the same 0 and
         ' '' defaults for unanswered controls as the report query, without the threat columns.
         Query = "     SELECT DISTINCT idRespuestaEstudio, SitioCheckList.idSitioSeleccionado,Sitio.idSitio  " & _
-                       "	,(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio  " & _
+                       "	,(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio  " & _
                        "	,idTecnica,Nombre,descripcion,tecnicaAuditoriaControl.idControl,descripcionControl     " & _
                        "    , isnull(RespuestasCkeckListPruebasCumplimiento.idRespuestaEmpresa,0) as idRespuestaContestada, tecnicaAuditoriaControl.idTecnicaAuditoriaControl     " & _
                        "    ,isnull(RespuestasCkeckListPruebasCumplimiento.comentario,'') as comentario     " & _
