@@ -94,8 +94,10 @@ Namespace audEjecutarAuditoria
                 params(3) = New CmdParameter("@detalle", detalle)
                 params(4) = New CmdParameter("@descripcion", descripcion)
                 ' -1 is returned when the statement throws, so callers can tell a failure from
-                ' zero rows. The connection is closed in Finally on both paths.
-                Return dao.ExecuteNonQuery(sql, CommandType.Text, params)
+                ' a new id. The connection is closed in Finally on both paths.
+                Dim ds As New DataSet
+                dao.ExecuteQuery(ds, sql, CommandType.Text, params)
+                Return Convert.ToInt32(ds.Tables(0).Rows(0)(0))
             Catch
                 Return -1
             Finally
