@@ -279,7 +279,7 @@ Public Class audDaoControlesE6yE7
     "   INNER JOIN TecnicaAuditoriaControl ON TecnicaAuditoriaControl.idControl = C.idControl  " & _
     "   INNER JOIN TecnicasAuditoriaSeleccionada ON TecnicasAuditoriaSeleccionada.idTecnicaAuditoriaSeleccionada=TecnicaAuditoriaControl.idTecnicaAuditoriaSeleccionada  " & _
     "   INNER JOIN TecnicaAuditoria ON TecnicasAuditoriaSeleccionada.idTecnica=TecnicaAuditoria.id  " & _
-    "   WHERE TecnicasAuditoriaSeleccionada.idEstudio = @idEstudio   " & _
+    "   WHERE TecnicasAuditoriaSeleccionada.idEstudio = @idEstudio AND EA.idEstudio=@idEstudio and EE.idEstudio=@idEstudio   " & _
     "   AND ea.idAmenaza IN  " & _
     " 				(  " & _
     " 				   SELECT DISTINCT a.idAmenaza  " & _
@@ -371,7 +371,7 @@ Public Class audDaoControlesE6yE7
 
         ' nombresitio example: site 12, area Ventas, office Centro, zone Norte gives
         ' "12-Ventas-Centro-Norte". With no office, the '-'+NULL part becomes '' and the result is
-        ' "12-VentasNorte". A NULL area name makes the whole value NULL.
+        ' "12-Ventas-Norte". A NULL area name makes the whole value NULL.
         Dim sql As String = "  SELECT idSitio,nombresitio,idTecnica,Nombre,descripcion,tecnicaAuditoriaControl.idControl,descripcionControl " & _
          " FROM tecnicaAuditoriaControl " & _
          " INNER JOIN TecnicasAuditoriaSeleccionada ON tecnicaAuditoriaControl.idTecnicaauditoriaseleccionada=TecnicasAuditoriaSeleccionada.idTecnicaauditoriaseleccionada " & _
@@ -382,7 +382,7 @@ Public Class audDaoControlesE6yE7
          "         Sitio.idArea , AreaOrganizacional.nombreArea, " & _
          "        Oficina.idOficina, Oficina.nombreOficina, " & _
          "        ZonaGeografica.idZona, ZonaGeografica.nombreZona,  " & _
-         "       (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio  " & _
+         "       (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio  " & _
          "       ,1 as SitioConArea  " & _
                  ",isnull(SitioCheckList.idSitio,0) as seleccionado " & _
         "        FROM Sitio  " & _
@@ -424,7 +424,7 @@ Public Class audDaoControlesE6yE7
         ' The Controles derived table carries idEstudioAmenaza, so a control is tied to the
         ' specific study-threat reached through the site's area, not just to the threat id.
         Dim sql As String = "    SELECT DISTINCT Sitio.idSitio,tecnicaAuditoria.id , " & _
-    "    (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio  , " & _
+    "    (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio  , " & _
     "   idTecnica,Nombre,descripcion, " & _
     "   Controles.idControl,controles.descripcionControl" & _
     "   FROM EstudioArea eao " & _
@@ -520,7 +520,7 @@ Public Class audDaoControlesE6yE7
         Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
         Dim sql As String = "    SELECT DISTINCT Sitio.idSitio,tecnicaAuditoria.id , " & _
-    "    (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio  , " & _
+    "    (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio  , " & _
     "   idTecnica,Nombre,descripcion, " & _
     "   Controles.idControl,controles.descripcionControl" & _
     "   FROM EstudioArea eao " & _
@@ -685,7 +685,6 @@ Public Class audDaoControlesE6yE7
     " 			         and pe.ValorProteccion in (1,2) and ri.valorRiesgoinherente in (3,4)     " & _
     "     			  )    " & _
          " 	  GROUP BY EEAC.idControl,C.descripcionControl,dmcc.texto,dmtc.texto  " & _
-         "       ORDER BY EEAC.idControl   " & _
     "    	  ) AS ControlesporAmenazaconDiferenteFrecuencia   " & _
     "    	  GROUP BY idControl, descripcionControl,claseControl,tipoControl  " & _
     "   	)  " & _
@@ -695,8 +694,9 @@ Public Class audDaoControlesE6yE7
         ' The connection is closed in Finally, so it closes on success and on the -1 path alike.
         Try
 
-            Dim parameters(0) As CmdParameter
+            Dim parameters(1) As CmdParameter
             parameters(0) = New CmdParameter("@idEstudio", idEstudio)
+            parameters(1) = New CmdParameter("@idArea", DBNull.Value)
 
             Dim renglones As Integer
             renglones = dataBase.ExecuteNonQuery(sql, CommandType.Text, parameters)
