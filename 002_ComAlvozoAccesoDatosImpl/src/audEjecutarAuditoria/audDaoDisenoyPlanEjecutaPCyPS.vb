@@ -423,10 +423,14 @@ Namespace audEjecutarAuditoria
                 End If
 
                 cmdParams(6) = New CmdParameter("@idAuditor", idAuditor)
-                ' FechaDisenno has no blank check, so an empty or unreadable string makes CDate
-                ' throw and the Catch returns "-1" with nothing updated. The same holds for any
-                ' non-blank date that CDate cannot read under the current culture.
-                cmdParams(7) = New CmdParameter("@FechaDisenno", New Date(Year(CDate(FechaDisenno)), Month(CDate(FechaDisenno)), Day(CDate(FechaDisenno))))
+                ' A blank FechaDisenno is saved as NULL. A non-blank date that CDate cannot read
+                ' under the current culture makes CDate throw and the Catch returns "-1" with
+                ' nothing updated.
+                If FechaDisenno <> "" Then
+                    cmdParams(7) = New CmdParameter("@FechaDisenno", New Date(Year(CDate(FechaDisenno)), Month(CDate(FechaDisenno)), Day(CDate(FechaDisenno))))
+                Else
+                    cmdParams(7) = New CmdParameter("@FechaDisenno", DBNull.Value)
+                End If
                 cmdParams(8) = New CmdParameter("@Revisadopor", Revisadopor)
                 If FechaRevision <> "" Then
                     cmdParams(9) = New CmdParameter("@FechaRevision", New Date(Year(CDate(FechaRevision)), Month(CDate(FechaRevision)), Day(CDate(FechaRevision))))
