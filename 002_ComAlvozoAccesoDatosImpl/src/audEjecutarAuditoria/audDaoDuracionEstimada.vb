@@ -71,10 +71,11 @@ Namespace audEjecutarAuditoria
         Public Function InsertarDuracionEstimadaDePlaneacion(ByVal idEstudio As Int32) As Int32
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
-            ' There is no existence check, so each call inserts another row. If no planning row
-            ' matches, nothing is inserted and 0 is returned. More than one INT_AuditoriaEstudio
-            ' row for the study makes the subqueries fail, and the call returns -1.
-            Dim sql As String = "INSERT INTO DuracionEstimadaAuditoria (fechaInicial,FechaFinal,horasEstimadas,IdEmpresa,IdEstudio) SELECT fechainicio,fechafin,duracionEstimada,idEmpresaAuditora,@idEstudio as idEstudio FROM TrabajoAudCandidatoInternas WHERE idTrabajoAudCandidato=    ( SELECT idTrabajo     FROM INT_AuditoriaEstudio     WHERE idEstudio= @idEstudio) AND idEmpresaAuditora=    ( SELECT idEmpresa     FROM INT_AuditoriaEstudio     WHERE idEstudio= @idEstudio) AND annoFiscal=    ( SELECT annoFiscal     FROM INT_AuditoriaEstudio     WHERE idEstudio= @idEstudio)"
+            ' If a duration row already exists for the company and study, it is kept and nothing
+            ' is inserted. If no planning row matches, nothing is inserted and 0 is returned.
+            ' More than one INT_AuditoriaEstudio row for the study makes the subqueries fail,
+            ' and the call returns -1.
+            Dim sql As String = "INSERT INTO DuracionEstimadaAuditoria (fechaInicial,FechaFinal,horasEstimadas,IdEmpresa,IdEstudio) SELECT fechainicio,fechafin,duracionEstimada,idEmpresaAuditora,@idEstudio as idEstudio FROM TrabajoAudCandidatoInternas WHERE idTrabajoAudCandidato=    ( SELECT idTrabajo     FROM INT_AuditoriaEstudio     WHERE idEstudio= @idEstudio) AND idEmpresaAuditora=    ( SELECT idEmpresa     FROM INT_AuditoriaEstudio     WHERE idEstudio= @idEstudio) AND annoFiscal=    ( SELECT annoFiscal     FROM INT_AuditoriaEstudio     WHERE idEstudio= @idEstudio) AND NOT EXISTS ( SELECT 1 FROM DuracionEstimadaAuditoria d WHERE d.IdEmpresa = TrabajoAudCandidatoInternas.idEmpresaAuditora AND d.IdEstudio = @idEstudio)"
             Try
                 Dim pmDet(0) As CmdParameter
 
