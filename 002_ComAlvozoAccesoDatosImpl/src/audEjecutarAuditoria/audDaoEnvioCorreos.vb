@@ -185,7 +185,7 @@ Public Class audDaoEnvioCorreos
                                     "		    FROM RangosFechaEnviorecordatorios " & _
                                     "		    WHERE idEmpresa=ES.idEmpresa " & _
                                     "		    ) " & _
-                                    "		OR ES.fechaCreacion <= ( " & _
+                                    "		AND ES.fechaCreacion <= ( " & _
                                     "		    SELECT FechaFinal " & _
                                     "		    FROM RangosFechaEnviorecordatorios " & _
                                     "		    WHERE idEmpresa=ES.idEmpresa " & _
@@ -720,7 +720,7 @@ Public Class audDaoEnvioCorreos
                                    "		FROM RangosFechaEnviorecordatorios " & _
                                    "		WHERE idEmpresa=ES.idEmpresa " & _
                                    "		) " & _
-                                   "		OR ES.fechaCreacion <= ( " & _
+                                   "		AND ES.fechaCreacion <= ( " & _
                                    "		SELECT FechaFinal " & _
                                    "		FROM RangosFechaEnviorecordatorios " & _
                                    "		WHERE idEmpresa=ES.idEmpresa " & _
@@ -809,7 +809,7 @@ Public Class audDaoEnvioCorreos
                                    "		FROM RangosFechaEnviorecordatorios " & _
                                    "		WHERE idEmpresa=ES.idEmpresa " & _
                                    "		) " & _
-                                   "		OR ES.fechaCreacion <= ( " & _
+                                   "		AND ES.fechaCreacion <= ( " & _
                                    "		SELECT FechaFinal " & _
                                    "		FROM RangosFechaEnviorecordatorios " & _
                                    "		WHERE idEmpresa=ES.idEmpresa " & _
@@ -973,7 +973,7 @@ Public Class audDaoEnvioCorreos
                                     "		FROM RangosFechaEnviorecordatorios " & _
                                     "		WHERE idEmpresa=ES.idEmpresa " & _
                                     "		) " & _
-                                    "		OR ES.fechaCreacion <= ( " & _
+                                    "		AND ES.fechaCreacion <= ( " & _
                                     "		SELECT FechaFinal " & _
                                     "		FROM RangosFechaEnviorecordatorios " & _
                                     "		WHERE idEmpresa=ES.idEmpresa " & _
@@ -1053,7 +1053,7 @@ Public Class audDaoEnvioCorreos
                                     "		FROM RangosFechaEnviorecordatorios " & _
                                     "		WHERE idEmpresa=ES.idEmpresa " & _
                                     "		) " & _
-                                    "		OR ES.fechaCreacion <= ( " & _
+                                    "		AND ES.fechaCreacion <= ( " & _
                                     "		SELECT FechaFinal " & _
                                     "		FROM RangosFechaEnviorecordatorios " & _
                                     "		WHERE idEmpresa=ES.idEmpresa " & _
