@@ -140,9 +140,8 @@ Public Class audDaoEscenarioAmenazaControl
         " ) "
         Try
 
-            ' The count this returns depends on the data layer's ExecuteScalar for a DELETE, so
-            ' only -1 reliably means failure.
-            Dim ParamSalida As Integer = db.ExecuteScalar(sql, CommandType.Text)
+            ' This returns the number of rows deleted, and -1 means failure.
+            Dim ParamSalida As Integer = db.ExecuteNonQuery(sql, CommandType.Text, New CmdParameter() {})
 
             Return ParamSalida
 
