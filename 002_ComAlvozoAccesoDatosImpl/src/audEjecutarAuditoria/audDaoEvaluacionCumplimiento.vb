@@ -113,10 +113,10 @@ Public Class audDaoEvaluacionCumplimiento
 
         ' nombresitio example, with NULL concatenation yielding NULL: idSitio 12, area 'Finanzas',
         ' office 'Centro' and zone 'Norte' give '12-Finanzas-Centro-Norte'. With no office, the
-        ' '-'+NULL+'-' part becomes '' and the label reads '12-FinanzasNorte'. With no zone, it
-        ' reads '12-Finanzas-Centro-'. ControlesporSitioyAmenazaVerificados builds the same label.
+        ' '-'+NULL part becomes '' and the label reads '12-Finanzas-Norte'. With no zone, it
+        ' reads '12-Finanzas-Centro'. ControlesporSitioyAmenazaVerificados builds the same label.
         SQL = "  SELECT DISTINCT MS.idSitioSEleccionado, " & _
-                    "  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio , " & _
+                    "  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio , " & _
                 " ControlesXAmenaza.idAmenaza,ControlesXAmenaza.descripcionamenaza, " & _
                 " TC.idControl, " & _
                     " MS.idMotivoIoNC,MI.Motivo " & _
@@ -130,7 +130,7 @@ Public Class audDaoEvaluacionCumplimiento
                             "        INNER JOIN sitio S on s.idSitio=sc.idSitio " & _
                     "        AND s.idEstudio=@idEstudio and s.idEtapa=@idEtapa" & vbTab & _
                     " INNER JOIN   " & vbTab & "(" & _
-                    "        SELECT DISTINCT EEAC.idControl,C.descripcionControl,EA.idEstudioAmenaza" & _
+                    "        SELECT DISTINCT EEAC.idControl,C.descripcionControl,EA.idEstudioAmenaza,A.idAmenaza,A.descripcionAmenaza" & _
                             "       FROM EstudioEscenarioAmenazaControl EEAC " & _
                             "       INNER JOIN estudioAmenazaEscenario EAE ON EEAC.idEstudioAmenazaEscenario=EAE.idEstudioAmenazaEscenario " & _
                             "       INNER JOIN EstudioAmenaza EA ON EA.idEstudioAmenaza=EAE.idEstudioAmenaza " & _
@@ -223,7 +223,7 @@ Public Class audDaoEvaluacionCumplimiento
                 "   SELECT Sitio.idSitio,sitio.idEstudio,sitioCheckList.idSitioSeleccionado,  " & _
                 "  Sitio.idArea , AreaOrganizacional.nombreArea,  Oficina.idOficina, Oficina.nombreOficina,   " & _
                 " ZonaGeografica.idZona, ZonaGeografica.nombreZona,   " & _
-                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio  " & _
+                " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio  " & _
                 "   FROM Sitio  " & _
                 "  INNER JOIN AreaOrganizacional ON Sitio.idArea = AreaOrganizacional.idArea " & _
                 "  INNER JOIN EstudioArea ON Sitio.idEstudioArea = EstudioArea.idEstudioArea  " & _
