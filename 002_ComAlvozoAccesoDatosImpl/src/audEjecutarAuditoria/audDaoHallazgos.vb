@@ -701,7 +701,7 @@ Namespace audEjecutarAuditoria
         End Function
 
         ''' <summary>
-        ''' Save is an upsert keyed by threat, scenario, study and finding type. A new row starts
+        ''' Save is an upsert keyed by threat, scenario, study, finding type and stage. A new row starts
         ''' with Estado 'P' and stores the study-threat, study-scenario and study-threat-scenario
         ''' ids. An existing row changes only its description and auditor. The result is the
         ''' affected row count, or -1 on any exception.
@@ -718,6 +718,7 @@ Namespace audEjecutarAuditoria
                        " AND idEscenario= @idEscenario " & _
                        " AND idEstudio= @idEStudio " & _
                        " AND TipoHallazgo=@TipoHallazgo " & _
+                       " AND idMenu= @idEtapa " & _
                        " ) " & _
                        " INSERT INTO hallazgosAuditoria (idAmenaza,idEstudio,idEscenario,descripcionHallazgo,TipoHallazgo,Estado,idMenu,idEstudioAmenazaEscenario,idEstudioAmenaza,idEstudioEscenario,idAuditor) " & _
                        " VALUES (@idAmenaza,@idEstudio,@idEscenario,@descripcionHallazgo,@TipoHallazgo,'P',@idEtapa,@idEstudioAmenazaEscenario,@idEstudioAmenaza,@idEstudioEscenario,@idAuditor) " & _
