@@ -48,7 +48,7 @@ Public Class audDaoMotivosIncumplimiento
         ' with area "Ventas", office "Centro" and zone "Norte" gives "12-Ventas-Centro-Norte".
         ' isnull drops the office or zone part when that value is NULL. @idEstudio and @idEtapa
         ' are used twice: in the Sitio join and in the WHERE on the reason.
-        sqlComando = "   SELECT S.idSitio, (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio, " & _
+        sqlComando = "   SELECT S.idSitio, (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio, " & _
                      " MI.idMotivoIoNC,MI.Motivo, " & _
                      " TC.idControl, C.descripcionControl, " & _
                      " r.idrespuesta,d.Texto as descripcionrespuesta " & _
@@ -58,8 +58,8 @@ Public Class audDaoMotivosIncumplimiento
                      " LEFT JOIN Sitio S ON S.idSitio=SC.idSitio " & _
                         " 	  AND S.idEstudio=@idEstudio      " & _
                      "    AND S.idEtapa=@idEtapa " & _
-                     " INNER JOIN AreaOrganizacional ON S.idArea = AreaOrganizacional.idArea  " & _
-                     " INNER JOIN EstudioArea ON S.idEstudioArea = EstudioArea.idEstudioArea  " & _
+                     " LEFT JOIN AreaOrganizacional ON S.idArea = AreaOrganizacional.idArea  " & _
+                     " LEFT JOIN EstudioArea ON S.idEstudioArea = EstudioArea.idEstudioArea  " & _
                      " LEFT JOIN ZonaGeografica ON S.idZona = ZonaGeografica.idZona  " & _
                      " LEFT JOIN Oficina ON S.idOficina = Oficina.idOficina " & _
                      " LEFT OUTER JOIN RespuestasCkeckListPruebasCumplimiento RCHK ON RCHK.idTecnicaAuditoriaControl=MIS.idTecnicaAuditoriaControl " & _
