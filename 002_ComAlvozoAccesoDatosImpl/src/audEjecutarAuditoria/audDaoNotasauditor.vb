@@ -224,7 +224,9 @@ Namespace audEjecutarAuditoria
                 params(6) = New CmdParameter("@idEstudio", idEstudio)
                 params(7) = New CmdParameter("@idModificador", idModificador)
 
-                Return dao.ExecuteNonQuery(sql, CommandType.Text, params)
+                Dim ds As New DataSet
+                dao.ExecuteQuery(ds, sql, CommandType.Text, params)
+                Return Convert.ToInt32(ds.Tables(0).Rows(0)(0))
             Catch
                 Return -1
             Finally
