@@ -103,7 +103,7 @@ Public Class audDaoObjetivosAuditoria
 
         Try
 
-            Dim iRows As Integer
+            Dim ds As New DataSet
 
 
             Dim prm(4) As CmdParameter
@@ -124,9 +124,9 @@ Public Class audDaoObjetivosAuditoria
                 prm(4) = New CmdParameter("@idEstudio", idEstudio)
             End If
 
-            iRows = bd.ExecuteNonQuery(comando, CommandType.Text, prm)
+            bd.ExecuteQuery(ds, comando, CommandType.Text, prm)
 
-            Return iRows
+            Return Convert.ToInt32(ds.Tables(0).Rows(0)(0))
         Catch
             Return -1
         Finally
@@ -151,7 +151,7 @@ Public Class audDaoObjetivosAuditoria
 
         Try
 
-            Dim iRows As Integer
+            Dim ds As New DataSet
 
 
             Dim prm(3) As CmdParameter
@@ -166,9 +166,9 @@ Public Class audDaoObjetivosAuditoria
                 prm(3) = New CmdParameter("@idEmpresa", idEmpresa)
             End If
 
-            iRows = bd.ExecuteNonQuery(comando, CommandType.Text, prm)
+            bd.ExecuteQuery(ds, comando, CommandType.Text, prm)
 
-            Return iRows
+            Return Convert.ToInt32(ds.Tables(0).Rows(0)(0))
         Catch
             Return -1
         Finally
