@@ -18,10 +18,11 @@ Namespace audEjecutarAuditoria
             dbManager = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
             Dim sql As String
-            ' This UPDATE has no WHERE clause, so it copies idCategoria into idEstudioCategoria on
-            ' every row of the table.
+            ' The opinion's idCategoria already holds the study-category id (VerSAPE saves the
+            ' idEstudioCategoria of its list there); only the opinions of @idEstudio are copied.
             sql = "  UPDATE OpinionAuditorControlInterno  " + _
-                    " SET idEstudioCategoria = idCategoria "
+                    " SET idEstudioCategoria = idCategoria " + _
+                    " WHERE idEstudio=@idEstudio "
 
             Try
                 Dim arParams(0) As CmdParameter
@@ -58,7 +59,8 @@ Namespace audEjecutarAuditoria
                   " FROM OpinionAuditorControlInterno o " + _
                   " INNER JOIN EsCenario er on o.idEscenario=er.idEscenario " + _
                   " INNER JOIN Estudioescenario ee on er.idEscenario= ee.idEscenario " + _
-                  "        AND ee.idEstudio=@idEstudio "
+                  "        AND ee.idEstudio=@idEstudio " + _
+                  " WHERE o.idEstudio=@idEstudio "
 
             Try
                 Dim arParams(0) As CmdParameter
@@ -94,7 +96,8 @@ Namespace audEjecutarAuditoria
                   " FROM OpinionAuditorControlInterno o " + _
                   " INNER JOIN Areaorganizacional er on o.idDependencia=er.idArea " + _
                   " INNER JOIN Estudioarea ea on er.idArea= ea.idArea " + _
-                  "        AND ea.idEstudio=@idEstudio "
+                  "        AND ea.idEstudio=@idEstudio " + _
+                  " WHERE o.idEstudio=@idEstudio "
 
             Try
                 Dim arParams(0) As CmdParameter
