@@ -142,15 +142,15 @@ Namespace audEjecutarAuditoria
                     "   PlanResponsablesSeguimiento.idAuditor, " & _
                     "   Usuario.nombreUsuario, " & _
                     "   CASE  PlanResponsablesSeguimiento.FechaCompromiso  " & _
-                    "   	WHEN '01/01/1900' THEN '' " & _
+                    "   	WHEN '01/01/1900' THEN NULL " & _
                     "   	ELSE  PlanResponsablesSeguimiento.FechaCompromiso  " & _
                     "   	END AS FechaCompromisoAuditorAsignado, " & _
                     "     CASE  ResponsableSupervisar.FechaCompromiso " & _
-                    "   	WHEN '01/01/1900' THEN '' " & _
+                    "   	WHEN '01/01/1900' THEN NULL " & _
                     "   	ELSE  ResponsableSupervisar.FechaCompromiso " & _
                     "   	END AS FechaCompromisoSupervisar, " & _
                     "     CASE  ResponsableImplementar.FechaCompromiso " & _
-                    "   	WHEN '01/01/1900' THEN '' " & _
+                    "   	WHEN '01/01/1900' THEN NULL " & _
                     "   	ELSE  ResponsableImplementar.FechaCompromiso " & _
                     "   	END AS FechaCompromiso  , " & _
                     "    UsuarioEstudio.idPerfil,DescripcionModificada.texto AS nombrePerfil " & _
@@ -207,12 +207,12 @@ Namespace audEjecutarAuditoria
                     "     PlanResponsablesSeguimiento.FechaCompromiso , " & _
                     "    (CONVERT(VARCHAR, AuditorAsignado.idPerfil) + ' - ' + AuditorAsignado.nombrePerfil) AS CargoResponsableSeguimiento , " & _
                     "     CASE  AuditorAsignado.FechaCompromiso " & _
-                    "   	WHEN '01/01/1900' THEN '' " & _
+                    "   	WHEN '01/01/1900' THEN NULL " & _
                     "   	ELSE  AuditorAsignado.FechaCompromiso " & _
                     "   	END AS FechaCompromisoAuditorAsignado, " & _
                     "     (CONVERT(VARCHAR, ResponsableSupervisar.idCargo) + ' - ' + ResponsableSupervisar.nombreCargo) AS CargoResponsableSupervisar , " & _
                     "  	CASE ResponsableSupervisar.Fechacompromiso " & _
-                    "   	WHEN '01/01/1900' THEN '' " & _
+                    "   	WHEN '01/01/1900' THEN NULL " & _
                     "   	ELSE ResponsableSupervisar.Fechacompromiso " & _
                     "   	END " & _
                     "    	AS FechaCompromisoSupervisar " & _
@@ -274,11 +274,11 @@ Namespace audEjecutarAuditoria
                     "     Funcionario.nombreFuncionario,PlanResponsablesSeguimiento.FechaCompromiso, " & _
                     "      " & _
                     "CASE  AuditorAsignado.FechaCompromiso " & _
-                    "	WHEN '01/01/1900' THEN '' " & _
+                    "	WHEN '01/01/1900' THEN NULL " & _
                     "	ELSE  AuditorAsignado.FechaCompromiso " & _
                     "	END AS FechaCompromisoAuditorAsignado, " & _
                     "	CASE ResponsableSupervisar.Fechacompromiso " & _
-                    "	WHEN '01/01/1900' THEN '' " & _
+                    "	WHEN '01/01/1900' THEN NULL " & _
                     "	ELSE ResponsableSupervisar.Fechacompromiso " & _
                     "	END  " & _
                     "	AS FechaCompromisoSupervisar " & _
@@ -326,11 +326,11 @@ Namespace audEjecutarAuditoria
                     "  Areaorganizacional.nombreArea,PlanResponsablesSeguimiento.idFuncionario,   " & _
                     "  Funcionario.nombreFuncionario,PlanResponsablesSeguimiento.FechaCompromiso ,   " & _
                     "  CASE  AuditorAsignado.FechaCompromiso " & _
-                    "	WHEN '01/01/1900' THEN '' " & _
+                    "	WHEN '01/01/1900' THEN NULL " & _
                     "	ELSE  AuditorAsignado.FechaCompromiso " & _
                     "	END AS FechaCompromisoAuditorAsignado, " & _
                     "	CASE ResponsableSupervisar.Fechacompromiso " & _
-                    "	WHEN '01/01/1900' THEN '' " & _
+                    "	WHEN '01/01/1900' THEN NULL " & _
                     "	ELSE ResponsableSupervisar.Fechacompromiso " & _
                     "	END  " & _
                     "	AS FechaCompromisoSupervisar " & _
@@ -379,11 +379,11 @@ Namespace audEjecutarAuditoria
                     "  Areaorganizacional.nombreArea,PlanResponsablesSeguimiento.idFuncionario,   " & _
                     "  Funcionario.nombreFuncionario,PlanResponsablesSeguimiento.FechaCompromiso ,   " & _
                     "  CASE  AuditorAsignado.FechaCompromiso " & _
-                    "	WHEN '01/01/1900' THEN '' " & _
+                    "	WHEN '01/01/1900' THEN NULL " & _
                     "	ELSE  AuditorAsignado.FechaCompromiso " & _
                     "	END AS FechaCompromisoAuditorAsignado, " & _
                     "	CASE ResponsableSupervisar.Fechacompromiso " & _
-                    "	WHEN '01/01/1900' THEN '' " & _
+                    "	WHEN '01/01/1900' THEN NULL " & _
                     "	ELSE ResponsableSupervisar.Fechacompromiso " & _
                     "	END  " & _
                     "	AS FechaCompromisoSupervisar " & _
