@@ -164,7 +164,7 @@ Namespace audEjecutarAuditoria
                 Dim arParams(6) As CmdParameter
 
                 'Declaracion de parametros
-                arParams(0) = New CmdParameter("@idRecomendacion ", idRecomendacion)
+                arParams(0) = New CmdParameter("@idRecomendacion", idRecomendacion)
                 arParams(1) = New CmdParameter("@idHallazgo", idHallazgo)
                 arParams(2) = New CmdParameter("@descripcion", descripcion)
                 arParams(3) = New CmdParameter("@detalle", detalle)
