@@ -49,6 +49,8 @@ Public Class audDaoRecursosTiempo
         "                         AND AsignarResponsabilidad.idEstudio=duracionEstimadaAuditoria.idEstudio" & _
         " LEFT JOIN usuario ON usuario.idUsuario= asignarresponsabilidad.idUsuario " & _
         " LEFT JOIN usuarioEstudio ON  usuario.idUsuario = usuarioEstudio.idUsuario " & _
+        "              AND usuarioEstudio.idEmpresa=@idEmpresa " & _
+        "              AND (usuarioEstudio.idEstudio=@idEstudio OR usuarioEstudio.idEstudio IS NULL) " & _
         " LEFT JOIN perfil ON  usuarioEstudio.idPerfil = perfil.idPerfil " & _
         " LEFT JOIN descripcionModificada ON  perfil.idDescripcionPerfil = descripcionModificada.idDescripcion " & _
         " WHERE asignarresponsabilidad.idUsuario=isnull(@idUsuario,asignarresponsabilidad.idUsuario) "
@@ -98,6 +100,8 @@ Public Class audDaoRecursosTiempo
         "                         AND AsignarResponsabilidad.idEstudio=duracionEstimadaAuditoria.idEstudio " & _
         "LEFT JOIN usuario ON usuario.idUsuario= asignarresponsabilidad.idUsuario " & _
         " LEFT JOIN usuarioEstudio ON  usuario.idUsuario = usuarioEstudio.idUsuario " & _
+        "              AND usuarioEstudio.idEmpresa=@idEmpresa " & _
+        "              AND (usuarioEstudio.idEstudio=@idEstudio OR usuarioEstudio.idEstudio IS NULL) " & _
         " LEFT JOIN perfil ON  usuarioEstudio.idPerfil = perfil.idPerfil " & _
         " LEFT JOIN descripcionModificada ON  perfil.idDescripcionPerfil = descripcionModificada.idDescripcion " & _
         " LEFT JOIN AvanceAuditor ON usuario.idUsuario= AvanceAuditor.idAuditor " & _
@@ -183,7 +187,7 @@ Public Class audDaoRecursosTiempo
               " WHEN '040408' then 0 " & _
               " END AS porcentaje " & _
               " ,CAST( " & _
-              " ( @horasRequeridas*" & _
+              " ( CAST(@horasRequeridas AS FLOAT)*" & _
               " 	CASE idmenu" & _
               " 	WHEN '040401' then 20" & _
               " 	WHEN '040402' then 15" & _
