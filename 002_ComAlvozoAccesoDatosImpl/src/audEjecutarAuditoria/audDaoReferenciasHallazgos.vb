@@ -36,9 +36,13 @@ Namespace audEjecutarAuditoria
             'Declaracion de parametros
             arParams(0) = New CmdParameter("@idEstudio", idEstudio)
             arParams(1) = New CmdParameter("@idEtapa", idEtapa)
-            ' The medio filter is dropped only when @medio reaches SQL as NULL. Unlike the other
-            ' lookups, an empty string is passed here unchanged.
-            arParams(2) = New CmdParameter("@medio", medio)
+            ' The medio filter is dropped only when @medio reaches SQL as NULL. As in the other
+            ' lookups, an empty string is sent as NULL.
+            If medio = "" Then
+                arParams(2) = New CmdParameter("@medio", System.DBNull.Value)
+            Else
+                arParams(2) = New CmdParameter("@medio", medio)
+            End If
 
             dbManager.ExecuteQuery(ds, sql, CommandType.Text, arParams)
 
