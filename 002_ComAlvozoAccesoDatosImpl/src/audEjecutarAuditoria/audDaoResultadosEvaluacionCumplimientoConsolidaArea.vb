@@ -32,7 +32,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoConsolidaArea
         "  FROM " & _
         " ( " & _
         " 	 SELECT DISTINCT MS.idSitioSEleccionado,  S.idestudioArea,Areaorganizacional.nombreArea,S.idSitio, " & _
-        " 	  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio ,   " & _
+        " 	  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio ,   " & _
         " 	  MS.idMotivoIoNC,MI.Motivo, (cast(MS.idMotivoIoNC as varchar(50)) + '-'+ MI.Motivo ) as descripcionListaMotivo, " & _
         "	  count(MS.idMotivoIoNC) as numeroveces " & _
         " 	  FROM MotivosIncumplimientoSeleccionadosE6 MS   " & _
@@ -43,7 +43,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoConsolidaArea
         "			 AND s.idEstudio=@idEstudio and s.idEtapa=@idEtapa " & _
         " 	  INNER JOIN     " & _
         " 		( " & _
-        "             SELECT DISTINCT EEAC.idControl,EA.idEstudioAmenaza,a.idAmenaza,a.descripcionAmenaza " & _
+        "             SELECT DISTINCT EEAC.idControl " & _
         " 		  FROM EstudioEscenarioAmenazaControl EEAC " & _
         " 		  INNER JOIN estudioAmenazaEscenario EAE ON EEAC.idEstudioAmenazaEscenario=EAE.idEstudioAmenazaEscenario  " & _
         " 		  INNER JOIN EstudioAmenaza EA ON EA.idEstudioAmenaza=EAE.idEstudioAmenaza   " & _
@@ -105,7 +105,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoConsolidaArea
         " FROM " & _
         " ( " & _
         " 	 SELECT DISTINCT MS.idSitioSEleccionado,  S.idestudioArea,Areaorganizacional.nombreArea,S.idSitio, " & _
-        " 	  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio ,   " & _
+        " 	  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio ,   " & _
         " 	  MS.idMotivoIoNC,MI.Motivo, (cast(MS.idMotivoIoNC as varchar(50)) + '-'+ MI.Motivo ) as descripcionListaMotivo,  " & _
         " 	  count(MS.idMotivoIoNC) as numeroveces , '' as porcentaje   " & _
         " 	  FROM MotivosIncumplimientoSeleccionadosE6 MS  " & _
@@ -116,7 +116,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoConsolidaArea
         "			 AND s.idEstudio=@idEstudio and s.idEtapa=@idEtapa   " & _
         " 	  INNER JOIN     " & _
         " 		( " & _
-        "            SELECT DISTINCT EEAC.idControl,EA.idEstudioAmenaza,a.idAmenaza,a.descripcionAmenaza " & _
+        "            SELECT DISTINCT EEAC.idControl,MIN(EA.idEstudioAmenaza) as idEstudioAmenaza,MIN(a.idAmenaza) as idAmenaza,MIN(a.descripcionAmenaza) as descripcionAmenaza " & _
         " 		  FROM EstudioEscenarioAmenazaControl EEAC " & _
         " 		  INNER JOIN estudioAmenazaEscenario EAE ON EEAC.idEstudioAmenazaEscenario=EAE.idEstudioAmenazaEscenario  " & _
         " 		  INNER JOIN EstudioAmenaza EA ON EA.idEstudioAmenaza=EAE.idEstudioAmenaza   " & _
@@ -138,6 +138,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoConsolidaArea
         " 					  AND S.idEtapa=@idEtapa        	" & _
         " 					  AND S.idEstudio=@idEstudio        	" & _
         " 				)              and  ea.idEstudioAmenaza = isnull(@idEstudioAmenaza ,ea.idEstudioAmenaza  )    " & _
+        " 		  GROUP BY EEAC.idControl " & _
         " 		) as ControlesXAmenaza ON ControlesXAmenaza.idControl=TC.idControl   " & _
         " 	  INNER JOIN MotivosIncumplimientooNoConformidad MI ON MI.idMotivoIoNC=MS.idMotivoIoNC   " & _
         " 	  INNER JOIN AreaOrganizacional ON S.idArea = AreaOrganizacional.idArea    " & _
@@ -272,7 +273,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoConsolidaArea
         "    					(CONVERT(VARCHAR, ValoresPEyRI.idAmenaza) + ' - ' + ValoresPEyRI.descripcionAmenaza) AS descripcionLista,  " & _
         "    					ValoresPEyRI.ValorProteccion,ProteccionExistente as PEEtapa5, " & _
         "    					EvaluacionCumplimientoporAmenazaySitio.idSitioSeleccionado,  Sitio.idSitio,  " & _
-        "    					(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio ,  " & _
+        "    					(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio ,  " & _
         "    					puntajeMaximoposible, puntajeobtenido, porcentajecumplimiento, R.idRangoporcentajeCumplimiento, " & _
         "    					DescripcionRangoPorcentajeCumplimiento,  " & _
         "    					idProteccionExistente,D1.Texto as ProteccionExistente,N1.ColorNivel as ColorProteccion,  " & _
@@ -345,6 +346,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoConsolidaArea
         "    	INNER JOIN Sitio ON ResultadosPromediosSitio.idSitio=Sitio.idSitio " & _
         "    	INNER JOIN EstudioArea ON EstudioArea.idEstudioArea=Sitio.idEstudioArea  " & _
         "    	INNER JOIN AreaOrganizacional ON AreaOrganizacional.idArea=EstudioArea.idArea " & _
+        "    	WHERE Sitio.idEstudioArea= isnull(@idEstudioArea,Sitio.idEstudioArea) " & _
         "    	GROUP BY Sitio.idEstudioArea,AreaOrganizacional.NombreArea, AreaOrganizacional.idArea " & _
         "    ) AS ResultadosPromedioAreaConsolidado " & _
         "    INNER JOIN ProtExistenteRiesgoResidual ON ProtExistenteRiesgoResidual.ValorProteccion=ResultadosPromedioAreaConsolidado.promedioPE5 " & _
