@@ -9,10 +9,9 @@ Namespace audEjecutarAuditoria
     Public Class audDaoResultadosEvaluacionCumplimientoporAreaSitio
 
        ''' <summary>
-       ''' Returns one row per non-compliance reason per study area, with the total number of times
-       ''' it was selected across that area's sites. When idEstudioArea is empty, reasons from every
-       ''' area are returned. The outer GROUP BY includes idEstudioArea but does not select it, so
-       ''' the same reason can appear once for each area with no column to tell those rows apart.
+       ''' Returns one row per non-compliance reason, with the total number of times it was
+       ''' selected across the sites of the study area. When idEstudioArea is empty, reasons from
+       ''' every area are returned, each with one total across all areas.
        ''' </summary>
        Function ConsultarCantidadVecesPresentadosMotivosporArea(ByVal IdEstudio As Integer, ByVal idEtapa As String, Optional ByVal idEstudioArea As String = "") As DataSet
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
@@ -21,7 +20,7 @@ Namespace audEjecutarAuditoria
 
 
             ' The inner query counts how often each reason was selected per site; the outer query
-            ' adds those counts per area. For example, reason 5 chosen twice at one site and three
+            ' adds those counts per reason. For example, reason 5 chosen twice at one site and three
             ' times at another in the same area gives numeroVeces = 5. Rows count only when the
             ' audit technique's control is linked to a threat that has a compliance evaluation for
             ' this study and stage (ControlesXAmenaza). porcentaje always comes back as an empty
@@ -30,7 +29,7 @@ Namespace audEjecutarAuditoria
                      " FROM " & _
                      "   ( " & _
                      "       SELECT DISTINCT MS.idSitioSEleccionado,  S.idestudioArea,Areaorganizacional.nombreArea,S.idSitio, " & _
-                     " 	  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio ,  " & _
+                     " 	  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio ,  " & _
                      " 	  MS.idMotivoIoNC,MI.Motivo, (cast(MS.idMotivoIoNC as varchar(50)) + '-'+ MI.Motivo ) as descripcionListaMotivo, " & _
                      " 	  count(MS.idMotivoIoNC) as numeroveces " & _
                      " 	  FROM MotivosIncumplimientoSeleccionadosE6 MS  " & _
@@ -41,7 +40,7 @@ Namespace audEjecutarAuditoria
                      " 			 AND s.idEstudio=@idEstudio and s.idEtapa=@idEtapa " & _
                      " 	  INNER JOIN  " & _
                      " 		(" & _
-                     "              SELECT DISTINCT EEAC.idControl,EA.idEstudioAmenaza,a.idAmenaza,a.descripcionAmenaza " & _
+                     "              SELECT DISTINCT EEAC.idControl " & _
                      " 		  FROM EstudioEscenarioAmenazaControl EEAC " & _
                      " 		  INNER JOIN estudioAmenazaEscenario EAE ON EEAC.idEstudioAmenazaEscenario=EAE.idEstudioAmenazaEscenario " & _
                      " 		  INNER JOIN EstudioAmenaza EA ON EA.idEstudioAmenaza=EAE.idEstudioAmenaza " & _
@@ -75,7 +74,7 @@ Namespace audEjecutarAuditoria
                      " 	  ZonaGeografica.nombreZona,MS.idMotivoIoNC,MI.Motivo , S.idestudioArea " & _
                      "  ) AS Motivos " & _
                      " WHERE idEstudioArea = isnull(@idEstudioArea,idEstudioArea) " & _
-                     " GROUP BY idEstudioArea,idMotivoIoNC,Motivo"
+                     " GROUP BY idMotivoIoNC,Motivo"
 
             ' The VB bound is the highest index, so (2) creates three slots. Keep it equal to the
             ' number of parameters assigned below.
@@ -139,12 +138,11 @@ Namespace audEjecutarAuditoria
             Dim strSql As String
             Dim ds As New DataSet
 
-            ' nombreSitio is built as id-area-office-zone. The office part is wrapped in
-            ' ISNULL('-'+office+'-',''), so a missing office removes both dashes around it. For
-            ' example, site 12 in area Ventas with zone Norte and no office gives
-            ' "12-VentasNorte". A missing zone contributes an empty string.
+            ' nombreSitio is built as id-area-office-zone. A missing office or zone drops its part
+            ' with its dash, so site 12 in area Ventas with zone Norte and no office gives
+            ' "12-Ventas-Norte".
             strSql = " SELECT DISTINCT S.idSitio,SC.idSitioSeleccionado, " & _
-                     "  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombreSitio " & _
+                     "  (cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombreSitio " & _
                      " FROM MotivosIncumplimientoSeleccionadosE6 MS " & _
                      " INNER JOIN SitioCHECKLIST SC ON sc.idSitioSeleccionado=MS.idSitioSELECCIONAdo  " & _
                      " INNER JOIN sitio S on s.idSitio=sc.idSitio        " & _
@@ -228,7 +226,7 @@ Namespace audEjecutarAuditoria
             ' Changing how stages are identified requires that column to keep holding the same
             ' values.
             strSql = " SELECT DISTINCT SitioCheckList.idSitioSeleccionado, " & _
-                     " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+                     " (cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
                      " FROM sitio " & _
                      " INNER JOIN SitioCheckList ON sitio.idsitio=sitioCheckList.idSitio" & _
                      " INNER JOIN estudioArea on sitio.idEstudioArea=estudioArea.idEstudioArea " & _
@@ -309,7 +307,7 @@ Namespace audEjecutarAuditoria
                     " 			(CONVERT(VARCHAR, ValoresPEyRI.idAmenaza) + ' - ' + ValoresPEyRI.descripcionAmenaza) AS descripcionLista, " & _
                     " 			ValoresPEyRI.ValorProteccion,ProteccionExistente as PEEtapa5, " & _
                     " 			EvaluacionCumplimientoporAmenazaySitio.idSitioSeleccionado,  Sitio.idSitio, " & _
-                    " 			(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio , " & _
+                    " 			(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio , " & _
                     " 			puntajeMaximoposible, puntajeobtenido, porcentajecumplimiento, R.idRangoporcentajeCumplimiento," & _
                     " 			DescripcionRangoPorcentajeCumplimiento,  " & _
                     " 			idProteccionExistente,D1.Texto as ProteccionExistente,N1.ColorNivel as ColorProteccion, " & _
