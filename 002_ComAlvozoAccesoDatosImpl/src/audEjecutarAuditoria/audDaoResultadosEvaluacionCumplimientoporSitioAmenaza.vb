@@ -27,7 +27,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoporSitioAmenaza
         ' Ventas, office Centro, zone Norte giving "5-Ventas-Centro-Norte", or "5-Ventas" with
         ' neither office nor zone.
         Dim query As String = "    SELECT DISTINCT  a.idAmenaza, a.descripcionAmenaza,ea.idEstudioAmenaza,     (CONVERT(VARCHAR, a.idAmenaza) + ' - ' + a.descripcionAmenaza) AS descripcionLista,     perr.ValorProteccion,(CONVERT(VARCHAR, perr.valorProteccion) + ' - ' + dpe.texto) AS  PEEtapa5, " & _
-                                   "    EvaluacionCumplimientoporAmenazaySitio.idSitioSeleccionado,     (cast(Sitio.idSitio as varchar(50)) +'-'+ ao.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio , " & _
+                                   "    EvaluacionCumplimientoporAmenazaySitio.idSitioSeleccionado,     (cast(Sitio.idSitio as varchar(50)) +'-'+ ao.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio , " & _
                                    " puntajeMaximoposible, puntajeobtenido, porcentajecumplimiento, R.idRangoporcentajeCumplimiento, " & _
                                    "     DescripcionRangoPorcentajeCumplimiento, " & _
                                    "     idProteccionExistente,D1.Texto as ProteccionExistente,N1.ColorNivel as ColorProteccion,  " & _
@@ -120,7 +120,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoporSitioAmenaza
         ' non-numeric text fails when the query runs.
         Dim query As String = "  SELECT DISTINCT MS.idSitioSEleccionado, S.idestudioArea," & _
             "Areaorganizacional.nombreArea,S.idSitio,  " & _
-            "(cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio , " & _
+            "(cast(S.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio , " & _
             " MS.idMotivoIoNC,MI.Motivo, (cast(MS.idMotivoIoNC as varchar(50)) + '-'+ MI.Motivo ) as descripcionListaMotivo,  " & _
             "count(MS.idMotivoIoNC) as numeroveces , '' as porcentaje  " & _
             "FROM MotivosIncumplimientoSeleccionadosE6 MS " & _
@@ -130,7 +130,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoporSitioAmenaza
             " INNER JOIN sitio S on s.idSitio=sc.idSitio        " & _
             " AND s.idEstudio=@idEstudio and s.idEtapa=@idEtapa " & _
             " INNER JOIN  	(           " & _
-            "SELECT DISTINCT EEAC.idControl,EA.idEstudioAmenaza,a.idAmenaza,a.descripcionAmenaza  	  " & _
+            "SELECT DISTINCT EEAC.idControl,MIN(EA.idEstudioAmenaza) as idEstudioAmenaza,MIN(a.idAmenaza) as idAmenaza,MIN(a.descripcionAmenaza) as descripcionAmenaza  	  " & _
             "FROM EstudioEscenarioAmenazaControl EEAC  	  " & _
             "INNER JOIN estudioAmenazaEscenario EAE ON EEAC.idEstudioAmenazaEscenario=EAE.idEstudioAmenazaEscenario   	  " & _
             "INNER JOIN EstudioAmenaza EA ON EA.idEstudioAmenaza=EAE.idEstudioAmenaza    	  " & _
@@ -152,6 +152,7 @@ Public Class audDaoResultadosEvaluacionCumplimientoporSitioAmenaza
             " 			  AND S.idEtapa=@idEtapa        " & _
             " 			  AND S.idEstudio=@idEstudio        " & _
             " 				)              and  ea.idEstudioAmenaza = isnull(@idEstudioAmenaza ,ea.idEstudioAmenaza  )  " & _
+            " GROUP BY EEAC.idControl " & _
             " ) as ControlesXAmenaza ON ControlesXAmenaza.idControl=TC.idControl " & _
             " INNER JOIN MotivosIncumplimientooNoConformidad MI ON MI.idMotivoIoNC=MS.idMotivoIoNC" & _
             " INNER JOIN AreaOrganizacional ON S.idArea = AreaOrganizacional.idArea   " & _
