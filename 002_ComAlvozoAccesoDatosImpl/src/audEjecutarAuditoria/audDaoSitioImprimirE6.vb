@@ -41,7 +41,7 @@ Public Class audDaoSitioImprimirE6
 
         cp(0) = New CmdParameter("@idSitio", fila.idSitio)
 
-        ic = CInt(idService.ExecuteScalar(query, CommandType.Text, cp))
+        ic = idService.ExecuteNonQuery(query, CommandType.Text, cp)
 
         Return ic
 
@@ -56,7 +56,7 @@ Public Class audDaoSitioImprimirE6
     Public Function ConsultarSitioCheckList(ByVal idEstudio As Integer, ByVal idEtapa As String, Optional ByVal idArea As String = "", Optional ByVal idUsuario As String = "") As DataSet
         Dim idService As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
-        Dim query As String = "SELECT Sitio.idSitio, Sitio.idArea , AreaOrganizacional.nombreArea, Oficina.idOficina, Oficina.nombreOficina, ZonaGeografica.idZona, ZonaGeografica.nombreZona,(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina+'-','')+isnull(ZonaGeografica.nombreZona,'')) as nombresitio " & _
+        Dim query As String = "SELECT Sitio.idSitio, Sitio.idArea , AreaOrganizacional.nombreArea, Oficina.idOficina, Oficina.nombreOficina, ZonaGeografica.idZona, ZonaGeografica.nombreZona,(cast(Sitio.idSitio as varchar(50)) +'-'+ AreaOrganizacional.nombreArea+isnull('-'+Oficina.nombreOficina,'')+isnull('-'+ZonaGeografica.nombreZona,'')) as nombresitio " & _
             " ,1 as SitioConArea " & _
             " ,isnull(SitiosImprimeCheck.idSitio,0) as seleccionado" & _
                               " FROM Sitio INNER JOIN AreaOrganizacional ON Sitio.idArea = AreaOrganizacional.idArea INNER JOIN EstudioArea ON Sitio.idEstudioArea = EstudioArea.idEstudioArea LEFT JOIN ZonaGeografica ON Sitio.idZona = ZonaGeografica.idZona LEFT JOIN Oficina ON Sitio.idOficina = Oficina.idOficina " & _
