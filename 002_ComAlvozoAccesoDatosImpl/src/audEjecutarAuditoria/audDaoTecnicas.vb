@@ -8,7 +8,7 @@ Namespace audEjecutarAuditoria
         ''' <summary>
         ''' Sets the stage on the study's selected techniques. Tipo, idEmpresa and Etapa IS NULL
         ''' only decide which technique ids qualify in the subquery. The update itself is limited by
-        ''' idEstudio alone.
+        ''' idEstudio and to rows whose Etapa is still NULL.
         ''' </summary>
         Public Function ActualizarTecnicaAuditoriaPorEtapa(ByVal idEstudio As Integer, _
                                                     ByVal idEmpresa As Integer, _
@@ -19,6 +19,7 @@ Namespace audEjecutarAuditoria
             Dim query As String = "  UPDATE TecnicasAuditoriaSeleccionada " & _
                                      "    SET Etapa = @idEtapa " & _
                                      " WHERE idEstudio=@idEstudio " & _
+                                     " AND Etapa IS NULL " & _
                                      " AND idTecnica in ( " & _
                                      "   SELECT id " & _
                                      "   FROM TecnicasAuditoriaSeleccionada TS" & _
