@@ -319,7 +319,7 @@ Public Class audCifra
         Dim ObjDaoAju As New audDaoAjusteE7
         ' The CifraPorAmenaza delete runs last, after the three deletes keyed by the same company,
         ' study and figure. All four run between BeginTran and CommitTran on this db. An exception
-        ' rolls back and is not rethrown, so the call returns normally either way.
+        ' rolls back and is rethrown, so the caller sees the failure.
         db.BeginTran()
         Try
             ObjDaoAju.EliminaCifraNoConformidad(idEmpresa, idEstudio, idCifra)
@@ -329,6 +329,7 @@ Public Class audCifra
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw
         End Try
     End Sub
 
