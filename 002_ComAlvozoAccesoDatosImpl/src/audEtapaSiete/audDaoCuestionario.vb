@@ -169,9 +169,15 @@ Public Class audDaoCuestionario
         parameters(3) = New CmdParameter("@idRespuestaEmpresa", dsRespuesta.idRespuestaEmpresa)
         parameters(4) = New CmdParameter("@Comentario", dsRespuesta.Comentario)
 
-        ' The returned number is whatever db.ExecuteNonQuery reports for this batch.
+        ' The returned number is the new answer id, or 0 when an existing answer was updated.
         Dim idRespuesta As Integer
-        idRespuesta = db.ExecuteNonQuery(sql, CommandType.Text, parameters)
+        db.ExecuteQuery(dsResultado, sql, CommandType.Text, parameters)
+        Dim valorId As Object = dsResultado.Tables(0).Rows(0)(0)
+        If IsDBNull(valorId) Then
+            idRespuesta = 0
+        Else
+            idRespuesta = CInt(valorId)
+        End If
 
         Return idRespuesta
     End Function
@@ -864,11 +870,15 @@ Public Class audDaoCuestionario
                             "SELECT DISTINCT idSitioSeleccionado FROM HallazgosAuditoria " & _
                             "WHERE idMenu = Sitio.idEtapa " & _
                             "AND idEstudio = Estudio.idEstudio" & _
-                            ")"
+                            ") " & _
+                            "AND SitioCheckList.idSitioSeleccionado = IsNull(@idSitio, SitioCheckList.idSitioSeleccionado) " & _
+                            "AND EstudioAmenaza.idEstudioAmenaza = IsNull(@idAmenaza, EstudioAmenaza.idEstudioAmenaza)"
 
-        Dim parameters() As CmdParameter = New CmdParameter(1) {}
+        Dim parameters() As CmdParameter = New CmdParameter(3) {}
         parameters(0) = New CmdParameter("@idEmpresa", idEmpresa)
         parameters(1) = New CmdParameter("@idEstudio", idEstudio)
+        parameters(2) = New CmdParameter("@idSitio", IIf(idSitio = "", DBNull.Value, idSitio))
+        parameters(3) = New CmdParameter("@idAmenaza", IIf(idAmenaza = "", DBNull.Value, idAmenaza))
 
         Dim dsResultado As DataSet = New DataSet()
 
