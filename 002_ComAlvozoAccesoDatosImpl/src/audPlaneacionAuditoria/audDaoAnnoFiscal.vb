@@ -36,7 +36,7 @@ Public Class audDaoAnnoFiscal
         consult = "  SELECT idTrabajoAuditoria,annoFiscal ,Terminado " +
                   "  FROM TrabajoAuditoriaSeleccionado " +
                   "  WHERE IdEmpresa = @idEmpresa " +
-                  " AND         Annofiscal= @annofiscal "
+                  " AND         Annofiscal= isnull(@annofiscal,Annofiscal) "
 
         Dim ds As New DataSet
         Dim cmds(1) As CmdParameter
