@@ -90,7 +90,7 @@ Public Class audDaoFactorRiesgo
     Public Function ConsultarFactoresRiesgoPorSector(idSector As Integer, idEmpresa As Integer, annoFiscal As Integer) As DsFactorRiesgoSector Implements IaudDaoFactorRiesgo.ConsultarFactoresRiesgoPorSector
         Dim db As IDataBase = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
-        ' Returns factors with no FactorRiesgoSector row for this sector and year. If the subquery
+        ' Returns factors with no FactorRiesgoSector row for this sector, company and year. If the subquery
         ' yields any NULL idFactorRiesgo, NOT IN excludes every row and the result is empty.
         Dim sql As String = "SELECT factorriesgo.*  " & _
                   "FROM FactorRiesgo                                                 " & _
@@ -98,7 +98,7 @@ Public Class audDaoFactorRiesgo
                                              "factorriesgo.idFactorRiesgo NOT IN (                                                  " & _
                                                               "SELECT idFactorRiesgo                                             " & _
                                                              "FROM FactorRiesgoSector                                           " & _
-                                                             "WHERE idSector=@idSector and AnnoFiscal= @annoFiscal)  "
+                                                             "WHERE idSector=@idSector and idEmpresa = @idEmpresa and AnnoFiscal= @annoFiscal)  "
 
         ' create a data set and fill from database
         Dim data As New DsFactorRiesgoSector
@@ -256,12 +256,12 @@ Public Class audDaoFactorRiesgo
         ' not read.
         Dim sql As String = "UPDATE FactorRiesgoTipoAuditoria SET ponderacionFactor = @ponderacionFactor " & _
                      "WHERE idFactorRiesgo = @idFactorRiesgo AND " & _
-                      " idEmpresa = @idEmpresa AND AnnoFiscal= @AnnoFiscal"
+                      " idEmpresa = @idEmpresa AND AnnoFiscal= @AnnoFiscal AND idTipoAuditoria = isnull(@idTipoAuditoria, idTipoAuditoria)"
 
         Dim params = New CmdParameter() {New CmdParameter("@ponderacionFactor", fila.ponderacionFactor),
                                          New CmdParameter("@idFactorRiesgo", fila.idFactorRiesgo),
                                          New CmdParameter("@idEmpresa", fila.idEmpresa),
-        New CmdParameter("@annoFiscal", fila.AnnoFiscal)}
+        New CmdParameter("@annoFiscal", fila.AnnoFiscal), New CmdParameter("@idTipoAuditoria", If(fila.IsidTipoAuditoriaNull, DBNull.Value, CObj(fila.idTipoAuditoria)))}
 
         db.ExecuteCommand(sql, CommandType.Text, params)
         Return fila.idFactorRiesgo
@@ -707,7 +707,7 @@ Public Class audDaoFactorRiesgo
         ' wildcard.
         Dim sql As String = "SELECT * FROM FactorRiesgo " & _
                                           "WHERE   " & _
-                                                  "descripcionFactor like @descripcionFactor"
+                                                  "idEmpresa = @idEmpresa AND descripcionFactor like @descripcionFactor"
         ' create a data set and fill from database
         Dim data As New DsFactorRiesgo
         Dim dsTemp As New DataSet
@@ -833,7 +833,7 @@ Public Class audDaoFactorRiesgo
         ' description that is exactly "liq".
         Dim sql As String = "SELECT * FROM FactorRiesgo " & _
                                           "WHERE " & _
-                                                  " descripcionFactor = @descripcionFactor"
+                                                  " idEmpresa = @idEmpresa AND descripcionFactor = @descripcionFactor"
 
         ' create a data set and fill from database
         Dim data As New DsFactorRiesgo
