@@ -328,8 +328,10 @@ Public Class audDaoFactorRiesgoCategoria
         params(0) = New CmdParameter("@idFactorRiesgoCategoria", idFactorRiesgoCategoria)
         params(1) = New CmdParameter("@impactoCategoriaFactor", expoRiesgo)
         params(2) = New CmdParameter("@idSector", idSector)
-        params(3) = New CmdParameter("@idEmpresaAuditora", annoFiscal)
+        params(3) = New CmdParameter("@annoFiscal", annoFiscal)
         params(4) = New CmdParameter("@idEmpresaAuditora", idEmpresaAuditora)
+
+        db.ExecuteCommand(query, CommandType.Text, params)
 
         Return idFactorRiesgoCategoria
 
