@@ -517,7 +517,7 @@ Namespace audPlaneacionAuditoria
         ''' </summary>
         Public Function ConsultarSumatoriaPesoFactoresPorEntidadAuditada(ByVal idEmpresa As Integer, annoFiscal As Integer, idEmpresaAuditora As Integer) As Decimal Implements IaudDaoFactorRiesgoEntidadAuditada.ConsultarSumatoriaPesoFactoresPorEntidadAuditada
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
-            Dim consulta = "SELECT SUM(pesoObtenidoFactor) as puntajeObtenidoFactor FROM FactorRiesgoEntidadAuditada WHERE idEmpresaAuditada = @idEmpresa and annoFiscal= @annoFiscal and idEmpresaAuditora=@idEmpresaAuditora"
+            Dim consulta = "SELECT ISNULL(SUM(pesoObtenidoFactor), 0) as puntajeObtenidoFactor FROM FactorRiesgoEntidadAuditada WHERE idEmpresaAuditada = @idEmpresa and annoFiscal= @annoFiscal and idEmpresaAuditora=@idEmpresaAuditora"
             Dim parametros(2) As CmdParameter
             parametros(0) = New CmdParameter("@idEmpresa", idEmpresa)
             parametros(1) = New CmdParameter("@annoFiscal", annoFiscal)
