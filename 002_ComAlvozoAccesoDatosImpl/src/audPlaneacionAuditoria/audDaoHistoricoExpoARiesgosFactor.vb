@@ -328,7 +328,8 @@ Namespace audPlaneacionAuditoria
             args(4) = New CmdParameter("@impactoExpoRiesgo", expoRiesgo.TblHistoricoExpoARiesgosFactor(0).impactoExpoRiesgo)
             args(5) = New CmdParameter("@idEmpresaAuditora", idempresaAuditora)
             Dim resultado As Integer
-            resultado = db.ExecuteScalar(update, CommandType.Text, args)
+            db.ExecuteScalar(update, CommandType.Text, args)
+            resultado = expoRiesgo.TblHistoricoExpoARiesgosFactor(0).idHistoricoExpoRiesgoFactor
             expoRiesgo.TblHistoricoExpoARiesgosFactor(0).idHistoricoExpoRiesgoFactor = resultado
             Return resultado
         End Function
@@ -366,7 +367,8 @@ Namespace audPlaneacionAuditoria
             args(0) = New CmdParameter("@idHistoricoExpoRiesgoFactor", expoRiesgo.TblHistoricoExpoARiesgosFactor(0).idHistoricoExpoRiesgoFactor)
             args(1) = New CmdParameter("@porcentajeObtenido", expoRiesgo.TblHistoricoExpoARiesgosFactor(0).porcentajeObtenido)
 
-            resultado = db.ExecuteScalar(updatePorcentajeObtenido, CommandType.Text, args)
+            db.ExecuteScalar(updatePorcentajeObtenido, CommandType.Text, args)
+            resultado = expoRiesgo.TblHistoricoExpoARiesgosFactor(0).idHistoricoExpoRiesgoFactor
             expoRiesgo.TblHistoricoExpoARiesgosFactor(0).idHistoricoExpoRiesgoFactor = resultado
             Return resultado
         End Function
@@ -504,7 +506,8 @@ Namespace audPlaneacionAuditoria
             args(4) = New CmdParameter("@puntajeObtenido", expoRiesgoEntidad.TblHistoricoExpoARiesgos(0).puntajeObtenido)
             args(5) = New CmdParameter("@porcentajeObtenido", expoRiesgoEntidad.TblHistoricoExpoARiesgos(0).porcentajeObtenido)
             args(6) = New CmdParameter("@idEmpresaAuditora", idEmpresaauditora)
-            resultado = db.ExecuteScalar(update, CommandType.Text, args)
+            db.ExecuteScalar(update, CommandType.Text, args)
+            resultado = expoRiesgoEntidad.TblHistoricoExpoARiesgos(0).idHistoricoExpoRiesgo
             expoRiesgoEntidad.TblHistoricoExpoARiesgos(0).idHistoricoExpoRiesgo = resultado
             Return resultado
         End Function
