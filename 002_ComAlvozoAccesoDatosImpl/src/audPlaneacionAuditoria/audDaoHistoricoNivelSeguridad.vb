@@ -94,7 +94,8 @@ Public Class audDaoHistoricoNivelSeguridad
         params(5) = New CmdParameter("@porcentajeObtenido", historico.TblHistoricoNivelSeguridad(0).porcentajeObtenido)
         params(6) = New CmdParameter("@idNivelSeguridad", historico.TblHistoricoNivelSeguridad(0).idNivelSeguridad)
 
-        Dim id As Integer = CType(db.ExecuteScalar(sqlUpdate, CommandType.Text, params), Integer)
+        db.ExecuteScalar(sqlUpdate, CommandType.Text, params)
+        Dim id As Integer = historico.TblHistoricoNivelSeguridad(0).idHistoricoNivelSeguridad
 
         historico.TblHistoricoNivelSeguridad(0).idHistoricoNivelSeguridad = id
 
