@@ -128,8 +128,7 @@ Namespace audPlaneacionAuditoria
         End Function
         ''' <summary>
         ''' Deletes every expense row with this concept id, whatever engagement, year or company it
-        ''' is filed under. Any error rolls the transaction back and is not rethrown, so the call
-        ''' returns normally whether or not the row went away.
+        ''' is filed under. Any error rolls the transaction back and is rethrown to the caller.
         ''' </summary>
         Public Sub EliminarOtrosGastos(ByVal id As Integer)
             Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
@@ -145,10 +144,11 @@ Namespace audPlaneacionAuditoria
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw
             End Try
         End Sub
         ''' <summary>
-        ''' Removes the internal staff row by its id. A failure is rolled back and not rethrown, as
+        ''' Removes the internal staff row by its id. A failure is rolled back and rethrown, as
         ''' in EliminarOtrosGastos.
         ''' </summary>
         Public Sub EliminarAuditor(ByVal id As Integer)
@@ -165,6 +165,7 @@ Namespace audPlaneacionAuditoria
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw
             End Try
         End Sub
 
