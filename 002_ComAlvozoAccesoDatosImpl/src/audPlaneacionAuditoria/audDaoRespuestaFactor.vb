@@ -206,7 +206,9 @@ Namespace audPlaneacionAuditoria
             Dim args(0) As CmdParameter
             args(0) = New CmdParameter("@idFactorRiesgo", idFactorRiesgo)
 
-            Return CInt(db.ExecuteScalar(CMD, CommandType.Text, args))
+            Dim maximo As Object = db.ExecuteScalar(CMD, CommandType.Text, args)
+            If maximo Is Nothing OrElse IsDBNull(maximo) Then Return 0
+            Return CInt(maximo)
         End Function
     End Class
 End Namespace
