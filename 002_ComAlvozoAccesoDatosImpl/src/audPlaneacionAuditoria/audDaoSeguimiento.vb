@@ -53,7 +53,7 @@ Namespace audPlaneacionAuditoria
       Dim db As IDataBase = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
       Dim Query As String = " select idSeguimiento, idEmpresa,  fechaseguimiento, porcentajeAvance, descripcionAvance, comentarios, idSupervisor " & _
                 "FROM seguimientoEmpresas " & _
-                "WHERE idEmpresa = isnull(@idempresa,idEmpresa) and idtrabajo = isnull(@idtrabajo,idtrabajo)  and idempresaAuditora=@idEmpresaAuditora  and annoFiscal= @annoFiscal"
+                "WHERE idEmpresa = isnull(@idempresa,idEmpresa) and idtrabajo = isnull(@idtrabajo,idtrabajo)  and idempresaAuditora=isnull(@idEmpresaAuditora,idempresaAuditora)  and annoFiscal= @annoFiscal"
       Dim ds As New LogicaNegocio.DsSeguimientoExternas
       Dim dataResult As New DataSet
       Dim params(3) As CmdParameter
@@ -184,17 +184,17 @@ Namespace audPlaneacionAuditoria
                 " ON seguimientoEmpresas.idTrabajo=TrabajoAudCANDidato.idTrabajoAudCANDidato    " & _
                 " AND seguimientoEmpresas.annofiscal=@annofiscal     " & _
                 "   AND seguimientoEmpresas.idempresaAuditora=@idEmpresaAuditora   " & _
-                "  and seguimientoEmpresas.idEmpresa=@idEmpresaAuditada   " & _
+                "  and seguimientoEmpresas.idEmpresa=isnull(@idEmpresaAuditada,seguimientoEmpresas.idEmpresa)   " & _
                 " AND seguimientoEmpresas.FechaSeguimiento = (        " & _
                 "Select MAX(MAximaFecha.FechaSeguimiento)     " & _
                 "			 FROM seguimientoEmpresas AS MAximaFecha     " & _
                 "			 WHERE MAximaFecha.idEmpresa  = seguimientoempresas.idempresa    " & _
                 "				AND MAximaFecha.annofiscal=@annofiscal        " & _
                 "				AND MAximaFecha.idempresaAuditora=@idEmpresaAuditora    " & _
-                "				AND MAximaFecha.idEmpresa=@idEmpresaAuditada   )  " & _
+                "				AND MAximaFecha.idEmpresa=isnull(@idEmpresaAuditada,MAximaFecha.idEmpresa)   )  " & _
                 "LEFT JOIN empresa ON   TrabajoAudCANDidato.idEmpresaAuditada=empresa.idEmpresa   " & _
                 " LEFT JOIN sectorEcONomico ON empresa.idSector=sectorEcONomico.idSector    " & _
-                "   WHERE   TrabajoAudCANDidato.idEmpresaAuditada=@idEmpresaAuditada    " & _
+                "   WHERE   TrabajoAudCANDidato.idEmpresaAuditada=isnull(@idEmpresaAuditada,TrabajoAudCANDidato.idEmpresaAuditada)    " & _
                 " AND TrabajoAudCANDidato.annofiscal=@annofiscal     " & _
                 "   AND TrabajoAudCANDidato.idempresaAuditora=@idEmpresaAuditora    " & _
                 " GROUP BY  isnull(estado ,'I' ) ,TrabajoAudCANDidato.idEmpresaAuditada,empresa.nombreempresa,empresa.idSector, sectorEcONomico.nombresector   "
