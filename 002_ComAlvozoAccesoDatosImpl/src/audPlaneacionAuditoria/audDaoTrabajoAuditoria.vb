@@ -359,6 +359,7 @@ Public Class audDaoTrabajoAuditoria
             "FROM TrabajoAuditoria t  " & _
             "left outer join TrabajoAuditoriaSeleccionado ts  " & _
             "on t.idtrabajoAuditoria=ts.idtrabajoAuditoria " & _
+            "AND ts.annoFiscal=@annofiscal AND ts.idEmpresa=@idEmpresa " & _
             "Where t.idTipoAuditoria= @tipoAuditoria " & _
             "and  t.idtrabajoAuditoria in ( " & _
             " Select ta.idTrabajoAuditoria " & _
