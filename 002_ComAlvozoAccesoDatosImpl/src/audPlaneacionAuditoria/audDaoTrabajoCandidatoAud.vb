@@ -350,7 +350,7 @@ Namespace audPlaneacionAuditoria
             sql = "SELECT    distinct  ISNULL(t.responsable, ' ') AS responsable ,t.nombreTrabajo " & _
                   " FROM TrabajoAudCandidato AS t " & _
                   " INNER JOIN  Empresa AS e ON e.idEmpresa = t.idEmpresaAuditada " & _
-                  " WHERE idEmpresa=@idEmpresa and t.annofiscal=@annoFiscal and t.idEmpresaAuditora= @idEmpresaAuditora "
+                  " WHERE idEmpresa=isnull(@idEmpresa,idEmpresa) and t.annofiscal=@annoFiscal and t.idEmpresaAuditora= @idEmpresaAuditora "
 
             data = New DsTrabajoAudCandidato
             ds = New DataSet
@@ -393,7 +393,7 @@ Namespace audPlaneacionAuditoria
                  " ISNULL(t.responsable, ' ') AS responsable ,t.nombreTrabajo " & _
                  " FROM TrabajoAudCandidato AS t " & _
                  " INNER JOIN  Empresa AS e ON e.idEmpresa = t.idEmpresaAuditada " & _
-                  " WHERE idEmpresa=@idEmpresa and t.annofiscal=@annoFiscal and t.idEmpresaAuditora= @idEmpresaAuditora"
+                  " WHERE idEmpresa=isnull(@idEmpresa,idEmpresa) and t.annofiscal=@annoFiscal and t.idEmpresaAuditora= @idEmpresaAuditora"
 
             data = New DsTrabajoAudCandidato
             ds = New DataSet
@@ -439,6 +439,7 @@ Namespace audPlaneacionAuditoria
                  " LEFT JOIN SectorEconomico s on s.idSector=e.idSector" & _
                   " WHERE  t.annofiscal=@annoFiscal and t.idEmpresaAuditora= @idEmpresaAuditora" & _
                   " and t.idEmpresaAuditada=isnull(@idEmpresaAuditada ,t.idEmpresaAuditada )" & _
+                  " and e.idSector=isnull(@idSector ,e.idSector )" & _
                  " GROUP BY s.nombreSector,nombreEmpresa,e.idEmpresa,e.idsector" & _
                  " ORDER BY ISNULL(min(fechainicio),'') "
 
@@ -479,7 +480,7 @@ Namespace audPlaneacionAuditoria
 " diasFeriados, cantidadAuditores, responsable, valorHora, otrosGastos, costosPersonal, horasSupervisor,   horasAuditor, annoFiscal,nombreEmpresa as nombreEmpresaAuditada,idEmpresa " & _
  " from TrabajoAudCandidato t  " & _
  " INNER JOIN  Empresa AS e ON e.idEmpresa = t.idEmpresaAuditada  " & _
-" WHERE  t.annofiscal=@annoFiscal and t.idEmpresaAuditora= @idEmpresaAuditora and t.idEmpresaAuditada=isnull(@idEmpresaAuditada ,t.idEmpresaAuditada ) "
+" WHERE  t.annofiscal=@annoFiscal and t.idEmpresaAuditora= @idEmpresaAuditora and t.idEmpresaAuditada=isnull(@idEmpresaAuditada ,t.idEmpresaAuditada ) and e.idSector=isnull(@idSector ,e.idSector ) "
 
             data = New DsTrabajoAudCandidato
             ds = New DataSet
@@ -833,7 +834,8 @@ Namespace audPlaneacionAuditoria
 
             sql = "INSERT INTO TrabajoAudCandidato" & _
                   "(idEmpresaAuditada, nombreTrabajo, fechaInicio, fechaFin, duracionDias, duracionSemana ,costosPersonal)" & _
-                  "VALUES(@idEmpresaAuditada, @nombreTrabajo, @fechaInicio, @fechaFin, @duracionDias, @duracionSemana,@costosPersonal)"
+                  "VALUES(@idEmpresaAuditada, @nombreTrabajo, @fechaInicio, @fechaFin, @duracionDias, @duracionSemana,@costosPersonal) " & _
+                  "SELECT SCOPE_IDENTITY()"
 
             params = New CmdParameter(6) {}
 
@@ -1031,7 +1033,7 @@ Namespace audPlaneacionAuditoria
             params(6) = New CmdParameter("@fechaInicio", trabajo.TblTrabajoAudCandidato(0).fechaInicio)
             params(7) = New CmdParameter("@duracionDias", trabajo.TblTrabajoAudCandidato(0).duracionDias)
             params(8) = New CmdParameter("@duracionSemana", trabajo.TblTrabajoAudCandidato(0).duracionSemana)
-            params(9) = New CmdParameter("@idTrabajoAudCandidato", trabajo.TblTrabajoAudCandidato(0).idTrabajoAudCandidato)
+            params(9) = New CmdParameter("@idTrabajoAudCandidato", trabajo.TblTrabajoAudCandidato(0)("idTrabajoAudCandidato"))
             params(10) = New CmdParameter("@valorHora", trabajo.TblTrabajoAudCandidato(0).valorHora)
             params(11) = New CmdParameter("@costosPersonal", trabajo.TblTrabajoAudCandidato(0).costosPersonal)
             params(12) = New CmdParameter("@diasCalendario", trabajo.TblTrabajoAudCandidato(0).diasCalendario)
@@ -1129,7 +1131,8 @@ Namespace audPlaneacionAuditoria
 
             sql = "INSERT INTO ResponsableTrabajoAudCandidatoInternas " & _
                   "(idTrabajoAudCandidato,nombreResponsable,idCargo,idResponsabilidad,annofiscal,idEmpresa,NoHoras,vlHora ) " & _
-                  "VALUES(@idTrabajoAudCandidato,@nombreResponsable,@idCargo,@idResponsabilidad,@annoFiscal,@idempresa,@NoHoras,@vlHora) "
+                  "VALUES(@idTrabajoAudCandidato,@nombreResponsable,@idCargo,@idResponsabilidad,@annoFiscal,@idempresa,@NoHoras,@vlHora) " & _
+                  "SELECT SCOPE_IDENTITY()"
 
             params = New CmdParameter(7) {}
 
@@ -1142,7 +1145,7 @@ Namespace audPlaneacionAuditoria
             params(6) = New CmdParameter("@NoHoras", trabajo.TblResponsablesTrabajo(0).NoHoras)
             params(7) = New CmdParameter("@vlHora", trabajo.TblResponsablesTrabajo(0).vlHora)
             idinsert = CType(db.ExecuteScalar(sql, CommandType.Text, params), Integer)
-            trabajo.TblResponsablesTrabajo(0).idTrabajoAudCandidato = idinsert
+            trabajo.TblResponsablesTrabajo(0).idResponsableTrabajoAudCandidato = idinsert
 
             Return idinsert
         End Function
@@ -1206,7 +1209,8 @@ Namespace audPlaneacionAuditoria
 
             sql = "INSERT INTO ResponsableTrabajoAudCandidato " & _
                   "(idTrabajoAudCandidato,nombreResponsable,idCargo,idResponsabilidad ) " & _
-                  "VALUES(@idTrabajoAudCandidato,@nombreResponsable,@idCargo,@idResponsabilidad) "
+                  "VALUES(@idTrabajoAudCandidato,@nombreResponsable,@idCargo,@idResponsabilidad) " & _
+                  "SELECT SCOPE_IDENTITY()"
 
             params = New CmdParameter(3) {}
 
@@ -1216,7 +1220,7 @@ Namespace audPlaneacionAuditoria
             params(3) = New CmdParameter("@idResponsabilidad", trabajo.TblResponsablesTrabajo(0).idResponsabilidad)
 
             idinsert = CType(db.ExecuteScalar(sql, CommandType.Text, params), Integer)
-            trabajo.TblResponsablesTrabajo(0).idTrabajoAudCandidato = idinsert
+            trabajo.TblResponsablesTrabajo(0).idResponsableTrabajoAudCandidato = idinsert
 
             Return idinsert
         End Function
@@ -1271,7 +1275,8 @@ Namespace audPlaneacionAuditoria
 
             sql = "INSERT INTO OtrosGastosInternas " & _
                   "(idTrabajoAuditoria,NombreConcepto,DescripcionConcepto,costoUnitario,Cantidad,costoTotal,idempresa,annoFiscal) " & _
-                  "VALUES(@idTrabajoAuditoria,@NombreConcepto,@DescripcionConcepto,@costoUnitario,@Cantidad,@costoTotal,@idempresa,@annoFiscal) "
+                  "VALUES(@idTrabajoAuditoria,@NombreConcepto,@DescripcionConcepto,@costoUnitario,@Cantidad,@costoTotal,@idempresa,@annoFiscal) " & _
+                  "SELECT SCOPE_IDENTITY()"
 
             params = New CmdParameter(7) {}
 
@@ -1346,7 +1351,8 @@ Namespace audPlaneacionAuditoria
             ' OtrosGastosExternas.
             sql = "INSERT INTO OtrosGastosExternas " & _
                   "(idTrabajoAudCandidato,NombreConcepto,DescripcionConcepto,costoUnitario,Cantidad,costoTotal) " & _
-                  "VALUES(@idTrabajoAuditoria,@NombreConcepto,@DescripcionConcepto,@costoUnitario,@Cantidad,@costoTotal) "
+                  "VALUES(@idTrabajoAuditoria,@NombreConcepto,@DescripcionConcepto,@costoUnitario,@Cantidad,@costoTotal) " & _
+                  "SELECT SCOPE_IDENTITY()"
 
             params = New CmdParameter(5) {}
 
@@ -1372,15 +1378,17 @@ Namespace audPlaneacionAuditoria
                       "NombreConcepto = @NombreConcepto, " & _
                       "DescripcionConcepto = @DescripcionConcepto, " & _
                       "costoUnitario = @costoUnitario , " & _
-                      "Cantidad = @Cantidad " & _
+                      "Cantidad = @Cantidad , " & _
+                      "costoTotal = @costoTotal " & _
                    "WHERE idConcepto = @idConcepto "
-            params = New CmdParameter(5) {}
+            params = New CmdParameter(6) {}
             params(0) = New CmdParameter("@idTrabajoAuditoria", trabajo.TblOtrosGastos(0).idTrabajoAuditoria)
             params(1) = New CmdParameter("@NombreConcepto", trabajo.TblOtrosGastos(0).NombreConcepto)
             params(2) = New CmdParameter("@DescripcionConcepto", trabajo.TblOtrosGastos(0).descripcionConcepto)
             params(3) = New CmdParameter("@costoUnitario", trabajo.TblOtrosGastos(0).costoUnitario)
             params(4) = New CmdParameter("@Cantidad", trabajo.TblOtrosGastos(0).cantidad)
             params(5) = New CmdParameter("@idConcepto", trabajo.TblOtrosGastos(0).idConcepto)
+            params(6) = New CmdParameter("@costoTotal", trabajo.TblOtrosGastos(0).cantidad * trabajo.TblOtrosGastos(0).costoUnitario)
             db.ExecuteCommand(sql, CommandType.Text, params)
 
             Return trabajo.TblOtrosGastos(0).idTrabajoAuditoria
@@ -1420,7 +1428,7 @@ Namespace audPlaneacionAuditoria
 
             sql = "SELECT t.* " & _
                     "FROM TrabajoAudCandidato t " & _
-                    "WHERE t.idEmpresaAuditada = @idEmpresaAuditada " & _
+                    "WHERE t.idEmpresaAuditada = isnull(@idEmpresaAuditada, t.idEmpresaAuditada) " & _
                     "AND nombreTrabajo = @nombreTrabajo " & _
                     "AND annoFiscal=@annofiscal " & _
                     "AND idEmpresaAuditora= @idEmpresaAuditora "
@@ -1431,6 +1439,7 @@ Namespace audPlaneacionAuditoria
             params(0) = New CmdParameter("@nombreTrabajo", nombreTrabajo)
             params(1) = New CmdParameter("@idEmpresaAuditora", idempresaAuditora)
             params(2) = New CmdParameter("@annoFiscal", annoFiscal)
+            params(3) = New CmdParameter("@idEmpresaAuditada", DBNull.Value)
             db.ExecuteQuery(ds, sql, CommandType.Text, params)
             data.TblTrabajoAudCandidato.Merge(ds.Tables(0))
 
