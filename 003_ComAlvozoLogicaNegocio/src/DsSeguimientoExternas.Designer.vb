@@ -490,7 +490,7 @@ Public Class DsSeguimientoExternas
             MyBase.Columns.Add(Me.columnporcentajeAuditorias)
             Me.columnidTrabajoAuditoria = New Global.System.Data.DataColumn("idTrabajoAuditoria", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnidTrabajoAuditoria)
-            Me.columnidEmpresa.Caption = "idTrabajoAuditoria"
+            Me.columnidEmpresa.Caption = "idEmpresa"
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
