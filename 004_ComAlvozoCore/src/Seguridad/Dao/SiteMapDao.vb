@@ -180,6 +180,7 @@ Public Class SiteMapDao
             db.ExecuteNonQuery(cmd, CommandType.StoredProcedure, parameters)
         Catch
             System.Console.WriteLine("Error")
+            Throw
         Finally
             ' Closes the connection whether or not the procedure succeeded.
             db.Close()
@@ -249,6 +250,9 @@ Public Class SiteMapDao
         db.ExecuteQuery(ds, sql, CommandType.Text, parameters)
         ' MAX always yields exactly one row, so Rows(0) exists. When nothing matches, its value is
         ' DBNull.
+        If IsDBNull(ds.Tables(0).Rows(0)("Ultimo")) Then
+            Return Nothing
+        End If
         Return ds.Tables(0).Rows(0)("Ultimo")
     End Function
 
@@ -266,8 +270,8 @@ Public Class SiteMapDao
         "           AND MenuEstadosPlaneacionAnualExternas.idEmpresa = @idEmpresa " & _
         "           AND MenuEstadosPlaneacionAnualExternas.annoFiscal = IsNull(@annoFiscal, 0) " & _
         " WHERE Menu.IdMenu LIKE @inicio+ '%' AND Len(Menu.idMenu) > Len(@inicio)  AND  " & _
-        "CASE WHEN Len(Menu.idMenu) = len(@inicio) THEN 0 " & _
-        " ELSE ((Len(Menu.idMenu) / 2) - 1) -1 END <= @nivel  " & _
+        "CASE WHEN Len(Menu.idMenu) = len(@inicio) + 2 THEN 0 " & _
+        " ELSE ((Len(Menu.idMenu) / 2) - (len(@inicio) / 2)) -1 END <= @nivel  " & _
         " AND (Menu.idMenu IN (         " & _
         " SELECT Pagina.idMenu FROM Pagina  " & _
         "    INNER JOIN PaginaPerfil ON Pagina.idPagina = PaginaPerfil.idPagina    " & _
@@ -318,8 +322,8 @@ Public Class SiteMapDao
         "           AND MenuEstadosPlaneacionAnualInternas.idEmpresa = @idEmpresa " & _
         "           AND MenuEstadosPlaneacionAnualInternas.annoFiscal = IsNull(@annoFiscal, 0) " & _
         " WHERE Menu.IdMenu LIKE @inicio+ '%' AND Len(Menu.idMenu) > Len(@inicio)  AND  " & _
-        "CASE WHEN Len(Menu.idMenu) = len(@inicio) THEN 0 " & _
-        " ELSE ((Len(Menu.idMenu) / 2) - 1) -1 END <= @nivel  " & _
+        "CASE WHEN Len(Menu.idMenu) = len(@inicio) + 2 THEN 0 " & _
+        " ELSE ((Len(Menu.idMenu) / 2) - (len(@inicio) / 2)) -1 END <= @nivel  " & _
         " AND (Menu.idMenu IN (         " & _
         " SELECT Pagina.idMenu FROM Pagina  " & _
         "    INNER JOIN PaginaPerfil ON Pagina.idPagina = PaginaPerfil.idPagina    " & _
