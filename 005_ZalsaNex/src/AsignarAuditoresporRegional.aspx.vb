@@ -189,6 +189,8 @@ Public Class AsignarAuditoresporRegional
             objDaoAuditor2.BOrrarAuditoresDuplicados()
 
         Catch ex As ExceptionLogicaNegocio
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
         End Try
     End Sub
 
@@ -197,7 +199,7 @@ Public Class AsignarAuditoresporRegional
         Dim objDaoAuditor As New audDaoAuditorRegional
         Dim dtsExistenciaAuditorRegional As DataSet = objDaoAuditor.ConsultarExistenciadaAuditorRegionalEnUsuarioEstudio(idUsuario, "")
 
-        If dtsExistenciaAuditorRegional.Tables(0).Rows.Count > 0 AndAlso (dtsExistenciaAuditorRegional.Tables(0).Rows(0)("idPerfil") <> "16" Or dtsExistenciaAuditorRegional.Tables(0).Rows(0)("idPerfil") <> "18") Then
+        If dtsExistenciaAuditorRegional.Tables(0).Rows.Count > 0 AndAlso (dtsExistenciaAuditorRegional.Tables(0).Rows(0)("idPerfil") <> "16" And dtsExistenciaAuditorRegional.Tables(0).Rows(0)("idPerfil") <> "18") Then
             'verificamos si tiene mas de un perfil el tecnico auditor usuario. verificamos su existencia con
             Dim dtsExistenciaAuditorRegional_2 As Data.DataSet
             'si existe mas de un perfil asignado en el usuario
@@ -239,7 +241,7 @@ Public Class AsignarAuditoresporRegional
         Dim objDaoAuditor As New audDaoAuditorRegional
         Dim dtsExistenciaAuditorRegional As DataSet = objDaoAuditor.ConsultarExistenciadaAuditorRegionalEnUsuarioEstudio(idUsuario, "")
 
-        If dtsExistenciaAuditorRegional.Tables(0).Rows.Count > 0 AndAlso (dtsExistenciaAuditorRegional.Tables(0).Rows(0)("idPerfil") <> "16" Or dtsExistenciaAuditorRegional.Tables(0).Rows(0)("idPerfil") <> "18") Then
+        If dtsExistenciaAuditorRegional.Tables(0).Rows.Count > 0 AndAlso (dtsExistenciaAuditorRegional.Tables(0).Rows(0)("idPerfil") <> "16" And dtsExistenciaAuditorRegional.Tables(0).Rows(0)("idPerfil") <> "18") Then
             'verificamos si tiene mas de un perfil el tecnico auditor usuario. verificamos su existencia con
             Dim dtsExistenciaAuditorRegional_2 As Data.DataSet
             'si existe mas de un perfil asignado en el usuario
