@@ -170,7 +170,9 @@ Public Class AsignarMotivos
                 Me.lblExito.Visible = False
             End If
         Catch ex As ExceptionLogicaNegocio
-
+            Me.lblNoMotivosseleccionados.Text = ex.Message
+            Me.lblNoMotivosseleccionados.Visible = True
+            Me.lblExito.Visible = False
         End Try
 
     End Sub
@@ -200,7 +202,7 @@ Public Class AsignarMotivos
             Next
 
         Catch ex As ExceptionLogicaNegocio
-
+            Throw
         End Try
     End Sub
 
