@@ -252,6 +252,9 @@ Partial Public Class AsignarMotivosE8
                 CargarComentario()
             End If
         Catch ex2 As ExceptionLogicaNegocio
+            Me.lblNoMotivosseleccionados.Text = ex2.Message
+            Me.lblNoMotivosseleccionados.Visible = True
+            Me.lblExito.Visible = False
         End Try
     End Sub
     Public Sub EliminarMotivosdeIncumplimiento(ByVal idEjecucionSeguimiento As Integer)
@@ -278,6 +281,7 @@ Partial Public Class AsignarMotivosE8
             Next
 
         Catch ex2 As ExceptionLogicaNegocio
+            Throw
         End Try
 
     End Sub
