@@ -56,6 +56,10 @@ Partial Public Class AsignarOficinaE7
         'perfil usuario
         Dim objUsuario = New DaoUsuario
         Dim dsp As DataSet = objUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        If dsp.Tables(0).Rows.Count = 0 Then
+            btnAgregar.Enabled = False
+            Return
+        End If
         Dim perfil As Object = dsp.Tables(0).Rows(0).Item("idPerfil")
 
         If (perfil = 18) OrElse (perfil = 14) OrElse (perfil = 6) OrElse (perfil = 17) Then
@@ -179,6 +183,8 @@ Partial Public Class AsignarOficinaE7
             Response.Redirect("SitioPruebaE7.aspx?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario") & "&id=" & Request("id") & "&idArea=" & Request("idArea"))
 
         Catch ex As ExceptionLogicaNegocio
+            lblNoOficinas.Text = ex.Message
+            lblNoOficinas.Visible = True
 
 
         End Try
