@@ -181,7 +181,8 @@ Public Class AsignarOficinas
             lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
             lblExito.Visible = True
         Catch excepcion As ExceptionLogicaNegocio
-
+            lblExito.Text = excepcion.Message
+            lblExito.Visible = True
         End Try
     End Sub
 
