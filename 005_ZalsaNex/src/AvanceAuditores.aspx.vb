@@ -40,8 +40,10 @@ Public Class AvanceAuditores
                 obtenerNombreEmpresaAndEstudio(Request("idEstudio"))
                 Dim asignarHorasReales As Object
                 asignarHorasReales = CrearMatriz()
-                llenarDatosEtapas(gvListaAvanceAuditor.Rows(0).Cells(1).Text)
-                LlenarDatosAuditor(gvListaAvanceAuditor.Rows(0).Cells(1).Text)
+                If gvListaAvanceAuditor.Rows.Count > 0 Then
+                    llenarDatosEtapas(gvListaAvanceAuditor.Rows(0).Cells(1).Text)
+                    LlenarDatosAuditor(gvListaAvanceAuditor.Rows(0).Cells(1).Text)
+                End If
                 GuardarAuditoresConResponsabilidadCero()
 
 
@@ -175,7 +177,7 @@ Public Class AvanceAuditores
                     row.Cells(0).Font.Bold = True
                     row.Cells(1).Font.Bold = False
                     row.Cells(1).Width = 300
-                    gvListaAvanceAuditor.RowStyle.CssClass = "text-align:justify;"
+                    gvListaAvanceAuditor.RowStyle.HorizontalAlign = HorizontalAlign.Justify
                     For i = 3 To row.Cells.Count - 1
                         Dim celdaGrid As TableCell = row.Cells(i)
                         Dim labelid As New Label
@@ -261,15 +263,14 @@ Public Class AvanceAuditores
                         dsAvanceAuditoria.TblAvanceAuditoria(pos).idEmpresa = CInt(Request("idEmpresa"))
                         dsAvanceAuditoria.TblAvanceAuditoria(pos).idEstudio = CInt(Request("idEstudio"))
                         dsAvanceAuditoria.TblAvanceAuditoria(pos).idEtapa = Microsoft.VisualBasic.Left(Request("id"), 6)
-                        dsAvanceAuditoria.TblAvanceAuditoria(pos).horasReales = Val(horasReales.Text)
-                        dsAvanceAuditoria.TblAvanceAuditoria(pos).idAuditor = gvListaAvanceAuditor.Rows(gvListaAvanceAuditor.SelectedIndex).Cells(1).Text
-
+                        dsAvanceAuditoria.TblAvanceAuditoria(pos).horasReales = CDbl(horasReales.Text)
+                        dsAvanceAuditoria.TblAvanceAuditoria(pos).idAuditor = gvListaAvanceAuditor.Rows(Math.Max(gvListaAvanceAuditor.SelectedIndex, 0)).Cells(1).Text
+                        pos = pos + 1
                     End If
                 Catch ex As Exception
                     ucErroresLN.Visible = True
                     Exit Sub
                 End Try
-                pos = pos + 1
             End If
         Next
         Try
