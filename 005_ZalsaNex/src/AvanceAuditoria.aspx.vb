@@ -145,8 +145,6 @@ Public Class AvanceAuditoria
         Dim daoMotivos As New audDaoMotivosSobretiempo()
         Dim daoAvanceAuditoria As New audDaoAvanceAuditoria()
 
-        'Se elimina la selección de motivos anterior
-        daoMotivos.EliminarMotivosSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6))
         ' tomando los datos del grid gvMotivosSobretiempo y asignandolos a la tabla de DataSet DsMotivosSobretiempoNegocio.
         For Each Row As GridViewRow In gvMotivosSobretiempo.Rows
             If Row.RowType = DataControlRowType.DataRow Then
@@ -185,17 +183,18 @@ Public Class AvanceAuditoria
                         dsAvanceAuditoria.TblAvanceAuditoria(i).idEmpresa = Request("idEmpresa")
                         dsAvanceAuditoria.TblAvanceAuditoria(i).idEstudio = Request("idEstudio")
                         dsAvanceAuditoria.TblAvanceAuditoria(i).idEtapa = Left(Request("id"), 6)
-                        dsAvanceAuditoria.TblAvanceAuditoria(i).horasReales = Val(textHorasReales.Text)
-
+                        dsAvanceAuditoria.TblAvanceAuditoria(i).horasReales = CDbl(textHorasReales.Text)
+                        i = i + 1
                     End If
                 Catch ex As Exception
                     ucErroresLN.Visible = True
                     Exit Sub
                 End Try
-                i = i + 1
             End If
         Next
         Try
+            'Se elimina la selección de motivos anterior
+            daoMotivos.EliminarMotivosSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6))
             For Each rowBk As DsMotivosSobretiempo.TblMotivosSobretiempoRow In DsMotivosSobretiempoNegocio.TblMotivosSobretiempo.Rows
                 result = daoMotivos.GuardarMotivosSeleccionados(rowBk)
                 If result > 0 Then
