@@ -15,7 +15,7 @@ Public Class CaracterizacionAplicacionA
         If Not IsPostBack Then
 
             Dim master As EncabezadoAudap = Me.Master
-            Dim ruta As String = "?idEmpresa=" & Me.lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & Request("idEstudio") _
+            Dim ruta As String = "?idEmpresa=" & Request("IdEmpresa") & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & Request("idEstudio") _
                                  & "&idTipoEstudio=" & Request("idTipoEstudio")
             master.CargarMenu("0404", 8, ruta, Request("idEstudio"), Request("IdEmpresa"))
 
@@ -115,7 +115,7 @@ Public Class CaracterizacionAplicacionA
             txtCliente.Text = dsAplicacion.TblAplicacion.Item(0).clienteAplicacion
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
