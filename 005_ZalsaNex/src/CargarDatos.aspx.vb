@@ -134,8 +134,9 @@ Public Class CargarDatos
             If fuArchivo.FileName = "" Then
             Else
 
+                Dim ubicacionArchivo As String = Nothing
                 Try
-                    Dim ubicacionArchivo As String = WebCambios.GuardarArchivoTemporal(fuArchivo, True)
+                    ubicacionArchivo = WebCambios.GuardarArchivoTemporal(fuArchivo, True)
                     Dim cargador As New CargadorMasivo()
 
                     Dim tipo As TipoArchivo
@@ -153,6 +154,9 @@ Public Class CargarDatos
                     lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
 
                 Catch ex As ExceptionCargaMasiva
+                    If ubicacionArchivo IsNot Nothing Then
+                        WebCambios.BorrarArchivoTemporal(ubicacionArchivo)
+                    End If
                     Dim ExceptionLN = New ExceptionLogicaNegocio
 
                     For Each Error1 As ErrorCargaMasiva In ex.getListaErrores
