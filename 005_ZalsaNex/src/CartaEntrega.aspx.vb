@@ -25,17 +25,17 @@ Public Class CartaEntrega
 
             If (Left(Request.Item("id"), 6)) = "040405" Then
                 masterPage.RutaPagina("0404050501", continuar)
-            ElseIf (Left(Request.Item("id"), 6)) = "040406" And dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "SA" Then
+            ElseIf (Left(Request.Item("id"), 6)) = "040406" AndAlso dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "SA" Then
                 masterPage.RutaPagina("040406020501", continuar)
-            ElseIf (Left(Request.Item("id"), 6)) = "040406" And dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "AS" Then
+            ElseIf (Left(Request.Item("id"), 6)) = "040406" AndAlso dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "AS" Then
                 masterPage.RutaPagina("040406030401", continuar)
-            ElseIf (Left(Request.Item("id"), 6)) = "040406" And dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "AC" Then
+            ElseIf (Left(Request.Item("id"), 6)) = "040406" AndAlso dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "AC" Then
                 masterPage.RutaPagina("0404060401", continuar)
-            ElseIf (Left(Request.Item("id"), 6)) = "040407" And dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "SA" Then
+            ElseIf (Left(Request.Item("id"), 6)) = "040407" AndAlso dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "SA" Then
                 masterPage.RutaPagina("040407020501", continuar)
-            ElseIf (Left(Request.Item("id"), 6)) = "040407" And dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "AS" Then
+            ElseIf (Left(Request.Item("id"), 6)) = "040407" AndAlso dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "AS" Then
                 masterPage.RutaPagina("040407030401", continuar)
-            ElseIf (Left(Request.Item("id"), 6)) = "040407" And dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "AC" Then
+            ElseIf (Left(Request.Item("id"), 6)) = "040407" AndAlso dtsCell.Tables(0).Rows(0).Item("NivelInforme") = "AC" Then
                 masterPage.RutaPagina("0404070501", continuar)
             ElseIf (Left(Request.Item("id"), 6)) = "040408" Then
                 masterPage.RutaPagina(Request.Item("id"), continuar)
