@@ -89,10 +89,10 @@ Partial Public Class CartadeEntrega
                 LlenarCargosdestinatario()
                 LlenarFrasesCortesia()
                 LlenarFrasesDespedida()
+                CargarVersionInforme()
                 llenarDatosOrigen()
 
                 ObjetivoPruebasoControlInterno()
-                CargarVersionInforme()
                 LlenarCargosValidacion()
             End If
         End If
@@ -266,7 +266,9 @@ Partial Public Class CartadeEntrega
         drpAuditor.DataTextField = "Auditor"
         drpAuditor.DataValueField = "idUsuario"
         drpAuditor.DataBind()
-        LlenarCargosRemitente(drpAuditor.SelectedValue)
+        If drpAuditor.Items.Count > 0 Then
+            LlenarCargosRemitente(drpAuditor.SelectedValue)
+        End If
     End Sub
 
     Public Sub llenarDatosOrigen()
