@@ -64,7 +64,9 @@ Public Class CheckListE7
             MPEdEta.CargarMenu("0404", 6, Qs, CInt(lblIdEstudio.Text), CInt(lblIdEmpresa.Text))
             MPEdEta.RutaPagina("0404070106", Qs)
             Permisos()
+            Dim reportePermitido As Boolean = btnReporte.Enabled
             ConsultarSitiosSeleccionados()
+            btnReporte.Enabled = btnReporte.Enabled AndAlso reportePermitido
             ValidaRegionalesEstudio()
         End If
         ValidarEstados()
@@ -192,6 +194,10 @@ Public Class CheckListE7
             drpTecnicasVerificacion.SelectedIndex = 0
 
             CargarCifra()
+        Else
+            drpTecnicasVerificacion.Items.Clear()
+            gvCifra.DataSource = Nothing
+            gvCifra.DataBind()
         End If
     End Sub
 
@@ -241,7 +247,7 @@ Public Class CheckListE7
                     dao.AgregarRegionalesdeEstudio(row)
                 Next
             Catch ex As LogicaNegocio.ExceptionLogicaNegocio
-                Exit Sub
+                Throw
             End Try
         End If
         If dsqas.Tables(0).Rows.Count > 0 Then
