@@ -10,8 +10,8 @@ Imports Com.Alvozo.Reportes
 Partial Public Class ComparativoAntesyDespuesdePruebas
     Inherits BasePage
 
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
 
     Dim TotalRIEtapa3 As Decimal = 0
     Dim TotalRREtapa5 As Decimal = 0
