@@ -25,11 +25,11 @@ Public Class ComparativoRiesgoResidual
             End If
             If Not IsNothing(Request("IdEstudio")) Then
                 lblIdEstudio.Text = Request("IdEstudio")
+
+                obtenerNombreEmpresaAndEstudio(CInt(lblIdEstudio.Text))
+
+                CargarResultados()
             End If
-
-            obtenerNombreEmpresaAndEstudio(CInt(lblIdEstudio.Text))
-
-            CargarResultados()
             VerGrafica()
 
         End If
