@@ -26,7 +26,7 @@ Partial Class ConclusionCriterio
             End If
             obtenerNombreEmpresaAndEstudio(CInt(lblIdEstudio.Text))
             CargarResultados()
-            CargarDescripcion(0)
+            If gvListaCriterio.Rows.Count > 0 Then CargarDescripcion(0)
             Permisos()
             CType(Me.Master, EncabezadoAudap).RutaPagina(Request("id"), "?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & Request("idEstudio"))
         End If
@@ -65,6 +65,7 @@ Partial Class ConclusionCriterio
         For Each row As GridViewRow In gvListaCriterio.Rows
             If (CType(row.FindControl("lblTerminado"), Label).Text = "0") Then
                 siterminado = False
+                btnReporte.Enabled = False
                 Exit For
             Else
                 btnReporte.Enabled = True
@@ -80,6 +81,7 @@ Partial Class ConclusionCriterio
                 If (dsCriterioCobit.Tables(0).Rows.Count > 0 AndAlso dsCriterioCobit.Tables(0).Rows(0).Item("Conclusion") = "") Then
                     CType(rowGv.FindControl("lblSiNo"), Label).Text = GetGlobalResourceObject("Idioma", "lblNo")
                     sitemapObj.ActualizarEstados(CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text), "T", "0404070401", "0404070404")
+                    CType(Me.Master, EncabezadoAudap).CargarMenu("0404", 8, "?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & Request("idEstudio"), CType(Request("idEstudio"), Integer), Request("IdEmpresa"))
                     Return
                 End If
             Next
@@ -188,7 +190,7 @@ Partial Class ConclusionCriterio
     ''' Guarda las conclusiones del auditor.
     ''' </summary>
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGuardar.Click
-        Dim fila As Integer = gvListaCriterio.SelectedIndex
+        Dim fila As Integer = Math.Max(gvListaCriterio.SelectedIndex, 0)
         Dim ltsSgr As New audDaoCriterioCobit
         ltsSgr.AgregarConclusion(CInt(gvListaCriterio.DataKeys(fila).Values(1)), txtOpinionAuditor.Text)
         CargarResultados()
