@@ -210,6 +210,8 @@ Public Class ConfiguracionMensajesRecordatorio
         If IsDBNull(ds.Tables(0).Rows(0)("idUsuario")) = True Then
             drpusuarioResponsableImplantar.SelectedIndex = 0
 
+        ElseIf drpusuarioResponsableImplantar.Items.FindByValue(ds.Tables(0).Rows(0)("idUsuario").ToString()) Is Nothing Then
+            drpusuarioResponsableImplantar.SelectedIndex = 0
         Else
             drpusuarioResponsableImplantar.SelectedValue = ds.Tables(0).Rows(0)("idUsuario")
         End If
@@ -250,13 +252,15 @@ Public Class ConfiguracionMensajesRecordatorio
                 Else
                     lblCodigoNoValidoUsuarioRI.Text = String.Format(GetGlobalResourceObject("Idioma", "lblValCodigoNoValido"))
                     lblCodigoNoValidoUsuarioRI.Visible = True
-                    lblCodigoNoValidoUsuarioRI.Visible = False
                     CargarUsuariosResponsablesdeImplantar()
                 End If
             ElseIf rblCriterioUsuariosRI.SelectedValue = "descripcion" Then
                 LlenarUsuariosBuscadescripcion(txtCriterioUsuariosRI.Text, drpusuarioResponsableImplantar, lblNoUsuarioRI, lblCodigoNoValidoUsuarioRI)
             ElseIf rblCriterioUsuariosRI.SelectedValue = "descripcion" And txtCriterioUsuariosRI.Text = "" Then
                 CargarUsuariosResponsablesdeImplantar()
+            End If
+            If drpusuarioResponsableImplantar.Items.Count > 0 Then
+                CargarCargosResponsablesImplantar(drpusuarioResponsableImplantar.SelectedValue)
             End If
             lblDebeSeleccionarCriterioUsuarioRI.Visible = False
         End If
@@ -356,6 +360,8 @@ Public Class ConfiguracionMensajesRecordatorio
         If IsDBNull(ds.Tables(0).Rows(0)("idUsuario")) = True Then
             drpusuarioAA.SelectedIndex = 0
 
+        ElseIf drpusuarioAA.Items.FindByValue(ds.Tables(0).Rows(0)("idUsuario").ToString()) Is Nothing Then
+            drpusuarioAA.SelectedIndex = 0
         Else
             drpusuarioAA.SelectedValue = ds.Tables(0).Rows(0)("idUsuario")
         End If
@@ -387,13 +393,15 @@ Public Class ConfiguracionMensajesRecordatorio
                 Else
                     lblCodigoNoValidoUsuarioAA.Text = String.Format(GetGlobalResourceObject("Idioma", "lblValCodigoNoValido"))
                     lblCodigoNoValidoUsuarioAA.Visible = True
-                    lblCodigoNoValidoUsuarioAA.Visible = False
                     CargarUsuariosAA()
                 End If
             ElseIf rblCriterioUsuariosAA.SelectedValue = "descripcion" Then
                 LlenarUsuariosBuscadescripcion(txtCriterioUsuariosAA.Text, drpusuarioAA, lblNoUsuarioAA, lblCodigoNoValidoUsuarioAA)
             ElseIf rblCriterioUsuariosAA.SelectedValue = "descripcion" And txtCriterioUsuariosAA.Text = "" Then
                 CargarUsuariosAA()
+            End If
+            If drpusuarioAA.Items.Count > 0 Then
+                CargarCargosAA(drpusuarioAA.SelectedValue)
             End If
             lblDebeSeleccionarCriterioUsuarioAA.Visible = False
         End If
@@ -458,6 +466,8 @@ Public Class ConfiguracionMensajesRecordatorio
         If IsDBNull(ds.Tables(0).Rows(0)("idUsuario")) = True Then
             drpusuarioRS.SelectedIndex = 0
 
+        ElseIf drpusuarioRS.Items.FindByValue(ds.Tables(0).Rows(0)("idUsuario").ToString()) Is Nothing Then
+            drpusuarioRS.SelectedIndex = 0
         Else
             drpusuarioRS.SelectedValue = ds.Tables(0).Rows(0)("idUsuario")
         End If
@@ -492,13 +502,15 @@ Public Class ConfiguracionMensajesRecordatorio
                 Else
                     lblCodigoNoValidoUsuarioRS.Text = String.Format(GetGlobalResourceObject("Idioma", "lblValCodigoNoValido"))
                     lblCodigoNoValidoUsuarioRS.Visible = True
-                    lblCodigoNoValidoUsuarioRS.Visible = False
                     CargarUsuariosRS()
                 End If
             ElseIf rblCriterioUsuariosRS.SelectedValue = "descripcion" Then
                 LlenarUsuariosBuscadescripcion(txtCriterioUsuariosRS.Text, drpusuarioRS, lblNoUsuarioRS, lblCodigoNoValidoUsuarioRS)
             ElseIf rblCriterioUsuariosRS.SelectedValue = "descripcion" And txtCriterioUsuariosRS.Text = "" Then
                 CargarUsuariosRS()
+            End If
+            If drpusuarioRS.Items.Count > 0 Then
+                CargarCargosRS(drpusuarioRS.SelectedValue)
             End If
             lblDebeSeleccionarCriterioUsuarioRS.Visible = False
         End If
