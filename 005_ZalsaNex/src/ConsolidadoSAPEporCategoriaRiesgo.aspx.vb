@@ -32,10 +32,10 @@ Public Class ConsolidadoSAPEporCategoriaRiesgo
     Protected WithEvents gvListaCategorias As Global.System.Web.UI.WebControls.GridView
     Protected WithEvents rvSemaforo As Global.Telerik.ReportViewer.WebForms.ReportViewer
 
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
     Private TotalFilas As Integer = 0
     Private TotalRiesgoInherente As Decimal = 0.0
     Private TotalProteccionExistente As Decimal = 0.0
