@@ -14,10 +14,10 @@ Public Class ConsolidadoSAPEporDependencia
     Inherits BasePage
 
 
-    Public Shared idEmpresa As Integer ' Id de la empresa 
-    Public Shared idEstudio As Integer ' Id del estudio 
-    Public Shared idEstudioCategoria As Integer ' Valor para Validar si esta Terminado el Estudio por categoria  
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer ' Id de la empresa 
+    Public idEstudio As Integer ' Id del estudio 
+    Public idEstudioCategoria As Integer ' Valor para Validar si esta Terminado el Estudio por categoria  
+    Public actualizarEstado As Boolean
     Private TotalFilas As Integer = 0
     Private TotalRiesgoInherente As Decimal = 0
     Private TotalProteccionExistente As Decimal = 0
