@@ -123,7 +123,7 @@ Public Class Contrasena
                 datosUsuario.TblUsuario(0).password = nuevoPassword1.Text
                 ConfiguracionEmpresa.GuardarUsuario(datosUsuario, CInt(Request("idUsuario")))
             Catch
-
+                Return False
             End Try
         End If
         Return True
