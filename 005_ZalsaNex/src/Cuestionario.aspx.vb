@@ -19,6 +19,17 @@ Partial Class Cuestionario
 
     Public Shared dsRespuestaSustantiva As New DSRespuestaPruebaSustantiva
 
+    Private ReadOnly Property RespuestaSustantivaSesion() As DSRespuestaPruebaSustantiva
+        Get
+            Dim ds As DSRespuestaPruebaSustantiva = TryCast(Session("dsRespuestaSustantiva"), DSRespuestaPruebaSustantiva)
+            If ds Is Nothing Then
+                ds = New DSRespuestaPruebaSustantiva
+                Session("dsRespuestaSustantiva") = ds
+            End If
+            Return ds
+        End Get
+    End Property
+
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not Page.IsPostBack Then
             lblResponderCuestionario.Text = GetGlobalResourceObject("Menu", "m0404070201")
@@ -373,13 +384,16 @@ Partial Class Cuestionario
             dsRespuesta = servicio.ConsultarRespuestaPorIdRespuestaEmpresa(idRespuestaEmpresa)
             val = dsRespuesta.TblRespuesta(0).valorRespuesta
 
-            dsRespuestaSustantiva.TblRespuestaPruebaSustantiva.AddTblRespuestaPruebaSustantivaRow(dsRespuestaSustantiva.TblRespuestaPruebaSustantiva.NewTblRespuestaPruebaSustantivaRow())
-            dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0).idRespuesta = 0
-            dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0).idRespuestaEmpresa = CInt(drpRespuesta.SelectedValue)
-            dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0).idTecnicaAuditoria = CInt(lblIdTecnicaAuditoriaControl.Text)
-            dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0).idCifraCritica = CInt(lblIdCifraCritica.Text)
-            dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0).idSitio = CInt(drpSitio.SelectedValue)
-            dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0).Comentario = txtComentario.Text
+            Dim dsSesion As DSRespuestaPruebaSustantiva = RespuestaSustantivaSesion
+            If dsSesion.TblRespuestaPruebaSustantiva.Rows.Count = 0 Then
+                dsSesion.TblRespuestaPruebaSustantiva.AddTblRespuestaPruebaSustantivaRow(dsSesion.TblRespuestaPruebaSustantiva.NewTblRespuestaPruebaSustantivaRow())
+            End If
+            dsSesion.TblRespuestaPruebaSustantiva(0).idRespuesta = 0
+            dsSesion.TblRespuestaPruebaSustantiva(0).idRespuestaEmpresa = CInt(drpRespuesta.SelectedValue)
+            dsSesion.TblRespuestaPruebaSustantiva(0).idTecnicaAuditoria = CInt(lblIdTecnicaAuditoriaControl.Text)
+            dsSesion.TblRespuestaPruebaSustantiva(0).idCifraCritica = CInt(lblIdCifraCritica.Text)
+            dsSesion.TblRespuestaPruebaSustantiva(0).idSitio = CInt(drpSitio.SelectedValue)
+            dsSesion.TblRespuestaPruebaSustantiva(0).Comentario = txtComentario.Text
             lblIdRespuesta.Text = "0"
 
         Else
@@ -397,7 +411,7 @@ Partial Class Cuestionario
         End If
 
         If val = 5 Then
-            daoCuestionario.AgregaRespuesta(dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0))
+            daoCuestionario.AgregaRespuesta(RespuestaSustantivaSesion.TblRespuestaPruebaSustantiva(0))
 
             Dim dsCuestionario As New DataSet
             dsCuestionario = daoCuestionario.ConsultaRespuestaSustantiva(CInt(lblIdTecnicaAuditoriaControl.Text), CInt(lblIdCifraCritica.Text), CInt(drpSitio.SelectedValue))
@@ -521,9 +535,9 @@ Partial Class Cuestionario
             If chkSeleccionMotivo.Checked Then
                 If lblIdRespuesta.Text = "0" Then
                     'Debe guardar la respuesta
-                    Dim idTecnicaAuditoria As Integer = dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0).idTecnicaAuditoria
-                    Dim idCifraCritica As Integer = dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0).idCifraCritica
-                    daoCuestionario.AgregaRespuesta(dsRespuestaSustantiva.TblRespuestaPruebaSustantiva(0))
+                    Dim idTecnicaAuditoria As Integer = RespuestaSustantivaSesion.TblRespuestaPruebaSustantiva(0).idTecnicaAuditoria
+                    Dim idCifraCritica As Integer = RespuestaSustantivaSesion.TblRespuestaPruebaSustantiva(0).idCifraCritica
+                    daoCuestionario.AgregaRespuesta(RespuestaSustantivaSesion.TblRespuestaPruebaSustantiva(0))
 
                     Dim dsCuestionario As New DataSet
                     dsCuestionario = daoCuestionario.ConsultaRespuestaSustantiva(idTecnicaAuditoria, idCifraCritica, CInt(drpSitio.SelectedValue))
