@@ -80,14 +80,8 @@ Public Class Login
             End If
 
             If lblNumeroIntentos.Text = "3" Then
-                Dim p As System.Diagnostics.Process
-
-                For Each p In System.Diagnostics.Process.GetProcesses
-                    Dim n As String = p.ProcessName
-                    If n = "iexplore" Then
-                        Response.Write("<script> window.close(); </script>")
-                    End If
-                Next
+                lgnLogin.Enabled = False
+                Response.Write("<script> window.close(); </script>")
             End If
 
         Else
@@ -167,7 +161,10 @@ Public Class Login
                     servicioConfiguracionEmpresa.GuardarUsuario(varDsUsuario, varDsUsuario.TblUsuario(0).idUsuario)
                 End If
 
+            Catch ex As System.Threading.ThreadAbortException
+                Throw
             Catch
+                Return False
             End Try
         End If
 
