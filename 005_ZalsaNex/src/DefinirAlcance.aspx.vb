@@ -49,13 +49,17 @@ Partial Public Class DefinirAlcance
 
 
             'Visualiza las amenazas asociadas al control focalizado (Primer registro del grid de control)
-            CargarAmenaza(gvControl.Rows(0).Cells(1).Text)
+            If gvControl.Rows.Count > 0 Then
+                CargarAmenaza(gvControl.Rows(0).Cells(1).Text)
+            End If
 
-            'Llena los escenarios donde se puede presentar la amenaza focalizada * 2.0 
-            LLenarEscenariosdondeSepuedePresentarAmenaza(gvAmenaza.Rows(0).Cells(1).Text)
+            If gvAmenaza.Rows.Count > 0 Then
+                'Llena los escenarios donde se puede presentar la amenaza focalizada * 2.0 
+                LLenarEscenariosdondeSepuedePresentarAmenaza(gvAmenaza.Rows(0).Cells(1).Text)
 
-            'Llena los objetivos de control evaluados por la amenaza 
-            CargarObjetivosControlporAmenaza(gvAmenaza.Rows(0).Cells(1).Text)
+                'Llena los objetivos de control evaluados por la amenaza 
+                CargarObjetivosControlporAmenaza(gvAmenaza.Rows(0).Cells(1).Text)
+            End If
 
             Dim masterPage As EncabezadoAudap
             Dim strMenu As String
@@ -202,9 +206,13 @@ Partial Public Class DefinirAlcance
         Me.gvControl.SelectedIndex = 0
         Me.gvAmenaza.SelectedIndex = 0
         Me.CargarControl()
-        Me.CargarAmenaza(Me.gvControl.Rows.Item(0).Cells(1).Text)
-        Me.LLenarEscenariosdondeSepuedePresentarAmenaza(Me.gvAmenaza.Rows.Item(0).Cells(1).Text)
-        Me.CargarObjetivosControlporAmenaza(Me.gvAmenaza.Rows.Item(0).Cells(1).Text)
+        If Me.gvControl.Rows.Count > 0 Then
+            Me.CargarAmenaza(Me.gvControl.Rows.Item(0).Cells(1).Text)
+            If Me.gvAmenaza.Rows.Count > 0 Then
+                Me.LLenarEscenariosdondeSepuedePresentarAmenaza(Me.gvAmenaza.Rows.Item(0).Cells(1).Text)
+                Me.CargarObjetivosControlporAmenaza(Me.gvAmenaza.Rows.Item(0).Cells(1).Text)
+            End If
+        End If
 
     End Sub
 
@@ -220,8 +228,10 @@ Partial Public Class DefinirAlcance
         Me.idControl = gvControl.Rows(e.NewSelectedIndex).Cells(1).Text
         Me.CargarAmenaza(Me.idControl)
         Me.gvAmenaza.SelectedIndex = 0
-        Me.LLenarEscenariosdondeSepuedePresentarAmenaza(Me.gvAmenaza.Rows.Item(0).Cells(1).Text)
-        Me.CargarObjetivosControlporAmenaza(Me.gvAmenaza.Rows.Item(0).Cells(1).Text)
+        If Me.gvAmenaza.Rows.Count > 0 Then
+            Me.LLenarEscenariosdondeSepuedePresentarAmenaza(Me.gvAmenaza.Rows.Item(0).Cells(1).Text)
+            Me.CargarObjetivosControlporAmenaza(Me.gvAmenaza.Rows.Item(0).Cells(1).Text)
+        End If
     End Sub
 
     ''' <summary>
