@@ -217,7 +217,7 @@ Public Class DetallarPlanExteno : Inherits BasePage
 
             Me.txtDescripcionAuditoria.Text = ""
             Me.drpCargo.SelectedIndex = 1
-            Me.drpCargo.SelectedIndex = 1
+            Me.drpResponsabilidad.SelectedIndex = 1
             Me.txtIdResponsable.Text = ""
         Else
             gvResponsables.Visible = False
@@ -235,7 +235,7 @@ Public Class DetallarPlanExteno : Inherits BasePage
 
         Else
             gvOtrosGastos.Visible = False
-            lblAuditores.Visible = False
+            lblAuditores.Visible = True
         End If
 
 
@@ -437,7 +437,10 @@ Public Class DetallarPlanExteno : Inherits BasePage
 
     Protected Sub gvTiemposEstimados_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvTiemposEstimados.PageIndexChanging
         Dim servicio As IaudPlaneacionAuditoria = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.audPlaneacionAuditoria)
-        Dim dts As DsTrabajoAudCandidato = servicio.ConsultarTiemposEstimadosAuditoriaProgramada(Me.idTrabajoAudCandidato, Request("periodoFiscal"), Request("idEmpresa"))
+        Dim dts As DsTrabajoAudCandidato = servicio.ConsultarTiemposEstimadosAuditoriaProgramadaexternas(Me.idTrabajoAudCandidato, Request("periodoFiscal"), Request("idEmpresa"))
+        For Each rw As DsTrabajoAudCandidato.TblTrabajoAudCandidatoRow In dts.TblTrabajoAudCandidato
+            rw.fechaFinS = WebCambios.ObtenerFechaComoCadenaSinHora(rw.fechaFin)
+        Next
         gvTiemposEstimados.PageIndex = e.NewPageIndex
         gvTiemposEstimados.DataSource = dts
         gvTiemposEstimados.DataBind()
@@ -446,6 +449,9 @@ Public Class DetallarPlanExteno : Inherits BasePage
 
 
     Protected Sub gvResponsables_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvResponsables.RowCommand
+        If e.CommandName = "Page" Then
+            Exit Sub
+        End If
 
         Me.txtIdResponsable.Text = e.CommandArgument
         Dim servicio As IaudPlaneacionAuditoria = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.audPlaneacionAuditoria)
@@ -458,14 +464,24 @@ Public Class DetallarPlanExteno : Inherits BasePage
     End Sub
 
     Protected Sub gvOtrosGastos_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvOtrosGastos.RowCommand
+        If e.CommandName = "Page" Then
+            Exit Sub
+        End If
         Me.TxtIdOtroGasto.Text = e.CommandArgument
         Dim daoPlan As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoProgramacionVisitasPorEntidad
         Dim dtsOtrosGast As DsOtrosGastos = daoPlan.ConsultarGastosExternas(CInt(Request("IdTrabajoAudCandidato")))
+        Dim fila As Integer = 0
+        For j As Integer = 0 To dtsOtrosGast.TblOtrosGastos.Count - 1
+            If CStr(dtsOtrosGast.TblOtrosGastos(j).idConcepto) = CStr(e.CommandArgument) Then
+                fila = j
+                Exit For
+            End If
+        Next
 
-        Me.TxtIdOtroGasto.Text = dtsOtrosGast.TblOtrosGastos(0).idConcepto
-        Me.txtDescripcionConsumo.Text = dtsOtrosGast.TblOtrosGastos(0).descripcionConcepto
-        Me.txtPrecio.Text = dtsOtrosGast.TblOtrosGastos(0).costoUnitario
-        Me.txtCantidad.Text = dtsOtrosGast.TblOtrosGastos(0).cantidad
+        Me.TxtIdOtroGasto.Text = dtsOtrosGast.TblOtrosGastos(fila).idConcepto
+        Me.txtDescripcionConsumo.Text = dtsOtrosGast.TblOtrosGastos(fila).descripcionConcepto
+        Me.txtPrecio.Text = dtsOtrosGast.TblOtrosGastos(fila).costoUnitario
+        Me.txtCantidad.Text = dtsOtrosGast.TblOtrosGastos(fila).cantidad
 
     End Sub
 
