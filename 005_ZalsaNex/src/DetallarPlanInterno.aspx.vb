@@ -233,6 +233,8 @@ Public Class DetallarPlanInterno
         lblNombreEmpresa.Text = ds.TblEmpresa(0).nombreEmpresa
         If ds.TblEmpresa(0).IsidEmpresaAuditoraNull Then
             lblIdEmpresaAuditora.Text = idEmpresa
+        Else
+            lblIdEmpresaAuditora.Text = ds.TblEmpresa(0).idEmpresaAuditora
         End If
         Return lblIdEmpresaAuditora.Text
     End Function
@@ -362,7 +364,7 @@ Public Class DetallarPlanInterno
             Dim componente As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
             Me.lblIdTrabajoAudCandidato.Text = componente.GuardarDatosbasicosTrabajoCandidatoAudInternas(ds2, CInt(Request("periodoFiscal")), CInt(Request("idEmpresa")))
             Me.lblHoraslabmayordurest.Visible = False
-            Response.Redirect("DetallarPlanInterno.aspx?IdEmpresa=" & Request.Item("IdEmpresa") & "&IdTrabajoAudCandidato=" & Request.Item("IdTrabajoAudCandidato") & "&texto=Modificar" & "&PeriodoFiscal=" & Request.Item("PeriodoFiscal") & "&idUsuario=" & Request.Item("idUsuario"))
+            Response.Redirect("DetallarPlanInterno.aspx?IdEmpresa=" & Request.Item("IdEmpresa") & "&IdTrabajoAudCandidato=" & If(Request.Item("IdTrabajoAudCandidato") <> "", Request.Item("IdTrabajoAudCandidato"), Me.lblIdTrabajoAudCandidato.Text) & "&texto=Modificar" & "&PeriodoFiscal=" & Request.Item("PeriodoFiscal") & "&idUsuario=" & Request.Item("idUsuario"))
             CargarTrabajoCandidato(CInt(lblIdTrabajoAudCandidato.Text))
         End If
     End Sub
@@ -540,6 +542,9 @@ Public Class DetallarPlanInterno
     ''' <param name="e">Argumento con los parámetros del evento que se lanza</param>
     ''' <remarks>''' <history>''' </history>
     Protected Sub gvResponsables_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvResponsables.RowCommand
+        If e.CommandName = "Page" Then
+            Exit Sub
+        End If
         Me.txtIdResponsable.Text = CStr(e.CommandArgument)
 
         Dim componente As Com.Alvozo.LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
@@ -582,6 +587,9 @@ Public Class DetallarPlanInterno
     ''' <param name="e">Argumento con los parámetros del evento que se lanza</param>
     ''' <remarks>''' <history>''' </history>
     Protected Sub gvOtrosGastos_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvOtrosGastos.RowCommand
+        If e.CommandName = "Page" Then
+            Exit Sub
+        End If
         Me.TxtIdOtroGasto.Text = CStr(e.CommandArgument)
         Dim accesoGastos As New audPlaneacionAuditoria.audDaoProgramacionVisitasPorEntidad
         If (e.CommandName = "EDITAR") Then
