@@ -91,9 +91,9 @@ Partial Public Class DisenoyplanEjecucionpruebas
 
             ValidarEstados()
         End If
-        ValidarsiExistenToDos()
-
         validarPermisos()
+
+        ValidarsiExistenToDos()
     End Sub
     Sub validarPermisos()
 
@@ -339,7 +339,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
 
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Sub llenarDatosRecursos()
@@ -478,7 +478,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
             drpTecnicasVerificacion.SelectedValue = lblTecnicaSelected.Text
             ValidarEstados()
         Catch ex As ExceptionLogicaNegocio
-
+            Throw
         End Try
 
 
@@ -527,6 +527,11 @@ Partial Public Class DisenoyplanEjecucionpruebas
 
         End If
     End Sub
+    Private Function EsArchivoPermitido(ByVal nombre As String) As Boolean
+        Dim extension As String = Path.GetExtension(nombre.TrimEnd("."c, " "c)).ToLowerInvariant()
+        Dim bloqueadas As String() = {".aspx", ".asp", ".ashx", ".asmx", ".asax", ".ascx", ".axd", ".config", ".cshtml", ".vbhtml", ".svc", ".master", ".soap", ".rem", ".cer", ".asa", ".cdx", ".shtml", ".shtm", ".stm", ".php", ".exe", ".dll", ".bat", ".cmd"}
+        Return Array.IndexOf(bloqueadas, extension) < 0
+    End Function
     Protected Sub btnagregarReferencia_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnagregarReferencia.Click
         Try
             Dim daorefplan As New audDaoReferenciaPlanEjecucionPruebas
@@ -536,10 +541,19 @@ Partial Public Class DisenoyplanEjecucionpruebas
             If drpMedio.SelectedValue = "Magnetico" Then
                 If MyFile.Value <> "" Then
                     ruta = Server.MapPath("~/RefPapelesHallazgos")
-                    MyFile.PostedFile.SaveAs(ruta & "\" & Path.GetFileName(MyFile.PostedFile.FileName))
-                    daorefplan.InsertarReferenciaPlanEjecucion(dsDisennoyPlanPruebas.Tables(0).Rows(0).Item("idDisennoyPlanPruebas"), drpMedio.SelectedValue, Path.GetFileName(MyFile.PostedFile.FileName))
-                    drpMedio.SelectedValue = "Magnetico"
-                    lblReferenciaobligatoria.Visible = False
+                    Dim nombreArchivo As String = Path.GetFileName(MyFile.PostedFile.FileName)
+                    If Not EsArchivoPermitido(nombreArchivo) Then
+                        lblReferenciaobligatoria.Text = String.Format(GetGlobalResourceObject("idioma", "ReferenciaObligatoria"))
+                        lblReferenciaobligatoria.Visible = True
+                    ElseIf System.IO.File.Exists(Path.Combine(ruta, nombreArchivo)) Then
+                        lblReferenciaobligatoria.Text = String.Format(GetGlobalResourceObject("idioma", "existeArchivoIgualNombre"))
+                        lblReferenciaobligatoria.Visible = True
+                    Else
+                        MyFile.PostedFile.SaveAs(ruta & "\" & nombreArchivo)
+                        daorefplan.InsertarReferenciaPlanEjecucion(dsDisennoyPlanPruebas.Tables(0).Rows(0).Item("idDisennoyPlanPruebas"), drpMedio.SelectedValue, nombreArchivo)
+                        drpMedio.SelectedValue = "Magnetico"
+                        lblReferenciaobligatoria.Visible = False
+                    End If
                 Else
                     lblReferenciaobligatoria.Text = String.Format(GetGlobalResourceObject("idioma", "ReferenciaObligatoria"))
                     lblReferenciaobligatoria.Visible = True
@@ -550,6 +564,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
                     If txtidReferencia.Text <> "" Then
                         daorefplan.ActualizareferenciaPlanEjecucion(dsDisennoyPlanPruebas.Tables(0).Rows(0).Item("idDisennoyPlanPruebas"), txtReferencia.Text, drpMedio.SelectedValue, txtidReferencia.Text)
                         txtidReferencia.Text = ""
+                        drpMedio.AutoPostBack = True
                         txtReferencia.Text = ""
                         LlenarDatosReferenciasPlanEjecucion()
                         lblExito.Text = String.Format(GetGlobalResourceObject("idioma", "lblExito"))
@@ -571,7 +586,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
             End If
             LlenarDatosReferenciasPlanEjecucion()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Protected Sub gvListaReferencias_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvListaReferencias.RowCommand
@@ -597,8 +612,10 @@ Partial Public Class DisenoyplanEjecucionpruebas
                 Dim rutabd As String
                 ruta = Server.MapPath("~/RefPapelesHallazgos")
                 Dim DtrefplanEditar As DataTable = daorefplan.ConsultarReferenciasPlanEjecucion(dsDisennoyPlanPruebas.Tables(0).Rows(0).Item("idDisennoyPlanPruebas"), e.CommandArgument).Tables(0)
-                rutabd = ruta & "\" & DtrefplanEditar.Rows(0).Item("referencia")
-                Kill(rutabd)
+                If DtrefplanEditar.Rows(0).Item("medio") = "Magnetico" Then
+                    rutabd = ruta & "\" & DtrefplanEditar.Rows(0).Item("referencia")
+                    Kill(rutabd)
+                End If
                 LlenarDatosReferenciasPlanEjecucion()
             End If
             If e.CommandName = "VER" Then
@@ -738,7 +755,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
             lblExito.Visible = True
             ValidarEstados()
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
