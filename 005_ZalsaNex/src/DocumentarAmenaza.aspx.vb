@@ -80,7 +80,7 @@ Public Class DocumentarAmenaza
             ValidarPestana()
             'Cargar la grilla por el query string
             mvDocumentacion.ActiveViewIndex = 0
-            If Not IsNothing(Request("idEstudio")) Then
+            If Not IsNothing(Request("idEstudio")) AndAlso (IsNothing(Request("IdEmpresa")) OrElse IsNothing(Request("IdEstudioAmenaza"))) Then
                 lblIdEstudio.Text = Request("idEstudio")
             End If
             If (lblIdAmenaza.Text <> "") Then idAmenaza = (CInt(lblIdAmenaza.Text))
@@ -183,7 +183,7 @@ Public Class DocumentarAmenaza
             LlenarDatosIncidentes(idEstudioAmenaza)
 
         Catch ex As Exception
-
+            Throw
         End Try
         Return lblIdEstudio.Text
     End Function
@@ -437,6 +437,8 @@ Public Class DocumentarAmenaza
                 Response.Redirect("DocumentarAmenaza.aspx?IdEmpresa=" & lblIdEmpresa.Text & "&IdEstudioAmenaza=" & lblIdEstudioAmenaza.Text & "&idEstudio=" & lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario"))
             End If
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
+            ucErroresLN.Visible = True
+            ucErroresLN.llenarErrores(ex)
         End Try
 
     End Sub
@@ -511,6 +513,7 @@ Public Class DocumentarAmenaza
         Try
             gestor.GuardarDocumentacionAmenaza(dsAmenaza, dsV, dsAg, dsAct, dsArea, dsEs, Tabla)
             ValidarPestana()
+            Permisos()
 
             Dim blDao As New SiteMapDao
             blDao.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "04040301", "04040305")
