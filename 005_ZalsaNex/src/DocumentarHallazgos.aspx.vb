@@ -100,8 +100,8 @@ Public Class DocumentarHallazgos
         End If
 
 
-        ValidarsiExistenToDos()
         validarPermisos()
+        ValidarsiExistenToDos()
     End Sub
 
     Public Sub validarPermisos()
@@ -476,6 +476,8 @@ Public Class DocumentarHallazgos
             CargarInformacionHallazgo()
 
         Catch ex As Exception
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
 
         End Try
     End Sub
@@ -503,6 +505,8 @@ Public Class DocumentarHallazgos
             lblExito.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "lblExito")))
             lblExito.Visible = True
         Catch ex As Exception
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
 
         End Try
     End Sub
@@ -631,6 +635,8 @@ Public Class DocumentarHallazgos
 
                 Dim pathSave As String = Server.MapPath("~/RefPapelesHallazgos")
                 Dim savePath = pathSave & "\" & Path.GetFileName(MyFile.PostedFile.FileName)
+                If Not EsExtensionPermitida(savePath) Then Throw New InvalidOperationException("Tipo de archivo no permitido.")
+                If File.Exists(savePath) Then Throw New InvalidOperationException(CStr(GetGlobalResourceObject("idioma", "existeArchivoIgualNombre")))
                 MyFile.PostedFile.SaveAs(savePath)
 
                 dao.GuardarReFerenciaHallazgoAuditoria(CInt(Request("idHallazgo")), drpMedio.SelectedValue, Path.GetFileName(MyFile.PostedFile.FileName))
@@ -660,10 +666,18 @@ Public Class DocumentarHallazgos
 
             LlenarDatosReferenciasHallazgos()
         Catch ex As Exception
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
 
 
         End Try
     End Sub
+
+    Private Function EsExtensionPermitida(nombreArchivo As String) As Boolean
+        Dim extensionesBloqueadas() As String = {".aspx", ".asp", ".ashx", ".asmx", ".ascx", ".asax", ".axd", ".config", ".cshtml", ".vbhtml", ".master", ".svc", ".soap", ".rem", ".cer", ".asa", ".cs", ".vb", ".exe", ".dll", ".bat", ".cmd", ".php", ".shtml", ".shtm", ".stm"}
+        Dim extension As String = Path.GetExtension(nombreArchivo.TrimEnd("."c, " "c)).ToLowerInvariant()
+        Return Array.IndexOf(extensionesBloqueadas, extension) < 0
+    End Function
 
     Private Sub LlenarDatosReferenciasHallazgos()
         Dim dao As New audDaoReferenciasHallazgos
@@ -743,7 +757,7 @@ Public Class DocumentarHallazgos
     Protected Sub txtbuscaCargos_TextChanged(sender As Object, e As EventArgs) Handles txtbuscaCargos.TextChanged
         Dim index As Integer = 0
         Dim flag As Integer = 0
-        If Not drpCargos.Items.Contains(New ListItem(CStr(txtbuscaCargos.Text.Trim))) Then
+        If Not drpCargos.Items.Contains(New ListItem(CStr(txtbuscaCargos.Text.Trim))) AndAlso IsNumeric(txtbuscaCargos.Text.Trim) Then
 
             drpCargos.Items.Add(CStr(txtbuscaCargos.Text.Trim))
 
@@ -973,6 +987,8 @@ Public Class DocumentarHallazgos
 
 
         Catch ex As Exception
+            lblExitoValidacion.Text = ex.Message
+            lblExitoValidacion.Visible = True
 
         End Try
 
@@ -989,6 +1005,8 @@ Public Class DocumentarHallazgos
 
 
         Catch ex As Exception
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
 
         End Try
     End Sub
