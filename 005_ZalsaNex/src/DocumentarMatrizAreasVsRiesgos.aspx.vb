@@ -74,10 +74,12 @@ Public Class DocumentarMatrizAreasVsRiesgos
         gvMatriz.DataBind()
 
         'Oculta la primera columna que tiene el Id del estudio Area
-        gvMatriz.HeaderRow.Cells(0).Visible = False
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
 
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+        End If
 
         For Each Row As GridViewRow In gvMatriz.Rows
             If Row.RowType = DataControlRowType.DataRow Then
