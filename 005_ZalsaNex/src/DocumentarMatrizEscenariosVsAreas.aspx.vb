@@ -17,7 +17,7 @@ Public Class DocumentarMatrizEscenariosVsAreas
         If Not IsPostBack Then
 
             If Not IsNothing(Request("IdEmpresa")) Then
-                lblIdEmpresa.Text = Request("IdEmpresa")
+                lblIdEmpresa.Text = Server.HtmlEncode(Request("IdEmpresa"))
             End If
 
             If Not IsNothing(Request("IdEstudio")) Then
@@ -78,9 +78,11 @@ Public Class DocumentarMatrizEscenariosVsAreas
 
         gvMatriz.DataSource = dt
         gvMatriz.DataBind()
-        gvMatriz.HeaderRow.Cells(0).Visible = False
-        gvMatriz.HeaderRow.Cells(1).Visible = True
-        gvMatriz.HeaderRow.Cells(2).Visible = True
+        If gvMatriz.HeaderRow IsNot Nothing Then
+            gvMatriz.HeaderRow.Cells(0).Visible = False
+            gvMatriz.HeaderRow.Cells(1).Visible = True
+            gvMatriz.HeaderRow.Cells(2).Visible = True
+        End If
 
         For Each row As GridViewRow In gvMatriz.Rows
             If row.RowType = DataControlRowType.DataRow Then
