@@ -81,9 +81,11 @@ Public Class DocumentarMatrizEscenariosVsRiesgos
         'Se crea el gridview
         gvMatriz.DataSource = DtMatriz
         gvMatriz.DataBind()
-        Me.gvMatriz.HeaderRow.Cells(0).Visible = False
-        Me.gvMatriz.HeaderRow.Cells(1).Visible = True
-        Me.gvMatriz.HeaderRow.Cells(2).Visible = True
+        If Not IsNothing(Me.gvMatriz.HeaderRow) Then
+            Me.gvMatriz.HeaderRow.Cells(0).Visible = False
+            Me.gvMatriz.HeaderRow.Cells(1).Visible = True
+            Me.gvMatriz.HeaderRow.Cells(2).Visible = True
+        End If
 
         For Each Filas As GridViewRow In Me.gvMatriz.Rows
             If Filas.RowType = DataControlRowType.DataRow Then
