@@ -160,6 +160,8 @@ Public Class DocumentarOcurrenciaAreaCategoria
 
 
         Catch ex As ExceptionLogicaNegocio
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
             btnAgregar.Visible = True
             btnModificar.Visible = False
         End Try
