@@ -178,6 +178,8 @@ Public Class DocumentarOcurrenciaEscenarioCategoria
             btnAgregar.Visible = False
             btnModificar.Visible = True
         Catch ex As ExceptionLogicaNegocio
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
             btnAgregar.Visible = True
             btnModificar.Visible = False
         End Try
