@@ -212,7 +212,7 @@ Public Class DuracionEstimadaAuditoria
         Dim fechaFinal As Date = txtFechaFinal.Text
         Dim horasEstimadas As String = txtHoras.Text
         Dim objaudDaoDuracionEstimada As audDaoDuracionEstimada = New audDaoDuracionEstimada()
-        If Date.Compare(fechaInicial, fechaFinal) <= 0 Or Date.Compare(fechaFinal, fechaInicial) <= 0 Then
+        If Date.Compare(fechaInicial, fechaFinal) <= 0 Then
 
             CrearHorasEstimadas(fechaInicial, fechaFinal, horasEstimadas, Request("idEmpresa"), Request("idEstudio"))
         End If
