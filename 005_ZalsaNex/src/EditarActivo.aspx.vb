@@ -87,7 +87,7 @@ Public Class EditarActivo
                 btnAgregarActivo.Enabled = False
                 btnAdicionarOtroActivo.Enabled = False
 
-                lblValor.Enabled = False
+                txtValor.Enabled = False
                 btnGuardar.Visible = False
 
             Case 19
