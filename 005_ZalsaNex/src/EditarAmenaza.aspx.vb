@@ -35,7 +35,7 @@ Public Class EditarAmenaza
                 CargarNombreEmpresa(idEmpresa)
             End If
 
-            lblIdEstudio.Text = CStr(idEstudio)
+            If lblIdEstudio.Text = "" Then lblIdEstudio.Text = CStr(idEstudio)
             lblIdAmenaza.Text = Request.Params("IdAmenaza")
             lblIdEmpresa.Text = CStr(idEmpresa)
 
@@ -92,11 +92,11 @@ Public Class EditarAmenaza
         txtDetalleAmenaza.Text = dsAmenaza.TblAmenaza.Item(0).detalleAmenaza
         txtDetalleAmenaza.Wrap = True
         Try
-            If dsAmenaza.TblAmenaza.Item(0).eventoOperativo = False Then rblEvento.SelectedValue = CStr(0) Else rblEvento.SelectedValue = CStr(1)
             If Not dsAmenaza.TblAmenaza.Item(0).IscodigoNull Then
                 txtCodigo.Text = dsAmenaza.TblAmenaza.Item(0).codigo
             End If
-        Catch ex As Exception
+            If dsAmenaza.TblAmenaza.Item(0).eventoOperativo = False Then rblEvento.SelectedValue = CStr(0) Else rblEvento.SelectedValue = CStr(1)
+        Catch ex As System.Data.StrongTypingException
 
         End Try
 
