@@ -243,7 +243,7 @@ Public Class EditarArea : Inherits BasePage
     End Sub
 
     Protected Sub rblTieneOficinas_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rblTieneOficinas.SelectedIndexChanged
-        If CBool(rblTieneOficinas.SelectedValue) Then
+        If Not CBool(rblTieneOficinas.SelectedValue) Then
             trZona.Visible = True
             rfvSeleccionZona.Enabled = True
         ElseIf lblIdArea.Text = "" Then
