@@ -46,6 +46,7 @@ Public Class EditarCategoria
             If (Not String.IsNullOrEmpty(Request("IdEstudio"))) Then
                 idEstudio = CType(Request("IdEstudio"), Integer)
                 lblIdEmpresa.Text = obtenerDatosEmpresa(idEstudio)
+                idEmpresa = CType(lblIdEmpresa.Text, Integer)
                 CargarNombreEmpresa(CType(lblIdEmpresa.Text, Integer))
                 CargarComboModRiesgo(idEmpresa)
                 btnListarModRiesgo.Visible = False
@@ -152,6 +153,7 @@ Public Class EditarCategoria
                 lblSaldoProvision.Text = CType(ds.TblCategoriaRiesgo(0).saldoProvision, String)
             End If
         Catch ex As Exception
+            Throw
         End Try
         Return ds.TblCategoriaRiesgo(0).idModRiesgo
     End Function
@@ -280,6 +282,12 @@ Public Class EditarCategoria
 
     Protected Sub btnListarModRiesgo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnListarModRiesgo.Click
         If (txtDetalleCategoria.Text <> "" And txtDescripcionCategoria.Text <> "") Then
+            cvDescripcionCategoria.Validate()
+            cvDetalleCategoria.Validate()
+            cvCodigo.Validate()
+            If Not (cvDescripcionCategoria.IsValid And cvDetalleCategoria.IsValid And cvCodigo.IsValid) Then
+                Return
+            End If
             idCategoria = AgregarCategoria()
             Me.lblIdCategoria.Text = CType(idCategoria, String)
 
@@ -289,7 +297,8 @@ Public Class EditarCategoria
                 Else
                     Response.Redirect("ListarModelosRiesgo.aspx?IdEmpresa=" + CType(idEmpresa, String) + "&IdCategoria=" + CType(idCategoria, String) + "&idUsuario=" & Request("idUsuario") + "&mod=ar")
                 End If
-
+            Else
+                Return
             End If
 
         End If
