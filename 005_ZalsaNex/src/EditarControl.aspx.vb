@@ -165,7 +165,6 @@ Partial Public Class EditarControl
 
         If ds.Tables(0).Rows.Count = 0 Then
             Me.lblControlExisteevaluado.Visible = False
-            Me.btnAceptar.Enabled = True
         Else
             Me.lblControlExisteevaluado.Text = String.Format(GetGlobalResourceObject("idioma", _
                                                      "ControlExisteEvaluado"))
