@@ -12,7 +12,7 @@ Partial Public Class EditarCostoControles
         If Not IsPostBack Then
             If Not IsNothing(Request.Params("IdfactorCostoControl")) Then
                 Dim myMaster As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                Dim textoDestino As String = "?idEmpresa=" & lblIdEmpresa.Text & "&" & "idUsuario=" & Request("idUsuario")
+                Dim textoDestino As String = "?idEmpresa=" & Request("idEmpresa") & "&" & "idUsuario=" & Request("idUsuario")
                 myMaster.CargarMenu("0402", 8, textoDestino, CInt(Request("idEstudio")), CInt(Request("idEmpresa")))
                 idFactorCostoControl = CInt(Request("IdfactorCostoControl"))
                 CargarCosto(idFactorCostoControl)
