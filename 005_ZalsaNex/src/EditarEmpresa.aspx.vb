@@ -35,7 +35,7 @@ Public Class EditarEmpresa
 
             Dim maestro As EncabezadoAudap = Master
             Dim append As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("IdUsuario")
-            maestro.CargarMenu("04", 0, append, 0, CInt(lblIdEmpresa.Text))
+            maestro.CargarMenu("04", 0, append, 0, idEmpresa)
             maestro.RutaPagina("04", append)
 
             If lblIdEmpresa.Text <> "" Then
@@ -200,7 +200,7 @@ Public Class EditarEmpresa
         Dim logoRuta As String
 
         If (fuLogo.HasFile) Then
-            Dim nombreArchivo As String = Path.GetFileName(fuLogo.FileName)
+            Dim nombreArchivo As String = Guid.NewGuid().ToString("N") & "_" & Path.GetFileName(fuLogo.FileName)
             Dim rutaArchivo As String = Server.MapPath("~/RefPapelesHallazgos") + "\" + nombreArchivo
             logoRuta = "~/RefPapelesHallazgos/" & nombreArchivo
 
@@ -324,6 +324,8 @@ Public Class EditarEmpresa
             Response.Redirect("EditarEmpresa.aspx" & "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("IdUsuario"))
 
         Catch ex As Exception
+            lblErrorCargueArchivos.Text = ex.Message
+            lblErrorCargueArchivos.Visible = True
         End Try
     End Sub
     ''' <summary>
@@ -364,7 +366,8 @@ Public Class EditarEmpresa
 
             End Select
         Catch ex As ExceptionLogicaNegocio
-
+            lblErrorCargueArchivos.Text = ex.Message
+            lblErrorCargueArchivos.Visible = True
 
         End Try
 
