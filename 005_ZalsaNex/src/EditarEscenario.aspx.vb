@@ -58,7 +58,7 @@ Public Class EditarEscenario
 
             lblIdEstudio.Text = Request("IdEstudio")
 
-            Select Case lblIdTipoEscenario.Text
+            Select Case Val(lblIdTipoEscenario.Text)
 
                 Case 1 'Aplicacion 
                     lblMantenimientoEscenarios.Text = GetGlobalResourceObject("TituloPasos", "lblMantenimientoEscenariosAplicacion")
