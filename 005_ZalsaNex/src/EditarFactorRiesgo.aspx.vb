@@ -230,11 +230,11 @@ Public Class EditarFactorRiesgo
             If Request("moduloplaneacion") = 1 Then
                 idFactor = idServicio.GuardarFactorRiesgoTipoAuditoriaClase(dsFactor, Request("idTipoAuditoria"))
                 lblidFactor.Text = idFactor
-                Response.Redirect("ListarRespuestasPorFactor.aspx?idEmpresa=" & Request("idEmpresa") & "&moduloplaneacion=1" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idTipoAuditoria=" & Request("idTipoAuditoria") & "&idUsuario=" & Request("idUsuario") & "&IdFactorRiesgo=" & dsFactor.TblFactorRiesgo(0).idFactorRiesgo)
+                Response.Redirect("ListarRespuestasPorFactor.aspx?idEmpresa=" & Request("idEmpresa") & "&moduloplaneacion=1" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idTipoAuditoria=" & Request("idTipoAuditoria") & "&idUsuario=" & Request("idUsuario") & "&IdFactorRiesgo=" & dsFactor.TblFactorRiesgo(0).idFactorRiesgo, False)
             Else
                 idFactor = idServicio.GuardarFactorRiesgoSectorClase(dsFactor, Request("idSector"))
                 lblidFactor.Text = idFactor
-                Response.Redirect("ListarRespuestasPorFactor.aspx?idEmpresa=" & Request("idEmpresa") & "&moduloplaneacion=2" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idSector=" & Request("idsector") & "&idUsuario=" & Request("idUsuario") & "&IdFactorRiesgo=" & dsFactor.TblFactorRiesgo(0).idFactorRiesgo)
+                Response.Redirect("ListarRespuestasPorFactor.aspx?idEmpresa=" & Request("idEmpresa") & "&moduloplaneacion=2" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idSector=" & Request("idsector") & "&idUsuario=" & Request("idUsuario") & "&IdFactorRiesgo=" & dsFactor.TblFactorRiesgo(0).idFactorRiesgo, False)
             End If
             If Request("moduloplaneacion") = 1 Then
                 Dim facderiesgo As New audDaoEstadosPlaneacion
