@@ -116,6 +116,9 @@ Public Class EditarFrecuenciaAmenaza
     End Sub
 
     Protected Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+        If Not Me.IsValid Then
+            Exit Sub
+        End If
         Dim dsFrecuenciaOcurrencia As New DsFrecuenciaOcurrencia()
         dsFrecuenciaOcurrencia.TblFrecuenciaOcurrenciaEmpresa.AddTblFrecuenciaOcurrenciaEmpresaRow(dsFrecuenciaOcurrencia.TblFrecuenciaOcurrenciaEmpresa.NewTblFrecuenciaOcurrenciaEmpresaRow())
 
