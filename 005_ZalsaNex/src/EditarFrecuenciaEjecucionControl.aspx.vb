@@ -81,6 +81,9 @@ Partial Public Class EditarFrecuenciaEjecucionControl
     End Sub
 
     Protected Sub btnAgregar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
+        If Not Page.IsValid Then
+            Exit Sub
+        End If
         Dim dsFrecuenciaAplicacionControl As New Com.Alvozo.LogicaNegocio.DsFrecuenciaAplicacionControl
         dsFrecuenciaAplicacionControl.TblFrecuenciaAplicacionControl.AddTblFrecuenciaAplicacionControlRow(dsFrecuenciaAplicacionControl.TblFrecuenciaAplicacionControl.NewTblFrecuenciaAplicacionControlRow())
         If lblIdFrecuenciaAplicacion.Text <> "" Then
