@@ -153,7 +153,7 @@ Public Class EditarIncidente
 
             obtenerNombreEmpresaAndEstudio(idEstudio)
         Catch
-            Exit Sub
+            Throw
 
         End Try
     End Sub
@@ -175,7 +175,7 @@ Public Class EditarIncidente
         If Not String.IsNullOrEmpty(Request("mod")) Then
             mod1 = "&mod=" & Request("mod")
         End If
-        Response.Redirect("EditarIncidente.aspx?IdEstudioAmenaza=" & idEstudioAmenaza & "&IdEmpresa=" & idEmpresa & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario"))
+        Response.Redirect("EditarIncidente.aspx?IdEstudioAmenaza=" & idEstudioAmenaza & "&IdEmpresa=" & idEmpresa & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario") & mod1)
 
     End Sub
 
