@@ -86,6 +86,7 @@ Public Class EditarMacroproceso
     End Sub
 
     Protected Sub btnAgregar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregarMacroproceso.Click
+        If Not Page.IsValid Then Exit Sub
 
         Dim dsMacroproceso As New DsMacroproceso
         dsMacroproceso.TblMacroproceso.AddTblMacroprocesoRow(dsMacroproceso.TblMacroproceso.NewTblMacroprocesoRow)
