@@ -150,6 +150,10 @@ Partial Public Class EditarObjetivoControl
         ICo = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         dsObjC = ICo.BuscarObjetivoControlPorIdentificador(IdObjetivo)
 
+        If dsObjC.TblObjetivoControl.Item(0).idEmpresa <> CInt(Request("IdEmpresa")) Then
+            Response.Redirect("~/Public/SinPermisos.aspx")
+        End If
+
         Me.txtObjetivo.Text = dsObjC.TblObjetivoControl.Item(0).descripcionObjetivo
 
         If dsObjC.TblObjetivoControl.Item(0).IsdetalleObjetivoNull Then
