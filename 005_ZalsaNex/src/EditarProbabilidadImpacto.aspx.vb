@@ -16,7 +16,6 @@ Public Class EditarProbabilidadImpacto
                 lblIdEmpresa.Text = Request("IdEmpresa")
                 Me.CargarNombreEmpresa(CInt(lblIdEmpresa.Text))
                 btnGuardar.Visible = True
-            End If
             Dim lblTituloMaster As EncabezadoAudap
             lblTituloMaster = Master
             Dim Idioma As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario")
@@ -24,6 +23,7 @@ Public Class EditarProbabilidadImpacto
             lblTituloMaster.RutaPagina("0403030102", Idioma)
             CargarControles()
             Me.Permisos()
+            End If
         End If
 
     End Sub
