@@ -73,7 +73,9 @@ Partial Public Class EditarRangoPerdida
         Ds = New Com.Alvozo.LogicaNegocio.DsRangoPerdida
 
         Ds.TblRangoPerdida.AddTblRangoPerdidaRow(Ds.TblRangoPerdida.NewTblRangoPerdidaRow)
-        lblIdRangoPerdida.Text = Server.HtmlEncode(Request.Params("IdRango"))
+        If lblIdRangoPerdida.Text = "" Then
+            lblIdRangoPerdida.Text = Server.HtmlEncode(Request.Params("IdRango"))
+        End If
 
         If lblIdRangoPerdida.Text <> "" Then
             Ds.TblRangoPerdida(0).idRango = lblIdRangoPerdida.Text
@@ -93,6 +95,7 @@ Partial Public Class EditarRangoPerdida
 
         Try
             ICE.GuardarRango(Ds)
+            lblIdRangoPerdida.Text = Ds.TblRangoPerdida(0).idRango
             lblExito.Text = String.Format(CType(GetGlobalResourceObject("Idioma", "lblExito"), String))
             lblExito.Visible = True
 
