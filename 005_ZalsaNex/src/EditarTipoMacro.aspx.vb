@@ -57,6 +57,10 @@ Partial Public Class EditarTipoMacro
         Dim ServicioEmpresa As IConfiguracionEmpresa
         Dim DsTipo As DsTipoMacroproceso
 
+        If Not Page.IsValid Then
+            Exit Sub
+        End If
+
         DsTipo = New DsTipoMacroproceso                                         'creamos un nuevo DataSet
         DsTipo.TblTipoMacroproceso.AddTblTipoMacroprocesoRow(DsTipo.TblTipoMacroproceso.NewTblTipoMacroprocesoRow())
 
