@@ -164,7 +164,7 @@ Partial Public Class EditarUsuario
         Dim areasOrganizacional As DsAreaOrganizacional
 
         configuracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
-        areasOrganizacional = configuracionEmpresa.BuscarAreaPorIdentificador(CInt(drpDepenedencia.SelectedValue), 1)
+        areasOrganizacional = configuracionEmpresa.BuscarAreaPorIdentificador(idArea, 1)
 
         If areasOrganizacional.TblAreaOrganizacional(0).tieneOficinas = False Then
             'debe quitar la fila de la oficina
@@ -239,6 +239,7 @@ Partial Public Class EditarUsuario
     End Sub
 
     Protected Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+        If Not Page.IsValid Then Exit Sub
 
 
         Dim dsUsuario As New DsUsuario
