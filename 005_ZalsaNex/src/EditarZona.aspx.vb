@@ -85,6 +85,10 @@ Public Class EditarZona
 
     Protected Sub btnAgregar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAgregarZona.Click
 
+        If Not Page.IsValid Then
+            Return
+        End If
+
         Dim servicio As IConfiguracionEmpresa
 
         Dim ds As New DsZonaGeografica
