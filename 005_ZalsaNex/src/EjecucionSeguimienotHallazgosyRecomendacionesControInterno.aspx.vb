@@ -68,7 +68,7 @@ Partial Public Class EjecucionSeguimienotHallazgosyRecomendacionesControInterno
 
             If Not IsNothing(Request("IdEstudio")) Then
                 idEstudio = Request("IdEstudio")
-                obtenerNombreEmpresaAndEstudio(idEstudio)
+                obtenerNombreEmpresaAndEstudio(CInt(Request("IdEstudio")))
                 btnGuardar.Visible = False
                 btnCalendarioCompromisoResponsableImplantar.Visible = False
 
@@ -678,7 +678,7 @@ Partial Public Class EjecucionSeguimienotHallazgosyRecomendacionesControInterno
             Next
 
         Catch ex As ExceptionLogicaNegocio
-
+            Throw
         End Try
 
 
@@ -699,7 +699,7 @@ Partial Public Class EjecucionSeguimienotHallazgosyRecomendacionesControInterno
             Dim daoEjecucionSeguimiento As New audDaoEjecucionSeguimiento
             daoEjecucionSeguimiento.QuitarRespuesta(idEjecucionSeguimiento)
         Catch ex As ExceptionLogicaNegocio
-
+            Throw
         End Try
     End Sub
 
