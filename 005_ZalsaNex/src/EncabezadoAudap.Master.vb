@@ -224,10 +224,10 @@ Public Class EncabezadoAudap
         Dim rutaPagina As String = Me.Request.Path
         Try
             If rutaPagina.StartsWith("/Zalsanex") Then
-                rutaPagina = rutaPagina.Substring(12)
+                rutaPagina = rutaPagina.Substring(9)
             End If
             Dim pos As Integer = rutaPagina.LastIndexOf("/")
-            pos = rutaPagina.LastIndexOf("/", pos - 1)
+            If pos > 0 Then pos = rutaPagina.LastIndexOf("/", pos - 1)
             While pos <> 0
                 pos = rutaPagina.LastIndexOf("/", pos - 1)
             End While
