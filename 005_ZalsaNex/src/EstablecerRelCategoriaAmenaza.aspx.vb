@@ -177,7 +177,17 @@ Partial Class EstablecerRelCategoriaAmenaza
     ' Método para el manejo del evento paginacion del mantenimiento de amenazas organizacionales
     Protected Sub gvListaAmenaza_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaAmenaza.PageIndexChanging
         Dim servConReg As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
-        Dim dsAmenazas As DsAmenaza = servConReg.ConsultarAmenazas(idEmpresa)
+        Dim dsAmenazas As DsAmenaza
+        Dim criterio As String = CStr(ViewState("Criterio"))
+        Dim textoCriterio As String = CStr(ViewState("TextoCriterio"))
+        Dim idBuscado As Integer
+        If criterio = "codigo" AndAlso Integer.TryParse(textoCriterio, idBuscado) Then
+            dsAmenazas = servConReg.BuscarAmenazaPorIdentificador(idBuscado, idEmpresa)
+        ElseIf criterio = "descripcion" Then
+            dsAmenazas = servConReg.BuscarAmenazaPorDescripcion(idEmpresa, textoCriterio)
+        Else
+            dsAmenazas = servConReg.ConsultarAmenazas(idEmpresa)
+        End If
 
         gvListaAmenaza.PageIndex = e.NewPageIndex
         gvListaAmenaza.DataSource = dsAmenazas
@@ -187,6 +197,8 @@ Partial Class EstablecerRelCategoriaAmenaza
     Protected Sub btnBuscar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuscar.Click
         Dim servConReg As IConfiguracionElementoSGR = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         Dim dsAmenaza As DsAmenaza
+        ViewState("Criterio") = rblCriterio.SelectedValue
+        ViewState("TextoCriterio") = txtCriterio.Text
 
         If (rblCriterio.SelectedValue = "codigo") Then
             Dim identificador As Integer
