@@ -143,6 +143,8 @@ Partial Class EstablecerRelEscenarioObjetivo
                 ElseIf lblIdEstudio.Text <> "" Then
                     If lblIdEstudio.Text <> "0" Then
                         Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEmpresa=" & idEmpresa & "&IdEscenario=" & idEscenario & "&IdEstudio=" & idEstudio & "&Exito=" & Exito & "&idUsuario=" & Request("idUsuario") & psText)
+                    Else
+                        Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEscenario=" & idEscenario & "&IdEmpresa=" & idEmpresa & "&Exito=" & Exito & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario") & psText)
                     End If
                 Else
                     Response.Redirect("EstablecerRelEscenarioObjetivo.aspx?IdEscenario=" & idEscenario & "&IdEmpresa=" & idEmpresa & "&Exito=" & Exito & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario") & psText)
@@ -162,8 +164,12 @@ Partial Class EstablecerRelEscenarioObjetivo
         Dim dsObjetivo As DsObjetivoControl = objNegConfig.ConsultarObjetivosControlPorEmpresa(idEmpresa)
 
         gvListaObjetivo.PageIndex = e.NewPageIndex
-        gvListaObjetivo.DataSource = dsObjetivo
-        gvListaObjetivo.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaObjetivo.DataSource = dsObjetivo
+            gvListaObjetivo.DataBind()
+        End If
         Permisos()
     End Sub
 
@@ -200,7 +206,7 @@ Partial Class EstablecerRelEscenarioObjetivo
 
                 ret = txtCriterio.Text
                 dsObjetivo = daoObjetivoControl.ConsultarObjetivoControlPoridObjetivo(ret)
-                If dsObjetivo.Tables(0).Rows.Count <= 0 Then
+                If dsObjetivo.Tables(0).Rows.Count <= 0 OrElse Not dsObjetivo.Tables(0).Rows(0)("idEmpresa").Equals(CInt(Request("IdEmpresa"))) Then
                     gvListaObjetivo.Visible = False
 
                     lblNoObjetivo.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
