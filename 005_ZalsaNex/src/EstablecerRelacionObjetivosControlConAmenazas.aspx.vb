@@ -145,7 +145,9 @@ Public Class EstablecerRelacionObjetivosControlConAmenazas
             lblExito.Visible = True
             lblNoSeleccion.Visible = False
         Catch expLogicaNegocio As ExceptionLogicaNegocio
-            Exit Sub
+            lblExito.Visible = False
+            lblNoSeleccion.Text = expLogicaNegocio.Message
+            lblNoSeleccion.Visible = True
         Finally
         End Try
         LlenarRelacionEscenarioAmenazas(lblIdEstudioEscenario.Text)
@@ -188,7 +190,9 @@ Public Class EstablecerRelacionObjetivosControlConAmenazas
                 lblExito.Visible = True
             End If
         Catch expLogicaNegocio As ExceptionLogicaNegocio
-            Exit Sub
+            lblExito.Visible = False
+            lblNoSeleccion.Text = expLogicaNegocio.Message
+            lblNoSeleccion.Visible = True
         Finally
         End Try
         LlenarRelacionEscenarioAmenazas(lblIdEstudioEscenario.Text)
@@ -229,7 +233,9 @@ Public Class EstablecerRelacionObjetivosControlConAmenazas
                 lblExito.Visible = True
             End If
         Catch expLogicaNegocio As ExceptionLogicaNegocio
-            Exit Sub
+            lblExito.Visible = False
+            lblNoSeleccion.Text = expLogicaNegocio.Message
+            lblNoSeleccion.Visible = True
         Finally
         End Try
         LlenarRelacionEscenarioAmenazas(lblIdEstudioEscenario.Text)
@@ -258,7 +264,9 @@ Public Class EstablecerRelacionObjetivosControlConAmenazas
             lblNoSeleccion.Visible = False
             lblExito.Visible = True
         Catch expLogicaNegocio As ExceptionLogicaNegocio
-            Exit Sub
+            lblExito.Visible = False
+            lblNoSeleccion.Text = expLogicaNegocio.Message
+            lblNoSeleccion.Visible = True
         Finally
         End Try
         LlenarRelacionEscenarioAmenazas(lblIdEstudioEscenario.Text)
