@@ -147,7 +147,9 @@ Public Class EstablecerRelacionObjetivosControlConEscenarios
             Me.lblExito.Visible = True
             Me.lblNoSeleccion.Visible = False
         Catch exceptionLogicaNegocio As ExceptionLogicaNegocio
-            Exit Sub
+            Me.lblExito.Visible = False
+            Me.lblNoSeleccion.Text = exceptionLogicaNegocio.Message
+            Me.lblNoSeleccion.Visible = True
         End Try
 
         LlenarRelacionEscenarioObjetivo(CInt(Me.lblIdEscenario.Text), CInt(Me.lblIdEstudioEscenario.Text))
@@ -196,7 +198,9 @@ Public Class EstablecerRelacionObjetivosControlConEscenarios
                 Me.lblExito.Visible = True
             End If
         Catch exceptionLogicaNegocio As ExceptionLogicaNegocio
-            Exit Sub
+            Me.lblExito.Visible = False
+            Me.lblNoSeleccion.Text = exceptionLogicaNegocio.Message
+            Me.lblNoSeleccion.Visible = True
         End Try
         LlenarRelacionEscenarioObjetivo(CInt(Me.lblIdEscenario.Text), CInt(Me.lblIdEstudioEscenario.Text))
         LlenarRelacionEstudioEscenarioObjetivo(CInt(Me.lblIdEstudioEscenario.Text))
@@ -240,7 +244,9 @@ Public Class EstablecerRelacionObjetivosControlConEscenarios
                 Me.lblExito.Visible = True
             End If
         Catch exceptionLogicaNegocio As ExceptionLogicaNegocio
-            Exit Sub
+            Me.lblExito.Visible = False
+            Me.lblNoSeleccion.Text = exceptionLogicaNegocio.Message
+            Me.lblNoSeleccion.Visible = True
         End Try
         LlenarRelacionEscenarioObjetivo(CInt(Me.lblIdEscenario.Text), CInt(Me.lblIdEstudioEscenario.Text))
         LlenarRelacionEstudioEscenarioObjetivo(CInt(Me.lblIdEstudioEscenario.Text))
@@ -270,7 +276,9 @@ Public Class EstablecerRelacionObjetivosControlConEscenarios
             Me.lblExito.Visible = True
             Me.lblNoSeleccion.Visible = False
         Catch exceptionLogicaNegocio As ExceptionLogicaNegocio
-            Exit Sub
+            Me.lblExito.Visible = False
+            Me.lblNoSeleccion.Text = exceptionLogicaNegocio.Message
+            Me.lblNoSeleccion.Visible = True
         End Try
 
         LlenarRelacionEscenarioObjetivo(CInt(Me.lblIdEscenario.Text), CInt(Me.lblIdEstudioEscenario.Text))
