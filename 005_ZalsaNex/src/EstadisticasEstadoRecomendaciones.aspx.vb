@@ -19,7 +19,7 @@ Public Class EstadisticasEstadoRecomendaciones
             strParameters = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & _
                 "&idUsuario=" & Request("idUsuario")
             EncabezadoAudap.CargarMenu("0404", 8, strParameters, CInt(Request("idEstudio")), CInt(Request("IdEmpresa")))
-            EncabezadoAudap.RutaPagina("0404080102", strParameters)
+            EncabezadoAudap.RutaPagina(If(Request("id"), "0404080102"), strParameters)
 
             If Not IsNothing(Request("IdEmpresa")) Then
                 idEmpresa = Request("IdEmpresa")
