@@ -88,8 +88,9 @@ Public Class EstadisticasHallazgosAuditoria
             maestra.RutaPagina("0404", cadena)
 
             If Not IsNothing(Request("IdEmpresa")) Then
-                idEmpresa = Request("IdEmpresa")
-                CargarNombreEmpresa(idEmpresa)
+                Dim idEmpresaActual As Integer = Request("IdEmpresa")
+                idEmpresa = idEmpresaActual
+                CargarNombreEmpresa(idEmpresaActual)
             End If
             CargarRangoFechasyEtapas(CInt(Request("IdEmpresa")), txtFechainicial, txtFechaFinal, drpEtapa)
 
