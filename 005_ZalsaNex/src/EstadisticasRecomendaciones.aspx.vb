@@ -38,8 +38,9 @@ Public Class EstadisticasRecomendaciones
             paginaMaestra.RutaPagina("0404", rutaparametros)
 
             If Not IsNothing(Request("IdEmpresa")) Then
-                idEmpresa = Request("IdEmpresa")
-                CargarNombreEmpresa(idEmpresa)
+                Dim empresaId As Integer = Request("IdEmpresa")
+                idEmpresa = empresaId
+                CargarNombreEmpresa(empresaId)
 
             End If
             CargarRangoFechasyEtapas(CInt(Request("IdEmpresa")), txtFechainicial, txtFechaFinal, drpEtapa)
@@ -91,7 +92,7 @@ Public Class EstadisticasRecomendaciones
         daousuario = New ConfiguracionEmpresa.DaoUsuario
         Dim dt As DataSet
 
-        dt = daousuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dt = daousuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dt.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
