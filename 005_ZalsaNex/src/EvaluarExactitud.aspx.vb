@@ -97,6 +97,7 @@ Partial Public Class EvaluarExactitud
             For Each draamenaza As DataRow In dsamenazas.Tables(0).Rows
 
                 dsCifras = daoccp.CifraPorAmenaza(lblIdEmpresa.Text, lblIdEstudio.Text, draamenaza("idSitioSeleccionado"), draamenaza("idEstudioAmenaza"))
+                If dsCifras.Tables(0).Rows.Count = 0 Then Continue For
 
 
                 '************************************************************
