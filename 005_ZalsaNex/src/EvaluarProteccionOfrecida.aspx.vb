@@ -72,6 +72,7 @@ Public Class EvaluarProteccionOfrecida
         End If
         If dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or ds.Tables(0).Rows(0)("EstadoE5") = "T" Then
             btnGuardar.Enabled = False
+            btnGuardarNohayControl.Enabled = False
         End If
     End Sub
 
@@ -490,7 +491,9 @@ Public Class EvaluarProteccionOfrecida
         Else
             Me.GuardarEvaluacionAmenazaSinControl()
         End If
-        ValidarEstados()
+        If Not Me.ucErroresLN.Visible Then
+            ValidarEstados()
+        End If
 
 
     End Sub
@@ -544,6 +547,9 @@ Public Class EvaluarProteccionOfrecida
                             ex.agregarError(err)
                             Me.ucErroresLN.llenarErrores(ex)
                             Throw ex
+                        End If
+                        If Me.rblCosto.SelectedValue = "" Or Me.rblBeneficio.SelectedValue = "" Then
+                            Throw New LogicaNegocio.ExceptionLogicaNegocio
                         End If
                         If cb.Checked = False Then
                             idFrecuenciaAplicacion = False
@@ -691,7 +697,7 @@ Public Class EvaluarProteccionOfrecida
             gvListaControles.Enabled = False
             Me.btnGuardar.Visible = False
             btnGuardarNohayControl.Visible = True
-            Me.btnGuardarNohayControl.Enabled = True
+            Me.btnGuardarNohayControl.Enabled = Me.btnGuardar.Enabled
         End If
         If chkNoTieneControl.Checked = False Then
             gvListaControles.Enabled = True
