@@ -133,9 +133,10 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
                 'Suma el puntaje máximno
                 ds.TblEvaluacionCumplimiento(i).puntajeMaximoposible = Rt4.Tables(0).Rows.Count * 5
                 'suma el puntaje obtenido
-                ds.TblEvaluacionCumplimiento(i).puntajeobtenido = CInt(Rt4.Tables(0).Compute("sum(valorRespuesta)", "").ToString())
+                Dim sumaPuntaje As Object = Rt4.Tables(0).Compute("sum(valorRespuesta)", "")
+                ds.TblEvaluacionCumplimiento(i).puntajeobtenido = If(IsDBNull(sumaPuntaje), 0, CInt(sumaPuntaje.ToString()))
                 'Calcula el porcentaje de cumplimiento
-                ds.TblEvaluacionCumplimiento(i).porcentajeCumplimiento = CDec(String.Format("{0:C2}", (ds.TblEvaluacionCumplimiento(i).puntajeobtenido / ds.TblEvaluacionCumplimiento(i).puntajeMaximoposible) * 100))
+                ds.TblEvaluacionCumplimiento(i).porcentajeCumplimiento = If(ds.TblEvaluacionCumplimiento(i).puntajeMaximoposible = 0, 0D, CDec(String.Format("{0:C2}", (ds.TblEvaluacionCumplimiento(i).puntajeobtenido / ds.TblEvaluacionCumplimiento(i).puntajeMaximoposible) * 100)))
                 'Determina el rango al que pertenece el porcentaje
                 If ds.TblEvaluacionCumplimiento(i).porcentajeCumplimiento > 80 And ds.TblEvaluacionCumplimiento(i).porcentajeCumplimiento <= 100 Then
                     ds.TblEvaluacionCumplimiento(i).idRangoPorcentaje = 1
@@ -212,6 +213,7 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
             DaoAuditoria.AsegurarEliminarSitiosqueyanopasanaPruebasSustantivas(Left(Request("id"), 6), CInt(Request("idEstudio")))
 
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
+            Throw
         End Try
     End Sub
 
@@ -228,6 +230,11 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
     Private Sub CargarHallazgoAuditoriaporSitioyAmenaza()
         Dim Rt As DataSet
         Dim dao As New audDaoHallazgos
+        If drpSitio.SelectedValue = "" Then
+            lblHallazgoAuditoria.Text = ""
+            lblDescribeHallazgo.Text = ""
+            Exit Sub
+        End If
         Rt = dao.ConsultarHallazgosporSitioyAmenaza(CInt(drpSitio.SelectedValue), CInt(Request("idEstudio")), Left(Request("id"), 6), drpAmenaza.SelectedValue)
 
         If Rt.Tables(0).Rows.Count > 0 Then
