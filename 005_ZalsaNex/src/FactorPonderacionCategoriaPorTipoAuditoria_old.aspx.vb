@@ -158,7 +158,7 @@ Partial Public Class FactorPonderacionCategoriaPorTipoAuditoria_old
                 gridRow.Cells(0).Font.Bold = True
                 gridRow.Cells(1).Font.Bold = False
                 gridRow.Cells(1).Width = 300
-                gvMatriz.RowStyle.CssClass = "text-align:justify;"
+                gvMatriz.RowStyle.HorizontalAlign = HorizontalAlign.Justify
 
                 For j = 2 To gridRow.Cells.Count - 1
                     campocontrolTCPeso = gridRow.Cells(j)
