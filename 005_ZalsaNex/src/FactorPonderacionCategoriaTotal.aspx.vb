@@ -310,7 +310,12 @@ Partial Public Class FactorPonderacionCategoriaTotal
                 End If
             Next
             Dim totalPorFactorRiesgo As TextBox = CType(gvMatriz.Rows(filas).Cells(gvMatriz.Rows(filas).Cells.Count - 2).Controls(0), System.Web.UI.WebControls.TextBox)
-            totalPorFactorRiesgo.Text = Math.Round(CDec((CDec(impactoPorcporFila * 100) / CDec(CType(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Controls(0), System.Web.UI.WebControls.TextBox).Text))), 2)
+            Dim totalGeneral As Decimal = CDec(CType(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Controls(0), System.Web.UI.WebControls.TextBox).Text)
+            If totalGeneral <> 0 Then
+                totalPorFactorRiesgo.Text = Math.Round(CDec((CDec(impactoPorcporFila * 100) / totalGeneral)), 2)
+            Else
+                totalPorFactorRiesgo.Text = 0
+            End If
             acumuladorDeTotalCategorias = CDec(acumuladorDeTotalCategorias) + CDec(impactoPorcporFila)
         Next
     End Sub
