@@ -143,7 +143,7 @@ Public Class FactorPonderacionPorCategoria
                     Fila1.Cells(0).Font.Bold = True
                     Fila1.Cells(1).Font.Bold = False
                     Fila1.Cells(1).Width = 300
-                    gvMatriz.RowStyle.CssClass = "text-align:justify;"
+                    gvMatriz.RowStyle.HorizontalAlign = HorizontalAlign.Justify
                     For iteradorFilas = 2 To Fila1.Cells.Count - 1
                         Dim cell As TableCell = Fila1.Cells(iteradorFilas)
 
