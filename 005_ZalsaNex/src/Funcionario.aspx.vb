@@ -171,11 +171,25 @@ Partial Class Funcionario
     ''' <remarks></remarks>
     Protected Sub gvDatos_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaFuncionario.PageIndexChanging
         Dim cnfg As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        If Me.txtCriterio.Text <> "" Then
+            Me.gvListaFuncionario.PageIndex = e.NewPageIndex
+            btnBuscar_Click(sender, EventArgs.Empty)
+            Return
+        End If
         Dim dsFuncionario As DsFuncionario = cnfg.ConsultarFuncionarios(Me.lblIdEmpresa.Text)
         Me.gvListaFuncionario.PageIndex = e.NewPageIndex
         Me.gvListaFuncionario.DataSource = dsFuncionario
         Me.gvListaFuncionario.DataBind()
         Permisos()
+        OcultarEliminarModulo()
+    End Sub
+
+    Private Sub OcultarEliminarModulo()
+        If Not IsNothing(Request.Item("modulo")) Then
+            For Each gr As GridViewRow In gvListaFuncionario.Rows
+                CType(gr.FindControl("lnkEliminar"), LinkButton).Visible = False
+            Next
+        End If
     End Sub
 
     ''' <summary>
@@ -251,6 +265,8 @@ Partial Class Funcionario
 
             End If
         End If
+        Permisos()
+        OcultarEliminarModulo()
     End Sub
 
     ''' <summary>
