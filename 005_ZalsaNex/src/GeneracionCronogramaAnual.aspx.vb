@@ -76,7 +76,7 @@ Partial Public Class ListarTrabajosParaCronograma
 
             terminado = estadoPlaneacion.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
 
-            If terminado.Tables(0).Rows(0)("terminado") = 0 Or terminado.Tables(0).Rows(0)("terminado") = False Then
+            If terminado.Tables(0).Rows.Count = 0 OrElse (terminado.Tables(0).Rows(0)("terminado") = 0 Or terminado.Tables(0).Rows(0)("terminado") = False) Then
                 Me.btnCerrarPlan.Visible = True
             ElseIf terminado.Tables(0).Rows(0)("terminado") = 1 Or terminado.Tables(0).Rows(0)("terminado") = True Then
                 Me.btnCerrarPlan.Visible = False
