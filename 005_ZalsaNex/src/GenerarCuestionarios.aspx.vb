@@ -185,6 +185,7 @@ Public Class GenerarCuestionarios
                         Throw escenario
                     End If
                 Catch ex As Exception
+                    ucErroresLN.llenarErrores(ex)
                     ucErroresLN.Visible = True
                     Return
                 End Try
@@ -542,6 +543,7 @@ Public Class GenerarCuestionarios
                         ds.TblFactorRiesgoTipoAuditoria.Item(i).ponderacionFactor = CInt(txtPonderacion.Text)
                         ds.TblFactorRiesgoTipoAuditoria.Item(i).idEmpresa = Request("idEmpresa")
                         ds.TblFactorRiesgoTipoAuditoria.Item(i).AnnoFiscal = Request("periodoFiscal")
+                        ds.TblFactorRiesgoTipoAuditoria.Item(i).idTipoAuditoria = drpTipoAuditoria.SelectedValue
 
                         Total = Total + txtPonderacion.Text
                     Else
@@ -557,6 +559,7 @@ Public Class GenerarCuestionarios
                     End If
 
                 Catch ex As Exception
+                    ucErroresLN.llenarErrores(ex)
                     ucErroresLN.Visible = True
                     Return
                 End Try
@@ -576,7 +579,7 @@ Public Class GenerarCuestionarios
 
             txtSumapondElegidos.Text = Total
 
-            If Total > 100 Then
+            If Total > 100 Or Total < 100 Then
                 lblMensajeObliga.Visible = True
             Else
                 lblMensajeObliga.Visible = False
