@@ -135,7 +135,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
 
         Next
 
-        dsRespuestas = daoEstados.ConsultarFactordeRiesgosinRespuestasExternas(drpSectores.SelectedValue)
+        dsRespuestas = daoEstados.ConsultarFactordeRiesgosinRespuestasExternas(Val(drpSectores.SelectedValue))
 
         If sumarTotal > 0 Or dsRespuestas.Tables(0).Rows.Count > 0 Then
             With CType(Me.Master, EncabezadoAudap)
@@ -240,7 +240,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
         Dim dao As AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgo = CType(AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.audDaoFactorRiesgo), AccesoDatos.audPlaneacionAuditoria.IaudDaoFactorRiesgo)
         Dim ds As Com.Alvozo.LogicaNegocio.DsFactorRiesgo
 
-        ds = dao.ConsultarFactoresRiesgoPorSectorClaseElegibles(Request("idEmpresa"), drpSectores.SelectedValue, Request("PeriodoFiscal"))
+        ds = dao.ConsultarFactoresRiesgoPorSectorClaseElegibles(Request("idEmpresa"), Val(drpSectores.SelectedValue), Request("PeriodoFiscal"))
 
         PanelContFactores.Visible = True
 
@@ -258,7 +258,9 @@ Public Class GenerarCuestionariosEntidadesVigiladas
 
     Private Sub LlenarFactoresdeRiesgoSeleccion(ByVal idSector As Integer)
         Dim servicio As Com.Alvozo.LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria = Com.Alvozo.LogicaNegocio.LocalizadorServicios.ObtenerServicio(Com.Alvozo.LogicaNegocio.LocalizadorServicios.audPlaneacionAuditoria)
-        idSector = drpSectores.SelectedValue
+        If drpSectores.SelectedValue <> "" Then
+            idSector = drpSectores.SelectedValue
+        End If
         Dim dao As New AccesoDatosImpl.audPlaneacionAuditoria.audDaoFactorRiesgo
         Dim ds As Com.Alvozo.LogicaNegocio.DsFactorRiesgoSector
         ds = dao.ConsultarFactoresRiesgoPorSectorSeleccion(idSector, idEmpresa, Request("periodoFiscal"))
@@ -527,7 +529,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
         Dim dsTerminado As DataSet
         Dim contadorErrores As Int32 = 0
         daoEstados = New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
-        dsTerminado = daoEstados.ConsultarFactordeRiesgosinRespuestasExternas(drpSectores.SelectedValue)
+        dsTerminado = daoEstados.ConsultarFactordeRiesgosinRespuestasExternas(Val(drpSectores.SelectedValue))
 
         If dsTerminado.Tables(0).Rows.Count > 0 Then
             lblfactoressinrespuesta.Text = String.Format(Me.GetGlobalResourceObject("idioma", "lblFactoressinRespuesta")) & " "
@@ -595,6 +597,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
                         Throw exs
                     End If
                 Catch ex As Exception
+                    ucErroresLN.llenarErrores(ex)
                     ucErroresLN.Visible = True
                     Exit Sub
                 End Try
