@@ -53,12 +53,14 @@ Public Class Global_asax
 
     Sub Session_End(ByVal sender As Object, ByVal e As EventArgs)
         Dim i As Integer = 0
-        For i = 0 To rsUsuario.Tables(0).Rows.Count - 1
-            If rsUsuario.Tables(0).Rows(i).Item("id") = Session.SessionID Then
-                rsUsuario.Tables(0).Rows(i).Delete()
-            End If
-        Next
-        rsUsuario.Tables(0).AcceptChanges()
+        SyncLock rsUsuario
+            For i = 0 To rsUsuario.Tables(0).Rows.Count - 1
+                If rsUsuario.Tables(0).Rows(i).Item("id") = Session.SessionID Then
+                    rsUsuario.Tables(0).Rows(i).Delete()
+                End If
+            Next
+            rsUsuario.Tables(0).AcceptChanges()
+        End SyncLock
         Dim sesionActual As Sesion = DirectCast(Session.Item(WebCambios.DATOS_SESION), Sesion)
         If Not IsNothing(sesionActual) Then
             If Not sesionActual.Logout Then
@@ -69,7 +71,9 @@ Public Class Global_asax
 
     Sub Application_End(ByVal sender As Object, ByVal e As EventArgs)
         rsUsuario.Tables(0).Clear()
-        Session_End(sender, e)
+        If Not IsNothing(Context) AndAlso Not IsNothing(Context.Session) Then
+            Session_End(sender, e)
+        End If
     End Sub
 
 End Class
