@@ -22,6 +22,7 @@ Public Class IdentificarControlesNecesarios
     Private idEstudioAmenaza As Integer
     Private idUsuario As Integer
     Private actualizarEstado As Boolean
+    Private soloLectura As Boolean
 
 #Region "Propiedades"
 
@@ -76,6 +77,9 @@ Public Class IdentificarControlesNecesarios
             If Not IsNothing(Request("IdEstudioAmenaza")) Then
                 idEstudioAmenaza = Request("IdEstudioAmenaza")
                 lblIdEstudioAmenaza.Text = idEstudioAmenaza
+                For i As Integer = 0 To gvAmenaza.DataKeys.Count - 1
+                    If CInt(gvAmenaza.DataKeys(i).Value) = idEstudioAmenaza Then gvAmenaza.SelectedIndex = i
+                Next
 
                 LlenarDatosControles(idEmpresa, idEstudioAmenaza)
             End If
@@ -111,12 +115,14 @@ Public Class IdentificarControlesNecesarios
         If dataSetCierre.Tables(0).Rows(0).Item("EstadoE5") = "T" Then
             btnGuardar.Enabled = False
             btnMantenimientoControl.Enabled = False
+            btnGuardarNohayControl.Enabled = False
+            soloLectura = True
         End If
 
         Dim daoUsuario As DaoUsuario = New DaoUsuario
         Dim dsPerfil As DataSet
 
-        dsPerfil = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
@@ -124,6 +130,8 @@ Public Class IdentificarControlesNecesarios
         If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Then
             btnGuardar.Enabled = False
             btnMantenimientoControl.Enabled = False
+            btnGuardarNohayControl.Enabled = False
+            soloLectura = True
 
         End If
     End Sub
@@ -385,6 +393,7 @@ Public Class IdentificarControlesNecesarios
         End Try
     End Function
     Protected Sub btnGuardarNohayControl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGuardarNohayControl.Click
+        If soloLectura Then Exit Sub
         lblExito.Visible = False
         lblExitoNoHayControl.Visible = False
         Dim Sesion As Sesion = CType(Session(WebCambios.DATOS_SESION), Sesion)
@@ -447,12 +456,12 @@ Public Class IdentificarControlesNecesarios
         lblExitoNoHayControl.Visible = False
         If chkNoTieneControl.Checked Then
             gvListaControles.Enabled = False
-            btnGuardarNohayControl.Enabled = True
+            btnGuardarNohayControl.Enabled = Not soloLectura
             btnGuardar.Enabled = False
         Else
             gvListaControles.Enabled = True
             btnGuardarNohayControl.Enabled = False
-            btnGuardar.Enabled = True
+            btnGuardar.Enabled = Not soloLectura
         End If
         chkNoTieneControl.Focus()
 
@@ -504,7 +513,7 @@ Public Class IdentificarControlesNecesarios
         End If
     End Sub
     Protected Sub btnBuscarControles_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuscarControles.Click
-        GuardarControles()
+        If Not soloLectura Then GuardarControles()
         Dim dao As audDaoEscenarioAmenazaControl = New audDaoEscenarioAmenazaControl
         Dim ds As DataSet
 
