@@ -181,7 +181,7 @@ Partial Public Class InformeAuditoria
 
             Next
             If cont > 0 Then
-                lblFaltanSitiosoHallazgos.Text &= " " + String.Format(CStr(GetGlobalResourceObject("idioma", "FaltansitiosResponderChecklist")))
+                lblFaltanSitiosoHallazgos.Text &= " " + String.Format(CStr(GetGlobalResourceObject("idioma", "FaltansitiosDocumentarHallazgos")))
 
             ElseIf cont = 0 Then
                 Dim audDaoopinion As New audEjecutarAuditoria.audDaoOpinionAuditorPruebas
@@ -279,7 +279,7 @@ Partial Public Class InformeAuditoria
                 lblFalta.Visible = Not faltan = ""
 
 
-                sitioMapDao.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "040406020501", "040407020502")
+                sitioMapDao.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "040407020501", "040407020502")
 
 
             End If
