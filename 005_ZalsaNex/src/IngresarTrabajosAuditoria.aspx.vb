@@ -222,6 +222,7 @@ Partial Public Class IngresarTrabajosAuditoria
             End If
         Catch ex As Exception
             ucErroresLN.Visible = True
+            Throw
         End Try
     End Sub
 
