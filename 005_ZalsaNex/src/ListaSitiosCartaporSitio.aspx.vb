@@ -136,14 +136,14 @@ Public Class ListaSitiosCartaporSitio
         Next
         If conZReg > 0 Then
             lblAccion.Visible = False
-            lblSitiosCompletar.Text += " " & GetGlobalResourceObject("idioma", "FaltansitiosDocumentarHallazgos")
+            If Not lblSitiosCompletar.Text.Contains(CStr(GetGlobalResourceObject("idioma", "FaltansitiosDocumentarHallazgos"))) Then lblSitiosCompletar.Text += " " & GetGlobalResourceObject("idioma", "FaltansitiosDocumentarHallazgos")
         ElseIf conZReg = 0 Then
             Dim daopruebas As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoOpinionAuditorPruebas
             Dim DSopinionPruebas As DataSet
             DSopinionPruebas = daopruebas.ConsultaropinionPruebas(Left(Request("id"), 6), Request("idEstudio"), "SA", idSitio, 0)
             If DSopinionPruebas.Tables(0).Rows.Count = 0 Then
                 lblAccion.Visible = False
-                lblSitiosCompletar.Text = " " & GetGlobalResourceObject("idioma", "FaltansitiosOpinar")
+                If Not lblSitiosCompletar.Text.Contains(CStr(GetGlobalResourceObject("idioma", "FaltansitiosOpinar"))) Then lblSitiosCompletar.Text += " " & GetGlobalResourceObject("idioma", "FaltansitiosOpinar")
             ElseIf DSopinionPruebas.Tables(0).Rows.Count > 0 Then
                 lblAccion.Visible = True
 
