@@ -107,7 +107,7 @@ Public Class ListaSitiosInFormeE6porSitioAmenazaDetallado
                     Me.lblFaltanSitiosoHallazgos.Text &= " " & String.Format(CStr(GetGlobalResourceObject("idioma", "FaltansitiosOpinar")))
                 End If
             ElseIf Left(Request("id"), 6) = "040407" Then
-                appDao.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "040406020501", "040407020502")
+                appDao.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "040407020501", "040407020502")
 
             End If
 
@@ -240,7 +240,7 @@ Public Class ListaSitiosInFormeE6porSitioAmenazaDetallado
             opinion = New audDaoOpinionAuditorPruebas()
             dssOpinion = opinion.ConsultaropinionPruebas(Left(Request("id"), 6), Request("idEstudio"), "SA", idSitio, 0)
             If dssOpinion.Tables(0).Rows.Count = 0 Then
-                Me.lblSitiosCompletar.Text = " " & GetGlobalResourceObject("idioma", "FaltansitiosOpinar")
+                Me.lblSitiosCompletar.Text += " " & GetGlobalResourceObject("idioma", "FaltansitiosOpinar")
             End If
         End If
 
