@@ -134,6 +134,10 @@ Public Class ListaTrabajosAuditoriaResultadosEstimaExpoRiesgos
 
     Private Sub drpTipoAuditoria_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpTipoAuditoria.SelectedIndexChanged
 
+        If drpTipoAuditoria.SelectedValue = "" Then
+            Panel1.Visible = False
+            Exit Sub
+        End If
         LlenarTrabajosAuditoria(CInt(drpTipoAuditoria.SelectedValue))
         CargarTipoAuditoriasGrid(CInt(drpTipoAuditoria.SelectedValue))
     End Sub
