@@ -322,10 +322,10 @@ Public Class J26_TecnicasAuditoria
             Assert.True(Visible(b, "lblExito"))
             b.Enviar(boton:="btnOtro").SinFalla()
         Next
-        ' a name that begins like one already there stands for that one: nothing new is saved
+        ' a name that only begins like one already there is a technique of its own
         b.Enviar(V("txtDescripcion", "J26 Arqueo", "rblTipo", "D"), "btnGuardar").SinFalla()
         Dim tecnicas = Function() b.Abrir(pagina).Filas("gvTecnica").Where(Function(f) f(0).StartsWith("J26 ")).ToDictionary(Function(f) f(0), Function(f) f(2))
-        Assert.Equal(New Dictionary(Of String, String) From {{"J26 Arqueo de caja", "Cumplimiento"}, {"J26 Confirmacion", "Sustantiva"}}, tecnicas())
+        Assert.Equal(New Dictionary(Of String, String) From {{"J26 Arqueo de caja", "Cumplimiento"}, {"J26 Confirmacion", "Sustantiva"}, {"J26 Arqueo", "Doble"}}, tecnicas())
 
         b.Pulsar("lnkEditar", "", b.Filas("gvTecnica").Skip(1).ToList().FindIndex(Function(f) f(0) = "J26 Confirmacion")).SinFalla()
         b.Enviar(V("txtDescripcion", "J26 Confirmacion externa"), "btnGuardar").SinFalla()
@@ -334,7 +334,7 @@ Public Class J26_TecnicasAuditoria
         ' the technique chosen in an audit stays, the other one goes
         Dim arqueo = CInt(Bd.Valor("SELECT id FROM TecnicaAuditoria WHERE nombre = 'J26 Arqueo de caja'"))
         Bd.Ejecutar("INSERT INTO TecnicasAuditoriaSeleccionada (idEstudio, idTecnica, Etapa) VALUES (126000, @p0, 'E6')", arqueo)
-        For Each nombre In {"J26 Arqueo de caja", "J26 Confirmacion externa"}
+        For Each nombre In {"J26 Arqueo", "J26 Arqueo de caja", "J26 Confirmacion externa"}
             b.Abrir(pagina).Pulsar("lnkEliminar", "", b.Filas("gvTecnica").Skip(1).ToList().FindIndex(Function(f) f(0) = nombre)).SinFalla()
         Next
         Assert.Equal({"J26 Arqueo de caja"}, tecnicas().Keys)
