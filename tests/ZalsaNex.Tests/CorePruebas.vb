@@ -22,4 +22,13 @@ Public Class CorePruebas
         End Try
     End Sub
 
+    ' A study just entered has every menu option pending: it has no last finished option yet.
+    <Fact>
+    Public Sub UnEstudioRecienCreadoNoTieneUltimoMenuTerminado()
+        Bd.Ejecutar("DELETE FROM MenuEstados WHERE idEstudio = @p0", 199002)
+        Dim dao As New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao()
+        dao.ActualizarEstados(1, 199002, "I", "00", "00")
+        Assert.Null(dao.UltimoMenuTerminado(199002, 1))
+    End Sub
+
 End Class
