@@ -203,6 +203,16 @@ Public Class J03_Usuarios
         Assert.True(leer().debeCambiarPassword)
     End Sub
 
+    ' A user saved with no area or office (stored as NULL) reads back area and office 0
+    <Fact>
+    Public Sub UnUsuarioSinAreaNiOficinaSeLeeConCero()
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario IN (SELECT idUsuario FROM Usuario WHERE login = 'j03sinarea')")
+        Bd.Ejecutar("DELETE FROM Usuario WHERE login = 'j03sinarea'")
+        Dim fila = New DaoUsuario().ConsultarUsuarioPoridUsuario(Servicio.GuardarUsuario(Usuario(0, "j03sinarea", "inicial1", 1), 1)).TblUsuario(0)
+        Assert.Equal(0, fila.idArea)
+        Assert.Equal(0, fila.idOficina)
+    End Sub
+
 End Class
 
 ' J04 Menús de planeación, años fiscales, estado de las auditorías planeadas
