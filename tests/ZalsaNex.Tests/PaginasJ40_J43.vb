@@ -235,6 +235,24 @@ Public Class J43_ProteccionOfrecida
         Assert.Equal({"Robo de efectivo", "4", "5", "4"}, {sape(1)(1), sape(1)(2), sape(1)(5), sape(1)(7)})
     End Sub
 
+    ' Las vistas SAPE dan a las opiniones del estudio la fila de su escenario y de su área en el estudio; la
+    ' opinión de otro estudio sobre el mismo escenario y la misma área conserva las suyas.
+    <Fact>
+    Public Sub ElSAPEDelEstudioNoCambiaLasOpinionesDeOtroEstudio()
+        Const estudio As Integer = 143001
+        EstudioRiesgos.Crear(143000)
+        Bd.Ejecutar("DELETE FROM OpinionAuditorControlInterno WHERE idEstudio = 143900")
+        Bd.Ejecutar("INSERT INTO OpinionAuditorControlInterno (idEstudio, idMenu, TipoOpinion, opinionpara, idEscenario, idDependencia, idEstudioEscenario, idEstudioArea) " &
+                    "VALUES (@p0, '040405', 'P', 'AO', 143001, 143001, NULL, NULL), (143900, '040405', 'P', 'AO', 143001, 143001, 143901, 143902)", estudio)
+        Dim dao As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoOpinionAuditorControlInterno
+        dao.ActualizarEstudioEscenarioEnlaTablaOpinion(estudio)
+        dao.ActualizarEstudioAreaEnlaTablaOpinion(estudio)
+        Dim filas = Function(id As Integer) CStr(Bd.Valor("SELECT idEstudioEscenario FROM OpinionAuditorControlInterno WHERE idEstudio = @p0", id)) & "/" &
+                                            CStr(Bd.Valor("SELECT idEstudioArea FROM OpinionAuditorControlInterno WHERE idEstudio = @p0", id))
+        Assert.Equal("143001/143001", filas(estudio))
+        Assert.Equal("143901/143902", filas(143900))
+    End Sub
+
 End Class
 
 ''' <summary>
