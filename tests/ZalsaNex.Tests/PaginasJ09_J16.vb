@@ -211,6 +211,21 @@ Public Class J11_PlanExterno
         Assert.Equal({"8000", "8000"}, programa.Select(Function(f) f("costosestimados")))
     End Sub
 
+    ' Another expense of a job, edited to a new quantity, stays one row whose total is that quantity by the
+    ' unit price (as the detail page saves it: a new DataSet with the expense id).
+    <Fact>
+    Public Sub ElOtroGastoEditadoGuardaElTotalDeSuNuevaCantidad()
+        Bd.Ejecutar("DELETE FROM OtrosGastosExternas WHERE idTrabajoAudCandidato = 111900")
+        Dim servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim gasto = Function(concepto As Integer, cantidad As Integer) J14J31.ConFila(New DsOtrosGastos, "idConcepto", concepto, "idTrabajoAuditoria", 111900,
+                                                                                      "NombreConcepto", "Viaticos", "descripcionConcepto", "Viaticos", "costoUnitario", 150.5D, "cantidad", cantidad)
+        servicio.GuardarOtrosGastosPorTrabajoCandAuditoria(gasto(0, 2))
+        Dim id = CInt(Bd.Valor("SELECT idConcepto FROM OtrosGastosExternas WHERE idTrabajoAudCandidato = 111900"))
+        servicio.GuardarOtrosGastosPorTrabajoCandAuditoria(gasto(id, 3))
+        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM OtrosGastosExternas WHERE idTrabajoAudCandidato = 111900")))
+        Assert.Equal(451.5D, CDec(Bd.Valor("SELECT costoTotal FROM OtrosGastosExternas WHERE idTrabajoAudCandidato = 111900")))
+    End Sub
+
 End Class
 
 ' J12 Plan externo: seguimiento de las auditorías planeadas
