@@ -247,13 +247,16 @@ Public Class J37_CaracterizacionYCifrasCriticas
     Public Sub LasCifrasCriticasSonDelEstudioYSoloSeEditanDesdeEl()
         Bd.Ejecutar("DELETE FROM CifrasCriticas WHERE idEstudio IN (137000, 137001)")
         Dim dao As New audDaoCifrasCriticas
-        Assert.Equal(1, dao.InsertarCifraCritica("Saldo de cartera", "Al cierre del mes", "N", 137000, 1))
-        Assert.Equal(1, dao.InsertarCifraCritica("Fecha de corte", "", "F", 137000, 1))
-        Assert.Equal(1, dao.InsertarCifraCritica("Otra auditoría", "", "N", 137001, 1))
+        ' el alta devuelve el id de la cifra nueva, que la página guarda en txtId
+        Dim idSaldoNueva = dao.InsertarCifraCritica("Saldo de cartera", "Al cierre del mes", "N", 137000, 1)
+        Dim idFechaNueva = dao.InsertarCifraCritica("Fecha de corte", "", "F", 137000, 1)
+        Assert.True(dao.InsertarCifraCritica("Otra auditoría", "", "N", 137001, 1) > idFechaNueva)
         Dim cifras = dao.ConsultarCifrasCriticas(137000, 1).Tables(0).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CStr(r("descripcion")))
         Assert.Equal(2, cifras.Count)
         Assert.Equal("F", CStr(cifras("Fecha de corte")("tipoDato")))
         Dim idSaldo = CStr(cifras("Saldo de cartera")("idCifra"))
+        Assert.Equal(CStr(idSaldoNueva), idSaldo)
+        Assert.Equal(CStr(idFechaNueva), CStr(cifras("Fecha de corte")("idCifra")))
         ' desde otro estudio no se cambia nada
         Assert.Equal(0, dao.ActualizarCifraCritica(1, 137001, idSaldo, "Cambiada", "", "N"))
         Assert.Equal(1, dao.ActualizarCifraCritica(1, 137000, idSaldo, "Saldo de cartera vencida", "Más de 30 días", "N"))
