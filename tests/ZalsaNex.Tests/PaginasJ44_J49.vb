@@ -211,6 +211,18 @@ Public Class J46_CartasDeEntrega
         Assert.Contains(" 20/03/2026", texto)
     End Sub
 
+    ' Saving the letter text of one report level leaves the letter of another level of the same stage
+    ' and study as it was.
+    <Fact>
+    Public Sub ElTextoGuardadoEnLaCartaDeUnNivelNoCambiaLaDeOtroNivel()
+        Bd.Ejecutar("DELETE FROM CartadeEntrega WHERE idCarta IN (146901, 146902)")
+        Bd.Ejecutar("INSERT INTO CartadeEntrega (idCarta, idMenu, idEmpresa, idEstudio, NivelInforme, parrafoInicial) VALUES (146901, '040405', 1, 146900, 'CI', 'Texto CI'), (146902, '040405', 1, 146900, 'SA', 'Texto SA')")
+        Dim dao As New audDaoCartaAuditoria
+        Assert.Equal(1, dao.GuardarTextoCartaAuditoriaControlInterno("040405", 1, "Texto nuevo", "Objetivo", 1, 1, 146900, "Enero", "CI", 0, 0, 0))
+        Assert.Equal("Texto nuevo", CStr(Bd.Valor("SELECT parrafoInicial FROM CartadeEntrega WHERE idCarta = 146901")))
+        Assert.Equal("Texto SA", CStr(Bd.Valor("SELECT parrafoInicial FROM CartadeEntrega WHERE idCarta = 146902")))
+    End Sub
+
 End Class
 
 ' J47 Audit stage 6 (compliance tests): test sites, threats/controls to verify, techniques, scope, test design, checklist
