@@ -349,6 +349,20 @@ Public Class J48_EjecucionPruebasCumplimiento
         Assert.Equal("1) Falta de personal", b.Campos()("ctl00$ContenidoPrincipal$txtCausasHallazgo").Trim())
     End Sub
 
+    ' The evaluation page's cleanup of one study's compliance evaluations leaves those of another study.
+    <Fact>
+    Public Sub LaLimpiezaDeLasEvaluacionesDeUnEstudioDejaLasDeOtro()
+        Bd.Ejecutar("DELETE FROM EvaluacionCumplimientoporAmenazaySitio WHERE idEvaluacionCumplimiento = 148901")
+        Bd.Ejecutar("DELETE FROM SitioCheckList WHERE idSitioSeleccionado = 148901")
+        Bd.Ejecutar("DELETE FROM Sitio WHERE idSitio = 148901")
+        Bd.Ejecutar("INSERT INTO Sitio (idSitio, idEstudio, idEtapa) VALUES (148901, 148900, '040406')")
+        Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio) VALUES (148901, 148901)")
+        Bd.Ejecutar("INSERT INTO EvaluacionCumplimientoporAmenazaySitio (idEvaluacionCumplimiento, idEstudioAmenaza, idEtapa, idSitioSeleccionado, porcentajeCumplimiento) VALUES (148901, 148901, '040406', 148901, 80)")
+        Dim dao As New audDaoCheckList
+        dao.QuitaramenazasporSitiodeEvaluacion("040406", "148910")
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM EvaluacionCumplimientoporAmenazaySitio WHERE idEvaluacionCumplimiento = 148901")))
+    End Sub
+
 End Class
 
 ' J49 Audit stage 6: results by site/threat, by area/site, consolidated by area, comparisons, compliance reports
