@@ -163,6 +163,7 @@ Public Class ListarPuntoInteres
     End Sub
 
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGuardar.Click
+        If Not Page.IsValid Then Exit Sub
 
         Dim daoPuntoInteres As New audDaoPuntoInteres
 
