@@ -227,6 +227,7 @@ Public Class ListarOtrosRecursos
 
     'Guarda o actualiza los Otros recursos creados.
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGuardar.Click
+        If Not Page.IsValid Then Exit Sub
         Dim ObjDaoOtrosRecursos As New audDaoOtrosRecursos
         Try
             If txtId.Text.Trim() = "" Then 'Inserta
