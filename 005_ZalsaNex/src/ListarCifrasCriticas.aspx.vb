@@ -28,8 +28,8 @@ Public Class ListarCifrasCriticas
                 obtenerNombreEmpresaAndEstudio(CInt(Request("IdEstudio")))
             End If
         End If
-        ValidarsiExistenToDos()
         validarPermisos()
+        ValidarsiExistenToDos()
     End Sub
     ''' <summary>
     ''' Metodo que valida los permisos de la pagina segun el estado de la linea de tiempo del esutudio.
@@ -238,6 +238,7 @@ Public Class ListarCifrasCriticas
     ''' [ 21 /05/2015  ]	Creado
     ''' </history>
     Protected Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
+        If Not Page.IsValid Then Exit Sub
         Dim audDaoCifras As Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoCifrasCriticas
         audDaoCifras = New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoCifrasCriticas
         Try
