@@ -102,6 +102,7 @@ Public Class EditarCorreo
         txtCorreo.Text = ds.TblCorreo(0).direccionCorreo
     End Sub
     Protected Sub btnAceptar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAceptar.Click
+        If Not Page.IsValid Then Exit Sub
         Dim ds As New DsCorreo
 
         ds.TblCorreo.AddTblCorreoRow(ds.TblCorreo.NewTblCorreoRow)
