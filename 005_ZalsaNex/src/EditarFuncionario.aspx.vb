@@ -199,6 +199,7 @@ Public Class EditarFuncionario
     End Function
 
     Protected Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
+        If Not Page.IsValid Then Exit Sub
 
         Dim _dsFuncionario As New DsFuncionario
         _dsFuncionario.TblFuncionario.AddTblFuncionarioRow(_dsFuncionario.TblFuncionario.NewTblFuncionarioRow)
