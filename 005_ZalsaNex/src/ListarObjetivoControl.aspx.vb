@@ -121,7 +121,7 @@ Public Class ListarObjetivoControl
                 intValue = txtCriterio.Text
                 _resultados = ObjetivoControlNegocio.BuscarObjetivoControlPorIdentificador(intValue)
 
-                If _resultados.Tables(0).Rows.Count > 0 Then
+                If _resultados.Tables(0).Rows.Count > 0 AndAlso _resultados.Tables(0).Rows(0)("idEmpresa").Equals(idEmpresa) Then
                     gvListaObjetivoControl.DataSource = _resultados
                     gvListaObjetivoControl.DataBind()
                     gvListaObjetivoControl.Visible = True
@@ -200,8 +200,12 @@ Public Class ListarObjetivoControl
                                            IConfiguracionElementoSGR)
         Dim dsObjetivoControl = ObjetivoControlNegocio.ConsultarObjetivosControlPorEmpresa(idEmpresa)
         gvListaObjetivoControl.PageIndex = e.NewPageIndex
-        gvListaObjetivoControl.DataSource = dsObjetivoControl
-        gvListaObjetivoControl.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaObjetivoControl.DataSource = dsObjetivoControl
+            gvListaObjetivoControl.DataBind()
+        End If
         Permisos()
     End Sub
     Protected Sub btnAgregarObjControl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAgregarObjControl.Click
