@@ -164,6 +164,17 @@ Public Class J18_CatalogosOrganizacion
         Assert.Equal({"J18 Tesoreria"}, PaginasJ17J24.Columna(b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 "), "btnBuscar"), "gvListaAreaOrganizacional", 2))
     End Sub
 
+    ' EditarZona: a name longer than its maximum is refused with the page's notice and not saved.
+    <Fact>
+    Public Sub UnaZonaConNombreMasLargoQueElMaximoNoSeGuarda()
+        Limpiar()
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/EditarZona.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(V("txtNombreZona", "J18 " & New String("x"c, 100), "txtCodigo", "J18L"), "btnAgregarZona").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM ZonaGeografica WHERE nombreZona LIKE 'J18 %'")))
+    End Sub
+
     <Fact>
     Public Sub LasZonasOficinasTiposMacroprocesosYProcesosNoRepitenNombreNiSeEliminanEnUso()
         Limpiar()
