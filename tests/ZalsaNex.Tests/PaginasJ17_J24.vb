@@ -367,6 +367,18 @@ Public Class J21_EscenariosYObjetivosControl
         Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM ObjetivoControl WHERE descripcionObjetivo = 'J21 Integridad'")))
     End Sub
 
+    ' ListarObjetivoControl: a search by the code of another company's objective finds nothing to edit or delete.
+    <Fact>
+    Public Sub ElCodigoDeUnObjetivoDeOtraEmpresaNoSeEncuentra()
+        J14J31.Borrar("DELETE FROM ObjetivoControl WHERE idObjetivo = 121501", "DELETE FROM Empresa WHERE idEmpresa = 121500")
+        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (121500, 'J21 Otra empresa', false)")
+        Bd.Ejecutar("INSERT INTO ObjetivoControl (idObjetivo, descripcionObjetivo, idEmpresa) VALUES (121501, 'J21 Ajeno', 121500)")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarObjetivoControl.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(V("rblCriterio", "codigo", "txtCriterio", "121501"), "btnBuscar").SinFalla()
+        Assert.DoesNotContain("J21 Ajeno", b.Html)
+    End Sub
+
 End Class
 
 ' J22 Config: risk categories, risk models, category-threat relation
