@@ -97,8 +97,12 @@ Partial Public Class ListarActivosImpactados
         Next
 
         gvListaActivo.PageIndex = e.NewPageIndex
-        gvListaActivo.DataSource = dsActivo
-        gvListaActivo.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaActivo.DataSource = dsActivo
+            gvListaActivo.DataBind()
+        End If
 
         Permisos()
     End Sub
