@@ -183,8 +183,12 @@ Partial Public Class ListarAgenteGenerador
         Dim listaAgentes As DsAgenteGenerador = configuracionAgente.ConsultarAgentes(idEmpresa)
 
         gvListaAgentes.PageIndex = e.NewPageIndex
-        gvListaAgentes.DataSource = listaAgentes
-        gvListaAgentes.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaAgentes.DataSource = listaAgentes
+            gvListaAgentes.DataBind()
+        End If
 
         Permisos()
     End Sub
