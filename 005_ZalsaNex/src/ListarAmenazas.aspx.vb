@@ -147,8 +147,12 @@ Public Class ListarAmenazas
         Dim objAmenaza As Configuracion.IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         Dim dsAmenaza As DsAmenaza = objAmenaza.ConsultarAmenazas(idEmpresa)
         gvListaAmenaza.PageIndex = e.NewPageIndex
-        gvListaAmenaza.DataSource = dsAmenaza
-        gvListaAmenaza.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaAmenaza.DataSource = dsAmenaza
+            gvListaAmenaza.DataBind()
+        End If
         Permisos()
     End Sub
     Protected Sub btnAgregarAmenaza_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregarAmenaza.Click
