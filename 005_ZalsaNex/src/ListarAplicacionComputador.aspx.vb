@@ -74,8 +74,12 @@ Public Class ListarAplicacionComputador
         Dim ds As DataSet = iAplicacionComputador.ListarAplicacionComputador(lblIdAplicacionComputador.Text)
 
         gvListaAplicacionComputador.PageIndex = e.NewPageIndex
-        gvListaAplicacionComputador.DataSource = ds.Tables(0)
-        gvListaAplicacionComputador.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaAplicacionComputador.DataSource = ds.Tables(0)
+            gvListaAplicacionComputador.DataBind()
+        End If
 
         Permisos()
     End Sub
