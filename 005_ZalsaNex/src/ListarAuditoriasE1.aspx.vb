@@ -183,8 +183,12 @@ Public Class ListarAuditoriasE1
         Dim dsEstudios As Com.Alvozo.LogicaNegocio.DsEstudio = servicioE1.ConsultarEstudios(CInt(Me.lblIdEmpresa.Text))
 
         Me.gvListaEstudios.PageIndex = e.NewPageIndex
-        Me.gvListaEstudios.DataSource = dsEstudios
-        Me.gvListaEstudios.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            Me.gvListaEstudios.DataSource = dsEstudios
+            Me.gvListaEstudios.DataBind()
+        End If
         Permisos()
     End Sub
 
