@@ -275,8 +275,12 @@ Public Class ListarCargos
         dsCargo = servicio.ConsultarCargos(CType(lblIdEmpresa.Text, Integer))
 
         gvListaCargo.PageIndex = e.NewPageIndex
-        gvListaCargo.DataSource = dsCargo
-        gvListaCargo.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaCargo.DataSource = dsCargo
+            gvListaCargo.DataBind()
+        End If
         Me.Permisos()
     End Sub
 
