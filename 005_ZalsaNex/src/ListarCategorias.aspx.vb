@@ -168,8 +168,12 @@ Public Class ListarCategorias
         Dim servicio As IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         Dim ds As DsCategoriaRiesgo = servicio.ConsultarCategorias(idEmpresa)
         gvListaCategoria.PageIndex = e.NewPageIndex
-        gvListaCategoria.DataSource = ds
-        gvListaCategoria.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaCategoria.DataSource = ds
+            gvListaCategoria.DataBind()
+        End If
         Me.Permisos()
     End Sub
 
