@@ -252,8 +252,12 @@ Partial Public Class ListarControles
         configuracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         mostrarControles = configuracionEmpresa.ConsultarControlesPorEmpresa(idEmpresa)
         gvListaControles.PageIndex = e.NewPageIndex
-        gvListaControles.DataSource = mostrarControles
-        gvListaControles.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaControles.DataSource = mostrarControles
+            gvListaControles.DataBind()
+        End If
         Permisos()
     End Sub
 #End Region
