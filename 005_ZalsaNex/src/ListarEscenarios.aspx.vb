@@ -268,8 +268,12 @@ Public Class ListarEscenarios
         End If
 
         gvListaEscenario.PageIndex = e.NewPageIndex
-        gvListaEscenario.DataSource = dsEscenario
-        gvListaEscenario.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaEscenario.DataSource = dsEscenario
+            gvListaEscenario.DataBind()
+        End If
         Permisos()
 
     End Sub
