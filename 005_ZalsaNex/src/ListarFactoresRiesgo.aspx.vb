@@ -298,8 +298,12 @@ Public Class ListarFactoresRiesgo
             Ods = Oaud.ConsultarFactoresRiesgoPorSectorClase(Request("idsector"))
         End If
         Me.gvListaFactores.PageIndex = e.NewPageIndex
-        Me.gvListaFactores.DataSource = Ods
-        Me.gvListaFactores.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            Me.gvListaFactores.DataSource = Ods
+            Me.gvListaFactores.DataBind()
+        End If
         If Request("moduloplaneacion") = 1 Then
             Me.ValidarPermisosSoloLecturaInternas()
         Else
