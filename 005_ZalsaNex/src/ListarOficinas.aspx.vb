@@ -289,8 +289,12 @@ Partial Class ListarOficinas
 
 
         Me.gvListaOficina.PageIndex = e.NewPageIndex
-        Me.gvListaOficina.DataSource = dsOficina
-        Me.gvListaOficina.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            Me.gvListaOficina.DataSource = dsOficina
+            Me.gvListaOficina.DataBind()
+        End If
 
     End Sub
 
