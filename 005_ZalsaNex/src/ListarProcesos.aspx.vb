@@ -129,8 +129,12 @@ Public Class ListarProcesos
         dsProcesoEmpresa = objConfiguracionEmpresa.ConsultarProcesosPorEmpresa(CInt(lblIdEmpresa.Text))
         gvListaProcesos.PageIndex = e.NewPageIndex
 
-        gvListaProcesos.DataSource = dsProcesoEmpresa
-        gvListaProcesos.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaProcesos.DataSource = dsProcesoEmpresa
+            gvListaProcesos.DataBind()
+        End If
     End Sub
 
     Protected Sub btnAgregar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregar.Click, btnAdicionarOtro.Click
