@@ -162,8 +162,12 @@ Public Class ListarVulnerabilidades
         Dim _servicio As LogicaNegocio.Configuracion.IConfiguracionElementoSGR = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         Dim ds As DsVulnerabilidad = _servicio.ConsultarVulnerabilidades(idEmpresa)
         gvListaVulnerabilidad.PageIndex = e.NewPageIndex
-        gvListaVulnerabilidad.DataSource = ds
-        gvListaVulnerabilidad.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaVulnerabilidad.DataSource = ds
+            gvListaVulnerabilidad.DataBind()
+        End If
         Permisos()
     End Sub
 
