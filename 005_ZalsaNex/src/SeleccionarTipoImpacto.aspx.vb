@@ -104,8 +104,12 @@ Public Class SeleccionarTipoImpacto
         Dim objDao As New DaoTipoImpacto
         ds = objDao.ListarTipoImpacto()
         gvListaImpactos.PageIndex = e.NewPageIndex
-        gvListaImpactos.DataSource = ds
-        gvListaImpactos.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaImpactos.DataSource = ds
+            gvListaImpactos.DataBind()
+        End If
         'resetea permisos 
         Permisos()
     End Sub
