@@ -174,8 +174,12 @@ Public Class audListarCategorias
         Dim dsCategorias As DsCategoriaRiesgo
         dsCategorias = manejadorCategorias.ConsultarCategorias(idEmpresa)
         gvListaCategoria.PageIndex = e.NewPageIndex
-        gvListaCategoria.DataSource = dsCategorias
-        gvListaCategoria.DataBind()
+        If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
+            btnBuscar_Click(sender, EventArgs.Empty)
+        Else
+            gvListaCategoria.DataSource = dsCategorias
+            gvListaCategoria.DataBind()
+        End If
 
         If (Request("moduloplaneacion") = 1) Then
             ValidarPermisosSoloLecturaInternas()
