@@ -284,7 +284,9 @@ Public Class RelacionAmenazasRiesgosEstudio
                     lblExito.Visible = True
                 End If
             Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
-                Exit Sub
+                lblExito.Visible = False
+                lblNoSeleccion.Text = ex.Message
+                lblNoSeleccion.Visible = True
             End Try
 
             'Para seleccionar la última amenaza asignada. 
@@ -340,7 +342,9 @@ Public Class RelacionAmenazasRiesgosEstudio
             lblExito.Text = String.Format(CType(Me.GetGlobalResourceObject("Idioma", "lblRelacionExito"), String))
             lblExito.Visible = True
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
-            Exit Sub
+            lblExito.Visible = False
+            lblNoSeleccion.Text = ex.Message
+            lblNoSeleccion.Visible = True
         End Try
 
         LlenarRelacionAmenazasCategoria(Me.lblIdCategoriaRiesgo.Text)
@@ -412,7 +416,9 @@ Public Class RelacionAmenazasRiesgosEstudio
                 lblExito.Visible = True
             End If
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
-            Exit Sub
+            lblExito.Visible = False
+            lblNoSeleccion.Text = ex.Message
+            lblNoSeleccion.Visible = True
         End Try
 
         LlenarRelacionAmenazasCategoria(Me.lblIdCategoriaRiesgo.Text)
@@ -465,7 +471,9 @@ Public Class RelacionAmenazasRiesgosEstudio
             lblExito.Visible = True
             lblNoSeleccion.Visible = False
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
-            Exit Sub
+            lblExito.Visible = False
+            lblNoSeleccion.Text = ex.Message
+            lblNoSeleccion.Visible = True
         End Try
 
         LlenarRelacionAmenazasCategoria(Me.lblIdCategoriaRiesgo.Text)
