@@ -27,7 +27,7 @@ Public Class ReporteMotivosporFechaCorte
             encabezado = Master
             Dim ruta As String = "?idEmpresa=" + Request("IdEmpresa") + "&idEstudio=" + Request("idEstudio") + "&idUsuario=" + Request("idUsuario")
             encabezado.CargarMenu("0404", 8, ruta, CInt(Request("idEstudio")), CInt(Request("IdEmpresa")))
-            encabezado.RutaPagina("0404080102", ruta)
+            encabezado.RutaPagina(If(Request("id"), "0404080102"), ruta)
 
             If Not IsNothing(Request("IdEmpresa")) Then
                 idEmpresa = Request("IdEmpresa")
