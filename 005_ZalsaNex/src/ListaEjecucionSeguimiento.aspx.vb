@@ -21,10 +21,10 @@ Public Class ListaEjecucionSeguimiento
     Protected WithEvents vwHallazgos As Global.System.Web.UI.WebControls.View
 
     ' ''' <summary> Control de Flujo que permitiran conocer la empresa, estudio y area </summary>
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
     ''' <summary>numero de areas que no tienen Conclusion Diligenciada </summary>
     Private AreasSinOpinion As Integer = 0
     
