@@ -5,10 +5,10 @@ Imports Com.Alvozo
 Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
     Inherits BasePage
 
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
     Private AreasSinOpinion As Integer = 0
 
     Protected Sub MenuPestanas_MenuItemClick(sender As Object, e As MenuEventArgs) Handles MenuPestanas.MenuItemClick
