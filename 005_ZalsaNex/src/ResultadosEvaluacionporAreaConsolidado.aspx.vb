@@ -13,10 +13,10 @@ Public Class ResultadosEvaluacionporAreaConsolidado
     Inherits BasePage
 
 
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
 
     Dim TotalPEEtapa5 As Decimal = 0
     Dim TotalPEEtapa6 As Decimal = 0
