@@ -10,10 +10,10 @@ Imports Com.Alvozo.Comunes.Constantes
 
 Public Class ResultadosEvaluacionporAreaySitio
     Inherits BasePage
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
     Private AreasSinOpinion As Integer = 0
     Private TotalPEEtapa5 As Decimal = 0
     Private TotalPEEtapa6 As Decimal = 0
