@@ -10,10 +10,10 @@ Imports System.Web.UI.WebControls
 
 Public Class ResultadosEvaluacionporSitioyAmenaza
     Inherits BasePage
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
     Dim SitiosconOpinion As Integer = 0
     '**************************
 
