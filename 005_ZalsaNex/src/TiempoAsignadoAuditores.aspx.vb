@@ -5,8 +5,8 @@ Imports System.Web.UI
 Public Class TiempoAsignadoAuditores
     Inherits BasePage
 
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
 
     Protected Sub MenuPestanas_MenuItemClick(sender As Object, e As MenuEventArgs) Handles MenuPestanas.MenuItemClick
     '   Muestra la vista del menú pestañas seleccionado
