@@ -15,10 +15,10 @@ Public Class VerSAPE
 
 #Region "[Campos Formulario]"
 
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
     Private CategoriasSinOpinion As Integer = 0
     Private TotalFilas As Integer = 0
     Private TotalRiesgoInherente As Decimal = 0
