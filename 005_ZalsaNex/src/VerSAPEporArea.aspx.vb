@@ -9,10 +9,10 @@ Imports Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa
 Imports Com.Alvozo.AccesoDatosImpl.SistemaGestionRiesgos
 Public Class VerSAPEporArea
     Inherits BasePage
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
 
     Dim AreassinOpinion As Integer = 0
     Dim TotalFilas As Integer = 0
