@@ -41,9 +41,9 @@ Public Class VerSAPEporEscenario
 
     'Variables que almacenan el ID de la empresa y el ID del estudio
     'rescatan ambos datos de la página anterior
-    Public Shared idEmpresa, idEstudio, idEstudioCategoria As Integer
+    Public idEmpresa, idEstudio, idEstudioCategoria As Integer
 
-    Public Shared actualizarEstado As Boolean
+    Public actualizarEstado As Boolean
 
     Dim EscenariossinOpinion As Integer = 0
     Private TotalFilas As Integer = 0
