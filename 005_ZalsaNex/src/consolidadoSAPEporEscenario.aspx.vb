@@ -10,10 +10,10 @@ Partial Public Class ConsolidadoSAPEporEscenario
     Inherits BasePage
 
     'Variables globales de la pagina
-    Public Shared idEmpresa As Integer
-    Public Shared idEstudio As Integer
-    Public Shared idEstudioCategoria As Integer
-    Public Shared actualizarEstado As Boolean
+    Public idEmpresa As Integer
+    Public idEstudio As Integer
+    Public idEstudioCategoria As Integer
+    Public actualizarEstado As Boolean
     Dim TotalFilas As Integer = 0
     Dim TotalRiesgoInherente As Decimal = 0
     Dim TotalProteccionExistente As Decimal = 0
