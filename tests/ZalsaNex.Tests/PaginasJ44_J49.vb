@@ -223,6 +223,20 @@ Public Class J46_CartasDeEntrega
         Assert.Equal("Texto SA", CStr(Bd.Valor("SELECT parrafoInicial FROM CartadeEntrega WHERE idCarta = 146902")))
     End Sub
 
+    ' A letter saved as final opens with that state chosen, so a later save does not turn it back.
+    <Fact>
+    Public Sub LaCartaGuardadaComoDefinitivaAbreConEseEstado()
+        Const estudio As Integer = 146001
+        Etapas5y6.AuditoriaConHallazgos(146000)
+        Etapas5y6.AuditorYFrases(146001, estudio)
+        Bd.Ejecutar("INSERT INTO CartadeEntrega (idMenu, idEmpresa, idEstudio, NivelInforme, idSitioSeleccionado, idEstudioArea, idFechaCorte, ciudadorigen, fechaorigen, nombreRemitente, GrupoAuditor, " &
+                    "para, idFuncionario, idCargoDestinatario, ciudadDestino, estadoInforme) VALUES ('040405', 1, @p0, 'CI', 0, 0, 0, 'Bogota', '2026-03-10', 146001, 'Grupo A', '1', 146001, 146001, 'Cali', '2')", estudio)
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("audEjecutarAuditoria/EjecutarAuditoriaE5/CartadeEntrega.aspx", estudio, "0404050501")).SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        Assert.Equal({"1", "2"}, b.Opciones("drpEstadoInforme").Select(Function(o) o.Item1))
+        Assert.Equal("2", b.Campos()("ctl00$ContenidoPrincipal$drpEstadoInforme"))
+    End Sub
+
 End Class
 
 ' J47 Audit stage 6 (compliance tests): test sites, threats/controls to verify, techniques, scope, test design, checklist
