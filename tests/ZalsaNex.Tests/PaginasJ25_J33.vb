@@ -209,6 +209,24 @@ Public Class J33_AvanceYMotivosSobretiempo
         Assert.Equal("8", Campo(b, "gvListaEtapas$ctl02$txtHorasReales"))
     End Sub
 
+    ' On a later stage's page (the stage before has its row too) the hours typed for it are saved with
+    ' their decimals, the auditor's and the audit's.
+    <Fact>
+    Public Sub LasHorasDeUnaEtapaPosteriorSeGuardanConSusDecimales()
+        Const estudio As Integer = 133002
+        EstudiosPrueba.Crear(estudio, 1, "Etapa", "DuracionEstimadaAuditoria", "AvanceAuditoria", "MotivosAuditoria", "asignarresponsabilidad", "AvanceAuditor")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', EstadoFinalAuditoria = 'IA' WHERE idEstudio = @p0", estudio)
+        Bd.Ejecutar("INSERT INTO Etapa (horas, idEmpresa, idEstudio, idEtapa, nombreEtapa, porcentaje) VALUES (10, 1, @p0, '040401', 'Planeacion', 20), (10, 1, @p0, '040402', 'Conocimiento', 20)", estudio)
+        Bd.Ejecutar("INSERT INTO DuracionEstimadaAuditoria (horasestimadas, idEmpresa, idEstudio) VALUES (50, 1, @p0)", estudio)
+        Bd.Ejecutar("INSERT INTO asignarresponsabilidad (idEmpresa, idEstudio, idUsuario, porcentaje, costohora) VALUES (1, @p0, 1, 100, 1000)", estudio)
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, estudio, "T", "0404", "0404020101")
+        Dim b = New Navegador().Entrar()
+        b.Abrir("/AvanceAuditores.aspx?idEmpresa=1&idEstudio=" & estudio & "&id=0404020402&idUsuario=1").Enviar(V("gvListaEtapas$ctl03$txtHorasReales", "2,5"), "btnGuardar").SinFalla()
+        Assert.Equal(2.5D, CDec(Bd.Valor("SELECT horasReales FROM AvanceAuditor WHERE idEstudio = @p0 AND idEtapa = '040402' AND idAuditor = 1", estudio)))
+        b.Abrir("/AvanceAuditoria.aspx?idEmpresa=1&idEstudio=" & estudio & "&id=0404020401&idUsuario=1").Enviar(V("gvListaAvanceAuditoria$ctl03$txtHorasReales", "1,5"), "btnGuardar").SinFalla()
+        Assert.Equal(1.5D, CDec(Bd.Valor("SELECT horasreales FROM AvanceAuditoria WHERE idEstudio = @p0 AND idEtapa = '040402'", estudio)))
+    End Sub
+
     <Fact>
     Public Sub LosMotivosElegidosDeUnaEtapaSeMarcanYSeBorranSoloLosDeEsaEtapa()
         Dim dao As New audDaoMotivosSobretiempo
