@@ -226,6 +226,30 @@ Public Class J11_PlanExterno
         Assert.Equal(451.5D, CDec(Bd.Valor("SELECT costoTotal FROM OtrosGastosExternas WHERE idTrabajoAudCandidato = 111900")))
     End Sub
 
+    ' A job's other expenses: the second one opened for editing and saved changes it, the first stays as it was.
+    <Fact>
+    Public Sub ElGastoAbiertoParaEditarEsElQueSeGuarda()
+        Bd.Ejecutar("DELETE FROM OtrosGastosExternas WHERE idTrabajoAudCandidato IN (SELECT idTrabajoAudCandidato FROM TrabajoAudCandidato WHERE annofiscal = 1911)")
+        Dim anno = PaginasJ09J16.PlanExterno(111)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010301", "SeleccionEmpresasPorAuditar").SinFalla()
+        Dim banco = PaginasJ17J24.Columna(b, "gvEmpresas", 1).IndexOf("Banco J11")
+        b.Enviar(V("gvEmpresas$ctl" & (banco + 2).ToString("00") & "$ChkSeleccionaEmpresa", "on"), "btnGuardar").SinFalla()
+        b.Abrir(PaginasJ09J16.Ruta(anno, "ProgramacionListarEmpresasAuditadas", "0402010302", 2)).SinFalla()
+        b.Pulsar("lnkVer").SinFalla()
+        b.Enviar(boton:="btnAgregar").SinFalla()
+        b.Enviar(PaginasJ09J16.TrabajoExterno(anno, "Auditoría de gastos J11", "160"), "btnCalcularSemReq").SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        For Each gasto In {({"Viáticos", "100"}), ({"Transporte", "200"})}
+            b.Enviar(V("txtDescripcionConsumo", gasto(0), "txtPrecio", gasto(1), "txtCantidad", "1"), "btnGuardarOtros").SinFalla()
+        Next
+        b.Pulsar("lnkEditar", "", 1).SinFalla()
+        Assert.Equal("Transporte", b.Campos()("ctl00$ContenidoPrincipal$txtDescripcionConsumo"))
+        b.Enviar(V("txtPrecio", "250"), "btnGuardarOtros").SinFalla()
+        Dim precio = Function(concepto As String) CDec(Bd.Valor("SELECT g.costoUnitario FROM OtrosGastosExternas g JOIN TrabajoAudCandidato t ON t.idTrabajoAudCandidato = g.idTrabajoAudCandidato WHERE t.annofiscal = @p0 AND g.DescripcionConcepto = @p1", anno, concepto))
+        Assert.Equal({100D, 250D}, {precio("Viáticos"), precio("Transporte")})
+    End Sub
+
 End Class
 
 ' J12 Plan externo: seguimiento de las auditorías planeadas
