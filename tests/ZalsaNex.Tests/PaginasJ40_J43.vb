@@ -92,6 +92,19 @@ Public Class J41_MatricesLocalizacion
         Assert.True(IsDBNull(ocurrencia(141001, 141002)))
     End Sub
 
+    ' Un estudio que aún no tiene escenarios ni áreas con amenazas elegidas abre sus tres matrices vacías.
+    <Fact>
+    Public Sub LasMatricesDeUnEstudioSinAmenazasElegidasSeAbrenVacias()
+        Const estudio As Integer = 141501
+        Bd.Ejecutar("DELETE FROM MenuEstados WHERE idEstudio = @p0", estudio)
+        EstudiosPrueba.Crear(estudio, 1)
+        Dim b = New Navegador().Entrar()
+        For Each m In {({"DocumentarMatrizEscenariosVsAreas.aspx", "04040401"}), ({"DocumentarMatrizEscenariosVsRiesgos.aspx", "04040402"}), ({"DocumentarMatrizAreasVsRiesgos.aspx", "04040403"})}
+            b.Abrir(EstudioRiesgos.Ruta(m(0), estudio, m(1))).SinFalla()
+            Assert.Empty(b.Filas("gvMatriz"))
+        Next
+    End Sub
+
 End Class
 
 ' J42 Etapa 4: objetivos de control por escenario y por amenaza
