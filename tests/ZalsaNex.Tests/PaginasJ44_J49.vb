@@ -79,6 +79,29 @@ Public Class J44_HallazgosYRecomendaciones
         Assert.DoesNotContain(" ASO ", reporte)
     End Sub
 
+    ' A file reference whose name is already in the folder is refused with its notice; the first file stays.
+    <Fact>
+    Public Sub UnArchivoDeReferenciaConElNombreDeOtroNoLoReemplaza()
+        Const archivo As String = "j44_arqueo_marzo.txt"
+        Dim ruta = IO.Path.Combine(SitioPrueba.Raiz, "005_ZalsaNex", "src", "RefPapelesHallazgos", archivo)
+        IO.File.Delete(ruta)
+        Etapas5y6.AuditoriaConHallazgos(144000)
+        Try
+            Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("ListarHallazgosdeAuditoria.aspx", 144001, "04040503")).SinFalla()
+            b.Pulsar("lnkResponder").SinFalla()
+            b.Enviar(objetivo:="MenuPestanas", argumento:="3").SinFalla()
+            b.Enviar(New Dictionary(Of String, String) From {{"drpMedio", "Magnetico"}}, objetivo:="drpMedio").SinFalla()
+            For Each contenido In {"Arqueo del 31 de marzo", "Otro arqueo"}
+                b.Subir(New Dictionary(Of String, String), "btnagregarReferencia", "MyFile", archivo, Text.Encoding.UTF8.GetBytes(contenido)).SinFalla()
+            Next
+            Assert.Contains("Existe archivo igual nombre", Etapas5y6.Mensaje(b, "lblExito"))
+            Assert.Equal("Arqueo del 31 de marzo", IO.File.ReadAllText(ruta))
+            Assert.Single(b.Filas("gvListaReferencias").Skip(1))
+        Finally
+            IO.File.Delete(ruta)
+        End Try
+    End Sub
+
 End Class
 
 ' J45 Audit stage 5: consolidated protection (PE/SAPE) and control-objective coverage reports
