@@ -132,6 +132,7 @@ Public Class MantRefPapeles
 
                 Dim ArcPath As String = Server.MapPath("~/RefPapeles")
                 Dim ArcTarget = ArcPath + "\" + IO.Path.GetFileName(MyFile.PostedFile.FileName)
+                If Not EsArchivoPermitido(ArcTarget) Then Throw New InvalidOperationException("Tipo de archivo no permitido.")
                 dt = daoarchivo.ConsultarSiExisteArchivoConElmismoNombre(IO.Path.GetFileName(MyFile.PostedFile.FileName))
                 If dt.Tables(0).Rows.Count > 0 Then
                     lblExisteArchivoIgualNombre.Text = String.Format(GetGlobalResourceObject("idioma", "existeArchivoIgualNombre"))
@@ -160,6 +161,11 @@ Public Class MantRefPapeles
         End If
 
     End Sub
+
+    Private Function EsArchivoPermitido(ByVal nombre As String) As Boolean
+        Dim bloqueadas As String() = {".aspx", ".asp", ".ashx", ".asmx", ".asax", ".ascx", ".axd", ".config", ".cshtml", ".vbhtml", ".svc", ".master", ".soap", ".rem", ".cer", ".asa", ".cdx", ".shtml", ".shtm", ".stm", ".php", ".exe", ".dll", ".bat", ".cmd"}
+        Return Array.IndexOf(bloqueadas, IO.Path.GetExtension(nombre.TrimEnd("."c, " "c)).ToLowerInvariant()) < 0
+    End Function
 
     Protected Sub cvreferencia_ServerValidate(ByVal source As Object, ByVal args As System.Web.UI.WebControls.ServerValidateEventArgs) Handles cvreferencia.ServerValidate
         args.IsValid = WebCambios.NumeroCaracteresEsValido(args.Value.Length, txtReferencia.MaxLength)
