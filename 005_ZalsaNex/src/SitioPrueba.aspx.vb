@@ -64,8 +64,8 @@ Public Class SitioPrueba
 
         End If
 
-        ValidarsiExistenToDos()
         validarPermisos()
+        ValidarsiExistenToDos()
         validarEstados()
     End Sub
     Public Sub validarEstados()
