@@ -344,6 +344,14 @@ Public Class J06_FactoresRiesgo
         Assert.Equal("30 60 10", CStr(Bd.Valor("SELECT string_agg(CAST(pesoRespuesta AS varchar), ' ' ORDER BY idRespuestaFactor) FROM RespuestaFactor r JOIN FactorRiesgo f ON f.idFactorRiesgo = r.idFactorRiesgo WHERE f.descripcionFactor = 'J06 Solvencia'")))
     End Sub
 
+    ' Before any entity is chosen for the year the external plan has no sector: its questionnaires step opens with none.
+    <Fact>
+    Public Sub LosCuestionariosDeUnPlanSinEntidadesElegidasSeAbren()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        Bd.Ejecutar("DELETE FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 106000")
+        Paginas.PlanExterno(106000, anno).Abrir("/GenerarCuestionariosEntidadesVigiladas.aspx?idEmpresa=106000&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1&id=0402010102").SinFalla()
+    End Sub
+
 End Class
 
 ' J07 Plan anual: categorías de riesgo aplicables y relación modelo-categoría
