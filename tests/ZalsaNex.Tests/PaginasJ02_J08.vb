@@ -469,6 +469,29 @@ Public Class J08_PonderacionFactores
         Assert.Equal({"20,00", "20,00", "40,00", "1"}, {celda(2, 0), celda(2, 2), celda(2, 4), celda(2, 8)})
     End Sub
 
+    ' Before the job's category weights are given, the matrix's grand total is 0: the page opens and
+    ' weighs the factor at 0.
+    <Fact>
+    Public Sub LaMatrizTotalSinPesosDeCategoriaSeAbreConPonderacionCero()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM RespuestaFactorRiesgoTrabajoAud WHERE idTrabajoAuditoria = 108601", "DELETE FROM FactorRiesgoTipoAuditoria WHERE idTipoAuditoria = 108600",
+                      "DELETE FROM RespuestaFactor WHERE idFactorRiesgo = 108631", "DELETE FROM FactorRiesgo WHERE idFactorRiesgo = 108631",
+                      "DELETE FROM ModeloCategoria WHERE idModeloCategoria = 108621", "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = 108611",
+                      "DELETE FROM TrabajoAuditoria WHERE idTrabajoAuditoria = 108601", "DELETE FROM TipoAuditoria WHERE idTipoAuditoria = 108600")
+        Dim b = Paginas.PlanExterno(108100, anno)
+        Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria) VALUES (108600, 'Operativa', 'Operativa')")
+        Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (108601, 108100, 108600, 'Compras')")
+        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, idEmpresa, idModRiesgo, descripcionCategoria) VALUES (108611, 108100, 108610, 'Clase 1')")
+        Bd.Ejecutar("INSERT INTO ModeloCategoria (idModeloCategoria, idCategoriaRiesgo, idModRiesgo, idEmpresa, annoFiscal, idModuloplaneacion) VALUES (108621, 108611, 108610, 108100, @p0, 1)", anno)
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor) VALUES (108631, 108100, 'Factor 1')")
+        Bd.Ejecutar("INSERT INTO RespuestaFactor (idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (108631, 'Máxima', 100)")
+        Bd.Ejecutar("INSERT INTO FactorRiesgoTipoAuditoria (annoFiscal, idEmpresa, idFactorRiesgo, idTipoAuditoria, ponderacionFactor) VALUES (@p0, 108100, 108631, 108600, 100)", anno)
+        Bd.Ejecutar("INSERT INTO RespuestaFactorRiesgoTrabajoAud (idTrabajoAuditoria, idFactorRiesgoProceso, idEmpresa, annoFiscal, idTipoAuditoria, pesoRespuestas) VALUES (108601, 108631, 108100, @p0, 108600, 100)", anno)
+        b.Abrir("/FactorPonderacionCategoriaTotal.aspx?IdEmpresa=108100&idTipoAuditoria=108600&IdTrabajoAuditoria=108601&moduloplaneacion=1&PeriodoFiscal=" & anno & "&idUsuario=1").SinFalla()
+        ' the boxes of the row: the class (0), impact (2), weighting (4)
+        Assert.Equal({"0", "0"}, {"$ctl02", "$ctl04"}.Select(Function(c) b.Campos()("ctl00$ContenidoPrincipal$gvMatriz$" & Paginas.Ctl(Paginas.FilaCon(b, "gvMatriz", "108631")) & c).Split(","c)(0)))
+    End Sub
+
 End Class
 
 ' Helpers of the page tests of J02-J08.
