@@ -468,6 +468,13 @@ Public Class J15_PlanInterno
         Assert.Equal({"Tesoreria 115500", "04/02/" & anno, "18/02/" & anno, "2"}, b.Filas("gvTrabajos")(1).Take(4))
     End Sub
 
+    ' Before any job is chosen for the plan, the annual schedule opens with no job in it.
+    <Fact>
+    Public Sub ElCronogramaDeUnPlanSinTrabajosElegidosSeAbre()
+        Dim anno = PaginasJ09J16.PlanInterno(115)
+        PaginasJ09J16.AbrirPlan(New Navegador().Entrar(), anno, "040202", "0402020302", "ListarTrabajosParaCronograma").SinFalla()
+    End Sub
+
 End Class
 
 ' J16 Plan interno: seguimiento de las auditorías planeadas
