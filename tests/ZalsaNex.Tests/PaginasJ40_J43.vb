@@ -266,6 +266,19 @@ Public Class J43_ProteccionOfrecida
         Assert.Equal("143901/143902", filas(143900))
     End Sub
 
+    ' Con la etapa 5 cerrada la página solo se consulta: buscar controles después de marcar uno no lo guarda.
+    <Fact>
+    Public Sub ConLaEtapaCerradaBuscarControlesNoGuardaLosMarcados()
+        Const estudio As Integer = 143001
+        EstudioRiesgos.Crear(143000)
+        Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (143001, 'Doble firma J43', '', 1, 1, 1)")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'T' WHERE idEstudio = @p0", estudio)
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("IdentificarControlesNecesarios.aspx", estudio, "04040501")).SinFalla()
+        Dim fila = b.Filas("gvListaControles").Skip(1).Select(Function(f) f(1)).ToList().IndexOf("143001")
+        b.Enviar(V(String.Format("gvListaControles$ctl{0:00}$chkControl", fila + 2), "on", "rblCriterio", "descripcion", "txtCriterio", "J43"), "btnBuscarControles").SinFalla()
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM ByPass_EstudioEscenarioAmenazaControl WHERE idEstudioAmenaza = 143001")))
+    End Sub
+
 End Class
 
 ''' <summary>
