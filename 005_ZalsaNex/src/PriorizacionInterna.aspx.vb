@@ -412,7 +412,8 @@ Public Class PriorizacionInterna
 
                 End If
             Next
-            DirectCast(gvMatriz.Rows(renglon).Cells(gvMatriz.Rows(renglon).Cells.Count - 2).Controls(0), TextBox).Text = Math.Round((total2 * 100) / CDec(DirectCast(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Controls(0), TextBox).Text), 2)
+            Dim totalGeneral As Decimal = CDec(DirectCast(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Controls(0), TextBox).Text)
+            DirectCast(gvMatriz.Rows(renglon).Cells(gvMatriz.Rows(renglon).Cells.Count - 2).Controls(0), TextBox).Text = If(totalGeneral <> 0, Math.Round((total2 * 100) / totalGeneral, 2), 0)
             DirectCast(gvMatriz.Rows(renglon).Cells(gvMatriz.Rows(renglon).Cells.Count - 2).Controls(0), TextBox).ForeColor = Drawing.Color.Red
             totaln2 = totaln2 + total2
         Next
