@@ -60,7 +60,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
                 Dim dsEstadoPerfil As DataSet = estado.ConsultarEstadoDeplanExternas(CInt(Request.Item("periodoFiscal")), CInt(Request.Item("idEmpresa")))
                 If contador = 0 Then
 
-                    If dsEstadoPerfil.Tables(0).Rows(0).Item("terminado") = 0 Or dsEstadoPerfil.Tables(0).Rows(0).Item("terminado") = False Then
+                    If dsEstadoPerfil.Tables(0).Rows.Count = 0 OrElse (dsEstadoPerfil.Tables(0).Rows(0).Item("terminado") = 0 Or dsEstadoPerfil.Tables(0).Rows(0).Item("terminado") = False) Then
                         btnCerrarPlan.Visible = True
                     ElseIf dsEstadoPerfil.Tables(0).Rows(0).Item("terminado") = 1 Or dsEstadoPerfil.Tables(0).Rows(0).Item("terminado") = True Then
                         btnCerrarPlan.Visible = False
