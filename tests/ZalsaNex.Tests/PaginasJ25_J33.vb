@@ -486,6 +486,20 @@ Public Class J30_TiposAuditoriaYArchivoPermanente
         Assert.Equal({"J30 Sistemas"}, tipos().Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J30 ")))
     End Sub
 
+    ' audListarObjetivosAuditoria keeps what the insert returns in txtId, as the new objective's id
+    <Fact>
+    Public Sub CadaObjetivoDeAuditoriaNuevoDevuelveSuId()
+        Bd.Ejecutar("DELETE FROM ObjetivoAuditoria WHERE descripcionobjetivoaud LIKE 'J30 %'")
+        Bd.Ejecutar("DELETE FROM ObjetivosAuditoriaProcesosPredefinidos WHERE descripcion LIKE 'J30 %'")
+        Dim dao As New audDaoObjetivosAuditoria
+        For Each objetivo In {"J30 Revisar conciliaciones", "J30 Verificar inventarios"}
+            Dim id = dao.InsertarObjetivoAuditoria(objetivo, "Mensual", 2, 1, "130300")
+            Assert.Equal(objetivo, CStr(Bd.Valor("SELECT descripcionobjetivoaud FROM ObjetivoAuditoria WHERE idObjetivoAuditoria = @p0", id)))
+            Dim idPredefinido = dao.InsertarObjetivoProcesoPredefinidoAuditoria(objetivo, "Mensual", 2)
+            Assert.Equal(objetivo, CStr(Bd.Valor("SELECT descripcion FROM ObjetivosAuditoriaProcesosPredefinidos WHERE idObjetivo = @p0", idPredefinido)))
+        Next
+    End Sub
+
 End Class
 
 ' J31: COBIT criteria and their questions (ListarCriterioCobit, menu 0403030104)
