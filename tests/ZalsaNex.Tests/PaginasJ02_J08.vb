@@ -352,6 +352,34 @@ Public Class J06_FactoresRiesgo
         Paginas.PlanExterno(106000, anno).Abrir("/GenerarCuestionariosEntidadesVigiladas.aspx?idEmpresa=106000&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1&id=0402010102").SinFalla()
     End Sub
 
+    ' Company 106700's internal plan has audit types 106701 and 106702, both with factors 106721 and 106722
+    ' (60/40 and 30/70); on GenerarCuestionarios the weights of type 106701 are saved as 50/50, and those of
+    ' type 106702 stay as they were.
+    <Fact>
+    Public Sub GuardarLosPesosDeUnTipoDeAuditoriaNoCambiaLosDeOtro()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM FactorRiesgoTipoAuditoria WHERE idEmpresa = 106700", "DELETE FROM TrabajoAuditoriaSeleccionadoparaPriorizar WHERE idEmpresa = 106700",
+                      "DELETE FROM MenuEstadosPlaneacionAnualInternas WHERE idEmpresa = 106700", "DELETE FROM TrabajoAuditoria WHERE idEmpresa = 106700",
+                      "DELETE FROM FactorRiesgo WHERE idFactorRiesgo IN (106721, 106722)", "DELETE FROM TipoAuditoria WHERE idTipoAuditoria IN (106701, 106702)")
+        Dim b = Paginas.PlanExterno(106700, anno)
+        For Each t In {106701, 106702}
+            Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria) VALUES (@p0, @p1, 'Prueba')", t, "J06 Tipo " & t)
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (@p0, 106700, @p1, 'J06 Trabajo')", t + 10, t)
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionadoparaPriorizar (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria) VALUES (@p0, 106700, @p1, @p2)", t + 10, anno, t)
+        Next
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor) VALUES (106721, 106700, 'J06 Factor 1'), (106722, 106700, 'J06 Factor 2')")
+        Bd.Ejecutar("INSERT INTO FactorRiesgoTipoAuditoria (annoFiscal, idEmpresa, idFactorRiesgo, idTipoAuditoria, ponderacionFactor) VALUES (@p0, 106700, 106721, 106701, 60), (@p0, 106700, 106722, 106701, 40), (@p0, 106700, 106721, 106702, 30), (@p0, 106700, 106722, 106702, 70)", anno)
+        Dim q = "?idEmpresa=106700&moduloplaneacion=1&PeriodoFiscal=" & anno & "&idUsuario=1&id="
+        b.Abrir("/MenuPlaneacionAnualInterna.aspx" & q & "040202").SinFalla()
+        b.Abrir("/GenerarCuestionarios.aspx" & q & "0402020102").SinFalla()
+        b.Enviar(V("drpTipoAuditoria", "106701"), objetivo:="drpTipoAuditoria").SinFalla()
+        Dim peso = Function(factor As String) "gvFactorRiesgoElegido$" & Paginas.Ctl(Paginas.FilaCon(b, "gvFactorRiesgoElegido", factor)) & "$txtPonderacion"
+        b.Enviar(New Dictionary(Of String, String) From {{peso("106721"), "50"}, {peso("106722"), "50"}}, "btnGuardar").SinFalla()
+        Const pesos As String = "SELECT string_agg(CAST(ponderacionFactor AS varchar), '/' ORDER BY idFactorRiesgo) FROM FactorRiesgoTipoAuditoria WHERE idEmpresa = 106700 AND idTipoAuditoria = @p0"
+        Assert.Equal("50/50", CStr(Bd.Valor(pesos, 106701)))
+        Assert.Equal("30/70", CStr(Bd.Valor(pesos, 106702)))
+    End Sub
+
 End Class
 
 ' J07 Plan anual: categorías de riesgo aplicables y relación modelo-categoría
