@@ -203,6 +203,16 @@ Public Class J03_Usuarios
         Assert.True(leer().debeCambiarPassword)
     End Sub
 
+    ' A user saved with no area or office (stored as NULL) reads back area and office 0
+    <Fact>
+    Public Sub UnUsuarioSinAreaNiOficinaSeLeeConCero()
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario IN (SELECT idUsuario FROM Usuario WHERE login = 'j03sinarea')")
+        Bd.Ejecutar("DELETE FROM Usuario WHERE login = 'j03sinarea'")
+        Dim fila = New DaoUsuario().ConsultarUsuarioPoridUsuario(Servicio.GuardarUsuario(Usuario(0, "j03sinarea", "inicial1", 1), 1)).TblUsuario(0)
+        Assert.Equal(0, fila.idArea)
+        Assert.Equal(0, fila.idOficina)
+    End Sub
+
 End Class
 
 ' J04 Menús de planeación, años fiscales, estado de las auditorías planeadas
@@ -334,6 +344,42 @@ Public Class J06_FactoresRiesgo
         Assert.Equal("30 60 10", CStr(Bd.Valor("SELECT string_agg(CAST(pesoRespuesta AS varchar), ' ' ORDER BY idRespuestaFactor) FROM RespuestaFactor r JOIN FactorRiesgo f ON f.idFactorRiesgo = r.idFactorRiesgo WHERE f.descripcionFactor = 'J06 Solvencia'")))
     End Sub
 
+    ' Before any entity is chosen for the year the external plan has no sector: its questionnaires step opens with none.
+    <Fact>
+    Public Sub LosCuestionariosDeUnPlanSinEntidadesElegidasSeAbren()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        Bd.Ejecutar("DELETE FROM EmpresasSeleccionadasPlanAnual WHERE idEmpresa = 106000")
+        Paginas.PlanExterno(106000, anno).Abrir("/GenerarCuestionariosEntidadesVigiladas.aspx?idEmpresa=106000&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idUsuario=1&id=0402010102").SinFalla()
+    End Sub
+
+    ' Company 106700's internal plan has audit types 106701 and 106702, both with factors 106721 and 106722
+    ' (60/40 and 30/70); on GenerarCuestionarios the weights of type 106701 are saved as 50/50, and those of
+    ' type 106702 stay as they were.
+    <Fact>
+    Public Sub GuardarLosPesosDeUnTipoDeAuditoriaNoCambiaLosDeOtro()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM FactorRiesgoTipoAuditoria WHERE idEmpresa = 106700", "DELETE FROM TrabajoAuditoriaSeleccionadoparaPriorizar WHERE idEmpresa = 106700",
+                      "DELETE FROM MenuEstadosPlaneacionAnualInternas WHERE idEmpresa = 106700", "DELETE FROM TrabajoAuditoria WHERE idEmpresa = 106700",
+                      "DELETE FROM FactorRiesgo WHERE idFactorRiesgo IN (106721, 106722)", "DELETE FROM TipoAuditoria WHERE idTipoAuditoria IN (106701, 106702)")
+        Dim b = Paginas.PlanExterno(106700, anno)
+        For Each t In {106701, 106702}
+            Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria) VALUES (@p0, @p1, 'Prueba')", t, "J06 Tipo " & t)
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (@p0, 106700, @p1, 'J06 Trabajo')", t + 10, t)
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionadoparaPriorizar (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria) VALUES (@p0, 106700, @p1, @p2)", t + 10, anno, t)
+        Next
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor) VALUES (106721, 106700, 'J06 Factor 1'), (106722, 106700, 'J06 Factor 2')")
+        Bd.Ejecutar("INSERT INTO FactorRiesgoTipoAuditoria (annoFiscal, idEmpresa, idFactorRiesgo, idTipoAuditoria, ponderacionFactor) VALUES (@p0, 106700, 106721, 106701, 60), (@p0, 106700, 106722, 106701, 40), (@p0, 106700, 106721, 106702, 30), (@p0, 106700, 106722, 106702, 70)", anno)
+        Dim q = "?idEmpresa=106700&moduloplaneacion=1&PeriodoFiscal=" & anno & "&idUsuario=1&id="
+        b.Abrir("/MenuPlaneacionAnualInterna.aspx" & q & "040202").SinFalla()
+        b.Abrir("/GenerarCuestionarios.aspx" & q & "0402020102").SinFalla()
+        b.Enviar(V("drpTipoAuditoria", "106701"), objetivo:="drpTipoAuditoria").SinFalla()
+        Dim peso = Function(factor As String) "gvFactorRiesgoElegido$" & Paginas.Ctl(Paginas.FilaCon(b, "gvFactorRiesgoElegido", factor)) & "$txtPonderacion"
+        b.Enviar(New Dictionary(Of String, String) From {{peso("106721"), "50"}, {peso("106722"), "50"}}, "btnGuardar").SinFalla()
+        Const pesos As String = "SELECT string_agg(CAST(ponderacionFactor AS varchar), '/' ORDER BY idFactorRiesgo) FROM FactorRiesgoTipoAuditoria WHERE idEmpresa = 106700 AND idTipoAuditoria = @p0"
+        Assert.Equal("50/50", CStr(Bd.Valor(pesos, 106701)))
+        Assert.Equal("30/70", CStr(Bd.Valor(pesos, 106702)))
+    End Sub
+
 End Class
 
 ' J07 Plan anual: categorías de riesgo aplicables y relación modelo-categoría
@@ -449,6 +495,29 @@ Public Class J08_PonderacionFactores
         ' the boxes of a row: the two classes (0, 2), impact (4), weighting (6), ranking (8)
         Assert.Equal({"9,00", "9,00", "18,00", "2"}, {celda(1, 0), celda(1, 2), celda(1, 4), celda(1, 8)})
         Assert.Equal({"20,00", "20,00", "40,00", "1"}, {celda(2, 0), celda(2, 2), celda(2, 4), celda(2, 8)})
+    End Sub
+
+    ' Before the job's category weights are given, the matrix's grand total is 0: the page opens and
+    ' weighs the factor at 0.
+    <Fact>
+    Public Sub LaMatrizTotalSinPesosDeCategoriaSeAbreConPonderacionCero()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM RespuestaFactorRiesgoTrabajoAud WHERE idTrabajoAuditoria = 108601", "DELETE FROM FactorRiesgoTipoAuditoria WHERE idTipoAuditoria = 108600",
+                      "DELETE FROM RespuestaFactor WHERE idFactorRiesgo = 108631", "DELETE FROM FactorRiesgo WHERE idFactorRiesgo = 108631",
+                      "DELETE FROM ModeloCategoria WHERE idModeloCategoria = 108621", "DELETE FROM CategoriaRiesgo WHERE idCategoriaRiesgo = 108611",
+                      "DELETE FROM TrabajoAuditoria WHERE idTrabajoAuditoria = 108601", "DELETE FROM TipoAuditoria WHERE idTipoAuditoria = 108600")
+        Dim b = Paginas.PlanExterno(108100, anno)
+        Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria) VALUES (108600, 'Operativa', 'Operativa')")
+        Bd.Ejecutar("INSERT INTO TrabajoAuditoria (idTrabajoAuditoria, idEmpresa, idTipoAuditoria, NombreTrabajoAuditoria) VALUES (108601, 108100, 108600, 'Compras')")
+        Bd.Ejecutar("INSERT INTO CategoriaRiesgo (idCategoriaRiesgo, idEmpresa, idModRiesgo, descripcionCategoria) VALUES (108611, 108100, 108610, 'Clase 1')")
+        Bd.Ejecutar("INSERT INTO ModeloCategoria (idModeloCategoria, idCategoriaRiesgo, idModRiesgo, idEmpresa, annoFiscal, idModuloplaneacion) VALUES (108621, 108611, 108610, 108100, @p0, 1)", anno)
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor) VALUES (108631, 108100, 'Factor 1')")
+        Bd.Ejecutar("INSERT INTO RespuestaFactor (idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (108631, 'Máxima', 100)")
+        Bd.Ejecutar("INSERT INTO FactorRiesgoTipoAuditoria (annoFiscal, idEmpresa, idFactorRiesgo, idTipoAuditoria, ponderacionFactor) VALUES (@p0, 108100, 108631, 108600, 100)", anno)
+        Bd.Ejecutar("INSERT INTO RespuestaFactorRiesgoTrabajoAud (idTrabajoAuditoria, idFactorRiesgoProceso, idEmpresa, annoFiscal, idTipoAuditoria, pesoRespuestas) VALUES (108601, 108631, 108100, @p0, 108600, 100)", anno)
+        b.Abrir("/FactorPonderacionCategoriaTotal.aspx?IdEmpresa=108100&idTipoAuditoria=108600&IdTrabajoAuditoria=108601&moduloplaneacion=1&PeriodoFiscal=" & anno & "&idUsuario=1").SinFalla()
+        ' the boxes of the row: the class (0), impact (2), weighting (4)
+        Assert.Equal({"0", "0"}, {"$ctl02", "$ctl04"}.Select(Function(c) b.Campos()("ctl00$ContenidoPrincipal$gvMatriz$" & Paginas.Ctl(Paginas.FilaCon(b, "gvMatriz", "108631")) & c).Split(","c)(0)))
     End Sub
 
 End Class

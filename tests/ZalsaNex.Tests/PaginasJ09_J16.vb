@@ -211,6 +211,45 @@ Public Class J11_PlanExterno
         Assert.Equal({"8000", "8000"}, programa.Select(Function(f) f("costosestimados")))
     End Sub
 
+    ' Another expense of a job, edited to a new quantity, stays one row whose total is that quantity by the
+    ' unit price (as the detail page saves it: a new DataSet with the expense id).
+    <Fact>
+    Public Sub ElOtroGastoEditadoGuardaElTotalDeSuNuevaCantidad()
+        Bd.Ejecutar("DELETE FROM OtrosGastosExternas WHERE idTrabajoAudCandidato = 111900")
+        Dim servicio As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim gasto = Function(concepto As Integer, cantidad As Integer) J14J31.ConFila(New DsOtrosGastos, "idConcepto", concepto, "idTrabajoAuditoria", 111900,
+                                                                                      "NombreConcepto", "Viaticos", "descripcionConcepto", "Viaticos", "costoUnitario", 150.5D, "cantidad", cantidad)
+        servicio.GuardarOtrosGastosPorTrabajoCandAuditoria(gasto(0, 2))
+        Dim id = CInt(Bd.Valor("SELECT idConcepto FROM OtrosGastosExternas WHERE idTrabajoAudCandidato = 111900"))
+        servicio.GuardarOtrosGastosPorTrabajoCandAuditoria(gasto(id, 3))
+        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM OtrosGastosExternas WHERE idTrabajoAudCandidato = 111900")))
+        Assert.Equal(451.5D, CDec(Bd.Valor("SELECT costoTotal FROM OtrosGastosExternas WHERE idTrabajoAudCandidato = 111900")))
+    End Sub
+
+    ' A job's other expenses: the second one opened for editing and saved changes it, the first stays as it was.
+    <Fact>
+    Public Sub ElGastoAbiertoParaEditarEsElQueSeGuarda()
+        Bd.Ejecutar("DELETE FROM OtrosGastosExternas WHERE idTrabajoAudCandidato IN (SELECT idTrabajoAudCandidato FROM TrabajoAudCandidato WHERE annofiscal = 1911)")
+        Dim anno = PaginasJ09J16.PlanExterno(111)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010301", "SeleccionEmpresasPorAuditar").SinFalla()
+        Dim banco = PaginasJ17J24.Columna(b, "gvEmpresas", 1).IndexOf("Banco J11")
+        b.Enviar(V("gvEmpresas$ctl" & (banco + 2).ToString("00") & "$ChkSeleccionaEmpresa", "on"), "btnGuardar").SinFalla()
+        b.Abrir(PaginasJ09J16.Ruta(anno, "ProgramacionListarEmpresasAuditadas", "0402010302", 2)).SinFalla()
+        b.Pulsar("lnkVer").SinFalla()
+        b.Enviar(boton:="btnAgregar").SinFalla()
+        b.Enviar(PaginasJ09J16.TrabajoExterno(anno, "Auditoría de gastos J11", "160"), "btnCalcularSemReq").SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        For Each gasto In {({"Viáticos", "100"}), ({"Transporte", "200"})}
+            b.Enviar(V("txtDescripcionConsumo", gasto(0), "txtPrecio", gasto(1), "txtCantidad", "1"), "btnGuardarOtros").SinFalla()
+        Next
+        b.Pulsar("lnkEditar", "", 1).SinFalla()
+        Assert.Equal("Transporte", b.Campos()("ctl00$ContenidoPrincipal$txtDescripcionConsumo"))
+        b.Enviar(V("txtPrecio", "250"), "btnGuardarOtros").SinFalla()
+        Dim precio = Function(concepto As String) CDec(Bd.Valor("SELECT g.costoUnitario FROM OtrosGastosExternas g JOIN TrabajoAudCandidato t ON t.idTrabajoAudCandidato = g.idTrabajoAudCandidato WHERE t.annofiscal = @p0 AND g.DescripcionConcepto = @p1", anno, concepto))
+        Assert.Equal({100D, 250D}, {precio("Viáticos"), precio("Transporte")})
+    End Sub
+
 End Class
 
 ' J12 Plan externo: seguimiento de las auditorías planeadas
@@ -427,6 +466,13 @@ Public Class J15_PlanInterno
 
         PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020303", "GenerarPlan").SinFalla()
         Assert.Equal({"Tesoreria 115500", "04/02/" & anno, "18/02/" & anno, "2"}, b.Filas("gvTrabajos")(1).Take(4))
+    End Sub
+
+    ' Before any job is chosen for the plan, the annual schedule opens with no job in it.
+    <Fact>
+    Public Sub ElCronogramaDeUnPlanSinTrabajosElegidosSeAbre()
+        Dim anno = PaginasJ09J16.PlanInterno(115)
+        PaginasJ09J16.AbrirPlan(New Navegador().Entrar(), anno, "040202", "0402020302", "ListarTrabajosParaCronograma").SinFalla()
     End Sub
 
 End Class

@@ -135,10 +135,12 @@ Public Class J18_CatalogosOrganizacion
         b.Enviar(V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Caja y bancos", "drpZona", "118001"), "btnAgregarArea").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Enviar(boton:="btnAdicionarOtraArea").SinFalla()
+        b.Enviar(V("rblTieneOficinas", "False"), objetivo:="rblTieneOficinas").SinFalla()
+        Assert.Contains("118001", b.Opciones("drpZona").Select(Function(o) o.Item1))
         b.Enviar(V("rblTipoArea", "False", "txtNombreArea", "J18 Auditoria externa", "txtDescripcionArea", "Revisoria", "rblTieneOficinas", "False", "drpZona", "118001"), "btnAgregarArea").SinFalla()
         Assert.Contains("lblExito", b.Html)
         b.Enviar(boton:="btnAdicionarOtraArea").SinFalla()
-        b.Enviar(V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Otra", "rblTieneOficinas", "False"), "btnAgregarArea").SinFalla()
+        b.Enviar(V("rblTipoArea", "True", "txtNombreArea", "J18 Tesoreria", "txtDescripcionArea", "Otra", "rblTieneOficinas", "False", "drpZona", "118001"), "btnAgregarArea").SinFalla()
         Assert.DoesNotContain("lblExito", b.Html)
         Assert.Contains("J18 Tesoreria", PaginasJ17J24.Errores(b).Single())
         Assert.Equal(118001, CInt(Bd.Valor("SELECT o.idZona FROM Oficina o INNER JOIN AreaOrganizacional a ON a.idArea = o.idArea WHERE a.nombreArea = 'J18 Auditoria externa' AND o.creadaPorUsuario = false")))
@@ -162,6 +164,17 @@ Public Class J18_CatalogosOrganizacion
         b.Pulsar("lnkEliminar", "", PaginasJ17J24.Columna(b, "gvListaAreaOrganizacional", 2).IndexOf("J18 Auditoria externa")).SinFalla()
         Assert.DoesNotContain("J18 Auditoria externa", b.Html)
         Assert.Equal({"J18 Tesoreria"}, PaginasJ17J24.Columna(b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 "), "btnBuscar"), "gvListaAreaOrganizacional", 2))
+    End Sub
+
+    ' EditarZona: a name longer than its maximum is refused with the page's notice and not saved.
+    <Fact>
+    Public Sub UnaZonaConNombreMasLargoQueElMaximoNoSeGuarda()
+        Limpiar()
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/EditarZona.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(V("txtNombreZona", "J18 " & New String("x"c, 100), "txtCodigo", "J18L"), "btnAgregarZona").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM ZonaGeografica WHERE nombreZona LIKE 'J18 %'")))
     End Sub
 
     <Fact>
@@ -354,6 +367,18 @@ Public Class J21_EscenariosYObjetivosControl
         b.Pulsar("lnkEliminar").SinFalla()
         Assert.Single(PaginasJ17J24.Errores(b))
         Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM ObjetivoControl WHERE descripcionObjetivo = 'J21 Integridad'")))
+    End Sub
+
+    ' ListarObjetivoControl: a search by the code of another company's objective finds nothing to edit or delete.
+    <Fact>
+    Public Sub ElCodigoDeUnObjetivoDeOtraEmpresaNoSeEncuentra()
+        J14J31.Borrar("DELETE FROM ObjetivoControl WHERE idObjetivo = 121501", "DELETE FROM Empresa WHERE idEmpresa = 121500")
+        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (121500, 'J21 Otra empresa', false)")
+        Bd.Ejecutar("INSERT INTO ObjetivoControl (idObjetivo, descripcionObjetivo, idEmpresa) VALUES (121501, 'J21 Ajeno', 121500)")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarObjetivoControl.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(V("rblCriterio", "codigo", "txtCriterio", "121501"), "btnBuscar").SinFalla()
+        Assert.DoesNotContain("J21 Ajeno", b.Html)
     End Sub
 
 End Class

@@ -209,6 +209,24 @@ Public Class J33_AvanceYMotivosSobretiempo
         Assert.Equal("8", Campo(b, "gvListaEtapas$ctl02$txtHorasReales"))
     End Sub
 
+    ' On a later stage's page (the stage before has its row too) the hours typed for it are saved with
+    ' their decimals, the auditor's and the audit's.
+    <Fact>
+    Public Sub LasHorasDeUnaEtapaPosteriorSeGuardanConSusDecimales()
+        Const estudio As Integer = 133002
+        EstudiosPrueba.Crear(estudio, 1, "Etapa", "DuracionEstimadaAuditoria", "AvanceAuditoria", "MotivosAuditoria", "asignarresponsabilidad", "AvanceAuditor")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', EstadoFinalAuditoria = 'IA' WHERE idEstudio = @p0", estudio)
+        Bd.Ejecutar("INSERT INTO Etapa (horas, idEmpresa, idEstudio, idEtapa, nombreEtapa, porcentaje) VALUES (10, 1, @p0, '040401', 'Planeacion', 20), (10, 1, @p0, '040402', 'Conocimiento', 20)", estudio)
+        Bd.Ejecutar("INSERT INTO DuracionEstimadaAuditoria (horasestimadas, idEmpresa, idEstudio) VALUES (50, 1, @p0)", estudio)
+        Bd.Ejecutar("INSERT INTO asignarresponsabilidad (idEmpresa, idEstudio, idUsuario, porcentaje, costohora) VALUES (1, @p0, 1, 100, 1000)", estudio)
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, estudio, "T", "0404", "0404020101")
+        Dim b = New Navegador().Entrar()
+        b.Abrir("/AvanceAuditores.aspx?idEmpresa=1&idEstudio=" & estudio & "&id=0404020402&idUsuario=1").Enviar(V("gvListaEtapas$ctl03$txtHorasReales", "2,5"), "btnGuardar").SinFalla()
+        Assert.Equal(2.5D, CDec(Bd.Valor("SELECT horasReales FROM AvanceAuditor WHERE idEstudio = @p0 AND idEtapa = '040402' AND idAuditor = 1", estudio)))
+        b.Abrir("/AvanceAuditoria.aspx?idEmpresa=1&idEstudio=" & estudio & "&id=0404020401&idUsuario=1").Enviar(V("gvListaAvanceAuditoria$ctl03$txtHorasReales", "1,5"), "btnGuardar").SinFalla()
+        Assert.Equal(1.5D, CDec(Bd.Valor("SELECT horasreales FROM AvanceAuditoria WHERE idEstudio = @p0 AND idEtapa = '040402'", estudio)))
+    End Sub
+
     <Fact>
     Public Sub LosMotivosElegidosDeUnaEtapaSeMarcanYSeBorranSoloLosDeEsaEtapa()
         Dim dao As New audDaoMotivosSobretiempo
@@ -322,10 +340,10 @@ Public Class J26_TecnicasAuditoria
             Assert.True(Visible(b, "lblExito"))
             b.Enviar(boton:="btnOtro").SinFalla()
         Next
-        ' a name that begins like one already there stands for that one: nothing new is saved
+        ' a name that only begins like one already there is a technique of its own
         b.Enviar(V("txtDescripcion", "J26 Arqueo", "rblTipo", "D"), "btnGuardar").SinFalla()
         Dim tecnicas = Function() b.Abrir(pagina).Filas("gvTecnica").Where(Function(f) f(0).StartsWith("J26 ")).ToDictionary(Function(f) f(0), Function(f) f(2))
-        Assert.Equal(New Dictionary(Of String, String) From {{"J26 Arqueo de caja", "Cumplimiento"}, {"J26 Confirmacion", "Sustantiva"}}, tecnicas())
+        Assert.Equal(New Dictionary(Of String, String) From {{"J26 Arqueo de caja", "Cumplimiento"}, {"J26 Confirmacion", "Sustantiva"}, {"J26 Arqueo", "Doble"}}, tecnicas())
 
         b.Pulsar("lnkEditar", "", b.Filas("gvTecnica").Skip(1).ToList().FindIndex(Function(f) f(0) = "J26 Confirmacion")).SinFalla()
         b.Enviar(V("txtDescripcion", "J26 Confirmacion externa"), "btnGuardar").SinFalla()
@@ -334,7 +352,7 @@ Public Class J26_TecnicasAuditoria
         ' the technique chosen in an audit stays, the other one goes
         Dim arqueo = CInt(Bd.Valor("SELECT id FROM TecnicaAuditoria WHERE nombre = 'J26 Arqueo de caja'"))
         Bd.Ejecutar("INSERT INTO TecnicasAuditoriaSeleccionada (idEstudio, idTecnica, Etapa) VALUES (126000, @p0, 'E6')", arqueo)
-        For Each nombre In {"J26 Arqueo de caja", "J26 Confirmacion externa"}
+        For Each nombre In {"J26 Arqueo", "J26 Arqueo de caja", "J26 Confirmacion externa"}
             b.Abrir(pagina).Pulsar("lnkEliminar", "", b.Filas("gvTecnica").Skip(1).ToList().FindIndex(Function(f) f(0) = nombre)).SinFalla()
         Next
         Assert.Equal({"J26 Arqueo de caja"}, tecnicas().Keys)
@@ -466,6 +484,20 @@ Public Class J30_TiposAuditoriaYArchivoPermanente
         Assert.Contains(sistema, tipos().Select(Function(f) f(0)))
         b.Pulsar("lnkEliminar", "", tipos().FindIndex(Function(f) f(0) = "J30 Financiera")).SinFalla()
         Assert.Equal({"J30 Sistemas"}, tipos().Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J30 ")))
+    End Sub
+
+    ' audListarObjetivosAuditoria keeps what the insert returns in txtId, as the new objective's id
+    <Fact>
+    Public Sub CadaObjetivoDeAuditoriaNuevoDevuelveSuId()
+        Bd.Ejecutar("DELETE FROM ObjetivoAuditoria WHERE descripcionobjetivoaud LIKE 'J30 %'")
+        Bd.Ejecutar("DELETE FROM ObjetivosAuditoriaProcesosPredefinidos WHERE descripcion LIKE 'J30 %'")
+        Dim dao As New audDaoObjetivosAuditoria
+        For Each objetivo In {"J30 Revisar conciliaciones", "J30 Verificar inventarios"}
+            Dim id = dao.InsertarObjetivoAuditoria(objetivo, "Mensual", 2, 1, "130300")
+            Assert.Equal(objetivo, CStr(Bd.Valor("SELECT descripcionobjetivoaud FROM ObjetivoAuditoria WHERE idObjetivoAuditoria = @p0", id)))
+            Dim idPredefinido = dao.InsertarObjetivoProcesoPredefinidoAuditoria(objetivo, "Mensual", 2)
+            Assert.Equal(objetivo, CStr(Bd.Valor("SELECT descripcion FROM ObjetivosAuditoriaProcesosPredefinidos WHERE idObjetivo = @p0", idPredefinido)))
+        Next
     End Sub
 
 End Class

@@ -92,6 +92,19 @@ Public Class J41_MatricesLocalizacion
         Assert.True(IsDBNull(ocurrencia(141001, 141002)))
     End Sub
 
+    ' Un estudio que aún no tiene escenarios ni áreas con amenazas elegidas abre sus tres matrices vacías.
+    <Fact>
+    Public Sub LasMatricesDeUnEstudioSinAmenazasElegidasSeAbrenVacias()
+        Const estudio As Integer = 141501
+        Bd.Ejecutar("DELETE FROM MenuEstados WHERE idEstudio = @p0", estudio)
+        EstudiosPrueba.Crear(estudio, 1)
+        Dim b = New Navegador().Entrar()
+        For Each m In {({"DocumentarMatrizEscenariosVsAreas.aspx", "04040401"}), ({"DocumentarMatrizEscenariosVsRiesgos.aspx", "04040402"}), ({"DocumentarMatrizAreasVsRiesgos.aspx", "04040403"})}
+            b.Abrir(EstudioRiesgos.Ruta(m(0), estudio, m(1))).SinFalla()
+            Assert.Empty(b.Filas("gvMatriz"))
+        Next
+    End Sub
+
 End Class
 
 ' J42 Etapa 4: objetivos de control por escenario y por amenaza
@@ -233,6 +246,37 @@ Public Class J43_ProteccionOfrecida
         Dim sape = b.Filas("gvListaAmenaza").Skip(1).Take(2).ToList()
         Assert.Equal({"Fraude interno", "5", "2", "2"}, {sape(0)(1), sape(0)(2), sape(0)(5), sape(0)(7)})
         Assert.Equal({"Robo de efectivo", "4", "5", "4"}, {sape(1)(1), sape(1)(2), sape(1)(5), sape(1)(7)})
+    End Sub
+
+    ' Las vistas SAPE dan a las opiniones del estudio la fila de su escenario y de su área en el estudio; la
+    ' opinión de otro estudio sobre el mismo escenario y la misma área conserva las suyas.
+    <Fact>
+    Public Sub ElSAPEDelEstudioNoCambiaLasOpinionesDeOtroEstudio()
+        Const estudio As Integer = 143001
+        EstudioRiesgos.Crear(143000)
+        Bd.Ejecutar("DELETE FROM OpinionAuditorControlInterno WHERE idEstudio = 143900")
+        Bd.Ejecutar("INSERT INTO OpinionAuditorControlInterno (idEstudio, idMenu, TipoOpinion, opinionpara, idEscenario, idDependencia, idEstudioEscenario, idEstudioArea) " &
+                    "VALUES (@p0, '040405', 'P', 'AO', 143001, 143001, NULL, NULL), (143900, '040405', 'P', 'AO', 143001, 143001, 143901, 143902)", estudio)
+        Dim dao As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoOpinionAuditorControlInterno
+        dao.ActualizarEstudioEscenarioEnlaTablaOpinion(estudio)
+        dao.ActualizarEstudioAreaEnlaTablaOpinion(estudio)
+        Dim filas = Function(id As Integer) CStr(Bd.Valor("SELECT idEstudioEscenario FROM OpinionAuditorControlInterno WHERE idEstudio = @p0", id)) & "/" &
+                                            CStr(Bd.Valor("SELECT idEstudioArea FROM OpinionAuditorControlInterno WHERE idEstudio = @p0", id))
+        Assert.Equal("143001/143001", filas(estudio))
+        Assert.Equal("143901/143902", filas(143900))
+    End Sub
+
+    ' Con la etapa 5 cerrada la página solo se consulta: buscar controles después de marcar uno no lo guarda.
+    <Fact>
+    Public Sub ConLaEtapaCerradaBuscarControlesNoGuardaLosMarcados()
+        Const estudio As Integer = 143001
+        EstudioRiesgos.Crear(143000)
+        Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (143001, 'Doble firma J43', '', 1, 1, 1)")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'T' WHERE idEstudio = @p0", estudio)
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("IdentificarControlesNecesarios.aspx", estudio, "04040501")).SinFalla()
+        Dim fila = b.Filas("gvListaControles").Skip(1).Select(Function(f) f(1)).ToList().IndexOf("143001")
+        b.Enviar(V(String.Format("gvListaControles$ctl{0:00}$chkControl", fila + 2), "on", "rblCriterio", "descripcion", "txtCriterio", "J43"), "btnBuscarControles").SinFalla()
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM ByPass_EstudioEscenarioAmenazaControl WHERE idEstudioAmenaza = 143001")))
     End Sub
 
 End Class

@@ -79,6 +79,29 @@ Public Class J44_HallazgosYRecomendaciones
         Assert.DoesNotContain(" ASO ", reporte)
     End Sub
 
+    ' A file reference whose name is already in the folder is refused with its notice; the first file stays.
+    <Fact>
+    Public Sub UnArchivoDeReferenciaConElNombreDeOtroNoLoReemplaza()
+        Const archivo As String = "j44_arqueo_marzo.txt"
+        Dim ruta = IO.Path.Combine(SitioPrueba.Raiz, "005_ZalsaNex", "src", "RefPapelesHallazgos", archivo)
+        IO.File.Delete(ruta)
+        Etapas5y6.AuditoriaConHallazgos(144000)
+        Try
+            Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("ListarHallazgosdeAuditoria.aspx", 144001, "04040503")).SinFalla()
+            b.Pulsar("lnkResponder").SinFalla()
+            b.Enviar(objetivo:="MenuPestanas", argumento:="3").SinFalla()
+            b.Enviar(New Dictionary(Of String, String) From {{"drpMedio", "Magnetico"}}, objetivo:="drpMedio").SinFalla()
+            For Each contenido In {"Arqueo del 31 de marzo", "Otro arqueo"}
+                b.Subir(New Dictionary(Of String, String), "btnagregarReferencia", "MyFile", archivo, Text.Encoding.UTF8.GetBytes(contenido)).SinFalla()
+            Next
+            Assert.Contains("Existe archivo igual nombre", Etapas5y6.Mensaje(b, "lblExito"))
+            Assert.Equal("Arqueo del 31 de marzo", IO.File.ReadAllText(ruta))
+            Assert.Single(b.Filas("gvListaReferencias").Skip(1))
+        Finally
+            IO.File.Delete(ruta)
+        End Try
+    End Sub
+
 End Class
 
 ' J45 Audit stage 5: consolidated protection (PE/SAPE) and control-objective coverage reports
@@ -211,6 +234,32 @@ Public Class J46_CartasDeEntrega
         Assert.Contains(" 20/03/2026", texto)
     End Sub
 
+    ' Saving the letter text of one report level leaves the letter of another level of the same stage
+    ' and study as it was.
+    <Fact>
+    Public Sub ElTextoGuardadoEnLaCartaDeUnNivelNoCambiaLaDeOtroNivel()
+        Bd.Ejecutar("DELETE FROM CartadeEntrega WHERE idCarta IN (146901, 146902)")
+        Bd.Ejecutar("INSERT INTO CartadeEntrega (idCarta, idMenu, idEmpresa, idEstudio, NivelInforme, parrafoInicial) VALUES (146901, '040405', 1, 146900, 'CI', 'Texto CI'), (146902, '040405', 1, 146900, 'SA', 'Texto SA')")
+        Dim dao As New audDaoCartaAuditoria
+        Assert.Equal(1, dao.GuardarTextoCartaAuditoriaControlInterno("040405", 1, "Texto nuevo", "Objetivo", 1, 1, 146900, "Enero", "CI", 0, 0, 0))
+        Assert.Equal("Texto nuevo", CStr(Bd.Valor("SELECT parrafoInicial FROM CartadeEntrega WHERE idCarta = 146901")))
+        Assert.Equal("Texto SA", CStr(Bd.Valor("SELECT parrafoInicial FROM CartadeEntrega WHERE idCarta = 146902")))
+    End Sub
+
+    ' A letter saved as final opens with that state chosen, so a later save does not turn it back.
+    <Fact>
+    Public Sub LaCartaGuardadaComoDefinitivaAbreConEseEstado()
+        Const estudio As Integer = 146001
+        Etapas5y6.AuditoriaConHallazgos(146000)
+        Etapas5y6.AuditorYFrases(146001, estudio)
+        Bd.Ejecutar("INSERT INTO CartadeEntrega (idMenu, idEmpresa, idEstudio, NivelInforme, idSitioSeleccionado, idEstudioArea, idFechaCorte, ciudadorigen, fechaorigen, nombreRemitente, GrupoAuditor, " &
+                    "para, idFuncionario, idCargoDestinatario, ciudadDestino, estadoInforme) VALUES ('040405', 1, @p0, 'CI', 0, 0, 0, 'Bogota', '2026-03-10', 146001, 'Grupo A', '1', 146001, 146001, 'Cali', '2')", estudio)
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("audEjecutarAuditoria/EjecutarAuditoriaE5/CartadeEntrega.aspx", estudio, "0404050501")).SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        Assert.Equal({"1", "2"}, b.Opciones("drpEstadoInforme").Select(Function(o) o.Item1))
+        Assert.Equal("2", b.Campos()("ctl00$ContenidoPrincipal$drpEstadoInforme"))
+    End Sub
+
 End Class
 
 ' J47 Audit stage 6 (compliance tests): test sites, threats/controls to verify, techniques, scope, test design, checklist
@@ -335,6 +384,20 @@ Public Class J48_EjecucionPruebasCumplimiento
         Assert.Contains("EjecutarAuditoriaE5/DocumentarHallazgos.aspx", b.Url.ToString())
         b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
         Assert.Equal("1) Falta de personal", b.Campos()("ctl00$ContenidoPrincipal$txtCausasHallazgo").Trim())
+    End Sub
+
+    ' The evaluation page's cleanup of one study's compliance evaluations leaves those of another study.
+    <Fact>
+    Public Sub LaLimpiezaDeLasEvaluacionesDeUnEstudioDejaLasDeOtro()
+        Bd.Ejecutar("DELETE FROM EvaluacionCumplimientoporAmenazaySitio WHERE idEvaluacionCumplimiento = 148901")
+        Bd.Ejecutar("DELETE FROM SitioCheckList WHERE idSitioSeleccionado = 148901")
+        Bd.Ejecutar("DELETE FROM Sitio WHERE idSitio = 148901")
+        Bd.Ejecutar("INSERT INTO Sitio (idSitio, idEstudio, idEtapa) VALUES (148901, 148900, '040406')")
+        Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio) VALUES (148901, 148901)")
+        Bd.Ejecutar("INSERT INTO EvaluacionCumplimientoporAmenazaySitio (idEvaluacionCumplimiento, idEstudioAmenaza, idEtapa, idSitioSeleccionado, porcentajeCumplimiento) VALUES (148901, 148901, '040406', 148901, 80)")
+        Dim dao As New audDaoCheckList
+        dao.QuitaramenazasporSitiodeEvaluacion("040406", "148910")
+        Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM EvaluacionCumplimientoporAmenazaySitio WHERE idEvaluacionCumplimiento = 148901")))
     End Sub
 
 End Class
