@@ -61,7 +61,7 @@ Partial Public Class ListaTrabajosAuditoriaResultadosEstimaSeguridad
 
 
         End If
-        idTipoAuditoria = drpTipoAuditoria.SelectedIndex
+        Integer.TryParse(drpTipoAuditoria.SelectedValue, idTipoAuditoria)
 
 
     End Sub
@@ -113,7 +113,7 @@ Partial Public Class ListaTrabajosAuditoriaResultadosEstimaSeguridad
         drpTipoAuditoria.DataTextField = tipoAuditoriaDS.TipoAuditoria.NombreAuditoriaColumn.ColumnName
         drpTipoAuditoria.DataValueField = tipoAuditoriaDS.TipoAuditoria.idTipoAuditoriaColumn.ColumnName
         drpTipoAuditoria.DataBind()
-        LlenarTrabajosAuditoria(CInt(drpTipoAuditoria.SelectedValue))
+        LlenarTrabajosAuditoria(If(drpTipoAuditoria.SelectedValue = "", 0, CInt(drpTipoAuditoria.SelectedValue)))
 
 
     End Sub
