@@ -47,7 +47,7 @@ Partial Public Class ListarActivosImpactados
     Private Sub Permisos()
         Dim daoUsuarios As New DaoUsuario
         Dim dsforms As DataSet
-        dsforms = daoUsuarios.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        dsforms = daoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         If dsforms.Tables(0).Rows(0).Item("idPerfil") = 18 OrElse dsforms.Tables(0).Rows(0).Item("idPerfil") = 14 OrElse dsforms.Tables(0).Rows(0).Item("idPerfil") = 6 OrElse dsforms.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             btnAgregarActivo.Enabled = False
             btnCargarDatos.Enabled = False
@@ -181,6 +181,10 @@ Partial Public Class ListarActivosImpactados
                 codigoActivo = txtCriterio.Text
                 dsActivo = servicio.BuscarActivoPorIdentificador(codigoActivo, IdEmpresa)
 
+                For Each filaActivo As DsActivoImpactado.TblActivoImpactadoRow In dsActivo.TblActivoImpactado
+                    filaActivo.valorActivoS = String.Format(GetGlobalResourceObject("Idioma", "lblSimboloMonedaLocal")) & FormatNumber(filaActivo.valorActivo, 2)
+                Next
+
                 If dsActivo.Tables(0).Rows.Count <= 0 Then
                     gvListaActivo.Visible = False
                     lblNoActivo.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
@@ -189,6 +193,7 @@ Partial Public Class ListarActivosImpactados
                 Else
                     gvListaActivo.DataSource = dsActivo
                     gvListaActivo.DataBind()
+                    Permisos()
                     gvListaActivo.Visible = True
                     lblNoActivo.Visible = False
                     lblCodigoNoValido.Visible = False
@@ -206,6 +211,10 @@ Partial Public Class ListarActivosImpactados
                 Dim nombreActivo As String = txtCriterio.Text
                 dsActivo = servicio.BuscarActivoPorDescripcion(IdEmpresa, nombreActivo)
 
+                For Each filaActivo As DsActivoImpactado.TblActivoImpactadoRow In dsActivo.TblActivoImpactado
+                    filaActivo.valorActivoS = String.Format(GetGlobalResourceObject("Idioma", "lblSimboloMonedaLocal")) & FormatNumber(filaActivo.valorActivo, 2)
+                Next
+
                 If dsActivo.Tables(0).Rows.Count <= 0 Then
                     gvListaActivo.Visible = False
                     lblCodigoNoValido.Visible = False
@@ -215,6 +224,7 @@ Partial Public Class ListarActivosImpactados
                 Else
                     gvListaActivo.DataSource = dsActivo
                     gvListaActivo.DataBind()
+                    Permisos()
                     gvListaActivo.Visible = True
                     lblNoActivo.Visible = False
                     lblCodigoNoValido.Visible = False
