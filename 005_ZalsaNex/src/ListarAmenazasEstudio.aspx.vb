@@ -17,9 +17,11 @@ Public Class ListarAmenazasEstudio
             End If
             'Se carga el menu lateral
             Dim enca As EncabezadoAudap = Master
-            enca.CargarMenu("0404", 6, "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario"), CInt(lblIdEstudio.Text), CInt(lblIdEmpresa.Text))
+            If lblIdEstudio.Text <> "" AndAlso lblIdEmpresa.Text <> "" Then
+                enca.CargarMenu("0404", 6, "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario"), CInt(lblIdEstudio.Text), CInt(lblIdEmpresa.Text))
+                ValidarsiExistenToDos()
+            End If
             enca.RutaPagina("04040305", "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario"))
-            ValidarsiExistenToDos()
         End If
 
     End Sub
@@ -30,7 +32,7 @@ Public Class ListarAmenazasEstudio
         Dim datos As DataSet
 
         Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim datosPerfil As DataSet = dao.PerfilUsuario(Request("idUsuario"), CInt(Request("idEmpresa")), 0)
+        Dim datosPerfil As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
         If datosPerfil.Tables(0).Rows(0)("idPerfil") = 19 Or datosPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
             datos = ddao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
