@@ -37,7 +37,9 @@ Public Class ListarAmenazasPorEscenario
                 lblIdEstudio.Text = (Request("IdEstudio"))
                 obtenerNombreEmpresaAndEstudio(lblIdEstudio.Text)
                 CargarEscenarios(lblIdEstudio.Text)
-                VerAmenazas(CType(gvListaEscenarios.Rows(0).FindControl("lblIdEstudioEscenario"), Label).Text)
+                If gvListaEscenarios.Rows.Count > 0 Then
+                    VerAmenazas(CType(gvListaEscenarios.Rows(0).FindControl("lblIdEstudioEscenario"), Label).Text)
+                End If
             End If
             If Not IsNothing(Request("idEstudioEscenario")) Then
                 VerAmenazas(Request("idEstudioEscenario"))
@@ -88,7 +90,7 @@ Public Class ListarAmenazasPorEscenario
         Dim dao As New audDaoNotasauditor
         Dim dts As DataSet
         Dim daoU As New DaoUsuario
-        Dim dtsU As DataSet = daoU.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dtsU As DataSet = daoU.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dtsU.Tables(0).Rows(0).Item("idPerfil") = 19 Or dtsU.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dts = dao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
