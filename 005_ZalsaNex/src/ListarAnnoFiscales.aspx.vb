@@ -44,7 +44,7 @@ Public Class ListarAnnoFiscales
     Public Sub ValidarPermisosSoloLectura()
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim usuario As DataSet
-        usuario = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        usuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim daoPlaneacion As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
         Dim dtsConsultaPlan As DataSet
         dtsConsultaPlan = daoPlaneacion.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
@@ -132,7 +132,7 @@ Public Class ListarAnnoFiscales
                     btnAdicionarotro.Visible = True
                 Else
                     If Year(txtFechaInicial.Text) <> txtAnnoFiscal.Text Then
-                        lblNoFechas.Text = lblNoFechas.Text & "  " & String.Format(GetGlobalResourceObject("Idioma", "lblMismoanno"))
+                        lblNoFechas.Text = String.Format(GetGlobalResourceObject("Idioma", "lblMismoanno"))
                         lblNoFechas.Visible = True
                         lblExito.Visible = False
                         lblNoFechas.Visible = True
@@ -156,7 +156,7 @@ Public Class ListarAnnoFiscales
                     btnAdicionarotro.Visible = True
                 Else
                     If Year(txtFechaInicial.Text) <> txtAnnoFiscal.Text Then
-                        lblNoFechas.Text = lblNoFechas.Text & "  " & String.Format(GetGlobalResourceObject("Idioma", "lblMismoanno"))
+                        lblNoFechas.Text = String.Format(GetGlobalResourceObject("Idioma", "lblMismoanno"))
                         lblNoFechas.Visible = True
                         lblExito.Visible = False
                         lblNoFechas.Visible = True
@@ -166,6 +166,9 @@ Public Class ListarAnnoFiscales
                 End If
             End If
         Catch ex As ExceptionLogicaNegocio
+            lblNoFechas.Text = ex.Message
+            lblNoFechas.Visible = True
+            lblExito.Visible = False
             btnGuardar.Visible = True
             btnAdicionarotro.Visible = False
         End Try
@@ -226,6 +229,9 @@ Public Class ListarAnnoFiscales
 
             End Select
         Catch ex As ExceptionLogicaNegocio
+            mvAnnoFiscal.SetActiveView(vwConsulta)
+            lblAnnoFiscales.Text = ex.Message
+            lblAnnoFiscales.Visible = True
 
         End Try
     End Sub
