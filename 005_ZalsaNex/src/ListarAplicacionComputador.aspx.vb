@@ -46,7 +46,7 @@ Public Class ListarAplicacionComputador
 
         Dim iUsuario As New AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
 
-        Dim ds = iUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim ds = iUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
         Dim rls = ds.Tables(0).Rows(0)
         Dim perfil As Object = rls("idPerfil")
@@ -220,6 +220,7 @@ Public Class ListarAplicacionComputador
     End Sub
 
     Private Sub btnDeshacer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDeshacer.Click
+        lblIdAplicacionComputador.Text = If(Request("idAplicacion"), "")
         CargarAplicacionComputador()
         mvAplicacionComputador.SetActiveView(vwConsulta)
     End Sub
