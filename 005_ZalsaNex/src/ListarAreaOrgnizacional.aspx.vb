@@ -241,7 +241,14 @@ Public Class ListarAreasOrganizacionales
 
     Protected Sub gvListaAreaOrganizacional_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaAreaOrganizacional.PageIndexChanging
         Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
-        Dim ds As DsAreaOrganizacional = servicio.ConsultarAreas(lblIdEmpresa.Text)
+        Dim ds As DsAreaOrganizacional
+        If Not IsNothing(ViewState("idAreaOrganizacional")) Then
+            ds = servicio.BuscarAreaPorIdentificador(ViewState("idAreaOrganizacional"), lblIdEmpresa.Text)
+        ElseIf Not IsNothing(ViewState("nombreArea")) Then
+            ds = servicio.BuscarAreaPorNombre(ViewState("nombreArea"), lblIdEmpresa.Text)
+        Else
+            ds = servicio.ConsultarAreas(lblIdEmpresa.Text)
+        End If
         gvListaAreaOrganizacional.PageIndex = e.NewPageIndex()
         gvListaAreaOrganizacional.DataSource = ds
         gvListaAreaOrganizacional.DataBind()
@@ -326,6 +333,8 @@ Public Class ListarAreasOrganizacionales
             If result = True Then
                 idAreaOrganizacional = txtCriterio.Text
                 ds = servicio.BuscarAreaPorIdentificador(idAreaOrganizacional, lblIdEmpresa.Text)
+                ViewState("idAreaOrganizacional") = idAreaOrganizacional
+                ViewState("nombreArea") = Nothing
                 If ds.Tables(0).Rows.Count <= 0 Then
                     gvListaAreaOrganizacional.Visible = False
                     lblNoArea.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
@@ -347,6 +356,8 @@ Public Class ListarAreasOrganizacionales
         ElseIf rblCriterio.SelectedValue = "nombre" Then
             Dim nombreArea As String = txtCriterio.Text
             ds = servicio.BuscarAreaPorNombre(nombreArea, lblIdEmpresa.Text)
+            ViewState("nombreArea") = nombreArea
+            ViewState("idAreaOrganizacional") = Nothing
             If ds.Tables(0).Rows.Count <= 0 Then
                 gvListaAreaOrganizacional.Visible = False
                 lblCodigoNoValido.Visible = False
@@ -361,6 +372,7 @@ Public Class ListarAreasOrganizacionales
                 lblCodigoNoValido.Visible = False
             End If
         End If
+        Permisos()
     End Sub
 
     Protected Sub btnReporte_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReporte.Click
