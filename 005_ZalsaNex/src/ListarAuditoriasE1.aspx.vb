@@ -68,7 +68,7 @@ Public Class ListarAuditoriasE1
 
     Private Sub Permisos()
         Dim daoUsuario As New ConfiguracionEmpresa.DaoUsuario()
-        Dim ds As DataSet = daoUsuario.PerfilUsuario(CType(Request("idUsuario"), Integer), CType(Me.lblIdEmpresa.Text, Integer), 0)
+        Dim ds As DataSet = daoUsuario.PerfilUsuario(CType(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Integer), CType(Me.lblIdEmpresa.Text, Integer), 0)
 
         Dim idPerfil = ds.Tables(0).Rows(0)("idPerfil")
 
@@ -173,14 +173,16 @@ Public Class ListarAuditoriasE1
                     Me.mvAuditoria.SetActiveView(vwEdicion)
             End Select
         Catch ex As LogicaNegocio.ExceptionLogicaNegocio
-
+            Me.lblNoEstudio.Text = ex.Message
+            Me.lblNoEstudio.Visible = True
         End Try
     End Sub
 
     Protected Sub gvListaEstudios_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs) Handles gvListaEstudios.PageIndexChanging
         Dim servicioE1 As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = _
                     CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno), Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno)
-        Dim dsEstudios As Com.Alvozo.LogicaNegocio.DsEstudio = servicioE1.ConsultarEstudios(CInt(Me.lblIdEmpresa.Text))
+        Dim objSesion As Sesion = Session(WebCambios.DATOS_SESION)
+        Dim dsEstudios As Com.Alvozo.LogicaNegocio.DsEstudio = If(objSesion.IdPerfil = 17 OrElse objSesion.IdPerfil = 19, servicioE1.ConsultarEstudiosPorUsuario(objSesion.IdUsuario, Request("idEmpresa")), servicioE1.ConsultarEstudios(CInt(Me.lblIdEmpresa.Text)))
 
         Me.gvListaEstudios.PageIndex = e.NewPageIndex
         If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
@@ -202,6 +204,10 @@ Public Class ListarAuditoriasE1
             If Integer.TryParse(Me.txtCriterio.Text, criterio) Then
                 criterio = CInt(Me.txtCriterio.Text)
                 Dim dsEstudios As Com.Alvozo.LogicaNegocio.DsEstudio = servicioE1.CargarEstudio(CInt(criterio))
+                Dim objSesion As Sesion = Session(WebCambios.DATOS_SESION)
+                If dsEstudios.Tables(0).Rows.Count > 0 AndAlso (dsEstudios.TblEstudio(0).idEmpresa <> CInt(Me.lblIdEmpresa.Text) OrElse ((objSesion.IdPerfil = 17 OrElse objSesion.IdPerfil = 19) AndAlso servicioE1.ConsultarEstudiosPorUsuario(objSesion.IdUsuario, Request("idEmpresa")).Tables(0).Select("idEstudio = " & criterio).Length = 0)) Then
+                    dsEstudios.Clear()
+                End If
 
                 If dsEstudios.Tables(0).Rows.Count <= 0 Then
                     Me.gvListaEstudios.Visible = False
@@ -391,6 +397,8 @@ Public Class ListarAuditoriasE1
             Me.btnGuardar.Visible = False
             Me.btnAdicionarOtro.Visible = True
         Catch ex As LogicaNegocio.ExceptionLogicaNegocio
+            Me.lblExito.Text = ex.Message
+            Me.lblExito.Visible = True
             Me.btnGuardar.Visible = True
             Me.btnAdicionarOtro.Visible = False
         End Try
@@ -637,7 +645,7 @@ Public Class ListarAuditoriasE1
                     daoCierre.ActualizarEstadoAuditoria(idEstudio, "EA")
                     Dim dsPasoTerminado As DataSet = daoCierre.ConsultarUltimopasoTerminadoEtapa(idEstudio, "040406")
 
-                    If dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado") = "0404060603" Then
+                    If Convert.ToString(dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado")) = "0404060603" Then
                         ValidarEstadosdeEtapa6(idEstudio)
                     End If
 
@@ -648,7 +656,7 @@ Public Class ListarAuditoriasE1
                     daoCierre.ActualizarEstadoAuditoria(idEstudio, "EA")
 
                     Dim dsPasoTerminado As DataSet = daoCierre.ConsultarUltimopasoTerminadoEtapa(idEstudio, "040407")
-                    If dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado") = "0404070702" Or dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado") = "0404070703" Then
+                    If Convert.ToString(dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado")) = "0404070702" Or Convert.ToString(dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado")) = "0404070703" Then
                         ValidarEstadosdeEtapa7(idEstudio)
                     End If
 
@@ -674,7 +682,7 @@ Public Class ListarAuditoriasE1
             daoCierre.ActualizarEstadoAuditoria(idEstudio, "EA")
 
             Dim dsPasoTerminado As DataSet = daoCierre.ConsultarUltimopasoTerminadoEtapa(idEstudio, "040407")
-            If dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado") = "0404070702" Or dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado") = "0404070703" Then
+            If Convert.ToString(dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado")) = "0404070702" Or Convert.ToString(dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado")) = "0404070703" Then
                 ValidarEstadosdeEtapa7(idEstudio)
             End If
         ElseIf dsAreasPruebasSu.Tables(0).Rows.Count = 0 And dsPruebasE6.Tables(0).Rows.Count = 0 Then
@@ -687,7 +695,7 @@ Public Class ListarAuditoriasE1
             daoCierre.ActualizarEstadoAuditoria(idEstudio, "EA")
 
             Dim dsPasoTerminado As DataSet = daoCierre.ConsultarUltimopasoTerminadoEtapa(idEstudio, "040407")
-            If dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado") = "0404070702" Or dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado") = "0404070703" Then
+            If Convert.ToString(dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado")) = "0404070702" Or Convert.ToString(dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado")) = "0404070703" Then
                 ValidarEstadosdeEtapa7(idEstudio)
             End If
         ElseIf dsAreasPruebasSu.Tables(0).Rows.Count = 0 And dsPruebasE6.Tables(0).Rows.Count > 0 Then
@@ -695,7 +703,7 @@ Public Class ListarAuditoriasE1
             daoCierre.ActualizarEstadoEtapas(idEstudio, "EE", "040407")
             daoCierre.ActualizarEstadoAuditoria(idEstudio, "EA")
             Dim dsPasoTerminado As DataSet = daoCierre.ConsultarUltimopasoTerminadoEtapa(idEstudio, "040407")
-            If dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado") = "0404070702" Or dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado") = "0404070703" Then
+            If Convert.ToString(dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado")) = "0404070702" Or Convert.ToString(dsPasoTerminado.Tables(0).Rows(0)("ultimopasoterminado")) = "0404070703" Then
                 ValidarEstadosdeEtapa7(idEstudio)
             End If
         End If
