@@ -112,7 +112,7 @@ Public Class ListarCargos
 
         Dim dt As System.Data.DataSet
         Dim PerfilUsuario As Object
-        dt = Dao.PerfilUsuario(CType(Request("idUsuario"), Integer), CType(Me.lblIdEmpresa.Text, Integer), 0)
+        dt = Dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(Me.lblIdEmpresa.Text, Integer), 0)
 
         PerfilUsuario = dt.Tables(0).Rows(0).Item("idPerfil")
 
@@ -282,6 +282,12 @@ Public Class ListarCargos
             gvListaCargo.DataBind()
         End If
         Me.Permisos()
+        If Not IsNothing(Request("modulo")) AndAlso Request("modulo") <> "PI" Then
+            For Each item As GridViewRow In gvListaCargo.Rows
+                Dim lnkEliminar As LinkButton = item.FindControl("lnkEliminar")
+                lnkEliminar.Visible = False
+            Next
+        End If
     End Sub
 
     ''' <summary>
@@ -349,10 +355,12 @@ Public Class ListarCargos
                     gvListaCargo.Visible = False
                     lblNoCargo.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))
                     lblNoCargo.Visible = True
+                    lblCodigoNoValido.Visible = False
                 Else
 
                     gvListaCargo.DataSource = ds
                     gvListaCargo.DataBind()
+                    Me.Permisos()
                     gvListaCargo.Visible = True
                     lblNoCargo.Visible = False
                     lblCodigoNoValido.Visible = False
@@ -378,6 +386,7 @@ Public Class ListarCargos
             Else
                 gvListaCargo.DataSource = ds
                 gvListaCargo.DataBind()
+                Me.Permisos()
                 gvListaCargo.Visible = True
                 lblNoCargo.Visible = False
                 lblCodigoNoValido.Visible = False
