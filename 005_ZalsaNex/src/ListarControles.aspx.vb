@@ -310,7 +310,7 @@ Partial Public Class ListarControles
         Dim loadADatos As IConfiguracionElementoSGR
         Dim idEntero As Integer
         loadADatos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
-        idEmpresa = CType(Request("IdEmpresa"), Integer)
+        idEmpresa = CType(Me.lblIdEmpresa.Text, Integer)
         'Si el criterio es por identificador
         If Me.rblCriterio.SelectedValue = "codigo" Then
 
@@ -325,6 +325,7 @@ Partial Public Class ListarControles
                     'Despliega los datos en la lista y actualiza el Grid
                     Me.gvListaControles.DataSource = list
                     Me.gvListaControles.DataBind()
+                    Permisos()
                     Me.gvListaControles.Visible = True
                     Me.lblNoControl.Visible = False
                     Me.lblCodigoNoValido.Visible = False
@@ -348,6 +349,7 @@ Partial Public Class ListarControles
                 'Despliega los datos en la lista y actualiza el Grid
                 Me.gvListaControles.DataSource = list
                 Me.gvListaControles.DataBind()
+                Permisos()
                 Me.gvListaControles.Visible = True
                 Me.lblNoControl.Visible = False
                 Me.lblCodigoNoValido.Visible = False
@@ -393,7 +395,7 @@ Partial Public Class ListarControles
     ''' <param name="e">Argumemtos pasados en la url</param>
     ''' <remarks></remarks>
     Protected Sub btnCargarDatos_Click(sender As Object, e As EventArgs) Handles btnCargarDatos.Click
-        Response.Redirect("CargarDatos.aspx" & "?Tabla=Control" & "&idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario"))
+        Response.Redirect("CargarDatos.aspx" & "?Tabla=Control" & "&idEmpresa=" & Me.lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario"))
     End Sub
 #End Region
 
