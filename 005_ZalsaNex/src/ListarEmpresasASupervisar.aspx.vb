@@ -94,6 +94,8 @@ Public Class ListarEmpresasASupervisar
             ElseIf e.CommandName = "VER" Then
                 gvListaEmpresas.SelectedRowStyle.BackColor = Drawing.Color.Blue
                 gvListaEmpresas.SelectedRowStyle.ForeColor = Drawing.Color.Red
+                Dim fila As GridViewRow = CType(CType(e.CommandSource, System.Web.UI.Control).NamingContainer, GridViewRow)
+                gvListaEmpresas.SelectedIndex = fila.RowIndex
                 llenarSeguimientos(CInt(e.CommandArgument))
 
             End If
