@@ -23,7 +23,9 @@ Public Class ListarEmpresasAuditadas
                 CargarperiodoAnnoFiscal(Request("PeriodoFiscal"))
                 lblIdEmpresa.Text = Request("IdEmpresa")
                 idEmpresa = CType(lblIdEmpresa.Text, Integer)
-                LlenarEmpresasAuditadas(CType(drpSectores.SelectedValue, Integer), Request("idEmpresa"))
+                If drpSectores.SelectedValue <> "" Then
+                    LlenarEmpresasAuditadas(CType(drpSectores.SelectedValue, Integer), Request("idEmpresa"))
+                End If
 
             End If
         End If
@@ -77,7 +79,9 @@ Public Class ListarEmpresasAuditadas
         drpSectores.DataTextField = dt.TblSectorEconomico.nombreSectorColumn.ColumnName
         drpSectores.DataValueField = dt.TblSectorEconomico.idSectorColumn.ColumnName
         drpSectores.DataBind()
-        LlenarEmpresasAuditadas(CType(drpSectores.SelectedValue, Integer), idEmpresa)
+        If drpSectores.SelectedValue <> "" Then
+            LlenarEmpresasAuditadas(CType(drpSectores.SelectedValue, Integer), idEmpresa)
+        End If
     End Sub
 
     ''' <summary>
