@@ -132,7 +132,7 @@ Public Class ListarEscenarios
 
         Dim daoUsuario As New AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
 
-        Dim ds As DataSet = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim ds As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
         Select Case ds.Tables(0).Rows(0).Item("idPerfil")
 
@@ -251,7 +251,8 @@ Public Class ListarEscenarios
             End If
 
         Catch ex As ExceptionLogicaNegocio
-
+            lblNoEscenario.Text = ex.Message
+            lblNoEscenario.Visible = True
         End Try
 
     End Sub
@@ -326,6 +327,7 @@ Public Class ListarEscenarios
                 lblCodigoNoValido.Visible = False
             End If
         End If
+        Permisos()
 
     End Sub
 
