@@ -30,6 +30,7 @@ Public Class ListarEscenariosObjetivosEstudio
                 Me.lblIdEstudio.Text = ObtenerIdEstudio(Me.lblIdEstudioEscenario.Text)
                 LlenarDatosEscenarios(Me.lblIdEstudio.Text)
                 drpEscenarios.SelectedValue = lblIdEstudioEscenario.Text
+                MostrarObjetivos()
 
 
             End If
@@ -60,7 +61,7 @@ Public Class ListarEscenariosObjetivosEstudio
         Dim dstUsuarios As DataSet
 
         'Verificar si el perfil del usuario es Comite
-        dstUsuarios = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dstUsuarios = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         If dstUsuarios.Tables(0).Rows(0).Item("idPerfil") = 19 Or dstUsuarios.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dtsNotasToDos = objaudDaoNotasauditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
