@@ -74,7 +74,7 @@ Public Class ListarFactoresRiesgo
 
     Public Sub ValidarPermisosSoloLecturaInternas()
         Dim oPermisoDB As New ConfiguracionEmpresa.DaoUsuario
-        Dim ODSPerfil = oPermisoDB.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim ODSPerfil = oPermisoDB.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim Oaudestadodeplan As New audPlaneacionAuditoria.audDaoEstadosPlaneacion
         Dim ODsestodeplaneacion = Oaudestadodeplan.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
         If ODSPerfil.Tables(0).Rows.Count = 0 Then
@@ -102,7 +102,7 @@ Public Class ListarFactoresRiesgo
 
     Public Sub ValidarPermisosSoloLecturaExternas()
         Dim oPermisoDB As New ConfiguracionEmpresa.DaoUsuario
-        Dim ODSPerfil = oPermisoDB.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim ODSPerfil = oPermisoDB.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim Oaudestadodeplan As New audPlaneacionAuditoria.audDaoEstadosPlaneacion
         Dim ODsestodeplaneacion = Oaudestadodeplan.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
         If ODSPerfil.Tables(0).Rows.Count = 0 Then
@@ -117,7 +117,7 @@ Public Class ListarFactoresRiesgo
             Next
         End If
         If ODsestodeplaneacion.Tables(0).Rows.Count > 0 Then
-            If ODsestodeplaneacion.Tables(0).Rows(0)("terminado") = 1 Then
+            If ODsestodeplaneacion.Tables(0).Rows(0)("terminado") = 1 Or ODsestodeplaneacion.Tables(0).Rows(0)("terminado") = True Then
                 For Each dg As GridViewRow In Me.gvListaFactores.Rows
                     If dg.RowType = DataControlRowType.DataRow Then
                         Dim lnkEliminar_Borrar = CType(dg.FindControl("lnkEliminar"), LinkButton)
@@ -362,6 +362,11 @@ Public Class ListarFactoresRiesgo
                 Me.lblCodigoNoValido.Visible = False
 
             End If
+        End If
+        If Request("moduloplaneacion") = 1 Then
+            Me.ValidarPermisosSoloLecturaInternas()
+        Else
+            Me.ValidarPermisosSoloLecturaExternas()
         End If
     End Sub
 
