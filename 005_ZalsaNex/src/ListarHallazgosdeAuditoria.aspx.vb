@@ -21,7 +21,7 @@ Public Class ListarHallazgosdeAuditoria
             Dim DsTipoAuditoria As DataSet
             DsTipoAuditoria = DAoTipoAuditoria.ConsultarTipoAuditoriaPorid(0)
             If Not IsNothing(Request.Item("IdEmpresa")) Then
-                lblIdEmpresa.Text = Request.Item("IdEmpresa")
+                lblIdEmpresa.Text = Server.HtmlEncode(Request.Item("IdEmpresa"))
                 If Not IsNothing(Request.Item("IdEstudio")) Then
                     Me.obtenerNombreEmpresaAndEstudio(Request.Item("IdEstudio"))
                 End If
