@@ -96,7 +96,7 @@ Public Class ListarHallazgosdeAuditoriaporSitio
 
 
         Dim DaoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim dsPerfilUsuario As DataSet = DaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Request("idEstudio"))
+        Dim dsPerfilUsuario As DataSet = DaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio"))
         'Se cargan los sitios, en el caso que este vacia la lista, no se trabaja el reporte
 
         Dim etapa As String = ""
@@ -213,7 +213,7 @@ Public Class ListarHallazgosdeAuditoriaporSitio
     Protected Sub gvListaHallazgosPruebas_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaHallazgosPruebas.PageIndexChanging
         Dim objDaohallazgos As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoHallazgos
         Dim dtsHallazgos As DataSet
-        dtsHallazgos = objDaohallazgos.ConsultarHallazgosporSitioyAmenaza(drpSitioPrueba.SelectedValue, Request("idEstudio"), Left(Request("id"), 6), "")
+        dtsHallazgos = objDaohallazgos.ConsultarHallazgosyEstadoPlaneacionSeguimiento(lblEtapa.Text, Request("idEstudio"), "", drpSitioPrueba.SelectedValue)
 
         gvListaHallazgosPruebas.PageIndex = e.NewPageIndex
         gvListaHallazgosPruebas.DataSource = dtsHallazgos.Tables(0)
