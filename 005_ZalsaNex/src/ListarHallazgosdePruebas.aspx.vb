@@ -17,7 +17,7 @@ Public Class ListarHallazgosdePruebas
             'El parametro es 0 porque se solicitan los datos de todos los tipos de auditoria
             ds = obj.ConsultarTipoAuditoriaPorid(0)
             If IsNothing(Request("IdEmpresa")) = False Then
-                Me.lblIdEmpresa.Text = Request("IdEmpresa")
+                Me.lblIdEmpresa.Text = Server.HtmlEncode(Request("IdEmpresa"))
 
 
                 If IsNothing(Request("IdEstudio")) = False Then
@@ -58,7 +58,7 @@ Public Class ListarHallazgosdePruebas
         Dim daosHallazgosvalidaciones As New audEjecutarAuditoria.audDaoValidacionHallazgo
         Dim DaoSitio As New audEjecutarAuditoria.DaoSitio
         Dim daousuario As New ConfiguracionEmpresa.DaoUsuario
-        Dim listaPerfil As DataSet = daousuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Request("idEstudio"))
+        Dim listaPerfil As DataSet = daousuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio"))
         Dim dsSitios As DataSet
         If listaPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
             dsSitios = DaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
@@ -134,7 +134,7 @@ Public Class ListarHallazgosdePruebas
         Dim daosHallazgosvalidaciones As New audEjecutarAuditoria.audDaoValidacionHallazgo
         Dim DaoSitio As New audEjecutarAuditoria.DaoSitio
         Dim daousuario As New ConfiguracionEmpresa.DaoUsuario
-        Dim listaPerfil As DataSet = daousuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Request("idEstudio"))
+        Dim listaPerfil As DataSet = daousuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio"))
         Dim dsSitios As DataSet
         If listaPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
             dsSitios = DaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
