@@ -32,7 +32,7 @@ Partial Class ListarMacroprocesos
   Private Sub Permisos()
     Dim dao As New DaoUsuario
     Dim ds As DataSet
-    ds = dao.PerfilUsuario(CInt(Request.Item("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+    ds = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
     Dim idPerfil As Object = ds.Tables(0).Rows(0)("idPerfil")
     Dim validacion As Object = If((idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17), True, False)
     If validacion Then
@@ -94,7 +94,8 @@ Partial Class ListarMacroprocesos
       End Select
 
     Catch excLogicaNegocio As ExceptionLogicaNegocio
-
+      lblNoMacroproceso.Text = excLogicaNegocio.Message
+      lblNoMacroproceso.Visible = True
     End Try
   End Sub
   ''' <summary>
