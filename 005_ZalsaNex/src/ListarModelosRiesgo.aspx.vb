@@ -44,7 +44,7 @@ Public Class ListarModelosRiesgo
 
     Private Sub Permisos()
         Dim doUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario()
-        Dim ds As DataSet = doUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, Nothing)
+        Dim ds As DataSet = doUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, Nothing)
         Dim perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
         If perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
             btnAgregarModeloRiesgo.Enabled = False
@@ -120,6 +120,7 @@ Public Class ListarModelosRiesgo
         gvListaModeloRiesgo.PageIndex = e.NewPageIndex
         gvListaModeloRiesgo.DataSource = dsModelosRiesgo
         gvListaModeloRiesgo.DataBind()
+        Permisos()
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal idEmp As Integer)
