@@ -40,7 +40,7 @@ Public Class ListarMotivosIncumplimiento
     Public Sub validarPermisos()
         Dim perfiles As DataSet
         Dim daoPerfilesPorUsuario As New DaoUsuario
-        perfiles = daoPerfilesPorUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        perfiles = daoPerfilesPorUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If perfiles.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -132,6 +132,7 @@ Public Class ListarMotivosIncumplimiento
         gvListaMotivosIncumplimiento.PageIndex = e.NewPageIndex
         gvListaMotivosIncumplimiento.DataSource = dsListaMotivos.Tables(0)
         gvListaMotivosIncumplimiento.DataBind()
+        validarPermisos()
     End Sub
 
     Protected Sub btnAgregarMotivo_Click(sender As Object, e As System.EventArgs) Handles btnAgregarMotivo.Click
