@@ -54,7 +54,11 @@ Public Class ListarNotasAuditor
         Dim cierreEtapasDao As New audDaoCierreEtapas
         Dim ds As DataSet = cierreEtapasDao.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim daoUsuario As New DaoUsuario
-        Dim ds1 As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim sesion As Sesion = Session(WebCambios.DATOS_SESION)
+        If sesion Is Nothing OrElse CStr(sesion.IdUsuario) <> CStr(Request("idUsuario")) Then
+            Response.Redirect("~/Public/SinPermisos.aspx")
+        End If
+        Dim ds1 As DataSet = daoUsuario.PerfilUsuario(sesion.IdUsuario, Request("idEmpresa"), 0)
 
         If ds1.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
@@ -199,6 +203,9 @@ Public Class ListarNotasAuditor
                     txtComentariosDejados.Visible = False
                     btnGuardar.Visible = True
                 Case "ANULAR"
+                    If Not btnGuardar.Enabled Then
+                        Response.Redirect("~/Public/SinPermisos.aspx")
+                    End If
                     daoNotasauditor.AnularNotaDeSupervisor(e.CommandArgument, "A")
                     Response.Redirect("ListarNotasAuditor.aspx?IdEmpresa=" & Request("idEmpresa") & "&idEstudio=" & Request("idEstudio") & "&id=" & Request("id") & "&idUsuario=" & Request("idUsuario"))
 
@@ -231,12 +238,8 @@ Public Class ListarNotasAuditor
     End Sub
 
     Protected Sub gvListaNotasdeSupervisor_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs) Handles gvListaNotasdeSupervisor.PageIndexChanging
-        Dim daoNota As New audDaoNotasauditor
-        Dim ds As DataSet = daoNota.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
-
         gvListaNotasdeSupervisor.PageIndex = e.NewPageIndex
-        gvListaNotasdeSupervisor.DataSource = ds
-        gvListaNotasdeSupervisor.DataBind()
+        LlenarDatosNotasAuditordeSupervisor()
     End Sub
 
     Protected Sub btnAgregar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAgregar.Click
@@ -309,12 +312,8 @@ Public Class ListarNotasAuditor
     End Sub
 
     Protected Sub gvListaNotasdeAuditor_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs) Handles gvListaNotasdeAuditor.PageIndexChanging
-        Dim daoNota As New audDaoNotasauditor
-        Dim ds As DataSet = daoNota.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
-
         gvListaNotasdeAuditor.PageIndex = e.NewPageIndex
-        gvListaNotasdeAuditor.DataSource = ds
-        gvListaNotasdeAuditor.DataBind()
+        LlenarDatosNotasAuditordeAuditor()
     End Sub
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGuardar.Click
         Dim daoNotasauditor As New audDaoNotasauditor
@@ -355,7 +354,7 @@ Public Class ListarNotasAuditor
                 CType(e.Row.FindControl("lnkVerEstado"), LinkButton).Visible = True
 
             ElseIf lblEstado.Text = GetGlobalResourceObject("Idioma", "lblPorResponder") Then
-                CType(e.Row.FindControl("lnkAnular"), LinkButton).Visible = True
+                CType(e.Row.FindControl("lnkAnular"), LinkButton).Visible = btnGuardar.Enabled
                 CType(e.Row.FindControl("lnkEditar"), LinkButton).Visible = True
                 CType(e.Row.FindControl("lnkVerEstado"), LinkButton).Visible = False
             End If
