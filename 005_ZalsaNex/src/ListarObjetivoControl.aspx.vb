@@ -159,6 +159,7 @@ Public Class ListarObjetivoControl
             End If
 
         End If
+        Permisos()
     End Sub
     Protected Sub gvListaObjetivoControl_RowCommand(ByVal sender As Object, ByVal e As GridViewCommandEventArgs) Handles gvListaObjetivoControl.RowCommand
         Dim idObjetivoControl As Integer
