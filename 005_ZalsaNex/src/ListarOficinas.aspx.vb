@@ -102,7 +102,7 @@ Partial Class ListarOficinas
 
         Dim daoUsuario As New DaoUsuario
         Dim dtPerfilUsuario As DataSet
-        dtPerfilUsuario = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Me.lblIdEmpresa.Text), 0)
+        dtPerfilUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Me.lblIdEmpresa.Text), 0)
         Dim idPerfil = dtPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
 
         If idPerfil = 18 Or idPerfil = 14 Or idPerfil = 17 Or idPerfil = 6 Then
@@ -233,6 +233,10 @@ Partial Class ListarOficinas
                 idOficina = e.CommandArgument
 
                 Dim interfazEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+                Dim daoUsuario As New DaoUsuario
+                Dim idPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Me.lblIdEmpresa.Text), 0).Tables(0).Rows(0).Item("idPerfil")
+                If idPerfil = 18 Or idPerfil = 14 Or idPerfil = 17 Or idPerfil = 6 Or idPerfil = 19 Then Return
+
                 interfazEmpresa.EliminarOficina(idOficina)
 
                 If ((lblIdEstudio.Text <> "") AndAlso (lblIdEstudio.Text <> "0")) Then
@@ -294,6 +298,7 @@ Partial Class ListarOficinas
         Else
             Me.gvListaOficina.DataSource = dsOficina
             Me.gvListaOficina.DataBind()
+            Me.Permisos()
         End If
 
     End Sub
@@ -409,6 +414,8 @@ Partial Class ListarOficinas
             Me.lblNoOficina.Visible = False
             Me.lblCodigoNoValido.Visible = False
         End If
+
+        Me.Permisos()
 
     End Sub
 
