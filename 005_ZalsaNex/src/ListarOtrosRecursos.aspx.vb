@@ -61,6 +61,7 @@ Public Class ListarOtrosRecursos
                     If ConsultarOtrosRecursosDePlaneacion.Tables(0).Rows.Count > 0 Then
 
                         OtrosRecursos.InsertarOtrosRecursosDesdePlaneacion(Request("idEstudio"))
+                        LlenarDatosOtrosRecursos()
 
                         ObjConsultarMaximopasoTerminado = ObjDaoEstados.ConsultarMaximopasoTerminadoDesarrolloAuditorias(Request("idEstudio"),
                                                                                                    Request("idEmpresa"))
@@ -89,7 +90,7 @@ Public Class ListarOtrosRecursos
 
 
         Dim ObjDaoUsuario As New DaoUsuario
-        Dim ConsultarPerfiles As DataSet = ObjDaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim ConsultarPerfiles As DataSet = ObjDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ConsultarPerfiles.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -201,6 +202,7 @@ Public Class ListarOtrosRecursos
         gvListaOtrosRecursos.PageIndex = e.NewPageIndex
         gvListaOtrosRecursos.DataSource = ConsultadoOtrosRecursos.Tables(0)
         gvListaOtrosRecursos.DataBind()
+        validarPermisos()
     End Sub
 
     'Oculta los controles de Adicionar Otros Recursos para mostrar un formulario.
