@@ -146,6 +146,7 @@ Public Class ListarPapelesdeTrabajo
             End If
         Catch ex As ExceptionLogicaNegocio
             ucErroresLN.Visible = True
+            ucErroresLN.llenarErrores(ex)
         End Try
     End Sub
 
@@ -225,6 +226,8 @@ Public Class ListarPapelesdeTrabajo
             End If
 
         Catch ex As ExceptionLogicaNegocio
+            ucErroresLN.Visible = True
+            ucErroresLN.llenarErrores(ex)
         End Try
     End Sub
 
@@ -267,6 +270,8 @@ Public Class ListarPapelesdeTrabajo
             End If
 
         Catch ex As ExceptionLogicaNegocio
+            ucErroresLN.Visible = True
+            ucErroresLN.llenarErrores(ex)
         End Try
     End Sub
 
