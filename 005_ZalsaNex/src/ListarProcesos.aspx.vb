@@ -58,7 +58,7 @@ Public Class ListarProcesos
     Private Sub Permisos()
         Dim objPerfil As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfil As DataSet
-        dsPerfil = objPerfil.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        dsPerfil = objPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object
 
         idPerfil = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
@@ -117,7 +117,8 @@ Public Class ListarProcesos
                 Response.Redirect("ListarProcesos.aspx?IdEmpresa=" & lblIdEmpresa.Text & "&diEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario"))
             End If
         Catch ex As ExceptionLogicaNegocio
-
+            lblNoProceso.Text = ex.Message
+            lblNoProceso.Visible = True
         End Try
 
     End Sub
@@ -296,7 +297,8 @@ Public Class ListarProcesos
             btnAdicionarOtro.Visible = True
             btnAceptar.Visible = False
         Catch ex As ExceptionLogicaNegocio
-
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
         End Try
     End Sub
 
