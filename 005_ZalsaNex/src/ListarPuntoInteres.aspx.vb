@@ -56,7 +56,7 @@ Public Class ListarPuntoInteres
         Dim Estado As DataSet
         Estado = dscierreEtapa.ConsultarEstadoEtapa(CInt(Request("idEstudio")))
         Dim daousuarioEmpresa As New DaoUsuario
-        Dim dsperfil As DataSet = daousuarioEmpresa.PerfilUsuario(CInt(Request.Item("idUsuario")), CInt(Request.Item("idEmpresa")), 0)
+        Dim dsperfil As DataSet = daousuarioEmpresa.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request.Item("idEmpresa")), 0)
         If dsperfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -110,6 +110,7 @@ Public Class ListarPuntoInteres
             lblPuntoInteres.Visible = False
         End If
         ValidarEstados()
+        validarPermisos()
     End Sub
 
     Protected Sub gvListaPuntoInteres_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvListaPuntoInteres.RowCommand
@@ -145,6 +146,7 @@ Public Class ListarPuntoInteres
         gvListaPuntoInteres.PageIndex = e.NewPageIndex()
         gvListaPuntoInteres.DataSource = DsInteres.Tables(0)
         gvListaPuntoInteres.DataBind()
+        validarPermisos()
     End Sub
     Protected Sub btnAgregarPuntoInteres_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregarPuntoInteres.Click
 
