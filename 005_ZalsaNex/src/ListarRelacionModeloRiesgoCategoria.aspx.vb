@@ -113,7 +113,7 @@ Partial Public Class ListarRelacionModeloRiesgoCategoria
 
                 svcConfiguracion.EliminarRelacionModeloCategoria(idRelModeloCat)
 
-                Response.Redirect("ListarRelacionModeloRiesgoCategoria.aspx?" & "IdModRiesgo=" & idModRiesgo & "&moduloplaneacion=1" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idEmpresa=" & Request("IdEmpresa"))
+                Response.Redirect("ListarRelacionModeloRiesgoCategoria.aspx?" & "IdModRiesgo=" & idModRiesgo & "&moduloplaneacion=" & Request("moduloplaneacion") & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idEmpresa=" & Request("IdEmpresa"))
             End If
         Catch ex As ExceptionLogicaNegocio
             ucErroresLN.Visible = True
@@ -123,11 +123,11 @@ Partial Public Class ListarRelacionModeloRiesgoCategoria
     End Sub
 
     Protected Sub gvListaRelModeloCategoria_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaRelModeloCategoria.PageIndexChanging
-        Dim svcConfiguracion As audConfiguracion.IaudConfiguracionElementoSGR
-        svcConfiguracion = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionElementoSGR)
+        Dim svcEmpresa As audConfiguracionEmpresa.IaudConfiguracionEmpresa
+        svcEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
 
-        Dim dsRelacion As DsModeloCategoria
-        dsRelacion = svcConfiguracion.ConsultarRelacionModeloCategorias(idModRiesgo)
+        Dim dsRelacion As DsCategoriaRiesgo
+        dsRelacion = svcEmpresa.ConsultarCategoriasPorModeloRiesgo(idModRiesgo, CType(Request("IdEmpresa"), Integer))
 
         gvListaRelModeloCategoria.PageIndex = e.NewPageIndex
         gvListaRelModeloCategoria.DataSource = dsRelacion
