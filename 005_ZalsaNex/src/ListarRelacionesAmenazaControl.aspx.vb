@@ -39,7 +39,7 @@ Public Class ListarRelacionesAmenazaControl
     End Sub
     Private Sub Permisos()
         Dim objDaoUsuario As New DaoUsuario
-        Dim dsPerfilUs As DataSet = objDaoUsuario.PerfilUsuario(Request("idUsuario"), Request("IdEmpresa"), 0)
+        Dim dsPerfilUs As DataSet = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("IdEmpresa"), 0)
         Dim idPerfil As Object = dsPerfilUs.Tables(0).Rows(0).Item("idPerfil")
 
         If idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
@@ -95,7 +95,7 @@ Public Class ListarRelacionesAmenazaControl
                 servicio.EliminarRelacionAmenazaControl(idAmenazaControl)
 
                 If lblIdEstudioCategria.Text <> "" Then
-                    Response.Redirect("ListarRelacionesAmenazaControl.aspx?IdAmenaza=" & idAmenaza & "&IdEmpresa=" & Request("IdEmpresa") & "&IdEstudioCategoria=" & idEstudioCategoria & mod1)
+                    Response.Redirect("ListarRelacionesAmenazaControl.aspx?IdAmenaza=" & idAmenaza & "&IdEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & "&IdEstudioCategoria=" & idEstudioCategoria & "&idUsuario=" & Request("idUsuario") & mod1)
                 Else
                     Response.Redirect("ListarRelacionesAmenazaControl.aspx?IdAmenaza=" & idAmenaza & "&IdEmpresa=" & Request("IdEmpresa") & "&idUsuario=" & Request("idUsuario") & mod1)
                 End If
