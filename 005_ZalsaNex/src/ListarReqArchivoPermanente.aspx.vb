@@ -76,7 +76,7 @@ Partial Public Class ListarReqArchivoPermanente
 
     Private Sub Permisos()
         Dim objDaoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim dsDatos As DataSet = objDaoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim dsDatos As DataSet = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim dtrow As GridViewRow
         Dim dtrow1 As GridViewRow
         Dim dtrow2 As GridViewRow
@@ -184,7 +184,8 @@ Partial Public Class ListarReqArchivoPermanente
             End If
 
         Catch ex As ExceptionLogicaNegocio
-
+            lblNoEliminaRequerimiento.Text = ex.Message
+            lblNoEliminaRequerimiento.Visible = True
         End Try
     End Sub
 
