@@ -117,7 +117,7 @@ Public Class ListarRefReqArchivoPermanente
         db = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Tipoestudio = daoEstudio.ConsultarDatosPoridEstudio(CInt(Request("idEstudio")), db)
 
-        dtrequerimientos = audDaoarchivo.ConsultarRequerimientosporTipoAuditoria(Tipoestudio.TblEstudio(0).idTipoEstudio).Tables(0)
+        dtrequerimientos = audDaoarchivo.ConsultarRequerimientosparaReferencias(Tipoestudio.TblEstudio(0).idTipoEstudio, CInt(Request("idEstudio")), CInt(Request("idEmpresa"))).Tables(0)
         gvRequerimientosArchivoPermanente.PageIndex = e.NewPageIndex
         gvRequerimientosArchivoPermanente.DataSource = dtrequerimientos
         gvRequerimientosArchivoPermanente.DataBind()
@@ -237,7 +237,7 @@ Public Class ListarRefReqArchivoPermanente
                 sResultReferencia = audDaoarchivo.ConsultarReferenciasaRequerimientosporId(Tipoestudio.TblEstudio(0).idTipoEstudio, CInt(Request("idEstudio")), CInt(lblIdRequerimiento.Text), e.CommandArgument, "").Tables(0)
                 path2 = pathArch & "\" & sResultReferencia.Rows(0).Item("referencia")
                 FileSystem.Kill(path2)
-                audDaoarchivo.EliminarReferenciaReqArchivoPermanenteporId(CInt(Request("idRequerimiento")), CInt(Request("idEstudio")), e.CommandArgument)
+                audDaoarchivo.EliminarReferenciaReqArchivoPermanenteporId(CInt(lblIdRequerimiento.Text), CInt(Request("idEstudio")), e.CommandArgument)
                 Response.Redirect("ListarRefReqArchivoPermanente.aspx?idEmpresa=" & Request("idEmpresa") & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario") & "&id=" & Request("id"))
             End If
             If e.CommandName = "VER" Then
