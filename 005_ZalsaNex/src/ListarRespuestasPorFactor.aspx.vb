@@ -57,7 +57,7 @@ Public Class ListarRespuestasPorFactor
     Public Sub ValidarPermisosSoloLecturainternas()
         '******************Obtener perfil del usuario******************************
         Dim daoUsuario As New ConfiguracionEmpresa.DaoUsuario
-        Dim dsPerfilUsuario As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), False)
+        Dim dsPerfilUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), False)
         Dim daoEstadoPlaneacion As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
         Dim dsEstadoPlanAnual As DataSet = daoEstadoPlaneacion.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
 
@@ -92,7 +92,7 @@ Public Class ListarRespuestasPorFactor
     Public Sub ValidarPermisosSoloLecturaexternas()
         '******************Obtener perfil del usuario******************************
         Dim daoUsuario As New ConfiguracionEmpresa.DaoUsuario
-        Dim dsPerfilUsuario As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), False)
+        Dim dsPerfilUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), False)
         Dim daoEstadoPlaneacion As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
         Dim dsEstadoPlanAnual As DataSet = daoEstadoPlaneacion.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
 
@@ -199,7 +199,15 @@ Public Class ListarRespuestasPorFactor
 
                     End If
 
+                Catch li_ex As ExceptionLogicaNegocio
+                    ucErroresLN.Visible = True
+                    Exit Sub
                 Catch li_ex As Exception
+                    Dim exLN As New ExceptionLogicaNegocio
+                    Dim oErrorConversion As New ErrorLogicaNegocio()
+                    oErrorConversion.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblPesoEnteroObligatorio"))
+                    exLN.agregarError(oErrorConversion)
+                    ucErroresLN.llenarErrores(exLN)
                     ucErroresLN.Visible = True
                     Exit Sub
                 End Try
