@@ -16,7 +16,7 @@ Public Class ListarRiesgosEstudio
         If Not IsPostBack Then
 
             If Not IsNothing(Request("IdEmpresa")) Then
-                lblIdEmpresa.Text = Request("IdEmpresa")
+                lblIdEmpresa.Text = Server.HtmlEncode(Request("IdEmpresa"))
 
             End If
 
@@ -45,7 +45,10 @@ Public Class ListarRiesgosEstudio
         Dim DS As DataSet
         Dim DaoUsu As New ConfiguracionEmpresa.DaoUsuario
         Dim DsPerfil As DataSet
-        DsPerfil = DaoUsu.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        DsPerfil = DaoUsu.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
+        If DsPerfil.Tables(0).Rows.Count = 0 Then
+            Exit Sub
+        End If
         If DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             DS = DaoNotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
