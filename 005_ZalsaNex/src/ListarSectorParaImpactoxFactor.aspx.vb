@@ -100,7 +100,8 @@ Public Class ListarSectorParaImpactoxFactor
 
     Protected Sub gvListaSectorE_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvListaSectorE.PageIndexChanging
         Dim fachadaEmp As Com.Alvozo.LogicaNegocio.Configuracion.IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
-        Dim dsSectorE As DsSectorEconomico = fachadaEmp.ConsultarSectorEconomico()
+        Dim daoSector As New audDaoSectorEconomico()
+        Dim dsSectorE As DsSectorEconomico = daoSector.ConsultarSectorPlaneacionExternas(Request("idEmpresa"), Request("periodoFiscal"))
         gvListaSectorE.PageIndex = e.NewPageIndex
         gvListaSectorE.DataSource = dsSectorE
         gvListaSectorE.DataBind()
