@@ -65,7 +65,7 @@ Partial Public Class ListarSegmentos
     Private Sub Permisos()
         Dim tabla As DataSet
         Dim dao As New DaoUsuario
-        tabla = dao.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        tabla = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim x As GridViewRow
         Dim y As GridViewRow
         Dim perfil = tabla.Tables(0).Rows(0)("idPerfil")
@@ -173,6 +173,7 @@ Partial Public Class ListarSegmentos
         gvListaSegmentos.PageIndex = e.NewPageIndex
         gvListaSegmentos.DataSource = dtsSegmentos
         gvListaSegmentos.DataBind()
+        Permisos()
     End Sub
 
     Protected Sub btnAgregarSegmento_Click(sender As Object, e As EventArgs) Handles btnAgregarSegmento.Click
