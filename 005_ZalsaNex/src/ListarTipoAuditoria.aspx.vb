@@ -29,7 +29,7 @@ Partial Public Class ListarTipoAuditoria
 
     Private Sub Permisos()
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim dsPermisosUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Request("idUsuario"), Integer), CInt(lblIdEmpresa.Text), 0)
+        Dim dsPermisosUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
         'Si perfil 16 (CALENDARIOS) 
         btnAgregar.Enabled = (dsPermisosUsuario.Tables(0).Rows(0)("idPerfil") = 16)
@@ -55,6 +55,7 @@ Partial Public Class ListarTipoAuditoria
         Else
             gvListatiposAuditoria.DataSource = dstiposAuditoria
             gvListatiposAuditoria.DataBind()
+            Permisos()
             gvListatiposAuditoria.Visible = True
             lblNoTipoAuditoria.Visible = False
         End If
@@ -67,6 +68,9 @@ Partial Public Class ListarTipoAuditoria
     End Sub
 
     Protected Sub gvListatiposAuditoria_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvListatiposAuditoria.RowCommand
+        If Not btnAgregar.Enabled Then
+            Exit Sub
+        End If
         Try
             Select Case e.CommandName
                 Case "EDITAR"
@@ -99,7 +103,8 @@ Partial Public Class ListarTipoAuditoria
 
             End Select
         Catch ex As ExceptionLogicaNegocio
-
+            lblNoTipoAuditoria.Text = ex.Message
+            lblNoTipoAuditoria.Visible = True
         End Try
     End Sub
 
@@ -124,6 +129,7 @@ Partial Public Class ListarTipoAuditoria
         gvListatiposAuditoria.PageIndex = e.NewPageIndex
         gvListatiposAuditoria.DataSource = dstiposAuditoria
         gvListatiposAuditoria.DataBind()
+        Permisos()
     End Sub
 
     Protected Sub btnReporte_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReporte.Click
@@ -150,7 +156,8 @@ Partial Public Class ListarTipoAuditoria
             lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
             lblExito.Visible = True
         Catch ex As ExceptionLogicaNegocio
-
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
         End Try
     End Sub
 
