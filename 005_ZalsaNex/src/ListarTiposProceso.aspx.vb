@@ -38,7 +38,7 @@ Partial Public Class ListarTiposProceso
 #Region "Metodos privados"
     Private Sub Permisos()
         Dim dUsuario As New DaoUsuario
-        Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Request("idUsuario"), Integer), CType(Me.lblIdEmpresa.Text, Integer), 0)
+        Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(Me.lblIdEmpresa.Text, Integer), 0)
 
         Dim perfil = ds.Tables(0).Rows(0)("idPerfil")
         If perfil = 19 OrElse _
@@ -76,7 +76,9 @@ Partial Public Class ListarTiposProceso
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)
         Dim objDaoEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim objEmpresa As DsEmpresa = objDaoEmpresa.CargarEmpresa(IdEmpresa)
-        Me.lblNombreEmpresa.Text = objEmpresa.TblEmpresa(0).nombreEmpresa
+        If objEmpresa.TblEmpresa.Rows.Count > 0 Then
+            Me.lblNombreEmpresa.Text = objEmpresa.TblEmpresa(0).nombreEmpresa
+        End If
     End Sub
 
 #End Region
@@ -95,7 +97,8 @@ Partial Public Class ListarTiposProceso
             End If
 
         Catch ex As ExceptionLogicaNegocio
-
+            Me.lblTipoProceso.Text = ex.Message
+            Me.lblTipoProceso.Visible = True
         End Try
     End Sub
 
