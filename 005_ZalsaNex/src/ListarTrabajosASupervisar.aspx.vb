@@ -64,7 +64,9 @@ Public Class ListarTrabajosASupervisar
         Dim Data As DataSet
 
         Data = objPlanAuditoria.ConsultarAnnoFiscal(annoFiscal)
-        lblPeriodoPlanAuditoria.Text = Data.Tables(0).Rows(0).Item("FechaInicio") & "-" & Data.Tables(0).Rows(0).Item("FechaFin")
+        If Data.Tables.Count > 0 AndAlso Data.Tables(0).Rows.Count > 0 Then
+            lblPeriodoPlanAuditoria.Text = Data.Tables(0).Rows(0).Item("FechaInicio") & "-" & Data.Tables(0).Rows(0).Item("FechaFin")
+        End If
 
     End Sub
 
