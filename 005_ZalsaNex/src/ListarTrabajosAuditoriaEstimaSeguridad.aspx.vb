@@ -31,10 +31,10 @@ Partial Public Class ListarTrabajosAuditoriaEstimaSeguridad
                 CargarNombreEmpresa(idEmpresa)
             End If
         End If
-        If (Me.lblIdEmpresa.Text <> "") Then
+        If (Me.lblIdEmpresa.Text = "") Then
             Me.lblIdEmpresa.Text = idEmpresa
         End If
-        idTipoAuditoria = drpTipoAuditoria.SelectedIndex
+        If drpTipoAuditoria.SelectedValue <> "" Then idTipoAuditoria = drpTipoAuditoria.SelectedValue
         If IsPostBack AndAlso Not IsNothing(idTipoAuditoria) Then
             CargarTipoAuditoriasGrid(idTipoAuditoria)
         End If
@@ -142,7 +142,9 @@ Partial Public Class ListarTrabajosAuditoriaEstimaSeguridad
         drpTipoAuditoria.DataTextField = dsTipoAuditoria.TipoAuditoria.listaTipoAuditoriaColumn.ColumnName
         drpTipoAuditoria.DataValueField = dsTipoAuditoria.TipoAuditoria.idTipoAuditoriaColumn.ColumnName
         drpTipoAuditoria.DataBind()
-        LlenarTrabajosAuditoriaEstimaSeguridad(drpTipoAuditoria.SelectedValue)
+        If drpTipoAuditoria.Items.Count > 0 Then
+            LlenarTrabajosAuditoriaEstimaSeguridad(drpTipoAuditoria.SelectedValue)
+        End If
 
     End Sub
     Private Sub gvListaTrabajosAudInterna_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvListaTrabajosAudInterna.RowCommand
