@@ -136,7 +136,7 @@ Public Class ListarTrabajosPlanAnualSupervisar
     End Function
     Protected Sub gvTrabajos_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvTrabajos.PageIndexChanging
         Dim Objeto As audPlaneacionAuditoria.IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), audPlaneacionAuditoria.IaudPlaneacionAuditoria)
-        Dim dsProgramacion As DsTrabajoAudCandidato = Objeto.ConsultarProgramacionVisitasPorEntidadAuditada(Me.idEmpresaAuditada, Request("periodoFiscal"), "")
+        Dim dsProgramacion As DsTrabajoAudCandidato = Objeto.ConsultarProgramacionVisitasPorEntidadAuditada(Me.idEmpresaAuditada, Request("periodoFiscal"), Request("idEmpresaAuditora"))
         gvTrabajos.PageIndex = e.NewPageIndex
         gvTrabajos.DataSource = dsProgramacion
         gvTrabajos.DataBind()
