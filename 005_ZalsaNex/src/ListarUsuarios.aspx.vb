@@ -33,7 +33,7 @@ Partial Public Class ListarUsuarios
 
 
         Dim dUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Request("idUsuario"), Integer), CType(Me.lblIdEmpresa.Text, Integer), 0)
+        Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(Me.lblIdEmpresa.Text, Integer), 0)
         Dim perfil = ds.Tables(0).Rows(0)("idPerfil")
         If perfil = 13 Then
         ElseIf perfil = 19 OrElse _
@@ -76,7 +76,7 @@ Partial Public Class ListarUsuarios
         Dim strIdEmpresa As String
 
         Dim dUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Request("idUsuario"), Integer), CType(Me.lblIdEmpresa.Text, Integer), 0)
+        Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(Me.lblIdEmpresa.Text, Integer), 0)
 
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
@@ -116,19 +116,20 @@ Partial Public Class ListarUsuarios
                 Case CType("ELIMINAR", String)
                     Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
                     servicio.EliminarUsuario(CInt(gvListaUsuario.DataKeys(CType(e.CommandArgument, Integer)).Values(0)))
-                    gvListaUsuario.DataBind()
+                    Me.LlenarDatosUsuarios()
                 Case CType("PERFIL", String)
                     Response.Redirect("UsuarioEmpresa.aspx?IdPersona=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(0) & "&idPerfil=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(1) & "&idEmpresa=" & Me.lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario"))
 
             End Select
         Catch ex As ExceptionLogicaNegocio
-
+            Me.lblNoUsuario.Text = ex.Message
+            Me.lblNoUsuario.Visible = True
         End Try
     End Sub
 
     Protected Sub btnAgregarUsuario_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregarUsuario.Click
         Dim dUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Request("idUsuario"), Integer), CType(Me.lblIdEmpresa.Text, Integer), 0)
+        Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(Me.lblIdEmpresa.Text, Integer), 0)
 
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
