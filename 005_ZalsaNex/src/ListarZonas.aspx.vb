@@ -37,7 +37,7 @@ Partial Public Class ListarZonas
         Dim lista As GridViewRow
         Dim lista2 As GridViewRow
 
-        permisos = daoUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        permisos = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Select Case permisos.Tables(0).Rows(0).Item("idPerfil")
             Case 18, 14, 6, 17
@@ -110,6 +110,7 @@ Partial Public Class ListarZonas
         gvListaZona.PageIndex = e.NewPageIndex
         gvListaZona.DataSource = ds
         gvListaZona.DataBind()
+        Permisos()
     End Sub
 
     Protected Sub btnAgregarZona_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregarZona.Click
