@@ -27,9 +27,9 @@ Public Class MenuPlaneacionAnual
             If Not IsNothing(Request("IdEmpresa")) Then
                 idEmpresa = Request("IdEmpresa")
                 CargarNombreEmpresa(idEmpresa)
+                CargarperiodoAnnoFiscal(Request("PeriodoFiscal"))
                 ConsultarPeridoPlanAnualAuditoria(idEmpresa)
                 lblIdEmpresa.Text = idEmpresa
-                CargarperiodoAnnoFiscal(Request("PeriodoFiscal"))
                 dsEstados = daoEstados.ConsultarExistenciadeEstadosenPlaneacionanualExterna(Request("periodoFiscal"), Request("idEmpresa"))
                 If dsEstados.Tables(0).Rows.Count = 0 Then
 
