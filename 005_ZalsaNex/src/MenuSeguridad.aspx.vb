@@ -25,6 +25,7 @@ Public Class MenuSeguridad
         Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoEmpresa
         Dim ejemploEmpresa As Integer
         Dim datos As DsEmpresa = configuracionEmp.CargarEmpresa(IdEmpresa)
+        If datos.TblEmpresa.Count = 0 Then Exit Sub
         ejemploEmpresa = dao.EmpresaEjemplo(IdEmpresa)
         If ejemploEmpresa > 0 Then
             lblNombreEmpresa.Text = datos.TblEmpresa(0).nombreEmpresa & "-" & String.Format(GetGlobalResourceObject("Idioma", "lblEjemplo"))
