@@ -82,11 +82,13 @@ Public Class MetodoDelphy
 
         If lblNumParticipantes.Text <> "" Then
             numeroParticipantes = CInt(lblNumParticipantes.Text)
-            CrearControles()
+            If IsPostBack Then
+                CrearControles()
+            End If
         End If
 
         ucErroresLN.Visible = False
-        lblExito.Visible = True
+        lblExito.Visible = False
 
     End Sub
 
@@ -101,7 +103,7 @@ Public Class MetodoDelphy
 
         ' Modificación para el control del usuario "VOTAR"
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim dstUsuario As DataSet = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim dstUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfilUsuario = dstUsuario.Tables(0).Rows(0).Item("idPerfil")
         If idPerfilUsuario = 18 OrElse idPerfilUsuario = 17 OrElse idPerfilUsuario = 14 OrElse idPerfilUsuario = 6 Then
             btnCalcularDatos.Enabled = False
