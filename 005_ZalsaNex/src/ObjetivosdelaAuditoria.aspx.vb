@@ -84,7 +84,7 @@ Public Class ObjetivosdelaAuditoria
         Dim objDatos As DaoUsuario = New DaoUsuario()
         Dim dsTipoPerfil As DataSet
 
-        dsTipoPerfil = objDatos.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Nothing)
+        dsTipoPerfil = objDatos.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Nothing)
 
         If dsTipoPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
@@ -104,7 +104,7 @@ Public Class ObjetivosdelaAuditoria
         Dim totalEmpresasEjemplo As Integer
         Dim datosEstudio As DsEstudio = SGR.CargarEstudio(idEstudio)
         lblNombreEstudio.Text = datosEstudio.TblEstudio(0).nombreEstudio
-        totalEmpresasEjemplo = empresaDao.EmpresaEjemplo(idEmpresa)
+        totalEmpresasEjemplo = empresaDao.EmpresaEjemplo(Request("idEmpresa"))
         If totalEmpresasEjemplo > 0 Then
             lblNombreEmpresa.Text = datosEstudio.TblEstudio(0).nombreEmpresa + "-" + String.Format(GetGlobalResourceObject("Idioma", "lblEjemplo"))
         Else
