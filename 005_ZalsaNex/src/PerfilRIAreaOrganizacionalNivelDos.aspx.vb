@@ -21,7 +21,7 @@ Public Class PerfilRIAreaOrganizacionalNivelDos
                 LlenarNivelRiesgoInherente(Me.lblIdEstudio.Text, Me.idArea)
             End If
             Me.lblIdArea.Text = Request("IdArea")
-            If Me.lblIdEmpresa.Text = "" Then
+            If Me.lblIdEmpresa.Text = "" AndAlso Me.lblIdEstudio.Text <> "" Then
                 Me.lblIdEmpresa.Text = ConsultarEmpresa(Me.lblIdEstudio.Text)
             End If
             If Me.lblIdArea.Text <> "" Then
@@ -39,8 +39,8 @@ Public Class PerfilRIAreaOrganizacionalNivelDos
         datosSesion = Session(WebCambios.DATOS_SESION)
         Dim dsPerfil As DataSet
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        dsPerfil = daoUsuario.PerfilUsuario(Request("idUsuario"), Me.lblIdEmpresa.Text, 0)
-        Me.btnReporte.Enabled = (dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 16)
+        dsPerfil = daoUsuario.PerfilUsuario(datosSesion.IdUsuario, Me.lblIdEmpresa.Text, 0)
+        Me.btnReporte.Enabled = (dsPerfil.Tables(0).Rows.Count > 0 AndAlso dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 16)
     End Sub
 
     Public Function ConsultarEmpresa(ByVal idEstudio As Integer)
