@@ -63,9 +63,9 @@ Partial Public Class PerfilRICategoriaRiesgo
     Private Sub Permisos()
         Dim datosSesion As Sesion = Session(WebCambios.DATOS_SESION)
         Dim daoUsuario As New DaoUsuario
-        Dim datos As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, Nothing)
+        Dim datos As DataSet = daoUsuario.PerfilUsuario(datosSesion.IdUsuario, lblIdEmpresa.Text, Nothing)
 
-        Me.btnReporte.Visible = If(datos.Tables(0).Rows(0).Item("idPerfil") = 16, True, False)
+        Me.btnReporte.Visible = If(datos.Tables(0).Rows.Count > 0 AndAlso datos.Tables(0).Rows(0).Item("idPerfil") = 16, True, False)
 
     End Sub
 
