@@ -28,8 +28,8 @@ Public Class PerfilRICategoriaRiesgoNivelCuatro
                 ConsultarAmenazasPorRangoPerdidaAndCategoria(idRango, idNivel, lblIdEstudio.Text, idCategoriaRiesgo)
                 LlenarDatosCategoria(lblIdEstudio.Text, idCategoriaRiesgo)
             End If
-            idNivel = lblIdNivel.Text
-            idRango = lblIdRango.Text
+            If lblIdNivel.Text <> "" Then idNivel = lblIdNivel.Text
+            If lblIdRango.Text <> "" Then idRango = lblIdRango.Text
 
             Dim masterControl As EncabezadoAudap = Master
             Dim url As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & lblIdEstudio.Text
