@@ -41,7 +41,9 @@ Public Class PerfilRICategoriaRiesgoNivelTres
             Dim maestro As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
             Dim cadenaUrl = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & lblIdEstudio.Text
 
-            maestro.CargarMenu("0404", 6, cadenaUrl, CInt(lblIdEstudio.Text), CInt(lblIdEmpresa.Text))
+            If lblIdEstudio.Text <> "" Then
+                maestro.CargarMenu("0404", 6, cadenaUrl, CInt(lblIdEstudio.Text), CInt(lblIdEmpresa.Text))
+            End If
             maestro.RutaPagina("0404030701", cadenaUrl)
             'habilita permisos de acuerdo al perfil
             Permisos()
@@ -62,9 +64,9 @@ Public Class PerfilRICategoriaRiesgoNivelTres
         Dim sesionActual As Sesion = Session(WebCambios.DATOS_SESION)
         Dim dsResultado As DataSet
         Dim dao As New DaoUsuario
-        dsResultado = dao.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        dsResultado = dao.PerfilUsuario(sesionActual.IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
-        btnReporte.Visible = dsResultado.Tables(0).Rows(0)("idPerfil") = 16
+        btnReporte.Visible = dsResultado.Tables(0).Rows.Count > 0 AndAlso dsResultado.Tables(0).Rows(0)("idPerfil") = 16
     End Sub
 
     Protected Sub obtenerNombreEmpresaAndEstudio(ByVal idEstudio As Integer)
