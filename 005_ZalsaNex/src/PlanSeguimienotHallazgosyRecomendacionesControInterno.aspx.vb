@@ -83,10 +83,10 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
             ElseIf Request("id") = "0404080301" Then
                 lblEtapa.Text = "040407"
 
-                MasterPagina.RutaPagina("0404080201", control)
+                MasterPagina.RutaPagina("0404080301", control)
                 CargarSitioPrueba()
                 lblTipoSeguimiento.Text = "PS"
-                lblTituloplanSeguimiento.Text = String.Format(GetGlobalResourceObject("idioma", "PlaneacionSeguimientoCI"))
+                lblTituloplanSeguimiento.Text = String.Format(GetGlobalResourceObject("idioma", "PlaneacionSeguimientoPS"))
             End If
 
             If Not IsNothing(Request("IdEmpresa")) Then
@@ -118,10 +118,12 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
 
                 'Auditor de seguimiento
                 CargarAuditoresasignadosenlaimplementacion()
-                lblrecomendacionSeleccionada.Text = gvListaRecomendacionesSeleccionar.Rows(gvListaRecomendacionesSeleccionar.SelectedIndex).Cells(1).Text()
-                CargarDatosEncargadoImplantar(CInt(gvListaRecomendacionesSeleccionar.Rows(0).Cells(1).Text))
-                CargarDatosAuditorEncargadoImplantar(CInt(gvListaRecomendacionesSeleccionar.Rows(0).Cells(1).Text))
-                CargarDatosEncargadoSupervisar(CInt(gvListaRecomendacionesSeleccionar.Rows(0).Cells(1).Text))
+                If gvListaRecomendacionesSeleccionar.Rows.Count > 0 Then
+                    lblrecomendacionSeleccionada.Text = gvListaRecomendacionesSeleccionar.Rows(0).Cells(1).Text()
+                    CargarDatosEncargadoImplantar(CInt(gvListaRecomendacionesSeleccionar.Rows(0).Cells(1).Text))
+                    CargarDatosAuditorEncargadoImplantar(CInt(gvListaRecomendacionesSeleccionar.Rows(0).Cells(1).Text))
+                    CargarDatosEncargadoSupervisar(CInt(gvListaRecomendacionesSeleccionar.Rows(0).Cells(1).Text))
+                End If
             End If
             Permisos()
         End If
@@ -130,7 +132,7 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
     Private Sub Permisos()
         Dim daoUsuario As New AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
 
-        Dim dsperfil As DataSet = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        Dim dsperfil As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         Dim IPERFIL = dsperfil.Tables(0).Rows(0).Item("idPerfil")
 
         If (IPERFIL = 18) OrElse (IPERFIL = 14) OrElse (IPERFIL = 6) Then
@@ -173,7 +175,7 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
 
         daorta = dao.ConsultarEscenarioPoridEscenario(CInt(Request("idEscenario")))
 
-        lblEscenario.Text = String.Format(GetGlobalResourceObject("idioma", "lblEscenario") & ": " & daorta.Tables(0).Rows(0).Item("idEscenario") & "-" & daorta.Tables(0).Rows(0).Item("descripcionEscenario"))
+        lblEscenario.Text = String.Format(GetGlobalResourceObject("idioma", "lblEscenario")) & ": " & daorta.Tables(0).Rows(0).Item("idEscenario") & "-" & daorta.Tables(0).Rows(0).Item("descripcionEscenario")
 
     End Sub
 
@@ -359,7 +361,8 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
             ActualizarEstadoRecomendaciones()
 
         Catch ex As Exception
-
+            lblExito.Visible = Page.IsValid
+            lblExito.Text = ex.Message
         End Try
     End Sub
 
@@ -624,7 +627,8 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
 
             ActualizarEstadoRecomendaciones()
         Catch ex As Exception
-
+            lblExito.Visible = Page.IsValid
+            lblExito.Text = ex.Message
         End Try
     End Sub
 
@@ -681,7 +685,8 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
 
 
         Catch ex As Exception
-
+            lblExito.Visible = Page.IsValid
+            lblExito.Text = ex.Message
         End Try
     End Sub
 
@@ -950,7 +955,7 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
         Else
             If rblCriterioCargosRI.SelectedValue = "codigo" Then
                 If (IsNumeric(txtCriterioCargosRI.Text)) Then
-                    LlenarCargosporid(txtCriterioCargosRI.Text, drpCargoResponsableImplantar, lblNoCargosRI, lblCodigoNoValidoCargoRI, "ResponsablesImplementar", drpAreaResponsableImplantar)
+                    LlenarCargosporid(txtCriterioCargosRI.Text, drpCargoResponsableImplantar, lblNoCargosRI, lblCodigoNoValidoCargoRI, "ResponsablesImplantar", drpAreaResponsableImplantar)
                     If Not drpCargoResponsableImplantar.SelectedValue = "" Then
                         CargarFuncionariosResponsablesImplantar(CInt(drpCargoResponsableImplantar.SelectedValue))
                     End If
@@ -966,7 +971,7 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
                 End If
 
             ElseIf rblCriterioCargosRI.SelectedValue = "descripcion" Then
-                LlenarCargosBuscadescripcion(txtCriterioCargosRI.Text, drpCargoResponsableImplantar, lblNoCargosRI, lblCodigoNoValidoCargoRI, "ResponsablesImplementar", drpAreaResponsableImplantar)
+                LlenarCargosBuscadescripcion(txtCriterioCargosRI.Text, drpCargoResponsableImplantar, lblNoCargosRI, lblCodigoNoValidoCargoRI, "ResponsablesImplantar", drpAreaResponsableImplantar)
                 If Not drpCargoResponsableImplantar.SelectedValue = "" Then
                     CargarFuncionariosResponsablesImplantar(CInt(drpCargoResponsableImplantar.SelectedValue))
                 End If
