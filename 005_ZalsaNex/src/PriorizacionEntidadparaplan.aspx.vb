@@ -65,7 +65,9 @@ Public Class PriorizacionEntidadparaplan
         drpSectores.DataTextField = dsSector.TblSectorEconomico.nombreSectorColumn.ColumnName
         drpSectores.DataValueField = dsSector.TblSectorEconomico.idSectorColumn.ColumnName
         drpSectores.DataBind()
-        LlenarEmpresasAuditadas(drpSectores.SelectedValue, idEmpresa, Request("PeriodoFiscal"))
+        If drpSectores.Items.Count > 0 Then
+            LlenarEmpresasAuditadas(drpSectores.SelectedValue, idEmpresa, Request("PeriodoFiscal"))
+        End If
     End Sub
 
     Private Sub LlenarEmpresasAuditadas(ByVal idSector As Integer, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer)
