@@ -387,8 +387,9 @@ Public Class PriorizacionExterna
                     End If
                 End If
             Next
+            Dim totalGeneral As Decimal = CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text)
             gvMatriz.Rows(intIndexFilas).Cells(gvMatriz.Rows(intIndexFilas).Cells.Count - 2).Text =
-            CStr(Math.Round(((sumalineas * 100) / CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text)), 2))
+            CStr(If(totalGeneral = 0, 0D, Math.Round(((sumalineas * 100) / totalGeneral), 2)))
 
             gvMatriz.Rows(intIndexFilas).Cells(gvMatriz.Rows(intIndexFilas).Cells.Count - 2).ForeColor = Drawing.Color.Red
 
