@@ -37,7 +37,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
             masterPage.RutaPagina("0402010302", parametros)
 
             If Not IsNothing(Request.Item("ProgramacionVisita")) Then
-                lblProgramacionVisitas.Text = Request.Item("ProgramacionVisita")
+                lblProgramacionVisitas.Text = Server.HtmlEncode(Request.Item("ProgramacionVisita"))
             End If
 
             If Not IsNothing(Request("IdEmpresa")) Then
@@ -87,9 +87,9 @@ Partial Class ProgramacionListarEmpresasAuditadas
 
     Sub ValidarPermisosSoloLectura()
         Dim DaoPerfil As New DaoUsuario
-        Dim DsPerfil As DataSet = DaoPerfil.PerfilUsuario(CInt(Request.Item("idUsuario")), CInt(Request.Item("idEmpresa")), 0)
+        Dim DsPerfil As DataSet = DaoPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request.Item("idEmpresa")), 0)
         Dim estadoPerfil As New audDaoEstadosPlaneacion
-        Dim dsEstadoPerfil As DataSet = estadoPerfil.ConsultarEstadoDeplanInterno(CInt(Request.Item("periodoFiscal")), CInt(Request.Item("idEmpresa")))
+        Dim dsEstadoPerfil As DataSet = estadoPerfil.ConsultarEstadoDeplanExternas(CInt(Request.Item("periodoFiscal")), CInt(Request.Item("idEmpresa")))
 
         If DsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
@@ -160,7 +160,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
             If (e.CommandName = "VER") Then
                 Dim idEmpresaAuditada As Int32
                 idEmpresaAuditada = CInt(e.CommandArgument)
-                Response.Redirect("ListarTrabajosPlanAnual.aspx?IdEmpresaAuditada=" + CStr(idEmpresaAuditada) + "&IdEmpresaAuditora=" + CStr(idEmpresa) + "&moduloplaneacion=" & Request.Item("moduloplaneacion") & "&moduloplaneacion=2&PeriodoFiscal=" + Request.Item("PeriodoFiscal") + "&idUsuario=" + Request.Item("idUsuario"))
+                Response.Redirect("ListarTrabajosPlanAnual.aspx?IdEmpresaAuditada=" + CStr(idEmpresaAuditada) + "&IdEmpresaAuditora=" + CStr(idEmpresa) + "&moduloplaneacion=2&PeriodoFiscal=" + Request.Item("PeriodoFiscal") + "&idUsuario=" + Request.Item("idUsuario"))
 
             End If
         Catch ex As ExceptionLogicaNegocio
@@ -175,6 +175,16 @@ Partial Class ProgramacionListarEmpresasAuditadas
     Protected Sub gvEmpresas_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs) Handles gvEmpresas.PageIndexChanging
         Dim empresa As New audDaoEmpresa
         Dim dsEmpresaXauditar As DsEmpresaXAuditar = empresa.ReporteEmpresasAuditadasPorEntidadSeleccionadas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")))
+        Dim empresalogger As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
+
+        For Each rowEmpresa As DsEmpresaXAuditar.TblEmpresaXAuditarRow In dsEmpresaXauditar.TblEmpresaXAuditar
+            Dim ds As DsTrabajoAudCandidato = empresalogger.ConsultarProgramacionVisitasPorEntidadAuditada(rowEmpresa.idEmpresa, CInt(Request.Item("periodoFiscal")), Request.Item("idEmpresa"))
+            If ds.TblTrabajoAudCandidato.Count > 0 Then
+                rowEmpresa.empresaprogamado = True
+            Else
+                rowEmpresa.empresaprogamado = False
+            End If
+        Next
 
         gvEmpresas.PageIndex = e.NewPageIndex
         gvEmpresas.DataSource = dsEmpresaXauditar
