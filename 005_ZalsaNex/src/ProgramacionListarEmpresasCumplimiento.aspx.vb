@@ -89,7 +89,7 @@ Public Class ProgramacionListarEmpresasCumplimiento
         Try
             If e.CommandName = "VER" Then
                 Dim index As Integer = e.CommandArgument
-                Response.Redirect("../Reportes/audPlaneacionAuditoria/ReporteCantidadesSeguimientoPlanExternas.aspx?IdEmpresaAuditada=" & CStr(index) & "&IdEmpresa=" & CStr(idEmpresa) & "&moduloplaneacion=" & Request("moduloplaneacion") & "&moduloplaneacion=2&PeriodoFiscal=" + _
+                Response.Redirect("../Reportes/audPlaneacionAuditoria/ReporteCantidadesSeguimientoPlanExternas.aspx?IdEmpresaAuditada=" & CStr(index) & "&IdEmpresa=" & CStr(idEmpresa) & "&moduloplaneacion=2&PeriodoFiscal=" + _
             Request("PeriodoFiscal") + "&idUsuario=" + Request("idUsuario"))
             End If
         Catch ex As ExceptionLogicaNegocio
