@@ -136,6 +136,12 @@ Public Class ProgramacionListarEmpresasSupervisar
         Dim dsEmpresa As DsEmpresaXAuditar
 
         dsEmpresa = daoEmpresas.ReporteEmpresasAuditadasPorEntidadSeleccionadas(Request("idEmpresa"), Request("PeriodoFiscal"))
+        For Each fila As DsEmpresaXAuditar.TblEmpresaXAuditarRow In dsEmpresa.TblEmpresaXAuditar
+            Dim daoSeguimiento As New audDaoSeguimiento
+            Dim dsSeguimientoExternos As DsSeguimientoExternas
+            dsSeguimientoExternos = daoSeguimiento.ConsultarSeguimientosExternas(fila.idEmpresa, Request("idEmpresa"), Request("periodoFiscal"))
+            fila.segimiento = (dsSeguimientoExternos.TblSeguimiento.Count > 0)
+        Next
         gvEmpresas.PageIndex = e.NewPageIndex
         gvEmpresas.DataSource = dsEmpresa
         gvEmpresas.DataBind()
