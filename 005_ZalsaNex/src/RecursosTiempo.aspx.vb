@@ -35,6 +35,7 @@ Public Class RecursosTiempo
             End If
             lblIdEstudio.Text = Request("IdEstudio")
             LlenarDatosEtapas(CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
+            validarPermisos()
             validarEstados()
         End If
     End Sub
@@ -45,7 +46,7 @@ Public Class RecursosTiempo
         Dim dsPerfil As DataSet
 
         Dim objDaoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario()
-        dsPerfil = objDaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfil = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         'Si el usuario firmado no esta asignado al estudio
         If (dsPerfil.Tables(0).Rows.Count = 0) Then
@@ -159,6 +160,13 @@ Public Class RecursosTiempo
                         Throw lista
                     End If
                 Catch ex As Exception
+                    If Not TypeOf ex Is ExceptionLogicaNegocio Then
+                        Dim lista As New ExceptionLogicaNegocio
+                        Dim objError As New ErrorLogicaNegocio
+                        objError.Descripcion = ex.Message
+                        lista.agregarError(objError)
+                        ucErroresLN.llenarErrores(lista)
+                    End If
                     ucErroresLN.Visible = True
                     Exit Sub
                 End Try
