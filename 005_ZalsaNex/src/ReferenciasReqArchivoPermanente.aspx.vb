@@ -53,12 +53,14 @@ Public Class ReferenciasReqArchivoPermanente
             'Cargamos los parametros del reporte
             Reporte.IdEmpresa = CType(Request("IdEmpresa"), Integer)
             Reporte.IdEstudio = CType(Request("idEstudio"), Integer)
-            Reporte.IdTipoAuditoria = Tipoestudio.TblEstudio(0).idTipoEstudio
+            If Tipoestudio.TblEstudio.Count > 0 Then
+                Reporte.IdTipoAuditoria = Tipoestudio.TblEstudio(0).idTipoEstudio
+            End If
 
             idEmpresa = CType(Request("IdEmpresa"), Integer)
-        End If
 
-        ExisteInfo(Tipoestudio.TblEstudio(0).idTipoEstudio, CType(Request("idEstudio"), Integer))
+            ExisteInfo(Reporte.IdTipoAuditoria, CType(Request("idEstudio"), Integer))
+        End If
     End Sub
 
     Protected Sub ExisteInfo(ByVal IdTipoAuditoria As Integer, ByVal IdEstudio As Integer)
