@@ -101,7 +101,9 @@ Partial Public Class DistribucionDeControlesEnObjetivos
         drpEscenarios.DataTextField = dsEstudioEscenario.TblEstudioEscenario.descripcionEscenarioColumn.ColumnName
         drpEscenarios.DataValueField = dsEstudioEscenario.TblEstudioEscenario.idEstudioEscenarioColumn.ColumnName
         drpEscenarios.DataBind()
-        MostrarObjetivosControl()
+        If drpEscenarios.SelectedValue <> "" Then
+            MostrarObjetivosControl()
+        End If
 
     End Sub
 
@@ -118,7 +120,15 @@ Partial Public Class DistribucionDeControlesEnObjetivos
         gvListaobjetivos.DataBind()
         gvListaobjetivos.Visible = True
         lblObjetivos.Visible = True
-        CargarControlesAsociadosAObjetivo(dsEscenarioObjetivoEstudio.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio)
+        If dsEscenarioObjetivoEstudio.TblEscenarioObjetivoEstudio.Count > 0 Then
+            CargarControlesAsociadosAObjetivo(dsEscenarioObjetivoEstudio.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio)
+        Else
+            lblNoControles.Visible = True
+            gvListaControles.Visible = False
+            lblControles.Visible = False
+            tblControl.Visible = False
+            lblControl.Visible = False
+        End If
     End Sub
 
     ''' <summary>
