@@ -5,11 +5,11 @@ Public Class ReporteEstudios
     Inherits BasePage
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim rep As Com.Alvozo.Reportes.ReporteEstudios = CType(rvEstudios.Report, Com.Alvozo.Reportes.ReporteEstudios)
+        If Not IsNothing(Request("IdEmpresa")) Then
+            rep.IdEmpresa = Request("IdEmpresa")
+        End If
         If Not IsPostBack Then
-            Dim rep As Com.Alvozo.Reportes.ReporteEstudios = CType(rvEstudios.Report, Com.Alvozo.Reportes.ReporteEstudios)
-            If Not IsNothing(Request("IdEmpresa")) Then
-                rep.IdEmpresa = Request("IdEmpresa")
-            End If
             'Cargar el encabezado
             Dim audap As EncabezadoAudap = Me.Master
             Dim url As String = "?idEmpresa=" & Request("IdEmpresa") & "&idUsuario=" & Request("idUsuario")
