@@ -52,7 +52,9 @@ Public Class ReqArchivoPermanenteSeleccionado
             'Cargamos los parametros del reporte
             Reporte.IdEmpresa = CType(Request("IdEmpresa"), Integer)
             Reporte.IdEstudio = CType(Request("idEstudio"), Integer)
-            Reporte.IdTipoAuditoria = Tipoestudio.TblEstudio(0).idTipoEstudio
+            If Tipoestudio.TblEstudio.Count > 0 Then
+                Reporte.IdTipoAuditoria = Tipoestudio.TblEstudio(0).idTipoEstudio
+            End If
 
             idEmpresa = CType(Request("IdEmpresa"), Integer)
         End If
