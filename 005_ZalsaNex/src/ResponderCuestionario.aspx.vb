@@ -55,7 +55,7 @@ Partial Public Class ResponderCuestionario
 
         Dim daoPerfil As New ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfil As DataSet
-        dsPerfil = daoPerfil.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        dsPerfil = daoPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
@@ -145,6 +145,8 @@ Partial Public Class ResponderCuestionario
 
     Private Sub Cargarsitio()
 
+        SitiosTerminados = 0
+
         Dim contador As Integer = 0
         Dim dao As New audEjecutarAuditoria.DaoSitio
 
@@ -152,7 +154,10 @@ Partial Public Class ResponderCuestionario
 
         Dim daoPerfil As New ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfil As DataSet
-        dsPerfil = daoPerfil.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
+        dsPerfil = daoPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
+        If dsPerfil.Tables(0).Rows.Count = 0 Then
+            Response.Redirect("~/Public/SinPermisos.aspx")
+        End If
         If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             Datos = dao.ConsultarSitioSeleccionadosCheckList(CInt(Request("idEstudio")), Left(Request("id"), 6), "", Request("idUsuario"))
 
@@ -332,9 +337,16 @@ Partial Public Class ResponderCuestionario
             For Each rowe As LogicaNegocio.DsRespuestasCkeckListPruebas.TblRespuestasCheckListPruebasRow In ds.TblRespuestasCheckListPruebas
                 dao.GuardarRespuestasPruebasCumplimiento(rowe)
             Next
+            lblTecnicaseleccionada.Text = drpTecnicasVerificacion.SelectedValue
+            lblSitioSeleccionado.Text = drpSitio.SelectedValue
+            Cargarsitio()
+            drpSitio.SelectedValue = lblSitioSeleccionado.Text
+            CargarTecnica()
+            drpTecnicasVerificacion.SelectedValue = lblTecnicaseleccionada.Text
             ValidarEstados()
             CargarControl()
         Catch ex As LogicaNegocio.ExceptionLogicaNegocio
+            Throw
 
         End Try
     End Sub
@@ -348,6 +360,7 @@ Partial Public Class ResponderCuestionario
             check.QuitarRespuesta(CStr(sitio), CStr(TecnicaAuditoriaControl))
             CargarControl()
         Catch ex As LogicaNegocio.ExceptionLogicaNegocio
+            Throw
 
         End Try
     End Sub
