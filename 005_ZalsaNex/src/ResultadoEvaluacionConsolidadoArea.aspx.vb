@@ -86,7 +86,7 @@ Public Class ResultadoEvaluacionConsolidadoArea
 
         Dim daoUsuario As New ConfiguracionEmpresa.DaoUsuario
         Dim dsUsuario As DataSet
-        dsUsuario = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        dsUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object = dsUsuario.Tables(0).Rows(0).Item("idPerfil")
         If (idPerfil = 18 OrElse idPerfil = 17 _
             OrElse idPerfil = 14 OrElse idPerfil = 6) Then
@@ -565,7 +565,8 @@ Public Class ResultadoEvaluacionConsolidadoArea
                     End If
                 End If
             Next
-            gvMatriz.Rows(j).Cells(gvMatriz.Rows(j).Cells.Count - 1).Text = Math.Round((sumaTotal * 100) / CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 2).Text), 2)
+            Dim totalGeneral As Decimal = CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 2).Text)
+            gvMatriz.Rows(j).Cells(gvMatriz.Rows(j).Cells.Count - 1).Text = If(totalGeneral = 0, 0D, Math.Round((sumaTotal * 100) / totalGeneral, 2))
             gvMatriz.Rows(j).Cells(gvMatriz.Rows(j).Cells.Count - 1).ForeColor = Color.Red
             sumaTotalMotivos = sumaTotalMotivos + sumaTotal
         Next
