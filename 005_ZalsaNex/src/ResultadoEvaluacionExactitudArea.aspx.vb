@@ -91,7 +91,7 @@ Public Class ResultadoEvaluacionExactitudArea
 
         'Se consultan los perfiles del auditor
         Dim daoPerfil As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario()
-        Dim dsPerfil As DataSet = daoPerfil.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim dsPerfil As DataSet = daoPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim perfil = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
         If perfil = 18 OrElse perfil = 17 OrElse perfil = 14 OrElse perfil = 6 Then
             btnGuardar.Enabled = False
@@ -197,7 +197,7 @@ Public Class ResultadoEvaluacionExactitudArea
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGuardar.Click
         'Registra las observaciones en la base de datos
         Dim iddao As New audDaoOpinionAuditorPruebas()
-        lblAreaSeleccionada.Text = drpSitioSeleccionado.SelectedValue
+        lblAreaSeleccionada.Text = drpAreaSeleccionada.SelectedValue
         iddao.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), lblIdEstudio.Text, "AS", 0, drpAreaSeleccionada.SelectedValue, txtopinionAuditor.Text, Request("idUsuario"))
         'Se llena el label con el nuevo valor
         LlenarDatosOpinion()
@@ -707,7 +707,8 @@ Public Class ResultadoEvaluacionExactitudArea
 
             Next
 
-                Me.gvMatriz.Rows(contadorFilasSuma).Cells(Me.gvMatriz.Rows(contadorFilasSuma).Cells.Count - 1).Text = Math.Round((contadorTodoslosSitios * 100) / CDec(Me.gvMatriz.Rows(Me.gvMatriz.Rows.Count - 2).Cells(Me.gvMatriz.Rows(0).Cells.Count - 2).Text), 2)
+                Dim totalGeneral As Decimal = CDec(Me.gvMatriz.Rows(Me.gvMatriz.Rows.Count - 2).Cells(Me.gvMatriz.Rows(0).Cells.Count - 2).Text)
+                Me.gvMatriz.Rows(contadorFilasSuma).Cells(Me.gvMatriz.Rows(contadorFilasSuma).Cells.Count - 1).Text = If(totalGeneral = 0, 0D, Math.Round((contadorTodoslosSitios * 100) / totalGeneral, 2))
                 Me.gvMatriz.Rows(contadorFilasSuma).Cells(Me.gvMatriz.Rows(contadorFilasSuma).Cells.Count - 1).ForeColor = Drawing.Color.Red
                 totalTodoslosSitios = totalTodoslosSitios + contadorTodoslosSitios
 
