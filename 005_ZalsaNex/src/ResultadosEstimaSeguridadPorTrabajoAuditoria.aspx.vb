@@ -22,8 +22,8 @@ Partial Public Class ResultadosEstimaSeguridadPorTrabajoAuditoria
                         "&idUsuario=" & Request("idUsuario"), Request("PeriodoFiscal"), Request("IdEmpresa"))
             If Not IsNothing(Request("IdEmpresa")) Then
                 idEmpresa = Request("IdEmpresa")
-                CargarNombreEmpresa(idEmpresa)
                 lblIdEmpresa.Text = idEmpresa
+                CargarNombreEmpresa(idEmpresa)
                 idTipoAuditoria = Request("IdTipoAuditoria")
                 idTrabajoAuditoria = Request("idTrabajoAuditoria")
                 CargarNombreTrabajoAuditoria(idTrabajoAuditoria)
