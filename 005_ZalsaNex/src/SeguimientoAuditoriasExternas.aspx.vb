@@ -166,7 +166,7 @@ Public Class SeguimientoAuditoriasExternas
             lblValorEstado.Text = "T"
         End If
         dsSeguimiento.TblSeguimiento(0).estado = lblValorEstado.Text
-        If CInt(txtPorcentajeAvance.Text) < CInt(txtPorcentajeAvanceAnterior.Text) Then
+        If txtPorcentajeAvanceAnterior.Text <> "" AndAlso CInt(txtPorcentajeAvance.Text) < CInt(txtPorcentajeAvanceAnterior.Text) Then
             lblMayorPorcentaje.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblMayorPorcentaje")))
             lblMayorPorcentaje.Visible = True
             lblExito.Visible = False
