@@ -44,7 +44,7 @@ Public Class SelRequArchivoPermanente
         Dim oDsEstado As DataSet = oDaoEstadosEtapas.ConsultarEstadoEtapa(CInt(Request("idEstudio")))
 
         Dim oDaoEmpresaAndUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ods As DataSet = oDaoEmpresaAndUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim ods As DataSet = oDaoEmpresaAndUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ods.Tables(0).Rows.Count = 0 Then Response.Redirect("~/Public/SinPermisos.aspx")
         If (ods.Tables(0).Rows(0).Item("idPerfil") = 14 Or ods.Tables(0).Rows(0).Item("idPerfil") = 18 Or ods.Tables(0).Rows(0).Item("idPerfil") = 17 Or oDsEstado.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
             btnSelUno.Enabled = False
@@ -59,7 +59,8 @@ Public Class SelRequArchivoPermanente
         Dim Ods As DataSet
         Dim ods2 As DataSet
         Dim oDaoEmpresaAndUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ods3 As DataSet = oDaoEmpresaAndUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim ods3 As DataSet = oDaoEmpresaAndUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
+        If ods3.Tables(0).Rows.Count = 0 Then Response.Redirect("~/Public/SinPermisos.aspx")
         If ods3.Tables(0).Rows(0).Item("idPerfil") = 19 Or ods3.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             Ods = oDaoAuditorias.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
