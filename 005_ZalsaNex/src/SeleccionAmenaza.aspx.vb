@@ -126,7 +126,7 @@ Partial Class SeleccionAmenaza
         End If
 
         Dim objUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ds2 As DataSet = objUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, Nothing)
+        Dim ds2 As DataSet = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, Nothing)
         Dim valor As Object = ds2.Tables(0).Rows(0).Item("idPerfil")
         Dim [boolean] As Object = If(valor = 18 OrElse valor = 14 OrElse valor = 6 OrElse valor = 17, True, False)
         If [boolean] Then
@@ -146,7 +146,7 @@ Partial Class SeleccionAmenaza
         'Buscamos el usuario y luego hacemos la consulta del To-Do según idPerfil
         Dim objUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfil As DataSet
-        dsPerfil = objUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Nothing)
+        dsPerfil = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Nothing)
         If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dsNotas = objtodos.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
@@ -203,6 +203,7 @@ Partial Class SeleccionAmenaza
             gvListaAmenaza.Visible = True
 
         Else
+            gvListaAmenaza.Visible = False
             MenuPestanas.Items(0).Enabled = False
 
         End If
@@ -473,6 +474,7 @@ Partial Class SeleccionAmenaza
             gvAmenazaE6.Visible = True
 
         Else
+            gvAmenazaE6.Visible = False
             MenuPestanas.Items(1).Enabled = False
 
         End If
