@@ -13,7 +13,7 @@ Imports System.Drawing.Color
 
 Partial Public Class SeleccionAmenazasyControlesaVerificar
     Inherits BasePage
-    Public Shared idEmpresa, idEstudio As Integer
+    Public idEmpresa, idEstudio As Integer
     Dim TotalFilas As Integer = 0
     Dim TotalRiesgoInherente As Decimal = 0
     Dim TotalProteccionExistente As Decimal = 0
@@ -36,16 +36,18 @@ Partial Public Class SeleccionAmenazasyControlesaVerificar
             Master.RutaPagina("0404060102", idpagina)
 
             If Not IsNothing(Request("IdEmpresa")) Then
-                SeleccionAmenazasyControlesaVerificar.idEmpresa = Request("IdEmpresa")
+                Me.idEmpresa = Request("IdEmpresa")
             End If
 
             If Not IsNothing(Request("IdEstudio")) Then
-                SeleccionAmenazasyControlesaVerificar.idEstudio = Request("IdEstudio")
+                Me.idEstudio = Request("IdEstudio")
                 obtenerNombreEmpresaAndEstudio(idEstudio)
                 LlenarDatosAreas(idEstudio)
-                Dim lblidEstudioAmenaza As Label
-                lblidEstudioAmenaza = gvListaAmenaza.Rows(0).FindControl("lblidEstudioAmenaza")
-                LlenarListaControles(CInt(lblidEstudioAmenaza.Text))
+                If gvListaAmenaza.Rows.Count > 0 Then
+                    Dim lblidEstudioAmenaza As Label
+                    lblidEstudioAmenaza = gvListaAmenaza.Rows(0).FindControl("lblidEstudioAmenaza")
+                    LlenarListaControles(CInt(lblidEstudioAmenaza.Text))
+                End If
             End If
             lblIdEmpresa.Text = idEmpresa
             lblIdEstudio.Text = idEstudio
@@ -298,9 +300,13 @@ Partial Public Class SeleccionAmenazasyControlesaVerificar
 
     Protected Sub drpAreas_SelectedIndexChanged(sender As Object, e As EventArgs) Handles drpAreas.SelectedIndexChanged
         MostrarAmenazas()
-        Dim lblidEstudioAmenaza As Label
-        lblidEstudioAmenaza = gvListaAmenaza.Rows(0).FindControl("lblidEstudioAmenaza")
-        LlenarListaControles(CInt(lblidEstudioAmenaza.Text))
+        If gvListaAmenaza.Rows.Count > 0 Then
+            Dim lblidEstudioAmenaza As Label
+            lblidEstudioAmenaza = gvListaAmenaza.Rows(0).FindControl("lblidEstudioAmenaza")
+            LlenarListaControles(CInt(lblidEstudioAmenaza.Text))
+        Else
+            gvListaControles.Visible = False
+        End If
         lblAreaSeleccionada.Text = ""
 
     End Sub
