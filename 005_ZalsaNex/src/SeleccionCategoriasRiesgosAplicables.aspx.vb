@@ -211,6 +211,7 @@ Public Class SeleccionCategoriasRiesgosAplicables
             Dim modRiesgo As audDaoModeloRiesgo = New audDaoModeloRiesgo()
             Dim DsCategorias As DsCategoriaRiesgo
             DsCategorias = modRiesgo.ConsultarCategoriasAsociadasAModeloDeRiesgoPlaneacion(CInt(Request("idEmpresa")), CInt(Request("periodoFiscal")), CInt(Request("moduloplaneacion")), "")
+            Dim conImpacto As Boolean = False
 
             For Each NewRowCategoria In dsSeleccion.TblCategoriaRiesgo.Rows
 
@@ -231,9 +232,10 @@ Public Class SeleccionCategoriasRiesgosAplicables
 
                                 lblConImpacto.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblCategoriaConimpacto")))
                                 lblConImpacto.Visible = True
+                                conImpacto = True
                                 lblExito.Visible = False
                             Else
-                                lblConImpacto.Visible = False
+                                lblConImpacto.Visible = conImpacto
                                 lblExito.Visible = False
 
                                 audDaoCategoriaRiesgo.EliminarCategoriaRiesgoSeleccionada(CInt(Request("idEmpresa")), CInt(Request("periodoFiscal")), CInt(Request("moduloPlaneacion")), CStr(NewRowCategoria.idCategoriaRiesgo))
@@ -246,9 +248,10 @@ Public Class SeleccionCategoriasRiesgosAplicables
                             If EstadoRiegoExternas.Tables(0).Rows.Count > 0 Then
                                 lblConImpacto.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblCategoriaConimpacto")))
                                 lblConImpacto.Visible = True
+                                conImpacto = True
                                 lblExito.Visible = False
                             Else
-                                lblConImpacto.Visible = False
+                                lblConImpacto.Visible = conImpacto
                                 lblExito.Visible = False
                                 audDaoCategoriaRiesgo.EliminarCategoriaRiesgoSeleccionada(CInt(Request("idEmpresa")), CInt(Request("periodoFiscal")), CInt(Request("moduloPlaneacion")), CStr(NewRowCategoria.idCategoriaRiesgo))
                             End If
@@ -262,7 +265,7 @@ Public Class SeleccionCategoriasRiesgosAplicables
 
             If DsCategorias.TblCategoriaRiesgo.Rows.Count > 0 Then
                 lblExito.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblExito")))
-                lblExito.Visible = True
+                lblExito.Visible = Not conImpacto
                 lblError.Visible = False
             Else
                 lblError.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblSeleccionCategoriaObligatoria")))
