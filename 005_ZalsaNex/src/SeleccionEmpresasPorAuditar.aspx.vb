@@ -70,7 +70,7 @@ Public Class SeleccionEmpresasPorAuditar
         Dim dtPerfil As DataSet
 
         Dim validarLectura As New ConfiguracionEmpresa.DaoUsuario
-        dtPerfil = validarLectura.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Nothing)
+        dtPerfil = validarLectura.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Nothing)
         Dim validarTerminadoPlan As New audPlaneacionAuditoria.audDaoEstadosPlaneacion
         dtConsultaPlaneacion = validarTerminadoPlan.ConsultarEstadoDeplanExternas(Request("periodoFiscal"), Request("idEmpresa"))
 
@@ -266,6 +266,8 @@ Public Class SeleccionEmpresasPorAuditar
 
         Catch ex As ExceptionLogicaNegocio
             btnGuardar.Visible = True
+            lblExito.Text = HttpUtility.HtmlEncode(ex.Message)
+            lblExito.Visible = True
         End Try
 
 
