@@ -65,7 +65,8 @@ Public Class SeleccionRiesgosAplicables
         End If
 
         Dim ConsultarEstudio As New DaoUsuario
-        Dim Identidad = ConsultarEstudio.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim sesion As Sesion = Session(WebCambios.DATOS_SESION)
+        Dim Identidad = ConsultarEstudio.PerfilUsuario(sesion.IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim _dtsConsultaestudio = Identidad.Tables(0).Rows(0).Item("idPerfil")
 
         Select Case _dtsConsultaestudio
@@ -82,7 +83,7 @@ Public Class SeleccionRiesgosAplicables
         Dim Conseguiridperfil As New DaoUsuario
         Dim ConsuldatosdeUsuario As DataSet
 
-        Dim PerfilusuarioResult = Conseguiridperfil.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        Dim PerfilusuarioResult = Conseguiridperfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
         If PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = 19 Or PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             ConsuldatosdeUsuario = _NotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), CStr(0), Request("idUsuario"))
@@ -215,6 +216,8 @@ Public Class SeleccionRiesgosAplicables
                 btnGuardar.Visible = False
 
             Catch excepcion As ExceptionLogicaNegocio
+                lblExito.Text = excepcion.Message
+                lblExito.Visible = True
                 btnGuardar.Visible = True
             End Try
 
