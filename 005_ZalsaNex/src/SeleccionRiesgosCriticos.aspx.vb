@@ -35,7 +35,7 @@ Public Class SeleccionRiesgosCriticos
         Dim ds As DataSet
         Dim dao As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         dao = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        ds = dao.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        ds = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object
         idPerfil = ds.Tables(0).Rows(0).Item("idPerfil")
         If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 Then
@@ -50,7 +50,7 @@ Public Class SeleccionRiesgosCriticos
         Dim ds As DataSet
         Dim dao As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         dao = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        ds = dao.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        ds = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         If ds.Tables(0).Rows(0).Item("idPerfil") = 19 _
         Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dsnotas = daodsnotas.ConsultarnotasAuditor(Request("idEstudio"),
@@ -283,6 +283,7 @@ Public Class SeleccionRiesgosCriticos
             servicioCategoriaRiesgoEstudio.GuardarRiesgosCriticos(DsEstudioCategorias)
         Catch ex As LogicaNegocio.ExceptionLogicaNegocio
             btnGuardar.Visible = True
+            Throw
         End Try
 
     End Sub
