@@ -89,7 +89,7 @@ Public Class SeleccionTecnica
 
         Dim dsPerfilUsuarios As DataSet
         Dim objDaouSUARIO As New DaoUsuario
-        dsPerfilUsuarios = objDaouSUARIO.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfilUsuarios = objDaouSUARIO.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dsPerfilUsuarios.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -111,7 +111,7 @@ Public Class SeleccionTecnica
         Dim dsPerfilUsuarios As DataSet
         Dim objDaouSUARIO As New DaoUsuario
 
-        dsPerfilUsuarios = objDaouSUARIO.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfilUsuarios = objDaouSUARIO.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 19 Or dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 17 Then
             ds = objDao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
@@ -334,6 +334,9 @@ Public Class SeleccionTecnica
 
     End Sub
     Private Sub drpTecnica_SelectedIndexChanged(sender As Object, e As EventArgs) Handles drpTecnica.SelectedIndexChanged
+        lbltenicaSeleccionadaendrp.Text = drpTecnica.SelectedValue
+        CargarTecnica()
+        drpTecnica.SelectedValue = lbltenicaSeleccionadaendrp.Text
         ActualizarControles()
         CargarDescripcionTecnica()
     End Sub
