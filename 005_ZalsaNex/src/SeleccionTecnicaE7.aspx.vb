@@ -71,7 +71,7 @@ Partial Public Class SeleccionTecnicaE7
             btnQuitarUna.Enabled = False
         End If
         Dim usuario As New ConfiguracionEmpresa.DaoUsuario
-        Dim dtsUsuario As DataSet = usuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim dtsUsuario As DataSet = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim perfil = dtsUsuario.Tables(0).Rows(0)("idPerfil")
         If perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
             btnCifraPasa.Enabled = False
@@ -89,7 +89,7 @@ Partial Public Class SeleccionTecnicaE7
         Dim daoNotas As New audDaoNotasauditor
         Dim dtsNotas As DataSet
         Dim usuario As New ConfiguracionEmpresa.DaoUsuario
-        Dim dtsUsuario As DataSet = usuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dtsUsuario As DataSet = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dtsUsuario.Tables(0).Rows(0)("idPerfil") = 19 Or dtsUsuario.Tables(0).Rows(0)("idPerfil") = 17 Then
             dtsNotas = daoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
@@ -186,6 +186,8 @@ Partial Public Class SeleccionTecnicaE7
             gvTecnicaElegible.DataBind()
             gvTecnicaElegible.Visible = True
         Else
+            gvTecnicaElegible.DataSource = Nothing
+            gvTecnicaElegible.DataBind()
             gvTecnicaElegible.Visible = False
         End If
         Dim dtsTecnicaGrid As DataSet
