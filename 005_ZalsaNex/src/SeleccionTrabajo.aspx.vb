@@ -58,7 +58,7 @@ Public Class SeleccionTrabajo
 
     Public Sub ValidarPermisosSoloLectura()
         Dim daoUsuario As New DaoUsuario
-        Dim dsPerfiles As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dsPerfiles As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim audDao As New audDaoEstadosPlaneacion()
         Dim dsEstado As DataSet = audDao.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
 
@@ -103,7 +103,7 @@ Public Class SeleccionTrabajo
     Private Sub LlenarTrabajosAuditoria(ByVal idTipoAuditoria As Integer)
         'Obtiene las categorias y los trabajos de auditoria
         Dim audDao As New audDaoHistoricoExpoARiesgosFactor
-        Dim dsTrabajosAud As DsHistoricoPlan = audDao.SeleccionDeTrabajosporPrioridad(drpTipoAuditoria.SelectedValue, Request("periodoFiscal"), Request("idEmpresa"))
+        Dim dsTrabajosAud As DsHistoricoPlan = audDao.SeleccionDeTrabajosporPrioridad(idTipoAuditoria, Request("periodoFiscal"), Request("idEmpresa"))
 
 
         For Each drTrabajos As DsHistoricoPlan.TblHistoricoPlanRow In dsTrabajosAud.TblHistoricoPlan
@@ -137,7 +137,7 @@ Public Class SeleccionTrabajo
         drpTipoAuditoria.DataTextField = dsConsultaTipoAud.TipoAuditoria.NombreAuditoriaColumn.ColumnName
         drpTipoAuditoria.DataValueField = dsConsultaTipoAud.TipoAuditoria.idTipoAuditoriaColumn.ColumnName
         drpTipoAuditoria.DataBind()
-        LlenarTrabajosAuditoria(drpTipoAuditoria.SelectedValue)
+        LlenarTrabajosAuditoria(If(drpTipoAuditoria.SelectedValue = "", 0, drpTipoAuditoria.SelectedValue))
     End Sub
 
 
@@ -205,6 +205,7 @@ Public Class SeleccionTrabajo
 
                         Dim dsTrabajos As DsTrabajosAuditoria = DaoTrabajos.ConsultartrabajosSeleccionados(Request("idEmpresa"), Request("periodoFiscal"))
                         For Each dsTrabajo As DsTrabajosAuditoria.TblTrabajosAuditoriaRow In dsTrabajos.TblTrabajosAuditoria
+                            If dsTrabajo.idTrabajoAuditoria <> filasTrabajosAuditoria.idTrabajoAuditoria Then Continue For
                             Dim contadorTrabajos As Integer = 0
                             Dim dsTrabajoAudCandidato As DsTrabajoAudCandidato = DaoTrabajosCandidato.ConsultarDatosBasicosTrabajoCandidatoAuditoriaPorProceso(dsTrabajo.idTrabajoAuditoria, Request("periodoFiscal"), Request("idEmpresa"))
 
