@@ -57,7 +57,7 @@ Public Class SeleccionarAlternativaTratamientoEtapa2
         End If
 
         Dim daoUser As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim dsUser As DataSet = daoUser.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim dsUser As DataSet = daoUser.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Dim idPerfil = dsUser.Tables(0).Rows(0)("idPerfil")
 
@@ -248,6 +248,8 @@ Public Class SeleccionarAlternativaTratamientoEtapa2
             btnGuardar.Visible = False
             btnGuardarAlternativa.Visible = False
         Catch ex As ExceptionLogicaNegocio
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
             btnGuardar.Visible = True
             btnGuardarAlternativa.Visible = False
         End Try
@@ -293,6 +295,8 @@ Public Class SeleccionarAlternativaTratamientoEtapa2
             End If
 
         Catch ex As ExceptionLogicaNegocio
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
             btnGuardarAlternativa.Visible = True
             Exit Sub
         End Try
