@@ -238,7 +238,7 @@ Public Class SitioPruebaE7
         Dim daoUsuarios As New DaoUsuario
         Dim dsu As DataSet
 
-        dsu = daoUsuarios.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        dsu = daoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idperfil = dsu.Tables(0).Rows(0).Item("idPerfil")
 
         If idperfil = 18 OrElse idperfil = 17 OrElse idperfil = 14 OrElse idperfil = 6 Then
@@ -261,7 +261,7 @@ Public Class SitioPruebaE7
         Dim daoUsuarios As New DaoUsuario
         Dim dsu As DataSet
 
-        dsu = daoUsuarios.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsu = daoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dsu.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsu.Tables(0).Rows(0).Item("idPerfil") = 17 Then
 
             ds = DaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
@@ -408,6 +408,7 @@ Public Class SitioPruebaE7
 
             End If
         Catch ex As ExceptionLogicaNegocio
+            Throw
         End Try
     End Sub
 
@@ -542,7 +543,7 @@ Public Class SitioPruebaE7
             Response.Redirect("SitioPruebaE7.aspx?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario") & "&id=" & Request("id"))
 
         Catch ex As ExceptionLogicaNegocio
-
+            Throw
         End Try
     End Sub
 
@@ -634,7 +635,7 @@ Public Class SitioPruebaE7
 
 
         Catch ex As ExceptionLogicaNegocio
-
+            Throw
         End Try
     End Sub
     Protected Sub btnSelTodos_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSelTodos.Click
@@ -691,7 +692,7 @@ Public Class SitioPruebaE7
             lblExito.Visible = True
 
         Catch ex As ExceptionLogicaNegocio
-
+            Throw
         End Try
     End Sub
 
