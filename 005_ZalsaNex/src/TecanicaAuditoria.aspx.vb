@@ -48,7 +48,7 @@ Public Class TecanicaAuditoria
     End Sub
     Private Sub Permisos()
         Dim p As New DaoUsuario
-        Dim dsPerfil As DataSet = p.PerfilUsuario(Request("idUsuario"), Me.lblIdEmpresa.Text, 0)
+        Dim dsPerfil As DataSet = p.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, 0)
         If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 6 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
 
             btnAdiciona.Enabled = False
@@ -149,7 +149,8 @@ Public Class TecanicaAuditoria
 
 
         Catch ex As ExceptionLogicaNegocio
-
+            lblTecnicaSeleccionadaEstudio.Text = ex.Message
+            lblTecnicaSeleccionadaEstudio.Visible = True
         End Try
     End Sub
     Protected Sub gvTecnica_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles gvTecnica.PageIndexChanging
@@ -196,6 +197,8 @@ Public Class TecanicaAuditoria
         Catch appEx As ExceptionLogicaNegocio
             btnGuardar.Visible = True
             btnOtro.Visible = False
+            Me.lblExito.Text = appEx.Message
+            Me.lblExito.Visible = True
 
         End Try
     End Sub
