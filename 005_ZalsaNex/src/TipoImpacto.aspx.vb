@@ -28,9 +28,14 @@ Partial Public Class TipoImpacto
     End Sub
 
     Private Sub Permisos()
+        If lblIdEmpresa.Text.Trim = "" Then
+            Me.gvListaTipoImpacto.Columns(2).Visible = False
+            btnAgregarImpacto.Enabled = False
+            Exit Sub
+        End If
         Dim dv As New DaoUsuario
         Dim ds_Perfil As DataSet
-        ds_Perfil = dv.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        ds_Perfil = dv.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
         Dim idPerfil As Object = ds_Perfil.Tables(0).Rows(0).Item("idPerfil")
         If idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
@@ -86,7 +91,8 @@ Partial Public Class TipoImpacto
                     LlenarDatosTipoImpacto()
             End Select
         Catch exLn As ExceptionLogicaNegocio
-
+            Me.lblImpacto.Text = exLn.Message
+            Me.lblImpacto.Visible = True
         End Try
     End Sub
 
@@ -125,6 +131,8 @@ Partial Public Class TipoImpacto
             btnAdicionarOtroImpacto.Visible = True
 
         Catch exLn As ExceptionLogicaNegocio
+            lblExito.Text = exLn.Message
+            lblExito.Visible = True
             btnAgregarTipoImpacto.Visible = True
             btnAdicionarOtroImpacto.Visible = False
         End Try
