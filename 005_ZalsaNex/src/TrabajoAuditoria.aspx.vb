@@ -55,6 +55,8 @@ Public Class TrabajoAuditoria
 
 
         dsPeriodosAnnoFiscal = audDaoPlanAuditoria.ConsultarAnnoFiscal(annoFiscal)
-        lblPeriodoPlanAuditoria.Text = dsPeriodosAnnoFiscal.Tables(0).Rows(0).Item("FechaInicio") & "-" & dsPeriodosAnnoFiscal.Tables(0).Rows(0).Item("FechaFin")
+        If dsPeriodosAnnoFiscal.Tables(0).Rows.Count > 0 Then
+            lblPeriodoPlanAuditoria.Text = dsPeriodosAnnoFiscal.Tables(0).Rows(0).Item("FechaInicio") & "-" & dsPeriodosAnnoFiscal.Tables(0).Rows(0).Item("FechaFin")
+        End If
     End Sub
 End Class
