@@ -73,6 +73,7 @@ Public Class UsuarioEmpresa
             Catch ex As Exception
 
             End Try
+        Else
             Me.drpEmpresa.Enabled = True
         End If
 
@@ -147,6 +148,8 @@ Public Class UsuarioEmpresa
                 Call LlenarDatosUsuario(CInt(idUsuario))
             End If
         Catch ex As ExceptionLogicaNegocio
+            Me.lblError.Text = ex.Message
+            Me.lblError.Visible = True
         End Try
     End Sub
 
@@ -162,7 +165,7 @@ Public Class UsuarioEmpresa
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim DsUsuario As DataSet
         'Consulta los datos del usuario
-        DsUsuario = daoUsuario.ConsultarUsuarios(lblCodigoUsuario.Text, "")
+        DsUsuario = daoUsuario.ConsultarUsuarios(lblIdUsuario.Text, "")
         'Llena el grid con el resultado de la consulta
         Me.gvListaEmpresa.PageIndex = e.NewPageIndex
         Me.gvListaEmpresa.DataSource = DsUsuario.Tables(0)
@@ -183,6 +186,8 @@ Public Class UsuarioEmpresa
                 Dim DS As DataSet = daoUsuario.ConsultarUsuarioEstudio(Me.lblIdUsuario.Text, Me.drpEmpresa.SelectedValue, "")
                 If DS.Tables(0).Rows.Count > 0 Then
                     Me.lblError.Visible = True
+                    mvUsuarioEmpresa.SetActiveView(vwConsulta)
+                    Exit Sub
                 Else
                     'Inserta el usuario.empresa y perfil
                     Dim resultado As Integer = daoUsuario.InsertarUsuarioEstudio(CInt(Me.lblIdUsuario.Text), CInt(Me.drpEmpresa.SelectedValue), CInt(Me.drpPerfil.SelectedValue), "")
@@ -197,6 +202,8 @@ Public Class UsuarioEmpresa
             Me.lblExito.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblExito")))
             Me.lblExito.Visible = True
         Catch ex As ExceptionLogicaNegocio
+            Me.lblError.Text = ex.Message
+            Me.lblError.Visible = True
             Me.btnAgregarEmpresa.Visible = True
         End Try
 
