@@ -129,7 +129,8 @@ Public Class VerFactoresSegunExpoRiesgoPorEntidadAuditada
 
             Next
             gvMatriz.Rows(fila).Cells(columna).Text = valorCategoria
-            gvMatriz.Rows(fila + 1).Cells(columna).Text = Math.Round(Convert.ToDouble(valorCategoria * 100) / gvMatriz.Rows(fila).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text, 2)
+            Dim totalGeneral As Double = CDbl(gvMatriz.Rows(fila).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text)
+            gvMatriz.Rows(fila + 1).Cells(columna).Text = If(totalGeneral = 0, 0.0, Math.Round(Convert.ToDouble(valorCategoria * 100) / totalGeneral, 2))
             gvMatriz.Rows(fila + 1).Cells(columna).ForeColor = Drawing.Color.DarkRed
         Next
     End Sub
@@ -168,7 +169,8 @@ Public Class VerFactoresSegunExpoRiesgoPorEntidadAuditada
                     End If
                 End If
             Next
-            gvMatriz.Rows(fila).Cells(gvMatriz.Rows(fila).Cells.Count - 2).Text = Math.Round((valorCategoria * 100 / CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text)), 2)
+            Dim totalImpactos As Decimal = CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text)
+            gvMatriz.Rows(fila).Cells(gvMatriz.Rows(fila).Cells.Count - 2).Text = If(totalImpactos = 0, 0D, Math.Round((valorCategoria * 100 / totalImpactos), 2))
             gvMatriz.Rows(fila).Cells(gvMatriz.Rows(fila).Cells.Count - 2).ForeColor = Drawing.Color.Red
             total = total + valorCategoria
         Next
