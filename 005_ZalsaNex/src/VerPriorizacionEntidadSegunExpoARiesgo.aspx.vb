@@ -52,7 +52,9 @@ Public Class VerPriorizacionEntidadSegunExpoARiesgo
         drpSectores.DataTextField = dsSectores.TblSectorEconomico.nombreSectorColumn.ColumnName
         drpSectores.DataValueField = dsSectores.TblSectorEconomico.idSectorColumn.ColumnName
         drpSectores.DataBind()
-        LlenarEmpresasAuditadas(CInt(drpSectores.SelectedValue), idEmpresa, CInt(Request("PeriodoFiscal")))
+        If drpSectores.SelectedValue <> "" Then
+            LlenarEmpresasAuditadas(CInt(drpSectores.SelectedValue), idEmpresa, CInt(Request("PeriodoFiscal")))
+        End If
     End Sub
     Private Sub LlenarEmpresasAuditadas(ByVal idSector As Integer, ByVal idEmpresa As Integer, ByVal annoFiscal As Integer)
         Dim audControl As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
