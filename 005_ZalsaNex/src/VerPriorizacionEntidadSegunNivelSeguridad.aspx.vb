@@ -63,7 +63,9 @@ Public Class VerPriorizacionEntidadSegunNivelSeguridad
         drpSectores.DataTextField = dsSector.TblSectorEconomico.nombreSectorColumn.ColumnName
         drpSectores.DataValueField = dsSector.TblSectorEconomico.idSectorColumn.ColumnName
         drpSectores.DataBind()
-        LlenarEmpresasAuditadas(drpSectores.SelectedValue, idEmpresa, CInt(Request("PeriodoFiscal")))
+        If drpSectores.Items.Count > 0 Then
+            LlenarEmpresasAuditadas(drpSectores.SelectedValue, idEmpresa, CInt(Request("PeriodoFiscal")))
+        End If
     End Sub
 
     Private Sub LlenarEmpresasAuditadas(ByVal idSector As Integer, ByVal idEmpresa As Integer, annoFiscal As Integer)
