@@ -410,7 +410,8 @@ Public Class VerPriorizacionInterna
             ' Divides by the grand total that TotalesPoFila left in the sum row's total column, so
             ' that method must run first. Example: a category total of 4 out of 10 gives 40,
             ' rounded to two places.
-            gvMatriz.Rows(cc + 1).Cells(c).Text = Math.Round((ValPonderacionColumna * 100) / gvMatriz.Rows(cc).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text, 2)
+            Dim TotalGeneral As Double = CDbl(gvMatriz.Rows(cc).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text)
+            gvMatriz.Rows(cc + 1).Cells(c).Text = If(TotalGeneral = 0, 0.0, Math.Round((ValPonderacionColumna * 100) / TotalGeneral, 2))
             gvMatriz.Rows(cc + 1).Cells(c).ForeColor = System.Drawing.Color.Red
         Next c
     End Sub
@@ -434,7 +435,8 @@ Public Class VerPriorizacionInterna
             Next
             ' Writes the job's share of the grand total into the weighting column, which
             ' RankingPorFila reads. Example: a job total of 6.5 out of 10 gives 65.
-            gvMatriz.Rows(cc).Cells(gvMatriz.Rows(cc).Cells.Count - 2).Text = Math.Round(ValorPonderacionTrabajo * 100 / CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text), 2)
+            Dim TotalImpacto As Decimal = CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text)
+            gvMatriz.Rows(cc).Cells(gvMatriz.Rows(cc).Cells.Count - 2).Text = If(TotalImpacto = 0, 0D, Math.Round(ValorPonderacionTrabajo * 100 / TotalImpacto, 2))
             gvMatriz.Rows(cc).Cells(gvMatriz.Rows(cc).Cells.Count - 2).ForeColor = System.Drawing.Color.Red
             TotalValorPonderacionTrabajo = TotalValorPonderacionTrabajo + ValorPonderacionTrabajo
         Next cc
@@ -678,7 +680,7 @@ Public Class VerPriorizacionInterna
                         ' Both that conversion and the string made from Math.Round above follow
                         ' the current culture, so the decimal separator stays consistent within a
                         ' request.
-                        cell.Text = Convert.ToString(valor)
+                        cell.Text = If(valor = "", "&nbsp;", Convert.ToString(valor))
                     End If
                 Next
                 i = 2
