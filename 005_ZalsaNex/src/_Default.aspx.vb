@@ -23,13 +23,13 @@ Partial Public Class _Default
                 If objReader("paso").ToString.Length = 2 Then
 
                     RatonTreeNode = New TreeNode
-                    RatonTreeNode.Value = objReader("Paso")
+                    RatonTreeNode.Value = objReader("Paso").ToString
                     RatonTreeNode.Text = objReader("NombreEtapa")
 
                 Else
 
                     RatonTreeNode = New TreeNode
-                    RatonTreeNode.Value = objReader("Paso")
+                    RatonTreeNode.Value = objReader("Paso").ToString
                     RatonTreeNode.Text = objReader("NombreEtapa")
                 End If
 
