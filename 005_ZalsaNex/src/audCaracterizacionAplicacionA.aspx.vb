@@ -95,7 +95,7 @@ Public Class audCaracterizacionAplicacionA
         Dim daoCierre As New audDaoCierreEtapas
         Dim dsEstadoEtapa As DataSet = daoCierre.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim daoUsuario As New DaoUsuario
-        Dim dsPerfil As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dsPerfil As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If (dsPerfil.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -112,7 +112,10 @@ Public Class audCaracterizacionAplicacionA
         Dim dao As New audDaoNotasauditor
         Dim ds As DataSet
         Dim daoUsuario As New DaoUsuario
-        Dim dsPerfil As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dsPerfil As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
+        If (dsPerfil.Tables(0).Rows.Count = 0) Then
+            Response.Redirect("~/Public/SinPermisos.aspx")
+        End If
         If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             ds = dao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
@@ -195,7 +198,8 @@ Public Class audCaracterizacionAplicacionA
             txtCliente.Text = dsAplicacion.TblAplicacion(0).clienteAplicacion
 
         Catch ex As Exception
-
+            ucErroresLN.Visible = True
+            ucErroresLN.llenarErrores(ex)
         End Try
     End Sub
 #End Region
