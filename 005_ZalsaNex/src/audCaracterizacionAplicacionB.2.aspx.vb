@@ -7,6 +7,7 @@ Partial Class CaracterizacionAplicacionB
     Inherits BasePage
 
     Dim idEmpresa, idEstudio, idTipoEstudio As Integer
+    Dim guardado As Boolean = False
 
     'Se ejecuta al terminar de  cargar la página y muestra la información
     'cuando la pagina carga por primera vez
@@ -152,12 +153,14 @@ Partial Class CaracterizacionAplicacionB
         If Me.Page.IsValid Then
             'Invoca el método que guarda la caracterización de la aplicación
             GuardarCaracterizacionAplicacion()
-            'Actualiza los estados de los menus
-            Dim encabezado As EncabezadoAudap = Me.Master
-            Dim peticionSiteMap As New SiteMapDao
-            peticionSiteMap.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "040401", "04040202")
-            Dim linkPagina As String = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario")
-            encabezado.CargarMenu("0404", 8, linkPagina, Request("idEstudio"), Request("idEmpresa"))
+            If guardado Then
+                'Actualiza los estados de los menus
+                Dim encabezado As EncabezadoAudap = Me.Master
+                Dim peticionSiteMap As New SiteMapDao
+                peticionSiteMap.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "040401", "04040202")
+                Dim linkPagina As String = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario")
+                encabezado.CargarMenu("0404", 8, linkPagina, Request("idEstudio"), Request("idEmpresa"))
+            End If
         End If
 
     End Sub
@@ -226,6 +229,7 @@ Partial Class CaracterizacionAplicacionB
             'Si selecciono al menos una area
             If cont2 > 0 Then
                 servicio.GuardarCaracterizacionAplicacionB(dsDatosAplicacion, dsAreas)
+                guardado = True
                 lblExito.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblExito"))
                 lblExito.Visible = True
                 btnGuardar.Visible = False
@@ -264,7 +268,7 @@ Partial Class CaracterizacionAplicacionB
 
     End Sub
     Protected Sub btnModificar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnModificar.Click
-        Response.Redirect("CaracterizacionAplicacionB.aspx?IdEstudio=" + Request("idEstudio") + "&IdEmpresa=" + Request("idEmpresa") + "&idUsuario=" + Request("idUsuario"))
+        Response.Redirect("CaracterizacionAplicacionB.aspx?IdEstudio=" + Request("idEstudio") + "&IdEmpresa=" + Request("idEmpresa") + "&idUsuario=" + Request("idUsuario") + "&id=" + Request("id"))
     End Sub
     Protected Sub btnCancelar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancelar.Click
         Response.Redirect(Session("paginaVolver"))
