@@ -165,6 +165,9 @@ Partial Class audCaracterizacionProcesoA
         sesionActual = Session(WebCambios.DATOS_SESION)
         Dim daoUsuarioPerfil As New DaoUsuario
         Dim PerfilUsuarioDs As DataSet = daoUsuarioPerfil.PerfilUsuario(sesionActual.IdUsuario, Request("idEmpresa"), 0)
+        If PerfilUsuarioDs.Tables(0).Rows.Count = 0 Then
+            Response.Redirect("~/Public/SinPermisos.aspx")
+        End If
         If (PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = 19 Or PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = 17) Then
             notas = DaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, sesionActual.IdUsuario)
         Else
