@@ -9,6 +9,7 @@ Public Class CaracterizacionProcesoB
     Private idTipoEstudio As Integer
     Private idTipoEscenario As Integer
     Private idProceso As Integer
+    Private guardado As Boolean = False
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ucErroresLN.Visible = False
@@ -225,14 +226,16 @@ Public Class CaracterizacionProcesoB
 
         If Page.IsValid Then
             GuardarCaracterizacion()
-            'Cargar menú
-            Dim masterPage As EncabezadoAudap = CType(Master, EncabezadoAudap)
-            Dim dao As New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao
+            If guardado Then
+                'Cargar menú
+                Dim masterPage As EncabezadoAudap = CType(Master, EncabezadoAudap)
+                Dim dao As New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao
 
-            dao.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "040401", "04040202")
-            Dim pagina As String = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & _
-           "&idUsuario=" & Request("idUsuario")
-            masterPage.CargarMenu("0404", 8, pagina, Request("idEstudio"), Request("idEmpresa"))
+                dao.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "040401", "04040202")
+                Dim pagina As String = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & _
+               "&idUsuario=" & Request("idUsuario")
+                masterPage.CargarMenu("0404", 8, pagina, Request("idEstudio"), Request("idEmpresa"))
+            End If
         End If
 
     End Sub
@@ -299,6 +302,7 @@ Public Class CaracterizacionProcesoB
             Next
             If total > 0 Then
                 sistemaArea.GuardarCaracterizacionProcesoB(dsProceso, dsListaArea)
+                guardado = True
                 lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
                 lblExito.Visible = True
 
