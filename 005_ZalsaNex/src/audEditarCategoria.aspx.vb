@@ -60,7 +60,7 @@ Public Class audEditarCategoria
                 idEstudio = CInt(Request.Params("IdEstudio"))
                 lblIdEmpresa.Text = Me.obtenerDatosEmpresa(idEstudio)
                 Me.CargarNombreEmpresa(CInt(lblIdEmpresa.Text))
-                Me.CargarComboModRiesgo(idEmpresa)
+                Me.CargarComboModRiesgo(CInt(lblIdEmpresa.Text))
             End If
 
             lblIdCategoria.Text = Request.Params("IdCategoria")
