@@ -32,7 +32,7 @@ Public Class audEditarEmpresa
             encabezado.RutaPagina("0402010101", strUrl)
             CargarCombos()
             If Not IsNothing(Request.Item("Auditora")) Then
-                lblAuditora.Text = Request.Item("Auditora")
+                lblAuditora.Text = HttpUtility.HtmlEncode(Request.Item("Auditora"))
                 lblContacto.Visible = False
                 txtContacto.Visible = False
             End If
@@ -62,7 +62,7 @@ Public Class audEditarEmpresa
     Sub ValidarPermisosSoloLectura()
         Dim DaoUsuarios As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim consultandoUser As DataSet
-        consultandoUser = DaoUsuarios.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        consultandoUser = DaoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         Dim DaoEstadosPlan As New audDaoEstadosPlaneacion
         Dim PlanificacionTerminada As DataSet
         PlanificacionTerminada = DaoEstadosPlan.ConsultarEstadoDeplanExternas(CInt(Request("periodoFiscal")), CInt(Request("idEmpresa")))
