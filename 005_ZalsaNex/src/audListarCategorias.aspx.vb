@@ -239,6 +239,12 @@ Public Class audListarCategorias
             End If
         End If
 
+        If (Request("moduloplaneacion") = 1) Then
+            ValidarPermisosSoloLecturaInternas()
+        Else
+            ValidarPermisosSoloLecturaexternas()
+        End If
+
     End Sub
 
 
