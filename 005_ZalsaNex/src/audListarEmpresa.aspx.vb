@@ -17,7 +17,7 @@ Partial Public Class audListarEmpresaConf
             If Not IsNothing(Request("IdEmpresa")) Then 'Se validan si existen datos en la URL, esto para que se carguen los datos del id de empresa que se envió  
                 Dim frmPagina As EncabezadoAudap
                 frmPagina = Me.Master
-                Dim construirURL As String = "?idEmpresa=" + Me.lblIdEmpresa.Text + "&idUsuario=" + Request("idUsuario")
+                Dim construirURL As String = "?idEmpresa=" + CStr(CInt(Request("IdEmpresa"))) + "&idUsuario=" + Request("idUsuario")
                 frmPagina.CargarMenu("0403", 8, construirURL, CInt(Request("idEstudio")), CInt(Request("idEmpresa")))
                 idEmpresa = CInt(Request("IdEmpresa"))
                 CargarNombreEmpresa(idEmpresa)
