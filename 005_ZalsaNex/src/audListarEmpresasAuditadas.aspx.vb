@@ -18,11 +18,11 @@ Partial Class audListarEmpresasAuditadas
 
             Dim PaginaMaster As EncabezadoAudap = Master
 
+            idEmpresa = CInt(Request("IdEmpresa"))
+            lblIdEmpresa.Text = idEmpresa
             Dim parametros As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario")
             PaginaMaster.CargarMenu("04", 0, parametros, Request("idEstudio"), Request("IdEmpresa"))
-            idEmpresa = CInt(Request("IdEmpresa"))
             CType(Master.FindControl("mnMenu"), Menu).Enabled = False
-            lblIdEmpresa.Text = idEmpresa
 
 
             Dim servicio As IConfiguracionEmpresa = _
