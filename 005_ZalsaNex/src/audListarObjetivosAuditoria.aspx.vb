@@ -58,7 +58,8 @@ Public Class ListarObjetivosdeAuditoria
             If Not String.IsNullOrEmpty(Request("IdEstudio")) Then
                 lblIdEstudio.Text = Request("idEstudio")
                 Me.Tipoestudio = daoEstudio.ConsultarDatosPoridEstudio(Request("idEstudio"), db)
-                Me.drpTipoAuditoria.SelectedValue = Me.Tipoestudio.TblEstudio(0).idTipoEstudio
+                Dim dsTipoAuditoria As DsTiposAuditoria = New audDaoTipoAuditoria().ConsultarTipoAuditoriadelIdTipoEstudio(Me.Tipoestudio.TblEstudio(0).idTipoEstudio)
+                Me.drpTipoAuditoria.SelectedValue = dsTipoAuditoria.Tables(0).Rows(0).Item("idTipoAuditoria")
 
                 LlenarDatosObjetivosAuditoria(Me.drpTipoAuditoria.SelectedValue)
 
@@ -103,7 +104,7 @@ Public Class ListarObjetivosdeAuditoria
     Private Sub Permisos()
         Dim daoUsuario As New DaoUsuario
         Dim Perfil As DataSet
-        Perfil = daoUsuario.PerfilUsuario(Request.Item("idUsuario"), Me.lblIdEmpresa.Text, 0)
+        Perfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, 0)
         Dim idPerfil As Object
         idPerfil = Perfil.Tables(0).Rows(0).Item("idPerfil")
         If idPerfil = 14 OrElse idPerfil = 17 OrElse idPerfil = 13 OrElse idPerfil = 6 OrElse idPerfil = 19 Then
@@ -227,7 +228,8 @@ Public Class ListarObjetivosdeAuditoria
 
             End Select
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
-
+            lblNoEliminaObjetivo.Text = ex.Message
+            lblNoEliminaObjetivo.Visible = True
         End Try
     End Sub
 
@@ -283,7 +285,8 @@ Public Class ListarObjetivosdeAuditoria
             Me.mvObjetivoAuditoria.SetActiveView(Me.vwConsulta)
             lblExito.Visible = False
         Catch ex As Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
-
+            lblExito.Text = ex.Message
+            lblExito.Visible = True
         End Try
     End Sub
 
