@@ -136,12 +136,11 @@ Partial Public Class ReporteGraficaPorcentajesEstadoImplantacion
             For Each Item As Telerik.Reporting.Charting.ChartSeriesItem In series.Items
 
                 'Cambiar Colores a cada barra
-                If iColor <= 8 Then
-                    Item.Appearance.FillStyle.MainColor = ArregloColores1(iColor)
-                    Item.Appearance.FillStyle.SecondColor = ArregloColores2(iColor)
-                Else
+                If iColor > 8 Then
                     iColor = 0
                 End If
+                Item.Appearance.FillStyle.MainColor = ArregloColores1(iColor)
+                Item.Appearance.FillStyle.SecondColor = ArregloColores2(iColor)
 
                 iColor = iColor + 1
 
