@@ -204,7 +204,7 @@ Partial Public Class DisennoyPlanEjecucionPruebasCumplimiento
             ds = daoTecnicaAud.ConsultarTecnicaSeleccionada(IdEmpresa, IdEstudio, "S", IdEtapa, "")
         End If
 
-        If ds.Tables(0).Rows.Count > 0 Then
+        If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
             existe = True
         Else
             existe = False
