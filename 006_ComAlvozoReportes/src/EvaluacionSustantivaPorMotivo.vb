@@ -176,8 +176,9 @@ Partial Public Class EvaluacionSustantivaPorMotivo
         'totales
         Dim total As Integer = Nothing
         ' The empty filter sums Veces over every row of every site. With no rows, Compute returns
-        ' DBNull, its text is empty, and the conversion to Integer throws.
-        total = dsCantMotivos.Tables(0).Compute("SUM(Veces)", "").ToString()
+        ' DBNull and the total stays zero.
+        Dim sumaVeces As Object = dsCantMotivos.Tables(0).Compute("SUM(Veces)", "")
+        If Not IsDBNull(sumaVeces) Then total = sumaVeces.ToString()
         'caluclar porcentahe
         Dim i As Integer = 0
         For Each drFila As DataRow In dsCantMotivos.Tables(0).Rows
