@@ -153,6 +153,8 @@ Public Class GraficaComparativoConsolidadoArea
     Private Sub Chart1_NeedDataSource(sender As Object, e As EventArgs) Handles Chart1.NeedDataSource
 
         Chart1.Legend.Visible = False
+        Me.Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Items.Clear()
 
         ' Index order 0 red, 1 yellow, 2 green, 3 orange must match the Case branches below.
         Dim colores1() As Color = {Color.Red, Color.Yellow, Color.Green, Color.Orange}
@@ -265,6 +267,7 @@ Public Class GraficaComparativoConsolidadoArea
         Dim ChartPaddings1 As Telerik.Reporting.Charting.Styles.ChartPaddings = New Telerik.Reporting.Charting.Styles.ChartPaddings()
         Dim ReportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim ReportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim ReportParameter3 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
         Me.DetailSection1 = New Telerik.Reporting.DetailSection()
         Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
@@ -384,8 +387,11 @@ Public Class GraficaComparativoConsolidadoArea
         ReportParameter1.Type = Telerik.Reporting.ReportParameterType.[Integer]
         ReportParameter2.Name = "IdEstudio"
         ReportParameter2.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        ReportParameter3.Name = "IdEtapa"
+        ReportParameter3.Type = Telerik.Reporting.ReportParameterType.[String]
         Me.ReportParameters.Add(ReportParameter1)
         Me.ReportParameters.Add(ReportParameter2)
+        Me.ReportParameters.Add(ReportParameter3)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         Me.Width = New Telerik.Reporting.Drawing.Unit(15.600000381469727R, Telerik.Reporting.Drawing.UnitType.Cm)
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
