@@ -136,7 +136,8 @@ Partial Public Class GraficaConsolidadoAreaMotivo
 
         ' The total is the sum of Veces over all returned rows, and every percentage below is
         ' taken against it.
-        total = total + CInt(dtDatos.Tables(0).Compute("sum(Veces)", "").ToString())
+        Dim sumaVeces As Object = dtDatos.Tables(0).Compute("sum(Veces)", "")
+        If Not IsDBNull(sumaVeces) Then total = total + CInt(sumaVeces.ToString())
 
         For Each row As DataRow In dtDatos.Tables(0).Rows
             ' Rounds to two decimals through the format string, e.g. Veces 3 of total 8 gives
@@ -168,12 +169,11 @@ Partial Public Class GraficaConsolidadoAreaMotivo
         Dim seriesItem As Telerik.Reporting.Charting.ChartSeriesItem
 
         For Each seriesItem In ChartSeries.Items
-            If seriesItemCounter <= 8 Then
-                seriesItem.Appearance.FillStyle.MainColor = arr(seriesItemCounter)
-                seriesItem.Appearance.FillStyle.SecondColor = arrSecond(seriesItemCounter)
-            Else
+            If seriesItemCounter > 8 Then
                 seriesItemCounter = 0
             End If
+            seriesItem.Appearance.FillStyle.MainColor = arr(seriesItemCounter)
+            seriesItem.Appearance.FillStyle.SecondColor = arrSecond(seriesItemCounter)
             seriesItemCounter = seriesItemCounter + 1
         Next
 
