@@ -148,7 +148,8 @@ Partial Public Class GraficaEvaluacionAreaMotivo
         Dim Entra As Integer = 0
         ' Total is the sum of Veces over every row returned, so the percentages add up to about
         ' 100.
-        Total = Total + CInt(tabla.Tables(0).Compute("sum(Veces)", "").ToString)
+        Dim SumaVeces As Object = tabla.Tables(0).Compute("sum(Veces)", "")
+        If Not IsDBNull(SumaVeces) Then Total = Total + CInt(SumaVeces.ToString)
         For Each row As System.Data.DataRow In tabla.Tables(0).Rows
             ' Each slice is the reason's share of Total, rounded to two decimals, for example 3 of
             ' 8 gives 37.5. The returned table must already have a "porcentaje" column to hold it.
