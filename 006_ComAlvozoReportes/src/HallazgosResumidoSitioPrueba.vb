@@ -237,6 +237,7 @@ Public Class HallazgosResumidoSitioPrueba
         Dim IdEmpresa As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim IdEstudio As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim IdEtapa As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim IdHallazgo As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
         Me.TextBox1 = New Telerik.Reporting.TextBox()
         Me.TextBox2 = New Telerik.Reporting.TextBox()
@@ -468,9 +469,12 @@ Public Class HallazgosResumidoSitioPrueba
         IdEstudio.Name = "IdEstudio"
         IdEstudio.Type = Telerik.Reporting.ReportParameterType.[Integer]
         IdEtapa.Name = "IdEtapa"
+        IdHallazgo.Name = "IdHallazgo"
+        IdHallazgo.Type = Telerik.Reporting.ReportParameterType.[Integer]
         Me.ReportParameters.Add(IdEmpresa)
         Me.ReportParameters.Add(IdEstudio)
         Me.ReportParameters.Add(IdEtapa)
+        Me.ReportParameters.Add(IdHallazgo)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         Me.Width = New Telerik.Reporting.Drawing.Unit(20.900001525878906, Telerik.Reporting.Drawing.UnitType.Cm)
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
