@@ -92,7 +92,7 @@ Partial Public Class IAMatrizAreaMotivo
             End Try
         Next
         Dim dao As New audDaoInformeAuditoria
-        Dim ds As DataSet = dao.MatrizAreaSitioMotivo(CInt(IdEstudio), "")
+        Dim ds As DataSet = dao.MatrizAreaSitioMotivo(CInt(IdEstudio), IdEstudioArea)
         ' With no rows the handler exits without assigning a source, so the Nothing set in the
         ' constructor stays and no detail rows print.
         If (ds.Tables.Item(0).Rows.Count = 0) Then
