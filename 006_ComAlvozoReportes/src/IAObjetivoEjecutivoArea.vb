@@ -27,6 +27,9 @@ Public Class IAObjetivoEjecutivoArea
         Dim IdEmpresa As New Telerik.Reporting.ReportParameter()
         Dim IdEstudio As New Telerik.Reporting.ReportParameter()
         Dim IdEtapa As New Telerik.Reporting.ReportParameter()
+        Dim IdEstudioArea As New Telerik.Reporting.ReportParameter()
+        Dim IdSitio As New Telerik.Reporting.ReportParameter()
+        Dim IdNivel As New Telerik.Reporting.ReportParameter()
         Me.DetailSection1 = New Telerik.Reporting.DetailSection()
         Me.PageFooterSection1 = New Telerik.Reporting.PageFooterSection()
         Me.ReportHeaderSection1 = New Telerik.Reporting.ReportHeaderSection()
@@ -101,9 +104,17 @@ Public Class IAObjetivoEjecutivoArea
         IdEstudio.Name = "IdEstudio"
         IdEstudio.Type = Telerik.Reporting.ReportParameterType.[Integer]
         IdEtapa.Name = "IdEtapa"
+        IdEstudioArea.Name = "IdEstudioArea"
+        IdEstudioArea.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        IdSitio.Name = "IdSitio"
+        IdSitio.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        IdNivel.Name = "IdNivel"
         Me.ReportParameters.Add(IdEmpresa)
         Me.ReportParameters.Add(IdEstudio)
         Me.ReportParameters.Add(IdEtapa)
+        Me.ReportParameters.Add(IdEstudioArea)
+        Me.ReportParameters.Add(IdSitio)
+        Me.ReportParameters.Add(IdNivel)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         Me.Width = New Telerik.Reporting.Drawing.Unit(16.507936477661133, Telerik.Reporting.Drawing.UnitType.Cm)
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
