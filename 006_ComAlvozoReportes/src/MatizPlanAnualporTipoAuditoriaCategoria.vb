@@ -264,12 +264,14 @@ Partial Public Class MatizPlanAnualporTipoAuditoriaCategoria
 
         Dim tmpRow1 As Com.Alvozo.LogicaNegocio.DsHistoricoPlan.TblHistoricoPlanRow
         For Each tmpRow1 In Dsexposela.TblHistoricoPlan
-            ' ponderacion first holds the grand total, then is overwritten with this row's share
+            ' ponderacion first holds the grand total, then, unless it is zero, is overwritten with this row's share
             ' rounded to a whole number. For example, 25 of 80 gives 31.25, stored as 31.
             ' Convert.ToInt32 rounds halves to even, so 12.5 becomes 12, and the slices need not
             ' add up to exactly 100.
             tmpRow1.ponderacion = Dsexposela.TblHistoricoPlan.Compute("sum(total)", "").ToString
-            tmpRow1.ponderacion = Convert.ToInt32(((tmpRow1.total * 100) / tmpRow1.ponderacion))
+            If tmpRow1.ponderacion <> 0 Then
+                tmpRow1.ponderacion = Convert.ToInt32(((tmpRow1.total * 100) / tmpRow1.ponderacion))
+            End If
         Next
         Dim tmpRow As Com.Alvozo.LogicaNegocio.DsHistoricoPlan.TblHistoricoPlanRow
         For Each tmpRow In Dsexposela.TblHistoricoPlan
