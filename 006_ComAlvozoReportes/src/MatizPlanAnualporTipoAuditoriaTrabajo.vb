@@ -716,7 +716,9 @@ Public Class MatizPlanAnualporTipoAuditoriaTrabajo
             row.ponderacion = dsHistoricoPlanFact.TblHistoricoPlan.Compute("sum(total)", "").ToString
             ' This turns ponderacion into the row's share of the grand total. For example, total
             ' 30 against a sum of 120 gives 25.
-            row.ponderacion = (((row.total) * 100) / (row.ponderacion))
+            If row.ponderacion <> 0 Then
+                row.ponderacion = (((row.total) * 100) / (row.ponderacion))
+            End If
         Next
 
         For Each row2 In dsHistoricoPlanFact.TblHistoricoPlan
@@ -769,12 +771,11 @@ Public Class MatizPlanAnualporTipoAuditoriaTrabajo
 
         For Each row3 In cargaSerie.Items
             ' c indexes both colour arrays, so it must not pass 8 when used.
-            If c <= 8 Then
-                row3.Appearance.FillStyle.MainColor = color1(c)
-                row3.Appearance.FillStyle.SecondColor = color2(c)
-            Else
+            If c > 8 Then
                 c = 0
             End If
+            row3.Appearance.FillStyle.MainColor = color1(c)
+            row3.Appearance.FillStyle.SecondColor = color2(c)
             c = c + 1
         Next
 
