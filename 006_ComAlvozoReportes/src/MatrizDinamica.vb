@@ -123,9 +123,9 @@ Partial Public Class MatrizDinamica
         Dim ds As DataSet = reportService.MatrizAreaSitioMotivo(Me.IdEstudio, "")
         Dim dtInforme As DataTable
         Dim contador As Integer = 0
-        ' An empty result has no Rows(0) and throws here before any area column is added. Only
-        ' this row's table schema is used.
-        Dim dtRow As DataRow = ds.Tables(0).Rows(0)
+        ' A new detached row is built from the table, so an empty result still gives the schema.
+        ' Only this row's table schema is used.
+        Dim dtRow As DataRow = ds.Tables(0).NewRow()
         Dim processingReport As Telerik.Reporting.Processing.Report
         Dim txtArea As Telerik.Reporting.TextBox
         Dim txtNombreArea As Telerik.Reporting.TextBox
@@ -151,9 +151,9 @@ Partial Public Class MatrizDinamica
                 txtArea.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.507607078552248 + 2.232703685760498 * contador + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, Telerik.Reporting.Drawing.UnitType.Cm))
                 txtArea.Name = "txtArea" & contador
                 txtArea.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.232703685760498, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236, Telerik.Reporting.Drawing.UnitType.Cm))
-                ' The column name is placed as-is in the field expression, so the header text and
+                ' The column name is placed in brackets in the field expression, so the header text and
                 ' the bound field always come from the same name.
-                txtArea.Value = "=Fields." & dc.ColumnName
+                txtArea.Value = "=Fields.[" & dc.ColumnName & "]"
                 txtArea.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Right
                 txtResultado = New Telerik.Reporting.TextBox
                 PageFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtResultado})
@@ -162,7 +162,7 @@ Partial Public Class MatrizDinamica
                 txtResultado.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.232703685760498, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236, Telerik.Reporting.Drawing.UnitType.Cm))
                 ' Each cell is converted with CInt before summing, so the area total is a whole
                 ' number.
-                txtResultado.Value = "=Sum(CInt(Fields." & dc.ColumnName & "))"
+                txtResultado.Value = "=Sum(CInt(Fields.[" & dc.ColumnName & "]))"
                 txtResultado.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Right
                 contador = contador + 1
             End If
