@@ -81,10 +81,9 @@ Partial Public Class MatrizEvaluacionAreaMotivo
 
         Dim datos As New audDaoInformeAuditoria()
         Dim ds As DataSet = datos.MatrizAreaSitioMotivo(Me.IdEstudio, "")
-        ' The result must hold at least one row. Only the column list of that row is read here.
-        Dim dr As DataRow =  ds.Tables(0).Rows(0)
+        ' The result may hold no rows. Only the column list of the result table is read here.
         Dim Index As Integer = 0
-        For Each columnaDatos As DataColumn In dr.Table.Columns
+        For Each columnaDatos As DataColumn In ds.Tables(0).Columns
             ' Ordinals 0 to 3 are skipped. Every later column becomes one area column with a
             ' header, a detail cell and a footer total.
             If columnaDatos.Ordinal >= 4 Then
@@ -105,7 +104,7 @@ Partial Public Class MatrizEvaluacionAreaMotivo
                 txtDato.Location = New PointU(New Unit(10.507607078552248 + 2.232703685760498 * Index + 0.5, UnitType.Cm), New Unit(0.0531102754175663, UnitType.Cm))
                 txtDato.Name = "txtArea" & Index
                 txtDato.Size = New SizeU(New Unit(2.232703685760498, UnitType.Cm), New Unit(0.5999998450279236, UnitType.Cm))
-                txtDato.Value = "=Fields." & columnaDatos.ColumnName
+                txtDato.Value = "=Fields.[" & columnaDatos.ColumnName & "]"
                 txtDato.Style.TextAlign = HorizontalAlign.Right
 
                 Dim txtTotal As New TextBox
@@ -115,7 +114,7 @@ Partial Public Class MatrizEvaluacionAreaMotivo
                 txtTotal.Size = New SizeU(New Unit(2.232703685760498, UnitType.Cm), New Unit(0.5999998450279236, UnitType.Cm))
                 ' Each cell goes through CInt before it is summed, as the fixed quantity total
                 ' does.
-                txtTotal.Value = "=Sum(CInt(Fields." & columnaDatos.ColumnName & "))"
+                txtTotal.Value = "=Sum(CInt(Fields.[" & columnaDatos.ColumnName & "]))"
                 txtTotal.Style.TextAlign = HorizontalAlign.Right
 
                 Index += 1
