@@ -57,7 +57,7 @@ Partial Public Class PortadaInformeCIEjecutivo
         Dim objauditoria As New audDaoCartaAuditoria
         Dim ds As DataSet
         ds = objauditoria.ConsultardatosGeneralCartaEntrega(Etapa, Empresa, Estudio, 0, 0, "CI", "")
-        Dim Fecha As String = ""
+        Dim Fecha As Object = ""
         ' Only the first row is read. No rows gives an empty string.
         If ds.Tables(0).Rows.Count > 0 Then
             Fecha = ds.Tables(0).Rows(0).Item("FechaOrigen")
