@@ -221,6 +221,8 @@ Partial Public Class ReporteCantidadesSeguimientoPlan
         ' The legend is hidden on the next line, so this position has no visible effect.
         Chart1.Legend.Appearance.Position.AlignedPosition = CType(512, AlignedPositions)
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
 
 
         Dim dataSeguimiento As LogicaNegocio.DsSeguimiento
@@ -272,22 +274,20 @@ Partial Public Class ReporteCantidadesSeguimientoPlan
         Next
 
         Dim indiceColor As Integer = 0
-        ' Both arrays have nine entries (upper bound 8), matching the "<= 8" guard below. Resize
+        ' Both arrays have nine entries (upper bound 8), matching the "> 8" guard below. Resize
         ' both arrays and the guard together.
         Dim theCustomColors As Color() = New Color(8) {Color.PaleGreen, Color.LightYellow, Color.LightBlue, Color.OrangeRed, Color.Plum, Color.Lavender, Color.Beige, Color.GhostWhite, Color.SeaGreen}
         Dim theCustomColors1 As Color() = New Color(8) {Color.MediumSeaGreen, Color.Yellow, Color.DodgerBlue, Color.Orange, Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
 
 
-        ' Items 0 to 8 get the paired colors at the same index. The tenth item hits the else
-        ' branch, keeps the series LightBlue/Blue fill and resets the index, so it restarts at 1.
-        ' For example, item 10 gets color 1 and color 0 is never reused.
+        ' Items 0 to 8 get the paired colors at the same index. The tenth item resets the index,
+        ' so the colors cycle from color 0 again.
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In estadoSeguimiento.Items
-            If indiceColor <= 8 Then
-                item.Appearance.FillStyle.MainColor = theCustomColors(indiceColor)
-                item.Appearance.FillStyle.SecondColor = theCustomColors1(indiceColor)
-            Else
+            If indiceColor > 8 Then
                 indiceColor = 0
             End If
+            item.Appearance.FillStyle.MainColor = theCustomColors(indiceColor)
+            item.Appearance.FillStyle.SecondColor = theCustomColors1(indiceColor)
             indiceColor = indiceColor + 1
         Next item
 
