@@ -204,13 +204,12 @@ Partial Public Class ReporteCantidadesSeguimientoPlanExternas
 
 
             Dim cantidadTotalAudi As Integer
-            Dim porcentajeAudi As Integer
+            Dim porcentajeAudi As Decimal
             ' The total is fetched again for every row with the same arguments, so every row's
             ' share has the same denominator.
             cantidadTotalAudi = servicio.reporteTotalcantidadTrabajoAuditoriaexternas(IdEmpresa, AnnoFiscal, IdEmpresaAuditada)
-            ' The / operator divides as Double before rounding, and porcentajeAudi is an Integer,
-            ' so the assignment rounds again to a whole number: 1 of 8 works gives 12.5, stored as
-            ' 12 because VB rounds halves to even.
+            ' The / operator divides as Double before rounding, and porcentajeAudi is a Decimal,
+            ' so the two decimals survive: 1 of 8 works gives 12.5, as in the chart.
             porcentajeAudi = Math.Round(tblSeguimiento.cantidadauditorias * 100 / cantidadTotalAudi, 2)
             tblSeguimiento.porcentajeAuditorias = porcentajeAudi
 
@@ -297,6 +296,8 @@ Partial Public Class ReporteCantidadesSeguimientoPlanExternas
 
         ' Bars and axis labels are added in the same loop, so label n always belongs to bar n in
         ' row order.
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
         For Each tblSeguimiento As DsSeguimientoExternas.TblSeguimientoRow In dsSeguimiento.TblSeguimiento
 
             barSeries.AddItem(Convert.ToDouble(tblSeguimiento.porcentajeAuditorias))
@@ -310,12 +311,11 @@ Partial Public Class ReporteCantidadesSeguimientoPlanExternas
 
         For Each ExtendedBar As ChartSeriesItem In barSeries.Items
 
-            If cPos <= cantAlm Then
-                ExtendedBar.Appearance.FillStyle.MainColor = listaColoresF1(cPos)
-                ExtendedBar.Appearance.FillStyle.SecondColor = listaColoresF2(cPos)
-            Else
+            If cPos > cantAlm Then
                 cPos = 0
             End If
+            ExtendedBar.Appearance.FillStyle.MainColor = listaColoresF1(cPos)
+            ExtendedBar.Appearance.FillStyle.SecondColor = listaColoresF2(cPos)
 
             cPos = cPos + 1
         Next
