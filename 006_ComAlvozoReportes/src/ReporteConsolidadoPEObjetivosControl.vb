@@ -252,6 +252,8 @@ Partial Public Class ReporteConsolidadoPEObjetivosControl
 
 		' The legend is hidden because there is one series and each bar gets its own colour.
 		Chart1.Legend.Visible = False
+		Chart1.Series.Clear()
+		Chart1.PlotArea.XAxis.Items.Clear()
 
 
 		' The index order must match the branches below: 0 rojo, 1 yellow, 2 green, 3 orange.
