@@ -241,6 +241,7 @@ Partial Public Class ListarAgenteGenerador
                 lblCodigoNoValido.Visible = False
             End If
         End If
+        Permisos()
     End Sub
 
     Protected Sub btnAgregarAgente_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAgregarAgente.Click
