@@ -207,6 +207,7 @@ Public Class ListarAmenazas
                 Me.lblCodigoNoValido.Visible = False
             End If
         End If
+        Permisos()
     End Sub
 
     Protected Sub btnReporte_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReporte.Click
