@@ -235,6 +235,7 @@ Public Class ListarCategorias
                 lblCodigoNoValido.Visible = False
             End If
         End If
+        Me.Permisos()
     End Sub
 
 #End Region
