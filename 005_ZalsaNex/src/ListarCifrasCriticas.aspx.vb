@@ -202,6 +202,7 @@ Public Class ListarCifrasCriticas
         gvListaCifrasCriticas.PageIndex = e.NewPageIndex
         gvListaCifrasCriticas.DataSource = dtsCifrasCriticas.Tables(0)
         gvListaCifrasCriticas.DataBind()
+        validarPermisos()
     End Sub
 #Region "Eventos"
     ''' <summary>
@@ -252,6 +253,7 @@ Public Class ListarCifrasCriticas
                 ValidarEstados()
                 mvCifrasCriticas.SetActiveView(vwConsulta)
             End If
+            validarPermisos()
             lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
             lblExito.Visible = False
             btnGuardar.Visible = False
