@@ -282,7 +282,7 @@ End Class
 Public Class J20_AplicacionesComputador
 
     ' Two applications (a name entered again keeps the one saved), one edited from the list, which then
-    ' shows it; a code that is not a number is refused by the search.
+    ' shows it among the others; a code that is not a number is refused by the search.
     <Fact>
     Public Sub LasAplicacionesSeGuardanEditanYBuscanEnSuPagina()
         Bd.Ejecutar("DELETE FROM AplicacionComputador WHERE nombreAplicativo LIKE 'J20 %'")
@@ -302,7 +302,9 @@ Public Class J20_AplicacionesComputador
         Assert.Equal("J20 Cartera", b.Campos().Single(Function(c) c.Key.EndsWith("$txtNombreAplicativo")).Value)
         b.Enviar(V("txtDatosAplicativo", "Clientes y deudores"), "btnAceptar").SinFalla()
         b.Enviar(boton:="btnDeshacer").SinFalla()
-        Assert.Equal({"J20 Cartera", "Clientes y deudores"}, b.Filas("gvListaAplicacionComputador").Skip(1).Single().Where(Function(c, n) n = 1 OrElse n = 4))
+        Dim lista = b.Filas("gvListaAplicacionComputador").Skip(1).ToList()
+        Assert.Equal({"J20 Cartera", "J20 Nomina"}, lista.Select(Function(f) f(1)).Where(Function(n) n.StartsWith("J20 ")).OrderBy(Function(n) n))
+        Assert.Equal("Clientes y deudores", lista.Single(Function(f) f(1) = "J20 Cartera")(4))
 
         b.Enviar(V("rblCriterio", "codigo", "txtCriterio", "abc"), "btnBuscar").SinFalla()
         Assert.Contains("lblCodigoNoValido", b.Html)
