@@ -515,6 +515,7 @@ Public Class DetallarPlanInterno
         Me.gvResponsables.PageIndex = e.NewPageIndex
         Me.gvResponsables.DataSource = ds5
         Me.gvResponsables.DataBind()
+        ValidarPermisosSoloLectura()
     End Sub
 
 
@@ -532,6 +533,7 @@ Public Class DetallarPlanInterno
         Me.gvOtrosGastos.PageIndex = e.NewPageIndex
         Me.gvOtrosGastos.DataSource = ds6
         Me.gvOtrosGastos.DataBind()
+        ValidarPermisosSoloLectura()
     End Sub
 
 
