@@ -940,6 +940,7 @@ Public Class DocumentarAmenaza
         End If
 
         lblExito.Visible = False
+        Permisos()
     End Sub
 
     '*************************************************************
