@@ -428,6 +428,14 @@ Public Class J14_PriorizacionInterna
         Assert.Equal({"Tesorería J14", "Nómina J14"}, PaginasJ09J16.Reporte(b.Html, "nombreTrabajoAuditoria"))
     End Sub
 
+    ' A year with no job chosen for prioritizing has no audit type: the results page opens with its notice.
+    <Fact>
+    Public Sub LosResultadosDeUnPlanSinTiposDeAuditoriaSeAbrenConSuAviso()
+        Dim anno = PaginasJ09J16.PlanInterno(114)
+        Dim b = PaginasJ09J16.AbrirPlan(New Navegador().Entrar(), anno, "040202", "0402020202", "ListaTrabajosAuditoriaResultadosEstimaSeguridad").SinFalla()
+        Assert.Contains("lblnoRespondeTotalCuestionarios", b.Html)
+    End Sub
+
 End Class
 
 ' J15 Plan interno: seleccionar trabajos, detallar el plan, cronograma anual, programar y generar el plan
