@@ -248,6 +248,15 @@ Public Class J43_ProteccionOfrecida
         Assert.Equal({"Robo de efectivo", "4", "5", "4"}, {sape(1)(1), sape(1)(2), sape(1)(5), sape(1)(7)})
     End Sub
 
+    ' A study with no scenario in it opens its threats by scenario with none to show.
+    <Fact>
+    Public Sub LasAmenazasPorEscenarioDeUnEstudioSinEscenariosSeAbren()
+        EstudioRiesgos.Crear(143000)
+        Bd.Ejecutar("DELETE FROM EstudioEscenario WHERE idEstudio = 143001")
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("ListarAmenazasPorEscenario.aspx", 143001, "0404050201")).SinFalla()
+        Assert.Empty(b.Filas("gvLitaAmenazas").Skip(1))
+    End Sub
+
     ' Las vistas SAPE dan a las opiniones del estudio la fila de su escenario y de su área en el estudio; la
     ' opinión de otro estudio sobre el mismo escenario y la misma área conserva las suyas.
     <Fact>
