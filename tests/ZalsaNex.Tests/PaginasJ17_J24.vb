@@ -216,6 +216,20 @@ Public Class J18_CatalogosOrganizacion
         Assert.Equal(0, CInt(Bd.Valor("SELECT COUNT(*) FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p0", idProceso)))
     End Sub
 
+    ' ListarMacroprocesos: a macroprocess whose process a study audits is not deleted, and the list says why.
+    <Fact>
+    Public Sub UnMacroprocesoConUnProcesoEnEstudioNoSeEliminaYLaListaDiceElMotivo()
+        Limpiar()
+        Bd.Ejecutar("INSERT INTO Macroproceso (IDMACROPROCESO, IDEMPRESA, DESCRIPCIONMACROPROCESO) VALUES (118601, 1, 'J18 Gestion de riesgo')")
+        Bd.Ejecutar("INSERT INTO ProcesoEmpresa (idProcesoEmpresa, idEmpresa, idMacroproceso, descripcionProceso) VALUES (118602, 1, 118601, 'J18 Creditos')")
+        Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio, idProcesoEmpresa) VALUES (118000, 1, 'J18 Estudio', 118602)")
+        Dim b = New Navegador().Entrar().Abrir("/ListarMacroprocesos.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+        b.Pulsar("lnkEliminar", "", PaginasJ17J24.Columna(b, "gvListaMacroproceso", 0).IndexOf("J18 Gestion de riesgo")).SinFalla()
+        Assert.Contains("lblNoMacroproceso", b.Html)
+        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM Macroproceso WHERE IDMACROPROCESO = 118601")))
+        Limpiar()
+    End Sub
+
 End Class
 
 ' J19 Config: positions (cargos), staff (funcionarios) and their e-mails
