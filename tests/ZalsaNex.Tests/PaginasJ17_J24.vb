@@ -511,6 +511,19 @@ Public Class J23_AmenazasYControles
         Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM Amenaza WHERE descripcionAmenaza = 'J23 Acceso indebido'")))
     End Sub
 
+    ' A read-only user (profile 18) searching the threats finds them without the delete links that profile lacks.
+    <Fact>
+    Public Sub UnUsuarioDeLecturaBuscaAmenazasSinPoderEliminarlas()
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 123901", "DELETE FROM Usuario WHERE idUsuario = 123901", "DELETE FROM Amenaza WHERE idAmenaza = 123901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (123901, 'j23lectura', 'Eva', 'Paz', true, 1, 18)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (123901, 123901, 1, 18)")
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, codigo, idEmpresa) VALUES (123901, 'J23 Fuga de datos', 'J23F', 1)")
+        Dim b = New Navegador().Entrar("j23lectura").Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=123901").SinFalla()
+        b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J23 Fuga"), "btnBuscar").SinFalla()
+        Assert.Equal({"J23 Fuga de datos"}, PaginasJ17J24.Columna(b, "gvListaAmenaza", 2))
+        Assert.DoesNotContain("lnkEliminar", b.Html)
+    End Sub
+
 End Class
 
 ' J24 Config: impacted assets, generating agents/segments, vulnerabilities
