@@ -126,6 +126,7 @@ Public Class ListarMotivosIncumplimientoE8
         gvListaMotivosIncumplimiento.PageIndex = e.NewPageIndex
         gvListaMotivosIncumplimiento.DataSource = data.Tables(0)
         gvListaMotivosIncumplimiento.DataBind()
+        validarPermisos()
     End Sub
 
     Protected Sub btnAgregarMotivo_Click(sender As Object, e As EventArgs) Handles btnAgregarMotivo.Click
