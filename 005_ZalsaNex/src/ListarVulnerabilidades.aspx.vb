@@ -236,6 +236,7 @@ Public Class ListarVulnerabilidades
                 lblCodigoNoValido.Visible = False
             End If
         End If
+        Permisos()
     End Sub
 
 #End Region
