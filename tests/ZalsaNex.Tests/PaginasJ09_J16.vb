@@ -386,6 +386,14 @@ Public Class J14_PriorizacionInterna
         Assert.False(servicio.ConsultarFactoresRiesgoporTipoAuditoriaCuestionarioInterna(114999, 114000, 1, 2114).TblFactorRiesgoProceso.Rows.Cast(Of DataRow)().Any(Function(f) CBool(f("respondido"))))
     End Sub
 
+    ' Before any job is chosen for prioritizing, the list of the questionnaires opens with no audit type to choose.
+    <Fact>
+    Public Sub LosCuestionariosDeUnPlanSinTrabajosElegidosSeAbren()
+        Dim anno = PaginasJ09J16.PlanInterno(114)
+        Dim b = PaginasJ09J16.AbrirPlan(New Navegador().Entrar(), anno, "040202", "0402020201", "ListarTrabajosAuditoriaEstimaSeguridad").SinFalla()
+        Assert.Empty(b.Opciones("drpTipoAuditoria"))
+    End Sub
+
     ' The two chosen jobs answer their questionnaires (a factor saved with no answer stays unanswered); the
     ' results page gives a job's weights by factor, and the plan matrix ranks the jobs: Tesorería 60 % of
     ' (30 + 50) + 40 % of 100 = 88, Nómina 60 % of 30 + 40 % of 0 = 18, of 106.
