@@ -184,6 +184,18 @@ Public Class J03_Usuarios
         Assert.Equal(6, CInt(Bd.Valor("SELECT ue.idPerfil FROM UsuarioEstudio ue JOIN Usuario u ON u.idUsuario = ue.idUsuario WHERE u.login = 'j03ana' AND ue.idEmpresa = 103001")))
     End Sub
 
+    ' A user deleted from ListarUsuarios leaves the list, and the other users stay in it.
+    <Fact>
+    Public Sub ElUsuarioEliminadoSaleDeLaListaYLosDemasSiguen()
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario IN (SELECT idUsuario FROM Usuario WHERE login = 'j03eva')")
+        Bd.Ejecutar("DELETE FROM Usuario WHERE login = 'j03eva'")
+        Servicio.GuardarUsuario(Usuario(0, "j03eva", "clave1", 1), 1)
+        Dim b = New Navegador().Entrar().Abrir("/ListarUsuarios.aspx?idEmpresa=1&idUsuario=1&id=040101").SinFalla()
+        b.Pulsar("lnkEliminar", "", Paginas.FilaCon(b, "gvListaUsuario", "j03eva")).SinFalla()
+        Assert.DoesNotContain(b.Filas("gvListaUsuario"), Function(f) f.Contains("j03eva"))
+        Assert.True(Paginas.FilaCon(b, "gvListaUsuario", "admin") >= 0)
+    End Sub
+
     ' Contrasena: a user who changes his own password gets it dated now; an administrator who
     ' resets another's leaves it already expired, so the user must change it at the next login
     <Fact>
