@@ -84,7 +84,7 @@ Public Class ProgramacionGeneraPlanEmpresa
         Try
             If (e.CommandName = "VER") Then
                 Dim idEmpresaAuditada As Integer = (CType(e.CommandArgument, Integer))
-                Response.Redirect("../Reportes/audPlaneacionAuditoria/programaTrabajosAuditoriasporEmpresadetalle.aspx?IdEmpresaAuditada=" & idEmpresaAuditada & "&IdEmpresa=" & idEmpresa & "&moduloplaneacion=" & Request.Item("moduloplaneacion") & "&moduloplaneacion=2&PeriodoFiscal=" & Request.Item("PeriodoFiscal") & "&idUsuario=" & Request.Item("idUsuario"))
+                Response.Redirect("../Reportes/audPlaneacionAuditoria/programaTrabajosAuditoriasporEmpresadetalle.aspx?IdEmpresaAuditada=" & idEmpresaAuditada & "&IdEmpresa=" & idEmpresa & "&moduloplaneacion=2&PeriodoFiscal=" & Request.Item("PeriodoFiscal") & "&idUsuario=" & Request.Item("idUsuario"))
             End If
         Catch ex As ExceptionLogicaNegocio
             ucErroresLN.Visible = True
