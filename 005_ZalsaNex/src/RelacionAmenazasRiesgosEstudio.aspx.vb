@@ -215,7 +215,7 @@ Public Class RelacionAmenazasRiesgosEstudio
         idAmenaza = CInt(lblIdAmenaza.Text)
 
         dsDatosAmenaza = configuracionServ.CargarAmenaza(idAmenaza)
-        txtDescripcionAmenaza.Text = dsDatosAmenaza.TblAmenaza.Item(0).detalleAmenaza + lblIdAmenaza.Text
+        txtDescripcionAmenaza.Text = dsDatosAmenaza.TblAmenaza.Item(0).detalleAmenaza
 
 
     End Sub
