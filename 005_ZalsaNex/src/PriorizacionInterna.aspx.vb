@@ -77,6 +77,7 @@ Public Class PriorizacionInterna
 
             If Not (IsNothing(Request("IdEmpresa"))) Then
                 CargarNombreEmpresa(CInt(Request("IdEmpresa")))
+                idEmpresaAuditada = CInt(Request("IdEmpresa"))
                 lblIdEmpresaAuditada.Text = idEmpresaAuditada
                 CargarperiodoAnnoFiscal(CInt(Request("PeriodoFiscal")))
                 idTipoAuditoriaActual = CInt(Request("IdTipoAuditoria"))
