@@ -50,9 +50,9 @@ Public Class PerfilRICategoriaRiesgoNivelDos
         Dim s As Sesion = Session(WebCambios.DATOS_SESION)
 
         usuaForm = New DaoUsuario
-        ds = usuaForm.PerfilUsuario(CInt(Request("idUsuario")), CInt(Me.lblIdEmpresa.Text), 0)
+        ds = usuaForm.PerfilUsuario(s.IdUsuario, CInt(Me.lblIdEmpresa.Text), 0)
 
-        btnReporte.Visible = ds.Tables(0).Rows(0)("idPerfil") = 16
+        btnReporte.Visible = ds.Tables(0).Rows.Count > 0 AndAlso ds.Tables(0).Rows(0)("idPerfil") = 16
     End Sub
     Public Function ConsultarEmpresa(ByVal idEstudio As Integer)
         Dim servicio As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
