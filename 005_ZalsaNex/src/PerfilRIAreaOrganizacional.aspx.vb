@@ -37,9 +37,9 @@ Public Class PerfilRIAreaOrganizacional
         Dim daoPermisos As DaoUsuario
         Dim Sesion As Sesion = Session(WebCambios.DATOS_SESION)
         daoPermisos = New DaoUsuario
-        dsPerfil = daoPermisos.PerfilUsuario(CInt(Request("idUsuario")), CInt(Me.lblIdEmpresa.Text), 0)
+        dsPerfil = daoPermisos.PerfilUsuario(Sesion.IdUsuario, CInt(Me.lblIdEmpresa.Text), 0)
 
-        btnReporte.Visible = (dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 16)
+        btnReporte.Visible = (dsPerfil.Tables(0).Rows.Count > 0 AndAlso dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 16)
 
     End Sub
     ''' <summary>
