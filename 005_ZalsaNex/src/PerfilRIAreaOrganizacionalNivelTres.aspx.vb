@@ -56,8 +56,8 @@ Public Class PerfilRIAreaOrganizacionalNivelTres
         Dim ds As DataSet
         Dim datosSesion As Sesion = Session(WebCambios.DATOS_SESION)
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        ds = daoUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
-        Me.btnReporte.Visible = (ds.Tables(0).Rows(0)("idPerfil") = 16)
+        ds = daoUsuario.PerfilUsuario(datosSesion.IdUsuario, lblIdEmpresa.Text, 0)
+        Me.btnReporte.Visible = (ds.Tables(0).Rows.Count > 0 AndAlso ds.Tables(0).Rows(0)("idPerfil") = 16)
 
 
     End Sub
