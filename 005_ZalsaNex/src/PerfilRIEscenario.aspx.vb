@@ -37,8 +37,8 @@ Public Class PerfilRIEscenario
         Dim dtPermisos As DataSet
 
         fichaUsuario = Session(WebCambios.DATOS_SESION)
-        dtPermisos = AccesoDatosImpl.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
-        btnReporte.Visible = IIf(dtPermisos.Tables(0).Rows(0).Item("idPerfil") = 16, True, False)
+        dtPermisos = AccesoDatosImpl.PerfilUsuario(fichaUsuario.IdUsuario, CInt(lblIdEmpresa.Text), 0)
+        btnReporte.Visible = IIf(dtPermisos.Tables(0).Rows.Count > 0 AndAlso dtPermisos.Tables(0).Rows(0).Item("idPerfil") = 16, True, False)
 
     End Sub
 
