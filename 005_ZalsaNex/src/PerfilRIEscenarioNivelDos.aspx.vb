@@ -42,8 +42,8 @@ Public Class PerfilRIEscenarioNivelDos
     Private Sub Permisos()
         Dim datosSesion As Sesion = CType(Session(WebCambios.DATOS_SESION), Sesion)
         Dim dao As New DaoUsuario
-        Dim dsPerfil As DataSet = dao.PerfilUsuario(Request("idUsuario"), Me.lblIdEmpresa.Text, 0)
-        Me.btnReporte.Visible = dsPerfil.Tables(0).Rows(0)("idPerfil") = 16
+        Dim dsPerfil As DataSet = dao.PerfilUsuario(datosSesion.IdUsuario, Me.lblIdEmpresa.Text, 0)
+        Me.btnReporte.Visible = dsPerfil.Tables(0).Rows.Count > 0 AndAlso dsPerfil.Tables(0).Rows(0)("idPerfil") = 16
     End Sub
 
     Public Function ConsultarEmpresa(ByVal idEstudio As Integer)
