@@ -45,8 +45,8 @@ Public Class PerfilRIEscenarioNivelTres
         Dim datosSesion As Sesion = Session(WebCambios.DATOS_SESION)
         Dim ds As DataSet
         Dim objDaoUsuario As DaoUsuario = New DaoUsuario
-        ds = objDaoUsuario.PerfilUsuario(Request("idUsuario"), Me.lblIdEmpresa.Text, 0)
-        btnReporte.Visible = ds.Tables(0).Rows(0)("idPerfil") = 16
+        ds = objDaoUsuario.PerfilUsuario(datosSesion.IdUsuario, Me.lblIdEmpresa.Text, 0)
+        btnReporte.Visible = ds.Tables(0).Rows.Count > 0 AndAlso ds.Tables(0).Rows(0)("idPerfil") = 16
     End Sub
     Protected Sub obtenerNombreEmpresaAndEstudio(ByVal idEstudio As Integer)
         Dim EstudioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
