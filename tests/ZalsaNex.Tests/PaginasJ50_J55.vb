@@ -352,6 +352,17 @@ Public Class J54_PlanYEjecucionSeguimiento
         Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM FechaCorte WHERE idEstudio = @p0", estudio)))
     End Sub
 
+    ' A finding that has no recommendations yet opens its follow-up plan all the same.
+    <Fact>
+    Public Sub ElPlanDeUnHallazgoSinRecomendacionesSeAbre()
+        Const estudio As Integer = 154101
+        Sustantivas.NuevaAuditoria(154100, "0404070703")
+        Sustantivas.HallazgoConRecomendaciones(154100)
+        Bd.Ejecutar("DELETE FROM RecomendacionesHallazgosAuditoria WHERE idHallazgo = @p0", estudio)
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("PlanSeguimienotHallazgosyRecomendacionesControInterno.aspx", estudio, "0404080101", "&idEscenario=" & estudio & "&idHallazgo=" & estudio)).SinFalla()
+        Assert.Contains("Saldos sin conciliar", b.Texto())
+    End Sub
+
 End Class
 
 ''' <summary>
