@@ -369,6 +369,21 @@ Public Class J38_RiesgosAplicablesYDelphi
         Assert.Equal({"1 Riesgo de crédito Mayor", "2 Riesgo operativo Menor"}, b.Filas("gvListaCategoriaCricica").Skip(1).Select(Function(f) String.Join(" ", f.Skip(1))))
     End Sub
 
+    ' Votos que no suman, dados tras un Delphi guardado, se rechazan sin el mensaje de éxito anterior.
+    <Fact>
+    Public Sub UnDelphiRechazadoTrasUnoGuardadoNoMuestraElExitoAnterior()
+        Preparar(138400, "RangoImpacto")
+        Bd.Ejecutar("INSERT INTO EstudioCategoria (idEstudioCategoria, idCategoriaRiesgo, idEstudio) VALUES (138401, 138001, 138400), (138402, 138002, 138400)")
+        Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("MetodoDelphy.aspx", 138400, "04040302")).SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"txtNumeroParticipantes", "3"}}, "btnEvaluar").SinFalla()
+        Dim votos = b.Campos().Keys.Where(Function(k) k.Contains("gvDelphy")).ToList()
+        b.Enviar(New Dictionary(Of String, String) From {{votos(0), "2"}, {votos(1), "1"}}, "btnCalcularDatos").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblExito"))
+        b.Enviar(New Dictionary(Of String, String) From {{votos(0), "2"}, {votos(1), "2"}}, "btnCalcularDatos").SinFalla()
+        Assert.Contains("no suman el número de participantes", b.Texto())
+        Assert.Equal("", Etapas5y6.Mensaje(b, "lblExito"))
+    End Sub
+
     <Fact>
     Public Sub ElDelphiGuardadoDaLosPorcentajesDeLasCategoriasYSeReemplazaAlGuardarOtraVez()
         Bd.Ejecutar("DELETE FROM Delphy WHERE idEstudio = 138100")
