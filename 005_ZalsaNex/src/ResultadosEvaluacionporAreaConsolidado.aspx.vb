@@ -693,7 +693,8 @@ Public Class ResultadosEvaluacionporAreaConsolidado
                     End If
                 End If
             Next
-            gvMatriz.Rows(k).Cells(gvMatriz.Rows(k).Cells.Count - 1).Text = Math.Round((SumaCelda * 100) / CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 2).Text), 2)
+            Dim totalGeneral As Decimal = CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 2).Text)
+            gvMatriz.Rows(k).Cells(gvMatriz.Rows(k).Cells.Count - 1).Text = If(totalGeneral = 0, 0D, Math.Round((SumaCelda * 100) / totalGeneral, 2))
             gvMatriz.Rows(k).Cells(gvMatriz.Rows(k).Cells.Count - 1).ForeColor = Drawing.Color.Red
 
             SumaTotal = SumaTotal + SumaCelda
