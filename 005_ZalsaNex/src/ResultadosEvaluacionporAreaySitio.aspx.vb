@@ -677,7 +677,8 @@ Public Class ResultadosEvaluacionporAreaySitio
                     End If
                 End If
             Next
-            gvMatriz.Rows(curRowIndex).Cells(gvMatriz.Rows(curRowIndex).Cells.Count - 1).Text = Math.Round(((SumaRow * 100) / CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 2).Text)), 2)
+            Dim totalGeneral As Decimal = CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 2).Text)
+            gvMatriz.Rows(curRowIndex).Cells(gvMatriz.Rows(curRowIndex).Cells.Count - 1).Text = If(totalGeneral = 0, 0D, Math.Round(((SumaRow * 100) / totalGeneral), 2))
 
             gvMatriz.Rows(curRowIndex).Cells(gvMatriz.Rows(curRowIndex).Cells.Count - 1).ForeColor = Color.Red
             filatotales = filatotales + SumaRow
