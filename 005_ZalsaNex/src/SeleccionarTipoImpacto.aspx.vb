@@ -33,7 +33,7 @@ Public Class SeleccionarTipoImpacto
         Dim objDao As New DaoUsuario
         Dim ds As DataSet
 
-        ds = objDao.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        ds = objDao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
         Dim perfil = ds.Tables(0).Rows(0)("idPerfil")
 
@@ -109,6 +109,7 @@ Public Class SeleccionarTipoImpacto
         Else
             gvListaImpactos.DataSource = ds
             gvListaImpactos.DataBind()
+            ImpactoSeleccionado()
         End If
         'resetea permisos 
         Permisos()
@@ -193,13 +194,9 @@ Public Class SeleccionarTipoImpacto
 
                     val = objDao.GuardaTipoImpactoSeleccionado(CInt(lblIdEmpresa.Text), codigo, 1)
 
-                    lblImpactoNoConfigurado.Text = GetGlobalResourceObject("Idioma", "errTipoImpactoNoConfigurado") & " [Tipo Impacto Nro.: " & codigo & "]"
                     If val = 0 Then
-
+                        lblImpactoNoConfigurado.Text = GetGlobalResourceObject("Idioma", "errTipoImpactoNoConfigurado") & " [Tipo Impacto Nro.: " & codigo & "]"
                         lblImpactoNoConfigurado.Visible = True
-                    Else
-
-                        lblImpactoNoConfigurado.Visible = False
                     End If
                 Else
                     objDao.GuardaTipoImpactoSeleccionado(CInt(lblIdEmpresa.Text), codigo, 0)
