@@ -418,6 +418,10 @@ Public Class SitioPrueba
             lblExito.Visible = True
 
         Catch ex As ExceptionLogicaNegocio
+            RecargaInformacion()
+            lblExito.Visible = False
+            lblAreaSeleccionObligatorio.Text = ex.Message
+            lblAreaSeleccionObligatorio.Visible = True
 
         End Try
 
@@ -499,6 +503,10 @@ Public Class SitioPrueba
                 lblAreaSeleccionObligatorio.Visible = True
             End If
         Catch ex As ExceptionLogicaNegocio
+            RecargaInformacion()
+            lblExito.Visible = False
+            lblAreaSeleccionObligatorio.Text = ex.Message
+            lblAreaSeleccionObligatorio.Visible = True
 
         End Try
 
@@ -543,7 +551,10 @@ Public Class SitioPrueba
             lblExito.Visible = True
             lblAreaSeleccionObligatorio.Visible = False
         Catch ex As ExceptionLogicaNegocio
-
+            RecargaInformacion()
+            lblExito.Visible = False
+            lblAreaSeleccionObligatorio.Text = ex.Message
+            lblAreaSeleccionObligatorio.Visible = True
         End Try
 
     End Sub
