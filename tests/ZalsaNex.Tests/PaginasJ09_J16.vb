@@ -491,6 +491,25 @@ Public Class J15_PlanInterno
         PaginasJ09J16.AbrirPlan(New Navegador().Entrar(), anno, "040202", "0402020302", "ListarTrabajosParaCronograma").SinFalla()
     End Sub
 
+    ' A chosen job already detailed in the annual schedule stays in the plan when it is unticked, though
+    ' the other chosen job has no detail; the page says why.
+    <Fact>
+    Public Sub UnTrabajoYaDetalladoNoSaleDelPlanAunqueOtroElegidoNoTengaDetalle()
+        Dim anno = PaginasJ09J16.PlanInterno(115)
+        J14J31.MatrizInterna(115500, anno)
+        For Each t In {115501, 115502}
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionadoparaPriorizar (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria) VALUES (@p0, 1, @p1, 115500)", t, anno)
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionado (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria, terminado) VALUES (@p0, 1, @p1, 115500, false)", t, anno)
+        Next
+        Bd.Ejecutar("INSERT INTO TrabajoAudCandidatoInternas (idTrabajoAudCandidato, nombreTrabajo, annoFiscal, idEmpresaAuditora) VALUES (115501, 'Tesoreria 115500', @p0, 1)", anno)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020301", "SeleccionTrabajo").SinFalla()
+        Dim fila = PaginasJ17J24.Columna(b, "gvListaCategoria", 2).IndexOf("Tesoreria 115500")
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaCategoria$ctl0" & (fila + 2) & "$ChkSeleccionaTrabajo", Nothing}}, "btnGuardar").SinFalla()
+        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAuditoriaSeleccionado WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
+        Assert.NotEqual("", PaginasJ09J16.Etiqueta(b, "lblRelacionDetalle"))
+    End Sub
+
 End Class
 
 ' J16 Plan interno: seguimiento de las auditorías planeadas
