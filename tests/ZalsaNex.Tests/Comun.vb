@@ -196,7 +196,7 @@ Friend Module EtapasFinales
         ' a stage-6 site has its checklist row from the schema already; the test numbers it as the site
         Bd.Ejecutar("DELETE FROM SitioCheckList WHERE idSitio = @p0", id)
         Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio) VALUES (@p0, @p0)", id)
-        Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, tipo, idEmpresa) VALUES (@p0, 'Inspeccion', 'C', 1)", id)
+        Bd.Ejecutar("INSERT INTO TecnicaAuditoria (id, nombre, descripcion, tipo, idEmpresa) VALUES (@p0, 'Inspeccion', 'Inspeccion', 'C', 1)", id)
         Bd.Ejecutar("INSERT INTO TecnicasAuditoriaSeleccionada (idTecnicaAuditoriaSeleccionada, idEstudio, idTecnica, Etapa) VALUES (@p0, @p1, @p0, @p2)", id, estudio, idEtapa)
         For Each control In {id, id + 1}
             Bd.Ejecutar("INSERT INTO Control (idControl, descripcionControl, detalleControl, idClase, idTipo, idEmpresa) VALUES (@p0, @p1, '', 1, 1, 1)", control, "Control " & control)

@@ -171,6 +171,22 @@ Public Class J50_PreparacionPruebasSustantivas
         Sustantivas.QuitarTecnicas(150000)
     End Sub
 
+    ' Passing all techniques again, once none is left to choose, chooses none twice.
+    <Fact>
+    Public Sub PasarTodasLasTecnicasOtraVezNoLasRepite()
+        Const estudio As Integer = 150001
+        Sustantivas.NuevaAuditoria(150000, "04040605")
+        Sustantivas.Tecnicas(150000)
+        Dim elegidas = Function() CLng(Bd.Valor("SELECT count(*) FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = @p0", estudio))
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("SeleccionTecnicaE7.aspx", estudio, "0404070103")).SinFalla()
+        b.Enviar(boton:="btnPasarTodas").SinFalla()
+        Dim primera = elegidas()
+        Assert.True(primera >= 2)
+        b.Enviar(boton:="btnPasarTodas").SinFalla()
+        Assert.Equal(primera, elegidas())
+        Sustantivas.QuitarTecnicas(150000)
+    End Sub
+
 End Class
 
 ' J51 Audit stage 7: execute substantive tests, accuracy evaluation by threat/area, residual-risk comparison
