@@ -281,7 +281,8 @@ Public Class VerPriorizacionExterna
             gvMatriz.Rows(filas).Cells(columnas).Text = CStr(Sumatoria)
             gvMatriz.Rows(filas).Cells(columnas).ForeColor = Color.Red
 
-            gvMatriz.Rows(filas + 1).Cells(columnas).Text = Math.Round((Sumatoria * 100) / gvMatriz.Rows(filas).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text, 2)
+            Dim totalGeneral As Double = CDbl(gvMatriz.Rows(filas).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text)
+            gvMatriz.Rows(filas + 1).Cells(columnas).Text = If(totalGeneral = 0, 0.0, Math.Round((Sumatoria * 100) / totalGeneral, 2))
             gvMatriz.Rows(filas + 1).Cells(columnas).ForeColor = Color.Red
 
         Next
@@ -305,7 +306,8 @@ Public Class VerPriorizacionExterna
                 End If
                 'Sumas totales de Factores riesgo, columna de ponderacion.
             Next
-            gvMatriz.Rows(filas).Cells(gvMatriz.Rows(filas).Cells.Count - 2).Text = Math.Round(((Sumatoria * 100) / CType(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text, Decimal)), 2)
+            Dim totalImpactos As Decimal = CType(gvMatriz.Rows(gvMatriz.Rows.Count - 3).Cells(gvMatriz.Rows(0).Cells.Count - 3).Text, Decimal)
+            gvMatriz.Rows(filas).Cells(gvMatriz.Rows(filas).Cells.Count - 2).Text = If(totalImpactos = 0, 0D, Math.Round(((Sumatoria * 100) / totalImpactos), 2))
             gvMatriz.Rows(filas).Cells(gvMatriz.Rows(filas).Cells.Count - 2).ForeColor = Color.Red
             acumuladorTotal += Sumatoria
         Next
