@@ -180,6 +180,10 @@ Public Class VerSAPEporEscenario
     End Sub
 
     Private Sub LlenarDatosOpinion()
+        If drpEscenarios.SelectedValue = "" Then
+            txtopinionAuditor.Text = ""
+            Exit Sub
+        End If
         Dim dao As New audDaoOpinionAuditorControlInterno
         Dim ds As DataSet = dao.ConsultaropinionControlInterno(Left(Request("id"), 6), CInt(Request("idEstudio")), "P", CInt(drpEscenarios.SelectedValue), 0, 0, "")
         If ds.Tables(0).Rows.Count > 0 Then
@@ -403,7 +407,7 @@ Public Class VerSAPEporEscenario
         If Not IsNothing(Request("IdEmpresa")) Then
             Reporte.IdEstudio = CInt(Request("idEstudio"))
             Reporte.IdEmpresa = CInt(Request("IdEmpresa"))
-            Reporte.IdEscenario = CInt(drpEscenarios.SelectedValue)
+            If drpEscenarios.SelectedValue <> "" Then Reporte.IdEscenario = CInt(drpEscenarios.SelectedValue)
             idEmpresa = CInt(Request("IdEmpresa"))
         End If
     End Sub
