@@ -11,7 +11,7 @@ Partial Public Class audEditarTipoE
         If Not IsPostBack Then
             Dim MasterPg As EncabezadoAudap = CType(Master, EncabezadoAudap)
 
-            Dim strQuery As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario") & "&moduloplaneacion=2" & "&PeriodoFiscal=" & Request("PeriodoFiscal")
+            Dim strQuery As String = "?idEmpresa=" & Request("IdEmpresa") & "&idUsuario=" & Request("idUsuario") & "&moduloplaneacion=2" & "&PeriodoFiscal=" & Request("PeriodoFiscal")
 
             MasterPg.CargarMenu("040201", 8, strQuery, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
 
