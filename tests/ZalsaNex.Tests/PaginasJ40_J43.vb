@@ -288,6 +288,17 @@ Public Class J43_ProteccionOfrecida
         Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM ByPass_EstudioEscenarioAmenazaControl WHERE idEstudioAmenaza = 143001")))
     End Sub
 
+    ' Un estudio que aún no tiene escenarios abre su SAPE por escenario, con la lista de escenarios vacía.
+    <Fact>
+    Public Sub ElSAPEPorEscenarioAbreUnEstudioSinEscenarios()
+        Const estudio As Integer = 143501
+        EstudiosPrueba.Crear(estudio, 1, "MenuEstados", "OpinionAuditorControlInterno")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', terminado = false WHERE idEstudio = @p0", estudio)
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, estudio, "T", "040401", "04040408")
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("VerSAPEporEscenario.aspx", estudio, "040405020202")).SinFalla()
+        Assert.Empty(b.Opciones("drpEscenarios"))
+    End Sub
+
 End Class
 
 ''' <summary>
