@@ -444,6 +444,16 @@ Public Class J14_PriorizacionInterna
         Assert.Contains("lblnoRespondeTotalCuestionarios", b.Html)
     End Sub
 
+    ' Before any job answers its questionnaire the plan matrix opens with both jobs, their impacts still empty.
+    <Fact>
+    Public Sub LaMatrizSeAbreAntesDeQueLosTrabajosRespondan()
+        Dim anno = PaginasJ09J16.PlanInterno(114)
+        PaginasJ09J16.Cuestionario(114, anno)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020203", "VerPriorizacionInterna").SinFalla()
+        Assert.Equal({"Nómina J14", "Tesorería J14"}, b.Filas("gvMatriz").Skip(1).Take(2).Select(Function(f) f(1)).OrderBy(Function(n) n))
+    End Sub
+
 End Class
 
 ' J15 Plan interno: seleccionar trabajos, detallar el plan, cronograma anual, programar y generar el plan
