@@ -422,12 +422,11 @@ Partial Public Class EstadisticasEstadoRecomendaciones
         ' from the same position. Indexes run from 0 to 8, which matches the nine entries each
         ' array holds.
         For Each serieItem As Telerik.Reporting.Charting.ChartSeriesItem In serie.Items
-            If colores <= 8 Then
-                serieItem.Appearance.FillStyle.MainColor = colorBack(colores)
-                serieItem.Appearance.FillStyle.SecondColor = colorFront(colores)
-            Else
+            If colores > 8 Then
                 colores = 0
             End If
+            serieItem.Appearance.FillStyle.MainColor = colorBack(colores)
+            serieItem.Appearance.FillStyle.SecondColor = colorFront(colores)
             colores += 1
         Next
 
