@@ -250,15 +250,14 @@ Partial Public Class EstadisticasEstadoRecomendacionesPruebas
         Dim colorCool1 As Color() = New Color(8) {Color.PaleGreen, Color.LightYellow, Color.LightBlue, Color.OrangeRed, Color.Plum, Color.Lavender, Color.Beige, Color.GhostWhite, Color.SeaGreen}
         Dim colorCool2 As Color() = New Color(8) {Color.MediumSeaGreen, Color.Yellow, Color.DodgerBlue, Color.Orange, Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
 
-        ' Both color arrays have nine entries (New Color(8) gives indices 0 to 8). The idx <= 8
-        ' check keeps the index inside them, so the two arrays must keep the same length.
+        ' Both color arrays have nine entries (New Color(8) gives indices 0 to 8). The idx > 8
+        ' reset keeps the index inside them, so the two arrays must keep the same length.
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In series.Items
-            If idx <= 8 Then
-                item.Appearance.FillStyle.MainColor = colorCool1(idx)
-                item.Appearance.FillStyle.SecondColor = colorCool2(idx)
-            Else
+            If idx > 8 Then
                 idx = 0
             End If
+            item.Appearance.FillStyle.MainColor = colorCool1(idx)
+            item.Appearance.FillStyle.SecondColor = colorCool2(idx)
             idx += 1
         Next
 
