@@ -112,12 +112,11 @@ Partial Public Class ReporteGraficaAmenazasCumplimiento
         Drawing.Color.Orchid, Drawing.Color.Gray, Drawing.Color.Khaki, Drawing.Color.CadetBlue, Drawing.Color.LightSeaGreen}
         Dim serieitem As Telerik.Reporting.Charting.ChartSeriesItem
         For Each serieitem In Series1.Items
-            If (cont <= 8) Then
-                serieitem.Appearance.FillStyle.MainColor = colorArray1(cont)
-                serieitem.Appearance.FillStyle.SecondColor = colorArray2(cont)
-            Else
+            If (cont > 8) Then
                 cont = 0
             End If
+            serieitem.Appearance.FillStyle.MainColor = colorArray1(cont)
+            serieitem.Appearance.FillStyle.SecondColor = colorArray2(cont)
             cont = cont + 1
         Next
         Chart1.PlotArea.XAxis.AutoScale = False
