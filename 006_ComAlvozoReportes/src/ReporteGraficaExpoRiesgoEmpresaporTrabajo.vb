@@ -124,12 +124,11 @@ Partial Public Class ReporteGraficaExpoRiesgoEmpresaporTrabajo
         colors1 = New Color(8) {Color.PaleGreen, Color.LightYellow, Color.LightBlue, Color.OrangeRed, Color.Plum, Color.Lavender, Color.Beige, Color.GhostWhite, Color.SeaGreen}
         colors2 = New Color(8) {Color.MediumSeaGreen, Color.Yellow, Color.DodgerBlue, Color.Orange, Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In serie1.Items
-            If (s <= 8) Then
-                item.Appearance.FillStyle.MainColor = colors1(s)
-                item.Appearance.FillStyle.SecondColor = colors2(s)
-            Else
+            If (s > 8) Then
                 s = 0
             End If
+            item.Appearance.FillStyle.MainColor = colors1(s)
+            item.Appearance.FillStyle.SecondColor = colors2(s)
             s = s + 1
         Next
 
