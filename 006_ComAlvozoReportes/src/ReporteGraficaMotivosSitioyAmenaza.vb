@@ -136,12 +136,11 @@ Partial Public Class ReporteGraficaMotivosSitioyAmenaza
         For Each item As ChartSeriesItem In serieMotivos.Items
             ' Both colour arrays hold nine entries, indexes 0 to 8, and must stay the same length
             ' because they are read with the same index.
-            If iCont <= 8 Then
-                item.Appearance.FillStyle.MainColor = colors1(iCont)
-                item.Appearance.FillStyle.SecondColor = colors2(iCont)
-            Else
+            If iCont > 8 Then
                 iCont = 0
             End If
+            item.Appearance.FillStyle.MainColor = colors1(iCont)
+            item.Appearance.FillStyle.SecondColor = colors2(iCont)
             iCont = iCont + 1
 
         Next item
