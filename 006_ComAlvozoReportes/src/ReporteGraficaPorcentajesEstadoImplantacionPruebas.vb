@@ -133,12 +133,11 @@ Partial Public Class ReporteGraficaPorcentajesEstadoImplantacionPruebas
         ' same index give an item's main and second fill.
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In series1.Items
 
-            If Indice <= 8 Then
-                item.Appearance.FillStyle.MainColor = Paleta1(Indice)
-                item.Appearance.FillStyle.SecondColor = Paleta2(Indice)
-            Else
+            If Indice > 8 Then
                 Indice = 0
             End If
+            item.Appearance.FillStyle.MainColor = Paleta1(Indice)
+            item.Appearance.FillStyle.SecondColor = Paleta2(Indice)
             Indice = Indice + 1
         Next
         ' With AutoScale off, the X axis shows the items added per row instead of generated
