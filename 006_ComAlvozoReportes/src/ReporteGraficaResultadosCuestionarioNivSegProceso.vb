@@ -130,12 +130,11 @@ Partial Public Class ReporteGraficaResultadosCuestionarioNivSegProceso
         For Each aserie As Telerik.Reporting.Charting.ChartSeriesItem In s1.Items
 
 
-            If cont <= 8 Then
-                aserie.Appearance.FillStyle.MainColor = colores(cont)
-                aserie.Appearance.FillStyle.SecondColor = colores2(cont)
-            Else
+            If cont > 8 Then
                 cont = 0
             End If
+            aserie.Appearance.FillStyle.MainColor = colores(cont)
+            aserie.Appearance.FillStyle.SecondColor = colores2(cont)
 
             cont = cont + 1
         Next
