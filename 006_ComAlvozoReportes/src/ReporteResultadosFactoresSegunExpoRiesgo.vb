@@ -181,16 +181,14 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
 
         Next
         Dim con As Integer = 0
-        ' Items 1 to 9 take palette entries 0 to 8. The tenth item hits the Else branch, keeps the
-        ' series colours LightBlue/Blue and resets the counter, so the eleventh takes entry 1.
-        ' Entry 0 is used only for the first item.
+        ' Items 1 to 9 take palette entries 0 to 8. The tenth item resets the counter, so the
+        ' palette cycles from entry 0 again.
         For Each data As ChartSeriesItem In Series1.Items
-            If con <= 8 Then
-                data.Appearance.FillStyle.MainColor = ColorPrimario(con)
-                data.Appearance.FillStyle.SecondColor = ColorSecundario(con)
-            Else
+            If con > 8 Then
                 con = 0
             End If
+            data.Appearance.FillStyle.MainColor = ColorPrimario(con)
+            data.Appearance.FillStyle.SecondColor = ColorSecundario(con)
             con = con + 1
         Next
         ''''''''''''personalizer eje X nombre de cada categoria
