@@ -202,12 +202,11 @@ Partial Public Class SubReporteEstadisticasEstadoRecomendaciones
 
         For Each item1 In series1.Items
             ' Only indexes 0 to 8 exist in the two color arrays.
-            If index <= 8 Then
-                item1.Appearance.FillStyle.MainColor = a(index)
-                item1.Appearance.FillStyle.SecondColor = secondcolors(index)
-            Else
+            If index > 8 Then
                 index = 0
             End If
+            item1.Appearance.FillStyle.MainColor = a(index)
+            item1.Appearance.FillStyle.SecondColor = secondcolors(index)
             index = index + 1
         Next
 
