@@ -275,15 +275,14 @@ Partial Public Class SubReporteEstadisticasEstadoRecomendacionesPruebas
         Dim i As Int32 = 0
         Dim rangofactor() As System.Drawing.Color = New Color() {Color.PaleGreen, Color.LightYellow, Color.LightBlue, Color.OrangeRed, Color.Plum, Color.Lavender, Color.Beige, Color.GhostWhite, Color.SeaGreen}
         Dim rangofactor2() As System.Drawing.Color = New Color() {Color.MediumSeaGreen, Color.Yellow, Color.DodgerBlue, Color.Orange, Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
-        ' Items are coloured from rangofactor and rangofactor2 by the same index under the i <= 8
-        ' guard, so both arrays must keep at least nine entries.
+        ' Items are coloured from rangofactor and rangofactor2 by the same index, reset past 8,
+        ' so both arrays must keep at least nine entries.
         For Each chartSeriesItem As Telerik.Reporting.Charting.ChartSeriesItem In series.Items
-            If (i <= 8) Then
-                chartSeriesItem.Appearance.FillStyle.MainColor = rangofactor(i)
-                chartSeriesItem.Appearance.FillStyle.SecondColor = rangofactor2(i)
-            Else
+            If (i > 8) Then
                 i = 0
             End If
+            chartSeriesItem.Appearance.FillStyle.MainColor = rangofactor(i)
+            chartSeriesItem.Appearance.FillStyle.SecondColor = rangofactor2(i)
             i = i + 1
         Next
 
