@@ -160,14 +160,12 @@ Partial Public Class SubReporteGraficaMotivosFechaCorte
 
 
             ' Indexes 0 to 8 match the nine entries of both colour arrays, which pair by position.
-            ' When count reaches 9, that item keeps the series fill, count restarts, and the next
-            ' item takes the second colour.
-            If count <= 8 Then
-                item.Appearance.FillStyle.MainColor = colores(count)
-                item.Appearance.FillStyle.SecondColor = colores2(count)
-            Else
+            ' When count reaches 9 it restarts, so that item takes the first colour again.
+            If count > 8 Then
                 count = 0
             End If
+            item.Appearance.FillStyle.MainColor = colores(count)
+            item.Appearance.FillStyle.SecondColor = colores2(count)
             count = count + 1
 
 
