@@ -239,6 +239,8 @@ Public Class ReporteGraficaComparativoRRAntesyDespuesPruebas
     Private Sub Chart1_NeedDataSource(sender As System.Object, e As System.EventArgs) Handles Chart1.NeedDataSource
         'Establecemos las propiedades para la grafica
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
         Dim chart As Telerik.Reporting.Processing.Chart = CType(sender, Telerik.Reporting.Processing.Chart)
         Dim processingReport As Telerik.Reporting.Processing.Report = chart.Report
         ' These are read from the processing report's parameters, not from the private fields, so
