@@ -55,6 +55,8 @@ Partial Public Class ReporteGraficaConsolidadoPEporDependencia
     ''' </summary>
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
         Dim coloresinherente() As Color = {Color.Red, Color.Yellow, Color.Green, Color.Orange}
         Dim coloresresidual() As Color = {Color.Red, Color.Yellow, Color.Green, Color.Orange}
         Dim objDaoConsolidadoProteccioExistente As New audDaoConsolidadoProteccionExistente
