@@ -46,6 +46,8 @@ Partial Public Class ReporteGraficaConsolidadoPEporEscenario
     Private Sub Chart1_NeedDataSource(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
 
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
 
         Dim objDaoEstudioAmenaza As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoConsolidadoProteccionExistente
 
