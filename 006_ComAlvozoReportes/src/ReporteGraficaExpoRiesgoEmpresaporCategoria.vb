@@ -71,6 +71,8 @@ Public Class ReporteGraficaExpoRiesgoEmpresaporCategoria
 
         Me.Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Right
         Me.Chart1.Legend.Visible = False
+        Me.Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Items.Clear()
         Dim Serie1 As New Telerik.Reporting.Charting.ChartSeries
         Serie1.Name = ""
         Serie1.Type = Telerik.Reporting.Charting.ChartSeriesType.Bar
