@@ -69,6 +69,8 @@ Partial Public Class ReporteGraficaExpoRiesgoEmpresaporTrabajo
     Private Sub Chart1_NeedDataSource(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Top
         Chart1.Legend.Visible = False 'para que no acepte la linea 
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
         Dim colors1 As System.Drawing.Color()
         Dim colors2 As System.Drawing.Color()
         Dim serie1 As New Telerik.Reporting.Charting.ChartSeries()
