@@ -55,6 +55,8 @@ Partial Public Class ReporteGraficaGanttEmpresa
 
     Private Sub Chart1_NeedDataSource(sender As System.Object, e As System.EventArgs) Handles Chart1.NeedDataSource
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
 
         Dim chartSerie1 As New Telerik.Reporting.Charting.ChartSeries
         chartSerie1.Name = ""
