@@ -53,6 +53,8 @@ Public Class ReporteGraficaNivelSegProcesos
     Private Sub Chart1_NeedDataSource(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Chart1.Legend.Appearance.Position.AlignedPosition = CType(512, Telerik.Reporting.Charting.Styles.AlignedPositions)
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
 
         Dim categoriaSerie As New Telerik.Reporting.Charting.ChartSeries()
         categoriaSerie.Name = ""
