@@ -210,6 +210,8 @@ Public Class ReporteGraficaNivelSegRequerido
     Private Sub Chart1_NeedDataSource(sender As Object, e As EventArgs) Handles Chart1.NeedDataSource
         Me.Chart1.Legend.Appearance.Position.AlignedPosition = CType(512, Telerik.Reporting.Charting.Styles.AlignedPositions)
         Me.Chart1.Legend.Visible = False
+        Me.Chart1.Series.Clear()
+        Me.Chart1.PlotArea.XAxis.Items.Clear()
 
         Dim Series As New ChartSeries()
         Series.Name = ""
