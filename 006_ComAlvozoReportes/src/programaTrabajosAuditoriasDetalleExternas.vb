@@ -220,6 +220,8 @@ Partial Public Class programaTrabajosAuditoriasDetalleExternas
 
         ' The series have empty names, so a legend would show nothing useful.
         Chart1.Legend.Visible = False
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
         Dim serieInicio As Telerik.Reporting.Charting.ChartSeries = New Telerik.Reporting.Charting.ChartSeries
         serieInicio.Name = ""
         serieInicio.Type = Telerik.Reporting.Charting.ChartSeriesType.Gantt
