@@ -90,7 +90,9 @@ Public Class ReporteGraficaExpoRiesgoEmpresaporCategoria
             ' this row's share as a whole percentage. Example: totals 30 and 90 give a sum of 120,
             ' so the shares are 25 and 75.
             rowHistorico.ponderacion = CType(dsHistorico.TblHistoricoPlan.Compute("sum(total)", "").ToString, Integer)
-            rowHistorico.ponderacion = CInt(((rowHistorico.total * 100) / rowHistorico.ponderacion))
+            If rowHistorico.ponderacion <> 0 Then
+                rowHistorico.ponderacion = CInt(((rowHistorico.total * 100) / rowHistorico.ponderacion))
+            End If
         Next
         For Each rowHistorico As LogicaNegocio.DsHistoricoPlan.TblHistoricoPlanRow In dsHistorico.TblHistoricoPlan
             Serie1.AddItem(CDbl(rowHistorico.total))
