@@ -95,7 +95,9 @@ Partial Public Class ReporteGraficaExpoRiesgoEmpresaporTrabajo
             dtFila.ponderacion = datos.TblHistoricoPlan.Compute("sum(total)", "").ToString()
             ' Convert.ToInt32 rounds halves to even, so the stored shares may not add up to
             ' exactly 100.
-            dtFila.ponderacion = Convert.ToInt32(dtFila.total * 100 / dtFila.ponderacion)
+            If dtFila.ponderacion <> 0 Then
+                dtFila.ponderacion = Convert.ToInt32(dtFila.total * 100 / dtFila.ponderacion)
+            End If
         Next
 
         For Each fila As DsHistoricoPlan.TblHistoricoPlanRow In datos.TblHistoricoPlan
