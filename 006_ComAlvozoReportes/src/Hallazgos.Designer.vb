@@ -44,7 +44,7 @@ Partial Class Hallazgos
         Me.PageHeaderSection1.Height = New Telerik.Reporting.Drawing.Unit(4.099999904632568, Telerik.Reporting.Drawing.UnitType.Cm)
         Me.PageHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {Me.TextBox1, Me.TextBox2, Me.TextBox3, Me.TextBox4, Me.TextBox17, Me.TextBox16, Me.TextBox15, Me.TextBox13, Me.TextBox18})
         Me.PageHeaderSection1.Name = "PageHeaderSection1"
-        Me.PageHeaderSection1.PrintOnLastPage = False
+        Me.PageHeaderSection1.PrintOnLastPage = True
         Me.PageHeaderSection1.Style.BackgroundImage.ImageData = CType(resources.GetObject("PageHeaderSection1.Style.BackgroundImage.ImageData"), System.Drawing.Image)
         Me.PageHeaderSection1.Style.BackgroundImage.Repeat = Telerik.Reporting.Drawing.BackgroundRepeat.Repeat
         Me.PageHeaderSection1.Style.BorderStyle.Bottom = Telerik.Reporting.Drawing.BorderType.Solid
