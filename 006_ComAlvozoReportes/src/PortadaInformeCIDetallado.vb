@@ -38,7 +38,7 @@ Partial Public Class PortadaInformeCIDetallado
         ' Arguments go in the order stage, company, study, which differs from this function's own
         ' order. The query is limited to "CI", and no row gives "".
         dsDatosGeneral = dao.ConsultardatosGeneralCartaEntrega(Etapa, Empresa, Estudio, 0, 0, "CI", "")
-        Dim fecha As String = ""
+        Dim fecha As Object = ""
         If dsDatosGeneral.Tables(0).Rows.Count > 0 Then
             fecha = dsDatosGeneral.Tables(0).Rows(0)("FechaOrigen")
         Else
