@@ -253,7 +253,8 @@ Public Class ReporteGraficaMotivosFechaCorte
         Dim sumnumeroveces As Integer
         sumnumeroveces = 0
         ' The total is taken over every row first, because each row's share below divides by it.
-        sumnumeroveces += CInt(ds.Tables(0).Compute("sum(numeroveces)", "").ToString)
+        Dim sumaVeces As Object = ds.Tables(0).Compute("sum(numeroveces)", "")
+        If Not IsDBNull(sumaVeces) Then sumnumeroveces += CInt(sumaVeces.ToString)
         For Each rows As DataRow In ds.Tables(0).Rows
             ' Rounds to two decimals and then CInt rounds to a whole percentage, e.g. 3 of 7 gives
             ' 42.857, then "42.86", then 43, so the shares need not add up to 100.
