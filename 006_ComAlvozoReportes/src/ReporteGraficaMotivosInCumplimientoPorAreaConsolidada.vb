@@ -115,7 +115,8 @@ Partial Public Class ReporteGraficaMotivosInCumplimientoPorAreaConsolidada
         Dim filam As System.Data.DataRow
 
         'calcular total
-        totalMotivos += CInt(ds.Tables(0).Compute("sum(numeroveces)", "").ToString)
+        Dim sumaVeces As Object = ds.Tables(0).Compute("sum(numeroveces)", "")
+        If Not IsDBNull(sumaVeces) Then totalMotivos += CInt(sumaVeces.ToString)
 
         For Each filam In ds.Tables(0).Rows
             ' Each bar is its row's share of all occurrences, rounded to two decimals, e.g. 3 of 8
