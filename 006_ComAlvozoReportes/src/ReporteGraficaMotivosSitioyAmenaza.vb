@@ -104,7 +104,8 @@ Partial Public Class ReporteGraficaMotivosSitioyAmenaza
 
         iCont = 0
         ' Every percentage below is divided by this sum, so it must be above zero.
-        iSum = iSum + CInt(dtMotivos.Tables(0).Compute("sum(numeroveces)", "").ToString)
+        Dim sumaVeces As Object = dtMotivos.Tables(0).Compute("sum(numeroveces)", "")
+        If Not IsDBNull(sumaVeces) Then iSum = iSum + CInt(sumaVeces.ToString)
 
         For Each r As DataRow In dtMotivos.Tables(0).Rows
             ' Example: 1 of 8 occurrences gives 12.5, formatted "12.50"; CInt rounds half to even,
