@@ -512,9 +512,10 @@ Public Class ReporteMotivosEstadisticaFechaCorte
 
         'Estableces el calculo del porcentaje
         Dim sumatoria As Integer = 0
-        ' An empty result makes Compute return DBNull, and CInt then throws. The total must also
-        ' be nonzero for the division below to yield a number.
-        sumatoria = sumatoria + CInt(dsDatos.Tables(0).Compute("sum(numeroveces)", "").ToString)
+        ' An empty result makes Compute return DBNull and the total stays zero, with no row to
+        ' divide by it below.
+        Dim sumaVeces As Object = dsDatos.Tables(0).Compute("sum(numeroveces)", "")
+        If Not IsDBNull(sumaVeces) Then sumatoria = sumatoria + CInt(sumaVeces.ToString)
 
         Dim filaDatos As DataRow
         For Each filaDatos In dsDatos.Tables(0).Rows
