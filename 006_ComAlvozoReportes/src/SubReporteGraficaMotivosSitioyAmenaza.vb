@@ -275,7 +275,8 @@ Public Class SubReporteGraficaMotivosSitioyAmenaza
         Dim porc As Integer = 0
 
         ' Total of all counts, the divisor for every row's percentage below.
-        total = total + CInt(SitiosAmenazasEstudio.Tables(0).Compute("sum(numeroveces)", "").ToString())
+        Dim sumaVeces As Object = SitiosAmenazasEstudio.Tables(0).Compute("sum(numeroveces)", "")
+        If Not IsDBNull(sumaVeces) Then total = total + CInt(sumaVeces.ToString())
 
 
         For Each row As System.Data.DataRow In SitiosAmenazasEstudio.Tables(0).Rows
