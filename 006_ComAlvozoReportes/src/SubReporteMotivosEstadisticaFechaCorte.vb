@@ -141,7 +141,8 @@ Partial Public Class SubReporteMotivosEstadisticaFechaCorte
         Dim TotalMotivos As Integer = 0
         ' An empty filter makes Compute sum numeroveces over every row; this total is the divisor
         ' for every percentage below.
-        TotalMotivos += CInt(dsTraerMotivosResultados.Tables(0).Compute("sum(numeroveces)", "").ToString())
+        Dim sumaVeces As Object = dsTraerMotivosResultados.Tables(0).Compute("sum(numeroveces)", "")
+        If Not IsDBNull(sumaVeces) Then TotalMotivos += CInt(sumaVeces.ToString())
 
         Dim Row As DataRow
         For Each Row In dsTraerMotivosResultados.Tables(0).Rows
