@@ -236,7 +236,7 @@ Public Class DisennoyPlanEjecucionPruebasSustantivas
 
         End If
 
-        If result.Tables(0).Rows.Count > 0 Then
+        If result.Tables.Count > 0 AndAlso result.Tables(0).Rows.Count > 0 Then
             Return True
         Else
             Return False
