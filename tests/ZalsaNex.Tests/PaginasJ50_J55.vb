@@ -229,6 +229,15 @@ Public Class J51_EjecucionPruebasSustantivas
         Sustantivas.QuitarTecnicas(151000)
     End Sub
 
+    ' EvaluacionSustantivaPorMotivo of an audit that has no reason recorded yet opens with no rows.
+    <Fact>
+    Public Sub ElReporteDeMotivosDeUnaAuditoriaSinMotivosSeAbreVacio()
+        Sustantivas.NuevaAuditoria(151000, "0404070106")
+        Dim b = New Navegador().Entrar().Abrir("/Reportes/audEtapa7/EvaluacionSustantivaPorMotivo.aspx?IdEmpresa=1&IdEstudio=151001&idUsuario=1").SinFalla()
+        Assert.Contains("Com.Alvozo.Reportes.EvaluacionSustantivaPorMotivo", b.Html)
+        Assert.Empty(J14J31.FilasReporte(b.Html))
+    End Sub
+
 End Class
 
 ' J52 Audit stage 7: COBIT information-criteria evaluation
