@@ -187,6 +187,15 @@ Public Class J50_PreparacionPruebasSustantivas
         Sustantivas.QuitarTecnicas(150000)
     End Sub
 
+    ' DetalladoAuditoriaSitioAmenazaOb of an audit with no site evaluated yet shows its matrix with no rows.
+    <Fact>
+    Public Sub LaMatrizDeMotivosDeUnaAuditoriaSinEvaluarSeAbreVacia()
+        Sustantivas.NuevaAuditoria(150000, "04040605")
+        Dim b = New Navegador().Entrar().Abrir("/DetalladoAuditoriaSitioAmenazaOb.aspx?IdEmpresa=1&IdEstudio=150001&idUsuario=1").SinFalla()
+        Assert.Contains("Com.Alvozo.Reportes.MatrizDinamica", b.Html)
+        Assert.Empty(J14J31.FilasReporte(b.Html))
+    End Sub
+
 End Class
 
 ' J51 Audit stage 7: execute substantive tests, accuracy evaluation by threat/area, residual-risk comparison
