@@ -66,7 +66,7 @@ Public Class AsignarAuditoresporRegional
         Dim daoEtapa6 As New audDaoCierreEtapas
         Dim ds_estado As Data.DataSet = daoEtapa6.ConsultarEstadoEtapa(CInt(Request("idEstudio")))
         Dim daoUsuario As New AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim dsPerfil As Data.DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dsPerfil As Data.DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Me.Response.Redirect("~/Public/SinPermisos.aspx")
         End If
