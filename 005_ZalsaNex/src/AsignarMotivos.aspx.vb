@@ -40,7 +40,7 @@ Public Class AsignarMotivos
         Dim daoCierreEtapas As New audDaoCierreEtapas
         Dim dsEstado As DataSet = daoCierreEtapas.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim daoUsuarios As New DaoUsuario
-        Dim dsUsuario As DataSet = daoUsuarios.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dsUsuario As DataSet = daoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If (dsUsuario.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
