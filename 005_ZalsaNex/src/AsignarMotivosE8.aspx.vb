@@ -59,7 +59,7 @@ Partial Public Class AsignarMotivosE8
     Public Sub validarPermisos()
         Dim ds As DataSet
         Dim usuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        ds = usuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        ds = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
