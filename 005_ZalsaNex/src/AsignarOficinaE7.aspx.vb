@@ -55,7 +55,7 @@ Partial Public Class AsignarOficinaE7
 
         'perfil usuario
         Dim objUsuario = New DaoUsuario
-        Dim dsp As DataSet = objUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim dsp As DataSet = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         If dsp.Tables(0).Rows.Count = 0 Then
             btnAgregar.Enabled = False
             Return
