@@ -61,7 +61,7 @@ Public Class AsignarOficinas
 
         Dim dsResultado As DataSet
         Dim vDaoUsuarios As New DaoUsuario()
-        dsResultado = vDaoUsuarios.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        dsResultado = vDaoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         If (dsResultado.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
