@@ -45,7 +45,7 @@ Partial Public Class AsociarSegmentoAmenaza
 
     Private Sub Permisos()
         Dim usuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ds As DataSet = usuario.PerfilUsuario(CInt(Request.Item("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim ds As DataSet = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object = ds.Tables(0).Rows(0).Item("idPerfil")
         If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             btnGuardar.Visible = False
