@@ -88,7 +88,7 @@ Public Class AvanceAuditores
     Public Sub validarPermisos()
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim ds As DataSet
-        ds = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        ds = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
