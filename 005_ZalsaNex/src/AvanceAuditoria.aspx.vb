@@ -39,7 +39,7 @@ Public Class AvanceAuditoria
         Dim dsEstadoCierreEnvio As DataSet = DaoCierreEtapas.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim ds As DataSet
         Dim audDaoUsuario As New DaoUsuario
-        ds = audDaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        ds = audDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
