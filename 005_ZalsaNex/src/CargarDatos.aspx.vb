@@ -58,7 +58,7 @@ Public Class CargarDatos
     Private Sub Permisos()
 
         Dim daoUsuario = New DaoUsuario()
-        Dim daset As DataSet = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim daset As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil = daset.Tables(0).Rows(0).Item("idPerfil")
 
         If (idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17) Then
