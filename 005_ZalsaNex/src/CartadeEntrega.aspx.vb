@@ -119,7 +119,7 @@ Partial Public Class CartadeEntrega
         Dim AudDaoCierreEtapa As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoCierreEtapas
         Dim estadoEtapa As DataSet = AudDaoCierreEtapa.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim servicioUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario(), usuarioLogueado As System.Data.DataSet
-        usuarioLogueado = servicioUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        usuarioLogueado = servicioUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If usuarioLogueado.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
