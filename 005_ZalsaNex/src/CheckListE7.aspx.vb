@@ -74,7 +74,7 @@ Public Class CheckListE7
 
     Private Sub Permisos()
         Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ds As DataSet = dao.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim ds As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil = ds.Tables(0).Rows(0).Item("idPerfil")
         If idPerfil = 14 OrElse idPerfil = 18 OrElse idPerfil = 18 OrElse idPerfil = 6 Then
             btnReporte.Enabled = False
