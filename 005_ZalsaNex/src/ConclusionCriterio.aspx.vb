@@ -46,7 +46,7 @@ Partial Class ConclusionCriterio
             btnGuardar.Enabled = False
         End If
         Dim daoUsuaripoObj As New DaoUsuario()
-        Dim dsUsuario As DataSet = daoUsuaripoObj.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim dsUsuario As DataSet = daoUsuaripoObj.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Dim idPerfil = dsUsuario.Tables(0).Rows(0).Item("idPerfil")
 
