@@ -62,7 +62,7 @@ Public Class EditarCorreo
         Dim ds As DataSet
 
         'Cargar perfil del usuario logueado
-        ds = daoUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        ds = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Select Case ds.Tables(0).Rows(0).Item("idPerfil")
             Case 18, 14, 6, 17 'Errores, Consultas, OPerarios boton nuevo
