@@ -55,7 +55,7 @@ Public Class ConfiguracionCorreos
 
     Private Sub Permisos()
         Dim daoPerfil As New DaoUsuario
-        Dim dts As DataSet = daoPerfil.PerfilUsuario(CInt(Request.Item("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim dts As DataSet = daoPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idperfil As Object
         idperfil = dts.Tables(0).Rows(0).Item("idPerfil")
         If idperfil = 19 OrElse idperfil = 18 OrElse idperfil = 14 OrElse idperfil = 6 OrElse idperfil = 17 Then
