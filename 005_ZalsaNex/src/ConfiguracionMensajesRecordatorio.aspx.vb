@@ -118,7 +118,7 @@ Public Class ConfiguracionMensajesRecordatorio
     Public Sub validarPermisos()
         Dim Dao As DaoUsuario = New DaoUsuario
         Dim ds As DataSet
-        ds = Dao.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        ds = Dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
