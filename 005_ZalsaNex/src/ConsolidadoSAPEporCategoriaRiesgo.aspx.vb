@@ -80,7 +80,7 @@ Public Class ConsolidadoSAPEporCategoriaRiesgo
         Dim dtEstadoETap As DataSet = dao.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim dsPerfiles As DataSet
         Dim dao1 As New DaoUsuario
-        dsPerfiles = dao1.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfiles = dao1.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         If dsPerfiles.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
