@@ -77,7 +77,7 @@ Public Class ConsolidadoSAPEporDependencia
 
         'check the user
         Dim daoUser As New DaoUsuario
-        permisos = daoUser.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        permisos = daoUser.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
         If permisos.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
