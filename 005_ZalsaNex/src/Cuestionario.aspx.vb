@@ -75,7 +75,7 @@ Partial Class Cuestionario
         End If
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfilUsuario As DataSet
-        dsPerfilUsuario = daoUsuario.PerfilUsuario(Request("idUsuario"), CInt(lblIdEmpresa.Text), 0)
+        dsPerfilUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Select Case dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
             Case 18, 14, 6
                 btnAgregar.Enabled = False
