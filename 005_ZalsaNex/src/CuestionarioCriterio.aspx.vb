@@ -62,7 +62,7 @@ Public Class CuestionarioCriterio
         'PERMISOS POR USUARIO'
         Dim daoU As New ConfiguracionEmpresa.DaoUsuario()
 
-        Dim dt As DataSet = daoU.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim dt As DataSet = daoU.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idperfil As Object = dt.Tables(0).Rows(0).Item("idPerfil")
 
         If (idperfil = 18) OrElse (idperfil = 17) OrElse (idperfil = 14) OrElse (idperfil = 6) Then
