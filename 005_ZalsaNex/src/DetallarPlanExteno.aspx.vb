@@ -101,7 +101,7 @@ Public Class DetallarPlanExteno : Inherits BasePage
     End Sub
     Public Sub ValidarPermisosSoloLectura()
         Dim DaoPerfilUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario()
-        Dim dtsPerfil As DataSet = DaoPerfilUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dtsPerfil As DataSet = DaoPerfilUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         Dim DaoEstadosplaneacion As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion()
         Dim dtsEstados As DataSet = DaoEstadosplaneacion.ConsultarEstadoDeplanExternas(Request("periodoFiscal"), Request("idEmpresa"))
