@@ -121,7 +121,7 @@ Public Class DetallarPlanInterno
     Public Sub ValidarPermisosSoloLectura()
         Dim accesoDatosPerfil As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfilUsuario As DataSet
-        dsPerfilUsuario = accesoDatosPerfil.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        dsPerfilUsuario = accesoDatosPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
         Dim accesoDatos As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
         Dim ds As DataSet = accesoDatos.ConsultarEstadoDeplanInterno(CInt(Request("periodoFiscal")), CInt(Request("idEmpresa")))
@@ -564,7 +564,7 @@ Public Class DetallarPlanInterno
             Me.txtHorasAsignadas.Text = ds.TblTrabajoAudCandidato(0).NoHoras
             Dim accesoDatosPerfil As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
             Dim dsPerfilUsuario As DataSet
-            dsPerfilUsuario = accesoDatosPerfil.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+            dsPerfilUsuario = accesoDatosPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
             Dim accesoDatos As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
             Dim ds2 As DataSet = accesoDatos.ConsultarEstadoDeplanInterno(CInt(Request("periodoFiscal")), CInt(Request("idEmpresa")))
