@@ -101,7 +101,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
         Dim DatosEstado As DataSet = AcesoEtapasauditar.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim dsPerfil As DataSet
         Dim daoUsuario As New AccesoDatosConfiguracionEmpresa.DaoUsuario
-        dsPerfil = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -234,7 +234,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
         Dim consultanotas As DataSet
         Dim dsPerfil As DataSet
         Dim daoUsuario As New AccesoDatosConfiguracionEmpresa.DaoUsuario
-        dsPerfil = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             consultanotas = Accesodatosnotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
