@@ -110,7 +110,7 @@ Public Class DocumentarAmenaza
             Next
         End If
         Dim dao As New DaoUsuario
-        Dim perfil As DataSet = dao.PerfilUsuario(CInt(Request("idUsuario")), lblIdEmpresa.Text, 0)
+        Dim perfil As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Select Case perfil.Tables(0).Rows(0).Item("idPerfil")
             Case 18, 17, 14, 6
                 btnGuardarAgente.Enabled = False
