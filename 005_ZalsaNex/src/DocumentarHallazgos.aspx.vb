@@ -111,7 +111,7 @@ Public Class DocumentarHallazgos
 
         Dim daoUsr As New DaoUsuario
         Dim dsPerfiles As DataSet
-        dsPerfiles = daoUsr.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfiles = daoUsr.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
 
         If dsPerfiles.Tables(0).Rows.Count = 0 Then
@@ -949,7 +949,7 @@ Public Class DocumentarHallazgos
             lblfechaRevision.Text = CStr(Date.Today)
             Dim dao1 As New ConfiguracionEmpresa.DaoUsuario
             Dim dsperfiles As DataSet
-            dsperfiles = dao1.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+            dsperfiles = dao1.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
 
             Dim dsrevisor As DsUsuario = daoUsr.ConsultarUsuarioPoridUsuario(CInt(Request("idUsuario")))
@@ -1061,7 +1061,7 @@ Public Class DocumentarHallazgos
         Dim exToDos As Boolean = False
         Dim daoUsr As New DaoUsuario
         Dim dsPerfiles As DataSet
-        dsPerfiles = daoUsr.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfiles = daoUsr.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
 
         If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 19 _
