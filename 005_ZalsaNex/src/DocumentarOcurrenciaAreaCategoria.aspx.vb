@@ -80,7 +80,7 @@ Public Class DocumentarOcurrenciaAreaCategoria
         'Carga los permisos para el usuario
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfil As DataSet
-        dsPerfil = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        dsPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim perfil = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
         If perfil = 18 OrElse perfil = 17 OrElse perfil = 14 OrElse perfil = 6 Then
             btnAgregar.Enabled = False
