@@ -109,7 +109,7 @@ Public Class DocumentarOcurrenciaEscenarioArea
 
         '********Estados lider, admin. del sitema *****
         daoUser = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim dsDaoUser As DataSet = daoUser.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim dsDaoUser As DataSet = daoUser.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil As Object = dsDaoUser.Tables(0).Rows(0).Item("idPerfil")
 
         If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 Then
