@@ -92,7 +92,7 @@ Public Class DocumentarOcurrenciaEscenarioCategoria
         Dim perfil As Object
 
 
-        dsConsultaUsuario = DaoUsu.PerfilUsuario(CType(Request("idUsuario"), Integer), lblIdEmpresa.Text, 0)
+        dsConsultaUsuario = DaoUsu.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         perfil = dsConsultaUsuario.Tables(0).Rows(0).Item("idPerfil")
 
