@@ -61,7 +61,7 @@ Public Class DuracionEstimadaAuditoria
         Dim dsEstado As DataSet = daoEstado.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim dsPerfiles As DataSet
         Dim daoPerfil As DaoUsuario = New DaoUsuario()
-        dsPerfiles = daoPerfil.PerfilUsuario(Request("idUsuario"), Request("IdEmpresa"), 0)
+        dsPerfiles = daoPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("IdEmpresa"), 0)
         If dsPerfiles.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
