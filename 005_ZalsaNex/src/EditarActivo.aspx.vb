@@ -80,7 +80,7 @@ Public Class EditarActivo
         Dim dao As DaoUsuario
         dao = New DaoUsuario
         Dim datilla As DataSet
-        datilla = dao.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        datilla = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Select Case datilla.Tables(0).Rows(0).Item("idPerfil")
             Case 18, 14, 6, 17
 
