@@ -75,7 +75,7 @@ Partial Public Class EditarAgenteGenerador
 
     Private Sub Permisos()
         Dim daoUsuario As New DaoUsuario
-        Dim dsPerfilUsuario As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim dsPerfilUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil = dsPerfilUsuario.Tables(0).Rows(0)("idPerfil")
         If idPerfil = 18 OrElse
          idPerfil = 14 OrElse
