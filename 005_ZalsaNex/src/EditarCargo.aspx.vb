@@ -94,7 +94,7 @@ Public Class EditarCargo
 
     Private Sub Permisos()
         Dim objUsuario As New ConfiguracionEmpresa.DaoUsuario()
-        Dim dsPerfilUsuario As Data.DataSet = objUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim dsPerfilUsuario As Data.DataSet = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim permiso As Object = dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
 
         Dim bloquearbotones As Boolean = If((permiso = 18 OrElse permiso = 14 OrElse permiso = 6 OrElse permiso = 17), True, False)
