@@ -42,7 +42,7 @@ Partial Public Class EditarCriterioCobit
     ''' </summary>
     Private Sub Permisos()
         Dim DUsuario As New DaoUsuario
-        Dim DsUsuario As DataSet = DUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim DsUsuario As DataSet = DUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Select Case DsUsuario.Tables(0).Rows(0)("idPerfil")
 
