@@ -86,7 +86,7 @@ Public Class EditarEscenario
     Private Sub Permisos()
 
         Dim vDaoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim usuPerfil As DataSet = vDaoUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim usuPerfil As DataSet = vDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil As Object = usuPerfil.Tables(0).Rows(0)("idPerfil")
 
         If idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 19 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
