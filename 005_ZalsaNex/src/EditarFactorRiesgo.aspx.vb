@@ -86,7 +86,7 @@ Public Class EditarFactorRiesgo
     Public Sub ValidarPermisosSoloLecturaInternas()
         Dim usu As New AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dtsconsultaper As DataSet
-        dtsconsultaper = usu.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dtsconsultaper = usu.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim dtarea As New audDaoEstadosPlaneacion
         Dim dtsvaltarea As DataSet = dtarea.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
         If dtsconsultaper.Tables(0).Rows.Count = 0 Then
@@ -104,7 +104,7 @@ Public Class EditarFactorRiesgo
     Public Sub ValidarPermisosSoloLecturaExternas()
         Dim usu As New AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dtsconsultaper As DataSet
-        dtsconsultaper = usu.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dtsconsultaper = usu.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim dtarea As New audDaoEstadosPlaneacion
         Dim dtsvaltarea As DataSet = dtarea.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
         If dtsconsultaper.Tables(0).Rows.Count = 0 Then
