@@ -61,7 +61,7 @@ Public Class EditarFrecuenciaAmenaza
 
         Dim dao As DaoUsuario = New DaoUsuario()
         Dim ds As DataSet
-        ds = dao.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        ds = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Dim perfil As [Object]
         perfil = ds.Tables(0).Rows(0)("idPerfil")
