@@ -53,7 +53,7 @@ Partial Public Class EditarFrecuenciaEjecucionControl
 
     Private Sub Permisos()
         Dim Usuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim dsPerfiles As DataSet = Usuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim dsPerfiles As DataSet = Usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim PerfilUsuario As Object = dsPerfiles.Tables(0).Rows(0)("idPerfil")
         If ((PerfilUsuario = 18) _
                 OrElse (PerfilUsuario = 14) _
