@@ -75,7 +75,7 @@ Public Class EditarFuncionario
         Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
 
         Dim datos As DataSet
-        datos = dao.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        datos = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
 
         Dim codigoPerfil = datos.Tables(0).Rows(0)("idPerfil")
