@@ -34,7 +34,7 @@ Public Class EditarMacroproceso
 
             Dim daoPerfilUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
             Dim datosPerfilUsuario As DataSet
-            datosPerfilUsuario = daoPerfilUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+            datosPerfilUsuario = daoPerfilUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
             btnAgregarMacroproceso.Visible = (datosPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 16)
             btnAdicionarOtroMacro.Visible = btnAgregarMacroproceso.Visible
             Permisos()
@@ -44,7 +44,7 @@ Public Class EditarMacroproceso
     Private Sub Permisos()
         Dim daoPerfilUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim datosPerfilUsuario As DataSet
-        datosPerfilUsuario = daoPerfilUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        datosPerfilUsuario = daoPerfilUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object = datosPerfilUsuario.Tables(0).Rows(0)("idPerfil")
 
         If (idPerfil = 19 OrElse _
