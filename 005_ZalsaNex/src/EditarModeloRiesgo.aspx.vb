@@ -59,7 +59,7 @@ Public Class EditarModeloRiesgo
 
     Private Sub Permisos()
         Dim daoUsuario As New ConfiguracionEmpresa.DaoUsuario
-        Dim ds As DataSet = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim ds As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim perfil = ds.Tables(0).Rows(0)("idPerfil")
         Dim lectura As Boolean = perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17
         If lectura Then
