@@ -84,7 +84,7 @@ Public Class EditarOficina
 
     Private Sub Permisos()
         Dim dao As New ConfiguracionEmpresa.DaoUsuario()
-        Dim ds = dao.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim ds = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim PerfilUsuario = ds.Tables(0).Rows(0).Item("idPerfil")
 
         If (PerfilUsuario = 18 Or PerfilUsuario = 14 Or PerfilUsuario = 6 Or PerfilUsuario = 17) Then
