@@ -32,7 +32,7 @@ Public Class EditarParametrosControles
 
     Private Sub Permisos()
         Dim oDaoUsuario As New DaoUsuario
-        Dim dsPerfilUsuario As DataSet = oDaoUsuario.PerfilUsuario(CType(Request("idUsuario"), Integer), CType(lblIdEmpresa.Text, Integer), 0)
+        Dim dsPerfilUsuario As DataSet = oDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(lblIdEmpresa.Text, Integer), 0)
         Dim IdPerfil As Object = dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
 
         If (IdPerfil = 19 OrElse IdPerfil = 18 OrElse IdPerfil = 14 OrElse IdPerfil = 6 OrElse IdPerfil = 17) = True Then
