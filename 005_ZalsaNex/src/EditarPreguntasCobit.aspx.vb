@@ -53,7 +53,7 @@ Public Class EditarPreguntasCobit
         Dim objServicioPerfilEmpresaMantenimiento As New DaoUsuario
         Dim dsPerfil As DataSet
 
-        dsPerfil = objServicioPerfilEmpresaMantenimiento.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        dsPerfil = objServicioPerfilEmpresaMantenimiento.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim perfil As Object = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
 
         If perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
