@@ -32,7 +32,7 @@ Public Class EditarProbabilidadImpacto
         Dim clsUsuario As New DaoUsuario
         Dim dsPerfil As DataSet
         Dim idPerfil As Object
-        dsPerfil = clsUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        dsPerfil = clsUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         idPerfil = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
 
         If idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
