@@ -58,7 +58,7 @@ Public Class EditarRequArchivoPermanente
     Public Sub validarPermisos()
         Dim objDaoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim ds As DataSet
-        ds = objDaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        ds = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
