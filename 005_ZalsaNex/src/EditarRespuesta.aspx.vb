@@ -27,7 +27,7 @@ Public Class EditarRespuesta
     End Sub
     Private Sub Permisos()
         Dim accesoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim datos As DataSet = accesoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim datos As DataSet = accesoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil = datos.Tables(0).Rows(0)("idPerfil")
         If If(idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17, True, False) Then
             btnGuardar.Enabled = False
