@@ -87,7 +87,7 @@ Public Class EditarRespuestaFactor
         Dim dsPerfil As DataSet
         'Consulto los perfiles del usuario
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        dsPerfil = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         Dim datostablas As DataSet
         Dim daoEstadoPLan As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
@@ -109,7 +109,7 @@ Public Class EditarRespuestaFactor
         Dim dsPerfil As DataSet
         'Consulto los perfiles del usuario
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        dsPerfil = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         Dim datostablas As DataSet
         Dim daoEstadoPLan As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
