@@ -66,7 +66,7 @@ Public Class EditarSegmento : Inherits BasePage
 
     Private Sub Permisos()
         Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ds As DataSet = dao.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim ds As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim valorPerfil As Object = ds.Tables(0).Rows(0)("idPerfil")
         If ((valorPerfil = 18) OrElse (valorPerfil = 14) OrElse (valorPerfil = 6) OrElse (valorPerfil = 17)) Then
             btnAceptar.Enabled = False
