@@ -41,7 +41,7 @@ Partial Public Class EditarTipoRiesgo
 
     Private Sub Permisos()
         Dim Usuario As New DaoUsuario
-        Dim ds As DataSet = Usuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim ds As DataSet = Usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim mi_perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
         If mi_perfil = 18 OrElse mi_perfil = 17 OrElse mi_perfil = 14 OrElse mi_perfil = 6 OrElse mi_perfil = 17 Then '14 administrador empresa
             btnAdicionarOtroTipo.Enabled = False
