@@ -47,7 +47,7 @@ Partial Public Class EditarTrabajosInternos
         Dim PlanAuditoria As audDaoEstadosPlaneacion
 
         Dim dao As New DaoUsuario
-        Dim ds As DataSet = dao.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim ds As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         PlanAuditoria = New audDaoEstadosPlaneacion
         Dim dsValidar As DataSet = PlanAuditoria.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
         If ds.Tables(0).Rows.Count = 0 Then
