@@ -514,7 +514,7 @@ Partial Public Class EditarUsuario
         Dim datos As DataSet
         Dim idperfil As Object
 
-        datos = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        datos = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         idperfil = datos.Tables(0).Rows(0)("idPerfil")
 
         If idperfil = 13 OrElse idperfil = 16 OrElse idperfil = 18 Then   ' Administrador Entidad Estudio , Administrador Propietario, Coordinador Entidad Estudio
