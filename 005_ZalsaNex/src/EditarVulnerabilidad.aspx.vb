@@ -72,7 +72,7 @@ Partial Public Class EditarVulnerabilidad
     End Sub
     Private Sub Permisos()
         Dim daoUsuario As New DaoUsuario
-        Dim dsUsuario As DataSet = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim dsUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object = dsUsuario.Tables(0).Rows(0).Item("idPerfil")
 
         If idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
