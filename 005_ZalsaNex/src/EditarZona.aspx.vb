@@ -46,7 +46,7 @@ Public Class EditarZona
 #Region "Permisos"
     Private Sub Permisos()
         Dim suPerm As DaoUsuario = New DaoUsuario()
-        Dim ds As DataSet = suPerm.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim ds As DataSet = suPerm.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim PerfilUsuario As Object = ds.Tables(0).Rows(0)("idPerfil")
         If PerfilUsuario = 18 OrElse PerfilUsuario = 14 OrElse PerfilUsuario = 6 OrElse PerfilUsuario = 17 Then
             btnAgregarZona.Enabled = False
