@@ -126,7 +126,7 @@ Partial Public Class EjecucionSeguimienotHallazgosyRecomendacionesControInterno
 
         Dim daousuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
 
-        Dim ds As DataSet = daousuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim ds As DataSet = daousuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         Dim id As Object = ds.Tables(0).Rows(0).Item("idPerfil")
 
