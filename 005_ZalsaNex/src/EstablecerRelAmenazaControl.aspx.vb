@@ -58,7 +58,7 @@ Public Class EstablecerRelAmenazaControl
 
     Private Sub Permisos()
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim ds As DataSet = daoUsuario.PerfilUsuario(Request.Item("idUsuario"), Request.Item("IdEmpresa"), 0)
+        Dim ds As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request.Item("IdEmpresa"), 0)
         Dim idPerfil = ds.Tables(0).Rows(0).Item("idPerfil")
 
         If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
