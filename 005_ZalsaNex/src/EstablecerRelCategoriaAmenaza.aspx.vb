@@ -76,7 +76,7 @@ Partial Class EstablecerRelCategoriaAmenaza
         Dim daoUsuario As New DaoUsuario
         Dim dsPerfilUsuario As System.Data.DataSet
 
-        dsPerfilUsuario = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("IdEmpresa")), 0)
+        dsPerfilUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("IdEmpresa")), 0)
         Dim idPerfil As Object = dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
 
         If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
