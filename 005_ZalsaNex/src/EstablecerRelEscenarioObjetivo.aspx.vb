@@ -82,7 +82,7 @@ Partial Class EstablecerRelEscenarioObjetivo
         Dim objNegPermisos As New DaoUsuario
         Dim dats As DataSet
         Dim perfil As Object
-        dats = objNegPermisos.PerfilUsuario(Request("idUsuario"), Request("IdEmpresa"), 0)
+        dats = objNegPermisos.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("IdEmpresa"), 0)
 
         perfil = dats.Tables(0).Rows(0).Item("idPerfil")
 
