@@ -61,7 +61,7 @@ Public Class EstablecerRelacionObjetivosControlConAmenazas
         End If
         Dim oDaoUsuario As New DaoUsuario
         Dim dsDataset As System.Data.DataSet
-        dsDataset = oDaoUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        dsDataset = oDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Dim valor = dsDataset.Tables(0).Rows(0)("idPerfil")
         Dim condicionBoton = If(valor = 18 OrElse valor = 17 OrElse valor = 14 OrElse valor = 6, True, False)
