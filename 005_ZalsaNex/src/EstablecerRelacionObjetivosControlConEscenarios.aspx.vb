@@ -52,7 +52,7 @@ Public Class EstablecerRelacionObjetivosControlConEscenarios
         daoUsuario = New ConfiguracionEmpresa.DaoUsuario
         Dim tblPerfil As DataSet
         Dim perfil As Object
-        tblPerfil = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        tblPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         perfil = (tblPerfil.Tables(0).Rows(0)("idPerfil"))
         If perfil = 18 OrElse perfil = 17 OrElse perfil = 14 OrElse perfil = 6 Then
             'bloquear Botones
