@@ -142,7 +142,7 @@ Public Class EstadisticasHallazgosAuditoria
         'If exclusividad vista modo auditoria
         Dim dtsPerfil As DataSet
         Dim objDaoUsuario As New AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        dtsPerfil = objDaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dtsPerfil = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dtsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
