@@ -18,7 +18,7 @@ Partial Public Class EvaluarExactitud
             Dim daocuser As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
             Dim dtsPerfil As DataSet
 
-            dtsPerfil = daocuser.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+            dtsPerfil = daocuser.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
             lblIdPerfil.Text = dtsPerfil.Tables(0).Rows(0)("idPerfil")
 
             CargarSitio()
