@@ -61,7 +61,7 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
         Dim daositio As New DaoSitio
         Dim dsPerf As DataSet
         Dim dao3 As New DaoUsuario
-        dsPerf = dao3.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
+        dsPerf = dao3.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
         'Seleccionar si el usuario logueado es un usuario auditado o uno interno puede revisar los check list de todos los sitios para cargar el menú lateral
         If dsPerf.Tables(0).Rows(0)("idPerfil") = 17 Then
             ds1 = daositio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", Request("idUsuario"))
@@ -112,7 +112,7 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
 
         Dim dsPerf As DataSet
         Dim daoU As New DaoUsuario
-        dsPerf = daoU.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
+        dsPerf = daoU.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
 
         'Seleccionar si el usuario logueado es un usuario auditado o uno interno puede revisar los check list de todos los sitios para cargar el menú lateral
         If dsPerf.Tables(0).Rows(0)("idPerfil") = 17 Then
@@ -255,7 +255,7 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
         Dim ds As DataSet
         Dim dsPerf As DataSet
         Dim dao As New DaoUsuario
-        dsPerf = dao.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
+        dsPerf = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
         'Seleccionar si el usuario logueado es un usuario auditado o uno interno puede revisar los check list de todos los sitios para cargar el menú lateral
         If dsPerf.Tables(0).Rows(0)("idPerfil") = 17 Then
             ds = daositio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", Request("idUsuario"))
