@@ -53,7 +53,7 @@ Public Class FactorPonderacionCategoriaPorTipoAuditoria
         Dim daoUsuario As New DaoUsuario
         Dim consultarUsuarioPerfiles As System.Data.DataSet
 
-        consultarUsuarioPerfiles = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        consultarUsuarioPerfiles = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
         Dim daoEstadosPlaneacion As New audDaoEstadosPlaneacion()
         Dim tablaEstado As System.Data.DataSet
