@@ -71,7 +71,7 @@ Partial Public Class FactorPonderacionCategoriaPorTipoAuditoria_old
 
     Public Sub ValidarPermisosSoloLectura()
         Dim usuario As New DaoUsuario
-        Dim dtPermisosPerfil As DataSet = usuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dtPermisosPerfil As DataSet = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         Dim daoEstadoPlaneacion As audDaoEstadosPlaneacion = New audDaoEstadosPlaneacion
         Dim dtEstadoPlan As DataSet = daoEstadoPlaneacion.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
