@@ -54,7 +54,7 @@ Public Class FactorPonderacionPorCategoria
         Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsdatos As DataSet
 
-        dsdatos = dao.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsdatos = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim daoestado As New audDaoEstadosPlaneacion
         dsEstadodepan = daoestado.ConsultarEstadoDeplanExternas(Request("periodoFiscal"), Request("idEmpresa"))
         If dsdatos.Tables(0).Rows.Count = 0 Then
