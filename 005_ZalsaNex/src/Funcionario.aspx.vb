@@ -74,7 +74,7 @@ Partial Class Funcionario
     End Sub
     Private Sub Permisos()
         Dim daoUsuario As New ConfiguracionEmpresa.DaoUsuario
-        Dim ds As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), Me.lblIdEmpresa.Text, 0)
+        Dim ds As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, 0)
         Dim idPerfil As Object = ds.Tables(0).Rows(0)("idPerfil")
         '-------- Deshabilitar los botones y link del grid view
         If idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
