@@ -92,7 +92,7 @@ Partial Public Class ListarTrabajosParaCronograma
 
 
         Dim siteMap2 As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim tablaPerfiles As Data.DataSet = siteMap2.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim tablaPerfiles As Data.DataSet = siteMap2.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         Dim estadoActual As audDaoEstadosPlaneacion = New audDaoEstadosPlaneacion()
         Dim estadoPlaneacion As Data.DataSet = estadoActual.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
