@@ -183,7 +183,7 @@ Public Class IdentificarControlesNecesarios
         Dim dsperfil As DataSet
         Dim daoUsuario As DaoUsuario = New DaoUsuario
 
-        dsperfil = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsperfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         If dsperfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dstodos = daoNotasAuditorConsultar.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
