@@ -80,7 +80,7 @@ Partial Public Class InformeAuditoria
         'se agrega validación, para identificar si el usuario tiene perfil de cliente o diferente de 
         'auditor senior que se está logueado en la aplicación. Solo un usuario logueado tiene el perfil 17 que es Alvozo
         Dim daousuario As New ConfiguracionEmpresa.DaoUsuario
-        Dim dsPerfilUsuario As DataSet = daousuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text))
+        Dim dsPerfilUsuario As DataSet = daousuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text))
         Dim idUsuario As String = IIf(dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 17, Request("idUsuario"), "")
         Dim dsAlineacion As DataSet = audDaoactor.ConsultarSitiosParaInforme(CInt(lblIdEstudio.Text), Left(Request("id"), 6), "", idUsuario)
 
