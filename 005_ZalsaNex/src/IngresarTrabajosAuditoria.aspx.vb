@@ -97,7 +97,7 @@ Partial Public Class IngresarTrabajosAuditoria
         Dim ConsultarPerfilUsuario As New DaoUsuario
 
         Dim datoPerfil0 As System.Data.DataSet
-        datoPerfil0 = ConsultarPerfilUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        datoPerfil0 = ConsultarPerfilUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
 
         Dim consultarestadosDaoPlan As New audDaoEstadosPlaneacion
