@@ -45,7 +45,7 @@ Public Class ListaSitiosCartaporSitio
         Dim perfildata As DataSet
         Dim DaoUsuario As New DaoUsuario ' capa datos
 
-        perfildata = DaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Request("idEstudio")) 'consulta el tipo de perfil del usuario
+        perfildata = DaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio")) 'consulta el tipo de perfil del usuario
         If perfildata.Tables(0).Rows(0)("idPerfil") = 17 Then
             dsSitios = DaoCartaEntrega.ConsultarSitiosParaInforme(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
         Else
