@@ -125,7 +125,7 @@ Public Class ListaSitiosInFormeE6porSitioAmenazaDetallado
         Dim objCarta As New audDaoCartaAuditoria()
         Dim perfilFiltro As DataSet
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        perfilFiltro = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Request("idEstudio"))
+        perfilFiltro = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio"))
         If perfilFiltro.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dtsGetAreasYPruebas = objCarta.ConsultarSitiosParaInforme(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
         Else
