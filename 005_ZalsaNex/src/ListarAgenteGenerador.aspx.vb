@@ -61,7 +61,7 @@ Partial Public Class ListarAgenteGenerador
 
         Dim daoUsuario As New DaoUsuario
         Dim dtsUsuario As DataSet
-        dtsUsuario = daoUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        dtsUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Dim idPerfil As Object = dtsUsuario.Tables(0).Rows(0)("idPerfil")
 
