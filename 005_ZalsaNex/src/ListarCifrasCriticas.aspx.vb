@@ -45,7 +45,7 @@ Public Class ListarCifrasCriticas
         Dim objDaoUsuario As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dstUsuario As DataSet
         objDaoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        dstUsuario = objDaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dstUsuario = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dstUsuario.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -73,7 +73,7 @@ Public Class ListarCifrasCriticas
         Dim objDaoUsuario As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dstUsuario As DataSet
         objDaoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        dstUsuario = objDaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dstUsuario = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 19 Or dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dtstNotasAuditor = objDaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), "0", Request("idUsuario"))
         Else
