@@ -32,7 +32,7 @@ Public Class ListarCriterioCobit
 
     Private Sub Permisos()
         Dim objUsuario As New DaoUsuario
-        Dim dsPerfil As DataSet = objUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim dsPerfil As DataSet = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
         Select Case dsPerfil.Tables(0).Rows(0).Item("idPerfil")
             Case 18, 14, 6, 17
