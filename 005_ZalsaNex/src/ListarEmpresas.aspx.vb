@@ -38,7 +38,7 @@ Partial Class ListarEmpresas
         Dim daoUsuario As New DaoUsuario
         Dim ds As DataSet
 
-        ds = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        ds = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
 
         If ds.Tables(0).Rows.Count > 0 Then
