@@ -33,7 +33,7 @@ Public Class ListarFrecuenciaAmenaza
     Private Sub Permisos()
         Dim DaoUsuario As New DaoUsuario
         Dim ds As DataSet
-        ds = DaoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        ds = DaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
         Dim perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
         Dim administrador As Boolean
