@@ -73,7 +73,7 @@ Public Class ListarFrecuenciaEjecucionControl
     ''' <remarks></remarks>
     Private Sub Permisos()
         Dim dao As New DaoUsuario
-        Dim ds As DataSet = dao.PerfilUsuario(Request("idUsuario"), CType(lblIdEmpresa.Text, Integer), 0)
+        Dim ds As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(lblIdEmpresa.Text, Integer), 0)
         Dim idrol As Object = ds.Tables(0).Rows(0)("idPerfil")
 
         '6 Gerente Estratégico
