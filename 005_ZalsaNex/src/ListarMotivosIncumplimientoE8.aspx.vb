@@ -35,7 +35,7 @@ Public Class ListarMotivosIncumplimientoE8
     Public Sub validarPermisos()
 
         Dim daoUsuario As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario()
-        Dim data As DataSet = daoUsuario.PerfilUsuario(CInt(Request.Item("idUsuario")), CInt(Request.Item("idEmpresa")), 0)
+        Dim data As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request.Item("idEmpresa")), 0)
         If (data.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
