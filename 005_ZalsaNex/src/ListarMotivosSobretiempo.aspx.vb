@@ -33,7 +33,7 @@ Public Class ListarMotivosSobretiempo
         Dim audDaoCierreEtapas = New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoCierreEtapas
         Dim dsEstadoEtapa = audDaoCierreEtapas.ConsultarEstadoEtapa(CInt(Request("idEstudio")))
         Dim daoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim dsPerfilUsuario = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        Dim dsPerfilUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         If (dsPerfilUsuario.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
