@@ -38,7 +38,7 @@ Public Class ListarRangosPerdida
     Private Sub Permisos()
         Dim daoUsuario As DaoUsuario = New DaoUsuario
         Dim dsTablas As DataSet
-        dsTablas = daoUsuario.PerfilUsuario(Request("idUsuario"), Me.lblIdEmpresa.Text, Nothing)
+        dsTablas = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, Nothing)
         Dim PerfilUsuario = dsTablas.Tables(0).Rows(0)("idPerfil")
         Dim Mostrar As Boolean = If(PerfilUsuario = 19 OrElse PerfilUsuario = 18 OrElse PerfilUsuario = 14 OrElse PerfilUsuario = 6 OrElse PerfilUsuario = 17, True, False)
         If Mostrar = True Then
