@@ -44,7 +44,7 @@ Partial Public Class ListarRelacionesCategoriaAmenaza
     Private Sub Permisos()
         Dim usuario As DaoUsuario = New DaoUsuario
         Dim dsPerUs As DataSet
-        dsPerUs = usuario.PerfilUsuario(Request("idUsuario"), Request("IdEmpresa"), 0)
+        dsPerUs = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("IdEmpresa"), 0)
 
         Dim perfilU As Object = dsPerUs.Tables(0).Rows(0).Item("idPerfil")
 
