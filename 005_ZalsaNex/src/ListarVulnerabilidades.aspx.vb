@@ -56,7 +56,7 @@ Public Class ListarVulnerabilidades
     Private Sub Permisos()
         Dim _daoUsuario As DaoUsuario = New DaoUsuario
 
-        Dim ds As DataSet = _daoUsuario.PerfilUsuario(Request.Item("idUsuario"), lblIdEmpresa.Text, 0)
+        Dim ds As DataSet = _daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim _perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
 
         If _perfil = 18 OrElse _perfil = 14 OrElse _perfil = 6 OrElse _perfil = 17 Then
