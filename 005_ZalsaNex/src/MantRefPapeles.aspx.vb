@@ -52,7 +52,7 @@ Public Class MantRefPapeles
         Dim DsPerfilUsuario As DataSet
 
         Dim daousuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        DsPerfilUsuario = daousuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Nothing)
+        DsPerfilUsuario = daousuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Nothing)
         If (DsPerfilUsuario.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
