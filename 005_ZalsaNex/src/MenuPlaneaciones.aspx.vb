@@ -59,7 +59,7 @@ Partial Public Class MenuPlaneaciones
         '' Validamos si tiene permisos de solo lectura (en caso de que tenga Perfil Consulta)
         Dim DaoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario()
         Dim dsPermisosUsuario As DataSet
-        dsPermisosUsuario = DaoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPermisosUsuario = DaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
 
         Dim daoEstPla As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
