@@ -54,7 +54,7 @@ Public Class RastrosCambiosBD
         'verifica el perfil del usuario para editar estado
         Dim userDatos As New DaoUsuario
         Dim dsDatos As DataSet
-        dsDatos = userDatos.PerfilUsuario(CInt(Request("idUsuario")), lblIdEmpresa.Text, 0)
+        dsDatos = userDatos.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
 
         Dim idPerfil As Object = dsDatos.Tables(0).Rows(0)("idPerfil")
