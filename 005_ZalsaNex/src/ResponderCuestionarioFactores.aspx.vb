@@ -55,7 +55,7 @@ Public Class ResponderCuestionarioFactores
     End Sub
     Public Sub ValidarPermisosSoloLectura()
         Dim uPerfil As New DaoUsuario
-        Dim dtsPerfil As DataSet = uPerfil.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dtsPerfil As DataSet = uPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim Dao As New audDaoEstadosPlaneacion
         Dim dtsEstados As DataSet = Dao.ConsultarEstadoDeplanExternas(Request("periodoFiscal"), Request("idEmpresa"))
         If dtsPerfil.Tables(0).Rows.Count = 0 Then
