@@ -56,7 +56,7 @@ Public Class ResponderCuestionarioFactoresInterna
     Sub ValidarPermisosSoloLectura()
 
         Dim usuario As DaoUsuario = New DaoUsuario
-        Dim dsPerfiles As DataSet = usuario.PerfilUsuario(Request.Item("idUsuario"), Request.Item("idEmpresa"), Nothing)
+        Dim dsPerfiles As DataSet = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request.Item("idEmpresa"), Nothing)
         Dim daoAudEstadosPlaneacion As audDaoEstadosPlaneacion = New audDaoEstadosPlaneacion
         Dim dsEstadosPlanAnual As DataSet = daoAudEstadosPlaneacion.ConsultarEstadoDeplanInterno(Request.Item("periodoFiscal"), Request.Item("idEmpresa"))
         If dsPerfiles.Tables(0).Rows.Count = 0 Then
