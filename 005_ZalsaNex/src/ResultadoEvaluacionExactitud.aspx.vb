@@ -74,7 +74,7 @@ Public Class ResultadoEvaluacionExactitud
         End If
 
         Dim objUsuario As New DaoUsuario
-        Dim DatosUsuario = objUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(lblIdEmpresa.Text), 0)
+        Dim DatosUsuario = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim perfil = DatosUsuario.Tables(0).Rows(0)("idPerfil")
         'Despues se valida que si es solo de lectura no pueda guardar opiniones 
         If If(perfil = 18 OrElse perfil = 14 OrElse perfil = 6, True, False) Then
