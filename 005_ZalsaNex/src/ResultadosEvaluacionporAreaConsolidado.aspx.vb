@@ -98,7 +98,7 @@ Public Class ResultadosEvaluacionporAreaConsolidado
         Dim perfilUsuario As DataSet
 
         Dim PerfilUsuariosServicio As New DaoUsuario()
-        perfilUsuario = PerfilUsuariosServicio.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        perfilUsuario = PerfilUsuariosServicio.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If (perfilUsuario.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
