@@ -91,7 +91,7 @@ Public Class ResultadosEvaluacionporAreaySitio
         Dim dsEtapas As DataSet = cierreEtapasDao.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim ds As DataSet
         Dim usuarioDao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        ds = usuarioDao.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        ds = usuarioDao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
