@@ -100,7 +100,7 @@ Public Class ResultadosEvaluacionporSitioyAmenaza
 
         Dim objPerfilUser As New DaoUsuario
         Dim dsPerfil As DataSet
-        dsPerfil = objPerfilUser.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        dsPerfil = objPerfilUser.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If (dsPerfil.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -169,7 +169,7 @@ Public Class ResultadosEvaluacionporSitioyAmenaza
         Dim objPerfil As DaoUsuario = New DaoUsuario()
         Dim dsPerfilUser As DataSet
         'Si el perfil es  de auditor(17) va a mostrar los sitios asignados 
-        dsPerfilUser = objPerfil.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), Request("idEstudio"))
+        dsPerfilUser = objPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio"))
         Dim dtsitio As DataSet
         If dsPerfilUser.Tables(0).Rows(0)("idPerfil") = 17 Then
             dtsitio = objSitio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
