@@ -89,7 +89,7 @@ Public Class SeleccionCriterio
         End If
         Dim Dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim ds As DataSet
-        ds = Dao.PerfilUsuario(CInt(Request("idUsuario")), CInt(Me.lblIdEmpresa.Text), 0)
+        ds = Dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Me.lblIdEmpresa.Text), 0)
         Dim perfilUs As Object = ds.Tables(0).Rows(0).Item("idPerfil")
         If (perfilUs = 18 _
                         OrElse perfilUs = 17 _
@@ -118,7 +118,7 @@ Public Class SeleccionCriterio
         Dim DaoNotasAuditor As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoNotasauditor
         Dim ds As DataSet
         Dim DaoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        ds = DaoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        ds = DaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         If (ds.Tables(0).Rows(0).Item("idPerfil") = 19 _
                     Or ds.Tables(0).Rows(0).Item("idPerfil") = 17) Then
             notas = DaoNotasAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
