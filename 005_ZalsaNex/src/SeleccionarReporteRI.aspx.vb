@@ -30,7 +30,7 @@ Public Class SeleccionarReporteRI
         Dim dao As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoNotasauditor
         Dim ds As DataSet
         Dim daoPerfil As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario()
-        Dim dsPerfil As DataSet = daoPerfil.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dsPerfil As DataSet = daoPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         '19 auditor lider
         '17 auditor
 
