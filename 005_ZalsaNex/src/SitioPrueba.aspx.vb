@@ -159,7 +159,7 @@ Public Class SitioPrueba
         Dim dao = New audDaoCierreEtapas
         Dim ds2 = dao.ConsultarEstadoEtapa(Me.Request.Item("idEstudio"))
         Dim CDaoUsuario = New DaoUsuario(), dsUsuario As DataSet
-        dsUsuario = CDaoUsuario.PerfilUsuario(Me.Request.Item("idUsuario"), Me.Request.Item("idEmpresa"), 0)
+        dsUsuario = CDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.Request.Item("idEmpresa"), 0)
 
         If (dsUsuario.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
@@ -187,7 +187,7 @@ Public Class SitioPrueba
         Dim dsinformacionusuario As DataSet
         Dim dao As New DaoUsuario()
 
-        dsinformacionusuario = dao.PerfilUsuario(Request.Item("idUsuario"), Request.Item("idEmpresa"), 0)
+        dsinformacionusuario = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request.Item("idEmpresa"), 0)
         If dsinformacionusuario.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsinformacionusuario.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             ds = audDaotodosnotas.ConsultarnotasAuditor(Request.Item("idEstudio"), Request.Item("idEmpresa"), Request.Item("id"), 0, Request.Item("idUsuario"))
         Else
