@@ -55,7 +55,7 @@ Public Class TiempoAsignadoAuditores
     End Sub
     Sub validarPermisos()
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        Dim DsPerfil As DataSet = daoUsuario.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim DsPerfil As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         If DsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
