@@ -85,7 +85,7 @@ Public Class VerSAPE
         dsEstadoEtapas = oDao.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim oDaoUsuarioEmpresa As New ConfiguracionEmpresa.DaoUsuario
 
-        ds = oDaoUsuarioEmpresa.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        ds = oDaoUsuarioEmpresa.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
