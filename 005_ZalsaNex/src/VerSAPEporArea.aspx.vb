@@ -67,7 +67,7 @@ Public Class VerSAPEporArea
         Dim ds As DataSet = dao.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim ds2 As DataSet
         Dim dao2 As New DaoUsuario
-        ds2 = dao2.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        ds2 = dao2.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ds2.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
