@@ -103,7 +103,7 @@ Public Class VerSAPEporEscenario
         Dim estados As DataSet = dao.ConsultarEstadoEtapa(CInt(Request("idEstudio")))
         Dim userEmpresa As DataSet
         Dim l_audDaoUsuario As New DaoUsuario
-        userEmpresa = l_audDaoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        userEmpresa = l_audDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         If userEmpresa.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
