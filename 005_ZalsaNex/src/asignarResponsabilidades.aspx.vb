@@ -52,7 +52,7 @@ Partial Public Class asignarResponsabilidades
         Dim dsEstado As DataSet = validarEstados.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim perfil As DataSet
         Dim perfiles As New DaoUsuario
-        perfil = perfiles.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        perfil = perfiles.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If perfil.Tables(0).Rows.Count = 0 Then
 
             Response.Redirect("~/Public/SinPermisos.aspx")
