@@ -59,7 +59,7 @@ Partial Public Class audListarEmpresas
 
     Public Sub ValidarPermisosSoloLectura()
         Dim daoPermisos As New DaoUsuario
-        Dim dsPermisos As DataSet = daoPermisos.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        Dim dsPermisos As DataSet = daoPermisos.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim auditoriaAuditorEstadoDao As New audDaoEstadosPlaneacion
         Dim dsAuditoriaAuditorEstado As DataSet
 
