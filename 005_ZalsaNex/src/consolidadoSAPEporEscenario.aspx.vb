@@ -69,7 +69,7 @@ Partial Public Class ConsolidadoSAPEporEscenario
         'CONSULTAR PERMISOS DEL USUARIO######
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPermisos As DataSet
-        dsPermisos = daoUsuario.PerfilUsuario(CInt(Request("idUsuario")), CInt(Request("idEmpresa")), 0)
+        dsPermisos = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         'Validación de Perfil
         If dsPermisos.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
