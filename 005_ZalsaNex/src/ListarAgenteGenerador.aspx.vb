@@ -61,7 +61,7 @@ Partial Public Class ListarAgenteGenerador
 
         Dim daoUsuario As New DaoUsuario
         Dim dtsUsuario As DataSet
-        dtsUsuario = daoUsuario.PerfilUsuario(Request("idUsuario"), lblIdEmpresa.Text, 0)
+        dtsUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Dim idPerfil As Object = dtsUsuario.Tables(0).Rows(0)("idPerfil")
 
@@ -241,6 +241,7 @@ Partial Public Class ListarAgenteGenerador
                 lblCodigoNoValido.Visible = False
             End If
         End If
+        Permisos()
     End Sub
 
     Protected Sub btnAgregarAgente_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAgregarAgente.Click

@@ -91,7 +91,7 @@ Public Class ResultadosEvaluacionporAreaySitio
         Dim dsEtapas As DataSet = cierreEtapasDao.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim ds As DataSet
         Dim usuarioDao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
-        ds = usuarioDao.PerfilUsuario(Request("idUsuario"), Request("idEmpresa"), 0)
+        ds = usuarioDao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -677,7 +677,8 @@ Public Class ResultadosEvaluacionporAreaySitio
                     End If
                 End If
             Next
-            gvMatriz.Rows(curRowIndex).Cells(gvMatriz.Rows(curRowIndex).Cells.Count - 1).Text = Math.Round(((SumaRow * 100) / CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 2).Text)), 2)
+            Dim totalGeneral As Decimal = CDec(gvMatriz.Rows(gvMatriz.Rows.Count - 2).Cells(gvMatriz.Rows(0).Cells.Count - 2).Text)
+            gvMatriz.Rows(curRowIndex).Cells(gvMatriz.Rows(curRowIndex).Cells.Count - 1).Text = If(totalGeneral = 0, 0D, Math.Round(((SumaRow * 100) / totalGeneral), 2))
 
             gvMatriz.Rows(curRowIndex).Cells(gvMatriz.Rows(curRowIndex).Cells.Count - 1).ForeColor = Color.Red
             filatotales = filatotales + SumaRow

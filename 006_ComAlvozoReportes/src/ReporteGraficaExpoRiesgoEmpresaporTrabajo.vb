@@ -69,6 +69,8 @@ Partial Public Class ReporteGraficaExpoRiesgoEmpresaporTrabajo
     Private Sub Chart1_NeedDataSource(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Top
         Chart1.Legend.Visible = False 'para que no acepte la linea 
+        Chart1.Series.Clear()
+        Chart1.PlotArea.XAxis.Items.Clear()
         Dim colors1 As System.Drawing.Color()
         Dim colors2 As System.Drawing.Color()
         Dim serie1 As New Telerik.Reporting.Charting.ChartSeries()
@@ -93,7 +95,9 @@ Partial Public Class ReporteGraficaExpoRiesgoEmpresaporTrabajo
             dtFila.ponderacion = datos.TblHistoricoPlan.Compute("sum(total)", "").ToString()
             ' Convert.ToInt32 rounds halves to even, so the stored shares may not add up to
             ' exactly 100.
-            dtFila.ponderacion = Convert.ToInt32(dtFila.total * 100 / dtFila.ponderacion)
+            If dtFila.ponderacion <> 0 Then
+                dtFila.ponderacion = Convert.ToInt32(dtFila.total * 100 / dtFila.ponderacion)
+            End If
         Next
 
         For Each fila As DsHistoricoPlan.TblHistoricoPlanRow In datos.TblHistoricoPlan
@@ -124,12 +128,11 @@ Partial Public Class ReporteGraficaExpoRiesgoEmpresaporTrabajo
         colors1 = New Color(8) {Color.PaleGreen, Color.LightYellow, Color.LightBlue, Color.OrangeRed, Color.Plum, Color.Lavender, Color.Beige, Color.GhostWhite, Color.SeaGreen}
         colors2 = New Color(8) {Color.MediumSeaGreen, Color.Yellow, Color.DodgerBlue, Color.Orange, Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In serie1.Items
-            If (s <= 8) Then
-                item.Appearance.FillStyle.MainColor = colors1(s)
-                item.Appearance.FillStyle.SecondColor = colors2(s)
-            Else
+            If (s > 8) Then
                 s = 0
             End If
+            item.Appearance.FillStyle.MainColor = colors1(s)
+            item.Appearance.FillStyle.SecondColor = colors2(s)
             s = s + 1
         Next
 

@@ -104,7 +104,8 @@ Partial Public Class ReporteGraficaMotivosSitioyAmenaza
 
         iCont = 0
         ' Every percentage below is divided by this sum, so it must be above zero.
-        iSum = iSum + CInt(dtMotivos.Tables(0).Compute("sum(numeroveces)", "").ToString)
+        Dim sumaVeces As Object = dtMotivos.Tables(0).Compute("sum(numeroveces)", "")
+        If Not IsDBNull(sumaVeces) Then iSum = iSum + CInt(sumaVeces.ToString)
 
         For Each r As DataRow In dtMotivos.Tables(0).Rows
             ' Example: 1 of 8 occurrences gives 12.5, formatted "12.50"; CInt rounds half to even,
@@ -136,12 +137,11 @@ Partial Public Class ReporteGraficaMotivosSitioyAmenaza
         For Each item As ChartSeriesItem In serieMotivos.Items
             ' Both colour arrays hold nine entries, indexes 0 to 8, and must stay the same length
             ' because they are read with the same index.
-            If iCont <= 8 Then
-                item.Appearance.FillStyle.MainColor = colors1(iCont)
-                item.Appearance.FillStyle.SecondColor = colors2(iCont)
-            Else
+            If iCont > 8 Then
                 iCont = 0
             End If
+            item.Appearance.FillStyle.MainColor = colors1(iCont)
+            item.Appearance.FillStyle.SecondColor = colors2(iCont)
             iCont = iCont + 1
 
         Next item

@@ -386,6 +386,14 @@ Public Class J14_PriorizacionInterna
         Assert.False(servicio.ConsultarFactoresRiesgoporTipoAuditoriaCuestionarioInterna(114999, 114000, 1, 2114).TblFactorRiesgoProceso.Rows.Cast(Of DataRow)().Any(Function(f) CBool(f("respondido"))))
     End Sub
 
+    ' Before any job is chosen for prioritizing, the list of the questionnaires opens with no audit type to choose.
+    <Fact>
+    Public Sub LosCuestionariosDeUnPlanSinTrabajosElegidosSeAbren()
+        Dim anno = PaginasJ09J16.PlanInterno(114)
+        Dim b = PaginasJ09J16.AbrirPlan(New Navegador().Entrar(), anno, "040202", "0402020201", "ListarTrabajosAuditoriaEstimaSeguridad").SinFalla()
+        Assert.Empty(b.Opciones("drpTipoAuditoria"))
+    End Sub
+
     ' The two chosen jobs answer their questionnaires (a factor saved with no answer stays unanswered); the
     ' results page gives a job's weights by factor, and the plan matrix ranks the jobs: Tesorería 60 % of
     ' (30 + 50) + 40 % of 100 = 88, Nómina 60 % of 30 + 40 % of 0 = 18, of 106.
@@ -426,6 +434,24 @@ Public Class J14_PriorizacionInterna
         b.Abrir(PaginasJ09J16.Ruta(anno, "VerPriorizacionInterna", "0402020203", 1))
         b.Enviar(V("drpReportes", "2"), "btnReporte").SinFalla()
         Assert.Equal({"Tesorería J14", "Nómina J14"}, PaginasJ09J16.Reporte(b.Html, "nombreTrabajoAuditoria"))
+    End Sub
+
+    ' A year with no job chosen for prioritizing has no audit type: the results page opens with its notice.
+    <Fact>
+    Public Sub LosResultadosDeUnPlanSinTiposDeAuditoriaSeAbrenConSuAviso()
+        Dim anno = PaginasJ09J16.PlanInterno(114)
+        Dim b = PaginasJ09J16.AbrirPlan(New Navegador().Entrar(), anno, "040202", "0402020202", "ListaTrabajosAuditoriaResultadosEstimaSeguridad").SinFalla()
+        Assert.Contains("lblnoRespondeTotalCuestionarios", b.Html)
+    End Sub
+
+    ' Before any job answers its questionnaire the plan matrix opens with both jobs, their impacts still empty.
+    <Fact>
+    Public Sub LaMatrizSeAbreAntesDeQueLosTrabajosRespondan()
+        Dim anno = PaginasJ09J16.PlanInterno(114)
+        PaginasJ09J16.Cuestionario(114, anno)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020203", "VerPriorizacionInterna").SinFalla()
+        Assert.Equal({"Nómina J14", "Tesorería J14"}, b.Filas("gvMatriz").Skip(1).Take(2).Select(Function(f) f(1)).OrderBy(Function(n) n))
     End Sub
 
 End Class
@@ -473,6 +499,25 @@ Public Class J15_PlanInterno
     Public Sub ElCronogramaDeUnPlanSinTrabajosElegidosSeAbre()
         Dim anno = PaginasJ09J16.PlanInterno(115)
         PaginasJ09J16.AbrirPlan(New Navegador().Entrar(), anno, "040202", "0402020302", "ListarTrabajosParaCronograma").SinFalla()
+    End Sub
+
+    ' A chosen job already detailed in the annual schedule stays in the plan when it is unticked, though
+    ' the other chosen job has no detail; the page says why.
+    <Fact>
+    Public Sub UnTrabajoYaDetalladoNoSaleDelPlanAunqueOtroElegidoNoTengaDetalle()
+        Dim anno = PaginasJ09J16.PlanInterno(115)
+        J14J31.MatrizInterna(115500, anno)
+        For Each t In {115501, 115502}
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionadoparaPriorizar (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria) VALUES (@p0, 1, @p1, 115500)", t, anno)
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionado (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria, terminado) VALUES (@p0, 1, @p1, 115500, false)", t, anno)
+        Next
+        Bd.Ejecutar("INSERT INTO TrabajoAudCandidatoInternas (idTrabajoAudCandidato, nombreTrabajo, annoFiscal, idEmpresaAuditora) VALUES (115501, 'Tesoreria 115500', @p0, 1)", anno)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040202", "0402020301", "SeleccionTrabajo").SinFalla()
+        Dim fila = PaginasJ17J24.Columna(b, "gvListaCategoria", 2).IndexOf("Tesoreria 115500")
+        b.Enviar(New Dictionary(Of String, String) From {{"gvListaCategoria$ctl0" & (fila + 2) & "$ChkSeleccionaTrabajo", Nothing}}, "btnGuardar").SinFalla()
+        Assert.Equal(2, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAuditoriaSeleccionado WHERE idEmpresa = 1 AND annoFiscal = @p0", anno)))
+        Assert.NotEqual("", PaginasJ09J16.Etiqueta(b, "lblRelacionDetalle"))
     End Sub
 
 End Class

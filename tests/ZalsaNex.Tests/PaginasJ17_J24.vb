@@ -216,6 +216,20 @@ Public Class J18_CatalogosOrganizacion
         Assert.Equal(0, CInt(Bd.Valor("SELECT COUNT(*) FROM ProcesoEmpresa WHERE idProcesoEmpresa = @p0", idProceso)))
     End Sub
 
+    ' ListarMacroprocesos: a macroprocess whose process a study audits is not deleted, and the list says why.
+    <Fact>
+    Public Sub UnMacroprocesoConUnProcesoEnEstudioNoSeEliminaYLaListaDiceElMotivo()
+        Limpiar()
+        Bd.Ejecutar("INSERT INTO Macroproceso (IDMACROPROCESO, IDEMPRESA, DESCRIPCIONMACROPROCESO) VALUES (118601, 1, 'J18 Gestion de riesgo')")
+        Bd.Ejecutar("INSERT INTO ProcesoEmpresa (idProcesoEmpresa, idEmpresa, idMacroproceso, descripcionProceso) VALUES (118602, 1, 118601, 'J18 Creditos')")
+        Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio, idProcesoEmpresa) VALUES (118000, 1, 'J18 Estudio', 118602)")
+        Dim b = New Navegador().Entrar().Abrir("/ListarMacroprocesos.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+        b.Pulsar("lnkEliminar", "", PaginasJ17J24.Columna(b, "gvListaMacroproceso", 0).IndexOf("J18 Gestion de riesgo")).SinFalla()
+        Assert.Contains("lblNoMacroproceso", b.Html)
+        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM Macroproceso WHERE IDMACROPROCESO = 118601")))
+        Limpiar()
+    End Sub
+
 End Class
 
 ' J19 Config: positions (cargos), staff (funcionarios) and their e-mails
@@ -282,7 +296,7 @@ End Class
 Public Class J20_AplicacionesComputador
 
     ' Two applications (a name entered again keeps the one saved), one edited from the list, which then
-    ' shows it; a code that is not a number is refused by the search.
+    ' shows it among the others; a code that is not a number is refused by the search.
     <Fact>
     Public Sub LasAplicacionesSeGuardanEditanYBuscanEnSuPagina()
         Bd.Ejecutar("DELETE FROM AplicacionComputador WHERE nombreAplicativo LIKE 'J20 %'")
@@ -302,7 +316,9 @@ Public Class J20_AplicacionesComputador
         Assert.Equal("J20 Cartera", b.Campos().Single(Function(c) c.Key.EndsWith("$txtNombreAplicativo")).Value)
         b.Enviar(V("txtDatosAplicativo", "Clientes y deudores"), "btnAceptar").SinFalla()
         b.Enviar(boton:="btnDeshacer").SinFalla()
-        Assert.Equal({"J20 Cartera", "Clientes y deudores"}, b.Filas("gvListaAplicacionComputador").Skip(1).Single().Where(Function(c, n) n = 1 OrElse n = 4))
+        Dim lista = b.Filas("gvListaAplicacionComputador").Skip(1).ToList()
+        Assert.Equal({"J20 Cartera", "J20 Nomina"}, lista.Select(Function(f) f(1)).Where(Function(n) n.StartsWith("J20 ")).OrderBy(Function(n) n))
+        Assert.Equal("Clientes y deudores", lista.Single(Function(f) f(1) = "J20 Cartera")(4))
 
         b.Enviar(V("rblCriterio", "codigo", "txtCriterio", "abc"), "btnBuscar").SinFalla()
         Assert.Contains("lblCodigoNoValido", b.Html)
@@ -493,6 +509,19 @@ Public Class J23_AmenazasYControles
         b.Pulsar("lnkEliminar").SinFalla()
         Assert.Single(PaginasJ17J24.Errores(b))
         Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM Amenaza WHERE descripcionAmenaza = 'J23 Acceso indebido'")))
+    End Sub
+
+    ' A read-only user (profile 18) searching the threats finds them without the delete links that profile lacks.
+    <Fact>
+    Public Sub UnUsuarioDeLecturaBuscaAmenazasSinPoderEliminarlas()
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 123901", "DELETE FROM Usuario WHERE idUsuario = 123901", "DELETE FROM Amenaza WHERE idAmenaza = 123901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (123901, 'j23lectura', 'Eva', 'Paz', true, 1, 18)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (123901, 123901, 1, 18)")
+        Bd.Ejecutar("INSERT INTO Amenaza (idAmenaza, descripcionAmenaza, codigo, idEmpresa) VALUES (123901, 'J23 Fuga de datos', 'J23F', 1)")
+        Dim b = New Navegador().Entrar("j23lectura").Abrir("/Configuracion/ListarAmenazas.aspx?idEmpresa=1&idUsuario=123901").SinFalla()
+        b.Enviar(V("rblCriterio", "descripcion", "txtCriterio", "J23 Fuga"), "btnBuscar").SinFalla()
+        Assert.Equal({"J23 Fuga de datos"}, PaginasJ17J24.Columna(b, "gvListaAmenaza", 2))
+        Assert.DoesNotContain("lnkEliminar", b.Html)
     End Sub
 
 End Class

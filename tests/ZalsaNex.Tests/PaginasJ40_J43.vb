@@ -248,6 +248,15 @@ Public Class J43_ProteccionOfrecida
         Assert.Equal({"Robo de efectivo", "4", "5", "4"}, {sape(1)(1), sape(1)(2), sape(1)(5), sape(1)(7)})
     End Sub
 
+    ' A study with no scenario in it opens its threats by scenario with none to show.
+    <Fact>
+    Public Sub LasAmenazasPorEscenarioDeUnEstudioSinEscenariosSeAbren()
+        EstudioRiesgos.Crear(143000)
+        Bd.Ejecutar("DELETE FROM EstudioEscenario WHERE idEstudio = 143001")
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("ListarAmenazasPorEscenario.aspx", 143001, "0404050201")).SinFalla()
+        Assert.Empty(b.Filas("gvLitaAmenazas").Skip(1))
+    End Sub
+
     ' Las vistas SAPE dan a las opiniones del estudio la fila de su escenario y de su área en el estudio; la
     ' opinión de otro estudio sobre el mismo escenario y la misma área conserva las suyas.
     <Fact>
@@ -277,6 +286,17 @@ Public Class J43_ProteccionOfrecida
         Dim fila = b.Filas("gvListaControles").Skip(1).Select(Function(f) f(1)).ToList().IndexOf("143001")
         b.Enviar(V(String.Format("gvListaControles$ctl{0:00}$chkControl", fila + 2), "on", "rblCriterio", "descripcion", "txtCriterio", "J43"), "btnBuscarControles").SinFalla()
         Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM ByPass_EstudioEscenarioAmenazaControl WHERE idEstudioAmenaza = 143001")))
+    End Sub
+
+    ' Un estudio que aún no tiene escenarios abre su SAPE por escenario, con la lista de escenarios vacía.
+    <Fact>
+    Public Sub ElSAPEPorEscenarioAbreUnEstudioSinEscenarios()
+        Const estudio As Integer = 143501
+        EstudiosPrueba.Crear(estudio, 1, "MenuEstados", "OpinionAuditorControlInterno")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', terminado = false WHERE idEstudio = @p0", estudio)
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, estudio, "T", "040401", "04040408")
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("VerSAPEporEscenario.aspx", estudio, "040405020202")).SinFalla()
+        Assert.Empty(b.Opciones("drpEscenarios"))
     End Sub
 
 End Class

@@ -171,6 +171,31 @@ Public Class J50_PreparacionPruebasSustantivas
         Sustantivas.QuitarTecnicas(150000)
     End Sub
 
+    ' Passing all techniques again, once none is left to choose, chooses none twice.
+    <Fact>
+    Public Sub PasarTodasLasTecnicasOtraVezNoLasRepite()
+        Const estudio As Integer = 150001
+        Sustantivas.NuevaAuditoria(150000, "04040605")
+        Sustantivas.Tecnicas(150000)
+        Dim elegidas = Function() CLng(Bd.Valor("SELECT count(*) FROM TecnicasAuditoriaSeleccionada WHERE idEstudio = @p0", estudio))
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("SeleccionTecnicaE7.aspx", estudio, "0404070103")).SinFalla()
+        b.Enviar(boton:="btnPasarTodas").SinFalla()
+        Dim primera = elegidas()
+        Assert.True(primera >= 2)
+        b.Enviar(boton:="btnPasarTodas").SinFalla()
+        Assert.Equal(primera, elegidas())
+        Sustantivas.QuitarTecnicas(150000)
+    End Sub
+
+    ' DetalladoAuditoriaSitioAmenazaOb of an audit with no site evaluated yet shows its matrix with no rows.
+    <Fact>
+    Public Sub LaMatrizDeMotivosDeUnaAuditoriaSinEvaluarSeAbreVacia()
+        Sustantivas.NuevaAuditoria(150000, "04040605")
+        Dim b = New Navegador().Entrar().Abrir("/DetalladoAuditoriaSitioAmenazaOb.aspx?IdEmpresa=1&IdEstudio=150001&idUsuario=1").SinFalla()
+        Assert.Contains("Com.Alvozo.Reportes.MatrizDinamica", b.Html)
+        Assert.Empty(J14J31.FilasReporte(b.Html))
+    End Sub
+
 End Class
 
 ' J51 Audit stage 7: execute substantive tests, accuracy evaluation by threat/area, residual-risk comparison
@@ -211,6 +236,15 @@ Public Class J51_EjecucionPruebasSustantivas
         Assert.Equal({"151001", "Saldos alterados", "3"}, cartera.Take(3))
         Assert.Equal("100,00", cartera(5))
         Sustantivas.QuitarTecnicas(151000)
+    End Sub
+
+    ' EvaluacionSustantivaPorMotivo of an audit that has no reason recorded yet opens with no rows.
+    <Fact>
+    Public Sub ElReporteDeMotivosDeUnaAuditoriaSinMotivosSeAbreVacio()
+        Sustantivas.NuevaAuditoria(151000, "0404070106")
+        Dim b = New Navegador().Entrar().Abrir("/Reportes/audEtapa7/EvaluacionSustantivaPorMotivo.aspx?IdEmpresa=1&IdEstudio=151001&idUsuario=1").SinFalla()
+        Assert.Contains("Com.Alvozo.Reportes.EvaluacionSustantivaPorMotivo", b.Html)
+        Assert.Empty(J14J31.FilasReporte(b.Html))
     End Sub
 
 End Class
@@ -350,6 +384,17 @@ Public Class J54_PlanYEjecucionSeguimiento
         b.Enviar(V("txtFechaCompromisoResponsableImplantar", "15/03/2026"), "btnGuardar").SinFalla()
         Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblFechaCorteultima"))
         Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM FechaCorte WHERE idEstudio = @p0", estudio)))
+    End Sub
+
+    ' A finding that has no recommendations yet opens its follow-up plan all the same.
+    <Fact>
+    Public Sub ElPlanDeUnHallazgoSinRecomendacionesSeAbre()
+        Const estudio As Integer = 154101
+        Sustantivas.NuevaAuditoria(154100, "0404070703")
+        Sustantivas.HallazgoConRecomendaciones(154100)
+        Bd.Ejecutar("DELETE FROM RecomendacionesHallazgosAuditoria WHERE idHallazgo = @p0", estudio)
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("PlanSeguimienotHallazgosyRecomendacionesControInterno.aspx", estudio, "0404080101", "&idEscenario=" & estudio & "&idHallazgo=" & estudio)).SinFalla()
+        Assert.Contains("Saldos sin conciliar", b.Texto())
     End Sub
 
 End Class
