@@ -527,11 +527,6 @@ Partial Public Class DisenoyplanEjecucionpruebas
 
         End If
     End Sub
-    Private Function EsArchivoPermitido(ByVal nombre As String) As Boolean
-        Dim extension As String = Path.GetExtension(nombre.TrimEnd("."c, " "c)).ToLowerInvariant()
-        Dim bloqueadas As String() = {".aspx", ".asp", ".ashx", ".asmx", ".asax", ".ascx", ".axd", ".config", ".cshtml", ".vbhtml", ".svc", ".master", ".soap", ".rem", ".cer", ".asa", ".cdx", ".shtml", ".shtm", ".stm", ".php", ".exe", ".dll", ".bat", ".cmd"}
-        Return Array.IndexOf(bloqueadas, extension) < 0
-    End Function
     Protected Sub btnagregarReferencia_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnagregarReferencia.Click
         Try
             Dim daorefplan As New audDaoReferenciaPlanEjecucionPruebas

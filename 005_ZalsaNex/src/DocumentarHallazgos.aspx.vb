@@ -635,7 +635,7 @@ Public Class DocumentarHallazgos
 
                 Dim pathSave As String = Server.MapPath("~/RefPapelesHallazgos")
                 Dim savePath = pathSave & "\" & Path.GetFileName(MyFile.PostedFile.FileName)
-                If Not EsExtensionPermitida(savePath) Then Throw New InvalidOperationException("Tipo de archivo no permitido.")
+                If Not EsArchivoPermitido(savePath) Then Throw New InvalidOperationException("Tipo de archivo no permitido.")
                 If File.Exists(savePath) Then Throw New InvalidOperationException(CStr(GetGlobalResourceObject("idioma", "existeArchivoIgualNombre")))
                 MyFile.PostedFile.SaveAs(savePath)
 
@@ -672,12 +672,6 @@ Public Class DocumentarHallazgos
 
         End Try
     End Sub
-
-    Private Function EsExtensionPermitida(nombreArchivo As String) As Boolean
-        Dim extensionesBloqueadas() As String = {".aspx", ".asp", ".ashx", ".asmx", ".ascx", ".asax", ".axd", ".config", ".cshtml", ".vbhtml", ".master", ".svc", ".soap", ".rem", ".cer", ".asa", ".cs", ".vb", ".exe", ".dll", ".bat", ".cmd", ".php", ".shtml", ".shtm", ".stm"}
-        Dim extension As String = Path.GetExtension(nombreArchivo.TrimEnd("."c, " "c)).ToLowerInvariant()
-        Return Array.IndexOf(extensionesBloqueadas, extension) < 0
-    End Function
 
     Private Sub LlenarDatosReferenciasHallazgos()
         Dim dao As New audDaoReferenciasHallazgos

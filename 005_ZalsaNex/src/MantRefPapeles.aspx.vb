@@ -162,11 +162,6 @@ Public Class MantRefPapeles
 
     End Sub
 
-    Private Function EsArchivoPermitido(ByVal nombre As String) As Boolean
-        Dim bloqueadas As String() = {".aspx", ".asp", ".ashx", ".asmx", ".asax", ".ascx", ".axd", ".config", ".cshtml", ".vbhtml", ".svc", ".master", ".soap", ".rem", ".cer", ".asa", ".cdx", ".shtml", ".shtm", ".stm", ".php", ".exe", ".dll", ".bat", ".cmd"}
-        Return Array.IndexOf(bloqueadas, IO.Path.GetExtension(nombre.TrimEnd("."c, " "c)).ToLowerInvariant()) < 0
-    End Function
-
     Protected Sub cvreferencia_ServerValidate(ByVal source As Object, ByVal args As System.Web.UI.WebControls.ServerValidateEventArgs) Handles cvreferencia.ServerValidate
         args.IsValid = WebCambios.NumeroCaracteresEsValido(args.Value.Length, txtReferencia.MaxLength)
         cvreferencia.Text = String.Format(GetGlobalResourceObject("Idioma", "lblMaximoCaracter"), txtReferencia.MaxLength)

@@ -76,6 +76,15 @@ Public Module WebCambios
     End Sub
 
     ''' <summary>
+    ''' Valida que el archivo subido no sea de un tipo que el servidor ejecuta o sirve como código
+    ''' (páginas, configuración, ejecutables), porque las referencias se guardan en carpetas del sitio.
+    ''' </summary>
+    Public Function EsArchivoPermitido(ByVal nombre As String) As Boolean
+        Dim bloqueadas As String() = {".aspx", ".asp", ".ashx", ".asmx", ".asax", ".ascx", ".axd", ".config", ".cshtml", ".vbhtml", ".svc", ".master", ".soap", ".rem", ".cer", ".asa", ".cdx", ".shtml", ".shtm", ".stm", ".php", ".cs", ".vb", ".exe", ".dll", ".bat", ".cmd"}
+        Return Array.IndexOf(bloqueadas, Path.GetExtension(nombre.TrimEnd("."c, " "c)).ToLowerInvariant()) < 0
+    End Function
+
+    ''' <summary>
     ''' Guarda el archivo subido en la carpeta temporal y devuelve su ruta completa. Con nombreUnico
     ''' el archivo recibe un nombre nuevo (con la misma extensión), para que dos cargas no choquen.
     ''' </summary>
