@@ -126,6 +126,7 @@ Partial Public Class ReporteGraficaConsolidadoPEporEscenario
             ' leaves the bar with the default fill.
             If fila("ColorNivel") = "rojo" Then
                 riesgoInh.Appearance.FillStyle.MainColor = colors(0)
+                riesgoInh.Appearance.FillStyle.SecondColor = colorsDegradado(0)
             End If
             If fila("ColorNivel") = "amarillo" Then
                 riesgoInh.Appearance.FillStyle.MainColor = colors(1)
@@ -143,6 +144,7 @@ Partial Public Class ReporteGraficaConsolidadoPEporEscenario
             riesgoRes = New Telerik.Reporting.Charting.ChartSeriesItem()
             If fila("ColorNivelRR") = "rojo" Then
                 riesgoRes.Appearance.FillStyle.MainColor = colors(0)
+                riesgoRes.Appearance.FillStyle.SecondColor = colorsDegradado(0)
             End If
             If fila("ColorNivelRR") = "amarillo" Then
                 riesgoRes.Appearance.FillStyle.MainColor = colors(1)
