@@ -41,6 +41,7 @@ Public Class ReporteInformeAuditoria
         Dim param_IdSitioSeleccionado As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim param_IdEtapa As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim param_NivelInforme As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim param_IdEstudioArea As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Me.DetailSection1 = New Telerik.Reporting.DetailSection()
         Me.SubReport4 = New Telerik.Reporting.SubReport()
         Me.PortadaInformeAuditoria1 = New Com.Alvozo.Reportes.PortadaInformeAuditoria()
@@ -216,11 +217,13 @@ Public Class ReporteInformeAuditoria
         param_IdSitioSeleccionado.Name = "IdSitioSeleccionado"
         param_IdEtapa.Name = "IdEtapa"
         param_NivelInforme.Name = "NivelInforme"
+        param_IdEstudioArea.Name = "IdEstudioArea"
         Me.ReportParameters.Add(param_IdEmpresa)
         Me.ReportParameters.Add(param_IdEstudio)
         Me.ReportParameters.Add(param_IdSitioSeleccionado)
         Me.ReportParameters.Add(param_IdEtapa)
         Me.ReportParameters.Add(param_NivelInforme)
+        Me.ReportParameters.Add(param_IdEstudioArea)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         Me.Width = New Telerik.Reporting.Drawing.Unit(16.253969192504883R, Telerik.Reporting.Drawing.UnitType.Cm)
         CType(Me.PortadaInformeAuditoria1, System.ComponentModel.ISupportInitialize).EndInit()
