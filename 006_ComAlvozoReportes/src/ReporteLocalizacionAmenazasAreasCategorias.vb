@@ -90,6 +90,8 @@ Partial Public Class ReporteLocalizacionAmenazasAreasCategorias
         Return My.Resources.Idioma.ReporteLocalizacionAmenazasAreasVsCategorias
     End Function
 
+    Private _columnasCategoria As New System.Collections.Generic.List(Of Telerik.Reporting.ReportItemBase)
+
     ''' <summary>
     ''' Category columns are built here, when data is requested, because their number and names
     ''' depend on the study.
@@ -111,6 +113,12 @@ Partial Public Class ReporteLocalizacionAmenazasAreasCategorias
         tabla.Columns.Add("idArea", columnaString)
         tabla.Columns.Add("nombreArea", columnaString)
 
+        For Each columnaPrevia As Telerik.Reporting.ReportItemBase In _columnasCategoria
+            Me.ReportHeaderSection1.Items.Remove(columnaPrevia)
+            Me.DetailSection1.Items.Remove(columnaPrevia)
+        Next
+        _columnasCategoria.Clear()
+
         Dim i As Integer = 0
         For Each fila As LogicaNegocio.DsEstudioCategoria.TblEstudioCategoriaRow In estudioCategoria.TblEstudioCategoria
             ' This name must match the "=Fields.categoria" expression built below for the same
@@ -120,6 +128,7 @@ Partial Public Class ReporteLocalizacionAmenazasAreasCategorias
             'Nombre categoria
             Dim txtNombreCategoria As New Telerik.Reporting.TextBox
             Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtNombreCategoria})
+            _columnasCategoria.Add(txtNombreCategoria)
             ' Header and detail cells share this x formula so titles sit above their values. For i
             ' = 2: 6.4076 + 2 × 2.2327 + 0.5 = 11.373 cm.
             txtNombreCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(6.407607078552246R + 2.232703685760498R * i + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(4.30952382087708R, Telerik.Reporting.Drawing.UnitType.Cm))
@@ -132,6 +141,7 @@ Partial Public Class ReporteLocalizacionAmenazasAreasCategorias
             'Valor Categoria
             Dim txtCategoria As New Telerik.Reporting.TextBox
             Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtCategoria})
+            _columnasCategoria.Add(txtCategoria)
             txtCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(6.407607078552246R + 2.232703685760498R * i + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663R, Telerik.Reporting.Drawing.UnitType.Cm))
             txtCategoria.Name = "txtCategoria" & i
             txtCategoria.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.232703685760498R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.599999845027924R, Telerik.Reporting.Drawing.UnitType.Cm))
