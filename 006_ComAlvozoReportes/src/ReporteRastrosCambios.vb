@@ -310,6 +310,16 @@ Partial Public Class ReporteRastrosCambios
         Dim cont As Integer = 0
         ' cont numbers the columns. It sets each column's x position and makes the generated box
         ' names unique.
+        For i As Integer = Me.ReportHeaderSection1.Items.Count - 1 To 0 Step -1
+            If Me.ReportHeaderSection1.Items(i).Name IsNot Nothing AndAlso Me.ReportHeaderSection1.Items(i).Name.StartsWith("txtColumnaResultado") Then
+                Me.ReportHeaderSection1.Items.RemoveAt(i)
+            End If
+        Next
+        For i As Integer = Me.DetailSection1.Items.Count - 1 To 0 Step -1
+            If Me.DetailSection1.Items(i).Name IsNot Nothing AndAlso Me.DetailSection1.Items(i).Name.StartsWith("txtContenidoColumna") Then
+                Me.DetailSection1.Items.RemoveAt(i)
+            End If
+        Next
         For Each col In dsCambios.Tables(0).Columns
             dt.Columns.Add(col.ColumnName, tipoColumna)
             Dim txtColumnaResultado As Telerik.Reporting.TextBox = New Telerik.Reporting.TextBox()
