@@ -87,7 +87,7 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
         Me.ReportParameters("IdEmpresaAuditora").Value = IdEmpresaAuditora
     End Sub
     ''' <summary>
-    ''' Shared so report expressions can call it. TextBox24 passes Parameters.IdEmpresa here. It
+    ''' Shared so report expressions can call it. TextBox24 passes Parameters.IdEmpresaAuditora here. It
     ''' reads the first row of the company table, so an empty result raises an exception.
     ''' </summary>
     Public Shared Function NombreEmpresaActual(ByVal IdEmpresaAuditora As Integer)
@@ -278,10 +278,10 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
         ' and each increments columnas so the next condition holds.
         If columnas = dsCategorias.TblCategoriaRiesgo.Count Then
             Dim columnasAux As Integer = columnas + 1
-            ' The trailing columns are named by position (category count + 1, + 2, + 3), not by a
-            ' category id. With 3 categories they are categoria4, categoria5 and categoria6. The
-            ' detail text box below must bind to that same name.
-            table1.Columns.Add("categoria" & CStr(columnasAux), column2)
+            ' The trailing columns are named by position (category count + 1, + 2, + 3) with their
+            ' own prefix, not by a category id. With 3 categories they are resumen4, resumen5 and
+            ' resumen6. The detail text box below must bind to that same name.
+            table1.Columns.Add("resumen" & CStr(columnasAux), column2)
             Dim txtNombreCategoria As New TextBox
             Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtNombreCategoria})
             txtNombreCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * columnas + 0.5, UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, UnitType.Cm))
@@ -295,7 +295,7 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
             txtCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * columnas + 0.5, UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, UnitType.Cm))
             txtCategoria.Name = "txtCategoria" & CStr(columnas)
             txtCategoria.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.032703685760498, UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.059999984502792356, UnitType.Cm))
-            txtCategoria.Value = "=Fields.categoria" & CStr(columnasAux)
+            txtCategoria.Value = "=Fields.resumen" & CStr(columnasAux)
             txtCategoria.Style.BorderStyle.Default = BorderType.Solid
             txtCategoria.Style.TextAlign = HorizontalAlign.Center
 
@@ -303,7 +303,7 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
         End If
         If columnas = (dsCategorias.TblCategoriaRiesgo.Count + 1) Then
             Dim columnasAux As Integer = columnas + 1
-            table1.Columns.Add("categoria" & CStr(columnasAux), column2)
+            table1.Columns.Add("resumen" & CStr(columnasAux), column2)
             Dim txtNombreCategoria As New TextBox
             Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtNombreCategoria})
             txtNombreCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * columnas + 0.5, UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, UnitType.Cm))
@@ -317,7 +317,7 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
             txtCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * columnas + 0.5, UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, UnitType.Cm))
             txtCategoria.Name = "txtCategoria" & CStr(columnas)
             txtCategoria.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.032703685760498, UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.059999984502792356, UnitType.Cm))
-            txtCategoria.Value = "=Fields.categoria" & CStr(columnasAux)
+            txtCategoria.Value = "=Fields.resumen" & CStr(columnasAux)
             txtCategoria.Style.BorderStyle.Default = BorderType.Solid
             txtCategoria.Style.TextAlign = HorizontalAlign.Center
 
@@ -325,7 +325,7 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
         End If
         If columnas = (dsCategorias.TblCategoriaRiesgo.Count + 2) Then
             Dim columnasAux As Integer = columnas + 1
-            table1.Columns.Add("categoria" & CStr(columnasAux), column2)
+            table1.Columns.Add("resumen" & CStr(columnasAux), column2)
             Dim txtNombreCategoria As New TextBox
             Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtNombreCategoria})
             txtNombreCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * columnas + 0.5, UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, UnitType.Cm))
@@ -339,7 +339,7 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
             txtCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.407607078552246 + 2.232703685760498 * columnas + 0.5, UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, UnitType.Cm))
             txtCategoria.Name = "txtCategoria" & CStr(columnas)
             txtCategoria.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.032703685760498, UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.059999984502792356, UnitType.Cm))
-            txtCategoria.Value = "=Fields.categoria" & CStr(columnasAux)
+            txtCategoria.Value = "=Fields.resumen" & CStr(columnasAux)
             txtCategoria.Style.BorderStyle.Default = BorderType.Solid
             txtCategoria.Style.TextAlign = HorizontalAlign.Center
 
@@ -576,7 +576,7 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
         Me.TextBox24.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(5.178835868835449, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(2.1931216716766357, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox24.Name = "TextBox24"
         Me.TextBox24.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(9.879898071289062, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236, Telerik.Reporting.Drawing.UnitType.Cm))
-        Me.TextBox24.Value = "=NombreEmpresaActual(Cint(Parameters.IdEmpresa))"
+        Me.TextBox24.Value = "=NombreEmpresaActual(Cint(Parameters.IdEmpresaAuditora))"
         '
         'TextBox18
         '
