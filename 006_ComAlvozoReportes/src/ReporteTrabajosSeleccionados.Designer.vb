@@ -212,7 +212,7 @@ Partial Class ReporteTrabajosSeleccionados
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.7468897104263306R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox4.Style.Font.Bold = True
-        Me.TextBox4.Value = "=Fields.idTrabajoAuditoria"
+        Me.TextBox4.Value = "=Fields.idTipoAuditoria"
         '
         'ReporteTrabajosSeleccionados
         '
