@@ -93,7 +93,7 @@ Partial Public Class Respuestasfactor
     Public Shared Function NombreEmpresaActual(ByVal IdEmpresa As Integer)
 
         Dim ConfiguarcionEmpresaBp As LogicaNegocio.Configuracion.IConfiguracionEmpresa = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.ConfiguracionEmpresa)
-        Dim ds = ConfiguarcionEmpresaBp.CargarEmpresa(1)
+        Dim ds = ConfiguarcionEmpresaBp.CargarEmpresa(IdEmpresa)
         Return ds.TblEmpresa.Item(0).nombreEmpresa
     End Function
     ''' <summary>
