@@ -18,6 +18,7 @@ Partial Class SubReporteGraficaMotivosFechaCorte
         Dim Corners2 As Telerik.Reporting.Charting.Styles.Corners
         Dim idEstudioReportParameter As Telerik.Reporting.ReportParameter
         Dim idFechaCorteReportParameter As Telerik.Reporting.ReportParameter
+        Dim idEtapaReportParameter As Telerik.Reporting.ReportParameter
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SubReporteGraficaMotivosFechaCorte))
         chartMarginsTitle = New Telerik.Reporting.Charting.Styles.ChartMarginsTitle()
         Corners1 = New Telerik.Reporting.Charting.Styles.Corners()
@@ -25,6 +26,7 @@ Partial Class SubReporteGraficaMotivosFechaCorte
         Corners2 = New Telerik.Reporting.Charting.Styles.Corners()
         idEstudioReportParameter = New Telerik.Reporting.ReportParameter()
         idFechaCorteReportParameter = New Telerik.Reporting.ReportParameter()
+        idEtapaReportParameter = New Telerik.Reporting.ReportParameter()
         Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
         Me.DetailSection1 = New Telerik.Reporting.DetailSection()
         Me.Chart1 = New Telerik.Reporting.Chart()
@@ -144,8 +146,10 @@ Partial Class SubReporteGraficaMotivosFechaCorte
         idEstudioReportParameter.Type = Telerik.Reporting.ReportParameterType.[Integer]
         idFechaCorteReportParameter.Name = "IdFechaCorte"
         idFechaCorteReportParameter.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        idEtapaReportParameter.Name = "IdEtapa"
         Me.ReportParameters.Add(idEstudioReportParameter)
         Me.ReportParameters.Add(idFechaCorteReportParameter)
+        Me.ReportParameters.Add(idEtapaReportParameter)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
 

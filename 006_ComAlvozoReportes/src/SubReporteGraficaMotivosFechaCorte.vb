@@ -57,6 +57,7 @@ Partial Public Class SubReporteGraficaMotivosFechaCorte
             Return _idEtapa
         End Get
         Set(ByVal value As String)
+            Me.ReportParameters("IdEtapa").Value = value
             _idEtapa = value
         End Set
     End Property
@@ -115,7 +116,8 @@ Partial Public Class SubReporteGraficaMotivosFechaCorte
 
         ' The total is the sum of numeroveces over every returned row, so each bar is that
         ' reason's share of all occurrences.
-        total = total + CInt(ds.Tables(0).Compute("sum(numeroveces)", "").ToString())
+        Dim suma As Object = ds.Tables(0).Compute("sum(numeroveces)", "")
+        If Not IsDBNull(suma) Then total = total + CInt(suma.ToString())
 
         For Each row As DataRow In ds.Tables(0).Rows
             ' Each share is rounded to two decimals and then to a whole percent, e.g. 1 of 3
