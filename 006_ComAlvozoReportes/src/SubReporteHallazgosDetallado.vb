@@ -40,6 +40,7 @@ Public Class SubReporteHallazgosDetallado
         Dim ReportParameter25 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim ReportParameter26 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim ReportParameter27 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim ReportParameter28 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Me.DetailSection1 = New Telerik.Reporting.DetailSection()
         Me.TextBox7 = New Telerik.Reporting.TextBox()
         Me.TextBox11 = New Telerik.Reporting.TextBox()
@@ -211,9 +212,12 @@ Public Class SubReporteHallazgosDetallado
         ReportParameter26.Name = "IdEstudio"
         ReportParameter26.Type = Telerik.Reporting.ReportParameterType.[Integer]
         ReportParameter27.Name = "IdEtapa"
+        ReportParameter28.Name = "IdHallazgo"
+        ReportParameter28.Type = Telerik.Reporting.ReportParameterType.[Integer]
         Me.ReportParameters.Add(ReportParameter25)
         Me.ReportParameters.Add(ReportParameter26)
         Me.ReportParameters.Add(ReportParameter27)
+        Me.ReportParameters.Add(ReportParameter28)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         Me.Width = New Telerik.Reporting.Drawing.Unit(20.600000381469727, Telerik.Reporting.Drawing.UnitType.Cm)
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
