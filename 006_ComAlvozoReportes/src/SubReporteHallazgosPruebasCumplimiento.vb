@@ -283,10 +283,10 @@ Partial Public Class SubReporteHallazgosPruebasCumplimiento
             processingReport.DataSource = MyTable
 
             TxtTitMayor.Value = "b) " & HallazgosporSitio()
-            ' Site name and criticality come from the first row only. These textboxes hold a fixed
-            ' value, so every detail row shows the same text.
+            ' Site name comes from the first row only. This textbox holds a fixed value, so every
+            ' detail row shows the same text. Criticality is evaluated for each row.
             TxtNombreSitio.Value = CStr(CargarSitioPrueba(CInt(dsHallazgos.Tables(0).Rows(0).Item("idSitioSeleccionado"))))
-            TxrCriticidad.Value = CStr(CriticidadHallazgo(CInt(dsHallazgos.Tables(0).Rows(0).Item("idImpacto"))))
+            TxrCriticidad.Value = "=CriticidadHallazgo(CInt(Fields.idImpacto))"
             TxtTitSitio.Value = SitioPrueba()
             TxtTitHallazgo.Value = Hallazgos()
             TxtTitImpacto.Value = Impacto()
