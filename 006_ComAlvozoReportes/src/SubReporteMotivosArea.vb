@@ -293,6 +293,7 @@ Public Class SubReporteMotivosArea
         Dim ReportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter
         Dim ReportParameter3 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter
         Dim ReportParameter4 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter
+        Dim ReportParameter5 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter
         Me.DetailSection1 = New Telerik.Reporting.DetailSection
         Me.ReportFooterSection1 = New Telerik.Reporting.ReportFooterSection
         Me.Group1 = New Telerik.Reporting.Group
@@ -473,10 +474,12 @@ Public Class SubReporteMotivosArea
         ReportParameter2.Name = "IdEstudio"
         ReportParameter3.Name = "IdEtapa"
         ReportParameter4.Name = "IdSitio"
+        ReportParameter5.Name = "IdEstudioArea"
         Me.ReportParameters.Add(ReportParameter1)
         Me.ReportParameters.Add(ReportParameter2)
         Me.ReportParameters.Add(ReportParameter3)
         Me.ReportParameters.Add(ReportParameter4)
+        Me.ReportParameters.Add(ReportParameter5)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         Me.Style.BackgroundImage.Repeat = Telerik.Reporting.Drawing.BackgroundRepeat.Repeat
         Me.Width = New Telerik.Reporting.Drawing.Unit(16.507936477661133, Telerik.Reporting.Drawing.UnitType.Cm)
