@@ -35,6 +35,7 @@ Public Class SubReporteMotivosAreaNo
         Dim ReportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim ReportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim ReportParameter3 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim ReportParameter4 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Me.DetailSection1 = New Telerik.Reporting.DetailSection()
         Me.TextBox7 = New Telerik.Reporting.TextBox()
         Me.TextBox8 = New Telerik.Reporting.TextBox()
@@ -145,9 +146,11 @@ Public Class SubReporteMotivosAreaNo
         ReportParameter2.Name = "IdEstudio"
         ReportParameter2.Type = Telerik.Reporting.ReportParameterType.[Integer]
         ReportParameter3.Name = "IdEtapa"
+        ReportParameter4.Name = "IdEstudioArea"
         Me.ReportParameters.Add(ReportParameter1)
         Me.ReportParameters.Add(ReportParameter2)
         Me.ReportParameters.Add(ReportParameter3)
+        Me.ReportParameters.Add(ReportParameter4)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         Me.Width = New Telerik.Reporting.Drawing.Unit(17.799999237060547R, Telerik.Reporting.Drawing.UnitType.Cm)
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
