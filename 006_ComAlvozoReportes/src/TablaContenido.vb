@@ -69,7 +69,7 @@ Public Class TablaContenido
         Me.TextBox17.Style.Font.Bold = True
         Me.TextBox17.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
         Me.TextBox17.StyleName = "PageInfo"
-        Me.TextBox17.Value = "=TablaContenido()"
+        Me.TextBox17.Value = "=TablaDeContenido()"
         '
         'TextBox1
         '
