@@ -220,7 +220,7 @@ Public Class TrabajoAuditoria
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(0.74688971042633057, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox4.Style.Font.Bold = False
-        Me.TextBox4.Value = "=Fields.idTrabajoAuditoria"
+        Me.TextBox4.Value = "=Fields.idTipoAuditoria"
         '
         'TrabajoAuditoria
         '
