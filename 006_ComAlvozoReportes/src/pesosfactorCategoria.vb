@@ -87,7 +87,7 @@ Partial Public Class pesosfactorCategoria
         Dim ds As DsEmpresa
 
         servicio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
-        ds = servicio.CargarEmpresa(1)
+        ds = servicio.CargarEmpresa(IdEmpresa)
 
         Return ds.TblEmpresa(0).nombreEmpresa
     End Function
