@@ -299,7 +299,7 @@ Partial Public Class programaTrabajosAuditoriasDetalleExternas
         ' Without this, the axis range would be computed rather than taken from the categories
         ' added above.
         Chart1.PlotArea.XAxis.AutoScale = False
-        Chart1.PlotArea.XAxis.Appearance.ValueFormat = Telerik.Reporting.Charting.Styles.ChartValueFormat.Percent
+        Chart1.PlotArea.XAxis.Appearance.ValueFormat = Telerik.Reporting.Charting.Styles.ChartValueFormat.General
 
         Chart1.Series.Add(serieInicio)
         Chart1.PlotArea.Appearance.Dimensions.Margins.Bottom = Telerik.Reporting.Charting.Styles.Unit.Percentage(30)
