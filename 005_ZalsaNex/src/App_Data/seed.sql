@@ -907,11 +907,10 @@ insert into ConfiguraCorreo (idEmpresa, Host, puerto, emailEnvios, NombreIdentif
 -- Cost and benefit scales of the controls; a pair is reasonable when the benefit is at least as
 -- high as the cost (the protection evaluation compares with 'Razonable').
 insert into Costo (idCosto, significadoCosto) values (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
--- Cost ranges of company 1's controls (ListarCostoControles, EditarCostoControles edit them), each
--- from 0 up to its ceiling: GestorCostoControl accepts a range only while every stored range ends
--- above the range's start.
+-- Cost ranges of company 1's controls (ListarCostoControles, EditarCostoControles edit them), one
+-- after the other: GestorCostoControl refuses a range that overlaps another of the company.
 insert into CostoControl (idFactorCostoControl, idEmpresa, significadoCosto, valorInicial, valorFinal) values
-    (1, 1, 'Bajo', 0, 1000000), (2, 1, 'Medio', 0, 10000000), (3, 1, 'Alto', 0, 100000000);
+    (1, 1, 'Bajo', 0, 1000000), (2, 1, 'Medio', 1000001, 10000000), (3, 1, 'Alto', 10000001, 100000000);
 insert into Beneficio (idBeneficio, significadoBeneficio) values (1, 'Alto'), (2, 'Medio'), (3, 'Bajo');
 insert into Eficiencia (idBeneficio, idCosto, relacionBeneficioCosto) values
     (1, 1, 'Razonable'), (1, 2, 'Razonable'), (1, 3, 'Razonable'),

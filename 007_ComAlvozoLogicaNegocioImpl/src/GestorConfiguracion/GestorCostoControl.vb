@@ -83,13 +83,15 @@ Namespace GestorConfiguracion
         ''' <returns>retorna true si el rango es correcto</returns>
         Private Function validarRango(ByVal costo As DsCostoControl) As Boolean
 
-            ' Rejects the new range when any stored range of the same company ends at or below its
-            ' start. With a stored range 0–100, a new range starting at 100 or at 150 fails. A
-            ' company with no stored ranges always passes.
+            ' Rejects the new range when it overlaps any other stored range of the same company,
+            ' shared ends included. With a stored range 0–100, a new range 100–150 fails and 150–200
+            ' passes. The stored row with the same idFactorCostoControl is skipped. A company with
+            ' no stored ranges always passes.
             Dim rangos As DsCostoControl = ConsultarRangos(costo.TblCostoControl(0).idEmpresa)
 
             For Each rango As DsCostoControl.TblCostoControlRow In rangos.TblCostoControl
-                If rango.valorFinal < costo.TblCostoControl(0).valorInicial Or rango.valorFinal = costo.TblCostoControl(0).valorInicial Then
+                If rango.idFactorCostoControl <> costo.TblCostoControl(0).idFactorCostoControl AndAlso _
+                   rango.valorInicial <= costo.TblCostoControl(0).valorFinal AndAlso rango.valorFinal >= costo.TblCostoControl(0).valorInicial Then
                     Return False
                 End If
             Next
