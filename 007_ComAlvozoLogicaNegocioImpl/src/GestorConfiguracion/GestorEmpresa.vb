@@ -157,6 +157,7 @@ Namespace GestorConfiguracion
                 dataBase.CommitTran()
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw ex
             Finally
                 dataBase.Close()
             End Try
