@@ -93,6 +93,7 @@ Public Class GestorSegmento
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw
         Finally
             db.Close()
         End Try
