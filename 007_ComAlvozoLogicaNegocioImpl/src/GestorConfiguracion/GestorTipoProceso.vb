@@ -45,6 +45,7 @@ Public Class GestorTipoProceso
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw
         Finally
             db.Close()
         End Try
