@@ -56,6 +56,7 @@ Public Class GestorUsuario
         If Usuario.TblUsuario(0).password <> "" Then
             ' The caller's DsUsuario row is changed in place, so after this line it holds the
             ' encrypted value. The login is the second argument to Encriptar.
+            If Usuario.TblUsuario(0).idUsuario > 0 Then ds = dao.ConsultarUsuarioPoridUsuario(Usuario.TblUsuario(0).idUsuario)
             Usuario.TblUsuario(0).password = ComunesEx.Crypto.Encriptar(Usuario.TblUsuario(0).password, Usuario.TblUsuario(0).login)
             Usuario.TblUsuario(0).fechaUltimoCambioPassword = Date.Now
         Else
@@ -85,7 +86,7 @@ Public Class GestorUsuario
                 If Usuario.TblUsuario(0).password <> ds.TblUsuario(0).password Then
                     Usuario.TblUsuario(0).fechaUltimoLogin = Date.Now
                     Usuario.TblUsuario(0).fechaUltimoCambioPassword = Date.Now
-                    Usuario.TblUsuario(0).debeCambiarPassword = True
+                    Usuario.TblUsuario(0).debeCambiarPassword = False
                 ElseIf Usuario.TblUsuario(0).password = ds.TblUsuario(0).password Then
                     Usuario.TblUsuario(0).fechaUltimoLogin = ds.TblUsuario(0).fechaUltimoLogin
                     Usuario.TblUsuario(0).fechaUltimoCambioPassword = ds.TblUsuario(0).fechaUltimoCambioPassword
