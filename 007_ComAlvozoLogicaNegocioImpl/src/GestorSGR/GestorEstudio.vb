@@ -161,14 +161,14 @@ Namespace GestorSGR
             Dim db As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
 
 
-            ' A failure here is rolled back and not rethrown, so the method returns normally even
-            ' when nothing was deleted.
+            ' A failure here is rolled back and rethrown to the caller.
             Try
                 db.BeginTran()
                 DaoEstudio.EliminarEstudio(id, db)
                 db.CommitTran()
             Catch ex As Exception
                 db.RollbackTran()
+                Throw
             Finally
                 db.Close()
             End Try
@@ -194,7 +194,7 @@ Namespace GestorSGR
         ''' <summary>
         ''' Deletes rows matching criterioEliminacion in columna from the tables registered under
         ''' nombreTabla, down to the grandchild level, and then from nombreTabla itself. Any
-        ''' exception is caught and not rethrown; db is owned by the caller and is neither committed
+        ''' exception is passed on to the caller; db is owned by the caller and is neither committed
         ''' nor closed here.
         ''' </summary>
         Public Sub EliminacionEnCascada(ByVal nombreTabla As String, ByVal columna As String, ByVal criterioEliminacion As String, db As IDataBase)
@@ -212,7 +212,7 @@ Namespace GestorSGR
 
                     Dim idTablasNietas As DsTablasEliminacionCascada = DaoEstudio.ConsultarTablasEliminacionCascada(tablahija.nombreTabla, db)
                     ' A child with no registered tables of its own is deleted directly (the Else
-                    ' below). A child that has them is handled through its grandchildren.
+                    ' below). A child that has them is deleted after its grandchildren.
                     If idTablasNietas.TblTablasEliminacionCascada.Count > 0 Then
                         For Each tablanieta As DsTablasEliminacionCascada.TblTablasEliminacionCascadaRow In idTablasNietas.TblTablasEliminacionCascada
 
@@ -222,8 +222,8 @@ Namespace GestorSGR
                             ' Else branch.
                             If numeroRegistrosTablaHija.TblTablasEliminacionCascada.Count = 0 Then
                                 Dim idTablasBisnietas As DsTablasEliminacionCascada = DaoEstudio.ConsultarTablasEliminacionCascada(tablanieta.nombreTabla, db)
-                                numeroRegistrosTablaNieta = 0
                                 For Each tablabisnieta As DsTablasEliminacionCascada.TblTablasEliminacionCascadaRow In idTablasBisnietas.TblTablasEliminacionCascada
+                                    numeroRegistrosTablaNieta = 0
                                     nombreColumnaClave = DaoEstudio.ConsultarNombreClavePrimaria(tablanieta.nombreTabla, db)
                                     claves = DaoEstudio.ConsultarIdentidicadoresTablasNietas(tablahija.nombreTabla, columna, criterioEliminacion, db)
 
@@ -241,6 +241,7 @@ Namespace GestorSGR
                             End If
 
                         Next
+                        DaoEstudio.EliminacionEnCascada(tablahija.nombreTabla, columna, criterioEliminacion, db)
                     Else
                         DaoEstudio.EliminacionEnCascada(tablahija.nombreTabla, columna, criterioEliminacion, db)
                     End If
@@ -250,6 +251,7 @@ Namespace GestorSGR
                 DaoEstudio.EliminacionEnCascada(nombreTabla, columna, criterioEliminacion, db)
 
             Catch ex As Exception
+                Throw
             Finally
             End Try
         End Sub
