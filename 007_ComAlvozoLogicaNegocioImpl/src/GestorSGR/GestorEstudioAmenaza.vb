@@ -180,9 +180,10 @@ Public Class GestorEstudioAmenaza
 
         db = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
-        ' This method begins no transaction of its own. It only closes db in Finally, after the
-        ' threat and its relations have been written through it.
+        ' The threat and its relations are written in one transaction, and db is closed in
+        ' Finally.
         Try
+            db.BeginTran()
             Dim idEstudio As Integer
             Dim idEstudioAmenaza As Long
             idEstudio = estudioAmenaza.TblEstudioAmenaza(0).idEstudio
@@ -204,15 +205,18 @@ Public Class GestorEstudioAmenaza
             End If
 
 
-            ' After the save, every scenario of the study still lacking a threat pulls the related
-            ' site map steps back. This runs on each save, whichever step was being documented.
-            ConsultarEscenariosSinRelacionar(estudioAmenaza.TblEstudioAmenaza(0).idEmpresa, idEstudio)
+            db.CommitTran()
 
         Catch ex As Exception
+            db.RollbackTran()
             Throw ex
         Finally
             db.Close()
         End Try
+
+        ' After the save, every scenario of the study still lacking a threat pulls the related
+        ' site map steps back. This runs on each save, whichever step was being documented.
+        ConsultarEscenariosSinRelacionar(estudioAmenaza.TblEstudioAmenaza(0).idEmpresa, estudioAmenaza.TblEstudioAmenaza(0).idEstudio)
     End Sub
 
     ''' <summary>
@@ -371,6 +375,8 @@ Public Class GestorEstudioAmenaza
 
         ' Every threat whose inherent risk is not 1 is forced to selected and persisted. Only
         ' threats at risk 1 keep the selection the user made.
+        Try
+            db.BeginTran()
         For Each fi As DsEstudioAmenaza.TblEstudioAmenazaRow In dsEstudioAmenaza.TblEstudioAmenaza
             If fi.riesgoInherente <> 1 Then
                 ' A new row is added on each pass, but only row 0 is filled and sent to the DAO.
@@ -383,6 +389,13 @@ Public Class GestorEstudioAmenaza
                 daoEstudioAmenaza.ActualizarEstudioAmenazaConAmenazasSeleccionadas(estudioAmenaza.TblEstudioAmenaza(0), db)
             End If
         Next
+            db.CommitTran()
+        Catch ex As Exception
+            db.RollbackTran()
+            Throw ex
+        Finally
+            db.Close()
+        End Try
 
         ' A threat counts as finished once at least one treatment alternative is recorded for it.
         ' Otherwise it is explicitly set to not finished.
@@ -517,6 +530,7 @@ Public Class GestorEstudioAmenaza
         gestorEstudio = GestorEstudio.getInstance()
 
         Try
+            db.BeginTran()
 
             Dim row As DataRow
             Dim cont As Integer = 0
@@ -540,6 +554,8 @@ Public Class GestorEstudioAmenaza
             ' Any saved selection marks the study as not finished.
             Dim dsEstudioAmenaza As DsEstudioAmenaza = dao.ConsultarEstudioAmenazaPoridEstudioAmenazaConDb(dsSeleccionAmenazas.TblEstudioAmenaza(0).idEstudioAmenaza, db)
 
+            ' ActualizarEstudioTerminado closes db, so the selection is committed before it.
+            db.CommitTran()
             daoEstudio.ActualizarEstudioTerminado(dsEstudioAmenaza.TblEstudioAmenaza(0).idEstudio, False, db)
 
         Catch ex As Exception
@@ -803,7 +819,11 @@ Public Class GestorEstudioAmenaza
         Dim daoEstudioAmenaza As IDaoEstudioAmenaza = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenaza), IDaoEstudioAmenaza)
         Dim db As IDataBase = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase), IDataBase)
 
-        Return daoEstudioAmenaza.ConsultarDatosAnalisisAmenazaPoridEstudioAmenaza(idEstudioAmenaza, db)
+        Try
+            Return daoEstudioAmenaza.ConsultarDatosAnalisisAmenazaPoridEstudioAmenaza(idEstudioAmenaza, db)
+        Finally
+            db.Close()
+        End Try
     End Function
     Public Function ConsultarAmenazasParaReporteGraficaAnalisiCostoBeneficio(ByVal idEstudioAmenaza As Integer) As DsEstudioAmenaza
         Dim daoEstudioAmenaza As IDaoEstudioAmenaza = CType(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenaza), IDaoEstudioAmenaza)
@@ -1251,18 +1271,19 @@ Public Class GestorEstudioAmenaza
         For Each fila In dsAmenaza.TblEstudioAmenaza
             idEstudioAmenaza = fila.idEstudioAmenaza
             dsControles = gestorEstudioAmenazaControl.ConsultarControlesSeleccionadosPorIdEstudioAmenaza(idEstudioAmenaza)
-            ' Each selected control overwrites fila.terminado, so the value left is the one set by
-            ' the last control in the list. A threat with no selected controls keeps the value
-            ' returned by the query.
+            ' The loop stops at the first control without a total cost, so the threat is finished
+            ' only when every selected control has one. A threat with no selected controls keeps
+            ' the value returned by the query.
             For Each filaC In dsControles.TblEstudioAmenazaControl
                 idEstudioControl = filaC.idEstudioAmenazaControl
                 ds = daoEstudioAmenazaControl.ConsultarCostoTotalDeControl(idEstudioControl)
                 ' Only the first row of the cost query is read. A control whose total cost is
-                ' still null marks the threat as not finished at that point of the loop.
+                ' still null marks the threat as not finished and ends the loop.
                 If Not ds.TblEstudioAmenazaControl(0).IscostoTotControlNull Then
                     fila.terminado = True
                 Else
                     fila.terminado = False
+                    Exit For
                 End If
             Next
         Next
