@@ -80,6 +80,7 @@ Public Class GestorEstudioCategoriaRiesgo
         idEmpresa = dsEstudioCategoria.TblEstudioCategoria(0).idEmpresa
 
         Dim serv_EstudioRiesgoAmenaza As DaoEstudioRiesgoAmenaza = New DaoEstudioRiesgoAmenaza
+        Dim enTransaccion As Boolean = False
         Try
 
             Dim fila As DsEstudioCategoria.TblEstudioCategoriaRow
@@ -90,6 +91,8 @@ Public Class GestorEstudioCategoriaRiesgo
             ' For unselected rows that are already stored, the threat relations are removed first,
             ' then the cascade runs, and the row is deleted last, so no dependent records point to
             ' a missing category.
+            bd.BeginTran()
+            enTransaccion = True
             For Each fila In dsEstudioCategoria.TblEstudioCategoria.Rows
                 If fila.seleccionado Then
 
@@ -115,6 +118,8 @@ Public Class GestorEstudioCategoriaRiesgo
                 End If
 
             Next
+            bd.CommitTran()
+            enTransaccion = False
 
             Dim serv_daoEstudio As DaoEstudio = New DaoEstudio()
             ' Runs on every save, even when all categories were unselected.
@@ -138,6 +143,9 @@ Public Class GestorEstudioCategoriaRiesgo
             End If
 
         Catch ex As Exception
+            If enTransaccion Then
+                bd.RollbackTran()
+            End If
             Throw ex
         Finally
 
