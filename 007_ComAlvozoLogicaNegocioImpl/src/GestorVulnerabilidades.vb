@@ -100,6 +100,7 @@ Public Class GestorVulnerabilidades
             db.CommitTran()
         Catch ex As Exception
             db.RollbackTran()
+            Throw ex
         Finally
             db.Close()
         End Try
