@@ -125,6 +125,7 @@ Namespace audGestorConfiguracion
                 database.CommitTran()
             Catch ex As Exception
                 database.RollbackTran()
+                Throw ex
             Finally
                 ' Runs after commit or rollback, so the connection is closed on both paths.
                 database.Close()
@@ -187,6 +188,7 @@ Namespace audGestorConfiguracion
                 database.CommitTran()
             Catch ex As Exception
                 database.RollbackTran()
+                Throw ex
             Finally
                 database.Close()
             End Try
