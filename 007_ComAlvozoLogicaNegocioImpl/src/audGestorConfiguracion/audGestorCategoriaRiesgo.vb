@@ -108,6 +108,7 @@ Namespace audGestorConfiguracion
                 database.CommitTran()
             Catch ex As Exception
                 database.RollbackTran()
+                Throw
             Finally
                 ' Runs after commit or rollback, so the connection is closed on both paths.
                 database.Close()
