@@ -73,7 +73,7 @@ Namespace audGestorConfiguracion
                 ' The insert is given the database object so it joins this transaction and is
                 ' undone with it on failure.
                 database.BeginTran()
-                daoModeloCategoria.EstablecerRelacionModeloCategoria(modeloCategoria, database)
+                EstablecerRelacionModeloCategoria = daoModeloCategoria.EstablecerRelacionModeloCategoria(modeloCategoria, database)
                 database.CommitTran()
             Catch ex As Exception
                 database.RollbackTran()
