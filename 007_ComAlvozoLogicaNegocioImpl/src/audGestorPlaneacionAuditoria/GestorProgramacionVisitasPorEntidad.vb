@@ -54,7 +54,7 @@ Namespace audGestorPlaneacionAuditoria
                 ' Auditors are listed as numbered lines, such as "1) name", then a line break and
                 ' "2) name".
                 For Each lista As DsTrabajoAudCandidato.TblTrabajoAudCandidatoRow In datosBasicosResponsable.TblTrabajoAudCandidato
-                    If trabajoCandidato.responsable = "" Then
+                    If auditor = 1 Then
                         trabajoCandidato.auditores = auditor & ") " & lista.responsable
                     Else
                         trabajoCandidato.auditores = trabajoCandidato.auditores & vbNewLine & auditor & ") " & lista.responsable
