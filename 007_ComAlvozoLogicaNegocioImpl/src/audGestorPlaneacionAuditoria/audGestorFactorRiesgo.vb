@@ -53,6 +53,7 @@ Namespace audGestorPlaneacionAuditoria
                 dataBase.CommitTran()
             Catch e As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 ' Closing in Finally releases the connection after a commit and after a rollback
                 ' alike.
@@ -75,6 +76,7 @@ Namespace audGestorPlaneacionAuditoria
                 dataBase.CommitTran()
             Catch e As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 dataBase.Close()
             End Try
@@ -186,6 +188,7 @@ Namespace audGestorPlaneacionAuditoria
                 dataBase.CommitTran()
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 dataBase.Close()
             End Try
@@ -226,6 +229,7 @@ Namespace audGestorPlaneacionAuditoria
                 dataBase.CommitTran()
             Catch e As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 dataBase.Close()
             End Try
@@ -266,6 +270,7 @@ Namespace audGestorPlaneacionAuditoria
                 End If
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 dataBase.Close()
             End Try
@@ -302,6 +307,7 @@ Namespace audGestorPlaneacionAuditoria
                 End If
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 dataBase.Close()
             End Try
