@@ -120,8 +120,7 @@ Namespace audGestorPlaneacionAuditoria
             Dim dataBase As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Try
                 ' Each factor impact is saved in its own transaction. An exception rolls back only
-                ' this factor and is not rethrown, so the caller's loop carries on with the next
-                ' factor.
+                ' this factor and is rethrown to the caller.
                 dataBase.BeginTran()
                 Dim dsHistoricoFactors As DsHistoricoExpoARiesgosFactor = manejador.ConsultarExistenciaHistoricoFactorExpoARiesgoPorFactor(expoRiesgo, dataBase, idempresaAuditora)
                 If dsHistoricoFactors.TblHistoricoExpoARiesgosFactor.Count > 0 Then
@@ -135,6 +134,7 @@ Namespace audGestorPlaneacionAuditoria
                 dataBase.CommitTran()
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 dataBase.Close()
             End Try
@@ -153,6 +153,8 @@ Namespace audGestorPlaneacionAuditoria
             ' The total is read before the transaction and outside the Try, so a failure here
             ' reaches the caller instead of being rolled back.
             Dim sumatoriaDeImpactosPorPlan As Decimal = manejadorHistoricoExpoARiesgosFactor.ConsultarSumatoriaDeImpactosDeFactoresPorEntidadAuditada(idEmpresa, idPlanAnualAuditoria, idempresaAuditora)
+            ' With a total of zero no factor gets a percentage.
+            If sumatoriaDeImpactosPorPlan = 0 Then Return
 
             Try
 
@@ -169,9 +171,7 @@ Namespace audGestorPlaneacionAuditoria
                     ' Factors with no stored history row get no percentage.
                     If dsHistoricoFactors.TblHistoricoExpoARiesgosFactor.Count > 0 Then
                         ' The factor's share of the company total: an impact of 6 out of a total
-                        ' of 24 gives 6 * 100 / 24 = 25. If the total is zero, the Decimal
-                        ' division throws. The catch then rolls back every percentage written in
-                        ' this call.
+                        ' of 24 gives 6 * 100 / 24 = 25.
                         ponderacionFactor = (dsHistoricoFactors.TblHistoricoExpoARiesgosFactor(0).impactoExpoRiesgo * 100) / sumatoriaDeImpactosPorPlan
                         dsImpactosExpoDeFactor.TblHistoricoExpoARiesgosFactor.Item(0).idHistoricoExpoRiesgoFactor = dsHistoricoFactors.TblHistoricoExpoARiesgosFactor.Item(0).idHistoricoExpoRiesgoFactor
                         dsImpactosExpoDeFactor.TblHistoricoExpoARiesgosFactor.Item(0).porcentajeObtenido = ponderacionFactor
@@ -183,6 +183,7 @@ Namespace audGestorPlaneacionAuditoria
                 dataBase.CommitTran()
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 dataBase.Close()
 
@@ -209,6 +210,7 @@ Namespace audGestorPlaneacionAuditoria
                 dataBase.CommitTran()
             Catch ex As Exception
                 dataBase.RollbackTran()
+                Throw
             Finally
                 dataBase.Close()
             End Try
@@ -263,8 +265,10 @@ Namespace audGestorPlaneacionAuditoria
                 ' are read outside the Try, so their failures reach the caller.
                 sumatoriaDeImpactosPorPlan = manejadorHistoricoExpoARiesgosFactor.ConsultarSumatoriaDeImpactosDeEntidadesAuditadas(idEmpresaauditora, idSector, annoFiscal)
                 Dim sumatoriaDeImpactos As Decimal = manejadorHistoricoExpoARiesgosFactor.ConsultarSumatoriaDeImpactosDeFactoresPorEntidadAuditada(empresa.idEmpresa, annoFiscal, idEmpresaauditora)
+                ' With a sector total of zero the company gets no result.
+                If sumatoriaDeImpactosPorPlan = 0 Then Continue For
                 ' Each company is saved in its own transaction. A failure rolls back that company
-                ' only and the loop continues.
+                ' only and is rethrown to the caller.
                 Try
                     dataBase.BeginTran()
 
@@ -295,6 +299,7 @@ Namespace audGestorPlaneacionAuditoria
 
                 Catch ex As Exception
                     dataBase.RollbackTran()
+                    Throw
                 Finally
                     dataBase.Close()
 
