@@ -197,6 +197,7 @@ Public Class audGestorHistoricoNivelSeguridad
             End If
             contador = contador + 1
         Next
+        If pesoFactores = 0 Then Return
         Dim dsHistorico As New DsHistoricoNivelSeguridad
         ' A one-row dataset carries the record to the save call.
         dsHistorico.TblHistoricoNivelSeguridad.AddTblHistoricoNivelSeguridadRow(dsHistorico.TblHistoricoNivelSeguridad.NewTblHistoricoNivelSeguridadRow)
@@ -220,15 +221,15 @@ Public Class audGestorHistoricoNivelSeguridad
         ' matches porcentajeObtenido.
         Dim idnivelSeguridad As Integer = DaoHistoricoNivelSeguridad.ConsultarIdentificarNivelSeguridadPorRango((sumatoriaPeso / pesoFactores) * 100)
         dsHistorico.TblHistoricoNivelSeguridad(0).idNivelSeguridad = idnivelSeguridad
-        ' The save runs in its own transaction. Any exception rolls it back and is not rethrown,
-        ' so the caller carries on even though no level was stored. The connection is closed in
-        ' every case.
+        ' The save runs in its own transaction. Any exception rolls it back and is rethrown to
+        ' the caller. The connection is closed in every case.
         Try
             baseDatos.BeginTran()
             DaoHistoricoNivelSeguridad.GuardarHistoricoNivelSeguridad(dsHistorico)
             baseDatos.CommitTran()
         Catch ex As Exception
             baseDatos.RollbackTran()
+            Throw
         Finally
             baseDatos.Close()
         End Try
