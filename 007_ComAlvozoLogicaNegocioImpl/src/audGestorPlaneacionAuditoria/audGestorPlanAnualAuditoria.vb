@@ -154,6 +154,7 @@ Namespace audGestorPlaneacionAuditoria
             Dim idEmpresa As String
 
             Try
+                dataBase.BeginTran()
                 ' Rows must not be in the Deleted state, since reading their columns would throw.
                 For Each ftaRow As DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoriaRow In DsFactorRiesgoTipoAuditoria.TblFactorRiesgoTipoAuditoria.Rows
                     ' For each row, the factor-audit type row is deleted last, after the answers
@@ -165,6 +166,7 @@ Namespace audGestorPlaneacionAuditoria
                     idTipoAuditoria = ftaRow.idTipoAuditoria
                     idEmpresa = ftaRow.idEmpresa
                 Next
+                dataBase.CommitTran()
 
             Catch ex As Exception
                 dataBase.RollbackTran()
