@@ -86,8 +86,10 @@ Public Class audGestorRespuestaFactor
             ' With no saved answers yet, the new weight is not checked against the limit.
             If dsPesos.TblRespuestaFactor.Count > 0 Then
                 For Each row As DsRespuestaFactor.TblRespuestaFactorRow In dsPesos.TblRespuestaFactor
-                    peso = row.pesoRespuesta
-                    sumaPesos += peso
+                    If row.idRespuestaFactor <> respuesta.TblRespuestaFactor(0).idRespuestaFactor Then
+                        peso = row.pesoRespuesta
+                        sumaPesos += peso
+                    End If
                 Next
                 ' For saved weights 40 and 50 plus a new 20, the total is 110 and the answer is
                 ' rejected; a total of exactly 100 is accepted.
@@ -111,6 +113,7 @@ Public Class audGestorRespuestaFactor
             dbRespuesta.CommitTran()
         Catch ex As Exception
             dbRespuesta.RollbackTran()
+            Throw
         Finally
             ' Closing runs both after a commit and after a rollback.
             dbRespuesta.Close()
@@ -137,6 +140,7 @@ Public Class audGestorRespuestaFactor
             dbRespuesta.CommitTran()
         Catch ex As Exception
             dbRespuesta.RollbackTran()
+            Throw
         Finally
             dbRespuesta.Close()
         End Try
