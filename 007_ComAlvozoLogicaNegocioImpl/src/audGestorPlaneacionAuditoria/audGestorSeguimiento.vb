@@ -49,6 +49,7 @@ Public Class audGestorSeguimiento
             dbRespuesta.CommitTran()
         Catch ex As Exception
             dbRespuesta.RollbackTran()
+            Throw
         Finally
             dbRespuesta.Close()
         End Try
