@@ -299,7 +299,7 @@ Public Class audGestorTrabajoCandidatoAud
             trabajo.TblTrabajoAudCandidato(0).diasCalendario = duracionDiasLaborales
             trabajo.TblTrabajoAudCandidato(0).fechaFinConFeriados = fechafinconferiado
             'Invoco al método del componente de acceso a datos
-            _operador.GuardarDatosbasicosTrabajoCandidatoAudInternas(trabajo, dataBase, annofiscal, idempresaAuditora)
+            idTrabajoAudCandidato = _operador.GuardarDatosbasicosTrabajoCandidatoAudInternas(trabajo, dataBase, annofiscal, idempresaAuditora)
             dataBase.CommitTran()
         Catch ex As Exception
             dataBase.RollbackTran()
