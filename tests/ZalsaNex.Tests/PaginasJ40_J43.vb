@@ -105,6 +105,16 @@ Public Class J41_MatricesLocalizacion
         Next
     End Sub
 
+    ' El reporte de localización que el visor vuelve a generar (un postback) lleva cada categoría una vez.
+    <Fact>
+    Public Sub ElReporteDeLocalizacionGeneradoDosVecesNoRepiteLasCategorias()
+        EstudioRiesgos.Crear(141000)
+        Dim reporte As New Com.Alvozo.Reportes.ReporteLocalizacionAmenazasAreasCategorias()
+        reporte.IdEmpresa = 1 : reporte.IdEstudio = 141001
+        EtapasFinales.Renderizar(reporte)
+        Assert.Single(Regex.Matches(EtapasFinales.Renderizar(reporte), ">Riesgo operativo</td>"))
+    End Sub
+
 End Class
 
 ' J42 Etapa 4: objetivos de control por escenario y por amenaza
