@@ -66,6 +66,15 @@ Public Class J27_RastrosCambios
         Assert.Contains("Norte J27 febrero", filas(0))
     End Sub
 
+    ' El mismo reporte generado otra vez (un postback del visor) no repite sus columnas.
+    <Fact>
+    Public Sub ElReporteGeneradoDosVecesNoRepiteSusColumnas()
+        Dim reporte As New Com.Alvozo.Reportes.ReporteRastrosCambios()
+        reporte.IdEmpresa = 1 : reporte.tabla = "J27Zona" : reporte.tipoOperacion = "U" : reporte.IdEstudio = 0
+        Dim textos = Function() Text.RegularExpressions.Regex.Matches(EtapasFinales.Renderizar(reporte), "<tr class=""texto"">").Count
+        Assert.Equal(textos(), textos())
+    End Sub
+
 End Class
 
 ' J29 Config: evaluation parameters (control params, probability/impact, answers, audit evaluation, control costs)
