@@ -140,6 +140,8 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosCategorias
         Return My.Resources.Idioma.ReporteLocalizacionAmenazasEscenariosVsCategorias
     End Function
 
+    Private _columnasCategoria As New System.Collections.Generic.List(Of Telerik.Reporting.ReportItemBase)
+
     ''' <summary>
     ''' The table is built here because its columns depend on the critical categories of the study.
     ''' There are three fixed scenario columns plus one text column per category, filled once per
@@ -166,6 +168,11 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosCategorias
 
 
         ' AGREGAR COLUMNAS
+        For Each columnaPrevia As Telerik.Reporting.ReportItemBase In _columnasCategoria
+            Me.ReportHeaderSection1.Items.Remove(columnaPrevia)
+            Me.DetailSection1.Items.Remove(columnaPrevia)
+        Next
+        _columnasCategoria.Clear()
         Dim idxColumna As Integer = 0
         For Each unaColumna As DsEstudioCategoria.TblEstudioCategoriaRow In dsCategorias.TblEstudioCategoria
             ' Column names are keyed by idCategoriaRiesgo, so a category repeated in dsCategorias
@@ -175,6 +182,7 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosCategorias
             ' ENCABEZADO
             Dim txtDesCArextuB As New Telerik.Reporting.TextBox()
             Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtDesCArextuB})
+            _columnasCategoria.Add(txtDesCArextuB)
             ' Each category column is 2.2327 cm wide and starts 6.9076 cm from the left. For
             ' example, idxColumna 0 starts at 6.9076 cm and idxColumna 2 at 11.3730 cm. Header and
             ' body boxes use the same formula, so they line up.
@@ -189,6 +197,7 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosCategorias
             ' CUERPO
             Dim txtCA As New Telerik.Reporting.TextBox()
             Me.DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtCA})
+            _columnasCategoria.Add(txtCA)
             txtCA.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(6.407607078552246 + 2.232703685760498 * idxColumna + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, Telerik.Reporting.Drawing.UnitType.Cm))
             txtCA.Name = "txtCategoria" & idxColumna
             txtCA.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.2327036857604981, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358, Telerik.Reporting.Drawing.UnitType.Cm))
