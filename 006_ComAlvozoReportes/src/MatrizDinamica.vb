@@ -116,6 +116,8 @@ Partial Public Class MatrizDinamica
         Return My.Resources.Idioma.Cantidad
     End Function
 
+    Private _columnasArea As New System.Collections.Generic.List(Of Telerik.Reporting.ReportItemBase)
+
     Private Sub GraficaEvaluacionAreaMotivo_NeedDataSource(sender As Object, e As System.EventArgs) Handles Me.NeedDataSource
         Dim reportService As New audDaoInformeAuditoria
         ' Uses the IdEstudio property, not the report parameter, so the study must be set through
@@ -131,12 +133,19 @@ Partial Public Class MatrizDinamica
         Dim txtNombreArea As Telerik.Reporting.TextBox
         Dim txtResultado As Telerik.Reporting.TextBox
 
+        For Each columnaPrevia As Telerik.Reporting.ReportItemBase In _columnasArea
+            ReportHeaderSection1.Items.Remove(columnaPrevia)
+            DetailSection1.Items.Remove(columnaPrevia)
+            PageFooterSection1.Items.Remove(columnaPrevia)
+        Next
+        _columnasArea.Clear()
         For Each dc As DataColumn In dtRow.Table.Columns
             ' Columns 0 to 3 are fixed fields. Every column from ordinal 4 on is an area and gets
             ' a header, a detail cell and a footer total.
             If dc.Ordinal >= 4 Then
                 txtNombreArea = New Telerik.Reporting.TextBox
                 ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtNombreArea})
+                _columnasArea.Add(txtNombreArea)
                 ' All three boxes for an area share this x position, so header, cell and total
                 ' line up. At a 2.2327 cm step, area 0 starts at 11.0076 cm and area 1 at 13.2403
                 ' cm.
@@ -148,6 +157,7 @@ Partial Public Class MatrizDinamica
                 txtNombreArea.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Center
                 txtArea = New Telerik.Reporting.TextBox
                 DetailSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtArea})
+                _columnasArea.Add(txtArea)
                 txtArea.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.507607078552248 + 2.232703685760498 * contador + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.0531102754175663, Telerik.Reporting.Drawing.UnitType.Cm))
                 txtArea.Name = "txtArea" & contador
                 txtArea.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.232703685760498, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236, Telerik.Reporting.Drawing.UnitType.Cm))
@@ -157,6 +167,7 @@ Partial Public Class MatrizDinamica
                 txtArea.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Right
                 txtResultado = New Telerik.Reporting.TextBox
                 PageFooterSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtResultado})
+                _columnasArea.Add(txtResultado)
                 txtResultado.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(10.507607078552248 + 2.232703685760498 * contador + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.00010011057747760788, Telerik.Reporting.Drawing.UnitType.Cm))
                 txtResultado.Name = "txtResumen" & contador
                 txtResultado.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.232703685760498, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236, Telerik.Reporting.Drawing.UnitType.Cm))
