@@ -239,6 +239,16 @@ Public Class ReporteResultadosFactoresSegunExpoRiesgo
 
 
         Dim columnas As Integer = 0
+        For i As Integer = Me.ReportHeaderSection1.Items.Count - 1 To 0 Step -1
+            If Me.ReportHeaderSection1.Items(i).Name.StartsWith("txtNombreCategoria") Then
+                Me.ReportHeaderSection1.Items.RemoveAt(i)
+            End If
+        Next
+        For i As Integer = Me.DetailSection1.Items.Count - 1 To 0 Step -1
+            If Me.DetailSection1.Items(i).Name.StartsWith("txtCategoria") Then
+                Me.DetailSection1.Items.RemoveAt(i)
+            End If
+        Next
         For Each dtRowCatCab As LogicaNegocio.DsCategoriaRiesgo.TblCategoriaRiesgoRow In dsCategorias.TblCategoriaRiesgo
             table1.Columns.Add("categoria" & CStr(dtRowCatCab.idCategoriaRiesgo), column2)
             Dim txtNombreCategoria As New TextBox
