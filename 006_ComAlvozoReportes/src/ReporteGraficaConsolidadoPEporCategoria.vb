@@ -135,10 +135,10 @@ Partial Public Class ReporteGraficaConsolidadoPEporCategoria
         ' it starts.
         For Each dr As DataRow In dsConsolidadoProteccionExistente.Tables(0).Rows
             Dim serieItem As New ChartSeriesItem
-            ' A color name outside the four checked leaves the bar with its default fill. Red sets
-            ' no second color.
+            ' A color name outside the four checked leaves the bar with its default fill.
             If dr("ColorNivel") = "rojo" Then
                 serieItem.Appearance.FillStyle.MainColor = colores(0)
+                serieItem.Appearance.FillStyle.SecondColor = colorTexto(0)
             End If
 
             If dr("ColorNivel") = "amarillo" Then
@@ -159,6 +159,7 @@ Partial Public Class ReporteGraficaConsolidadoPEporCategoria
             ' writes it.
             If dr("ColorNivelRR") = "rojo" Then
                 serieItemRR.Appearance.FillStyle.MainColor = colores(0)
+                serieItemRR.Appearance.FillStyle.SecondColor = colorTexto(0)
             End If
 
             If dr("ColorNivelRR") = "amarillo" Then
