@@ -119,6 +119,24 @@ Public Class J29_ParametrosEvaluacion
         Assert.Equal(valorOriginal, sgr.ConsultarClaseControl(129000).TblClaseControl(1).valorClase)
     End Sub
 
+    ' EditarCostoControles: a stored range moves up to just past the one below it, but not into it
+    <Fact>
+    Public Sub UnRangoDeCostoSeEditaHastaElVecinoSinMontarseEnEl()
+        Bd.Ejecutar("DELETE FROM CostoControl WHERE idEmpresa = 129700")
+        Bd.Ejecutar("INSERT INTO CostoControl (idFactorCostoControl, idEmpresa, significadoCosto, valorInicial, valorFinal) VALUES (129701, 129700, 'Bajo', 0, 100), (129702, 129700, 'Alto', 200, 300)")
+        Dim rango = Function(inicial As Decimal)
+                        Dim ds As New DsCostoControl
+                        ds.TblCostoControl.AddTblCostoControlRow(ds.TblCostoControl.NewTblCostoControlRow())
+                        ds.TblCostoControl(0).idFactorCostoControl = 129702 : ds.TblCostoControl(0).idEmpresa = 129700
+                        ds.TblCostoControl(0).valorInicial = inicial : ds.TblCostoControl(0).valorFinal = 300
+                        Return ds
+                    End Function
+        Dim sgr = J14J31.ElementoSGR()
+        sgr.GuardarCostoControl(rango(101))
+        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarCostoControl(rango(50)))
+        Assert.Equal(101D, CDec(Bd.Valor("SELECT valorInicial FROM CostoControl WHERE idFactorCostoControl = 129702")))
+    End Sub
+
 End Class
 
 ' J32 Lista de auditorías y herramientas por auditoría
