@@ -215,6 +215,20 @@ Public Class J03_Usuarios
         Assert.True(leer().debeCambiarPassword)
     End Sub
 
+    ' EditarUsuario: an administrator gives another user a new login and password in one save; the
+    ' user's own change afterwards leaves no change pending
+    <Fact>
+    Public Sub ElLoginYLaClaveCambianJuntosYLaClavePropiaNoQuedaPendiente()
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario IN (SELECT idUsuario FROM Usuario WHERE login IN ('j03marta', 'j03marta2'))")
+        Bd.Ejecutar("DELETE FROM Usuario WHERE login IN ('j03marta', 'j03marta2')")
+        Dim id = Servicio.GuardarUsuario(Usuario(0, "j03marta", "inicial1", 1), 1)
+        Dim leer = Function() New DaoUsuario().ConsultarUsuarioPoridUsuario(id).TblUsuario(0)
+        Servicio.GuardarUsuario(Usuario(id, "j03marta2", "nueva222"), 1)
+        Assert.Equal(Com.Alvozo.Comunes.Crypto.Encriptar("nueva222", "j03marta2"), leer().password)
+        Servicio.GuardarUsuario(Usuario(id, "j03marta2", "propia33"), id)
+        Assert.False(leer().debeCambiarPassword)
+    End Sub
+
     ' A user saved with no area or office (stored as NULL) reads back area and office 0
     <Fact>
     Public Sub UnUsuarioSinAreaNiOficinaSeLeeConCero()
