@@ -914,7 +914,6 @@ Namespace audPlaneacionAuditoria
         ''' from the row.
         ''' </summary>
         Public Function InsertarDatosBasicosTrabajoCanditadoAudInternas(trabajo As DsTrabajoAudCandidato, db As IDataBase, annofiscal As Integer, idempresaAuditora As Integer) As Object Implements IaudDaoTrabajoCandidatoAud.InsertarDatosBasicosTrabajoCanditadoAudInternas
-            Dim idinsert As Integer
             Dim sql As String
             Dim params As CmdParameter()
 
@@ -942,8 +941,8 @@ Namespace audPlaneacionAuditoria
             params(13) = New CmdParameter("@idEmpresaAuditora", idempresaAuditora)
             params(14) = New CmdParameter("@fechaFinConFeriados", trabajo.TblTrabajoAudCandidato(0).fechaFinConFeriados)
 
-            idinsert = CType(db.ExecuteScalar(sql, CommandType.Text, params), Integer)
-            Return idinsert
+            db.ExecuteCommand(sql, CommandType.Text, params)
+            Return trabajo.TblTrabajoAudCandidato(0).idTrabajoAudCandidato
         End Function
 
         ''' <summary>
