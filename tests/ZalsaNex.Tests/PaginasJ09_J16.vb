@@ -164,6 +164,19 @@ Public Class J10_PriorizacionExterna
         Assert.Equal({"77,5", "22,5"}, reporte.Select(Function(f) f("ponderacion")))
     End Sub
 
+    ' An entity chosen in sector 2, which has no factors in the year, is ranked in no sector; the page opens
+    ' and its sector shows no prioritised entity.
+    <Fact>
+    Public Sub UnaEntidadDeUnSectorSinFactoresNoDetieneLaPriorizacion()
+        Dim anno = PaginasJ09J16.PlanExterno(110)
+        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idSector, idEmpresaAuditora, pertenecePlan, idMetodo, idTipoEmpresa) VALUES (110505, 'Aseguradora J10', 2, 1, true, 1, 3)")
+        Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnual (idEmpresa, idEmpresaSel, annoFiscal, idSector) VALUES (1, 110505, @p0, 2)", anno)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010202", "VerPriorizacionEntidadSegunNivelSeguridad").SinFalla()
+        b.Enviar(V("drpSectores", "2"), objetivo:="drpSectores").SinFalla()
+        Assert.Contains("lblNoEmpresa", b.Html)
+    End Sub
+
 End Class
 
 ' J11 Plan externo: seleccionar entidades, detallar el plan, programar y generar el plan
