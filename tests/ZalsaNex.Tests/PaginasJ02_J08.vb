@@ -368,6 +368,10 @@ Public Class J06_FactoresRiesgo
         b.Enviar(valores({"30", "60", "10"}), "btnGuardar").SinFalla()
         Assert.Contains("lblExito", b.Html)
         Assert.Equal("30 60 10", CStr(Bd.Valor("SELECT string_agg(CAST(pesoRespuesta AS varchar), ' ' ORDER BY idRespuestaFactor) FROM RespuestaFactor r JOIN FactorRiesgo f ON f.idFactorRiesgo = r.idFactorRiesgo WHERE f.descripcionFactor = 'J06 Solvencia'")))
+        ' an answer edited keeping its weight: the total stays 100 and the edit is saved
+        b.Pulsar("lnkEditar", "", 1).SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"txtDescripcion", "R60 editada"}}, "btnAgregar").SinFalla()
+        Assert.Equal(1, CInt(Bd.Valor("SELECT COUNT(*) FROM RespuestaFactor WHERE descripcionRespuesta = 'R60 editada' AND pesoRespuesta = 60")))
     End Sub
 
     ' Before any entity is chosen for the year the external plan has no sector: its questionnaires step opens with none.
