@@ -346,9 +346,10 @@ Namespace audGestorPlaneacionAuditoria
                 Next
                 db.CommitTran()
             Catch ex As Exception
-                ' Any exception rolls back every change made since BeginTran and is not passed on
-                ' to the caller.
+                ' Any exception rolls back every change made since BeginTran and is passed on to
+                ' the caller.
                 db.RollbackTran()
+                Throw
             Finally
                 ' Runs after either the commit or the rollback, so the connection is closed on
                 ' every path.
