@@ -576,6 +576,13 @@ Public Class J55_AlertasYEstadoRecomendaciones
         End Try
     End Sub
 
+    ' The reasons chart of a cut-off for which no reasons were recorded comes out empty, without failing.
+    <Fact>
+    Public Sub ElGraficoDeMotivosDeUnCorteSinMotivosSaleVacio()
+        Dim b = New Navegador().Entrar().Abrir("/Reportes/audEtapa8/ReporteMotivosporFechaCorte.aspx?IdEmpresa=1&idEstudio=155009&idUsuario=1&id=0404080102&idFechaCorte=155009").SinFalla()
+        Assert.Contains("data-reporte=""Com.Alvozo.Reportes.SubReporteGraficaMotivosFechaCorte""", b.Html)
+    End Sub
+
     <Fact>
     Public Sub ElRecordatorioVencidoLlegaPorCorreoALasDireccionesDelFuncionarioUnaSolaVez()
         Bd.Ejecutar("DELETE FROM RecordatorioAuditoriaFuncionario WHERE idRecordatorioAuditoria BETWEEN 155000 AND 155999")
