@@ -271,6 +271,7 @@ Public Class ReporteGraficaComparativoRRAntesyDespuesPruebas
             ' A colour name outside the four listed leaves the bar with its default fill.
             If fila("ColorNivelRR") = "rojo" Then
                 RRAntesPunto.Appearance.FillStyle.MainColor = ColorBarra(0)
+                RRAntesPunto.Appearance.FillStyle.SecondColor = ColorGradiente(0)
             End If
             If fila("ColorNivelRR") = "amarillo" Then
                 RRAntesPunto.Appearance.FillStyle.MainColor = ColorBarra(1)
@@ -288,6 +289,7 @@ Public Class ReporteGraficaComparativoRRAntesyDespuesPruebas
             'Apartir de aqui evaluamos y colocamos los colores a la grafica para controles despues
             If fila("ColorRiesgoResidual") = "rojo" Then
                 RRDespuesPunto.Appearance.FillStyle.MainColor = ColorBarra(0)
+                RRDespuesPunto.Appearance.FillStyle.SecondColor = ColorGradiente(0)
             End If
             If fila("ColorRiesgoResidual") = "amarillo" Then
                 RRDespuesPunto.Appearance.FillStyle.MainColor = ColorBarra(1)
