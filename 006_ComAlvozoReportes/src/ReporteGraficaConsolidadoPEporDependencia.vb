@@ -109,6 +109,7 @@ Partial Public Class ReporteGraficaConsolidadoPEporDependencia
             ' fill.
             If drconsolidadoProteccionExistente("ColorNivel") = "rojo" Then
                 CSI.Appearance.FillStyle.MainColor = coloresinherente(0)
+                CSI.Appearance.FillStyle.SecondColor = coloresresidual(0)
             End If
             If drconsolidadoProteccionExistente("ColorNivel") = "amarillo" Then
                 CSI.Appearance.FillStyle.MainColor = coloresinherente(1)
@@ -128,6 +129,7 @@ Partial Public Class ReporteGraficaConsolidadoPEporDependencia
             Dim CSI2 As New ChartSeriesItem()
             If drconsolidadoProteccionExistente("ColorNivelRR") = "rojo" Then
                 CSI2.Appearance.FillStyle.MainColor = coloresinherente(0)
+                CSI2.Appearance.FillStyle.SecondColor = coloresresidual(0)
             End If
             If drconsolidadoProteccionExistente("ColorNivelRR") = "amarillo" Then
                 CSI2.Appearance.FillStyle.MainColor = coloresinherente(1)
