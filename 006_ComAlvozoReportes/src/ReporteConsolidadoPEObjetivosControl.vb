@@ -275,10 +275,10 @@ Partial Public Class ReporteConsolidadoPEObjetivosControl
 
 		For Each registro In datos.Tables(0).Rows
 			itemEstudio = New Telerik.Reporting.Charting.ChartSeriesItem
-			' Only the red case leaves SecondColor unset. A ColorNivel value outside these four
-			' keeps the chart's default fill.
+			' A ColorNivel value outside these four keeps the chart's default fill.
 			If registro.Item("ColorNivel") = "rojo" Then
 				itemEstudio.Appearance.FillStyle.MainColor = seriesColors(0)
+				itemEstudio.Appearance.FillStyle.SecondColor = seriesSecondColors(0)
 			End If
 			If registro.Item("ColorNivel") = "amarillo" Then
 				itemEstudio.Appearance.FillStyle.MainColor = seriesColors(1)
