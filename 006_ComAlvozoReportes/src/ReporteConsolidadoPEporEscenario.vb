@@ -366,10 +366,10 @@ LocalizadorServicios.ConfiguracionEmpresa)
 
         For Each drow In ds.Tables(0).Rows
             Dim item As New ChartSeriesItem
-            ' An unrecognized color name leaves the item with the default fill. "rojo" sets only
-            ' MainColor.
+            ' An unrecognized color name leaves the item with the default fill.
             If drow("ColorNivel") = "rojo" Then
                 item.Appearance.FillStyle.MainColor = ColorRR(0)
+                item.Appearance.FillStyle.SecondColor = ColorRI(0)
 
             End If
             If drow("ColorNivel") = "amarillo" Then
@@ -391,6 +391,7 @@ LocalizadorServicios.ConfiguracionEmpresa)
             ' ColorNivel.
             If drow("ColorNivelRR") = "rojo" Then
                 item2.Appearance.FillStyle.MainColor = ColorRR(0)
+                item2.Appearance.FillStyle.SecondColor = ColorRI(0)
             End If
             If drow("ColorNivelRR") = "amarillo" Then
                 item2.Appearance.FillStyle.MainColor = ColorRR(1)
