@@ -280,6 +280,7 @@ Partial Public Class SubReporteConsolidadoPEporEscenario
             ' A level other than the four listed leaves the bar with the default fill.
             If fila.Item("ColorNivel") = "rojo" Then
                 auditoria.Appearance.FillStyle.MainColor = ColorCategoria(0)
+                auditoria.Appearance.FillStyle.SecondColor = ColorCategoriaAux(0)
             End If
             If fila.Item("ColorNivel") = "amarillo" Then
                 auditoria.Appearance.FillStyle.MainColor = ColorCategoria(1)
@@ -296,6 +297,7 @@ Partial Public Class SubReporteConsolidadoPEporEscenario
             Dim dynamic As New Telerik.Reporting.Charting.ChartSeriesItem()
             If fila.Item("ColorNivelRR") = "rojo" Then
                 dynamic.Appearance.FillStyle.MainColor = ColorCategoria(0)
+                dynamic.Appearance.FillStyle.SecondColor = ColorCategoriaAux(0)
             End If
             If fila.Item("ColorNivelRR") = "amarillo" Then
                 dynamic.Appearance.FillStyle.MainColor = ColorCategoria(1)
