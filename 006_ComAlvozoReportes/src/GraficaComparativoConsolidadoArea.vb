@@ -191,6 +191,7 @@ Public Class GraficaComparativoConsolidadoArea
             Select Case row.Item("colorProRR_AC")
                 Case "rojo"
                     csiFrecAC.Appearance.FillStyle.MainColor = colores1(0)
+                    csiFrecAC.Appearance.FillStyle.SecondColor = colores2(0)
                 Case "amarillo"
                     csiFrecAC.Appearance.FillStyle.MainColor = colores1(1)
                     csiFrecAC.Appearance.FillStyle.SecondColor = colores2(1)
@@ -205,6 +206,7 @@ Public Class GraficaComparativoConsolidadoArea
             Select Case row.Item("colorProRR")
                 Case "rojo"
                     csiSev.Appearance.FillStyle.MainColor = colores1(0)
+                    csiSev.Appearance.FillStyle.SecondColor = colores2(0)
                 Case "amarillo"
                     csiSev.Appearance.FillStyle.MainColor = colores1(1)
                     csiSev.Appearance.FillStyle.SecondColor = colores2(1)
