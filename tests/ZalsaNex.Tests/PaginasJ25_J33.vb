@@ -66,6 +66,15 @@ Public Class J27_RastrosCambios
         Assert.Contains("Norte J27 febrero", filas(0))
     End Sub
 
+    ' El mismo reporte generado otra vez (un postback del visor) no repite sus columnas.
+    <Fact>
+    Public Sub ElReporteGeneradoDosVecesNoRepiteSusColumnas()
+        Dim reporte As New Com.Alvozo.Reportes.ReporteRastrosCambios()
+        reporte.IdEmpresa = 1 : reporte.tabla = "J27Zona" : reporte.tipoOperacion = "U" : reporte.IdEstudio = 0
+        Dim textos = Function() Text.RegularExpressions.Regex.Matches(EtapasFinales.Renderizar(reporte), "<tr class=""texto"">").Count
+        Assert.Equal(textos(), textos())
+    End Sub
+
 End Class
 
 ' J29 Config: evaluation parameters (control params, probability/impact, answers, audit evaluation, control costs)
@@ -108,6 +117,24 @@ Public Class J29_ParametrosEvaluacion
         efectividad.TblEfectividadControl(1).texto = efectividad.TblEfectividadControl(0).texto.ToLower() & " "
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarParametrizacionControles(clases, efectividad))
         Assert.Equal(valorOriginal, sgr.ConsultarClaseControl(129000).TblClaseControl(1).valorClase)
+    End Sub
+
+    ' EditarCostoControles: a stored range moves up to just past the one below it, but not into it
+    <Fact>
+    Public Sub UnRangoDeCostoSeEditaHastaElVecinoSinMontarseEnEl()
+        Bd.Ejecutar("DELETE FROM CostoControl WHERE idEmpresa = 129700")
+        Bd.Ejecutar("INSERT INTO CostoControl (idFactorCostoControl, idEmpresa, significadoCosto, valorInicial, valorFinal) VALUES (129701, 129700, 'Bajo', 0, 100), (129702, 129700, 'Alto', 200, 300)")
+        Dim rango = Function(inicial As Decimal)
+                        Dim ds As New DsCostoControl
+                        ds.TblCostoControl.AddTblCostoControlRow(ds.TblCostoControl.NewTblCostoControlRow())
+                        ds.TblCostoControl(0).idFactorCostoControl = 129702 : ds.TblCostoControl(0).idEmpresa = 129700
+                        ds.TblCostoControl(0).valorInicial = inicial : ds.TblCostoControl(0).valorFinal = 300
+                        Return ds
+                    End Function
+        Dim sgr = J14J31.ElementoSGR()
+        sgr.GuardarCostoControl(rango(101))
+        Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarCostoControl(rango(50)))
+        Assert.Equal(101D, CDec(Bd.Valor("SELECT valorInicial FROM CostoControl WHERE idFactorCostoControl = 129702")))
     End Sub
 
 End Class
