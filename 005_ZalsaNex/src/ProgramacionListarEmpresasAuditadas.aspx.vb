@@ -173,22 +173,8 @@ Partial Class ProgramacionListarEmpresasAuditadas
     ''' finalidad: evento en el cambio de pagina
     ''' </summary>
     Protected Sub gvEmpresas_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs) Handles gvEmpresas.PageIndexChanging
-        Dim empresa As New audDaoEmpresa
-        Dim dsEmpresaXauditar As DsEmpresaXAuditar = empresa.ReporteEmpresasAuditadasPorEntidadSeleccionadas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")))
-        Dim empresalogger As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
-
-        For Each rowEmpresa As DsEmpresaXAuditar.TblEmpresaXAuditarRow In dsEmpresaXauditar.TblEmpresaXAuditar
-            Dim ds As DsTrabajoAudCandidato = empresalogger.ConsultarProgramacionVisitasPorEntidadAuditada(rowEmpresa.idEmpresa, CInt(Request.Item("periodoFiscal")), Request.Item("idEmpresa"))
-            If ds.TblTrabajoAudCandidato.Count > 0 Then
-                rowEmpresa.empresaprogamado = True
-            Else
-                rowEmpresa.empresaprogamado = False
-            End If
-        Next
-
         gvEmpresas.PageIndex = e.NewPageIndex
-        gvEmpresas.DataSource = dsEmpresaXauditar
-        gvEmpresas.DataBind()
+        LlenarEmpresasAuditadas(idEmpresa)
 
     End Sub
 

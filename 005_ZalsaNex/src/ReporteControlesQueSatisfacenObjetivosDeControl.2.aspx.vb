@@ -123,11 +123,8 @@ Partial Public Class DistribucionDeControlesEnObjetivos
         If dsEscenarioObjetivoEstudio.TblEscenarioObjetivoEstudio.Count > 0 Then
             CargarControlesAsociadosAObjetivo(dsEscenarioObjetivoEstudio.TblEscenarioObjetivoEstudio(0).idEscenarioObjetivoEstudio)
         Else
-            lblNoControles.Visible = True
-            gvListaControles.Visible = False
-            lblControles.Visible = False
-            tblControl.Visible = False
-            lblControl.Visible = False
+            ' Sin objetivos no hay controles: ningún objetivo tiene el id 0.
+            CargarControlesAsociadosAObjetivo(0)
         End If
     End Sub
 
