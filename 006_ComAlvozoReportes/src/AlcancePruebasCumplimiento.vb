@@ -411,7 +411,7 @@ Public Class AlcancePruebasCumplimiento
         Dim auditar As New audDaoControlesE6yE7
         Dim datos As DataSet
         Dim tabla As DataTable
-        Dim asd As String = IdEtapa
+        Dim idEtapaTexto As String = IdEtapa
         ' Reads the IdEstudio property, not the report parameter. Set it through the property so
         ' both agree.
         datos = auditar.ControlElegidoEtapa6(Me.IdEstudio, "")

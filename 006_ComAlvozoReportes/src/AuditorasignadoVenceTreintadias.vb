@@ -420,10 +420,10 @@ Public Class AuditorasignadoVenceTreintadias
     ''' </summary>
     Public Shared Function obtenerNombreEstudio(ByVal idEstudio As Integer)
 
-        Dim _EstudioMoment As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         Dim dsE As DsEstudio
 
-        dsE = _EstudioMoment.CargarEstudio(idEstudio)
+        dsE = servicioEtapaUno.CargarEstudio(idEstudio)
 
         Return dsE.TblEstudio(0).nombreEstudio
 
@@ -435,10 +435,10 @@ Public Class AuditorasignadoVenceTreintadias
     ''' </summary>
     Public Shared Function obtenerNombreEmpresa(ByVal idEstudio As Integer)
 
-        Dim _EstudioMoment As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         Dim dsE As DsEstudio
 
-        dsE = _EstudioMoment.CargarEstudio(idEstudio)
+        dsE = servicioEtapaUno.CargarEstudio(idEstudio)
 
         Return dsE.TblEstudio(0).nombreEmpresa
 
@@ -598,7 +598,7 @@ Public Class AuditorasignadoVenceTreintadias
     ''' </summary>
     Public Shared Function Licencia() As String
 
-        Dim _configuracionMoment As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        Dim configuracionEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim _daoEmpresa As DaoEmpresa = New DaoEmpresa()
         Dim dtsInfoEmpresa As DataSet
         dtsInfoEmpresa = _daoEmpresa.LicenciaAdquirida()

@@ -55,8 +55,8 @@ Partial Public Class EmpresasporAuditar
 
     Public Shared Function PeriodoAnual(ByVal AnnoFiscal As Integer)
         Dim audServiceAuditoria As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim audPlanAuditoriaM As New audDaoPlanAnualAuditoria
-        Dim res As DataSet = audPlanAuditoriaM.ConsultarAnnoFiscal(AnnoFiscal)
+        Dim daoPlanAnualAuditoria As New audDaoPlanAnualAuditoria
+        Dim res As DataSet = daoPlanAnualAuditoria.ConsultarAnnoFiscal(AnnoFiscal)
         ' Joins the plan start and end with a hyphen, taken from the first row returned for the
         ' year.
         Return res.Tables(0).Rows(0).Item("FechaInicio") & "-" & res.Tables(0).Rows(0).Item("FechaFin")
@@ -70,8 +70,8 @@ Partial Public Class EmpresasporAuditar
         Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
         Dim auditServices As IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
 
-        Dim auditPlanRevisionM As New audDaoEmpresa
-        Dim ds As DataSet = auditPlanRevisionM.ReporteEmpresasAuditadasPorEntidad(Me.IdEmpresa, Me.AnnoFiscal)
+        Dim daoEmpresa As New audDaoEmpresa
+        Dim ds As DataSet = daoEmpresa.ReporteEmpresasAuditadasPorEntidad(Me.IdEmpresa, Me.AnnoFiscal)
 
         ' The copy is named "Table" to match DataMember; renaming one breaks the binding. Only the
         ' first result table is used.
@@ -86,8 +86,8 @@ Partial Public Class EmpresasporAuditar
     ''' </summary>
     Public Shared Function ExisteInfo(ByVal IdEmpresa As Integer, ByVal AnnoFiscal As Integer)
         Dim servEmpresas As IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
-        Dim auditPlanRevisionM As New audDaoEmpresa
-        Dim ds As DataSet = auditPlanRevisionM.ReporteEmpresasAuditadasPorEntidad(IdEmpresa, AnnoFiscal)
+        Dim daoEmpresa As New audDaoEmpresa
+        Dim ds As DataSet = daoEmpresa.ReporteEmpresasAuditadasPorEntidad(IdEmpresa, AnnoFiscal)
         If ds.Tables(0).Rows.Count > 0 Then
             Return True
         Else

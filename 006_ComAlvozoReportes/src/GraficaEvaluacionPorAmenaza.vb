@@ -161,29 +161,30 @@ Partial Public Class GraficaEvaluacionPorAmenaza
         Next
 
         Dim n As Integer = 0
-        ' VB array bounds are inclusive, so arrw and seg each hold nine colours (0 to 8). They are
-        ' paired by index: arrw gives each bar's main colour and seg its second colour.
-        Dim arrw(8) As Color
-        arrw(0) = System.Drawing.Color.PaleGreen
-        arrw(1) = System.Drawing.Color.LightYellow
-        arrw(2) = System.Drawing.Color.LightBlue
-        arrw(3) = System.Drawing.Color.OrangeRed
-        arrw(4) = System.Drawing.Color.Plum
-        arrw(5) = System.Drawing.Color.Lavender
-        arrw(6) = System.Drawing.Color.Beige
-        arrw(7) = System.Drawing.Color.GhostWhite
-        arrw(8) = System.Drawing.Color.SeaGreen
+        ' VB array bounds are inclusive, so coloresPrincipales and coloresSecundarios each hold
+        ' nine colours (0 to 8). They are paired by index: coloresPrincipales gives each bar's main
+        ' colour and coloresSecundarios its second colour.
+        Dim coloresPrincipales(8) As Color
+        coloresPrincipales(0) = System.Drawing.Color.PaleGreen
+        coloresPrincipales(1) = System.Drawing.Color.LightYellow
+        coloresPrincipales(2) = System.Drawing.Color.LightBlue
+        coloresPrincipales(3) = System.Drawing.Color.OrangeRed
+        coloresPrincipales(4) = System.Drawing.Color.Plum
+        coloresPrincipales(5) = System.Drawing.Color.Lavender
+        coloresPrincipales(6) = System.Drawing.Color.Beige
+        coloresPrincipales(7) = System.Drawing.Color.GhostWhite
+        coloresPrincipales(8) = System.Drawing.Color.SeaGreen
 
-        Dim seg(8) As Color
-        seg(0) = System.Drawing.Color.MediumSeaGreen
-        seg(1) = System.Drawing.Color.Yellow
-        seg(2) = System.Drawing.Color.DodgerBlue
-        seg(3) = System.Drawing.Color.Orange
-        seg(4) = System.Drawing.Color.Orchid
-        seg(5) = System.Drawing.Color.Gray
-        seg(6) = System.Drawing.Color.Khaki
-        seg(7) = System.Drawing.Color.CadetBlue
-        seg(8) = System.Drawing.Color.LightSeaGreen
+        Dim coloresSecundarios(8) As Color
+        coloresSecundarios(0) = System.Drawing.Color.MediumSeaGreen
+        coloresSecundarios(1) = System.Drawing.Color.Yellow
+        coloresSecundarios(2) = System.Drawing.Color.DodgerBlue
+        coloresSecundarios(3) = System.Drawing.Color.Orange
+        coloresSecundarios(4) = System.Drawing.Color.Orchid
+        coloresSecundarios(5) = System.Drawing.Color.Gray
+        coloresSecundarios(6) = System.Drawing.Color.Khaki
+        coloresSecundarios(7) = System.Drawing.Color.CadetBlue
+        coloresSecundarios(8) = System.Drawing.Color.LightSeaGreen
 
         For Each Item As ChartSeriesItem In serieTipo2.Items
             ' Bars past the ninth reuse the palette from the start, so the tenth bar gets the same
@@ -191,8 +192,8 @@ Partial Public Class GraficaEvaluacionPorAmenaza
             If n > 8 Then
                 n = 0
             End If
-            Item.Appearance.FillStyle.MainColor = arrw(n)
-            Item.Appearance.FillStyle.SecondColor = seg(n)
+            Item.Appearance.FillStyle.MainColor = coloresPrincipales(n)
+            Item.Appearance.FillStyle.SecondColor = coloresSecundarios(n)
             n = n + 1
 
         Next

@@ -87,7 +87,7 @@ Partial Public Class GraficaEvaluacionPorMotivo
 
     Private Sub Chart1_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chart1.NeedDataSource
         Dim elementProcessing As Telerik.Reporting.Processing.Chart = CType(sender, Telerik.Reporting.Processing.Chart)
-        Dim curreprt As Telerik.Reporting.Processing.Report = elementProcessing.Report
+        Dim processingReport As Telerik.Reporting.Processing.Report = elementProcessing.Report
         Me.Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Right
         Me.Chart1.Legend.Visible = False
 
@@ -105,8 +105,8 @@ Partial Public Class GraficaEvaluacionPorMotivo
         serieX.Appearance.LabelAppearance.LabelLocation = StyleSeriesItemLabel.ItemLabelLocation.Inside
 
         ' The chart reads the report parameters, not the backing fields.
-        Dim IdEstudio As String = curreprt.Parameters("IdEstudio").ToString()
-        Dim idSitio As String = curreprt.Parameters("idSitioSeleccionado").ToString()
+        Dim IdEstudio As String = processingReport.Parameters("IdEstudio").ToString()
+        Dim idSitio As String = processingReport.Parameters("idSitioSeleccionado").ToString()
 
         Dim dal = New audDaoCuestionario
         Dim distinctmotive = dal.CantidadMotivos(CInt(IdEstudio), idSitio, "", "")

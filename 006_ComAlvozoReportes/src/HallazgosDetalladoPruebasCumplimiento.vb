@@ -64,13 +64,13 @@ Partial Public Class HallazgosDetalladoPruebasCumplimiento
     ''' Expects the study to exist; with no row, Item(0) throws and the header cannot render.
     ''' </summary>
     Shared Function obtenerNombreEstudio(ByVal idEstudio As Integer)
-        Dim stregy As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        Dim ds As DsEstudio = stregy.CargarEstudio(idEstudio)
+        Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim ds As DsEstudio = servicioEtapaUno.CargarEstudio(idEstudio)
         Return ds.TblEstudio.Item(0).nombreEstudio
     End Function
     Shared Function obtenerNombreEmpresa(ByVal idEstudio As Integer)
-        Dim stregy As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        Dim ds As DsEstudio = stregy.CargarEstudio(idEstudio)
+        Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim ds As DsEstudio = servicioEtapaUno.CargarEstudio(idEstudio)
         Return ds.TblEstudio.Item(0).nombreEmpresa
     End Function
     ''' <summary>
@@ -78,19 +78,19 @@ Partial Public Class HallazgosDetalladoPruebasCumplimiento
     ''' row.
     ''' </summary>
     Shared Function LlenarCalificaciondeImpacto(ByVal idCalificaionImpacto As Integer)
-        Dim daocalificacionimpacto As New audDaoHallazgos
-        Dim daocalificacion As DataSet = daocalificacionimpacto.ConsultarPrioridadCalificacionImpacto(idCalificaionImpacto)
-        Return daocalificacion.Tables.Item(0).Rows.Item(0).Item("descripcion")
+        Dim daoHallazgos As New audDaoHallazgos
+        Dim dsCalificacionImpacto As DataSet = daoHallazgos.ConsultarPrioridadCalificacionImpacto(idCalificaionImpacto)
+        Return dsCalificacionImpacto.Tables.Item(0).Rows.Item(0).Item("descripcion")
     End Function
 
     Shared Function LlenarEstandaresdeComparacion(ByVal idEstandarComparacion As Integer)
 
-        Dim daoCalificacion As New audDaoHallazgos
-        Dim daocalificacionimpacto As DataSet = daoCalificacion.ConsultarEstandarComparacion(idEstandarComparacion)
+        Dim daoHallazgos As New audDaoHallazgos
+        Dim dsEstandarComparacion As DataSet = daoHallazgos.ConsultarEstandarComparacion(idEstandarComparacion)
         ' When no comparison standard matches, an empty string is returned so the detail line
         ' renders blank.
-        If daocalificacionimpacto.Tables(0).Rows.Count > 0 Then
-            Return daocalificacionimpacto.Tables.Item(0).Rows.Item(0).Item("descripcion")
+        If dsEstandarComparacion.Tables(0).Rows.Count > 0 Then
+            Return dsEstandarComparacion.Tables.Item(0).Rows.Item(0).Item("descripcion")
         Else
             Return ""
 
@@ -99,11 +99,11 @@ Partial Public Class HallazgosDetalladoPruebasCumplimiento
     End Function
 
     Shared Function CargarUsuario(ByVal idUsuario As Integer)
-        Dim mkr As New DaoUsuario
+        Dim daoUsuario As New DaoUsuario
         ' Ids of zero or less mean no user is assigned and give an empty string. Otherwise the
         ' result is "id-name", for example id 12 gives "12-" followed by the user name.
         If idUsuario > 0 Then
-            Dim dsUsuario As DsUsuario = mkr.ConsultarUsuarioPoridUsuario(idUsuario)
+            Dim dsUsuario As DsUsuario = daoUsuario.ConsultarUsuarioPoridUsuario(idUsuario)
             Return dsUsuario.TblUsuario.Item(0).idUsuario & "-" & dsUsuario.TblUsuario.Item(0).nombreUsuario
         Else
             Return ""

@@ -272,7 +272,7 @@ Partial Public Class IAResultadoConsolidadoAreaA
     Private Sub Evaluacion_NeedDataSource(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.NeedDataSource
         Dim empresa As String
         Dim estudio As String
-        Dim DatometodosP As audEtapaSiete.audDaoInformeAuditoria
+        Dim daoInformeAuditoria As audEtapaSiete.audDaoInformeAuditoria
         Dim DsMetodosPromedio As DataSet
         ' The sender is the processing instance of the report, so parameters must be read from it,
         ' not from this definition object.
@@ -283,8 +283,8 @@ Partial Public Class IAResultadoConsolidadoAreaA
         empresa = report.Parameters("IdEmpresa").ToString()
         estudio = report.Parameters("IdEstudio").ToString()
 
-        DatometodosP = New audEtapaSiete.audDaoInformeAuditoria()
-        DsMetodosPromedio = DatometodosP.PromedioAgrupadoArea(empresa, estudio, "")
+        daoInformeAuditoria = New audEtapaSiete.audDaoInformeAuditoria()
+        DsMetodosPromedio = daoInformeAuditoria.PromedioAgrupadoArea(empresa, estudio, "")
         ' The rows are merged into a new table named "Table", matching the DataMember set below.
         ' If the table is renamed, the DataMember must be renamed with it.
         Dim tbmetodo As DataTable = New DataTable("Table")

@@ -122,13 +122,13 @@ Partial Public Class ListaChequeoAmenaza
     Public Shared Function NombreEstudioActual(IdEstudio As Integer)
         'definicion de objetos
         Dim clasSGR As ISistemaGestionRiesgosEtapaUno
-        Dim nombreE As DsEstudio
+        Dim dsEstudio As DsEstudio
 
         clasSGR = DirectCast(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno), ISistemaGestionRiesgosEtapaUno)
 
-        nombreE = clasSGR.CargarEstudio(IdEstudio)
+        dsEstudio = clasSGR.CargarEstudio(IdEstudio)
 
-        Dim nombreEstudio As String = nombreE.TblEstudio(0).nombreEstudio
+        Dim nombreEstudio As String = dsEstudio.TblEstudio(0).nombreEstudio
 
         Return nombreEstudio
     End Function

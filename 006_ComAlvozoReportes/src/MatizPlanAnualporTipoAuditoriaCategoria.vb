@@ -167,23 +167,23 @@ Partial Public Class MatizPlanAnualporTipoAuditoriaCategoria
     Private Sub ReportePriorizacionEntidadesPorNivelSeg_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
         Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
 
-        Dim DaoexpoSela As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoHistoricoExpoARiesgosFactor
-        Dim Dsexposela As Com.Alvozo.LogicaNegocio.DsHistoricoPlan = DaoexpoSela.reporteConsultarValoresMatrizPlanAnualporTrabajoycategoria(IdTipoAuditoria, 0, 0, AnnoFiscal, IdEmpresa)
+        Dim daoHistoricoExpoARiesgosFactor As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoHistoricoExpoARiesgosFactor
+        Dim dsHistoricoPlan As Com.Alvozo.LogicaNegocio.DsHistoricoPlan = daoHistoricoExpoARiesgosFactor.reporteConsultarValoresMatrizPlanAnualporTrabajoycategoria(IdTipoAuditoria, 0, 0, AnnoFiscal, IdEmpresa)
 
 
         Dim tmpRow As Com.Alvozo.LogicaNegocio.DsHistoricoPlan.TblHistoricoPlanRow
         ' Every row gets the grand total of all rows in ponderacion, so the detail expression
         ' total*100/ponderacion gives each row's share. For example, totals 30 and 70 give
         ' ponderacion 100 and shares 30.00 and 70.00. On an empty table the loop does nothing.
-        For Each tmpRow In Dsexposela.TblHistoricoPlan
-            tmpRow.ponderacion = Dsexposela.TblHistoricoPlan.Compute("sum(total)", "").ToString
+        For Each tmpRow In dsHistoricoPlan.TblHistoricoPlan
+            tmpRow.ponderacion = dsHistoricoPlan.TblHistoricoPlan.Compute("sum(total)", "").ToString
 
         Next
 
         ' Merging into a table named "Table" must match the DataMember set below. Renaming one
         ' without the other leaves the report without rows.
         Dim dt As DataTable = New DataTable("Table")
-        dt.Merge(Dsexposela.TblHistoricoPlan)
+        dt.Merge(dsHistoricoPlan.TblHistoricoPlan)
         processingReport.DataMember = "Table"
         processingReport.DataSource = dt
     End Sub
@@ -257,24 +257,24 @@ Partial Public Class MatizPlanAnualporTipoAuditoriaCategoria
         Dim cadenaOriginal As String
         Dim Partido As String()
         Dim cadena As String
-        Dim DaoexpoSela As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoHistoricoExpoARiesgosFactor
+        Dim daoHistoricoExpoARiesgosFactor As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoHistoricoExpoARiesgosFactor
         ' The chart runs its own query with the same arguments as the report, so both show the
         ' same rows only if the data does not change between the calls.
-        Dim Dsexposela As Com.Alvozo.LogicaNegocio.DsHistoricoPlan = DaoexpoSela.reporteConsultarValoresMatrizPlanAnualporTrabajoycategoria(IdTipoAuditoria, 0, 0, AnnoFiscal, IdEmpresa)
+        Dim dsHistoricoPlan As Com.Alvozo.LogicaNegocio.DsHistoricoPlan = daoHistoricoExpoARiesgosFactor.reporteConsultarValoresMatrizPlanAnualporTrabajoycategoria(IdTipoAuditoria, 0, 0, AnnoFiscal, IdEmpresa)
 
         Dim tmpRow1 As Com.Alvozo.LogicaNegocio.DsHistoricoPlan.TblHistoricoPlanRow
-        For Each tmpRow1 In Dsexposela.TblHistoricoPlan
+        For Each tmpRow1 In dsHistoricoPlan.TblHistoricoPlan
             ' ponderacion first holds the grand total, then, unless it is zero, is overwritten with this row's share
             ' rounded to a whole number. For example, 25 of 80 gives 31.25, stored as 31.
             ' Convert.ToInt32 rounds halves to even, so 12.5 becomes 12, and the slices need not
             ' add up to exactly 100.
-            tmpRow1.ponderacion = Dsexposela.TblHistoricoPlan.Compute("sum(total)", "").ToString
+            tmpRow1.ponderacion = dsHistoricoPlan.TblHistoricoPlan.Compute("sum(total)", "").ToString
             If tmpRow1.ponderacion <> 0 Then
                 tmpRow1.ponderacion = Convert.ToInt32(((tmpRow1.total * 100) / tmpRow1.ponderacion))
             End If
         Next
         Dim tmpRow As Com.Alvozo.LogicaNegocio.DsHistoricoPlan.TblHistoricoPlanRow
-        For Each tmpRow In Dsexposela.TblHistoricoPlan
+        For Each tmpRow In dsHistoricoPlan.TblHistoricoPlan
             serie.AddItem(tmpRow.ponderacion)
 
             cadena = ""
@@ -286,12 +286,12 @@ Partial Public Class MatizPlanAnualporTipoAuditoriaCategoria
             For valor = 0 To Partido.Length - 1
                 If Partido(valor) = "" Then
                 Else
-                    Dim naam2 As String
+                    Dim palabraCorta As String
                     If valor < 4 Then
 
                         If Partido(valor).Count > 4 Then
-                            naam2 = Partido(valor).Remove(4)
-                            cadena = cadena & " " & naam2
+                            palabraCorta = Partido(valor).Remove(4)
+                            cadena = cadena & " " & palabraCorta
                         Else
 
                         End If

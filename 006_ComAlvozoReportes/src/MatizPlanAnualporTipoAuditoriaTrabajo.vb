@@ -527,9 +527,9 @@ Public Class MatizPlanAnualporTipoAuditoriaTrabajo
         Dim ServicioHistoricoPlanAnualAuditoria As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim DaoAnnoFiscal As New audDaoPlanAnualAuditoria
 
-        Dim dJoinAnualTips As System.Data.DataSet
-        dJoinAnualTips = DaoAnnoFiscal.ConsultarAnnoFiscal(AnnoFiscal)
-        Return dJoinAnualTips.Tables(0).Rows(0).Item("FechaInicio") & "-" & dJoinAnualTips.Tables(0).Rows(0).Item("FechaFin")
+        Dim dsAnnoFiscal As System.Data.DataSet
+        dsAnnoFiscal = DaoAnnoFiscal.ConsultarAnnoFiscal(AnnoFiscal)
+        Return dsAnnoFiscal.Tables(0).Rows(0).Item("FechaInicio") & "-" & dsAnnoFiscal.Tables(0).Rows(0).Item("FechaFin")
 
     End Function
 

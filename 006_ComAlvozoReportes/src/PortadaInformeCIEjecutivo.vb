@@ -110,8 +110,8 @@ Partial Public Class PortadaInformeCIEjecutivo
         strEmpresa = processingReport.Parameters("IdEmpresa").ToString
         strIdEtapa = processingReport.Parameters("IdEtapa").ToString
 
-        Dim bitg As String = Logo(CInt(strEmpresa))
-        If bitg <> "" Then
+        Dim rutaLogo As String = Logo(CInt(strEmpresa))
+        If rutaLogo <> "" Then
             LogoEmpresa.Value = Logo(CInt(strEmpresa))
             LogoEmpresa.Visible = True
         Else
