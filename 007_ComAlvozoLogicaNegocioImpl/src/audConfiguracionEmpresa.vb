@@ -31,12 +31,9 @@ Public Class audConfiguracionEmpresa : Inherits ConfiguracionEmpresa : Implement
         Return gestorTipoEmpresa.ConsultarTipoEmpresa
     End Function
 
-    ''' <summary>
-    ''' The variable is named gestorTipoEmpresa but holds the economic-sector manager.
-    ''' </summary>
     Public Function ConsultarSectorEconomico() As LogicaNegocio.DsSectorEconomico Implements LogicaNegocio.audConfiguracionEmpresa.IaudConfiguracionEmpresa.ConsultarSectorEconomico
-        Dim gestorTipoEmpresa As audGestorSectorEconomico = audGestorSectorEconomico.getInstance
-        Return gestorTipoEmpresa.ConsultarSectorEconomico()
+        Dim gestorSectorE As audGestorSectorEconomico = audGestorSectorEconomico.getInstance
+        Return gestorSectorE.ConsultarSectorEconomico()
     End Function
 
     ''' <summary>

@@ -241,24 +241,24 @@ Public Class GestorEstudioCategoriaRiesgo
                 End If
                 bandera = bandera + 1
             Next
-            Dim OblSgrestudioEtapaUno As ISistemaGestionRiesgosEtapaUno
+            Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno
 
-            OblSgrestudioEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-            Dim dsV5 As DsEstudio
+            servicioEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+            Dim dsEstudio As DsEstudio
             ' The company for the menu updates comes from the loaded study, so row 0 of TblEstudio
             ' must exist even when there are no categories.
-            dsV5 = OblSgrestudioEtapaUno.CargarEstudio(IdEstudio)
+            dsEstudio = servicioEtapaUno.CargarEstudio(IdEstudio)
 
             Dim serv_Sitemap As SiteMapDao = New SiteMapDao
             If tieneAmenzasRelacionadas = 1 Then
-                serv_Sitemap.ActualizarEstados(dsV5.TblEstudio(0).idEmpresa, IdEstudio, "T", "04040304", "04040304")
+                serv_Sitemap.ActualizarEstados(dsEstudio.TblEstudio(0).idEmpresa, IdEstudio, "T", "04040304", "04040304")
             Else
-                Dim ultimoMenu As String = serv_Sitemap.UltimoMenuTerminado(IdEstudio, dsV5.TblEstudio(0).idEmpresa)
+                Dim ultimoMenu As String = serv_Sitemap.UltimoMenuTerminado(IdEstudio, dsEstudio.TblEstudio(0).idEmpresa)
                 ' The menu codes are equal-length digit strings, so the string comparison follows
                 ' their numeric order. The later of the last finished menu and the floor is kept,
                 ' which means progress already recorded beyond the floor is not moved back.
                 Dim idEstadoAmenaza As String = IIf(ultimoMenu > "04040305", ultimoMenu, "04040305")
-                serv_Sitemap.ActualizarEstados(dsV5.TblEstudio(0).idEmpresa, IdEstudio, "T", "04040301", idEstadoAmenaza)
+                serv_Sitemap.ActualizarEstados(dsEstudio.TblEstudio(0).idEmpresa, IdEstudio, "T", "04040301", idEstadoAmenaza)
             End If
 
 

@@ -54,14 +54,14 @@ Namespace audGestorConfiguracion
             End If
             ' Both duplicate checks run before the transaction opens, so a rejected save writes
             ' nothing and opens no transaction.
-            Dim variable As Integer
+            Dim idCategoriaRiesgo As Integer
             Dim database As IDataBase
             database = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Try
                 database.BeginTran()
                 ' The save is given the database object so it joins this transaction. Its result
                 ' is returned only after the commit.
-                variable = daoCategoriaRiesgo.GuardarCategoriaRiesgo(categoriaRiesgo, database)
+                idCategoriaRiesgo = daoCategoriaRiesgo.GuardarCategoriaRiesgo(categoriaRiesgo, database)
                 database.CommitTran()
             Catch ex As Exception
                 database.RollbackTran()
@@ -71,7 +71,7 @@ Namespace audGestorConfiguracion
             Finally
                 database.Close()
             End Try
-            Return variable
+            Return idCategoriaRiesgo
         End Function
         ''' <summary>
         ''' Consulta las categorias de acuerdo al identificador de categoria
