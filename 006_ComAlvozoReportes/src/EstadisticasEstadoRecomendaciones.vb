@@ -390,7 +390,7 @@ Partial Public Class EstadisticasEstadoRecomendaciones
         serie.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Outside
 
         Dim dao As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoEjecucionSeguimiento
-        Dim ds As System.Data.DataSet = dao.ReporteGraficaEstadisticaEstadoRecomendaciones(CInt(idEstudio), CStr(idEtapa), TipoSeguimiento)
+        Dim ds As System.Data.DataSet = dao.ReporteGraficaEstadisticaEstadoRecomendaciones(CInt(idEstudio), idEtapa, TipoSeguimiento)
 
 
         For Each row As Data.DataRow In ds.Tables(0).Rows

@@ -212,7 +212,7 @@ Partial Public Class MatizPlanAnualporSectorCategoria
             ' so TextBox16 can show each row's share as total*100/ponderacion. With totals 30, 50
             ' and 20 the sum is 100 and the shares print as 30.00, 50.00 and 20.00. An empty table
             ' skips the loop.
-            media.ponderacion = DirectCast(dsHistorico.TblHistoricoPlan, DataTable).Compute("sum(total)", "").ToString
+            media.ponderacion = dsHistorico.TblHistoricoPlan.Compute("sum(total)", "").ToString
         Next
 
         ' The new table's name must match the DataMember set below, or the report finds no rows.

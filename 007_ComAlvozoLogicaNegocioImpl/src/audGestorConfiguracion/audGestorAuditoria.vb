@@ -150,9 +150,7 @@ Namespace audGestorConfiguracion
 
         Public Function ConsultarCriterioCobitPoridEmpresa(ByVal idEmpresa As Integer, ByVal idCriterioCobit As String) As DsCriterioCobit
             Dim dao As IaudDaoCriterioCobit = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoCriterioCobit)
-            ' CStr turns the integer id into the string form the DAO takes. For example, 12
-            ' becomes "12".
-            Return dao.ConsultarCriterioCobitPoridEmpresa(idEmpresa, CStr(idCriterioCobit))
+            Return dao.ConsultarCriterioCobitPoridEmpresa(idEmpresa, idCriterioCobit)
         End Function
 
         Public Sub GuardarCriterioCobit(ByVal CriterioCobit As DsCriterioCobit)
