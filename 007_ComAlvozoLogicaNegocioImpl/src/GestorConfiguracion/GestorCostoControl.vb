@@ -69,9 +69,7 @@ Namespace GestorConfiguracion
         ''' <returns>Dataset con los rangos de costo</returns>
         Public Function ConsultarRangos(ByVal idEmpresa As Int32) As DsCostoControl
             Dim daoCosto As IDaoCostoControl = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoCostoControl)
-            Dim resultado As DsCostoControl = daoCosto.ConsultarRangoCostoControlPoridEmpresa(idEmpresa)
-
-            Return resultado
+            Return daoCosto.ConsultarRangoCostoControlPoridEmpresa(idEmpresa)
 
         End Function
 

@@ -335,8 +335,7 @@ Public Class GestorEstudioAmenaza
 
         Dim dsRiesgoInherente As DsRiesgoInherente = daoRiesgoInherente.ObtenerRiesgoInherentePorIdProbabilidadAndIdImpacto(idProbabilidad, idImpacto)
 
-        Dim idRiesgo As Integer = dsRiesgoInherente.TblRiesgoInherente(0).idRiesgo
-        Return idRiesgo
+        Return dsRiesgoInherente.TblRiesgoInherente(0).idRiesgo
 
     End Function
 

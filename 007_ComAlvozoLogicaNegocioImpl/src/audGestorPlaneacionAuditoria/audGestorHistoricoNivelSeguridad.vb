@@ -79,9 +79,7 @@ Public Class audGestorHistoricoNivelSeguridad
         DaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
         ' The exposure results by factor are returned as the query gives them, with nothing
         ' computed here.
-        Dim dataset As DsResultadosExpoRiesgos = DaoHistoricoExpoARiesgosFactor.ConsultarResultadosExpoARiesgosFactor(idTrabajoAuditoria, idTipoAuditoria, annofiscal, empresa)
-
-        Return dataset
+        Return DaoHistoricoExpoARiesgosFactor.ConsultarResultadosExpoARiesgosFactor(idTrabajoAuditoria, idTipoAuditoria, annofiscal, empresa)
 
     End Function
 
@@ -99,9 +97,7 @@ Public Class audGestorHistoricoNivelSeguridad
         DaoHistoricoExpoARiesgosFactor = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.audDaoHistoricoExpoARiesgosFactor)
         ' The exposure results by category are returned as the query gives them, with nothing
         ' computed here.
-        Dim dataset As DsResultadosExpoRiesgos = DaoHistoricoExpoARiesgosFactor.ConsultarResultadosExpoARiesgosCategoria(idTrabajoAuditoria, idTipoAuditoria, annofiscal, empresa)
-
-        Return dataset
+        Return DaoHistoricoExpoARiesgosFactor.ConsultarResultadosExpoARiesgosCategoria(idTrabajoAuditoria, idTipoAuditoria, annofiscal, empresa)
 
     End Function
 
