@@ -207,12 +207,12 @@ Partial Public Class MatizPlanAnualporSectorCategoria
         ' IdEmpresa must be set through the properties before the report renders.
         dsHistorico = objDao.reporteConsultarValoresMatrizPlanAnualporEmpresaycategoria(AnnoFiscal, 0, IdSector, IdEmpresa)
         'Asignar en el reporte la propiedad que recibe el DataSet 
-        For Each media As DsHistoricoPlan.TblHistoricoPlanRow In dsHistorico.TblHistoricoPlan
+        For Each fila As DsHistoricoPlan.TblHistoricoPlanRow In dsHistorico.TblHistoricoPlan
             ' Every row gets the same value, the sum of total over the whole table, stored as text
             ' so TextBox16 can show each row's share as total*100/ponderacion. With totals 30, 50
             ' and 20 the sum is 100 and the shares print as 30.00, 50.00 and 20.00. An empty table
             ' skips the loop.
-            media.ponderacion = dsHistorico.TblHistoricoPlan.Compute("sum(total)", "").ToString
+            fila.ponderacion = dsHistorico.TblHistoricoPlan.Compute("sum(total)", "").ToString
         Next
 
         ' The new table's name must match the DataMember set below, or the report finds no rows.
