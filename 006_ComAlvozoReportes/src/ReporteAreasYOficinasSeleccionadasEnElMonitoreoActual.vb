@@ -109,7 +109,7 @@ Partial Public Class ReporteAreasYOficinasSeleccionadasEnElMonitoreoActual
     ''' on the processing report (sender), not on this definition.
     ''' </summary>
     Private Sub ReporteAreasYOficinasSeleccionadasEnElMonitoreoActual_NeedDataSource(sender As Object, e As EventArgs) Handles Me.NeedDataSource
-        Dim daoRapaz As IDaoEstudioAmenazaArea = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DaoEstudioAmenazaArea)
+        Dim daoEstudioAmenazaArea As IDaoEstudioAmenazaArea = AccesoDatos.LocalizadorAccesoDatos.ObtenerServicio(AccesoDatos.LocalizadorAccesoDatos.DaoEstudioAmenazaArea)
 
         'Obtenemos el procesador de reportes
         Dim processingReport = CType(sender, Processing.Report)
@@ -121,7 +121,7 @@ Partial Public Class ReporteAreasYOficinasSeleccionadasEnElMonitoreoActual
         Dim dtLlenar As DataTable = New DataTable("Table")
 
         'Llenemos el datatable con la informacion del query de nuestra base de datos
-        dtLlenar.Merge(daoRapaz.ReporteAreasYOficinasSeleccionadasEnElMonitoreoActual(Me.IdEstudio).Tables(0))
+        dtLlenar.Merge(daoEstudioAmenazaArea.ReporteAreasYOficinasSeleccionadasEnElMonitoreoActual(Me.IdEstudio).Tables(0))
 
         'Cambiamos el contexto del reporte para corresponder a los datos cargados
         processingReport.DataMember = "Table"
