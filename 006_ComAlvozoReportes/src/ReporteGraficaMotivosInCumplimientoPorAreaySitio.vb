@@ -83,22 +83,22 @@ Partial Public Class ReporteGraficaMotivosInCumplimientoPorAreaySitio
         Me.Chart1.Legend.Appearance.Position.AlignedPosition = 512
         Chart1.Legend.Visible = False
 
-        Dim serieEdadSexo As ChartSeries = New ChartSeries
+        Dim serieMotivos As ChartSeries = New ChartSeries
         ' Clearing series and axis items keeps bars from piling up if the data source is requested
         ' again.
         Me.Chart1.Series.Clear()
         Me.Chart1.PlotArea.XAxis.Clear()
-        serieEdadSexo.Name = ""
+        serieMotivos.Name = ""
         Me.Chart1.Series.Clear()
         Me.Chart1.PlotArea.XAxis.Clear()
 
 
-        serieEdadSexo.Type = ChartSeriesType.Bar
-        serieEdadSexo.Appearance.FillStyle.MainColor = Color.LightBlue
-        serieEdadSexo.Appearance.FillStyle.SecondColor = Color.Blue
-        serieEdadSexo.Appearance.LabelAppearance.Position.AlignedPosition = 32
-        serieEdadSexo.Appearance.TextAppearance.TextProperties.Color = Color.Black
-        serieEdadSexo.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Inside
+        serieMotivos.Type = ChartSeriesType.Bar
+        serieMotivos.Appearance.FillStyle.MainColor = Color.LightBlue
+        serieMotivos.Appearance.FillStyle.SecondColor = Color.Blue
+        serieMotivos.Appearance.LabelAppearance.Position.AlignedPosition = 32
+        serieMotivos.Appearance.TextAppearance.TextProperties.Color = Color.Black
+        serieMotivos.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Inside
 
         Dim estudio As New AccesoDatosImpl.audEjecutarAuditoria.audDaoResultadosEvaluacionCumplimientoporAreaSitio
         Dim data As DataSet = estudio.ConsultarCantidadVecesPresentadosMotivosporArea(CInt(valorIdEstudio), valorIdEtapa, valorIdEstudioArea)
@@ -110,30 +110,30 @@ Partial Public Class ReporteGraficaMotivosInCumplimientoPorAreaySitio
         If totalVeces <> "" Then
             sumaTotal = sumaTotal + CInt(totalVeces)
         End If
-        Dim rowEdades As DataRow
+        Dim filaMotivo As DataRow
 
-        For Each rowEdades In data.Tables(0).Rows
+        For Each filaMotivo In data.Tables(0).Rows
 
             ' Share of all occurrences, rounded to two decimals: 3 of 8 gives 37.5, stored as
             ' 37.50. The result column "porcentaje" must already exist in the returned table.
-            rowEdades("porcentaje") = CDec(Format(rowEdades("numeroveces") * 100 / sumaTotal, "#,##0.00"))
-            serieEdadSexo.AddItem(rowEdades("porcentaje"))
+            filaMotivo("porcentaje") = CDec(Format(filaMotivo("numeroveces") * 100 / sumaTotal, "#,##0.00"))
+            serieMotivos.AddItem(filaMotivo("porcentaje"))
             ' Axis labels are added in row order, matching the series items, so bar i is labelled
             ' with row i's motive id.
-            Chart1.PlotArea.XAxis.AddItem(rowEdades("idMotivoIoNC"))
+            Chart1.PlotArea.XAxis.AddItem(filaMotivo("idMotivoIoNC"))
         Next
 
         Dim contador As Integer = 0
-        Dim paleHombre As Color() = {Color.PaleGreen, Color.LightYellow, Color.LightBlue, Color.OrangeRed, Color.Plum, Color.Lavender, Color.Beige, Color.GhostWhite, Color.SeaGreen}
-        Dim paleMujer As Color() = {Color.MediumSeaGreen, Color.Yellow, Color.DodgerBlue, Color.Orange, Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
+        Dim paletaPrincipal As Color() = {Color.PaleGreen, Color.LightYellow, Color.LightBlue, Color.OrangeRed, Color.Plum, Color.Lavender, Color.Beige, Color.GhostWhite, Color.SeaGreen}
+        Dim paletaSecundaria As Color() = {Color.MediumSeaGreen, Color.Yellow, Color.DodgerBlue, Color.Orange, Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
 
-        For Each itemHombre As ChartSeriesItem In serieEdadSexo.Items
+        For Each itemSerie As ChartSeriesItem In serieMotivos.Items
             ' Both palettes hold 9 colours, so the tenth bar takes the first colour pair again.
             If contador > 8 Then
                 contador = 0
             End If
-            itemHombre.Appearance.FillStyle.MainColor = paleHombre(contador)
-            itemHombre.Appearance.FillStyle.SecondColor = paleMujer(contador)
+            itemSerie.Appearance.FillStyle.MainColor = paletaPrincipal(contador)
+            itemSerie.Appearance.FillStyle.SecondColor = paletaSecundaria(contador)
             contador += 1
         Next
         Me.Chart1.PlotArea.XAxis.AutoScale = False
@@ -144,7 +144,7 @@ Partial Public Class ReporteGraficaMotivosInCumplimientoPorAreaySitio
         Me.Chart1.PlotArea.XAxis.AutoScale = False
         Me.Chart1.PlotArea.XAxis.Visible = Telerik.Reporting.Charting.Styles.ChartAxisVisibility.True
         Me.Chart1.PlotArea.XAxis.Appearance.TextAppearance.TextProperties.Color = Color.Black
-        Chart1.Series.Add(serieEdadSexo)
+        Chart1.Series.Add(serieMotivos)
 
     End Sub
 
