@@ -70,8 +70,8 @@ Partial Public Class ReporteGraficaEstadoAvanceAuditoria
         Chart1.Legend.Appearance.Position.AlignedPosition = 512
         Chart1.Legend.Visible = True
 
-        Dim TblsridadesInterme As Com.Alvozo.LogicaNegocio.DsAvanceAuditoria
-        Dim daosriddesInter As audDaoAvanceAuditoria
+        Dim dsAvanceAuditoria As Com.Alvozo.LogicaNegocio.DsAvanceAuditoria
+        Dim daoAvanceAuditoria As audDaoAvanceAuditoria
 
         Dim series1 As New Telerik.Reporting.Charting.ChartSeries
         series1.Type = 1
@@ -101,17 +101,17 @@ Partial Public Class ReporteGraficaEstadoAvanceAuditoria
 
         series2.Appearance.PointMark.Visible = True
         Dim val = IdEtapa
-        daosriddesInter = New audDaoAvanceAuditoria
+        daoAvanceAuditoria = New audDaoAvanceAuditoria
         ' Each row adds one point to each series and one X-axis label, so bars and labels stay
         ' matched by position. With no rows, the plot area shows its empty-series message.
-        TblsridadesInterme = daosriddesInter.ConsultarAvancedeAuditoria(IdEmpresa, IdEstudio, val)
-        For Each filainterme As Com.Alvozo.LogicaNegocio.DsAvanceAuditoria.TblAvanceAuditoriaRow In TblsridadesInterme.TblAvanceAuditoria
-            series1.AddItem(Convert.ToDouble(filainterme.horasestimadas))
-            series2.AddItem(Convert.ToDouble(filainterme.horasReales))
+        dsAvanceAuditoria = daoAvanceAuditoria.ConsultarAvancedeAuditoria(IdEmpresa, IdEstudio, val)
+        For Each filaAvance As Com.Alvozo.LogicaNegocio.DsAvanceAuditoria.TblAvanceAuditoriaRow In dsAvanceAuditoria.TblAvanceAuditoria
+            series1.AddItem(Convert.ToDouble(filaAvance.horasestimadas))
+            series2.AddItem(Convert.ToDouble(filaAvance.horasReales))
 
             ' Only the last two characters of the stage code become the label, e.g. "0103" gives
             ' "03"; shorter codes are kept whole.
-            Chart1.PlotArea.XAxis.AddItem(Microsoft.VisualBasic.Strings.Right(filainterme.idEtapa, 2))
+            Chart1.PlotArea.XAxis.AddItem(Microsoft.VisualBasic.Strings.Right(filaAvance.idEtapa, 2))
         Next
 
         ' Auto scaling stays off so the axis shows the stage labels added above instead of
