@@ -69,20 +69,20 @@ Partial Public Class SubReporteEscenariosSeleccionados
         ' The sender is the processing instance of the report for this run, so the data source set
         ' below applies only to this rendering.
         Dim report = CType(sender, Telerik.Reporting.Processing.Report)
-        Dim departamento As String = report.Parameters.Item("IdEstudio").ToString()
+        Dim idEstudio As String = report.Parameters.Item("IdEstudio").ToString()
         Dim idEmpresa As String = report.Parameters.Item("IdEmpresa").ToString()
-        Dim departamentos As New Com.Alvozo.AccesoDatosImpl.SistemaGestionRiesgos.DaoEstudioEscenario()
+        Dim daoEstudioEscenario As New Com.Alvozo.AccesoDatosImpl.SistemaGestionRiesgos.DaoEstudioEscenario()
 
         ' CInt throws if the IdEstudio parameter value isn't numeric text.
-        Dim dteDepartamentos As DataSet = departamentos.ConsultarEscenariosPorIdEstudio(CInt(departamento), [String].Empty)
+        Dim dsEscenarios As DataSet = daoEstudioEscenario.ConsultarEscenariosPorIdEstudio(CInt(idEstudio), [String].Empty)
 
         ' Merging into a new table named "Table" gives a fixed name whatever the source table is
         ' called; DataMember below must use the same name.
-        Dim DTDepartamento As New DataTable("Table")
-        DTDepartamento.Merge(dteDepartamentos.Tables(0))
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(dsEscenarios.Tables(0))
 
         report.DataMember = "Table"
-        report.DataSource = DTDepartamento
+        report.DataSource = tabla
 
 
     End Sub
