@@ -146,14 +146,14 @@ Partial Public Class ReporteGraficaProteccionExistenteYRiesgoResidualSAPEPorEsce
         Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
         Dim baseDato As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         'VARIABLES
-        Dim Au As New DataTable("Table")
+        Dim tabla As New DataTable("Table")
         ' The rows are merged into a table named "Table" so that the DataMember set next finds
         ' them.
-        Au.Merge(dao.ReporteProteccionExistenteYRiesgoResidualSAPEPorEscenario(IdEstudio, IdEscenario).Tables(0))
+        tabla.Merge(dao.ReporteProteccionExistenteYRiesgoResidualSAPEPorEscenario(IdEstudio, IdEscenario).Tables(0))
         processingReport.DataMember = "Table"
         ' The data source is set on the processing report passed as sender, which leaves the
         ' definition's DataSource at Nothing.
-        processingReport.DataSource = Au
+        processingReport.DataSource = tabla
         Dim datos As DsEmpresa
         Dim servicio As LogicaNegocio.Configuracion.IConfiguracionEmpresa
         servicio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)

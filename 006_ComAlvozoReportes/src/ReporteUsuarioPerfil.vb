@@ -59,11 +59,11 @@ Partial Public Class ReporteUsuarioPerfil
         Dim processingReport = CType(sender, Telerik.Reporting.Processing.Report)
 
         Dim siteMapDao As New Core.Seguridad.Dao.SiteMapDao()
-        Dim dataDoc As DataSet = siteMapDao.PerfilAcceso(CStr(Me.IdPerfil))
-        Dim docuTbl As New DataTable("Table")
+        Dim dsPerfilAcceso As DataSet = siteMapDao.PerfilAcceso(CStr(Me.IdPerfil))
+        Dim tabla As New DataTable("Table")
         ' Only the first table of the result is copied.
-        docuTbl.Merge(dataDoc.Tables(0))
-        processingReport.DataSource = docuTbl
+        tabla.Merge(dsPerfilAcceso.Tables(0))
+        processingReport.DataSource = tabla
     End Sub
 
     ''' <summary>

@@ -176,10 +176,10 @@ Partial Public Class SubReporteControlesVerificados
 
         ' The table name and DataMember must stay equal. Merging copies only the first table of
         ' the result set.
-        Dim inventario As New DataTable("Table")
-        inventario.Merge(dsControlesVerificados.Tables(0))
+        Dim tabla As New DataTable("Table")
+        tabla.Merge(dsControlesVerificados.Tables(0))
         processingReport.DataMember = "Table"
-        processingReport.DataSource = inventario
+        processingReport.DataSource = tabla
     End Sub
 
     Public Shared Function FechaReporte() As String

@@ -114,10 +114,10 @@ Partial Public Class SubReporteObjetivosporAmenaza : Inherits Telerik.Reporting.
         Dim ds As System.Data.DataSet = dao.ObjetivosdeControlporAmenaza(idEstudioTexto, idamenaza)
         ' The table name, here "Table", must match the DataMember set below. Merge copies the
         ' schema and rows of the first result table only.
-        Dim logic = New DataTable("Table")
-        logic.Merge(ds.Tables(0))
+        Dim tabla = New DataTable("Table")
+        tabla.Merge(ds.Tables(0))
         processingReport.DataMember = "Table"
-        processingReport.DataSource = logic
+        processingReport.DataSource = tabla
 
     End Sub
     Public Shared Function FechaReporte() As String

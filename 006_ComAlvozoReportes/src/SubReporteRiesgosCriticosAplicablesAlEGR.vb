@@ -127,11 +127,11 @@ Partial Public Class SubReporteRiesgosCriticosAplicablesAlEGR
 
         ' The table is named "Table" to match the DataMember set below; Merge copies the rows and
         ' schema into it.
-        Dim dt_acto_presuntamente As New System.Data.DataTable("Table")
-        dt_acto_presuntamente.Merge(dsCategoriasAplicablesPorEstudio.TblEstudioCategoria)
+        Dim tabla As New System.Data.DataTable("Table")
+        tabla.Merge(dsCategoriasAplicablesPorEstudio.TblEstudioCategoria)
 
         report.DataMember = "Table"
-        report.DataSource = dt_acto_presuntamente
+        report.DataSource = tabla
     End Sub
 
     Public Shared Function FechaReporte() As String

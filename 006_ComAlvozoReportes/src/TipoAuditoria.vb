@@ -81,16 +81,16 @@ Partial Public Class TipoAuditoria
 
         'CREAMOS LA DATATABLE QUE ES UN ARREGLO DE TABLAS, COMO NO PUEDO TRABAJAR EN MEMORIA UTILIZO LA MISMA DEFINICIÓN 
         'QUE DE MI DATASET EN TIEMPO DE DISEÑO LUEGO LA ASIGNO AL REPORTE
-        Dim tableDefinitionProductApps As New DataTable("Table")
+        Dim tabla As New DataTable("Table")
 
         'ANEXAMOS EL CONTENIDO DE MI CONSULTA REALIZADA ANTERIOREMTE EN MI OBJETO DE NEGOCIO A MI DATATABLE           
-        tableDefinitionProductApps.Merge(tiposauditoriasDataSet.TipoAuditoria)
+        tabla.Merge(tiposauditoriasDataSet.TipoAuditoria)
 
         'DATAMEMBER REFIERE AL NOMBRE CON EL CUAL SE CREO EL DATASET EN @TIEMPO DE DISEÑO                
         processingReport.DataMember = "Table"
 
         'ASIGNAMOS AL DATASOURCE NUESTRA ESTRUCTURA DE DATOS ALMACENADOS EN MEMORIA
-        processingReport.DataSource = tableDefinitionProductApps
+        processingReport.DataSource = tabla
     End Sub
 
     ''' <summary>
