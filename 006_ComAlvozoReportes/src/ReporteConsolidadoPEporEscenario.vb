@@ -220,13 +220,13 @@ LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         For Each drow In ds.Tables(0).Rows
             ds4 = cls.EscenariosConHallazgosAuditoria(IdEstudio, drow("idEscenario"))
             If ds4.Tables(0).Rows.Count > 0 Then
-                Dim permiso As Integer = 1
+                Dim numeroHallazgo As Integer = 1
                 Dim drow3 As DataRow
                 For Each drow3 In ds4.Tables(0).Rows
                     ' Each finding adds a line break, then "n) id- description " with a trailing
                     ' space. For findings 7 and 9 this gives "1) 7- a " and "2) 9- b ".
-                    drow("Hallazgo") = drow("Hallazgo") & vbCrLf & permiso & ") " & drow3("idHallazgo") & "- " & drow3("descripcionHallazgo") & " "
-                    permiso = permiso + 1
+                    drow("Hallazgo") = drow("Hallazgo") & vbCrLf & numeroHallazgo & ") " & drow3("idHallazgo") & "- " & drow3("descripcionHallazgo") & " "
+                    numeroHallazgo = numeroHallazgo + 1
                 Next
                 ' Drops the single trailing space left by the last finding, so "2) 9- b " ends as
                 ' "2) 9- b".
@@ -253,12 +253,12 @@ LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
             Next
         Next
 
-        Dim inventario As DataTable = New DataTable("Table")
+        Dim tabla As DataTable = New DataTable("Table")
         ' The merged table is named "Table" so that it matches the DataMember set on the next
         ' line.
-        inventario.Merge(ds.Tables(0))
+        tabla.Merge(ds.Tables(0))
         processingReport.DataMember = "Table"
-        processingReport.DataSource = inventario
+        processingReport.DataSource = tabla
 
         ' Fills the definition textbox directly, because the opinion is not a data field.
         LlenarDatosOpinion("040405", Me.IdEstudio)
@@ -319,11 +319,11 @@ LocalizadorServicios.ConfiguracionEmpresa)
         For Each drow In ds.Tables(0).Rows
             'Obtener Hallazgos
             ds4 = cls.EscenariosConHallazgosAuditoria(IdEstudio, drow("idEscenario"))
-            Dim permiso As Integer = 1
+            Dim numeroHallazgo As Integer = 1
             Dim drow3 As DataRow
             For Each drow3 In ds4.Tables(0).Rows
                 drow("Hallazgo") = drow("Hallazgo") & drow3("idHallazgo") & vbCrLf & ", "
-                permiso = permiso + 1
+                numeroHallazgo = numeroHallazgo + 1
             Next
             'Obtener el color del Riesgo inherente y su valor.
             ds3 = cls2.ConsultarColoryTextoRiesgoInherente(drow("valorRiesgoInherente"), Me.IdEmpresa)
