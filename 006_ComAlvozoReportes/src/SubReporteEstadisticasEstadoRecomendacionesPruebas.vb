@@ -106,15 +106,15 @@ Partial Public Class SubReporteEstadisticasEstadoRecomendacionesPruebas
     End Function
     'Titulo del Reporte
     Public Shared Function TitMayorReporteMotivosResultadosFechaCorte(ByVal TipoSeguimiento As String) As String
-        Dim tMayor As String = ""
+        Dim titulo As String = ""
 
         ' Any value other than "PC" or "PS" returns an empty string.
         If TipoSeguimiento = "PC" Then
-            tMayor = My.Resources.Idioma.EjecucionSeguimientoPC
+            titulo = My.Resources.Idioma.EjecucionSeguimientoPC
         ElseIf TipoSeguimiento = "PS" Then
-            tMayor = My.Resources.Idioma.EjecucionSeguimientoPS
+            titulo = My.Resources.Idioma.EjecucionSeguimientoPS
         End If
-        Return tMayor
+        Return titulo
     End Function
 
     Public Shared Function ReporteEstadisitcasEstadoRecomendaciones() As String
@@ -273,16 +273,16 @@ Partial Public Class SubReporteEstadisticasEstadoRecomendacionesPruebas
         Next
 
         Dim i As Int32 = 0
-        Dim rangofactor() As System.Drawing.Color = New Color() {Color.PaleGreen, Color.LightYellow, Color.LightBlue, Color.OrangeRed, Color.Plum, Color.Lavender, Color.Beige, Color.GhostWhite, Color.SeaGreen}
-        Dim rangofactor2() As System.Drawing.Color = New Color() {Color.MediumSeaGreen, Color.Yellow, Color.DodgerBlue, Color.Orange, Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
-        ' Items are coloured from rangofactor and rangofactor2 by the same index, reset past 8,
+        Dim paletaPrincipal() As System.Drawing.Color = New Color() {Color.PaleGreen, Color.LightYellow, Color.LightBlue, Color.OrangeRed, Color.Plum, Color.Lavender, Color.Beige, Color.GhostWhite, Color.SeaGreen}
+        Dim paletaSecundaria() As System.Drawing.Color = New Color() {Color.MediumSeaGreen, Color.Yellow, Color.DodgerBlue, Color.Orange, Color.Orchid, Color.Gray, Color.Khaki, Color.CadetBlue, Color.LightSeaGreen}
+        ' Items are coloured from paletaPrincipal and paletaSecundaria by the same index, reset past 8,
         ' so both arrays must keep at least nine entries.
         For Each chartSeriesItem As Telerik.Reporting.Charting.ChartSeriesItem In series.Items
             If (i > 8) Then
                 i = 0
             End If
-            chartSeriesItem.Appearance.FillStyle.MainColor = rangofactor(i)
-            chartSeriesItem.Appearance.FillStyle.SecondColor = rangofactor2(i)
+            chartSeriesItem.Appearance.FillStyle.MainColor = paletaPrincipal(i)
+            chartSeriesItem.Appearance.FillStyle.SecondColor = paletaSecundaria(i)
             i = i + 1
         Next
 
