@@ -82,20 +82,20 @@ Partial Public Class ReporteGraficaFactoresSegunExpoRiesgo
         Chart1.Legend.Appearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Bottom
         Chart1.Legend.Visible = False
 
-        Dim serieColombiaDesc As New Telerik.Reporting.Charting.ChartSeries()
+        Dim serieFactores As New Telerik.Reporting.Charting.ChartSeries()
 
         ' Clearing series and axis items first means a repeated call starts empty instead of
         ' appending a second set of bars and labels.
         Chart1.Series.Clear()
         Chart1.PlotArea.XAxis.Clear()
 
-        serieColombiaDesc.Name = ""
-        serieColombiaDesc.Type = Telerik.Reporting.Charting.ChartSeriesType.Bar
-        serieColombiaDesc.Appearance.FillStyle.MainColor = Color.LightBlue
-        serieColombiaDesc.Appearance.FillStyle.SecondColor = Color.Blue
-        serieColombiaDesc.Appearance.LabelAppearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Left
-        serieColombiaDesc.Appearance.TextAppearance.TextProperties.Color = Color.Black
-        serieColombiaDesc.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Inside
+        serieFactores.Name = ""
+        serieFactores.Type = Telerik.Reporting.Charting.ChartSeriesType.Bar
+        serieFactores.Appearance.FillStyle.MainColor = Color.LightBlue
+        serieFactores.Appearance.FillStyle.SecondColor = Color.Blue
+        serieFactores.Appearance.LabelAppearance.Position.AlignedPosition = Telerik.Reporting.Charting.Styles.AlignedPositions.Left
+        serieFactores.Appearance.TextAppearance.TextProperties.Color = Color.Black
+        serieFactores.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Inside
 
         Dim cadena As String = ""
 
@@ -115,7 +115,7 @@ Partial Public Class ReporteGraficaFactoresSegunExpoRiesgo
         Dim descripcion As DsHistoricoExpoARiesgosFactor.TblHistoricoExpoARiesgosFactorRow
 
         For Each descripcion In listado.TblHistoricoExpoARiesgosFactor
-            serieColombiaDesc.AddItem(Convert.ToDouble(descripcion.porcentajeObtenido))
+            serieFactores.AddItem(Convert.ToDouble(descripcion.porcentajeObtenido))
             cadena = ""
             trozosFactor = descripcion.descripcionFactor
             trozosCadena = Split(trozosFactor, " ")
@@ -144,7 +144,7 @@ Partial Public Class ReporteGraficaFactoresSegunExpoRiesgo
 
         ' The palette cycles through 9 entries. For example, the 10th bar gets index 0 again
         ' (PaleGreen/MediumSeaGreen). Both arrays must keep the same length as the reset limit.
-        For Each item As Telerik.Reporting.Charting.ChartSeriesItem In serieColombiaDesc.Items
+        For Each item As Telerik.Reporting.Charting.ChartSeriesItem In serieFactores.Items
             If auxcolor > 8 Then
                 auxcolor = 0
             End If
@@ -163,7 +163,7 @@ Partial Public Class ReporteGraficaFactoresSegunExpoRiesgo
         Chart1.PlotArea.XAxis.Visible = ChartAxisVisibility.True
         Chart1.PlotArea.XAxis.Appearance.TextAppearance.TextProperties.Color = Color.Black
         ' The series is added only after every item is styled.
-        Chart1.Series.Add(serieColombiaDesc)
+        Chart1.Series.Add(serieFactores)
 
 
     End Sub
