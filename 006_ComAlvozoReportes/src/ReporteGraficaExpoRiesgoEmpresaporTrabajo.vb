@@ -56,9 +56,9 @@ Partial Public Class ReporteGraficaExpoRiesgoEmpresaporTrabajo
     ''' Only the first row returned is read.
     ''' </summary>
     Public Shared Function NombreTipoAuditoria(ByVal IdTipoAuditoria As Integer)
-        Dim ins As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim servicioPlaneacionAuditoria As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim ds_tipos As DsTiposAuditoria
-        ds_tipos = ins.ConsultarTiposAuditoria(IdTipoAuditoria)
+        ds_tipos = servicioPlaneacionAuditoria.ConsultarTiposAuditoria(IdTipoAuditoria)
 
         Return ds_tipos.TipoAuditoria.Item(0).NombreAuditoria
     End Function
@@ -83,11 +83,11 @@ Partial Public Class ReporteGraficaExpoRiesgoEmpresaporTrabajo
         serie1.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Outside
         Dim Mensaje As String
         Dim audDaoHistoricoExpoARiesgosFactor As New AccesoDatosImpl.audPlaneacionAuditoria.audDaoHistoricoExpoARiesgosFactor
-        Dim dfec1 As String
+        Dim palabraCorta As String
         Dim datos As Com.Alvozo.LogicaNegocio.DsHistoricoPlan
         datos = audDaoHistoricoExpoARiesgosFactor.reporteConsultarValoresMatrizPlanAnualporTrabajo(IdTipoAuditoria, AnnoFiscal, IdEmpresa)
 
-        Dim vec As String
+        Dim nombreTrabajo As String
         Dim arr As String()
         For Each dtFila As DsHistoricoPlan.TblHistoricoPlanRow In datos.TblHistoricoPlan
             ' The column first holds the grand total of all rows so the next line can divide by
@@ -104,15 +104,15 @@ Partial Public Class ReporteGraficaExpoRiesgoEmpresaporTrabajo
             ' The bar height is the raw total, not the percentage share.
             serie1.AddItem(Convert.ToDouble(fila.total))
             Mensaje = ""
-            vec = fila.nombretrabajoAuditoria
-            arr = Split(vec, " ")
+            nombreTrabajo = fila.nombretrabajoAuditoria
+            arr = Split(nombreTrabajo, " ")
 
             For i As Integer = 0 To arr.Length - 1 Step 1
                 If arr(i) <> "" Then
                     If (i < 4) Then
                         If (arr(i).Count() > 4) Then
-                            dfec1 = arr(i).Remove(4)
-                            Mensaje = Mensaje & " " & dfec1
+                            palabraCorta = arr(i).Remove(4)
+                            Mensaje = Mensaje & " " & palabraCorta
                         End If
                     End If
                 End If
