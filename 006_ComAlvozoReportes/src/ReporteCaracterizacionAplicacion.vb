@@ -74,11 +74,11 @@ Partial Public Class ReporteCaracterizacionAplicacion
     End Sub
 
     Public Shared Function NombreEstudioActual(ByVal IdEstudio As Integer) As Object
-        Dim servicio As Com.Alvozo.LogicaNegocio.DsEstudio
-        Dim th As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim dsEstudio As Com.Alvozo.LogicaNegocio.DsEstudio
+        Dim servicioEtapaUno As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = LogicaNegocio.LocalizadorServicios.ObtenerServicio(LogicaNegocio.LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
 
-        servicio = th.CargarEstudio(IdEstudio)
-        Return servicio.TblEstudio(0).nombreEstudio
+        dsEstudio = servicioEtapaUno.CargarEstudio(IdEstudio)
+        Return dsEstudio.TblEstudio(0).nombreEstudio
     End Function
     Public Shared Function ReporteCaracterizacionAplicacion() As String
         Return My.Resources.Idioma.ReporteCaracterizacionAplicacion

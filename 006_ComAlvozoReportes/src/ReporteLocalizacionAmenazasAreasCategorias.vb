@@ -97,12 +97,12 @@ Partial Public Class ReporteLocalizacionAmenazasAreasCategorias
     ''' depend on the study.
     ''' </summary>
     Private Sub ReportePerfilDeRiesgoResidualPorCategoríaDeRiesgo_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.NeedDataSource
-        Dim procesador As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaDos
-        procesador = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
+        Dim servicioEtapaDos As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaDos
+        servicioEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
         Dim servicio As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaTres
         servicio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
 
-        Dim estudioCategoria As LogicaNegocio.DsEstudioCategoria = procesador.ConsultarCategoriasCriticasPorEstudio(IdEstudio)
+        Dim estudioCategoria As LogicaNegocio.DsEstudioCategoria = servicioEtapaDos.ConsultarCategoriasCriticasPorEstudio(IdEstudio)
         Dim estudioArea As LogicaNegocio.DsEstudioArea = servicio.ConsultarAreasPorIdEstudioQuePasanDeEtapaTresEnAdelante(IdEstudio)
 
         Dim tabla As New DataTable

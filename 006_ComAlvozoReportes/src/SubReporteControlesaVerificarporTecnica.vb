@@ -111,12 +111,12 @@ Partial Public Class SubReporteControlesaVerificarporTecnica
 
     Public Shared Function NombreEstudioActual(ByVal IdEstudio As Integer)
 
-        Dim anexo As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
-        anexo = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim servicioEtapaUno As LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno
+        servicioEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
 
         Dim dsEstudio As DsEstudio
 
-        dsEstudio = anexo.CargarEstudio(IdEstudio)
+        dsEstudio = servicioEtapaUno.CargarEstudio(IdEstudio)
 
         ' This assumes the lookup returns at least one row; an empty result throws.
         Return dsEstudio.TblEstudio(0).nombreEstudio
