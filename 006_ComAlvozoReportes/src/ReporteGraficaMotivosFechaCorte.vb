@@ -246,7 +246,7 @@ Public Class ReporteGraficaMotivosFechaCorte
         chartSeries.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
         chartSeries.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Center
 
-        Dim numeroAsignaciones As Integer
+        Dim contador As Integer
         Dim dao As New audDaoMotivosIncumplimientoSeguimiento
         ' The query reads the fields behind the properties, not the report parameters.
         Dim ds As DataSet = dao.ConsultarCantidadMotivosSeguimiento(IdEtapa, IdEstudio, IdFechaCorte)
@@ -266,7 +266,7 @@ Public Class ReporteGraficaMotivosFechaCorte
             chartSeries.AddItem(row("porcentaje"))
             Chart1.PlotArea.XAxis.AddItem(row("idMotivo"))
         Next
-        numeroAsignaciones = 0
+        contador = 0
         Dim colors1() As System.Drawing.Color = { _
             System.Drawing.Color.PaleGreen, _
             System.Drawing.Color.LightYellow, _
@@ -290,12 +290,12 @@ Public Class ReporteGraficaMotivosFechaCorte
         ' Colours repeat every nine bars, so the tenth bar reuses the first pair; both arrays must
         ' keep nine entries to match the reset at 8.
         For Each item As Telerik.Reporting.Charting.ChartSeriesItem In chartSeries.Items
-            If numeroAsignaciones > 8 Then
-                numeroAsignaciones = 0
+            If contador > 8 Then
+                contador = 0
             End If
-            item.Appearance.FillStyle.MainColor = colors1(numeroAsignaciones)
-            item.Appearance.FillStyle.SecondColor = colors2(numeroAsignaciones)
-            numeroAsignaciones += 1
+            item.Appearance.FillStyle.MainColor = colors1(contador)
+            item.Appearance.FillStyle.SecondColor = colors2(contador)
+            contador += 1
         Next
         ' Autoscale stays off so the axis shows the idMotivo labels added above.
         Chart1.PlotArea.XAxis.AutoScale = False

@@ -127,17 +127,17 @@ Partial Public Class ReporteGraficaSitiosCumplimientoPorAreaConsolidada
             Me.Chart1.PlotArea.XAxis.AddItem(NewRow("idArea"))
         Next
 
-        Dim BarLevel As Integer = 0
+        Dim contador As Integer = 0
         For Each chartItem As ChartSeriesItem In series.Items
             ' Wraps the index after 8 so it stays within the nine-entry palettes; the tenth bar
             ' starts again at index 0. color1 and color2 must keep the same length, or this bound
             ' must change with them.
-            If BarLevel > 8 Then
-                BarLevel = 0
+            If contador > 8 Then
+                contador = 0
             End If
-            chartItem.Appearance.FillStyle.MainColor = color1(BarLevel)
-            chartItem.Appearance.FillStyle.SecondColor = color2(BarLevel)
-            BarLevel += 1
+            chartItem.Appearance.FillStyle.MainColor = color1(contador)
+            chartItem.Appearance.FillStyle.SecondColor = color2(contador)
+            contador += 1
         Next
 
         ' Turning off auto scale makes the axis show the idArea labels added above instead of

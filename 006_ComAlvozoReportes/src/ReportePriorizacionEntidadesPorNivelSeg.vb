@@ -158,7 +158,7 @@ Partial Public Class ReportePriorizacionEntidadesPorNivelSeg : Inherits Telerik.
         series.Appearance.LabelAppearance.LabelLocation = CType(0, Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation)
 
 
-        Dim depto As Integer
+        Dim contador As Integer
 
         'Obtener los datos para el reporte
         Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
@@ -175,7 +175,7 @@ Partial Public Class ReportePriorizacionEntidadesPorNivelSeg : Inherits Telerik.
             Chart1.PlotArea.XAxis.AddItem(CStr(historicoNivelSeguridad.idEmpresa))
         Next
 
-        depto = 0
+        contador = 0
         Dim defaultColors = New Color() {
             Color.DarkCyan,
             Color.Blue,
@@ -208,12 +208,12 @@ Partial Public Class ReportePriorizacionEntidadesPorNivelSeg : Inherits Telerik.
             ' 11 rows, the 10th bar reuses index 0 and the 11th reuses index 1. Both color arrays
             ' must stay the same length and hold at least nine entries, or this limit must change
             ' with them.
-            If (depto > 8) Then
-                depto = 0
+            If (contador > 8) Then
+                contador = 0
             End If
-            item.Appearance.FillStyle.MainColor = defaultColors(depto)
-            item.Appearance.FillStyle.SecondColor = secondColors(depto)
-            depto = depto + 1
+            item.Appearance.FillStyle.MainColor = defaultColors(contador)
+            item.Appearance.FillStyle.SecondColor = secondColors(contador)
+            contador = contador + 1
         Next
 
         'Barras que se salen del grafico
