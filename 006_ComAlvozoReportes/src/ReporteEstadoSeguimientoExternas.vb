@@ -97,9 +97,9 @@ Partial Public Class ReporteEstadoSeguimientoExternas
         Dim configuracionempresa As IConfiguracionEmpresa
         configuracionempresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa), IConfiguracionEmpresa)
 
-        Dim ens As DsEmpresa = configuracionempresa.CargarEmpresa(IdEmpresa)
+        Dim datosEmpresa As DsEmpresa = configuracionempresa.CargarEmpresa(IdEmpresa)
         ' Takes the first company row, so an unknown IdEmpresa with no rows raises an error.
-        Return ens.TblEmpresa(0).nombreEmpresa
+        Return datosEmpresa.TblEmpresa(0).nombreEmpresa
 
     End Function
 
