@@ -103,9 +103,9 @@ Partial Public Class ReporteGraficaConsolidadoPEporCategoria
                 dr("colorNivel") = drValorInt("colorNivel")
             Next
 
-            Dim clmdiscreto = daoEstudioAmenaza.ConsultarColoryTextoValorProteccionyRiesgoResidual(dr("valorProteccion"), IdEmpresa)
+            Dim dsValorProteccion = daoEstudioAmenaza.ConsultarColoryTextoValorProteccionyRiesgoResidual(dr("valorProteccion"), IdEmpresa)
             ' As above, the last returned row sets the protection text.
-            For Each rdd As DataRow In clmdiscreto.Tables(0).Rows
+            For Each rdd As DataRow In dsValorProteccion.Tables(0).Rows
                 dr("proteccionExistente") = rdd("proteccionExistente")
             Next
 
