@@ -54,7 +54,7 @@ Partial Public Class ReporteGraficaConsolidadoPEporEscenario
         Dim ds As DataSet
         ds = objDaoEstudioAmenaza.ConsolidadoProteccionExistentePorEscenario(IdEstudio, "")
 
-        Dim DaoDefinicion As New Com.Alvozo.AccesoDatosImpl.SistemaGestionRiesgos.DaoEstudioAmenaza
+        Dim daoEstudioAmenaza As New Com.Alvozo.AccesoDatosImpl.SistemaGestionRiesgos.DaoEstudioAmenaza
 
 
         ' Fills descriptive columns in place on the rows of ds before the chart loop below reads
@@ -73,7 +73,7 @@ Partial Public Class ReporteGraficaConsolidadoPEporEscenario
             Next
 
             Dim dsTextoRiesgoInherente As DataSet
-            dsTextoRiesgoInherente = DaoDefinicion.ConsultarColoryTextoRiesgoInherente(row("valorRiesgoInherente"), IdEmpresa)
+            dsTextoRiesgoInherente = daoEstudioAmenaza.ConsultarColoryTextoRiesgoInherente(row("valorRiesgoInherente"), IdEmpresa)
 
             ' If the lookup returns several rows the last one wins. If it returns none,
             ' RiesgoInherente and colorNivel keep their queried values.
@@ -83,7 +83,7 @@ Partial Public Class ReporteGraficaConsolidadoPEporEscenario
             Next
 
             Dim dsTextoValorProteccion As DataSet
-            dsTextoValorProteccion = DaoDefinicion.ConsultarColoryTextoValorProteccionyRiesgoResidual(row("valorProteccion"), IdEmpresa)
+            dsTextoValorProteccion = daoEstudioAmenaza.ConsultarColoryTextoValorProteccionyRiesgoResidual(row("valorProteccion"), IdEmpresa)
 
             For Each rowTextoValorProteccion As DataRow In dsTextoValorProteccion.Tables(0).Rows
                 row("proteccionExistente") = rowTextoValorProteccion("proteccionExistente")
