@@ -277,9 +277,9 @@ Public Class ReporteGraficaSitiosCumplimientoPorAreaySitio
         ' Each row adds one bar and one axis label in the same order, so labels pair with bars by
         ' position. Only the first table is read. With no rows, no bars are added and the plot
         ' area's empty-series message shows.
-        For Each itemexcelRow As DataRow In dsResultadosporArea.Tables(0).Rows
-            serieEvaluacion.AddItem(itemexcelRow("porcentajecumplimiento"))
-            Chart1.PlotArea.XAxis.AddItem(itemexcelRow("idSitio"))
+        For Each fila As DataRow In dsResultadosporArea.Tables(0).Rows
+            serieEvaluacion.AddItem(fila("porcentajecumplimiento"))
+            Chart1.PlotArea.XAxis.AddItem(fila("idSitio"))
 
         Next
 
