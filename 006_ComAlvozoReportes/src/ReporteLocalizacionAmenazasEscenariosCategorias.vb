@@ -213,11 +213,11 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosCategorias
 
         Dim lista As String
         ' RECORRER CADA PELIGRO DEL ESTUDIO ESCENARIO Y LLENAR EL DATASET
-        For Each unPeligro As DsEstudioEscenario.TblEstudioEscenarioRow In dsEscenarios.TblEstudioEscenario
+        For Each unEscenario As DsEstudioEscenario.TblEstudioEscenarioRow In dsEscenarios.TblEstudioEscenario
             Dim filaEscenario As DataRow = tblTemporal.NewRow
-            filaEscenario("idEstudioEscenario") = unPeligro.idEstudioEscenario
-            filaEscenario("idEscenario") = unPeligro.idEscenario
-            filaEscenario("descripcionEscenario") = unPeligro.descripcionEscenario
+            filaEscenario("idEstudioEscenario") = unEscenario.idEstudioEscenario
+            filaEscenario("idEscenario") = unEscenario.idEscenario
+            filaEscenario("descripcionEscenario") = unEscenario.descripcionEscenario
 
             ' UNIR ARREGLOS
             For idxFilaTabla = 3 To tblTemporal.Columns.Count - 1
