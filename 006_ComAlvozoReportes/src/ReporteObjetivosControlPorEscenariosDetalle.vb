@@ -123,8 +123,8 @@ Public Partial Class ReporteObjetivosControlPorEscenariosDetalle
         servicio = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaControl)
         Dim database As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim valor As Integer = servicio.ObtenerValorProteccionEscenarioObjetivo(idEstudio, idEscenario)
-        Dim serviciofactorRiesgo As IDaoProteccionExistenteRiesgoResidual = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual)
-        Dim ds As DsProteccionRiesgo = serviciofactorRiesgo.ConsultarDatosDeProteccion(IdEmpresa, valor)
+        Dim daoProteccionRiesgo As IDaoProteccionExistenteRiesgoResidual = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual)
+        Dim ds As DsProteccionRiesgo = daoProteccionRiesgo.ConsultarDatosDeProteccion(IdEmpresa, valor)
         Dim fila As DsProteccionRiesgo.TblProtExistenteRiesgoResidualRow = ds.TblProtExistenteRiesgoResidual(0)
         Return fila.descripcionPE
     End Function
@@ -138,8 +138,8 @@ Public Partial Class ReporteObjetivosControlPorEscenariosDetalle
         servicio = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioAmenazaControl)
         Dim database As IDataBase = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
         Dim valor As Integer = servicio.ObtenerValorProteccionEscenarioObjetivo(idEstudio, idEscenario)
-        Dim serviciofactorRiesgo As IDaoProteccionExistenteRiesgoResidual = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual)
-        Dim ds As DsProteccionRiesgo = serviciofactorRiesgo.ConsultarDatosDeProteccion(IdEmpresa, valor)
+        Dim daoProteccionRiesgo As IDaoProteccionExistenteRiesgoResidual = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoProteccionExistenteRiesgoResidual)
+        Dim ds As DsProteccionRiesgo = daoProteccionRiesgo.ConsultarDatosDeProteccion(IdEmpresa, valor)
         Dim fila As DsProteccionRiesgo.TblProtExistenteRiesgoResidualRow = ds.TblProtExistenteRiesgoResidual(0)
         Return fila.descripcionRR
     End Function
