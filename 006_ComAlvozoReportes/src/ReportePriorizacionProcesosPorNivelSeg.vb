@@ -100,9 +100,9 @@ Partial Public Class ReportePriorizacionProcesosPorNivelSeg
     End Function
     Shared Function PeriodoAnual(ByVal AnnoFiscal As Integer)
         Dim planeacion As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim ptce As New AccesoDatosImpl.audPlaneacionAuditoria.audDaoPlanAnualAuditoria
+        Dim daoPlanAnual As New AccesoDatosImpl.audPlaneacionAuditoria.audDaoPlanAnualAuditoria
         Dim ds As DataSet
-        ds = ptce.ConsultarAnnoFiscal(AnnoFiscal)
+        ds = daoPlanAnual.ConsultarAnnoFiscal(AnnoFiscal)
         ' Both dates are joined as text with "-", for example "01/01/2023-31/12/2023". An empty
         ' result throws.
         Return ds.Tables(0).Rows(0).Item("FechaInicio") & "-" & ds.Tables(0).Rows(0).Item("FechaFin")
@@ -195,14 +195,14 @@ Partial Public Class ReportePriorizacionProcesosPorNivelSeg
         ' slices match the detail rows and the footer sums.
         Dim consultaFactoresPorProceso As DsFactorRiesgoProcesoAuditado = plan.ConsultarFactoresRiesgoPorProcesoPeso(IdTipoAuditoria, IdTrabajoAuditoria, AnnoFiscal, IdEmpresa)
 
-        Dim ResearchAreas As DataRow
+        Dim filaFactor As DataRow
         ' The columns are read by name. DataTable column lookup ignores case, so "pesofactor"
         ' matches the pesoFactor field used by the detail rows.
-        For Each ResearchAreas In consultaFactoresPorProceso.Tables(0).Rows
-            serie.AddItem(ResearchAreas("pesofactor"))
+        For Each filaFactor In consultaFactoresPorProceso.Tables(0).Rows
+            serie.AddItem(filaFactor("pesofactor"))
             ' One axis label is added per row, in the same order as the series items, so each
             ' slice lines up with its risk factor id.
-            Chart1.PlotArea.XAxis.AddItem(ResearchAreas("idFactorRiesgo"))
+            Chart1.PlotArea.XAxis.AddItem(filaFactor("idFactorRiesgo"))
         Next
 
         Dim i As Integer = 0
