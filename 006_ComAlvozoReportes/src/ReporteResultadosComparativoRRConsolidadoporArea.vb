@@ -158,10 +158,10 @@ Partial Public Class ReporteResultadosComparativoRRConsolidadoporArea
     ''' textbox cannot render.
     ''' </summary>
     Public Shared Function PromedioRIE3(ByVal promedio As Integer, ByVal idEmpresa As Integer) As String
-        Dim bdTipoEstrategia As New DaoEstudioAmenaza
+        Dim daoAmenaza As New DaoEstudioAmenaza
         Dim tabla As DataSet
 
-        tabla = bdTipoEstrategia.ConsultarColoryTextoRiesgoInherente(promedio, idEmpresa)
+        tabla = daoAmenaza.ConsultarColoryTextoRiesgoInherente(promedio, idEmpresa)
 
         Return CType(tabla.Tables(0).Rows(0).Item("descripcionRiesgoInherente"), String)
     End Function
@@ -183,10 +183,10 @@ Partial Public Class ReporteResultadosComparativoRRConsolidadoporArea
     ''' and not an average of labels.
     ''' </summary>
     Public Shared Function PromedioRRE6(ByVal promedio As Integer) As String
-        Dim bdTipoEstrategia As New DaoEstudioAmenaza
+        Dim daoAmenaza As New DaoEstudioAmenaza
         Dim tabla As DataSet
 
-        tabla = bdTipoEstrategia.ConsultarColorYTextoCumplimientoControlesporIdRiesgoResidual(promedio)
+        tabla = daoAmenaza.ConsultarColorYTextoCumplimientoControlesporIdRiesgoResidual(promedio)
 
         Return CType(tabla.Tables(0).Rows(0).Item("textoRR"), String)
     End Function
