@@ -80,16 +80,16 @@ Partial Public Class SubreporteAmenazasPruebasCumplimiento
         ' The study is read from the report parameter, not the backing field, so the IdEstudio
         ' setter must keep writing the parameter.
         strIdEstudio = processingReport.Parameters("IdEstudio").ToString()
-        Dim dtTablaAut_Hallazgos As DataSet
+        Dim dsAmenazas As DataSet
         Dim Table As DataTable
 
         Dim Daoauditoar As New audDaoEvaluacionCumplimiento
-        dtTablaAut_Hallazgos = Daoauditoar.AmenazasporSitio(CInt(strIdEstudio), "040406", "", "", "")
+        dsAmenazas = Daoauditoar.AmenazasporSitio(CInt(strIdEstudio), "040406", "", "", "")
 
         Table = New DataTable("Table")
         ' Only the first result table is used; merging it into a table named "Table" makes it
         ' match the DataMember set next.
-        Table.Merge(dtTablaAut_Hallazgos.Tables(0))
+        Table.Merge(dsAmenazas.Tables(0))
         processingReport.DataMember = "Table"
         processingReport.DataSource = Table
 
