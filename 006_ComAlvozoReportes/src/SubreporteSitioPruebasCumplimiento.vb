@@ -150,13 +150,13 @@ Public Class SubreporteSitioPruebasCumplimiento
         Dim IdEtapa As String = processingReport.Parameters("IdEtapa").ToString
 
         Dim oSitio As New AccesoDatosImpl.audEjecutarAuditoria.DaoSitio
-        Dim msg As DataSet = oSitio.ConsultarSitio(IdEstudio, IdEtapa, "")
+        Dim dsSitios As DataSet = oSitio.ConsultarSitio(IdEstudio, IdEtapa, "")
         Dim TableName As String = "Table"
         Dim dtDatos As New DataTable(TableName)
 
         ' Rows are merged into a new table named "Table" so that DataMember below can refer to it.
         ' The result must contain at least one table, or this line throws.
-        dtDatos.Merge(msg.Tables(0))
+        dtDatos.Merge(dsSitios.Tables(0))
         processingReport.DataMember = TableName
         processingReport.DataSource = dtDatos
     End Sub
