@@ -167,7 +167,7 @@ Partial Public Class ReporteConsolidadoPEporCategoria
         DaoEstudioAmenaza = New DaoEstudioAmenaza
 
         Dim dsColores As DataSet
-        dsColores = DaoEstudioAmenaza.ConsultarColoryTextoRiesgoInherente(CInt(PromedioRiesgoinherente), idEmpresa)
+        dsColores = DaoEstudioAmenaza.ConsultarColoryTextoRiesgoInherente(PromedioRiesgoinherente, idEmpresa)
 
         Return dsColores.Tables(0).Rows(0).Item("descripcionRiesgoInherente").ToString()
     End Function
@@ -178,7 +178,7 @@ Partial Public Class ReporteConsolidadoPEporCategoria
         DaoEstudioAmenaza = New DaoEstudioAmenaza
 
         Dim dsColores As DataSet
-        dsColores = DaoEstudioAmenaza.ConsultarColoryTextoValorProteccionyRiesgoResidual(CInt(PromedioProteccion), idEmpresa)
+        dsColores = DaoEstudioAmenaza.ConsultarColoryTextoValorProteccionyRiesgoResidual(PromedioProteccion, idEmpresa)
 
         Return dsColores.Tables(0).Rows(0).Item("proteccionExistente").ToString()
     End Function
@@ -188,7 +188,7 @@ Partial Public Class ReporteConsolidadoPEporCategoria
         Dim audDaoConsolidadoProteccionExistente As audDaoConsolidadoProteccionExistente
         audDaoConsolidadoProteccionExistente = New audDaoConsolidadoProteccionExistente
         Dim dsrrConsolidadoProteccionExistente As DataSet
-        dsrrConsolidadoProteccionExistente = audDaoConsolidadoProteccionExistente.valoresYColoresRiesgoResidual(CInt(PromedioRiesgoInherente), CInt(PromedioProteccion))
+        dsrrConsolidadoProteccionExistente = audDaoConsolidadoProteccionExistente.valoresYColoresRiesgoResidual(PromedioRiesgoInherente, PromedioProteccion)
 
         Return dsrrConsolidadoProteccionExistente.Tables(0).Rows(0).Item("riesgoResidual").ToString()
     End Function
