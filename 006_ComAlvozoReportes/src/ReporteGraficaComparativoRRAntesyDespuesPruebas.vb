@@ -220,16 +220,14 @@ Public Class ReporteGraficaComparativoRRAntesyDespuesPruebas
     ''' name.
     ''' </summary>
     Public Shared Function RRvsRR() As String
-        Dim rr As String = My.Resources.Idioma.RRVSRR
-        Return rr
+        Return My.Resources.Idioma.RRVSRR
     End Function
     ''' <summary>
     ''' Bound by the "=NivelRiesgo()" expression in txtTitulo, so it must stay Public Shared under
     ''' this name.
     ''' </summary>
     Public Shared Function NivelRiesgo() As String
-        Dim riesgo As String = My.Resources.Idioma.Riesgo
-        Return riesgo
+        Return My.Resources.Idioma.Riesgo
     End Function
 
     ''' <summary>

@@ -31,23 +31,19 @@ Partial Public Class ReporteGraficaConsolidadoPEporDependencia
     ''' Called from the designer expression "=RIvsRR()" to fill the caption under the chart.
     ''' </summary>
     Public Shared Function RIvsRR() As String
-        Dim titulo As String = My.Resources.Idioma.RIvsRR
-        Return titulo
+        Return My.Resources.Idioma.RIvsRR
     End Function
     ''' <summary>
     ''' Called from the designer expression "=NivelRiesgo()" to fill the rotated side title.
     ''' </summary>
     Public Shared Function NivelRiesgo() As String
-        Dim titulo As String = My.Resources.Idioma.Riesgo
-        Return titulo
+        Return My.Resources.Idioma.Riesgo
     End Function
     Public Shared Function Horasestimadas() As String
-        Dim titulo As String = My.Resources.Idioma.horasestimadas
-        Return titulo
+        Return My.Resources.Idioma.horasestimadas
     End Function
     Public Shared Function Horasreales() As String
-        Dim titulo As String = My.Resources.Idioma.horasreales
-        Return titulo
+        Return My.Resources.Idioma.horasreales
     End Function
     ''' <summary>
     ''' Builds both bar series by hand each time the chart asks for data, so the chart has no bound
