@@ -180,19 +180,19 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosCategorias
             tblTemporal.Columns.Add("categoria" & unaColumna.idCategoriaRiesgo, dctTipoTexto)
 
             ' ENCABEZADO
-            Dim txtDesCArextuB As New Telerik.Reporting.TextBox()
-            Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtDesCArextuB})
-            _columnasCategoria.Add(txtDesCArextuB)
+            Dim txtNombreCategoria As New Telerik.Reporting.TextBox()
+            Me.ReportHeaderSection1.Items.AddRange(New Telerik.Reporting.ReportItemBase() {txtNombreCategoria})
+            _columnasCategoria.Add(txtNombreCategoria)
             ' Each category column is 2.2327 cm wide and starts 6.9076 cm from the left. For
             ' example, idxColumna 0 starts at 6.9076 cm and idxColumna 2 at 11.3730 cm. Header and
             ' body boxes use the same formula, so they line up.
-            txtDesCArextuB.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(6.407607078552246 + 2.232703685760498 * idxColumna + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(4.3095238208770752, Telerik.Reporting.Drawing.UnitType.Cm))
-            txtDesCArextuB.Name = "txtNombreCategoria" & idxColumna
-            txtDesCArextuB.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.2327036857604981, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358, Telerik.Reporting.Drawing.UnitType.Cm))
+            txtNombreCategoria.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(6.407607078552246 + 2.232703685760498 * idxColumna + 0.5, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(4.3095238208770752, Telerik.Reporting.Drawing.UnitType.Cm))
+            txtNombreCategoria.Name = "txtNombreCategoria" & idxColumna
+            txtNombreCategoria.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(2.2327036857604981, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.59999984502792358, Telerik.Reporting.Drawing.UnitType.Cm))
             ' This reads the same row as unaColumna, because idxColumna counts the loop
             ' iterations.
-            txtDesCArextuB.Value = dsCategorias.TblEstudioCategoria(idxColumna).descripcionCategoria
-            txtDesCArextuB.Style.Font.Bold = True
+            txtNombreCategoria.Value = dsCategorias.TblEstudioCategoria(idxColumna).descripcionCategoria
+            txtNombreCategoria.Style.Font.Bold = True
 
             ' CUERPO
             Dim txtCA As New Telerik.Reporting.TextBox()
