@@ -206,7 +206,7 @@ Public Class ReporteGraficaResultadosCuestionarioNivSeg
         series1.Appearance.TextAppearance.TextProperties.Color = System.Drawing.Color.Black
         series1.Appearance.LabelAppearance.LabelLocation = Telerik.Reporting.Charting.Styles.StyleSeriesItemLabel.ItemLabelLocation.Inside
 
-        Dim DatosClaves As DsFactorRiesgoEntidadAuditada
+        Dim dsResultados As DsFactorRiesgoEntidadAuditada
         Dim ServicioPlaneacionAuditoria As audPlaneacionAuditoria.IaudPlaneacionAuditoria
         'Inicializar el Servicio
         ServicioPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
@@ -219,11 +219,11 @@ Public Class ReporteGraficaResultadosCuestionarioNivSeg
 
         ' IdEmpresa must match a company row. The sector is read from its first row, and an empty
         ' TblEmpresa throws here.
-        DatosClaves = ServicioPlaneacionAuditoria.ConsultarResultadosCuestionarioFactoresPorNivSeg(Me.IdEmpresa, dsTemp.TblEmpresa(0).idSector, Me.AnnoFiscal, Me.IdEmpresaAuditora)
+        dsResultados = ServicioPlaneacionAuditoria.ConsultarResultadosCuestionarioFactoresPorNivSeg(Me.IdEmpresa, dsTemp.TblEmpresa(0).idSector, Me.AnnoFiscal, Me.IdEmpresaAuditora)
 
         ' Each bar and its axis label are added together, so bar n lines up with the factor id in
         ' row n. Only the first table of the result is read.
-        For Each dr As System.Data.DataRow In DatosClaves.Tables(0).Rows
+        For Each dr As System.Data.DataRow In dsResultados.Tables(0).Rows
             series1.AddItem(dr("pesoObtenidoFactor"))
             Me.Chart1.PlotArea.XAxis.AddItem(dr("idFactorRiesgo"))
 
