@@ -372,14 +372,14 @@ Public Class SubReporteMotivosAreaNo
     Public Shared Function ExisteInfo(ByVal IdEtapa As String, ByVal IdEstudio As Integer)
         Dim objMotivosdeIncumplimiento As New audDaoMotivosIncumplimiento
         Dim ds As DataSet
-        Dim tolisto As Boolean
+        Dim existe As Boolean
         ds = objMotivosdeIncumplimiento.ConsultarMotivosdeIncumplimientoporEtapayEstudio(IdEtapa, IdEstudio, "")
         If ds.Tables(0).Rows.Count > 0 Then
-            tolisto = True
+            existe = True
         Else
-            tolisto = False
+            existe = False
         End If
-        Return tolisto
+        Return existe
     End Function
     Public Shared Function Modulo() As String
         Return (My.Resources.Idioma.Modulo)
