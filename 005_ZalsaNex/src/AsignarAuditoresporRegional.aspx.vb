@@ -70,7 +70,7 @@ Public Class AsignarAuditoresporRegional
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Me.Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 17 Or Left(Request("id"), 6) = "040406" And ds_estado.Tables(0).Rows(0)("EstadoE6") = "T" Or Left(Request("id"), 6) = "040407" And ds_estado.Tables(0).Rows(0)("EstadoE7") = "T" Then
+        If dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 17 Or Left(Request("id"), 6) = "040406" And ds_estado.Tables(0).Rows(0)("EstadoE6") = "T" Or Left(Request("id"), 6) = "040407" And ds_estado.Tables(0).Rows(0)("EstadoE7") = "T" Then
             btnAgregar.Enabled = False
 
         End If

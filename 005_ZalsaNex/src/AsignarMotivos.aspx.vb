@@ -44,7 +44,7 @@ Public Class AsignarMotivos
         If (dsUsuario.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If (dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 18) Or (dsEstado.Tables(0).Rows(0).Item("EstadoE6") = "T" And Left(Request("id"), 6) = "040406") Then
+        If (dsUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo) Or (dsEstado.Tables(0).Rows(0).Item("EstadoE6") = "T" And Left(Request("id"), 6) = "040406") Then
             btnAgregar.Enabled = False
         End If
     End Sub

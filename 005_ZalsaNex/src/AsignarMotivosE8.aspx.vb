@@ -63,7 +63,7 @@ Partial Public Class AsignarMotivosE8
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 14 Or ds.Tables(0).Rows(0).Item("idPerfil") = 18 Then
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             Me.btnAgregar.Enabled = False
         End If
     End Sub

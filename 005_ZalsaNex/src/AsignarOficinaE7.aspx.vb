@@ -62,7 +62,7 @@ Partial Public Class AsignarOficinaE7
         End If
         Dim perfil As Object = dsp.Tables(0).Rows(0).Item("idPerfil")
 
-        If (perfil = 18) OrElse (perfil = 14) OrElse (perfil = 6) OrElse (perfil = 17) Then
+        If (perfil = Sesion.perfilEnum.Lider_del_equipo) OrElse (perfil = Sesion.perfilEnum.Gestor_de_empresa) OrElse (perfil = 6) OrElse (perfil = 17) Then
             btnAgregar.Enabled = False
 
         End If

@@ -65,8 +65,8 @@ Public Class AsignarOficinas
         If (dsResultado.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsResultado.Tables(0).Rows(0)("idPerfil") = 14 _
-            Or dsResultado.Tables(0).Rows(0)("idPerfil") = 18 _
+        If dsResultado.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa _
+            Or dsResultado.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo _
             Or dsResultado.Tables(0).Rows(0)("idPerfil") = 17 _
             Or (dsResultados.Tables(0).Rows(0)("EstadoE6")) = "T" Then
             btnAgregar.Enabled = False

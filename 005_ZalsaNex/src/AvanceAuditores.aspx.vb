@@ -93,11 +93,11 @@ Public Class AvanceAuditores
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 19 And Microsoft.VisualBasic.Left(Request("id"), 6) = "040401" Then
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor And Microsoft.VisualBasic.Left(Request("id"), 6) = "040401" Then
             btnGuardar.Enabled = False
         End If
 
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 14 Or ds.Tables(0).Rows(0).Item("idPerfil") = 18 Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             btncerrarE5.Enabled = False
             btncerrarE6.Enabled = False
             btncerrarE7.Enabled = False

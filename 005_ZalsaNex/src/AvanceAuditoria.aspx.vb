@@ -43,10 +43,10 @@ Public Class AvanceAuditoria
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 14 Or ds.Tables(0).Rows(0).Item("idPerfil") = 18 Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             btnGuardar.Enabled = False
         End If
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 19 And Left(Request("id"), 6) = "040401" Then
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor And Left(Request("id"), 6) = "040401" Then
             btnGuardar.Enabled = False
         End If
 

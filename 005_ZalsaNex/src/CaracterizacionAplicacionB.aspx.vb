@@ -71,7 +71,7 @@ Partial Class CaracterizacionAplicacionB
         End If
 
 
-        If dsUsu.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsUsu.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsUsu.Tables(0).Rows(0).Item("idPerfil") = 17 _
+        If dsUsu.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsUsu.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsUsu.Tables(0).Rows(0).Item("idPerfil") = 17 _
             Or ds.Tables(0).Rows(0).Item("EstadoE5") = "T" Then
             btnGuardar.Enabled = False
         End If

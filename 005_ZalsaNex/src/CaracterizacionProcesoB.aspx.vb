@@ -87,7 +87,7 @@ Public Class CaracterizacionProcesoB
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If ds.Tables(0).Rows(0)("idPerfil") = 14 Or ds.Tables(0).Rows(0)("idPerfil") = 18 Or ds.Tables(0).Rows(0)("idPerfil") = 17 Or dsEstadoE5.Tables(0).Rows(0)("EstadoE5") = "T" Then
+        If ds.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0)("idPerfil") = 17 Or dsEstadoE5.Tables(0).Rows(0)("EstadoE5") = "T" Then
             btnGuardar.Enabled = False
         End If
     End Sub

@@ -61,10 +61,10 @@ Public Class CargarDatos
         Dim daset As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil = daset.Tables(0).Rows(0).Item("idPerfil")
 
-        If (idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17) Then
+        If (idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17) Then
             btnCargar.Enabled = False
 
-        ElseIf idPerfil = 19 Then
+        ElseIf idPerfil = Sesion.perfilEnum.Consultor Then
             btnCargar.Enabled = False
         End If
     End Sub

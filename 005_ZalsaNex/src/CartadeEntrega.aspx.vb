@@ -125,7 +125,7 @@ Partial Public Class CartadeEntrega
         End If
         Dim AudDaoCarta As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoCartaAuditoria
         Dim validarNivel As DataSet = AudDaoCarta.ConsultarNivelCartaEntrega(Request("id"))
-        If usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 14 Or usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 18 Or (usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 17 And Left(Request("id"), 6) = "040405") Or (usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 17 And validarNivel.Tables(0).Rows(0).Item("NivelInforme") <> "SA") Then
+        If usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or (usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 17 And Left(Request("id"), 6) = "040405") Or (usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 17 And validarNivel.Tables(0).Rows(0).Item("NivelInforme") <> "SA") Then
             btnGuardarDatosOrigen.Enabled = False
             btnGuardarDatosDestino.Enabled = False
             btnGuardarTextoCarta.Enabled = False

@@ -50,7 +50,7 @@ Partial Class ConclusionCriterio
 
         Dim idPerfil = dsUsuario.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = 17 OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 Then
             btnGuardar.Enabled = False
         End If
     End Sub

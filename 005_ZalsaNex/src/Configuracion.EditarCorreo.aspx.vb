@@ -65,10 +65,10 @@ Public Class EditarCorreo
         ds = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Select Case ds.Tables(0).Rows(0).Item("idPerfil")
-            Case 18, 14, 6, 17 'Errores, Consultas, OPerarios boton nuevo
+            Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6, 17 'Errores, Consultas, OPerarios boton nuevo
                 btnAceptar.Enabled = False
                 btnModificar.Enabled = False
-            Case 19
+            Case Sesion.perfilEnum.Consultor
                 btnAceptar.Enabled = IIf(String.IsNullOrEmpty(Request("modulo")), False, True)
                 btnModificar.Enabled = IIf(String.IsNullOrEmpty(Request("modulo")), False, True)
         End Select

@@ -58,7 +58,7 @@ Public Class ConfiguracionCorreos
         Dim dts As DataSet = daoPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idperfil As Object
         idperfil = dts.Tables(0).Rows(0).Item("idPerfil")
-        If idperfil = 19 OrElse idperfil = 18 OrElse idperfil = 14 OrElse idperfil = 6 OrElse idperfil = 17 Then
+        If idperfil = Sesion.perfilEnum.Consultor OrElse idperfil = Sesion.perfilEnum.Lider_del_equipo OrElse idperfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idperfil = 6 OrElse idperfil = 17 Then
             btnGuardar.Enabled = False
         End If
     End Sub

@@ -122,7 +122,7 @@ Public Class ConfiguracionMensajesRecordatorio
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If ds.Tables(0).Rows(0)("idPerfil") = 14 Or ds.Tables(0).Rows(0)("idPerfil") = 18 Then
+        If ds.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnMSGEnviaAlertaAuditorAsignado.Enabled = False
             btnMSGEnviaAlertaResponsableImplantar.Enabled = False
             btnMSGEnviaAlertaResponsableSupervisar.Enabled = False

@@ -86,7 +86,7 @@ Public Class ConsolidadoSAPEporCategoriaRiesgo
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If ((dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 14) Or (dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 18) Or (dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 17) Or dtEstadoETap.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
+        If ((dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa) Or (dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo) Or (dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 17) Or dtEstadoETap.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
             btnguardarOpinionAuditor.Enabled = False
         End If
 

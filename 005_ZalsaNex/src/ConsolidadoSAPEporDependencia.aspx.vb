@@ -83,8 +83,8 @@ Public Class ConsolidadoSAPEporDependencia
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (permisos.Tables(0).Rows(0)("idPerfil") = 14 _
-            Or permisos.Tables(0).Rows(0)("idPerfil") = 18 _
+        If (permisos.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa _
+            Or permisos.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo _
             Or permisos.Tables(0).Rows(0)("idPerfil") = 17) _
             Or estadosEtapas.Tables(0).Rows(0)("EstadoE5") = "T" Then
             btnguardarOpinionAuditor.Enabled = False

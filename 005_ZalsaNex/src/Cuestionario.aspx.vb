@@ -77,7 +77,7 @@ Partial Class Cuestionario
         Dim dsPerfilUsuario As DataSet
         dsPerfilUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Select Case dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
-            Case 18, 14, 6
+            Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6
                 btnAgregar.Enabled = False
                 btnGuardarRespuesta.Enabled = False
                 For Each row As GridViewRow In gvCifra.Rows
@@ -229,7 +229,7 @@ Partial Class Cuestionario
                 lnkAsignarMotivo.Visible = False
             End If
 
-            If lblIdPerfil.Text = 18 Or lblIdPerfil.Text = 14 Or lblIdPerfil.Text = 6 Then
+            If lblIdPerfil.Text = Sesion.perfilEnum.Lider_del_equipo Or lblIdPerfil.Text = Sesion.perfilEnum.Gestor_de_empresa Or lblIdPerfil.Text = 6 Then
                 drpRespuesta.Enabled = False
             Else
                 drpRespuesta.Enabled = True

@@ -65,7 +65,7 @@ Public Class CuestionarioCriterio
         Dim dt As DataSet = daoU.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idperfil As Object = dt.Tables(0).Rows(0).Item("idPerfil")
 
-        If (idperfil = 18) OrElse (idperfil = 17) OrElse (idperfil = 14) OrElse (idperfil = 6) Then
+        If (idperfil = Sesion.perfilEnum.Lider_del_equipo) OrElse (idperfil = 17) OrElse (idperfil = Sesion.perfilEnum.Gestor_de_empresa) OrElse (idperfil = 6) Then
             btnGuardarRespuesta.Enabled = False
         End If
 

@@ -108,7 +108,7 @@ Public Class DetallarPlanExteno : Inherits BasePage
         If dtsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dtsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dtsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dtsPerfil.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If dtsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dtsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnCalcularSemReq.Enabled = False
             btnGuardarAud.Enabled = False
             btnGuardarOtros.Enabled = False

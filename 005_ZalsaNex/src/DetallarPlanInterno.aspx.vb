@@ -131,7 +131,7 @@ Public Class DetallarPlanInterno
         Dim row As GridViewRow
         Dim row1 As GridViewRow
         Dim row2 As GridViewRow
-        If dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             Me.btnCalcularSemReq.Enabled = False
             Me.btnGuardarAud.Enabled = False
             Me.btnGuardarOtros.Enabled = False
@@ -571,7 +571,7 @@ Public Class DetallarPlanInterno
             If (dsPerfilUsuario.Tables(0).Rows.Count = 0) Then
                 Response.Redirect("~/Public/SinPermisos.aspx")
             End If
-            If dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 19 Then
+            If dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
                 Me.btnGuardarAud.Enabled = False
             Else
                 Me.btnGuardarAud.Enabled = True

@@ -105,7 +105,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or (Left(Request("id"), 6) = "040406" And DatosEstado.Tables(0).Rows(0).Item("EstadoE6") = "T") Or (Left(Request("id"), 6) = "040407" And DatosEstado.Tables(0).Rows(0).Item("EstadoE7") = "T") Then
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or (Left(Request("id"), 6) = "040406" And DatosEstado.Tables(0).Rows(0).Item("EstadoE6") = "T") Or (Left(Request("id"), 6) = "040407" And DatosEstado.Tables(0).Rows(0).Item("EstadoE7") = "T") Then
             btnAgregarDiseno.Enabled = False
             btnGuardarRecursos.Enabled = False
             btnagregarReferencia.Enabled = False
@@ -235,7 +235,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
         Dim dsPerfil As DataSet
         Dim daoUsuario As New AccesoDatosConfiguracionEmpresa.DaoUsuario
         dsPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             consultanotas = Accesodatosnotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             consultanotas = Accesodatosnotas.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

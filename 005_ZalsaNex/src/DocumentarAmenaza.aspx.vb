@@ -112,7 +112,7 @@ Public Class DocumentarAmenaza
         Dim dao As New DaoUsuario
         Dim perfil As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Select Case perfil.Tables(0).Rows(0).Item("idPerfil")
-            Case 18, 17, 14, 6
+            Case Sesion.perfilEnum.Lider_del_equipo, 17, Sesion.perfilEnum.Gestor_de_empresa, 6
                 btnGuardarAgente.Enabled = False
                 btnGuardarFuente.Enabled = False
                 btnGuardarVulnerabilidad.Enabled = False

@@ -118,8 +118,8 @@ Public Class DocumentarHallazgos
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 14 _
-         Or dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 18 _
+        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa _
+         Or dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo _
          Or (dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 17 And Left(Request("id"), 6) = "040405") _
          Or (dsEtapa.Tables(0).Rows(0).Item("EstadoE5") = "T" And Left(Request("id"), 6) = "040405") _
          Or (dsEtapa.Tables(0).Rows(0).Item("EstadoE6") = "T" And Left(Request("id"), 6) = "040406") _
@@ -1058,7 +1058,7 @@ Public Class DocumentarHallazgos
         dsPerfiles = daoUsr.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
 
-        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 19 _
+        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor _
          Or dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 17 Then
 
             dsE = daoEN.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))

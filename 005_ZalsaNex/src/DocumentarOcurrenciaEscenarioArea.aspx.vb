@@ -112,7 +112,7 @@ Public Class DocumentarOcurrenciaEscenarioArea
         Dim dsDaoUser As DataSet = daoUser.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil As Object = dsDaoUser.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = 17 OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 Then
             btnAgregar.Enabled = False
             btnModificar.Enabled = False
         End If

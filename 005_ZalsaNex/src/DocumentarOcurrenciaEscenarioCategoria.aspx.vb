@@ -97,7 +97,7 @@ Public Class DocumentarOcurrenciaEscenarioCategoria
         perfil = dsConsultaUsuario.Tables(0).Rows(0).Item("idPerfil")
 
 
-        If perfil = 18 OrElse perfil = 17 OrElse perfil = 14 OrElse perfil = 6 Then
+        If perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = 17 OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 Then
             btnAgregar.Enabled = False
             btnModificar.Enabled = False
         End If

@@ -65,9 +65,9 @@ Public Class DuracionEstimadaAuditoria
         If dsPerfiles.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfiles.Tables(0).Rows(0)("idPerfil") = 14 _
-            Or dsPerfiles.Tables(0).Rows(0)("idPerfil") = 18 _
-            Or dsPerfiles.Tables(0).Rows(0)("idPerfil") = 19 _
+        If dsPerfiles.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa _
+            Or dsPerfiles.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo _
+            Or dsPerfiles.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor _
             Or dsPerfiles.Tables(0).Rows(0)("idPerfil") = 17 _
             Or dsEstado.Tables(0).Rows(0)("EstadoE5") = "T" _
             Then

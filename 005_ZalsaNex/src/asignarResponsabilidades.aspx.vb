@@ -58,7 +58,7 @@ Partial Public Class asignarResponsabilidades
             Response.Redirect("~/Public/SinPermisos.aspx")
 
         End If
-        If perfil.Tables(0).Rows(0)("idPerfil") = 14 Or perfil.Tables(0).Rows(0)("idPerfil") = 18 Or perfil.Tables(0).Rows(0)("idPerfil") = 19 Or perfil.Tables(0).Rows(0)("idPerfil") = 17 Or dsEstado.Tables(0).Rows(0)("EstadoE5") = "T" Then
+        If perfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or perfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or perfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or perfil.Tables(0).Rows(0)("idPerfil") = 17 Or dsEstado.Tables(0).Rows(0)("EstadoE5") = "T" Then
             btnGuardar.Enabled = False
             btnGuardarResponsables.Enabled = False
         End If

@@ -100,7 +100,7 @@ Public Class audCaracterizacionAplicacionA
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsEstadoEtapa.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
+        If (dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsEstadoEtapa.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
             btnGuardar.Enabled = False
         End If
 
@@ -116,7 +116,7 @@ Public Class audCaracterizacionAplicacionA
         If (dsPerfil.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             ds = dao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             ds = dao.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

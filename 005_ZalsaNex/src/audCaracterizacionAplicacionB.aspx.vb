@@ -66,7 +66,7 @@ Partial Class audCaracterizacionAplicacionB
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
+        If dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
             btnGuardar.Enabled = False
         End If
     End Sub

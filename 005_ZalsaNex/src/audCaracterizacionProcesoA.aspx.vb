@@ -145,8 +145,8 @@ Partial Class audCaracterizacionProcesoA
 
 
         If ( _
-         PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = 14 _
-         Or PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = 18 Or PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = 17 _
+         PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa _
+         Or PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = 17 _
          Or detessta.Tables(0).Rows(0)("EstadoE5") = "T") Then
 
             btnGuardar.Enabled = False
@@ -168,7 +168,7 @@ Partial Class audCaracterizacionProcesoA
         If PerfilUsuarioDs.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If (PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = 19 Or PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = 17) Then
+        If (PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or PerfilUsuarioDs.Tables(0).Rows(0)("idPerfil") = 17) Then
             notas = DaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, sesionActual.IdUsuario)
         Else
             notas = DaoNotas.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

@@ -54,9 +54,9 @@ Public Class audCaracterizacionProcesoB
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (ds.Tables(0).Rows(0).Item("idPerfil") = 14) Or _
-            (ds.Tables(0).Rows(0).Item("idPerfil") = 18) Or _
-            (ds.Tables(0).Rows(0).Item("idPerfil") = 19) Or _
+        If (ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa) Or _
+            (ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo) Or _
+            (ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor) Or _
             (ds.Tables(0).Rows(0).Item("idPerfil") = 17) Then
             btnGuardar.Enabled = False
 

@@ -99,7 +99,7 @@ Public Class audEditarCategoria
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         'Se toma el perfil del usuario actual y se bloquean las opciones según el perfil.
-        If consUsu.Tables(0).Rows(0)("idPerfil") = 14 Or consUsu.Tables(0).Rows(0)("idPerfil") = 18 Or consUsu.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If consUsu.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or consUsu.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or consUsu.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             Me.btnAgregarCategoria.Enabled = False
         End If
         'Se verifica el estado del estudio de planeación, si se encuentra finalizado, se bloquean las opciones de agregar, modificar y eliminar.
@@ -119,7 +119,7 @@ Public Class audEditarCategoria
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         'Se toma el perfil del usuario actual y se bloquean las opciones según el perfil.
-        If consUsu.Tables(0).Rows(0)("idPerfil") = 14 Or consUsu.Tables(0).Rows(0)("idPerfil") = 18 Or consUsu.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If consUsu.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or consUsu.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or consUsu.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             Me.btnAgregarCategoria.Enabled = False
         End If
 

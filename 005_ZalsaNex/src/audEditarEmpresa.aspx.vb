@@ -69,7 +69,7 @@ Public Class audEditarEmpresa
         If consultandoUser.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If consultandoUser.Tables(0).Rows(0)("idPerfil") = 14 Or consultandoUser.Tables(0).Rows(0)("idPerfil") = 18 Or consultandoUser.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If consultandoUser.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or consultandoUser.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or consultandoUser.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnAceptar.Enabled = False
         End If
         'Teniendo en cuenta el estado de terminada 

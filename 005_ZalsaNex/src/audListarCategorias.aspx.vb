@@ -60,8 +60,8 @@ Public Class audListarCategorias
         If dtPerfilUsuario.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 14) Or (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 18) Or _
-           (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 19) Then
+        If (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa) Or (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo) Or _
+           (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor) Then
             For Each row As GridViewRow In gvListaCategoria.Rows
                 If row.RowType = DataControlRowType.DataRow Then
                     Dim lnkEliminar As LinkButton = DirectCast(row.FindControl("lnkEliminar"), LinkButton)
@@ -94,8 +94,8 @@ Public Class audListarCategorias
         If dtPerfilUsuario.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 14) Or (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 18) Or _
-           (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 19) Then
+        If (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa) Or (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo) Or _
+           (dtPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor) Then
             For Each row As GridViewRow In gvListaCategoria.Rows
                 If row.RowType = DataControlRowType.DataRow Then
                     Dim lnkEliminar As LinkButton = DirectCast(row.FindControl("lnkEliminar"), LinkButton)

@@ -71,7 +71,7 @@ Partial Public Class audListarEmpresas
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If dsPermisos.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPermisos.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsPermisos.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If dsPermisos.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPermisos.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPermisos.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnGuardar.Enabled = False
         End If
         'Bloqueo por Pasos Completos de la auditoria

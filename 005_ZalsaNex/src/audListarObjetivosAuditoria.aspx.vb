@@ -107,7 +107,7 @@ Public Class ListarObjetivosdeAuditoria
         Perfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, 0)
         Dim idPerfil As Object
         idPerfil = Perfil.Tables(0).Rows(0).Item("idPerfil")
-        If idPerfil = 14 OrElse idPerfil = 17 OrElse idPerfil = 13 OrElse idPerfil = 6 OrElse idPerfil = 19 Then
+        If idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 17 OrElse idPerfil = 13 OrElse idPerfil = 6 OrElse idPerfil = Sesion.perfilEnum.Consultor Then
             btnGuardar.Enabled = False
             btnAgregar.Enabled = False
             For Each r As GridViewRow In gvListaObjetivos.Rows

@@ -76,7 +76,7 @@ Partial Public Class ConsolidadoSAPEporEscenario
         End If
 
         'Validaciones de deshabilitacion de controles para el auditor#####
-        If dsPermisos.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPermisos.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsPermisos.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsEstado.Tables(0).Rows(0).Item("EstadoE5") = "T" Then
+        If dsPermisos.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPermisos.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPermisos.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsEstado.Tables(0).Rows(0).Item("EstadoE5") = "T" Then
             'Desabilita controles
             btnguardarOpinionAuditor.Enabled = False
         End If
