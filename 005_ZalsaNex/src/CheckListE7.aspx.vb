@@ -76,7 +76,7 @@ Public Class CheckListE7
         Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim ds As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil = ds.Tables(0).Rows(0).Item("idPerfil")
-        If idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = 6 Then
+        If idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = 6 Then
             btnReporte.Enabled = False
         End If
         lblIdPerfil.Text = ds.Tables(0).Rows(0).Item("idPerfil")
