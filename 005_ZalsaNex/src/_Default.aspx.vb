@@ -15,22 +15,22 @@ Partial Public Class _Default
             Dim objCommand As New SqlCommand("SELECT * FROM EstadosAuditorias", objConnection)
             Dim objReader As SqlDataReader
             objReader = objCommand.ExecuteReader
-            Dim RatonTreeNode As TreeNode
+            Dim nodoEtapa As TreeNode
 
             While objReader.Read()
                 ' Codes of exactly two characters take the first branch; a null Paso gives an
                 ' empty string here, not an error.
                 If objReader("paso").ToString.Length = 2 Then
 
-                    RatonTreeNode = New TreeNode
-                    RatonTreeNode.Value = objReader("Paso").ToString
-                    RatonTreeNode.Text = objReader("NombreEtapa")
+                    nodoEtapa = New TreeNode
+                    nodoEtapa.Value = objReader("Paso").ToString
+                    nodoEtapa.Text = objReader("NombreEtapa")
 
                 Else
 
-                    RatonTreeNode = New TreeNode
-                    RatonTreeNode.Value = objReader("Paso").ToString
-                    RatonTreeNode.Text = objReader("NombreEtapa")
+                    nodoEtapa = New TreeNode
+                    nodoEtapa.Value = objReader("Paso").ToString
+                    nodoEtapa.Text = objReader("NombreEtapa")
                 End If
 
             End While
@@ -71,15 +71,15 @@ Partial Public Class _Default
         If myds.Tables.Count > 0 Then
             Dim mydr As DataRow
             For Each mydr In myds.Tables(0).Rows
-                Dim BarrasTreeNode As New TreeNode
-                BarrasTreeNode.Text = mydr("nombreEtapa").ToString
-                BarrasTreeNode.Value = mydr("Paso").ToString
+                Dim nodoCategoria As New TreeNode
+                nodoCategoria.Text = mydr("nombreEtapa").ToString
+                nodoCategoria.Value = mydr("Paso").ToString
                 ' Categories start empty and fetch their entries only when first expanded;
                 ' clicking the text expands instead of selecting.
-                BarrasTreeNode.PopulateOnDemand = True
-                BarrasTreeNode.SelectAction =
+                nodoCategoria.PopulateOnDemand = True
+                nodoCategoria.SelectAction =
                 TreeNodeSelectAction.Expand
-                node.ChildNodes.Add(BarrasTreeNode)
+                node.ChildNodes.Add(nodoCategoria)
 
             Next
         End If
@@ -99,11 +99,11 @@ Partial Public Class _Default
         If myds.Tables.Count > 0 Then
             Dim mydr As DataRow
             For Each mydr In myds.Tables(0).Rows
-                Dim BarrasTreeNode As New TreeNode(mydr("nombreEtapa").ToString)
+                Dim nodoHijo As New TreeNode(mydr("nombreEtapa").ToString)
                 ' Entries are leaves: they never expand and clicking them does nothing.
-                BarrasTreeNode.PopulateOnDemand = False
-                BarrasTreeNode.SelectAction = TreeNodeSelectAction.None
-                node.ChildNodes.Add(BarrasTreeNode)
+                nodoHijo.PopulateOnDemand = False
+                nodoHijo.SelectAction = TreeNodeSelectAction.None
+                node.ChildNodes.Add(nodoHijo)
             Next
 
         End If
