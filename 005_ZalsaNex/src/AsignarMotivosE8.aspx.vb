@@ -82,9 +82,9 @@ Partial Public Class AsignarMotivosE8
         Me.lblRecomendacion.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "lblRecomendacion"))) & ": " & dtRecomendacionDetalle.Tables(0).Rows(0)("descripcion")
     End Sub
     Private Sub CargarEscenariodeRiesgo()
-        Dim objDaoSitio As New DaoEscenario()
+        Dim objDaoEscenario As New DaoEscenario()
         Dim dtEscenariodeRiego As DataSet
-        dtEscenariodeRiego = objDaoSitio.ConsultarEscenarioPoridEscenario(CInt(Request("idEscenario")))
+        dtEscenariodeRiego = objDaoEscenario.ConsultarEscenarioPoridEscenario(CInt(Request("idEscenario")))
         Me.lblEscenariodeRiesgooSitio.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "EscenarioRiesgo"))) & ": " & dtEscenariodeRiego.Tables(0).Rows(0)("detalleescenario")
     End Sub
     Private Sub CargarSitioPrueba()

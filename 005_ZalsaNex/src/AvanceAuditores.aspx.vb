@@ -414,9 +414,9 @@ Public Class AvanceAuditores
         If ds.Tables(0).Rows.Count > 0 Then
             For Each row As DataRow In ds.Tables(0).Rows
                 daoSitio1.EliminaAreasConOficina(row("idArea"), row("idEstudioArea"), "040406", CInt(Request("idEstudio")))
-                Dim daoSitio2 As DataSet
-                daoSitio2 = daoSitio1.ConsultarSitio(CInt(Request("idEstudio")), "040406", row("idArea"))
-                For Each row2 As DataRow In daoSitio2.Tables(0).Rows
+                Dim dsSitios As DataSet
+                dsSitios = daoSitio1.ConsultarSitio(CInt(Request("idEstudio")), "040406", row("idArea"))
+                For Each row2 As DataRow In dsSitios.Tables(0).Rows
                     If row2("idArea") = row("idArea") Then
                         daoSitio1.EliminaSitio(row2("idSitio"))
                     End If
@@ -426,9 +426,9 @@ Public Class AvanceAuditores
         If dsArea2.Tables(0).Rows.Count > 0 Then
             For Each row As DataRow In dsArea2.Tables(0).Rows
                 daoSitio1.EliminaAreasConOficina(row("idArea"), row("idEstudioArea"), "040407", CInt(Request("idEstudio")))
-                Dim daoSitio2 As DataSet
-                daoSitio2 = daoSitio1.ConsultarSitio(CInt(Request("idEstudio")), "040407", row("idArea"))
-                For Each row2 As DataRow In daoSitio2.Tables(0).Rows
+                Dim dsSitios As DataSet
+                dsSitios = daoSitio1.ConsultarSitio(CInt(Request("idEstudio")), "040407", row("idArea"))
+                For Each row2 As DataRow In dsSitios.Tables(0).Rows
                     If row2("idArea") = row("idArea") Then
                         daoSitio1.EliminaSitio(row2("idSitio"))
                     End If

@@ -10,7 +10,7 @@ Partial Public Class CartadeEntrega
     Dim idTrabajoAudCandidato As Integer
     Dim idSitioSeleccionado As Integer
     Dim parametros As String
-    Dim NombreEspacio As Com.Alvozo.Core.Seguridad.Dao.SiteMapDao = Com.Alvozo.Core.Seguridad.Dao.SiteMapDao.ObtenerInstancia
+    Dim daoSiteMap As Com.Alvozo.Core.Seguridad.Dao.SiteMapDao = Com.Alvozo.Core.Seguridad.Dao.SiteMapDao.ObtenerInstancia
 
     Protected Sub MenuPestanas_MenuItemClick(ByVal sender As Object, _
                   ByVal e As System.Web.UI.WebControls.MenuEventArgs) Handles MenuPestanas.MenuItemClick

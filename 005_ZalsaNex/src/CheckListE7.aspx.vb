@@ -58,11 +58,11 @@ Public Class CheckListE7
             dao.ActualizarEstados(lblIdEmpresa.Text, lblIdEstudio.Text, "T", "0404070101", nuevoEstado)
 
 
-            Dim MPEdEta As EncabezadoAudap = Master
+            Dim encabezado As EncabezadoAudap = Master
             Dim Qs = "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario")
 
-            MPEdEta.CargarMenu("0404", 6, Qs, CInt(lblIdEstudio.Text), CInt(lblIdEmpresa.Text))
-            MPEdEta.RutaPagina("0404070106", Qs)
+            encabezado.CargarMenu("0404", 6, Qs, CInt(lblIdEstudio.Text), CInt(lblIdEmpresa.Text))
+            encabezado.RutaPagina("0404070106", Qs)
             Permisos()
             Dim reportePermitido As Boolean = btnReporte.Enabled
             ConsultarSitiosSeleccionados()
@@ -103,7 +103,7 @@ Public Class CheckListE7
 
         Dim dao As Com.Alvozo.Core.Seguridad.Dao.SiteMapDao = Com.Alvozo.Core.Seguridad.Dao.SiteMapDao.ObtenerInstancia
 
-        Dim MPEdEta As EncabezadoAudap = Master
+        Dim encabezado As EncabezadoAudap = Master
         Dim Qs = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & lblIdEstudio.Text
         If MaximoPasoTerminado.Tables(0).Rows(0).Item("maximo") < Trim(Request("id")) Then
             dao.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "0404070101", "0404070201")
@@ -115,7 +115,7 @@ Public Class CheckListE7
             dao.ActivarOpcionMenu("0404070107", Request("idEstudio"), False, "")
         End If
 
-        MPEdEta.CargarMenu("0404", 8, Qs, Request("idEstudio"), Request("idEmpresa"))
+        encabezado.CargarMenu("0404", 8, Qs, Request("idEstudio"), Request("idEmpresa"))
 
     End Sub
 
@@ -227,10 +227,10 @@ Public Class CheckListE7
     Public Sub ValidaRegionalesEstudio()
         Dim dao As New AccesoDatosImpl.audEjecutarAuditoria.audDaoRegionales
         Dim ds As DataSet = dao.ConsultarRegionalesquepasaronenEstudioynoEstanenEstudioRegional(lblIdEstudio.Text, Left(Request("id"), 6))
-        Dim dsqas As DataSet = dao.ConsultarRegionalesquenopasaronenEstudioyEstanenEstudioRegional(Request("idEstudio"), Left(Request("id"), 6))
+        Dim dsRegionalesPorQuitar As DataSet = dao.ConsultarRegionalesquenopasaronenEstudioyEstanenEstudioRegional(Request("idEstudio"), Left(Request("id"), 6))
 
         Dim dsTablaEstudioRegional As New LogicaNegocio.DsEstudioRegional
-        Dim dsTablaEstudioRegionalQAS As New LogicaNegocio.DsEstudioRegional
+        Dim dsTablaEstudioRegionalPorQuitar As New LogicaNegocio.DsEstudioRegional
         Dim numeroRecorrido1 = 0
         Dim numeroRecorrido2 = 0
         If ds.Tables(0).Rows.Count > 0 Then
@@ -250,17 +250,17 @@ Public Class CheckListE7
                 Throw
             End Try
         End If
-        If dsqas.Tables(0).Rows.Count > 0 Then
-            For Each row As DataRow In dsqas.Tables(0).Rows
-                dsTablaEstudioRegionalQAS.TblEstudioRegional.AddTblEstudioRegionalRow(dsTablaEstudioRegionalQAS.TblEstudioRegional.NewTblEstudioRegionalRow)
-                dsTablaEstudioRegionalQAS.TblEstudioRegional.Item(numeroRecorrido2).idRegional = row("idRegional")
-                dsTablaEstudioRegionalQAS.TblEstudioRegional.Item(numeroRecorrido2).idEstudio = lblIdEstudio.Text
-                dsTablaEstudioRegionalQAS.TblEstudioRegional.Item(numeroRecorrido2).idEtapa = Left(Request("id"), 6)
+        If dsRegionalesPorQuitar.Tables(0).Rows.Count > 0 Then
+            For Each row As DataRow In dsRegionalesPorQuitar.Tables(0).Rows
+                dsTablaEstudioRegionalPorQuitar.TblEstudioRegional.AddTblEstudioRegionalRow(dsTablaEstudioRegionalPorQuitar.TblEstudioRegional.NewTblEstudioRegionalRow)
+                dsTablaEstudioRegionalPorQuitar.TblEstudioRegional.Item(numeroRecorrido2).idRegional = row("idRegional")
+                dsTablaEstudioRegionalPorQuitar.TblEstudioRegional.Item(numeroRecorrido2).idEstudio = lblIdEstudio.Text
+                dsTablaEstudioRegionalPorQuitar.TblEstudioRegional.Item(numeroRecorrido2).idEtapa = Left(Request("id"), 6)
 
                 numeroRecorrido2 += 1
             Next
             Try
-                For Each row As LogicaNegocio.DsEstudioRegional.TblEstudioRegionalRow In dsTablaEstudioRegionalQAS.TblEstudioRegional.Rows
+                For Each row As LogicaNegocio.DsEstudioRegional.TblEstudioRegionalRow In dsTablaEstudioRegionalPorQuitar.TblEstudioRegional.Rows
                     dao.QuitarRegionalesdeEstudio(row)
                 Next
             Catch ex As LogicaNegocio.ExceptionLogicaNegocio

@@ -37,9 +37,9 @@ Public Class ComparativoRiesgoResidual
     End Sub
     Private Sub obtenerNombreEmpresaAndEstudio(ByVal idEstudio As Int32)
         Dim dsEst As DsEstudio
-        Dim oCcSge01 As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
 
-        dsEst = oCcSge01.CargarEstudio(idEstudio)
+        dsEst = servicioEtapaUno.CargarEstudio(idEstudio)
         lblNombreEstudio.Text = dsEst.TblEstudio(0).nombreEstudio
         lblNombreEmpresa.Text = dsEst.TblEstudio(0).nombreEmpresa
 

@@ -27,14 +27,14 @@ Public Class CostosPersonal
             End If
         End If
 
-        Dim ReporteimpresorMarcosyTapas As Com.Alvozo.Reportes.CostosPersonal = DirectCast(rvCostosPersonal.Report, Com.Alvozo.Reportes.CostosPersonal)
+        Dim reporteCostosPersonal As Com.Alvozo.Reportes.CostosPersonal = DirectCast(rvCostosPersonal.Report, Com.Alvozo.Reportes.CostosPersonal)
 
         If Not IsNothing(Request("IdEmpresa")) Then
             db = LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DataBase)
             Tipoestudio = daoEstudio.ConsultarDatosPoridEstudio(Request("idEstudio"), db)
-            ReporteimpresorMarcosyTapas.IdEmpresa = Request("IdEmpresa")
-            ReporteimpresorMarcosyTapas.IdEstudio = Request("idEstudio")
-            ReporteimpresorMarcosyTapas.IdTipoAuditoria = Tipoestudio.TblEstudio(0).idTipoEstudio
+            reporteCostosPersonal.IdEmpresa = Request("IdEmpresa")
+            reporteCostosPersonal.IdEstudio = Request("idEstudio")
+            reporteCostosPersonal.IdTipoAuditoria = Tipoestudio.TblEstudio(0).idTipoEstudio
             idEmpresa = Request("IdEmpresa")
         End If
 

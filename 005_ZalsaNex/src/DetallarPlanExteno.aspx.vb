@@ -15,7 +15,7 @@ Public Class DetallarPlanExteno : Inherits BasePage
     Dim idEmpresaAuditora As Integer
     Dim idTrabajoAudCandidato As Integer
     Dim parametros As String
-    Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia
+    Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia
 
     Protected Sub MenuPestanas_MenuItemClick(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.MenuEventArgs) Handles MenuPestanas.MenuItemClick
 

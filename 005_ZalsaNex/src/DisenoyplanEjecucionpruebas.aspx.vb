@@ -375,8 +375,8 @@ Partial Public Class DisenoyplanEjecucionpruebas
         End If
     End Sub
     Sub llenarCargosdePersonal()
-        Dim Dt_cargos As New audDaoCargos
-        Dim dscargos As DataSet = Dt_cargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, "", "")
+        Dim daoCargos As New audDaoCargos
+        Dim dscargos As DataSet = daoCargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, "", "")
         If dscargos.Tables(0).Rows.Count > 0 Then
             gvListaCargos.DataSource = dscargos
             gvListaCargos.DataBind()
@@ -531,8 +531,8 @@ Partial Public Class DisenoyplanEjecucionpruebas
         Try
             Dim daorefplan As New audDaoReferenciaPlanEjecucionPruebas
             Dim ruta As String
-            Dim dtDisennoyPlanPruebas As New audDaoDisenoyPlanEjecutaPCyPS
-            Dim dsDisennoyPlanPruebas As DataSet = dtDisennoyPlanPruebas.ConsultardatosDisenoPrueba(Left(Request("id"), 6), Request("idEstudio"), drpTecnicasVerificacion.SelectedValue, "")
+            Dim daoDisennoyPlanPruebas As New audDaoDisenoyPlanEjecutaPCyPS
+            Dim dsDisennoyPlanPruebas As DataSet = daoDisennoyPlanPruebas.ConsultardatosDisenoPrueba(Left(Request("id"), 6), Request("idEstudio"), drpTecnicasVerificacion.SelectedValue, "")
             If drpMedio.SelectedValue = "Magnetico" Then
                 If MyFile.Value <> "" Then
                     ruta = Server.MapPath("~/RefPapelesHallazgos")
@@ -586,8 +586,8 @@ Partial Public Class DisenoyplanEjecucionpruebas
     End Sub
     Protected Sub gvListaReferencias_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvListaReferencias.RowCommand
         Try
-            Dim dtDisennoyPlanPruebas As New audDaoDisenoyPlanEjecutaPCyPS
-            Dim dsDisennoyPlanPruebas As DataSet = dtDisennoyPlanPruebas.ConsultardatosDisenoPrueba(Left(Request("id"), 6), Request("idEstudio"), drpTecnicasVerificacion.SelectedValue, "")
+            Dim daoDisennoyPlanPruebas As New audDaoDisenoyPlanEjecutaPCyPS
+            Dim dsDisennoyPlanPruebas As DataSet = daoDisennoyPlanPruebas.ConsultardatosDisenoPrueba(Left(Request("id"), 6), Request("idEstudio"), drpTecnicasVerificacion.SelectedValue, "")
             Dim daorefplan As New audDaoReferenciaPlanEjecucionPruebas
             Dim DT_RefPlan As DataTable = daorefplan.ConsultarReferenciasPlanEjecucion(dsDisennoyPlanPruebas.Tables(0).Rows(0).Item("idDisennoyPlanPruebas"), "").Tables(0)
 
@@ -799,7 +799,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
 
 
     Protected Sub btnBuscarCargos_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuscarCargos.Click
-        Dim dt_cargos As New audDaoCargos
+        Dim daoCargos As New audDaoCargos
 
 
         If rblCriterio.SelectedValue = "codigo" Then
@@ -808,7 +808,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
             Dim CargoCodigoBuscar As Integer
             Dim valido = Integer.TryParse(txtCriterio.Text, CargoCodigoBuscar)
             If valido = True Then
-                Dim dscargos As DataSet = dt_cargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, CargoCodigoBuscar, "")
+                Dim dscargos As DataSet = daoCargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, CargoCodigoBuscar, "")
 
                 If dscargos.Tables(0).Rows.Count <= 0 Then
                     gvListaCargos.Visible = False
@@ -828,7 +828,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
                 gvListaCargos.Visible = True
             End If
         ElseIf rblCriterio.SelectedValue = "descripcion" Then
-            Dim dscargos As DataSet = dt_cargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, "", txtCriterio.Text)
+            Dim dscargos As DataSet = daoCargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, "", txtCriterio.Text)
             If dscargos.Tables(0).Rows.Count <= 0 Then
                 gvListaCargos.Visible = False
                 lblCodigoNoValido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))

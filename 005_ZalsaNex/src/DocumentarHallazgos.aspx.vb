@@ -14,7 +14,7 @@ Public Class DocumentarHallazgos
     Inherits BasePage
     Dim idEmpresaAuditada, idEmpresaAuditora, idTrabajoAudCandidato As Integer
     Dim parametros As String
-    Private NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+    Private daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
 
     Protected Sub MenuPestanas_MenuItemClick(sender As Object, e As MenuEventArgs) Handles MenuPestanas.MenuItemClick
 
@@ -538,8 +538,8 @@ Public Class DocumentarHallazgos
         If dsPlanSeguimiento.Tables(0).Rows(0).Item("Activo") = True Then
 
 
-            NombreEspacio.ActivarOpcionMenu(idsubetapa, CInt(Request("idEstudio")), True, idsubetapa)
-            NombreEspacio.ActivarOpcionMenu(idsubetapaInactiva, CInt(Request("idEstudio")), False, id)
+            daoSiteMap.ActivarOpcionMenu(idsubetapa, CInt(Request("idEstudio")), True, idsubetapa)
+            daoSiteMap.ActivarOpcionMenu(idsubetapaInactiva, CInt(Request("idEstudio")), False, id)
 
 
 

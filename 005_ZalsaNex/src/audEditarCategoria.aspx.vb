@@ -91,8 +91,8 @@ Public Class audEditarCategoria
 
     Public Sub ValidarPermisosSoloLecturaInternas()
         Dim daoUsu As New DaoUsuario()
-        Dim base As Sesion = Session(WebCambios.DATOS_SESION)
-        Dim consUsu As DataSet = daoUsu.PerfilUsuario(base.IdUsuario, Request.Item("idEmpresa"), 0)
+        Dim datosSesion As Sesion = Session(WebCambios.DATOS_SESION)
+        Dim consUsu As DataSet = daoUsu.PerfilUsuario(datosSesion.IdUsuario, Request.Item("idEmpresa"), 0)
         Dim manager As New audDaoEstadosPlaneacion()
         Dim ds As DataSet = manager.ConsultarEstadoDeplanInterno(CInt(Request.Item("periodoFiscal")), CInt(Request.Item("idEmpresa")))
         If consUsu.Tables(0).Rows.Count = 0 Then
@@ -109,8 +109,8 @@ Public Class audEditarCategoria
     End Sub
     Public Sub ValidarPermisosSoloLecturaExternas()
         Dim daoUsu As New DaoUsuario()
-        Dim base As Sesion = Session(WebCambios.DATOS_SESION)
-        Dim consUsu As DataSet = daoUsu.PerfilUsuario(base.IdUsuario, Request.Item("idEmpresa"), 0)
+        Dim datosSesion As Sesion = Session(WebCambios.DATOS_SESION)
+        Dim consUsu As DataSet = daoUsu.PerfilUsuario(datosSesion.IdUsuario, Request.Item("idEmpresa"), 0)
 
         Dim manager As New audDaoEstadosPlaneacion()
         Dim ds As DataSet = manager.ConsultarEstadoDeplanExternas(CInt(Request.Item("periodoFiscal")), CInt(Request.Item("idEmpresa")))
@@ -184,11 +184,11 @@ Public Class audEditarCategoria
     Private Function AgregarCategoria() As Integer
         Dim idUsuario As Integer
         Dim ds As DsCategoriaRiesgo
-        Dim base As Sesion
+        Dim datosSesion As Sesion
         Dim configElem As IConfiguracionElementoSGR
 
-        base = Session(WebCambios.DATOS_SESION)
-        idUsuario = base.IdUsuario
+        datosSesion = Session(WebCambios.DATOS_SESION)
+        idUsuario = datosSesion.IdUsuario
 
         ds = New DsCategoriaRiesgo()
         ds.TblCategoriaRiesgo.AddTblCategoriaRiesgoRow(ds.TblCategoriaRiesgo.NewTblCategoriaRiesgoRow())
