@@ -46,11 +46,11 @@ Partial Public Class ComparativoAntesyDespuesdePruebas
             lblIdEstudio.Text = idEstudio
         End If
 
-        If CStr(lblIdEmpresa.Text) <> "" Then
+        If lblIdEmpresa.Text <> "" Then
             idEmpresa = CInt(lblIdEmpresa.Text)
         End If
 
-        If CStr(lblIdEstudio.Text) <> "" Then
+        If lblIdEstudio.Text <> "" Then
             idEstudio = CInt(lblIdEstudio.Text)
         End If
 

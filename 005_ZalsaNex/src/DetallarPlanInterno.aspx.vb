@@ -214,7 +214,7 @@ Public Class DetallarPlanInterno
             If ds.Tables(0).Rows.Count > 0 Then
                 CargarCargos(CInt(drpResponsabilidad.SelectedValue))
                 Dim accesoDatos2 As New audPlaneacionAuditoria.audDaoTrabajoCandidatoAud
-                Dim ds2 As DataSet = accesoDatos2.ConsultarCargosAuditoresPlaneacionporNivel(CStr(drpResponsabilidad.SelectedValue))
+                Dim ds2 As DataSet = accesoDatos2.ConsultarCargosAuditoresPlaneacionporNivel(drpResponsabilidad.SelectedValue)
                 txtHorasAsignadas.Text = ds2.Tables(0).Rows(0)("porcentajeTrabajo")
 
             End If
@@ -293,7 +293,7 @@ Public Class DetallarPlanInterno
 
                 Me.txtValorHora.Text = ""
                 Dim accesoDatos2 As New audPlaneacionAuditoria.audDaoTrabajoCandidatoAud
-                Dim ds2 As DataSet = accesoDatos2.ConsultarCargosAuditoresPlaneacionporNivel(CStr(drpResponsabilidad.SelectedValue))
+                Dim ds2 As DataSet = accesoDatos2.ConsultarCargosAuditoresPlaneacionporNivel(drpResponsabilidad.SelectedValue)
                 txtHorasAsignadas.Text = ds2.Tables(0).Rows(0)("porcentajeTrabajo")
             End If
             Dim ds6 As Com.Alvozo.LogicaNegocio.DsOtrosGastos = accesoDatosGasto.ConsultarGastosPorTrabajoauditoria(idTrabajoAudCandidato, CInt(Request("periodoFiscal")), CInt(Request("idEmpresa")), "")
@@ -611,7 +611,7 @@ Public Class DetallarPlanInterno
 
 
         Dim accesoDatos As New audPlaneacionAuditoria.audDaoTrabajoCandidatoAud
-        Dim ds As DataSet = accesoDatos.ConsultarCargosAuditoresPlaneacionporNivel(CStr(drpResponsabilidad.SelectedValue))
+        Dim ds As DataSet = accesoDatos.ConsultarCargosAuditoresPlaneacionporNivel(drpResponsabilidad.SelectedValue)
         txtHorasAsignadas.Text = ds.Tables(0).Rows(0)("porcentajeTrabajo")
     End Sub
 End Class

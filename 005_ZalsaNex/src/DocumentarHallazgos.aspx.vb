@@ -533,7 +533,7 @@ Public Class DocumentarHallazgos
 
         Dim daoPlanSeguimiento As New audDaoPlanSeguimiento
 
-        Dim dsPlanSeguimiento As DataSet = daoPlanSeguimiento.consultarEstadoPlaneacionparaInactivar(CStr(idsubetapa), CInt(Request("idEstudio")))
+        Dim dsPlanSeguimiento As DataSet = daoPlanSeguimiento.consultarEstadoPlaneacionparaInactivar(idsubetapa, CInt(Request("idEstudio")))
 
         If dsPlanSeguimiento.Tables(0).Rows(0).Item("Activo") = True Then
 
@@ -770,11 +770,11 @@ Public Class DocumentarHallazgos
     End Sub
 
     Protected Sub btnMantenimientoCargos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMantenimientoCargos.Click
-        Response.Redirect("~/Configuracion/ListarCargos.aspx?idEmpresa=" & CStr(Request("idEmpresa")) & "&idUsuario=" & CStr(Request("idUsuario")) & "&id=" & CStr(Request("id")) & "&modulo=AR&idEstudio=" & CStr(Request("idEstudio")))
+        Response.Redirect("~/Configuracion/ListarCargos.aspx?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&id=" & Request("id") & "&modulo=AR&idEstudio=" & Request("idEstudio"))
     End Sub
 
     Protected Sub btnMantenimientoFuncionarios_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMantenimientoFuncionarios.Click
-        Response.Redirect("~/Configuracion/ListarFuncionario.aspx?idEmpresa=" & CStr(Request("idEmpresa")) & "&idUsuario=" & CStr(Request("idUsuario")) & "&id=" & CStr(Request("id")) & "&modulo=AR&idEstudio=" & CStr(Request("idEstudio")))
+        Response.Redirect("~/Configuracion/ListarFuncionario.aspx?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&id=" & Request("id") & "&modulo=AR&idEstudio=" & Request("idEstudio"))
     End Sub
 
     Protected Sub rbResultadosValidacion_SelectedIndexChanged(sender As Object, e As EventArgs) Handles rbResultadosValidacion.SelectedIndexChanged
@@ -959,7 +959,7 @@ Public Class DocumentarHallazgos
             Dim dao As New audDaoValidacionHallazgo
             If rbResultadosValidacion.SelectedValue = "ACO" Then
                 If txtobservaciones.Text <> "" Then
-                    dao.GuardarValidacionHallazgoAuditoria(CInt(Request("idHallazgo")), Date.Today, rbResultadosValidacion.SelectedValue, CStr(txtobservaciones.Text), CInt(drpCargos.SelectedValue), CInt(drpFuncionarios.SelectedValue))
+                    dao.GuardarValidacionHallazgoAuditoria(CInt(Request("idHallazgo")), Date.Today, rbResultadosValidacion.SelectedValue, txtobservaciones.Text, CInt(drpCargos.SelectedValue), CInt(drpFuncionarios.SelectedValue))
 
                     CargarDatosrevisionDelHallazgo()
                     lblExitoValidacion.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "lblExito")))
@@ -970,7 +970,7 @@ Public Class DocumentarHallazgos
                 End If
             Else
                 lblObservacion.Text = ""
-                dao.GuardarValidacionHallazgoAuditoria(CInt(Request("idHallazgo")), Date.Today, rbResultadosValidacion.SelectedValue, CStr(txtobservaciones.Text), CInt(drpCargos.SelectedValue), CInt(drpFuncionarios.SelectedValue))
+                dao.GuardarValidacionHallazgoAuditoria(CInt(Request("idHallazgo")), Date.Today, rbResultadosValidacion.SelectedValue, txtobservaciones.Text, CInt(drpCargos.SelectedValue), CInt(drpFuncionarios.SelectedValue))
 
                 CargarDatosrevisionDelHallazgo()
                 lblExitoValidacion.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "lblExito")))
