@@ -172,8 +172,7 @@ Public Class audCaracterizacionAplicacionA
 #Region "Validar Existencia"
     Private Function ExisteCaracterizacion(ByVal idEstudio As Integer)
         Dim servicioSGR1 As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        Dim existe As Boolean = servicioSGR1.ConsultarExistenciaCaracterizacion(idEstudio)
-        Return existe
+        Return servicioSGR1.ConsultarExistenciaCaracterizacion(idEstudio)
     End Function
 #End Region
 
