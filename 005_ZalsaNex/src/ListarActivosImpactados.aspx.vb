@@ -48,14 +48,14 @@ Partial Public Class ListarActivosImpactados
         Dim daoUsuarios As New DaoUsuario
         Dim dsforms As DataSet
         dsforms = daoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
-        If dsforms.Tables(0).Rows(0).Item("idPerfil") = 18 OrElse dsforms.Tables(0).Rows(0).Item("idPerfil") = 14 OrElse dsforms.Tables(0).Rows(0).Item("idPerfil") = 6 OrElse dsforms.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsforms.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo OrElse dsforms.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa OrElse dsforms.Tables(0).Rows(0).Item("idPerfil") = 6 OrElse dsforms.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             btnAgregarActivo.Enabled = False
             btnCargarDatos.Enabled = False
             For Each row As GridViewRow In gvListaActivo.Rows
                 DirectCast(row.FindControl("lnkEliminar"), LinkButton).Visible = False
 
             Next
-        ElseIf dsforms.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        ElseIf dsforms.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnAgregarActivo.Enabled = If(String.IsNullOrEmpty(Request("mod")), False, True)
             For Each row As GridViewRow In gvListaActivo.Rows
                 DirectCast(row.FindControl("lnkEliminar"), LinkButton).Visible = False

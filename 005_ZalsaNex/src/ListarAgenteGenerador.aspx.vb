@@ -65,14 +65,14 @@ Partial Public Class ListarAgenteGenerador
 
         Dim idPerfil As Object = dtsUsuario.Tables(0).Rows(0)("idPerfil")
 
-        If (idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17) Then
+        If (idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17) Then
             btnAgregarAgente.Enabled = False
 
             For Each dtr As GridViewRow In gvListaAgentes.Rows
                 CType(dtr.FindControl("lnkEliminar"), LinkButton).Visible = False
             Next
 
-        ElseIf idPerfil = 19 Then
+        ElseIf idPerfil = Sesion.perfilEnum.Consultor Then
             btnAgregarAgente.Enabled = Not String.IsNullOrEmpty(Request("mod"))
 
             For Each dtr As GridViewRow In gvListaAgentes.Rows

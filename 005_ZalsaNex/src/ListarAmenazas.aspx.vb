@@ -56,7 +56,7 @@ Public Class ListarAmenazas
         Dim objSesion = CType(Session(WebCambios.DATOS_SESION), Sesion)
         Dim ds As DataSet = objUsuario.PerfilUsuario(objSesion.IdUsuario, lblIdEmpresa.Text, 0)
         Select Case ds.Tables(0).Rows(0)("idPerfil")
-            Case 18, 14, 6, 17 ' Administrador de Seguridad, Director Estudio, Jefe Estudio, Equipo Cliente
+            Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6, 17 ' Administrador de Seguridad, Director Estudio, Jefe Estudio, Equipo Cliente
                 btnAgregarAmenaza.Enabled = False
                 btnCargarDatos.Enabled = False
                 If btnReporteRelacion.Enabled Then
@@ -67,7 +67,7 @@ Public Class ListarAmenazas
                     ibtnEliminar.Visible = False
                 Next
                 'Lider Equipo
-            Case 19
+            Case Sesion.perfilEnum.Consultor
                 btnCargarDatos.Enabled = (Not String.IsNullOrEmpty(Request("mod")))
                 btnAgregarAmenaza.Enabled = (Not String.IsNullOrEmpty(Request("mod")))
                 btnReporteRelacion.Enabled = (Not String.IsNullOrEmpty(Request("mod")))

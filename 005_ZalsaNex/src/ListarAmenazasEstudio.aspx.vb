@@ -34,7 +34,7 @@ Public Class ListarAmenazasEstudio
         Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim datosPerfil As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
-        If datosPerfil.Tables(0).Rows(0)("idPerfil") = 19 Or datosPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
+        If datosPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or datosPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
             datos = ddao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             datos = ddao.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

@@ -91,7 +91,7 @@ Public Class ListarAmenazasPorEscenario
         Dim dts As DataSet
         Dim daoU As New DaoUsuario
         Dim dtsU As DataSet = daoU.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
-        If dtsU.Tables(0).Rows(0).Item("idPerfil") = 19 Or dtsU.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dtsU.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dtsU.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dts = dao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             dts = dao.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

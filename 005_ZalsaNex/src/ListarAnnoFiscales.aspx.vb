@@ -52,7 +52,7 @@ Public Class ListarAnnoFiscales
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         'Se pregunta el perfil del usuario para habilitar o inhabilitar los controles
-        If usuario.Tables(0).Rows(0).Item("idPerfil") = 14 Or usuario.Tables(0).Rows(0).Item("idPerfil") = 18 Then
+        If usuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or usuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnGuardar.Enabled = False
         End If
         'Si ya fue cerrado el estado de planeación se inhabilita el botón guardar

@@ -50,7 +50,7 @@ Public Class ListarAplicacionComputador
 
         Dim rls = ds.Tables(0).Rows(0)
         Dim perfil As Object = rls("idPerfil")
-        If perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
+        If perfil = Sesion.perfilEnum.Consultor OrElse perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17 Then
             btnAgregarPunto.Enabled = False
             btnAgregar.Enabled = False
             gvListaAplicacionComputador.Columns(5).Visible = False

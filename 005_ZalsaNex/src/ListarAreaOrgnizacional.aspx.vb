@@ -89,7 +89,7 @@ Public Class ListarAreasOrganizacionales
         Dim row As GridViewRow
         Dim row1 As GridViewRow
         Select Case dsUsuario.Tables(0).Rows(0).Item("idPerfil")
-            Case 18, 14, 6, 17
+            Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6, 17
                 Me.btnAgregarAreaorganizacional.Enabled = False
                 Me.btnCargarDatos.Enabled = False
                 For Each row In gvListaAreaOrganizacional.Rows
@@ -97,7 +97,7 @@ Public Class ListarAreasOrganizacionales
                     hplViewDetail = row.FindControl("lnkEliminar")
                     hplViewDetail.Visible = False
                 Next
-            Case 19
+            Case Sesion.perfilEnum.Consultor
                 Me.btnAgregarAreaorganizacional.Enabled = Not String.IsNullOrEmpty(Request.Item("modulo"))
                 For Each row1 In gvListaAreaOrganizacional.Rows
                     Dim hplViewDetail As LinkButton

@@ -72,7 +72,7 @@ Public Class ListarAuditoriasE1
 
         Dim idPerfil = ds.Tables(0).Rows(0)("idPerfil")
 
-        If idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             Me.btnAgregarEstudio.Enabled = False
             Me.btnAdicionaEstudio.Enabled = False
             Me.btnCargar.Enabled = False
@@ -117,9 +117,9 @@ Public Class ListarAuditoriasE1
         Select Case objSesion.IdPerfil
             Case 17
                 dsEstudios = servicioE1.ConsultarEstudiosPorUsuario(objSesion.IdUsuario, Request("idEmpresa"))
-            Case 19
+            Case Sesion.perfilEnum.Consultor
                 dsEstudios = servicioE1.ConsultarEstudiosPorUsuario(objSesion.IdUsuario, Request("idEmpresa"))
-            Case 14, 16, 18
+            Case Sesion.perfilEnum.Gestor_de_empresa, 16, Sesion.perfilEnum.Lider_del_equipo
                 dsEstudios = servicioE1.ConsultarEstudios(idEmpresa)
             Case Else
                 dsEstudios = servicioE1.ConsultarEstudios(idEmpresa)
@@ -182,7 +182,7 @@ Public Class ListarAuditoriasE1
         Dim servicioE1 As Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno = _
                     CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno), Com.Alvozo.LogicaNegocio.SistemaGestionRiesgos.ISistemaGestionRiesgosEtapaUno)
         Dim objSesion As Sesion = Session(WebCambios.DATOS_SESION)
-        Dim dsEstudios As Com.Alvozo.LogicaNegocio.DsEstudio = If(objSesion.IdPerfil = 17 OrElse objSesion.IdPerfil = 19, servicioE1.ConsultarEstudiosPorUsuario(objSesion.IdUsuario, Request("idEmpresa")), servicioE1.ConsultarEstudios(CInt(Me.lblIdEmpresa.Text)))
+        Dim dsEstudios As Com.Alvozo.LogicaNegocio.DsEstudio = If(objSesion.IdPerfil = 17 OrElse objSesion.IdPerfil = Sesion.perfilEnum.Consultor, servicioE1.ConsultarEstudiosPorUsuario(objSesion.IdUsuario, Request("idEmpresa")), servicioE1.ConsultarEstudios(CInt(Me.lblIdEmpresa.Text)))
 
         Me.gvListaEstudios.PageIndex = e.NewPageIndex
         If txtCriterio.Text <> "" AndAlso rblCriterio.SelectedValue <> "" Then
@@ -205,7 +205,7 @@ Public Class ListarAuditoriasE1
                 criterio = CInt(Me.txtCriterio.Text)
                 Dim dsEstudios As Com.Alvozo.LogicaNegocio.DsEstudio = servicioE1.CargarEstudio(CInt(criterio))
                 Dim objSesion As Sesion = Session(WebCambios.DATOS_SESION)
-                If dsEstudios.Tables(0).Rows.Count > 0 AndAlso (dsEstudios.TblEstudio(0).idEmpresa <> CInt(Me.lblIdEmpresa.Text) OrElse ((objSesion.IdPerfil = 17 OrElse objSesion.IdPerfil = 19) AndAlso servicioE1.ConsultarEstudiosPorUsuario(objSesion.IdUsuario, Request("idEmpresa")).Tables(0).Select("idEstudio = " & criterio).Length = 0)) Then
+                If dsEstudios.Tables(0).Rows.Count > 0 AndAlso (dsEstudios.TblEstudio(0).idEmpresa <> CInt(Me.lblIdEmpresa.Text) OrElse ((objSesion.IdPerfil = 17 OrElse objSesion.IdPerfil = Sesion.perfilEnum.Consultor) AndAlso servicioE1.ConsultarEstudiosPorUsuario(objSesion.IdUsuario, Request("idEmpresa")).Tables(0).Select("idEstudio = " & criterio).Length = 0)) Then
                     dsEstudios.Clear()
                 End If
 

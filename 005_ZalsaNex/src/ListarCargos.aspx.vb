@@ -116,14 +116,14 @@ Public Class ListarCargos
 
         PerfilUsuario = dt.Tables(0).Rows(0).Item("idPerfil")
 
-        If ((PerfilUsuario = 18) OrElse (PerfilUsuario = 14) OrElse (PerfilUsuario = 6) OrElse (PerfilUsuario = 17)) Then
+        If ((PerfilUsuario = Sesion.perfilEnum.Lider_del_equipo) OrElse (PerfilUsuario = Sesion.perfilEnum.Gestor_de_empresa) OrElse (PerfilUsuario = 6) OrElse (PerfilUsuario = 17)) Then
             Me.btnCargarDatos.Enabled = False
             Me.btnAgregarCargo.Enabled = False
             For Each item As GridViewRow In Me.gvListaCargo.Rows
                 Dim lnkEliminar As LinkButton = item.FindControl("lnkEliminar")
                 lnkEliminar.Visible = False
             Next
-        ElseIf PerfilUsuario = 19 Then
+        ElseIf PerfilUsuario = Sesion.perfilEnum.Consultor Then
             Me.btnCargarDatos.Visible = False
             For Each item As GridViewRow In Me.gvListaCargo.Rows
                 Dim lnkEliminar As LinkButton = item.FindControl("lnkEliminar")

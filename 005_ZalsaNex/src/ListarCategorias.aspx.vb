@@ -56,7 +56,7 @@ Public Class ListarCategorias
         Dim i As GridViewRow
         Dim perfil = dsRegistrosRelacionados.Tables(0).Rows(0).Item("idPerfil")
 
-        If perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
+        If perfil = Global.ZalsaNex.Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Global.ZalsaNex.Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17 Then
             btnAgregarCategoria.Enabled = False
             btnCargarDatos.Enabled = False
             btnReporteRelacion.Enabled = False
@@ -64,7 +64,7 @@ Public Class ListarCategorias
                 CType(i.FindControl("lnkEliminar"), LinkButton).Visible = False
             Next
         Else
-            If perfil = 19 Then
+            If perfil = Global.ZalsaNex.Sesion.perfilEnum.Consultor Then
                 btnAgregarCategoria.Enabled = Not String.IsNullOrEmpty(Request("mod"))
                 btnCargarDatos.Enabled = Not String.IsNullOrEmpty(Request("mod"))
                 btnReporteRelacion.Enabled = Not String.IsNullOrEmpty(Request("mod"))

@@ -50,7 +50,7 @@ Public Class ListarCifrasCriticas
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 14 Or dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 18 Or dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 17 Or dstEstadosLineaTiempo.Tables(0).Rows(0).Item("EstadoE7") = "T" Or dstEstadosLineaTiempo.Tables(0).Rows(0).Item("EstadoFinalAuditoria") = "TA" Then
+        If dstUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dstUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 17 Or dstEstadosLineaTiempo.Tables(0).Rows(0).Item("EstadoE7") = "T" Or dstEstadosLineaTiempo.Tables(0).Rows(0).Item("EstadoFinalAuditoria") = "TA" Then
             btnGuardar.Enabled = False
             btnAgregarCifraCritica.Enabled = False
             For Each gvrRow As GridViewRow In gvListaCifrasCriticas.Rows
@@ -58,7 +58,7 @@ Public Class ListarCifrasCriticas
                     DirectCast(gvrRow.FindControl("lnkEliminar"), LinkButton).Visible = False
                 End If
             Next
-        ElseIf dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        ElseIf dstUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             For Each gvrRow As GridViewRow In gvListaCifrasCriticas.Rows
                 If (gvrRow.RowType = DataControlRowType.DataRow) Then
                     DirectCast(gvrRow.FindControl("lnkEliminar"), LinkButton).Visible = False
@@ -74,7 +74,7 @@ Public Class ListarCifrasCriticas
         Dim dstUsuario As DataSet
         objDaoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         dstUsuario = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
-        If dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 19 Or dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dstUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dtstNotasAuditor = objDaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), "0", Request("idUsuario"))
         Else
             dtstNotasAuditor = objDaoNotas.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), "0")

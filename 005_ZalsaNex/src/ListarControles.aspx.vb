@@ -97,14 +97,14 @@ Partial Public Class ListarControles
         ds = objUsuario.PerfilUsuario(datosSesion.IdUsuario, Me.lblIdEmpresa.Text, 0)
 
         perfil = ds.Tables(0).Rows(0).Item("idPerfil")
-        If (perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17) Then
+        If (perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17) Then
             btnAgregarControl.Enabled = False
             btnCargarDatos.Enabled = False
             For Each row In gvListaControles.Rows
                 CType(row.FindControl("lnkEliminar"), LinkButton).Visible = False
             Next
 
-        ElseIf (perfil = 19) Then
+        ElseIf (perfil = Sesion.perfilEnum.Consultor) Then
             btnAgregarControl.Enabled = If(String.IsNullOrEmpty(Request("modulo")), False, True)
             btnCargarDatos.Enabled = If(String.IsNullOrEmpty(Request("modulo")), False, True)
             For Each row In gvListaControles.Rows

@@ -35,14 +35,14 @@ Public Class ListarCriterioCobit
         Dim dsPerfil As DataSet = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
         Select Case dsPerfil.Tables(0).Rows(0).Item("idPerfil")
-            Case 18, 14, 6, 17
+            Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6, 17
                 btnAgregarCriterioCobit.Enabled = False
                 For Each fila As GridViewRow In gvListaCriterioCobit.Rows
                     Dim lnkEliminar As LinkButton = fila.FindControl("lnkEliminar")
                     lnkEliminar.Visible = False
                 Next
 
-            Case 19
+            Case Sesion.perfilEnum.Consultor
                 btnAgregarCriterioCobit.Enabled = Not String.IsNullOrEmpty(Request("mod"))
                 For Each fila As GridViewRow In gvListaCriterioCobit.Rows
                     Dim lnkEliminar As LinkButton = fila.FindControl("lnkEliminar")

@@ -136,7 +136,7 @@ Public Class ListarEscenarios
 
         Select Case ds.Tables(0).Rows(0).Item("idPerfil")
 
-            Case 18, 14, 6, 17, 19
+            Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6, 17, Sesion.perfilEnum.Consultor
 
                 btnReporteRelacion.Enabled = False
                 btnAgregarEscenario.Enabled = False

@@ -37,7 +37,7 @@ Public Class ListarEscenariosEstudio
         Dim objDaoUsuario As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsUsuario As DataSet = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
-        If (dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 17) Then
+        If (dsUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 17) Then
             ds = objdao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             ds = objdao.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

@@ -63,7 +63,7 @@ Public Class ListarEscenariosObjetivosEstudio
         'Verificar si el perfil del usuario es Comite
         dstUsuarios = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
-        If dstUsuarios.Tables(0).Rows(0).Item("idPerfil") = 19 Or dstUsuarios.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dstUsuarios.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dstUsuarios.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dtsNotasToDos = objaudDaoNotasauditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             dtsNotasToDos = objaudDaoNotasauditor.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

@@ -80,7 +80,7 @@ Public Class ListarFactoresRiesgo
         If ODSPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If ODSPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or ODSPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or ODSPerfil.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If ODSPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ODSPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ODSPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             For Each dg As GridViewRow In Me.gvListaFactores.Rows
                 If dg.RowType = DataControlRowType.DataRow Then
                     Dim lnkEliminar_Borrar = CType(dg.FindControl("lnkEliminar"), LinkButton)
@@ -108,7 +108,7 @@ Public Class ListarFactoresRiesgo
         If ODSPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If ODSPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or ODSPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or ODSPerfil.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If ODSPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ODSPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ODSPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             For Each dg As GridViewRow In Me.gvListaFactores.Rows
                 If dg.RowType = DataControlRowType.DataRow Then
                     Dim lnkEliminar_Borrar = CType(dg.FindControl("lnkEliminar"), LinkButton)

@@ -38,7 +38,7 @@ Public Class ListarFrecuenciaAmenaza
         Dim perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
         Dim administrador As Boolean
 
-        administrador = If((perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17), True, False)
+        administrador = If((perfil = Sesion.perfilEnum.Consultor OrElse perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17), True, False)
     End Sub
 
     Private Function CargarNombreEmpresa(ByVal IdEmpresa As Integer) As Integer

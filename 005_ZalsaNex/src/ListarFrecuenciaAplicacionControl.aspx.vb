@@ -80,7 +80,7 @@ Public Class ListarFrecuenciaEjecucionControl
         '14 Ejecutor Sistemas
         '17 Documentador con Analisis de Riesgo
         '18 Documentador sin Analisis de Riesgo
-        If idrol = 18 OrElse idrol = 14 OrElse idrol = 6 OrElse idrol = 17 Then
+        If idrol = Sesion.perfilEnum.Lider_del_equipo OrElse idrol = Sesion.perfilEnum.Gestor_de_empresa OrElse idrol = 6 OrElse idrol = 17 Then
 
             Me.btnAgregar.Enabled = False
 
@@ -90,7 +90,7 @@ Public Class ListarFrecuenciaEjecucionControl
                 btn_eliminar.Visible = False
             Next
 
-        ElseIf idrol = 19 Then  'Consultor
+        ElseIf idrol = Sesion.perfilEnum.Consultor Then  'Consultor
             btnAgregar.Enabled = Not String.IsNullOrEmpty(Request("modulo"))
 
             For Each gvRow As GridViewRow In gvListaFrecuenciaAplicacion.Rows

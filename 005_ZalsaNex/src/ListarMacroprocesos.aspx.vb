@@ -34,7 +34,7 @@ Partial Class ListarMacroprocesos
     Dim ds As DataSet
     ds = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
     Dim idPerfil As Object = ds.Tables(0).Rows(0)("idPerfil")
-    Dim validacion As Object = If((idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17), True, False)
+    Dim validacion As Object = If((idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17), True, False)
     If validacion Then
       btnAgregarMacroproceso.Enabled = False
       gvListaMacroproceso.Columns(2).Visible = False

@@ -46,7 +46,7 @@ Public Class ListarModelosRiesgo
         Dim doUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario()
         Dim ds As DataSet = doUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, Nothing)
         Dim perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
-        If perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
+        If perfil = Sesion.perfilEnum.Consultor OrElse perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17 Then
             btnAgregarModeloRiesgo.Enabled = False
             For Each renglon As GridViewRow In gvListaModeloRiesgo.Rows
                 CType(renglon.FindControl("lnkEliminar"), LinkButton).Visible = False

@@ -48,7 +48,7 @@ Public Class ListarMotivosIncumplimiento
         'Administración de Usuarios, usuarios consultores, usuario de la empresa, Usuario de la empresa Lectura 
         '14=Administrador de Usuarios
         '18=Usuario de la empresa Lectura 
-        If perfiles.Tables(0).Rows(0).Item("idPerfil") = 14 Or perfiles.Tables(0).Rows(0).Item("idPerfil") = 18 Then
+        If perfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or perfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             Me.btnGuardar.Enabled = False
 
             For Each row As GridViewRow In gvListaMotivosIncumplimiento.Rows

@@ -40,7 +40,7 @@ Public Class ListarMotivosIncumplimientoE8
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (data.Tables(0).Rows(0).Item("idPerfil") = 14 Or data.Tables(0).Rows(0).Item("idPerfil") = 18) Then
+        If (data.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or data.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo) Then
             Me.btnGuardar.Enabled = False
             For Each row As GridViewRow In Me.gvListaMotivosIncumplimiento.Rows
                 If (row.RowType = DataControlRowType.DataRow) Then

@@ -37,7 +37,7 @@ Public Class ListarMotivosSobretiempo
         If (dsPerfilUsuario.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If (dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 17 Or dsEstadoEtapa.Tables(0).Rows(0)("EstadoE5") = "T") Then
+        If (dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 17 Or dsEstadoEtapa.Tables(0).Rows(0)("EstadoE5") = "T") Then
             btnGuardar.Enabled = False
         End If
     End Sub

@@ -65,7 +65,7 @@ Public Class ListarNotasAuditor
         End If
 
         'Este perfil puede ver pero no anular ni editar, anular
-        If ds1.Tables(0).Rows(0)("idPerfil") = 14 Or ds1.Tables(0).Rows(0)("idPerfil") = 18 Or (ds.Tables(0).Rows(0)("EstadoE5") = "T" And Left(Request("id"), 6) <= "040405") Or (ds.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406") Or (ds.Tables(0).Rows(0)("EstadoE7") = "T" And Left(Request("id"), 6) = "040407") Then
+        If ds1.Tables(0).Rows(0)("idPerfil") = Global.ZalsaNex.Sesion.perfilEnum.Gestor_de_empresa Or ds1.Tables(0).Rows(0)("idPerfil") = Global.ZalsaNex.Sesion.perfilEnum.Lider_del_equipo Or (ds.Tables(0).Rows(0)("EstadoE5") = "T" And Left(Request("id"), 6) <= "040405") Or (ds.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406") Or (ds.Tables(0).Rows(0)("EstadoE7") = "T" And Left(Request("id"), 6) = "040407") Then
             LlenarDatosNotasAuditordeSupervisor()
             mvAuditoria.SetActiveView(vwConsulta)
             For Each fila As GridViewRow In gvListaNotasdeSupervisor.Rows
@@ -82,7 +82,7 @@ Public Class ListarNotasAuditor
             LlenarDatosNotasAuditordeSupervisor()
             mvAuditoria.SetActiveView(vwConsulta)
         End If
-        If ds1.Tables(0).Rows(0)("idPerfil") = 19 Or ds1.Tables(0).Rows(0)("idPerfil") = 17 Then
+        If ds1.Tables(0).Rows(0)("idPerfil") = Global.ZalsaNex.Sesion.perfilEnum.Consultor Or ds1.Tables(0).Rows(0)("idPerfil") = 17 Then
             LlenarDatosNotasAuditordeAuditor()
             mvAuditoria.SetActiveView(vwNotasAuditor)
         End If

@@ -48,14 +48,14 @@ Public Class ListarObjetivoControl
         Dim usuario As Sesion = Session(WebCambios.DATOS_SESION)
         ds = ObjDaoUsuario.PerfilUsuario(usuario.IdUsuario, lblIdEmpresa.Text, 0)
         Dim valPerfil = ds.Tables(0).Rows(0)("idPerfil")
-        If valPerfil = 18 OrElse valPerfil = 14 OrElse valPerfil = 6 OrElse valPerfil = 17 Then
+        If valPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse valPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse valPerfil = 6 OrElse valPerfil = 17 Then
             Me.btnAgregarObjControl.Enabled = False
             Me.btnCargarDatos.Enabled = False
             For Each row As GridViewRow In Me.gvListaObjetivoControl.Rows
                 Dim btnEliminar As LinkButton = DirectCast(row.FindControl("lnkEliminar"), LinkButton)
                 btnEliminar.Visible = False
             Next
-        ElseIf valPerfil = 19 Then
+        ElseIf valPerfil = Sesion.perfilEnum.Consultor Then
             Me.btnAgregarObjControl.Enabled = If(String.IsNullOrEmpty(Request("mod")), False, True)
             For Each row As GridViewRow In Me.gvListaObjetivoControl.Rows
                 Dim btnEliminar As LinkButton = DirectCast(row.FindControl("lnkEliminar"), LinkButton)

@@ -105,7 +105,7 @@ Partial Class ListarOficinas
         dtPerfilUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Me.lblIdEmpresa.Text), 0)
         Dim idPerfil = dtPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 18 Or idPerfil = 14 Or idPerfil = 17 Or idPerfil = 6 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo Or idPerfil = Sesion.perfilEnum.Gestor_de_empresa Or idPerfil = 17 Or idPerfil = 6 Then
 
             Me.btnAgregarOficina.Visible = False
             Me.btnCargarDatos.Visible = False
@@ -115,7 +115,7 @@ Partial Class ListarOficinas
                 lnkEliminar.Visible = False
             Next
 
-        ElseIf idPerfil = 19 Then
+        ElseIf idPerfil = Sesion.perfilEnum.Consultor Then
 
             Me.btnCargarDatos.Visible = False
 
@@ -235,7 +235,7 @@ Partial Class ListarOficinas
                 Dim interfazEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
                 Dim daoUsuario As New DaoUsuario
                 Dim idPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Me.lblIdEmpresa.Text), 0).Tables(0).Rows(0).Item("idPerfil")
-                If idPerfil = 18 Or idPerfil = 14 Or idPerfil = 17 Or idPerfil = 6 Or idPerfil = 19 Then Return
+                If idPerfil = Sesion.perfilEnum.Lider_del_equipo Or idPerfil = Sesion.perfilEnum.Gestor_de_empresa Or idPerfil = 17 Or idPerfil = 6 Or idPerfil = Sesion.perfilEnum.Consultor Then Return
 
                 interfazEmpresa.EliminarOficina(idOficina)
 

@@ -95,8 +95,8 @@ Public Class ListarOtrosRecursos
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If ConsultarPerfiles.Tables(0).Rows(0).Item("idPerfil") = 14 Or ConsultarPerfiles.Tables(0).Rows(0).Item("idPerfil") = 18 Or _
-              ConsultarPerfiles.Tables(0).Rows(0).Item("idPerfil") = 19 Or ConsultarPerfiles.Tables(0).Rows(0).Item("idPerfil") = 17 Or _
+        If ConsultarPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ConsultarPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or _
+              ConsultarPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or ConsultarPerfiles.Tables(0).Rows(0).Item("idPerfil") = 17 Or _
              ObjConsultarEstado.Tables(0).Rows(0).Item("EstadoE5") = "T" Then
             btnGuardar.Enabled = False
 

@@ -43,7 +43,7 @@ Public Class ListarPreguntas
         Dim sn As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim ds As DataSet = sn.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
-        If (perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17) Then
+        If (perfil = Sesion.perfilEnum.Consultor OrElse perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17) Then
             btnAgregarCriterioCobit.Enabled = False
 
             For Each rowRow As GridViewRow In gvListaCriterioCobit.Rows

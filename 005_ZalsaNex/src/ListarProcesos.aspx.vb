@@ -63,7 +63,7 @@ Public Class ListarProcesos
 
         idPerfil = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
 
-        If (idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17) Then
+        If (idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17) Then
             btnAgregar.Enabled = False
             btnAdicionarOtro.Enabled = False
 

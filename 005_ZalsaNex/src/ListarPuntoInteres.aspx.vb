@@ -60,7 +60,7 @@ Public Class ListarPuntoInteres
         If dsperfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsperfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or Estado.Tables(0).Rows(0).Item("EstadoE5") = "T" Then
+        If dsperfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or Estado.Tables(0).Rows(0).Item("EstadoE5") = "T" Then
             btnAgregarPuntoInteres.Enabled = False
 
             For Each fila As GridViewRow In gvListaPuntoInteres.Rows

@@ -40,7 +40,7 @@ Public Class ListarRangosPerdida
         Dim dsTablas As DataSet
         dsTablas = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, Nothing)
         Dim PerfilUsuario = dsTablas.Tables(0).Rows(0)("idPerfil")
-        Dim Mostrar As Boolean = If(PerfilUsuario = 19 OrElse PerfilUsuario = 18 OrElse PerfilUsuario = 14 OrElse PerfilUsuario = 6 OrElse PerfilUsuario = 17, True, False)
+        Dim Mostrar As Boolean = If(PerfilUsuario = Sesion.perfilEnum.Consultor OrElse PerfilUsuario = Sesion.perfilEnum.Lider_del_equipo OrElse PerfilUsuario = Sesion.perfilEnum.Gestor_de_empresa OrElse PerfilUsuario = 6 OrElse PerfilUsuario = 17, True, False)
         If Mostrar = True Then
             Me.gvListaRangoPerdida.Columns(6).Visible = False
             Me.btnConfigurar.Enabled = False

@@ -42,7 +42,7 @@ Public Class ListarRelacionesAmenazaControl
         Dim dsPerfilUs As DataSet = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("IdEmpresa"), 0)
         Dim idPerfil As Object = dsPerfilUs.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             btnEstablecerRelacion.Enabled = False
             gvListaRelAmenazaControl.Columns(3).Visible = False
         End If

@@ -48,10 +48,10 @@ Partial Public Class ListarRelacionesCategoriaAmenaza
 
         Dim perfilU As Object = dsPerUs.Tables(0).Rows(0).Item("idPerfil")
 
-        If (perfilU = 18 OrElse perfilU = 14 OrElse perfilU = 6 OrElse perfilU = 17) Then '  Captura de encabezado de Estudio
+        If (perfilU = Sesion.perfilEnum.Lider_del_equipo OrElse perfilU = Sesion.perfilEnum.Gestor_de_empresa OrElse perfilU = 6 OrElse perfilU = 17) Then '  Captura de encabezado de Estudio
             btnEstablecerRelacion.Enabled = False
             gvListaRelCategoriaAmenaza.Columns(3).Visible = False ' ocultar el botón de borrar
-        ElseIf (perfilU = 19) Then '  Administración del Estudio EE
+        ElseIf (perfilU = Sesion.perfilEnum.Consultor) Then '  Administración del Estudio EE
             'Administrador 
             'debe estar grisado el botón de cambiar amenaza
 

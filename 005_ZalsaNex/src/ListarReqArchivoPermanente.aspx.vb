@@ -82,7 +82,7 @@ Partial Public Class ListarReqArchivoPermanente
         Dim dtrow2 As GridViewRow
         If Not IsNothing(Request("modulo")) Then
             Select Case dsDatos.Tables(0).Rows(0).Item("idPerfil")
-                Case 14, 17
+                Case Sesion.perfilEnum.Gestor_de_empresa, 17
                     btnAgregar.Enabled = False
                     For Each dtrow In gvRequerimientosArchivoPermanente.Rows
                         CType(dtrow.FindControl("lnkEliminar"), LinkButton).Visible = False
@@ -91,7 +91,7 @@ Partial Public Class ListarReqArchivoPermanente
             End Select
 
             Select Case dsDatos.Tables(0).Rows(0).Item("idPerfil")
-                Case 19
+                Case Sesion.perfilEnum.Consultor
                     For Each dtrow1 In gvRequerimientosArchivoPermanente.Rows
                         CType(dtrow1.FindControl("lnkEliminar"), LinkButton).Visible = False
                     Next
@@ -100,7 +100,7 @@ Partial Public Class ListarReqArchivoPermanente
 
         ElseIf IsNothing(Request("modulo")) Then
             Select Case dsDatos.Tables(0).Rows(0).Item("idPerfil")
-                Case 14, 17, 19
+                Case Sesion.perfilEnum.Gestor_de_empresa, 17, Sesion.perfilEnum.Consultor
                     btnAgregar.Enabled = False
                     For Each dtrow2 In gvRequerimientosArchivoPermanente.Rows
                         CType(dtrow2.FindControl("lnkEliminar"), LinkButton).Visible = False

@@ -65,7 +65,7 @@ Public Class ListarRespuestasPorFactor
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         '******************Validar en que caso el usuario solo tiene permisos para visualizar******************************
-        If dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             For Each oGvFilaCourses As GridViewRow In gvListaRespuestas.Rows
                 If oGvFilaCourses.RowType = DataControlRowType.DataRow Then
                     Dim txtPesoRespuesta As TextBox = CType(oGvFilaCourses.FindControl("txtPesoRespuesta"), TextBox)
@@ -100,7 +100,7 @@ Public Class ListarRespuestasPorFactor
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         '******************Validar en que caso el usuario solo tiene permisos para visualizar******************************
-        If dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             For Each oGvFilaCourses As GridViewRow In gvListaRespuestas.Rows
                 If oGvFilaCourses.RowType = DataControlRowType.DataRow Then
                     Dim txtPesoRespuesta As TextBox = CType(oGvFilaCourses.FindControl("txtPesoRespuesta"), TextBox)

@@ -49,7 +49,7 @@ Public Class ListarRiesgosEstudio
         If DsPerfil.Tables(0).Rows.Count = 0 Then
             Exit Sub
         End If
-        If DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If DsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             DS = DaoNotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             DS = DaoNotaAuditor.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

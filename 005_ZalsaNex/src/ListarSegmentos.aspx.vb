@@ -69,12 +69,12 @@ Partial Public Class ListarSegmentos
         Dim x As GridViewRow
         Dim y As GridViewRow
         Dim perfil = tabla.Tables(0).Rows(0)("idPerfil")
-        If (perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17) Then
+        If (perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17) Then
             btnAgregarSegmento.Enabled = False
             For Each x In gvListaSegmentos.Rows
                 CType(x.FindControl("lnkEliminar"), LinkButton).Visible = False
             Next
-        ElseIf perfil = 19 Then
+        ElseIf perfil = Sesion.perfilEnum.Consultor Then
             btnAgregarSegmento.Enabled = If(String.IsNullOrEmpty(Request("mod")), False, True)
             For Each y In gvListaSegmentos.Rows
                 CType(y.FindControl("lnkEliminar"), LinkButton).Visible = False

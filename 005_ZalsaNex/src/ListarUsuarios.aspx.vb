@@ -36,10 +36,10 @@ Partial Public Class ListarUsuarios
         Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(Me.lblIdEmpresa.Text, Integer), 0)
         Dim perfil = ds.Tables(0).Rows(0)("idPerfil")
         If perfil = 13 Then
-        ElseIf perfil = 19 OrElse _
-               perfil = 18 OrElse _
+        ElseIf perfil = Sesion.perfilEnum.Consultor OrElse _
+               perfil = Sesion.perfilEnum.Lider_del_equipo OrElse _
                perfil = 6 OrElse _
-               perfil = 14 OrElse _
+               perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse _
                perfil = 17 Then
             'Ocultar el boton de Agregar Usuario
             btnAgregarUsuario.Visible = False

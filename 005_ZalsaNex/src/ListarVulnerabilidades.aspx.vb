@@ -59,12 +59,12 @@ Public Class ListarVulnerabilidades
         Dim ds As DataSet = _daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim _perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
 
-        If _perfil = 18 OrElse _perfil = 14 OrElse _perfil = 6 OrElse _perfil = 17 Then
+        If _perfil = Sesion.perfilEnum.Lider_del_equipo OrElse _perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse _perfil = 6 OrElse _perfil = 17 Then
             btnAgregar.Enabled = False
             For Each row As GridViewRow In gvListaVulnerabilidad.Rows
                 DirectCast(row.FindControl("lnkEliminar"), LinkButton).Visible = False
             Next
-        ElseIf _perfil = 19 Then
+        ElseIf _perfil = Sesion.perfilEnum.Consultor Then
             btnAgregar.Enabled = Not String.IsNullOrEmpty(Request.Item("mod"))
             For Each row As GridViewRow In gvListaVulnerabilidad.Rows
                 DirectCast(row.FindControl("lnkEliminar"), LinkButton).Visible = False

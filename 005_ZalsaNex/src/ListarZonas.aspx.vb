@@ -40,12 +40,12 @@ Partial Public Class ListarZonas
         permisos = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Select Case permisos.Tables(0).Rows(0).Item("idPerfil")
-            Case 18, 14, 6, 17
+            Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6, 17
                 btnAgregarZona.Enabled = False
                 For Each lista In gvListaZona.Rows
                     CType(lista.FindControl("lnkEliminar"), LinkButton).Visible = False
                 Next lista
-            Case 19
+            Case Sesion.perfilEnum.Consultor
                 For Each lista2 In gvListaZona.Rows
                     CType(lista2.FindControl("lnkEliminar"), LinkButton).Visible = False
                 Next lista2

@@ -57,7 +57,7 @@ Public Class MantRefPapeles
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (DsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 14 Or DsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 18 Or DsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 17 Or DsEstadoEtapa.Tables(0).Rows(0)("EstadoE5") = "T") Then
+        If (DsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or DsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or DsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 17 Or DsEstadoEtapa.Tables(0).Rows(0)("EstadoE5") = "T") Then
             btnagregar.Enabled = False
         End If
     End Sub

@@ -75,8 +75,8 @@ Partial Public Class MenuPlaneaciones
 
         End If
 
-        If (dsPermisosUsuario.Tables(0).Rows(0).Item("idPerfil") = 19 _
-        Or dsPermisosUsuario.Tables(0).Rows(0).Item("idPerfil") = 18) Then
+        If (dsPermisosUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor _
+        Or dsPermisosUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo) Then
 
             btnMantenimientoAnnoFiscal.Visible = False
         End If

@@ -105,7 +105,7 @@ Public Class MetodoDelphy
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dstUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfilUsuario = dstUsuario.Tables(0).Rows(0).Item("idPerfil")
-        If idPerfilUsuario = 18 OrElse idPerfilUsuario = 17 OrElse idPerfilUsuario = 14 OrElse idPerfilUsuario = 6 Then
+        If idPerfilUsuario = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfilUsuario = 17 OrElse idPerfilUsuario = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfilUsuario = 6 Then
             btnCalcularDatos.Enabled = False
             btnEvaluar.Enabled = False
         End If

@@ -89,7 +89,7 @@ Public Class ObjetivosdelaAuditoria
         If dsTipoPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsTipoPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsTipoPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dsTipoPerfil.Tables(0).Rows(0)("idPerfil") = 19 Or dsTipoPerfil.Tables(0).Rows(0)("idPerfil") = 17 Or dsEstado.Tables(0).Rows(0)("EstadoE5") = "T" Then
+        If dsTipoPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsTipoPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsTipoPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or dsTipoPerfil.Tables(0).Rows(0)("idPerfil") = 17 Or dsEstado.Tables(0).Rows(0)("EstadoE5") = "T" Then
             btndesSelUno.Enabled = False
             btndesSelTodos.Enabled = False
             btnSelUno.Enabled = False
