@@ -203,7 +203,7 @@ Public Class ListarAuditoriasE1
 
             If Integer.TryParse(Me.txtCriterio.Text, criterio) Then
                 criterio = CInt(Me.txtCriterio.Text)
-                Dim dsEstudios As Com.Alvozo.LogicaNegocio.DsEstudio = servicioE1.CargarEstudio(CInt(criterio))
+                Dim dsEstudios As Com.Alvozo.LogicaNegocio.DsEstudio = servicioE1.CargarEstudio(criterio)
                 Dim objSesion As Sesion = Session(WebCambios.DATOS_SESION)
                 If dsEstudios.Tables(0).Rows.Count > 0 AndAlso (dsEstudios.TblEstudio(0).idEmpresa <> CInt(Me.lblIdEmpresa.Text) OrElse ((objSesion.IdPerfil = 17 OrElse objSesion.IdPerfil = Sesion.perfilEnum.Consultor) AndAlso servicioE1.ConsultarEstudiosPorUsuario(objSesion.IdUsuario, Request("idEmpresa")).Tables(0).Select("idEstudio = " & criterio).Length = 0)) Then
                     dsEstudios.Clear()
@@ -489,7 +489,7 @@ Public Class ListarAuditoriasE1
 
                             Estudio.TblEstudio(0).idTipoEstudio = CInt(CType(dr("idTipoAuditoria"), Integer))
                             Estudio.TblEstudio(0).nombreEstudio = CType(dr("nombreTrabajoAuditoria") & "_" & Row.Cells(1).Text, String)
-                            Estudio.TblEstudio(0).idTipoMacroproceso = CInt(0)
+                            Estudio.TblEstudio(0).idTipoMacroproceso = 0
                             Me.InsertarAuditoria(Estudio, CInt(dr("idTrabajoAuditoria")), CInt(Row.Cells(1).Text))
                             Exit For
                         End If

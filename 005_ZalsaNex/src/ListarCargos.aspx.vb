@@ -31,23 +31,23 @@ Public Class ListarCargos
         If Not IsPostBack Then
 
             If Not IsNothing(Request("IdEmpresa")) Then
-                lblIdEmpresa.Text = CType(Request("IdEmpresa"), String)
+                lblIdEmpresa.Text = Request("IdEmpresa")
                 LlenarDatosCargos(CType(Request("IdEmpresa"), Integer))
                 CargarNombreEmpresa(CType(Request("IdEmpresa"), Integer))
             End If
             If (Not IsNothing(Request("modulo"))) Then
                 If Request("modulo") = "PI" Then
                     Dim menuMaster As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                    Dim linkArgumento As String = "?idEmpresa=" & CType(Request("IdEmpresa"), String) & "&moduloplaneacion=" & "1" & "&PeriodoFiscal=" & CType(Request("PeriodoFiscal"), String) & "&idUsuario=" & CType(Request("idUsuario"), String)
+                    Dim linkArgumento As String = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=" & "1" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
                     menuMaster.CargarMenuPlaneacionAnualInternas("040202", 8, linkArgumento, CType(Request("PeriodoFiscal"), Integer), CType(Request("IdEmpresa"), Integer))
                     menuMaster.RutaPagina("0402020302", linkArgumento)
                     Me.btnReporte.Visible = False
                     Me.btnCargarDatos.Visible = False
                 Else
                     Dim menuMaster As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                    Dim linkArgumento As String = "?idEmpresa=" & CType(Request("IdEmpresa"), String) & "&idEstudio=" & CType(Request("idEstudio"), String) & "&idUsuario=" & CType(Request("idUsuario"), String)
+                    Dim linkArgumento As String = "?idEmpresa=" & Request("IdEmpresa") & "&idEstudio=" & Request("idEstudio") & "&idUsuario=" & Request("idUsuario")
                     menuMaster.CargarMenu("0404", 8, linkArgumento, CType(Request("idEstudio"), Integer), CType(Request("IdEmpresa"), Integer))
-                    menuMaster.RutaPagina(CType(Request("id"), String), linkArgumento)
+                    menuMaster.RutaPagina(Request("id"), linkArgumento)
                     Me.btnReporte.Visible = False
                     Me.btnCargarDatos.Visible = False
                     For Each item As GridViewRow In gvListaCargo.Rows
@@ -57,7 +57,7 @@ Public Class ListarCargos
                 End If
             Else
                 Dim menuMaster As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                Dim linkArgumento As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & CType(Request("idUsuario"), String)
+                Dim linkArgumento As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario")
                 menuMaster.CargarMenu("0403", 8, linkArgumento, 0, lblIdEmpresa.Text)
                 menuMaster.RutaPagina("0403020106", linkArgumento)
 

@@ -73,7 +73,7 @@ Public Class ListarCriterioCobit
         Dim ConfiguracionEmpresa As IConfiguracionEmpresa
         ConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim DsEmpresa As DsEmpresa
-        DsEmpresa = ConfiguracionEmpresa.CargarEmpresa(CInt(IdEmpresa))
+        DsEmpresa = ConfiguracionEmpresa.CargarEmpresa(IdEmpresa)
         lblNombreEmpresa.Text = DsEmpresa.TblEmpresa(0).nombreEmpresa
 
     End Sub

@@ -55,7 +55,7 @@ Public Class ListarNotasAuditor
         Dim ds As DataSet = cierreEtapasDao.ConsultarEstadoEtapa(Request("idEstudio"))
         Dim daoUsuario As New DaoUsuario
         Dim sesion As Sesion = Session(WebCambios.DATOS_SESION)
-        If sesion Is Nothing OrElse CStr(sesion.IdUsuario) <> CStr(Request("idUsuario")) Then
+        If sesion Is Nothing OrElse CStr(sesion.IdUsuario) <> Request("idUsuario") Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         Dim ds1 As DataSet = daoUsuario.PerfilUsuario(sesion.IdUsuario, Request("idEmpresa"), 0)

@@ -37,7 +37,7 @@ Partial Public Class ListarRelacionModeloRiesgoCategoria
                 idModRiesgo = CType(Request("IdModRiesgo"), Integer)
                 lblIdEmpresa.Text = LlenarDatosModeloRiesgo(CType(Request("IdModRiesgo"), Integer))
                 LlenarDatosCategoriaAmenaza(CType(Request("IdModRiesgo"), Integer), CType(Request("IdEmpresa"), Integer))
-                lblIdModRiesgo.Text = CType(idModRiesgo, Integer)
+                lblIdModRiesgo.Text = idModRiesgo
                 idEmpresa = CType(lblIdEmpresa.Text, Integer)
             End If
 

@@ -14,7 +14,7 @@ Partial Public Class ListarTiposProceso
             Dim idEmpresa As Integer
 
             If Not IsNothing(Request("IdEmpresa")) Then
-                Me.lblIdEmpresa.Text = CType(Request("idEmpresa"), String)
+                Me.lblIdEmpresa.Text = Request("idEmpresa")
                 idEmpresa = CType(Me.lblIdEmpresa.Text, Integer)
                 Me.LlenarDatosTiposProceso(idEmpresa)
                 Me.CargarNombreEmpresa(idEmpresa)
@@ -86,10 +86,10 @@ Partial Public Class ListarTiposProceso
     Protected Sub gvListaZonas_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) _
        Handles gvListaTiposProceso.RowCommand
         Try
-            If e.CommandName = CType("EDITAR", String) Then
+            If e.CommandName = "EDITAR" Then
                 Response.Redirect("EditarTipoMacro.aspx?IdTipoProceso=" & e.CommandArgument & _
                                   "&IdEmpresa=" & Me.lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario"))
-            ElseIf e.CommandName = CType("ELIMINAR", String) Then
+            ElseIf e.CommandName = "ELIMINAR" Then
                 'Eliminar tipo de proceso
                 Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
                 servicio.EliminarTipoProceso(CInt(e.CommandArgument))

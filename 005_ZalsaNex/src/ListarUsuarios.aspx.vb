@@ -9,7 +9,7 @@ Partial Public Class ListarUsuarios
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
             If Not IsNothing(Request("IdEmpresa")) Then
-                Me.lblIdEmpresa.Text = CType(Request("IdEmpresa"), String)
+                Me.lblIdEmpresa.Text = Request("IdEmpresa")
                 Me.CargarNombreEmpresa(IdEmpresa:=CType(Me.lblIdEmpresa.Text, Integer))
 
             End If
@@ -111,13 +111,13 @@ Partial Public Class ListarUsuarios
         Try
 
             Select Case e.CommandName
-                Case CType("EDITAR", String)
+                Case "EDITAR"
                     Response.Redirect("EditarUsuario.aspx?IdPersona=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(0) & "&idPerfil=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(1) & "&idEmpresa=" & Me.lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario"))
-                Case CType("ELIMINAR", String)
+                Case "ELIMINAR"
                     Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
                     servicio.EliminarUsuario(CInt(gvListaUsuario.DataKeys(CType(e.CommandArgument, Integer)).Values(0)))
                     Me.LlenarDatosUsuarios()
-                Case CType("PERFIL", String)
+                Case "PERFIL"
                     Response.Redirect("UsuarioEmpresa.aspx?IdPersona=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(0) & "&idPerfil=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(1) & "&idEmpresa=" & Me.lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario"))
 
             End Select
