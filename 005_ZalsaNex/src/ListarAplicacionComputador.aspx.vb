@@ -20,11 +20,11 @@ Public Class ListarAplicacionComputador
                 lblIdAplicacionComputador.Text = Request("idAplicacion")
             End If
 
-            Dim postMaster As EncabezadoAudap
-            postMaster = DirectCast(Master, EncabezadoAudap)
+            Dim paginaMaster As EncabezadoAudap
+            paginaMaster = DirectCast(Master, EncabezadoAudap)
             Dim QueryString As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario")
-            postMaster.CargarMenu("0403", 8, QueryString, 0, lblIdEmpresa.Text)
-            postMaster.RutaPagina("0403020108", QueryString)
+            paginaMaster.CargarMenu("0403", 8, QueryString, 0, lblIdEmpresa.Text)
+            paginaMaster.RutaPagina("0403020108", QueryString)
             CargarAplicacionComputador()
             WebCambios.adicionaVacioADropDownSeleccione(drpTipoProcesamiento)
             Permisos()

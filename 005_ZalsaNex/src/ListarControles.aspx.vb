@@ -365,10 +365,10 @@ Partial Public Class ListarControles
     ''' <param name="codigoEstudioAmenaza">Identificador de Estudio de Amenaza</param>
     ''' <remarks></remarks>
     Public Function ConsultarIdentificadorAmenazaPorIdEstudioAmenaza(ByVal codigoEstudioAmenaza As Integer)
-        Dim sea As ISistemaGestionRiesgosEtapaDos
+        Dim servicioEtapaDos As ISistemaGestionRiesgosEtapaDos
         Dim dse As DsEstudioAmenaza
-        sea = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
-        dse = sea.ConsultarEstudioAmenazaPoridEstudioAmenaza(codigoEstudioAmenaza)
+        servicioEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
+        dse = servicioEtapaDos.ConsultarEstudioAmenazaPoridEstudioAmenaza(codigoEstudioAmenaza)
         lblIdEmpresa.Text = dse.TblEstudioAmenaza(0).idEmpresa
         lblIdEstudio.Text = dse.TblEstudioAmenaza(0).idEstudio
         Return lblIdEmpresa.Text

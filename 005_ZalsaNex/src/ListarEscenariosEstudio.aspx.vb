@@ -31,7 +31,7 @@ Public Class ListarEscenariosEstudio
     End Sub
 
     Private Sub ValidarsiExistenToDos()
-        Dim blexistenootas As Boolean = False
+        Dim existenToDos As Boolean = False
         Dim objdao As Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoNotasauditor = New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoNotasauditor
         Dim ds As DataSet
         Dim objDaoUsuario As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
@@ -44,12 +44,12 @@ Public Class ListarEscenariosEstudio
         End If
         For Each row As DataRow In ds.Tables(0).Rows
             If Trim(row("estado")) = "P" Then
-                blexistenootas = True
+                existenToDos = True
                 Exit For
             End If
         Next
 
-        If blexistenootas = True Then
+        If existenToDos = True Then
             btnAgregarToDos.BackColor = Color.Red
         Else
             btnAgregarToDos.BackColor = Color.Green

@@ -116,8 +116,8 @@ Public Class ListarHallazgosdeAuditoriaporEscenario
         Dim DsEstudio As DsEstudio = ISistemaGestionRiesgosEtapaUno.CargarEstudio(idEstudio)
         Me.lblNombreEstudio.Text = DsEstudio.TblEstudio(0).nombreEstudio
 
-        Dim fantasma As Integer = dtEmpresa.EmpresaEjemplo(Request("idEmpresa"))
-        If fantasma > 0 Then
+        Dim esEjemplo As Integer = dtEmpresa.EmpresaEjemplo(Request("idEmpresa"))
+        If esEjemplo > 0 Then
             Me.lblNombreEmpresa.Text = DsEstudio.TblEstudio(0).nombreEmpresa & "-" & String.Format(CStr(GetGlobalResourceObject("Idioma", "lblEjemplo")))
         Else
 

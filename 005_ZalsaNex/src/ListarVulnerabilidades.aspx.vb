@@ -32,17 +32,17 @@ Public Class ListarVulnerabilidades
                 LlenarDatosVulnerabilidades(CInt(lblIdEmpresa.Text))
             End If
 
-            Dim pagebage As EncabezadoAudap = Me.Master
+            Dim paginaMaster As EncabezadoAudap = Me.Master
             Dim qs As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & Request.Item("idEstudio") & "&idUsuario=" & Request.Item("idUsuario")
             If String.IsNullOrEmpty(Request.Item("mod")) Then
                 lblNombreEstudio.Visible = False
                 lblEstudio.Visible = False
-                pagebage.CargarMenu("0403", 8, qs, 0, CInt(lblIdEmpresa.Text))
-                pagebage.RutaPagina("0403020208", qs)
+                paginaMaster.CargarMenu("0403", 8, qs, 0, CInt(lblIdEmpresa.Text))
+                paginaMaster.RutaPagina("0403020208", qs)
             Else
                 obtenerNombreEstudio(Request.Item("idEstudio"))
-                pagebage.CargarMenu("0404", 6, qs, CInt(Request.Item("IdEstudio")), CInt(lblIdEmpresa.Text))
-                pagebage.RutaPagina("04040305", qs)
+                paginaMaster.CargarMenu("0404", 6, qs, CInt(Request.Item("IdEstudio")), CInt(lblIdEmpresa.Text))
+                paginaMaster.RutaPagina("04040305", qs)
             End If
             Permisos()
 

@@ -76,13 +76,13 @@ Public Class MenuPlaneacionAnual
 
     Protected Sub ConsultarPeridoPlanAnualAuditoria(ByVal idEmpresa As Integer)
         Dim iaudPlaneacionAuditoria As audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim dano As DsPlanAnualAuditoria = iaudPlaneacionAuditoria.ConsultarFechaInicioAuditoria(idEmpresa)
-        If dano.TblPlanAnualAuditoria.Count > 0 Then
-            Dim fechaFin2 = DateAdd(DateInterval.Year, 1, dano.TblPlanAnualAuditoria(0).fechaInicioPlan)
+        Dim dsFechaInicioPlan As DsPlanAnualAuditoria = iaudPlaneacionAuditoria.ConsultarFechaInicioAuditoria(idEmpresa)
+        If dsFechaInicioPlan.TblPlanAnualAuditoria.Count > 0 Then
+            Dim fechaFin2 = DateAdd(DateInterval.Year, 1, dsFechaInicioPlan.TblPlanAnualAuditoria(0).fechaInicioPlan)
             If (fechaFin2) < Now Then
                 lblPeriodoPlanAuditoria.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblPlaneacionFinalizada"))
             Else
-                lblPeriodoPlanAuditoria.Text = dano.TblPlanAnualAuditoria(0).fechaInicioPlan & " - " & fechaFin2
+                lblPeriodoPlanAuditoria.Text = dsFechaInicioPlan.TblPlanAnualAuditoria(0).fechaInicioPlan & " - " & fechaFin2
             End If
         End If
 

@@ -469,8 +469,8 @@ Public Class MetodoDelphy
             gvRiesgos.DataSource = dsCategoriasEstudio
             gvRiesgos.DataBind()
 
-            Dim authorization As New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao
-            authorization.ActualizarEstados(CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text), "T", "04040301", "04040303")
+            Dim daoSiteMap As New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao
+            daoSiteMap.ActualizarEstados(CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text), "T", "04040301", "04040303")
             Dim EncabezadoAudap As EncabezadoAudap
             EncabezadoAudap = Master
             Dim parametros As String

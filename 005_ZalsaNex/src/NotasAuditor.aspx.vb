@@ -46,9 +46,9 @@ Public Class NotasAuditor
 
         Dim rep As NotasAuditorPendientes = DirectCast(rvNotasAuditor.Report, NotasAuditorPendientes)
 
-        Dim load As Boolean = NotasAuditorPendientes.ExisteInfo(IdEmpresa, IdEstudio, CInt(IdEtapa))
+        Dim hayInfo As Boolean = NotasAuditorPendientes.ExisteInfo(IdEmpresa, IdEstudio, CInt(IdEtapa))
 
-        If Not load Then
+        If Not hayInfo Then
             Me.lblNoInfo.Visible = True
             rvNotasAuditor.Visible = False
             Exit Sub
