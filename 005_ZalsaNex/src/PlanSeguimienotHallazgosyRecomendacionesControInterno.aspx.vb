@@ -135,7 +135,7 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
         Dim dsperfil As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         Dim IPERFIL = dsperfil.Tables(0).Rows(0).Item("idPerfil")
 
-        If (IPERFIL = 18) OrElse (IPERFIL = 14) OrElse (IPERFIL = 6) Then
+        If (IPERFIL = Sesion.perfilEnum.Lider_del_equipo) OrElse (IPERFIL = Sesion.perfilEnum.Gestor_de_empresa) OrElse (IPERFIL = 6) Then
             btnGuardarResponsableImplantar.Enabled = False
             btnGuardarAuditorSeguimiento.Enabled = False
             btnGuardarResponsablesSupervisar.Enabled = False

@@ -95,7 +95,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If DsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnCerrarPlan.Visible = False
 
         End If

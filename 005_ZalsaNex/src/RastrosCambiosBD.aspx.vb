@@ -59,7 +59,7 @@ Public Class RastrosCambiosBD
 
         Dim idPerfil As Object = dsDatos.Tables(0).Rows(0)("idPerfil")
         ' permiso para agregar nuevo estudio
-        Dim permisoEdicion As Boolean = If(idPerfil = 19 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17, True, False)
+        Dim permisoEdicion As Boolean = If(idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17, True, False)
 
     End Sub
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)

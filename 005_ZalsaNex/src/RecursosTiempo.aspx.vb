@@ -52,7 +52,7 @@ Public Class RecursosTiempo
         If (dsPerfil.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 19 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 17 Or Ds.Tables(0).Rows(0)("EstadoE5") = "T") Then
+        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 17 Or Ds.Tables(0).Rows(0)("EstadoE5") = "T") Then
             btnGuardar.Enabled = False
             For Each row As GridViewRow In gvListaRecusosTiempo.Rows
                 If (row.RowType = DataControlRowType.DataRow) Then

@@ -61,8 +61,8 @@ Partial Public Class ResponderCuestionario
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 _
-        Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 _
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa _
+        Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo _
         Or datos.Tables(0).Rows(0).Item("EstadoE6") = "T" Then
             btnGuardarRespuesta.Enabled = False
 

@@ -61,7 +61,7 @@ Public Class ResponderCuestionarioFactores
         If dtsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dtsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dtsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Then
+        If dtsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnVolverDos.Enabled = False
         End If
         If dtsEstados.Tables(0).Rows.Count > 0 Then

@@ -62,7 +62,7 @@ Public Class ResponderCuestionarioFactoresInterna
         If dsPerfiles.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 18 Then
+        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnVolverDos.Enabled = False
         End If
         If dsEstadosPlanAnual.Tables(0).Rows.Count > 0 Then

@@ -88,8 +88,8 @@ Public Class ResultadoEvaluacionConsolidadoArea
         Dim dsUsuario As DataSet
         dsUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object = dsUsuario.Tables(0).Rows(0).Item("idPerfil")
-        If (idPerfil = 18 OrElse idPerfil = 17 _
-            OrElse idPerfil = 14 OrElse idPerfil = 6) Then
+        If (idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = 17 _
+            OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6) Then
             btnGuardar.Enabled = False
         End If
     End Sub

@@ -77,7 +77,7 @@ Public Class ResultadoEvaluacionExactitud
         Dim DatosUsuario = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim perfil = DatosUsuario.Tables(0).Rows(0)("idPerfil")
         'Despues se valida que si es solo de lectura no pueda guardar opiniones 
-        If If(perfil = 18 OrElse perfil = 14 OrElse perfil = 6, True, False) Then
+        If If(perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6, True, False) Then
             btnGuardar.Enabled = False
         End If
 

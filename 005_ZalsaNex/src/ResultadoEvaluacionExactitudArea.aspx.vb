@@ -93,7 +93,7 @@ Public Class ResultadoEvaluacionExactitudArea
         Dim daoPerfil As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario()
         Dim dsPerfil As DataSet = daoPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim perfil = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
-        If perfil = 18 OrElse perfil = 17 OrElse perfil = 14 OrElse perfil = 6 Then
+        If perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = 17 OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 Then
             btnGuardar.Enabled = False
         End If
     End Sub

@@ -103,7 +103,7 @@ Public Class ResultadosEvaluacionporAreaConsolidado
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (perfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 14 Or perfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 18 Or perfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 17) Or (dsestados.Tables(0).Rows(0).Item("EstadoE6") = "T") And Left(Request("id"), 6) = "040406" Then
+        If (perfilUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or perfilUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or perfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 17) Or (dsestados.Tables(0).Rows(0).Item("EstadoE6") = "T") And Left(Request("id"), 6) = "040406" Then
             btnguardar.Enabled = False
 
         End If

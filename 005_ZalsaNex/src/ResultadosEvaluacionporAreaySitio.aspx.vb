@@ -96,7 +96,7 @@ Public Class ResultadosEvaluacionporAreaySitio
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If ((ds.Tables(0).Rows(0)("idPerfil") = 14 Or ds.Tables(0).Rows(0)("idPerfil") = 18 Or ds.Tables(0).Rows(0)("idPerfil") = 17) Or (dsEtapas.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406")) Then
+        If ((ds.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0)("idPerfil") = 17) Or (dsEtapas.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406")) Then
             btnguardar.Enabled = False
 
         End If

@@ -106,7 +106,7 @@ Public Class ResultadosEvaluacionporSitioyAmenaza
         End If
         'Si el estado de la etapa esta inactivo no le permitira actualizar
         'Si el perfil es de consulta (18) no le va permitir actualizar
-        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or (dsEtapas.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406")) Then
+        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or (dsEtapas.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406")) Then
             btnguardar.Enabled = False
         End If
     End Sub
