@@ -126,7 +126,7 @@ Public Class PerfilRIAreaOrganizacionalNivelTres
         If e.CommandName = "VER" Then
             Response.Redirect("PerfilRIAreaOrganizacionalNivelCuatro.aspx?IdEmpresa=" & lblIdEmpresa.Text & _
                               "&IdEstudio=" & lblIdEstudio.Text & _
-                              "&IdNivel=" & CInt(idNivel) & _
+                              "&IdNivel=" & idNivel & _
                               "&IdRango=" & e.CommandArgument & _
                               "&IdEstudioamenazaArea=" & idEstudioAmenazaArea & _
                               "&idUsuario=" & Request("idUsuario"))

@@ -581,7 +581,7 @@ Public Class PriorizacionExterna
                         Dim txtSumaImpactos As New TextBox
                         txtSumaImpactos.Text = CStr(Math.Round(sumaHorizontalImpactosEXpoporFila, 2))
 
-                        cell.Text = Convert.ToString(ImpactoFactor)
+                        cell.Text = ImpactoFactor
                         If i = row.Cells.Count - 4 Then
                             Dim rowSuma As DataRow
                             rowSuma = dt.NewRow

@@ -119,7 +119,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Int32)
         Dim empresaLogger As IaudConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa), IaudConfiguracionEmpresa)
         Dim ds As DsEmpresa = empresaLogger.CargarEmpresa(IdEmpresa)
-        Dim FilaDatos As DsEmpresa.TblEmpresaRow = CType(ds.TblEmpresa(0), DsEmpresa.TblEmpresaRow)
+        Dim FilaDatos As DsEmpresa.TblEmpresaRow = ds.TblEmpresa(0)
         lblNombreEmpresa.Text = FilaDatos.nombreEmpresa
     End Sub
 

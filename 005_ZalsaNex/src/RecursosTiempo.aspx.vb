@@ -69,7 +69,7 @@ Public Class RecursosTiempo
         lblNombreEstudio.Text = dsCargarEstudio.TblEstudio(0).nombreEstudio
         'Validación de empresa ejemplo
         Dim resultado As Integer = objDaoEmpresa.EmpresaEjemplo(idEmpresa)
-        If (CInt(resultado) > 0) Then
+        If (resultado > 0) Then
 
             lblNombreEmpresa.Text = dsCargarEstudio.TblEstudio(0).nombreEmpresa & "-" & String.Format(GetGlobalResourceObject("Idioma", "lblEjemplo"))
 

@@ -76,7 +76,7 @@ Public Class RelacionAmenazasRiesgosEstudio
 
         Dim daoCon As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim sesionUsuario As Sesion = Session(WebCambios.DATOS_SESION)
-        Dim dtPerfil As DataSet = daoCon.PerfilUsuario(CInt(sesionUsuario.IdUsuario), CInt(Me.lblIdEmpresa.Text), 0)
+        Dim dtPerfil As DataSet = daoCon.PerfilUsuario(sesionUsuario.IdUsuario, CInt(Me.lblIdEmpresa.Text), 0)
         Dim idPerfil As Object = dtPerfil.Tables(0).Rows(0).Item("idPerfil")
         If (idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = 17 OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6) Then
             Me.btnAsignarAmenaza.Enabled = False

@@ -26,7 +26,7 @@ Public Class ResponderCuestionarioFactores
         If Not IsPostBack Then
             If Not IsNothing(Request("IdEmpresaAuditada")) Then
                 Dim Masterpage As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                Dim parametros As String = "?idEmpresa=" + Request("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idUsuario=" + CStr(Request("idUsuario"))
+                Dim parametros As String = "?idEmpresa=" + Request("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idUsuario=" + Request("idUsuario")
                 Masterpage.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
                 Masterpage.RutaPagina("0402010201", parametros)
 

@@ -394,7 +394,7 @@ Public Class ResultadoEvaluacionConsolidadoArea
 
                             Dim totalMotivo As New TextBox
                             totalMotivo.Text = Math.Round(sumarubros, 2)
-                            MotivosCelda.Text = Convert.ToString(soloHallazgos)
+                            MotivosCelda.Text = soloHallazgos
 
                         End If
 

@@ -526,7 +526,7 @@ Public Class ResultadoEvaluacionExactitudArea
                             Dim labelCantidadMotivosSitiosArea As TextBox = New TextBox()
                             labelCantidadMotivosSitiosArea.Text = Math.Round(CantdadSitioIdMotivo, 2)
 
-                            Celda.Text = Convert.ToString(cantidadMotivosSitioFinal)
+                            Celda.Text = cantidadMotivosSitioFinal
 
                         End If
 

@@ -517,7 +517,7 @@ Public Class ResultadosEvaluacionporAreaConsolidado
                             Dim txtSumaMotivos As TextBox = New System.Web.UI.WebControls.TextBox()
 
                             txtSumaMotivos.Text = Math.Round(cantidadMotivos, 2)
-                            columnas.Text = Convert.ToString(valor)
+                            columnas.Text = valor
                         End If
                     Next
                     i = 2

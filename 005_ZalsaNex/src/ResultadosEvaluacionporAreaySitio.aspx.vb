@@ -535,7 +535,7 @@ Public Class ResultadosEvaluacionporAreaySitio
                             ControlIC.Font.Size = 10
                             Dim CONTROLVALUE = New Web.UI.WebControls.TextBox
                             CONTROLVALUE.Text = Math.Round(SumaIC, 2)
-                            currentCell.Text = Convert.ToString(ValorTexto)
+                            currentCell.Text = ValorTexto
 
                         End If
 
