@@ -171,11 +171,11 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
     Sub CargaEscenarioHallazgos()
 
         Dim dao As New AccesoDatosImpl.ConfiguracionElementoSGR.DaoEscenario
-        Dim daorta As DataSet
+        Dim dsEscenario As DataSet
 
-        daorta = dao.ConsultarEscenarioPoridEscenario(CInt(Request("idEscenario")))
+        dsEscenario = dao.ConsultarEscenarioPoridEscenario(CInt(Request("idEscenario")))
 
-        lblEscenario.Text = String.Format(GetGlobalResourceObject("idioma", "lblEscenario")) & ": " & daorta.Tables(0).Rows(0).Item("idEscenario") & "-" & daorta.Tables(0).Rows(0).Item("descripcionEscenario")
+        lblEscenario.Text = String.Format(GetGlobalResourceObject("idioma", "lblEscenario")) & ": " & dsEscenario.Tables(0).Rows(0).Item("idEscenario") & "-" & dsEscenario.Tables(0).Rows(0).Item("descripcionEscenario")
 
     End Sub
 
@@ -266,12 +266,12 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
     ''' Carga las areas en el Drop down List de responsables de Implantar
     ''' </summary>
     Private Sub CargarAreasResponsablesImplantar(Optional ByVal idAreaSeleccionada As String = "")
-        Dim lisetar As LogicaNegocio.DsEstudioArea
+        Dim dsAreas As LogicaNegocio.DsEstudioArea
 
 
         Dim daocaracterizacion As New AccesoDatosImpl.SistemaGestionRiesgos.DaoCaracterizacion
-        lisetar = daocaracterizacion.ConsultarAreasPoridEstudioAndIdEmpresa(CInt(Request("idEstudio")), CInt(Request("idEmpresa")), "", "")
-        Me.drpAreaResponsableImplantar.DataSource = lisetar
+        dsAreas = daocaracterizacion.ConsultarAreasPoridEstudioAndIdEmpresa(CInt(Request("idEstudio")), CInt(Request("idEmpresa")), "", "")
+        Me.drpAreaResponsableImplantar.DataSource = dsAreas
         Me.drpAreaResponsableImplantar.DataTextField = "descripcionLista"
         Me.drpAreaResponsableImplantar.DataValueField = "idArea"
         Me.drpAreaResponsableImplantar.DataBind()
@@ -281,7 +281,7 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
             Me.CargarCargosResponsablesImplantar(CInt(idAreaSeleccionada))
         End If
 
-        If lisetar.Tables(0).Rows.Count > 0 Then
+        If dsAreas.Tables(0).Rows.Count > 0 Then
             Call CargarCargosResponsablesImplantar(CInt(Me.drpAreaResponsableImplantar.SelectedValue))
         End If
     End Sub
@@ -763,10 +763,10 @@ Public Class PlanSeguimienotHallazgosyRecomendacionesControInterno
 
         If e.Row.RowType = DataControlRowType.DataRow Then
 
-            Dim dropProbabilidad As Label = CType(e.Row.FindControl("lblSi"), Label)
+            Dim lblSi As Label = CType(e.Row.FindControl("lblSi"), Label)
 
             Dim LblIdRecomendacion As Label = CType(e.Row.FindControl("lblRespondido"), Label)
-            If dropProbabilidad.Text = Boolean.TrueString Then
+            If lblSi.Text = Boolean.TrueString Then
                 LblIdRecomendacion.Text = String.Format(GetGlobalResourceObject("Idioma", "lblSi"))
             Else
                 LblIdRecomendacion.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNo"))

@@ -234,14 +234,14 @@ Public Class PriorizacionInterna
                 row.Cells(1).Font.Bold = False
                 For columna = 2 To row.Cells.Count - 1
                     cells = row.Cells(columna)
-                    Dim logica As New TextBox
-                    logica.Width = 40
-                    logica.Height = 17
-                    logica.MaxLength = 3
+                    Dim txtImpacto As New TextBox
+                    txtImpacto.Width = 40
+                    txtImpacto.Height = 17
+                    txtImpacto.MaxLength = 3
 
-                    logica.BorderColor = Color.Transparent
-                    logica.BorderStyle = BorderStyle.None
-                    cells.Controls.Add(logica)
+                    txtImpacto.BorderColor = Color.Transparent
+                    txtImpacto.BorderStyle = BorderStyle.None
+                    cells.Controls.Add(txtImpacto)
 
                     Dim id As New Label
                     id.Text = dsCategorias.TblCategoriaRiesgo(columna - 2).idModeloCategoria
@@ -260,11 +260,11 @@ Public Class PriorizacionInterna
                         End If
 
                         If (columna = row.Cells.Count - 3) Then
-                            logica.ForeColor = System.Drawing.Color.Red
+                            txtImpacto.ForeColor = System.Drawing.Color.Red
                         ElseIf columna = row.Cells.Count - 2 Then
-                            logica.ForeColor = System.Drawing.Color.Red
+                            txtImpacto.ForeColor = System.Drawing.Color.Red
                         ElseIf columna = row.Cells.Count - 1 Then
-                            logica.ForeColor = System.Drawing.Color.Red
+                            txtImpacto.ForeColor = System.Drawing.Color.Red
                         End If
                     Next
 
@@ -272,18 +272,18 @@ Public Class PriorizacionInterna
 
                         dsDatosFactor = planeacionAuditoria.ConsultarFactoresRiesgoPorProcesoPesoUnidad(CInt(Request("idTipoAuditoria")), CInt(Request("IdTrabajoAuditoria")), CInt(row.Cells(0).Text), CInt(Request("periodoFiscal")), CInt(Request("idEmpresa")))
 
-                        logica.Text = Math.Round(((peso / 100) * CDec(dsDatosFactor.Tables(0).Rows(0).Item("pesoFactor"))), 2)
+                        txtImpacto.Text = Math.Round(((peso / 100) * CDec(dsDatosFactor.Tables(0).Rows(0).Item("pesoFactor"))), 2)
                     Else
-                        logica.Text = 0
+                        txtImpacto.Text = 0
                     End If
 
-                    logica.BackColor = System.Drawing.Color.Transparent
-                    logica.ReadOnly = False
+                    txtImpacto.BackColor = System.Drawing.Color.Transparent
+                    txtImpacto.ReadOnly = False
 
-                    logica.Font.Size = 10
+                    txtImpacto.Font.Size = 10
 
                     Dim porcent As New Label()
-                    porcent.Text = logica.Text
+                    porcent.Text = txtImpacto.Text
                 Next
                 columna = 2
             End If
@@ -344,28 +344,28 @@ Public Class PriorizacionInterna
 
     Private Sub SumaImpactos()
         Dim columnaTotales As Integer
-        Dim tablaHTMLi As GridViewRow
-        Dim tablaHTML1 As TextBox
+        Dim filaMatriz As GridViewRow
+        Dim campoImpacto As TextBox
         Dim total As Decimal = 0
 
-        For Each tablaHTMLi In gvMatriz.Rows
+        For Each filaMatriz In gvMatriz.Rows
 
             Dim totalImpacto As Decimal = 0
-            For columnaTotales = 2 To tablaHTMLi.Cells.Count - 3 Step +1 'siempre -3
-                tablaHTML1 = DirectCast(tablaHTMLi.Cells(columnaTotales).Controls(0), TextBox)
+            For columnaTotales = 2 To filaMatriz.Cells.Count - 3 Step +1 'siempre -3
+                campoImpacto = DirectCast(filaMatriz.Cells(columnaTotales).Controls(0), TextBox)
                 'funcion para sumar impactos
-                If tablaHTML1.Text = 0 Then
+                If campoImpacto.Text = 0 Then
 
                 Else
-                    totalImpacto = totalImpacto + CDec(tablaHTML1.Text())
+                    totalImpacto = totalImpacto + CDec(campoImpacto.Text())
                 End If
             Next
 
-            DirectCast(tablaHTMLi.Cells(tablaHTMLi.Cells.Count - 3).Controls(0), TextBox).Text = totalImpacto 'Mostrar total por columna 'impactos es igual a la variable columnas
+            DirectCast(filaMatriz.Cells(filaMatriz.Cells.Count - 3).Controls(0), TextBox).Text = totalImpacto 'Mostrar total por columna 'impactos es igual a la variable columnas
 
             'estos son los colores
-            DirectCast(tablaHTMLi.Cells(tablaHTMLi.Cells.Count - 3).Controls(0), TextBox).ForeColor = Drawing.Color.DarkOrange 'Mostrar total por columna
-            DirectCast(tablaHTMLi.Cells(tablaHTMLi.Cells.Count - 3).Controls(0), TextBox).Font.Bold = True 'Mostrar total por columna 
+            DirectCast(filaMatriz.Cells(filaMatriz.Cells.Count - 3).Controls(0), TextBox).ForeColor = Drawing.Color.DarkOrange 'Mostrar total por columna
+            DirectCast(filaMatriz.Cells(filaMatriz.Cells.Count - 3).Controls(0), TextBox).Font.Bold = True 'Mostrar total por columna 
 
             total = total + totalImpacto
         Next

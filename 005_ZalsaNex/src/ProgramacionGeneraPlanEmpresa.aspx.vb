@@ -61,8 +61,8 @@ Public Class ProgramacionGeneraPlanEmpresa
     ' Obtiene el nombre de la empresa que esta seleccionada 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)
         Dim servicioEmpresa As Com.Alvozo.LogicaNegocio.audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
-        Dim wsEmpresa As DsEmpresa = servicioEmpresa.CargarEmpresa(IdEmpresa)
-        lblNombreEmpresa.Text = wsEmpresa.TblEmpresa(0).nombreEmpresa
+        Dim dsEmpresa As DsEmpresa = servicioEmpresa.CargarEmpresa(IdEmpresa)
+        lblNombreEmpresa.Text = dsEmpresa.TblEmpresa(0).nombreEmpresa
     End Sub
 
     Private Sub LlenarEmpresasAuditadas(ByVal idEmpresa As Integer)

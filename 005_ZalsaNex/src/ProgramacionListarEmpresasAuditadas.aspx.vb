@@ -109,7 +109,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
     End Sub
 
     Private Sub CargarperiodoAnnoFiscal(ByVal annoFiscal As Integer)
-        Dim planaudloger As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
+        Dim servicioPlaneacionAuditoria As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
         Dim dao As New audDaoPlanAnualAuditoria
         Dim dsPeriodoFiscal As DataSet = dao.ConsultarAnnoFiscal(annoFiscal)
 
@@ -117,8 +117,8 @@ Partial Class ProgramacionListarEmpresasAuditadas
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Int32)
-        Dim empresaLogger As IaudConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa), IaudConfiguracionEmpresa)
-        Dim ds As DsEmpresa = empresaLogger.CargarEmpresa(IdEmpresa)
+        Dim servicioConfiguracionEmpresa As IaudConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa), IaudConfiguracionEmpresa)
+        Dim ds As DsEmpresa = servicioConfiguracionEmpresa.CargarEmpresa(IdEmpresa)
         Dim FilaDatos As DsEmpresa.TblEmpresaRow = ds.TblEmpresa(0)
         lblNombreEmpresa.Text = FilaDatos.nombreEmpresa
     End Sub
@@ -127,12 +127,12 @@ Partial Class ProgramacionListarEmpresasAuditadas
     ''' finalidad: consultar las empresas auditadas
     ''' </summary>
     Private Sub LlenarEmpresasAuditadas(ByVal idEmpresa As Int32)
-        Dim empresalogger As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
+        Dim servicioPlaneacionAuditoria As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
         Dim empresa As New audDaoEmpresa
         Dim dsEmpresaXauditar As DsEmpresaXAuditar = empresa.ReporteEmpresasAuditadasPorEntidadSeleccionadas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")))
 
         For Each rowEmpresa As DsEmpresaXAuditar.TblEmpresaXAuditarRow In dsEmpresaXauditar.TblEmpresaXAuditar
-            Dim ds As DsTrabajoAudCandidato = empresalogger.ConsultarProgramacionVisitasPorEntidadAuditada(rowEmpresa.idEmpresa, CInt(Request.Item("periodoFiscal")), Request.Item("idEmpresa"))
+            Dim ds As DsTrabajoAudCandidato = servicioPlaneacionAuditoria.ConsultarProgramacionVisitasPorEntidadAuditada(rowEmpresa.idEmpresa, CInt(Request.Item("periodoFiscal")), Request.Item("idEmpresa"))
             If ds.TblTrabajoAudCandidato.Count > 0 Then
                 rowEmpresa.empresaprogamado = True
             Else
@@ -195,8 +195,8 @@ Partial Class ProgramacionListarEmpresasAuditadas
     End Sub
 
     Protected Sub btnCerrarPlan_Click(sender As Object, e As EventArgs) Handles btnCerrarPlan.Click
-        Dim cerrarPlan As New audDaoEstadosPlaneacion
-        cerrarPlan.CerrarPlanAnualExternas(CInt(Request.Item("idEmpresa")), Request.Item("periodoFiscal"))
+        Dim daoEstadosPlaneacion As New audDaoEstadosPlaneacion
+        daoEstadosPlaneacion.CerrarPlanAnualExternas(CInt(Request.Item("idEmpresa")), Request.Item("periodoFiscal"))
         btnCerrarPlan.Visible = False
     End Sub
 End Class

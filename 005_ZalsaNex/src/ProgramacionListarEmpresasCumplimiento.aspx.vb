@@ -50,7 +50,7 @@ Public Class ProgramacionListarEmpresasCumplimiento
 
     Private Sub CargarperiodoAnnoFiscal(ByVal annoFiscal As Integer)
 
-        Dim capa As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim servicioPlaneacionAuditoria As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim dao As New audDaoPlanAnualAuditoria
         Dim ds As DataSet = dao.ConsultarAnnoFiscal(annoFiscal)
         lblPeriodoPlanAuditoria.Text = ds.Tables(0).Rows(0).Item("FechaInicio") & "-" & ds.Tables(0).Rows(0).Item("FechaFin")
@@ -58,8 +58,8 @@ Public Class ProgramacionListarEmpresasCumplimiento
 
     Private Sub CargarNombreEmpresa(ByVal codigoEmpresa As Integer)
 
-        Dim empresaSsvc As IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
-        Dim ds As DsEmpresa = empresaSsvc.CargarEmpresa(codigoEmpresa)
+        Dim servicioConfiguracionEmpresa As IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
+        Dim ds As DsEmpresa = servicioConfiguracionEmpresa.CargarEmpresa(codigoEmpresa)
         lblNombreEmpresa.Text = ds.TblEmpresa(0).nombreEmpresa
     End Sub
 

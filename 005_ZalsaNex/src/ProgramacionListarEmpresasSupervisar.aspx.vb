@@ -20,11 +20,11 @@ Public Class ProgramacionListarEmpresasSupervisar
         ucErroresLN.Visible = False
 
         If Not IsPostBack Then
-            Dim b As EncabezadoAudap
-            b = DirectCast(Master, EncabezadoAudap)
+            Dim encabezado As EncabezadoAudap
+            encabezado = DirectCast(Master, EncabezadoAudap)
             parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
-            b.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
-            b.RutaPagina("0402010401", parametros)
+            encabezado.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
+            encabezado.RutaPagina("0402010401", parametros)
 
 
             If Not IsNothing(Request("ProgramacionVisita")) Then
@@ -97,21 +97,21 @@ Public Class ProgramacionListarEmpresasSupervisar
             dsMaximopaso = daoEstadosPlaneacion.ConsultarMaximopasoTerminadoexternas(Request("periodoFiscal"), Request("idEmpresa"))
 
             If contador = 0 And dsMaximopaso.Tables(0).Rows(0)("maximo") < Request("id") Then
-                Dim b As EncabezadoAudap
-                b = DirectCast(Master, EncabezadoAudap)
+                Dim encabezado As EncabezadoAudap
+                encabezado = DirectCast(Master, EncabezadoAudap)
                 NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010403")
                 parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
-                b.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
+                encabezado.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
 
             End If
 
             'esta consulta se ejecuta si el menu programacion visitas esta completo
             If contador > 0 Then
-                Dim b As EncabezadoAudap
-                b = DirectCast(Master, EncabezadoAudap)
+                Dim encabezado As EncabezadoAudap
+                encabezado = DirectCast(Master, EncabezadoAudap)
                 NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010401")
                 parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
-                b.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
+                encabezado.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
             End If
         End If
 

@@ -62,10 +62,10 @@ Public Class RecursosTiempo
         End If
     End Sub
     Protected Sub obtenerNombreEmpresaAndEstudio(ByVal idEstudio As Integer)
-        Dim objDHU As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         Dim objDaoEmpresa As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoEmpresa()
         Dim dsCargarEstudio As DsEstudio
-        dsCargarEstudio = objDHU.CargarEstudio(idEstudio)
+        dsCargarEstudio = servicioEtapaUno.CargarEstudio(idEstudio)
         lblNombreEstudio.Text = dsCargarEstudio.TblEstudio(0).nombreEstudio
         'Validación de empresa ejemplo
         Dim resultado As Integer = objDaoEmpresa.EmpresaEjemplo(idEmpresa)
