@@ -25,10 +25,10 @@ Public Class PerfilRIAreaOrganizacional
                 'Por ultimo
                 ActualizarEstadoPerfilRIArea(Me.lblIdEstudio.Text)
             End If
-            Dim A As EncabezadoAudap = Me.Master
+            Dim encabezado As EncabezadoAudap = Me.Master
             Dim url As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario") & "&idEstudio=" & lblIdEstudio.Text
-            A.CargarMenu("0404", 6, url, Me.lblIdEstudio.Text, Me.lblIdEmpresa.Text)
-            A.RutaPagina("0404030702", url)
+            encabezado.CargarMenu("0404", 6, url, Me.lblIdEstudio.Text, Me.lblIdEmpresa.Text)
+            encabezado.RutaPagina("0404030702", url)
             Permisos()
         End If
     End Sub

@@ -46,11 +46,11 @@ Public Class PerfilRICategoriaRiesgoNivelDos
     End Sub
     Private Sub Permisos()
         Dim ds As DataSet
-        Dim usuaForm As DaoUsuario
+        Dim daoPerfil As DaoUsuario
         Dim s As Sesion = Session(WebCambios.DATOS_SESION)
 
-        usuaForm = New DaoUsuario
-        ds = usuaForm.PerfilUsuario(s.IdUsuario, CInt(Me.lblIdEmpresa.Text), 0)
+        daoPerfil = New DaoUsuario
+        ds = daoPerfil.PerfilUsuario(s.IdUsuario, CInt(Me.lblIdEmpresa.Text), 0)
 
         btnReporte.Visible = ds.Tables(0).Rows.Count > 0 AndAlso ds.Tables(0).Rows(0)("idPerfil") = 16
     End Sub

@@ -33,12 +33,12 @@ Public Class ReporteProteccionExistentePorEscenarioAmenaza
 
     Protected Sub ExisteInfo(ByVal IdEstudio As Integer)
         Dim rptProteccion As Com.Alvozo.Reportes.ReporteProteccionExistentePorEscenarioAmenaza
-        Dim any As Boolean
+        Dim hayInfo As Boolean
         rptProteccion = CType(rvReporteProteccionExistentePorEscenarioAmenaza.Report, Com.Alvozo.Reportes.ReporteProteccionExistentePorEscenarioAmenaza)
 
-        any = CBool(Com.Alvozo.Reportes.ReporteProteccionExistentePorEscenarioAmenaza.ExisteInfo(IdEstudio))
+        hayInfo = CBool(Com.Alvozo.Reportes.ReporteProteccionExistentePorEscenarioAmenaza.ExisteInfo(IdEstudio))
 
-        If Not any Then
+        If Not hayInfo Then
             lblNoInfo.Visible = True
             rvReporteProteccionExistentePorEscenarioAmenaza.Visible = False
         End If

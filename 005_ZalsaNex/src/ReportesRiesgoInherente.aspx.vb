@@ -190,7 +190,7 @@ Partial Public Class ReportesRiesgoInherente
         gvSemaforo.HeaderRow.Cells(0).Visible = False
 
         For Each row As GridViewRow In gvSemaforo.Rows
-            Dim librosDocente As String
+            Dim idsAmenazas As String
             If row.RowType = DataControlRowType.DataRow Then
                 row.Cells(0).Visible = False
                 For i = 2 To row.Cells.Count - 1
@@ -235,13 +235,13 @@ Partial Public Class ReportesRiesgoInherente
                         amenazas = _SistemaGestionRiesgosEtapaDos.ConsultarAmenazasDeEscenarioPorCeldaSemaforoRI(idEstudioEscenario, CInt(Microsoft.VisualBasic.Left(row.Cells(1).Text, 1)), CInt(valorImpacto.Text))
                     End If
 
-                    librosDocente = ""
+                    idsAmenazas = ""
 
                     For Each Amenaza As DsEstudioAmenaza.TblEstudioAmenazaRow In amenazas.TblEstudioAmenaza
-                        librosDocente &= vbCrLf & Amenaza.idAmenaza
+                        idsAmenazas &= vbCrLf & Amenaza.idAmenaza
                     Next
 
-                    textBox.Text = librosDocente
+                    textBox.Text = idsAmenazas
                     textBox.ReadOnly = True
                     textBox.Font.Size = 12
                 Next

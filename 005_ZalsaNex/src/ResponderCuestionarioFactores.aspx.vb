@@ -185,9 +185,9 @@ Public Class ResponderCuestionarioFactores
                     dts.TblFactorRiesgoEntidadAuditada(0).idRespuestaFactor = 0
                 End If
 
-                For Each drvdocumentos As GridViewRow In gvRespuestasFactor.Rows
-                    If drvdocumentos.RowType = DataControlRowType.DataRow Then
-                        lblIdFactorRiesgoEntidad = DirectCast(drvdocumentos.FindControl("lblIdFactorRiesgoEntidad"), Label)
+                For Each filaRespuesta As GridViewRow In gvRespuestasFactor.Rows
+                    If filaRespuesta.RowType = DataControlRowType.DataRow Then
+                        lblIdFactorRiesgoEntidad = DirectCast(filaRespuesta.FindControl("lblIdFactorRiesgoEntidad"), Label)
                         dts.TblFactorRiesgoEntidadAuditada(0).idFactorRiesgoEntidad = lblIdFactorRiesgoEntidad.Text
                         Exit For
                     End If
@@ -203,9 +203,9 @@ Public Class ResponderCuestionarioFactores
                         dts.TblFactorRiesgoEntidadAuditada(cont).ponderacionFactor = lblPonderacionFactor.Text
                         dts.TblFactorRiesgoEntidadAuditada(cont).idRespuestaFactor = idr.ToString
                         dts.TblFactorRiesgoEntidadAuditada(cont).idEmpresaAuditora = Request("idEmpresa")
-                        For Each drvdocumentos As GridViewRow In gvRespuestasFactor.Rows
-                            If drvdocumentos.RowType = DataControlRowType.DataRow Then
-                                lblIdFactorRiesgoEntidad = DirectCast(drvdocumentos.FindControl("lblIdFactorRiesgoEntidad"), Label)
+                        For Each filaRespuesta As GridViewRow In gvRespuestasFactor.Rows
+                            If filaRespuesta.RowType = DataControlRowType.DataRow Then
+                                lblIdFactorRiesgoEntidad = DirectCast(filaRespuesta.FindControl("lblIdFactorRiesgoEntidad"), Label)
                                 dts.TblFactorRiesgoEntidadAuditada(cont).idFactorRiesgoEntidad = lblIdFactorRiesgoEntidad.Text
                                 dts.TblFactorRiesgoEntidadAuditada(cont).idEmpresaAuditada = lblIdEmpresa.Text
                                 Exit For

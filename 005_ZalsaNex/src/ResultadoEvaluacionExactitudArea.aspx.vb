@@ -158,9 +158,9 @@ Public Class ResultadoEvaluacionExactitudArea
     End Sub
 
     Private Sub CargarArea()
-        Dim iddao As New audDaoResultadosEvaluacionCumplimientoporAreaSitio
+        Dim daoResultados As New audDaoResultadosEvaluacionCumplimientoporAreaSitio
         Dim ds As DataSet
-        ds = iddao.ConsultarAreasPruebas(lblIdEstudio.Text, Left(Request("id"), 6))
+        ds = daoResultados.ConsultarAreasPruebas(lblIdEstudio.Text, Left(Request("id"), 6))
 
         Dim dao As New audDaoOpinionAuditorPruebas()
         drpAreaSeleccionada.DataSource = ds.Tables(0)
@@ -181,10 +181,10 @@ Public Class ResultadoEvaluacionExactitudArea
     End Sub
 
     Private Sub LlenarDatosOpinion()
-        Dim iddao As New audDaoOpinionAuditorPruebas()
+        Dim daoOpinion As New audDaoOpinionAuditorPruebas()
         Dim ds As DataSet
         'Se consulta las observaciones hechas por el auditor en la etapa 5
-        ds = iddao.ConsultaropinionPruebas(Left(Request("id"), 6), lblIdEstudio.Text, "AS", 0, drpAreaSeleccionada.SelectedValue)
+        ds = daoOpinion.ConsultaropinionPruebas(Left(Request("id"), 6), lblIdEstudio.Text, "AS", 0, drpAreaSeleccionada.SelectedValue)
 
         If ds.Tables(0).Rows.Count > 0 Then
             txtopinionAuditor.Text = Trim(ds.Tables(0).Rows(0).Item("opinion").ToString)
@@ -196,9 +196,9 @@ Public Class ResultadoEvaluacionExactitudArea
 
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGuardar.Click
         'Registra las observaciones en la base de datos
-        Dim iddao As New audDaoOpinionAuditorPruebas()
+        Dim daoOpinion As New audDaoOpinionAuditorPruebas()
         lblAreaSeleccionada.Text = drpAreaSeleccionada.SelectedValue
-        iddao.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), lblIdEstudio.Text, "AS", 0, drpAreaSeleccionada.SelectedValue, txtopinionAuditor.Text, Request("idUsuario"))
+        daoOpinion.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), lblIdEstudio.Text, "AS", 0, drpAreaSeleccionada.SelectedValue, txtopinionAuditor.Text, Request("idUsuario"))
         'Se llena el label con el nuevo valor
         LlenarDatosOpinion()
         lblExito.Text = String.Format(CType(GetGlobalResourceObject("idioma", "lblExito"), String))
@@ -331,9 +331,9 @@ Public Class ResultadoEvaluacionExactitudArea
 
     End Sub
     Private Sub CargarSitio()
-        Dim iddao As New audDaoResultadosEvaluacionCumplimientoporAreaSitio
+        Dim daoResultados As New audDaoResultadosEvaluacionCumplimientoporAreaSitio
         Dim ds As DataSet
-        ds = iddao.ConsultarSitiosporidEstudioArea(Request("idEstudio"), Left(Request("id"), 6), drpAreaSeleccionada.SelectedValue)
+        ds = daoResultados.ConsultarSitiosporidEstudioArea(Request("idEstudio"), Left(Request("id"), 6), drpAreaSeleccionada.SelectedValue)
 
         If ds.Tables(0).Rows.Count = 0 Then
             drpSitioSeleccionado.Visible = False

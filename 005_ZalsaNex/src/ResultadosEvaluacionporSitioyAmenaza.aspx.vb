@@ -178,12 +178,12 @@ Public Class ResultadosEvaluacionporSitioyAmenaza
             dtsitio = objSitio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", "")
         End If
 
-        Dim objRev As New audDaoOpinionAuditorPruebas
+        Dim daoOpinion As New audDaoOpinionAuditorPruebas
         Dim dtsOp As DataSet
 
 
         For Each filaSitio As DataRow In dtsitio.Tables(0).Rows
-            dtsOp = objRev.ConsultaropinionPruebas(Left(Request("id"), 6), Request("idEstudio"), "SA", filaSitio("idSitioSeleccionado"), 0)
+            dtsOp = daoOpinion.ConsultaropinionPruebas(Left(Request("id"), 6), Request("idEstudio"), "SA", filaSitio("idSitioSeleccionado"), 0)
 
             If (dtsOp.Tables(0).Rows.Count = 0) Then
                 filaSitio("nombresitio") = filaSitio("nombresitio") & " - " & String.Format(GetGlobalResourceObject("idioma", "lblenEstudio"))
