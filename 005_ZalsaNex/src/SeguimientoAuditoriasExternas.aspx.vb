@@ -93,7 +93,7 @@ Public Class SeguimientoAuditoriasExternas
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (dsPerfilUsr.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfilUsr.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfilUsr.Tables(0).Rows(0)("idPerfil") = 19) Then
+        If (dsPerfilUsr.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfilUsr.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfilUsr.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor) Then
             btnGuardar.Enabled = False
 
         End If

@@ -46,7 +46,7 @@ Public Class SelRequArchivoPermanente
         Dim oDaoEmpresaAndUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim ods As DataSet = oDaoEmpresaAndUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ods.Tables(0).Rows.Count = 0 Then Response.Redirect("~/Public/SinPermisos.aspx")
-        If (ods.Tables(0).Rows(0).Item("idPerfil") = 14 Or ods.Tables(0).Rows(0).Item("idPerfil") = 18 Or ods.Tables(0).Rows(0).Item("idPerfil") = 17 Or oDsEstado.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
+        If (ods.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ods.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ods.Tables(0).Rows(0).Item("idPerfil") = 17 Or oDsEstado.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
             btnSelUno.Enabled = False
             btnSelTodos.Enabled = False
             btndesSelUno.Enabled = False
@@ -61,7 +61,7 @@ Public Class SelRequArchivoPermanente
         Dim oDaoEmpresaAndUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim ods3 As DataSet = oDaoEmpresaAndUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ods3.Tables(0).Rows.Count = 0 Then Response.Redirect("~/Public/SinPermisos.aspx")
-        If ods3.Tables(0).Rows(0).Item("idPerfil") = 19 Or ods3.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If ods3.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or ods3.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             Ods = oDaoAuditorias.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             Ods = oDaoAuditorias.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

@@ -128,7 +128,7 @@ Partial Class SeleccionAmenaza
         Dim objUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim ds2 As DataSet = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, Nothing)
         Dim valor As Object = ds2.Tables(0).Rows(0).Item("idPerfil")
-        Dim [boolean] As Object = If(valor = 18 OrElse valor = 14 OrElse valor = 6 OrElse valor = 17, True, False)
+        Dim [boolean] As Object = If(valor = Sesion.perfilEnum.Lider_del_equipo OrElse valor = Sesion.perfilEnum.Gestor_de_empresa OrElse valor = 6 OrElse valor = 17, True, False)
         If [boolean] Then
             btnAsignarTodo.Enabled = False
             btnDesasignarTodos.Enabled = False
@@ -147,7 +147,7 @@ Partial Class SeleccionAmenaza
         Dim objUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfil As DataSet
         dsPerfil = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Nothing)
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dsNotas = objtodos.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             dsNotas = objtodos.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

@@ -79,7 +79,7 @@ Public Class SeleccionCategoriasRiesgosAplicables
         End If
 
         'Es Coordinador, Jefe director o supervisor(el Auditor solo puede ver) o plan es cerrado
-        If (perfiltbl.Tables(0).Rows(0).Item("idPerfil") = 14 Or perfiltbl.Tables(0).Rows(0).Item("idPerfil") = 18 Or perfiltbl.Tables(0).Rows(0).Item("idPerfil") = 19) Then
+        If (perfiltbl.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or perfiltbl.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or perfiltbl.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor) Then
             btnGuardar.Enabled = False
         End If
 
@@ -108,7 +108,7 @@ Public Class SeleccionCategoriasRiesgosAplicables
         End If
 
         'Es Coordinador, Jefe director o supervisor(el Auditor solo puede ver) o plan es cerrado
-        If (perfiltbl.Tables(0).Rows(0).Item("idPerfil") = 14 Or perfiltbl.Tables(0).Rows(0).Item("idPerfil") = 18 Or perfiltbl.Tables(0).Rows(0).Item("idPerfil") = 19) Then
+        If (perfiltbl.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or perfiltbl.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or perfiltbl.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor) Then
             btnGuardar.Enabled = False
         End If
 

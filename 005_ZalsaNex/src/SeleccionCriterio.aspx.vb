@@ -91,9 +91,9 @@ Public Class SeleccionCriterio
         Dim ds As DataSet
         ds = Dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Me.lblIdEmpresa.Text), 0)
         Dim perfilUs As Object = ds.Tables(0).Rows(0).Item("idPerfil")
-        If (perfilUs = 18 _
+        If (perfilUs = Sesion.perfilEnum.Lider_del_equipo _
                         OrElse perfilUs = 17 _
-                        OrElse perfilUs = 14 _
+                        OrElse perfilUs = Sesion.perfilEnum.Gestor_de_empresa _
                         OrElse perfilUs = 6) Then
             Me.btnCriterioPasa.Enabled = False
             Me.btnCriterioPasaUno.Enabled = False
@@ -119,7 +119,7 @@ Public Class SeleccionCriterio
         Dim ds As DataSet
         Dim DaoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         ds = DaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
-        If (ds.Tables(0).Rows(0).Item("idPerfil") = 19 _
+        If (ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor _
                     Or ds.Tables(0).Rows(0).Item("idPerfil") = 17) Then
             notas = DaoNotasAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else

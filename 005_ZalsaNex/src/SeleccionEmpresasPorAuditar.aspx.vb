@@ -79,7 +79,7 @@ Public Class SeleccionEmpresasPorAuditar
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If dtPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dtPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dtPerfil.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If dtPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dtPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnGuardar.Enabled = False
         End If
 

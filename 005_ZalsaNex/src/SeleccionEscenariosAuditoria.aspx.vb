@@ -118,7 +118,7 @@ Public Class SeleccionEscenariosAuditoria
         End If
 
         'Pregunta si el usuario tiene perfiles Consultor, se le desactiva el botón Guardar
-        If dsUsuarios.Tables(0).Rows(0)("idPerfil") = 14 Or dsUsuarios.Tables(0).Rows(0)("idPerfil") = 18 Or dsUsuarios.Tables(0).Rows(0)("idPerfil") = 19 Or dsUsuarios.Tables(0).Rows(0)("idPerfil") = 17 Or dsprocesode.Tables(0).Rows(0)("EstadoE5") = "T" Then
+        If dsUsuarios.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsUsuarios.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsUsuarios.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or dsUsuarios.Tables(0).Rows(0)("idPerfil") = 17 Or dsprocesode.Tables(0).Rows(0)("EstadoE5") = "T" Then
             Me.btnGuardar.Enabled = False
 
         End If

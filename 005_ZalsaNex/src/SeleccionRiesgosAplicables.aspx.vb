@@ -71,7 +71,7 @@ Public Class SeleccionRiesgosAplicables
 
         Select Case _dtsConsultaestudio
 
-            Case 17, 14, 6, 18
+            Case 17, Sesion.perfilEnum.Gestor_de_empresa, 6, Sesion.perfilEnum.Lider_del_equipo
                 btnGuardar.Enabled = False
 
         End Select
@@ -85,7 +85,7 @@ Public Class SeleccionRiesgosAplicables
 
         Dim PerfilusuarioResult = Conseguiridperfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
-        If PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = 19 Or PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             ConsuldatosdeUsuario = _NotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), CStr(0), Request("idUsuario"))
 
         Else

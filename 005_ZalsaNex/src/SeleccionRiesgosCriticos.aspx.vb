@@ -38,7 +38,7 @@ Public Class SeleccionRiesgosCriticos
         ds = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object
         idPerfil = ds.Tables(0).Rows(0).Item("idPerfil")
-        If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = 17 OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 Then
             btnGuardar.Enabled = False
         End If
     End Sub
@@ -51,7 +51,7 @@ Public Class SeleccionRiesgosCriticos
         Dim dao As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         dao = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         ds = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 19 _
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor _
         Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dsnotas = daodsnotas.ConsultarnotasAuditor(Request("idEstudio"),
                                                        Request("idEmpresa"),

@@ -93,7 +93,7 @@ Public Class SeleccionTecnica
         If dsPerfilUsuarios.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 17 Or ds.Tables(0).Rows(0)("EstadoE6") = "T" Then
+        If dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 17 Or ds.Tables(0).Rows(0)("EstadoE6") = "T" Then
             btnPasarTodas.Enabled = False
             btnPasarUna.Enabled = False
             btnQuitarTodas.Enabled = False
@@ -112,7 +112,7 @@ Public Class SeleccionTecnica
         Dim objDaouSUARIO As New DaoUsuario
 
         dsPerfilUsuarios = objDaouSUARIO.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
-        If dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 19 Or dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 17 Then
+        If dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 17 Then
             ds = objDao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             ds = objDao.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

@@ -73,7 +73,7 @@ Partial Public Class SeleccionTecnicaE7
         Dim usuario As New ConfiguracionEmpresa.DaoUsuario
         Dim dtsUsuario As DataSet = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim perfil = dtsUsuario.Tables(0).Rows(0)("idPerfil")
-        If perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
+        If perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17 Then
             btnCifraPasa.Enabled = False
             btnCifraPasaUno.Enabled = False
             btnCifraQuita.Enabled = False
@@ -90,7 +90,7 @@ Partial Public Class SeleccionTecnicaE7
         Dim dtsNotas As DataSet
         Dim usuario As New ConfiguracionEmpresa.DaoUsuario
         Dim dtsUsuario As DataSet = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
-        If dtsUsuario.Tables(0).Rows(0)("idPerfil") = 19 Or dtsUsuario.Tables(0).Rows(0)("idPerfil") = 17 Then
+        If dtsUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or dtsUsuario.Tables(0).Rows(0)("idPerfil") = 17 Then
             dtsNotas = daoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             dtsNotas = daoNotas.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

@@ -66,7 +66,7 @@ Public Class SeleccionTrabajo
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (dsPerfiles.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfiles.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfiles.Tables(0).Rows(0)("idPerfil") = 19) Then
+        If (dsPerfiles.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfiles.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfiles.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor) Then
             btnGuardar.Enabled = False
         End If
 

@@ -61,9 +61,9 @@ Public Class SeleccionarAlternativaTratamientoEtapa2
 
         Dim idPerfil = dsUser.Tables(0).Rows(0)("idPerfil")
 
-        If If(idPerfil = 18 _
+        If If(idPerfil = Sesion.perfilEnum.Lider_del_equipo _
                 OrElse idPerfil = 17 _
-                OrElse idPerfil = 14 _
+                OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa _
                 OrElse idPerfil = 6, True, False) Then
             btnGuardar.Enabled = False
             btnGuardarAlternativa.Enabled = False

@@ -37,7 +37,7 @@ Public Class SeleccionarTipoImpacto
 
         Dim perfil = ds.Tables(0).Rows(0)("idPerfil")
 
-        If perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
+        If perfil = Sesion.perfilEnum.Consultor OrElse perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17 Then
 
             btnGuarda.Enabled = False
 

@@ -166,8 +166,8 @@ Public Class SitioPrueba
 
         End If
 
-        If dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 14 _
-            Or dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 18 _
+        If dsUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa _
+            Or dsUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo _
             Or dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 17 _
             Or ds2.Tables(0).Rows(0).Item("EstadoE6") = "T" Then
 
@@ -188,7 +188,7 @@ Public Class SitioPrueba
         Dim dao As New DaoUsuario()
 
         dsinformacionusuario = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request.Item("idEmpresa"), 0)
-        If dsinformacionusuario.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsinformacionusuario.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsinformacionusuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsinformacionusuario.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             ds = audDaotodosnotas.ConsultarnotasAuditor(Request.Item("idEstudio"), Request.Item("idEmpresa"), Request.Item("id"), 0, Request.Item("idUsuario"))
         Else
             ds = audDaotodosnotas.ConsultarnotasSupervisor(Request.Item("idEstudio"), Request.Item("idEmpresa"), Request.Item("id"), 0)

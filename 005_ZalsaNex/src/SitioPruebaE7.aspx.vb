@@ -241,7 +241,7 @@ Public Class SitioPruebaE7
         dsu = daoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idperfil = dsu.Tables(0).Rows(0).Item("idPerfil")
 
-        If idperfil = 18 OrElse idperfil = 17 OrElse idperfil = 14 OrElse idperfil = 6 Then
+        If idperfil = Sesion.perfilEnum.Lider_del_equipo OrElse idperfil = 17 OrElse idperfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idperfil = 6 Then
 
             btnAgregar.Enabled = False
             btndesSelUno.Enabled = False
@@ -262,7 +262,7 @@ Public Class SitioPruebaE7
         Dim dsu As DataSet
 
         dsu = daoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
-        If dsu.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsu.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsu.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsu.Tables(0).Rows(0).Item("idPerfil") = 17 Then
 
             ds = DaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
 

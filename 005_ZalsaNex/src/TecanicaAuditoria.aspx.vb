@@ -49,7 +49,7 @@ Public Class TecanicaAuditoria
     Private Sub Permisos()
         Dim p As New DaoUsuario
         Dim dsPerfil As DataSet = p.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, 0)
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 6 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 6 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
 
             btnAdiciona.Enabled = False
             btnGuardar.Enabled = False
@@ -58,7 +58,7 @@ Public Class TecanicaAuditoria
 
                 CType(fila.FindControl("lnkEliminar"), LinkButton).Visible = False
             Next
-        ElseIf dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        ElseIf dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             If String.IsNullOrEmpty(Request("Modulo")) Then
                 btnAdiciona.Enabled = False
                 btnGuardar.Enabled = False

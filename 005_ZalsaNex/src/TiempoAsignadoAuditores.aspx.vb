@@ -61,7 +61,7 @@ Public Class TiempoAsignadoAuditores
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         Dim perfil As Object = DsPerfil.Tables(0).Rows(0)("idPerfil")
-        Dim permiso As Object = perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17
+        Dim permiso As Object = perfil = Sesion.perfilEnum.Consultor OrElse perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresaConsulta As Integer)

@@ -38,7 +38,7 @@ Partial Public Class TipoImpacto
         ds_Perfil = dv.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
 
         Dim idPerfil As Object = ds_Perfil.Tables(0).Rows(0).Item("idPerfil")
-        If idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             Me.gvListaTipoImpacto.Columns(2).Visible = False
             btnAgregarImpacto.Enabled = False
         End If

@@ -91,7 +91,7 @@ Public Class VerSAPE
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (ds.Tables(0).Rows(0).Item("idPerfil") = 14 Or ds.Tables(0).Rows(0).Item("idPerfil") = 18 Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsEstadoEtapas.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
+        If (ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsEstadoEtapas.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
             btnguardar.Enabled = False
         End If
     End Sub

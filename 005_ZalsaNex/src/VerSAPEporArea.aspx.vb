@@ -71,7 +71,7 @@ Public Class VerSAPEporArea
         If ds2.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If ds2.Tables(0).Rows(0).Item("idPerfil") = 14 Or ds2.Tables(0).Rows(0).Item("idPerfil") = 18 Or ds2.Tables(0).Rows(0).Item("idPerfil") = 17 Or ds.Tables(0).Rows(0).Item("EstadoE5") = "T" Then
+        If ds2.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds2.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds2.Tables(0).Rows(0).Item("idPerfil") = 17 Or ds.Tables(0).Rows(0).Item("EstadoE5") = "T" Then
             btnguardar.Enabled = False
         End If
     End Sub

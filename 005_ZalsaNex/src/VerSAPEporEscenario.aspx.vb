@@ -108,7 +108,7 @@ Public Class VerSAPEporEscenario
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         'idPerfil 14 = Visor; idPerfil 18 = Visor Avanzado; idPerfil 17 = Editor
-        If (userEmpresa.Tables(0).Rows(0)("idPerfil") = 14 Or userEmpresa.Tables(0).Rows(0)("idPerfil") = 18 Or userEmpresa.Tables(0).Rows(0)("idPerfil") = 17 Or estados.Tables(0).Rows(0)("EstadoE5") = "T") Then
+        If (userEmpresa.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or userEmpresa.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or userEmpresa.Tables(0).Rows(0)("idPerfil") = 17 Or estados.Tables(0).Rows(0)("EstadoE5") = "T") Then
             btnguardar.Enabled = False
         End If
     End Sub
