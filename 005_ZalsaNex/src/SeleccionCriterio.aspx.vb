@@ -469,7 +469,7 @@ Public Class SeleccionCriterio
     ''' </summary>
     Private Sub CargarCriterio()
         Dim DaoCriterios As New Com.Alvozo.AccesoDatosImpl.audConfiguracionAuditoria.audDaoCriterioCobit
-        Dim Tabla As DataSet = DaoCriterios.ConsultarCaracteristicaSeleccionada(CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text), CStr(Me.drpCaracteristica.SelectedValue))
+        Dim Tabla As DataSet = DaoCriterios.ConsultarCaracteristicaSeleccionada(CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text), Me.drpCaracteristica.SelectedValue)
         Dim info As DataSet = DaoCriterios.CriterioElegible(CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text), CType(Tabla.Tables(0).Rows(0).Item("idCriterio"), String))
         If info.Tables(0).Rows.Count > 0 Then
             gvCriterioElegible.DataSource = info
@@ -478,7 +478,7 @@ Public Class SeleccionCriterio
         Else
             gvCriterioElegible.Visible = False
         End If
-        Dim informa As DataSet = DaoCriterios.CriterioElegido(CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text), CStr(Me.drpCaracteristica.SelectedValue))
+        Dim informa As DataSet = DaoCriterios.CriterioElegido(CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text), Me.drpCaracteristica.SelectedValue)
         gvCriterioElegido.DataSource = informa
         gvCriterioElegido.DataBind()
     End Sub
