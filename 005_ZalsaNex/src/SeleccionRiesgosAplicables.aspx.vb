@@ -64,12 +64,12 @@ Public Class SeleccionRiesgosAplicables
 
         End If
 
-        Dim ConsultarEstudio As New DaoUsuario
+        Dim daoUsuario As New DaoUsuario
         Dim sesion As Sesion = Session(WebCambios.DATOS_SESION)
-        Dim Identidad = ConsultarEstudio.PerfilUsuario(sesion.IdUsuario, CInt(lblIdEmpresa.Text), 0)
-        Dim _dtsConsultaestudio = Identidad.Tables(0).Rows(0).Item("idPerfil")
+        Dim dsPerfil = daoUsuario.PerfilUsuario(sesion.IdUsuario, CInt(lblIdEmpresa.Text), 0)
+        Dim idPerfil = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
 
-        Select Case _dtsConsultaestudio
+        Select Case idPerfil
 
             Case 17, Sesion.perfilEnum.Gestor_de_empresa, 6, Sesion.perfilEnum.Lider_del_equipo
                 btnGuardar.Enabled = False
@@ -81,20 +81,20 @@ Public Class SeleccionRiesgosAplicables
         Dim _ToDoPendiente As Boolean = False
         Dim _NotaAuditor As New audDaoNotasauditor
         Dim Conseguiridperfil As New DaoUsuario
-        Dim ConsuldatosdeUsuario As DataSet
+        Dim dsNotas As DataSet
 
         Dim PerfilusuarioResult = Conseguiridperfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
         If PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            ConsuldatosdeUsuario = _NotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), CStr(0), Request("idUsuario"))
+            dsNotas = _NotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), CStr(0), Request("idUsuario"))
 
         Else
-            ConsuldatosdeUsuario = _NotaAuditor.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), CStr(0))
+            dsNotas = _NotaAuditor.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), CStr(0))
 
         End If
 
 
-        For Each row As DataRow In ConsuldatosdeUsuario.Tables(0).Rows
+        For Each row As DataRow In dsNotas.Tables(0).Rows
 
             If Trim(row.Item("estado")) = "P" Then
                 _ToDoPendiente = True
