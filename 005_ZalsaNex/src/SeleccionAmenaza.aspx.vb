@@ -691,8 +691,8 @@ Partial Class SeleccionAmenaza
 
         Dim lblIdCifraElegible As Label = fila.FindControl("lblIdCifraElegible")
 
-        Dim contexto As audCifra = New audCifra
-        Dim ds As DataSet = contexto.ConsultarCifrasCriticas(Me.lblIdEmpresa.Text, Me.lblIdEstudio.Text, lblIdCifraElegible.Text)
+        Dim objCifras As audCifra = New audCifra
+        Dim ds As DataSet = objCifras.ConsultarCifrasCriticas(Me.lblIdEmpresa.Text, Me.lblIdEstudio.Text, lblIdCifraElegible.Text)
 
         ' aqui llenamos el titulo de la cifra critica y el detalle
         Me.lblIdCifraCritica.Text = Me.GetGlobalResourceObject("Idioma", "CifraCritica") & ": " & lblIdCifraElegible.Text

@@ -101,9 +101,9 @@ Public Class SeleccionEmpresasPorAuditar
 
         Dim apruebaProgramacion As New audPlaneacionAuditoria.audDaoTrabajoCandidatoAud
 
-        Dim es As New audConfiguracionEmpresa.audDaoEmpresa
+        Dim daoEmpresa As New audConfiguracionEmpresa.audDaoEmpresa
         Dim dtempresaExiste As DataSet
-        dtempresaExiste = es.ReporteEmpresasAuditadasPorEntidadSeleccionadas(Request("idempresa"), Request("periodoFiscal"))
+        dtempresaExiste = daoEmpresa.ReporteEmpresasAuditadasPorEntidadSeleccionadas(Request("idempresa"), Request("periodoFiscal"))
 
         If dtempresaExiste.Tables(0).Rows.Count > 0 And dtMaximoPaso.Tables(0).Rows(0)("maximo") < Request("id") Then
 

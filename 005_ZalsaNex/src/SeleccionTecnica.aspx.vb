@@ -78,8 +78,8 @@ Public Class SeleccionTecnica
         End If
         ValidarsiExistenToDos()
 
-        Dim objm As New audDaoEscenarioAmenazaControl
-        objm.BorrarControlesdeEtapa5queyanopasanyEstanasociadosEnEtapa6(Request("idEstudio"))
+        Dim objDaoEscenarioAmenazaControl As New audDaoEscenarioAmenazaControl
+        objDaoEscenarioAmenazaControl.BorrarControlesdeEtapa5queyanopasanyEstanasociadosEnEtapa6(Request("idEstudio"))
 
 
     End Sub

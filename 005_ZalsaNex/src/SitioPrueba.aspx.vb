@@ -335,9 +335,9 @@ Public Class SitioPrueba
 
     End Sub
     Private Sub ObtenerNombresDeEstudioYEmpresa(ByVal idEstudio As Integer)
-        Dim SIO As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         Dim dataEstudio As DsEstudio
-        dataEstudio = SIO.CargarEstudio(idEstudio)
+        dataEstudio = servicioEtapaUno.CargarEstudio(idEstudio)
 
         Me.lblNombreEstudio.Text = dataEstudio.TblEstudio.Item(0).nombreEstudio
         Me.lblNombreEmpresa.Text = dataEstudio.TblEstudio.Item(0).nombreEmpresa

@@ -47,8 +47,8 @@ Public Class TecanicaAuditoria
         End If
     End Sub
     Private Sub Permisos()
-        Dim p As New DaoUsuario
-        Dim dsPerfil As DataSet = p.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, 0)
+        Dim daoUsuario As New DaoUsuario
+        Dim dsPerfil As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, 0)
         If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 6 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
 
             btnAdiciona.Enabled = False

@@ -534,8 +534,8 @@ Public Class VerPriorizacionExterna
                 gvMatriz.Width = "650"
 
                 'Definimos eventos y validaciones para las filas y sus celdas
-                For Each substep As GridViewRow In gvMatriz.Rows
-                    If substep.RowType = DataControlRowType.DataRow Then
+                For Each fila As GridViewRow In gvMatriz.Rows
+                    If fila.RowType = DataControlRowType.DataRow Then
 
                         'Creamos el control linkbutton antes del foreach de las celdas
                         Dim lb As New LinkButton()
@@ -544,16 +544,16 @@ Public Class VerPriorizacionExterna
 
 
                         'Hacemos visibles las 2 primeras columnas
-                        substep.Cells(0).Visible = True
+                        fila.Cells(0).Visible = True
 
-                        substep.Cells(0).Font.Bold = True
-                        substep.Cells(1).Font.Bold = True
+                        fila.Cells(0).Font.Bold = True
+                        fila.Cells(1).Font.Bold = True
                         Dim SumaRiesgo As Decimal = 0
-                        For i = 2 To substep.Cells.Count - 4 '4 asegura que sólo se consideren las categorias de riesgo excluyendo los acumulados
+                        For i = 2 To fila.Cells.Count - 4 '4 asegura que sólo se consideren las categorias de riesgo excluyendo los acumulados
 
-                            If substep.Cells(0).Text <> "&nbsp;" Then
+                            If fila.Cells(0).Text <> "&nbsp;" Then
 
-                                Dim Cell As TableCell = substep.Cells(i)
+                                Dim Cell As TableCell = fila.Cells(i)
                                 Dim textboxImpacto As New TextBox()
 
                                 textboxImpacto.Width = 45
@@ -567,7 +567,7 @@ Public Class VerPriorizacionExterna
                                 Cell.Controls.Add(Etiqueta)
                                 Dim historicoPlan As New audDaoHistoricoExpoARiesgosFactor
                                 Dim priorizaEmpresas As DsHistoricoPlan
-                                priorizaEmpresas = historicoPlan.ConsultarValoresMatrizPlanAnualporEmpresa(Request("periodoFiscal"), Etiqueta.Text, substep.Cells(0).Text, drpSector.SelectedValue, Request("idEmpresa"))
+                                priorizaEmpresas = historicoPlan.ConsultarValoresMatrizPlanAnualporEmpresa(Request("periodoFiscal"), Etiqueta.Text, fila.Cells(0).Text, drpSector.SelectedValue, Request("idEmpresa"))
                                 Dim priorizaValor As String = ""
 
                                 For Each empresas As DsHistoricoPlan.TblHistoricoPlanRow In priorizaEmpresas.TblHistoricoPlan

@@ -159,16 +159,16 @@ Public Class VerSAPE
 
         Dim cuenta As Integer = 0
 
-        For Each oopin As DsEstudioCategoria.TblEstudioCategoriaRow In TotalCategorias.TblEstudioCategoria.Rows
+        For Each oCategoria As DsEstudioCategoria.TblEstudioCategoriaRow In TotalCategorias.TblEstudioCategoria.Rows
 
-            If oopin.seleccionado = True Then
+            If oCategoria.seleccionado = True Then
                 cuenta = cuenta + 1
 
-                oopin.identificadorDescripcion = oopin.identificadorDescripcion + " - " + String.Format(GetGlobalResourceObject("idioma", "lblTerminadoM"))
+                oCategoria.identificadorDescripcion = oCategoria.identificadorDescripcion + " - " + String.Format(GetGlobalResourceObject("idioma", "lblTerminadoM"))
 
             Else
 
-                oopin.identificadorDescripcion = oopin.identificadorDescripcion + " - " + String.Format(GetGlobalResourceObject("idioma", "lblenEstudio"))
+                oCategoria.identificadorDescripcion = oCategoria.identificadorDescripcion + " - " + String.Format(GetGlobalResourceObject("idioma", "lblenEstudio"))
 
             End If
 
