@@ -164,9 +164,7 @@ Public Function AgregaContacto(ByVal idEmpresa As Integer, ByVal Contacto As Str
     params(2) = New CmdParameter("@telefonos", IIf(Telefonos = "", DBNull.Value, Telefonos))
     params(3) = New CmdParameter("@cargo", IIf(Cargo = "", DBNull.Value, Cargo))
 
-    Dim filas As Integer = db.ExecuteNonQuery(sql, CommandType.Text, params)
-
-    Return filas
+    Return db.ExecuteNonQuery(sql, CommandType.Text, params)
 
 
 End Function
@@ -189,9 +187,7 @@ Public Function ActualizaContacto(ByVal id As Integer, ByVal Contacto As String,
 
 
     ' 0 means no contact has this id.
-    Dim filas As Integer = db.ExecuteNonQuery(sql, CommandType.Text, params)
-
-    Return filas
+    Return db.ExecuteNonQuery(sql, CommandType.Text, params)
 
 
 End Function
@@ -208,10 +204,7 @@ Public Function EliminaContacto(ByVal id As Integer) As Integer Implements Com.A
 
 
     ' 0 means nothing was deleted.
-    Dim filas As Integer = db.ExecuteNonQuery(sql, CommandType.Text, params)
-
-
-    Return filas
+    Return db.ExecuteNonQuery(sql, CommandType.Text, params)
 
 
 End Function

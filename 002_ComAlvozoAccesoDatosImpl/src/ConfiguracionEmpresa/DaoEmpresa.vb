@@ -126,9 +126,7 @@ Public Class DaoEmpresa
         Dim sql As String = "SELECT COUNT(*) FROM AreaOrganizacional WHERE idEmpresa = @idEmpresa"
         Dim parameters() As CmdParameter = {New CmdParameter("@idEmpresa", idEmpresa)}
 
-        Dim Salida As Integer = db.ExecuteScalar(sql, CommandType.Text, parameters)
-
-        Return Salida
+        Return db.ExecuteScalar(sql, CommandType.Text, parameters)
     End Function
 
     Public Function ContarEmpresaEnEstudio(ByVal idEmpresa As Integer) As Integer Implements AccesoDatos.ConfiguracionEmpresa.IDaoEmpresa.ContarEmpresaEnEstudio
@@ -137,9 +135,7 @@ Public Class DaoEmpresa
         Dim sql As String = "SELECT COUNT(*) FROM Estudio WHERE idEmpresa = @idEmpresa"
         Dim parameters() As CmdParameter = {New CmdParameter("@idEmpresa", idEmpresa)}
 
-        Dim Salida As Integer = db.ExecuteScalar(sql, CommandType.Text, parameters)
-
-        Return Salida
+        Return db.ExecuteScalar(sql, CommandType.Text, parameters)
     End Function
 
     ''' <summary>

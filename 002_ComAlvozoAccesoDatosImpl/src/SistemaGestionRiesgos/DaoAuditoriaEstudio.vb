@@ -55,9 +55,7 @@ Namespace SistemaGestionRiesgos
 
             ' The statement ends with SELECT SCOPE_IDENTITY(), so the scalar result is the new
             ' idAuditoriaEstudio.
-            Dim idAuditoriaEstudio As Integer = CInt(db.ExecuteScalar(querySql, CommandType.Text, cmdParameters))
-
-            Return idAuditoriaEstudio
+            Return CInt(db.ExecuteScalar(querySql, CommandType.Text, cmdParameters))
         End Function
 
         ''' <summary>
@@ -97,9 +95,7 @@ Namespace SistemaGestionRiesgos
 
             cmdParameters(3) = New CmdParameter("@idAuditoriaEstudio", idAuditoriaEstudio)
 
-            Dim id As Integer = db.ExecuteNonQuery(querySql, CommandType.Text, cmdParameters)
-
-            Return id
+            Return db.ExecuteNonQuery(querySql, CommandType.Text, cmdParameters)
         End Function
 
         Public Function ConsultarAuditoriaEstudio(ByVal idEmpresa As Integer, ByVal idEstudio As String, ByVal idAuditoria As String, ByVal ano As String) As DataSet

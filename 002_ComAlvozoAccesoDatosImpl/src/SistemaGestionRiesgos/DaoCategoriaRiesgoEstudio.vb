@@ -1322,8 +1322,7 @@ Namespace SistemaGestionRiesgos
             parametros(0) = New CmdParameter("@idEstudio", idEstudio)
             ' ExecuteScalar returns an Object, and it is converted to Integer by the assignment.
             ' COUNT always yields one row, so the value is never empty.
-            Dim numeroCategoria As Integer = db.ExecuteScalar(queryCommand, CommandType.Text, parametros)
-            Return numeroCategoria
+            Return db.ExecuteScalar(queryCommand, CommandType.Text, parametros)
 
         End Function
 

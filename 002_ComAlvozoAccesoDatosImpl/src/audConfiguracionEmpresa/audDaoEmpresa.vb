@@ -405,9 +405,7 @@ Namespace audConfiguracionEmpresa
             args(1) = New AccesoDatos.CmdParameter("@annoFiscal", annoFiscal)
             args(2) = New AccesoDatos.CmdParameter("@idEmpresaSel", fila.idEmpresaSel)
             args(3) = New AccesoDatos.CmdParameter("@idSector", fila.idSector)
-            Dim numeroRegistros As Integer = db.ExecuteNonQuery(strQuery, CommandType.Text, args)
-
-            Return numeroRegistros
+            Return db.ExecuteNonQuery(strQuery, CommandType.Text, args)
 
         End Function
 

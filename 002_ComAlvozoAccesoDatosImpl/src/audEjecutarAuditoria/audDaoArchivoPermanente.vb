@@ -293,8 +293,7 @@ Public Class audDaoArchivoPermanente
         Par(0) = New CmdParameter("@idRequerimiento", IdRequerimiento)
         Par(1) = New CmdParameter("@descripcion", descripcion)
         Par(2) = New CmdParameter("@detalle", detalle)
-        Dim Resultado As Integer = DataBase.ExecuteNonQuery(Query, CommandType.Text, Par)
-        Return Resultado
+        Return DataBase.ExecuteNonQuery(Query, CommandType.Text, Par)
     End Function
 
     ' Metodo para Actualizar la referencia en el requerimiento de archivo permanente
@@ -313,8 +312,7 @@ Public Class audDaoArchivoPermanente
         Par(1) = New CmdParameter("@idRequerimiento", IdRequerimiento)
         Par(2) = New CmdParameter("@idAuditoria", idAuditoria)
         Par(3) = New CmdParameter("@idReferencia", idReferencia)
-        Dim Resultado As Integer = DataBase.ExecuteNonQuery(Query, CommandType.Text, Par)
-        Return Resultado
+        Return DataBase.ExecuteNonQuery(Query, CommandType.Text, Par)
     End Function
 
     ' Carga los requerimientos de archivo permanente que no se han seleccionado

@@ -148,8 +148,7 @@ Namespace audEjecutarAuditoria
                 params(3) = New CmdParameter("@Cargo", Cargo)
                 params(4) = New CmdParameter("@Porcentaje", Porcentaje)
                 params(5) = New CmdParameter("@CostoHora", CostoHora)
-                Dim resultado As Integer = DataBase.ExecuteNonQuery(strScript, CommandType.Text, params)
-                Return resultado
+                Return DataBase.ExecuteNonQuery(strScript, CommandType.Text, params)
             Catch
                 ' Any exception is turned into -1, so callers must tell -1 apart from a normal
                 ' affected-row count.
@@ -170,8 +169,7 @@ Namespace audEjecutarAuditoria
                 params(0) = New CmdParameter("@idEmpresa", IdEmpresa)
                 params(1) = New CmdParameter("@idEstudio", IdEstudio)
                 params(2) = New CmdParameter("@idUsuario", IdUsuario)
-                Dim resultado As Integer = DataBase.ExecuteNonQuery(strScript, CommandType.Text, params)
-                Return resultado
+                Return DataBase.ExecuteNonQuery(strScript, CommandType.Text, params)
             Catch
                 ' A failure returns -1. A key with no matching row returns the count from
                 ' ExecuteNonQuery instead.
@@ -218,8 +216,7 @@ Namespace audEjecutarAuditoria
             Else
                 parameters(5) = New Com.Alvozo.AccesoDatos.CmdParameter("@CostoHora", fila.CostoHora)
             End If
-            Dim Resultado As Integer = dataBase.ExecuteNonQuery(sql, CommandType.Text, parameters)
-            Return Resultado
+            Return dataBase.ExecuteNonQuery(sql, CommandType.Text, parameters)
         End Function
 
     End Class

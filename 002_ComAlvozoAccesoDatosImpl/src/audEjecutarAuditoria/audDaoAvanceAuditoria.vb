@@ -168,9 +168,7 @@ Namespace audEjecutarAuditoria
                 pmDet(1) = New CmdParameter("@idEstudio", fila.idEstudio)
                 pmDet(2) = New CmdParameter("@idEtapa", fila.idEtapa)
                 pmDet(3) = New CmdParameter("@HorasReales", fila.horasReales)
-                Dim r As Integer = db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
-
-                Return r
+                Return db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
 
             Catch
 
@@ -206,9 +204,7 @@ Namespace audEjecutarAuditoria
                 pmDet(2) = New CmdParameter("@idEtapa", fila.idEtapa)
                 pmDet(3) = New CmdParameter("@HorasReales", fila.horasReales)
                 pmDet(4) = New CmdParameter("@idAuditor", fila.idAuditor)
-                Dim r As Integer = db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
-
-                Return r
+                Return db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
 
             Catch
 
@@ -261,9 +257,7 @@ Namespace audEjecutarAuditoria
                 pmDet(1) = New CmdParameter("@idEstudio", IdEstudio)
                 pmDet(2) = New CmdParameter("@idEtapa", idEtapa)
                 pmDet(3) = New CmdParameter("@idAuditor", idAuditor)
-                Dim r As Integer = db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
-
-                Return r
+                Return db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
 
             Catch
 

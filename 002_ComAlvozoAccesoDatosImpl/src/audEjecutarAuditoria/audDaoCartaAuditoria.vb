@@ -340,8 +340,7 @@ Public Class audDaoCartaAuditoria
             Dim pms As CmdParameter()
             ReDim pms(0)
             pms(0) = New CmdParameter("@idMenu ", DBNull.Value)
-            Dim nNroFilasLeidas As Integer = bd.ExecuteNonQuery(SqlStr, CommandType.Text, pms)
-            Return nNroFilasLeidas
+            Return bd.ExecuteNonQuery(SqlStr, CommandType.Text, pms)
         Catch ex As Exception
             Return -1
         Finally
@@ -632,8 +631,7 @@ Public Class audDaoCartaAuditoria
 
             ' This returns the rows inserted or updated. -1 means some exception occurred, and the
             ' exception is not rethrown.
-            Dim nFilasAfectadas As Integer = db.ExecuteNonQuery(s_sql, CommandType.Text, pms)
-            Return nFilasAfectadas
+            Return db.ExecuteNonQuery(s_sql, CommandType.Text, pms)
         Catch ex As Exception
             Return -1
         Finally
@@ -779,8 +777,7 @@ Public Class audDaoCartaAuditoria
                 pms(11) = New CmdParameter("@idFechaCorte ", idFechaCorte)
             End If
 
-            Dim nFilasAfectadas As Integer = db.ExecuteNonQuery(s_sql, CommandType.Text, pms)
-            Return nFilasAfectadas
+            Return db.ExecuteNonQuery(s_sql, CommandType.Text, pms)
         Catch ex As Exception
             Return -1
         Finally
@@ -937,8 +934,7 @@ Public Class audDaoCartaAuditoria
                 pms(11) = New CmdParameter("@idFechaCorte ", idFechaCorte)
             End If
 
-            Dim nFilasAfectadas As Integer = db.ExecuteNonQuery(s_sql, CommandType.Text, pms)
-            Return nFilasAfectadas
+            Return db.ExecuteNonQuery(s_sql, CommandType.Text, pms)
         Catch ex As Exception
             Return -1
         Finally
@@ -1012,8 +1008,7 @@ Public Class audDaoCartaAuditoria
                 pms(8) = New CmdParameter("@idFechaCorte ", idFechaCorte)
             End If
 
-            Dim nFilasAfectadas As Integer = db.ExecuteNonQuery(s_sql, CommandType.Text, pms)
-            Return nFilasAfectadas
+            Return db.ExecuteNonQuery(s_sql, CommandType.Text, pms)
         Catch ex As Exception
             Return -1
         Finally

@@ -90,9 +90,7 @@ Public Class audDaoCierreEtapas
             args(1) = New CmdParameter("@idEstado", idEstado)
             args(2) = New CmdParameter("@idEtapa", idEtapa)
 
-            Dim res As Integer = oDatabase.ExecuteNonQuery(sSql, CommandType.Text, args)
-
-            Return res
+            Return oDatabase.ExecuteNonQuery(sSql, CommandType.Text, args)
         Catch
             Return -1
         Finally
@@ -118,9 +116,7 @@ Public Class audDaoCierreEtapas
             args(1) = New CmdParameter("@idEstado", idEstado)
 
 
-            Dim res As Integer = oDatabase.ExecuteNonQuery(sSql, CommandType.Text, args)
-
-            Return res
+            Return oDatabase.ExecuteNonQuery(sSql, CommandType.Text, args)
         Catch
             Return -1
         Finally

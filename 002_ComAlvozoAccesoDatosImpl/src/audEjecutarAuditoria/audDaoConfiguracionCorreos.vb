@@ -21,9 +21,7 @@ Public Class audDaoConfiguracionCorreos
             parameters(5) = New AccesoDatos.CmdParameter("@idEmpresa", idempresa)
             parameters(6) = New AccesoDatos.CmdParameter("@NombreIdentificaCorreo", NombreIdentificaCorreo)
 
-            Dim id As Integer = db.ExecuteNonQuery(sql, CommandType.Text, parameters)
-
-            Return id
+            Return db.ExecuteNonQuery(sql, CommandType.Text, parameters)
         Catch ex As Exception
 
             ' Any failure returns -1; otherwise the caller gets the value ExecuteNonQuery returns.
@@ -55,9 +53,7 @@ Public Class audDaoConfiguracionCorreos
             parameters(7) = New AccesoDatos.CmdParameter("@NombreIdentificaCorreo", NombreIdentificaCorreo)
 
 
-            Dim id As Integer = db.ExecuteNonQuery(sql, CommandType.Text, parameters)
-
-            Return id
+            Return db.ExecuteNonQuery(sql, CommandType.Text, parameters)
         Catch ex As Exception
 
             Return -1

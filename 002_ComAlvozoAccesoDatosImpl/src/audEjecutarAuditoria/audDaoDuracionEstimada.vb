@@ -49,9 +49,7 @@ Namespace audEjecutarAuditoria
                 pmDet(2) = New CmdParameter("@horasEstimadas", horasEstimadas)
                 pmDet(3) = New CmdParameter("@idEmpresa", idEmpresa)
                 pmDet(4) = New CmdParameter("@idEstudio", idEstudio)
-                Dim r As Integer = db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
-
-                Return r
+                Return db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
 
             Catch
 
@@ -80,9 +78,7 @@ Namespace audEjecutarAuditoria
                 Dim pmDet(0) As CmdParameter
 
                 pmDet(0) = New CmdParameter("@idEstudio", idEstudio)
-                Dim r As Integer = db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
-
-                Return r
+                Return db.ExecuteNonQuery(sql, CommandType.Text, pmDet)
 
             Catch
 

@@ -394,8 +394,7 @@ Public Class audDaoEjecucionSeguimiento
             param(1) = New CmdParameter("@FechaCorte", fechaCorte)
             param(2) = New CmdParameter("@Estado", Estado)
             param(3) = New CmdParameter("@Etapa", Etapa)
-            Dim num As Integer = dats.ExecuteNonQuery(sqlCommand, CommandType.Text, param)
-            Return num
+            Return dats.ExecuteNonQuery(sqlCommand, CommandType.Text, param)
 
         Catch ex As Exception
             ' Any failure is reported as -1 instead of being raised; Finally still closes the
@@ -462,9 +461,7 @@ Public Class audDaoEjecucionSeguimiento
             param(2) = New CmdParameter("@Comentario", fila.comentario)
             param(3) = New CmdParameter("@idFechaCorte", fila.idFechaCorte)
             ' The result is the number of rows inserted or updated, normally 1.
-            Dim num As Integer = dats.ExecuteNonQuery(sqlCommand, CommandType.Text, param)
-
-            Return num
+            Return dats.ExecuteNonQuery(sqlCommand, CommandType.Text, param)
 
         Catch ex As Exception
             ' Any failure is reported as -1 instead of being raised, so callers must test for it;

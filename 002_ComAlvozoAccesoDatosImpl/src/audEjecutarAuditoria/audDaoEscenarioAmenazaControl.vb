@@ -105,10 +105,7 @@ Public Class audDaoEscenarioAmenazaControl
 
             Dim _comm As CmdParameter() = {New CmdParameter("@idEstudio ", idEstudio)}
 
-            Dim ParamSalida As Integer = db.ExecuteNonQuery(sql, CommandType.Text, _comm)
-
-
-            Return ParamSalida
+            Return db.ExecuteNonQuery(sql, CommandType.Text, _comm)
 
         Catch
             ' -1 stands for any failure, so callers must test for it rather than read it as a row
@@ -141,9 +138,7 @@ Public Class audDaoEscenarioAmenazaControl
         Try
 
             ' This returns the number of rows deleted, and -1 means failure.
-            Dim ParamSalida As Integer = db.ExecuteNonQuery(sql, CommandType.Text, New CmdParameter() {})
-
-            Return ParamSalida
+            Return db.ExecuteNonQuery(sql, CommandType.Text, New CmdParameter() {})
 
         Catch
             Return (-1)
@@ -173,9 +168,7 @@ Public Class audDaoEscenarioAmenazaControl
         Try
             Dim _comm As CmdParameter() = {New CmdParameter("@idEstudioEscenario ", idEstudioEscenario), New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza), New CmdParameter("@idAmenazaControl", idAmenazaControl)}
 
-            Dim ParamSalida As Integer = db.ExecuteNonQuery(sql, CommandType.Text, _comm)
-
-            Return ParamSalida
+            Return db.ExecuteNonQuery(sql, CommandType.Text, _comm)
         Catch
             Return (-1)
         Finally
@@ -195,9 +188,7 @@ Public Class audDaoEscenarioAmenazaControl
         Try
             Dim _comm As CmdParameter() = {New CmdParameter("@idEstudioEscenarioAmenazaControl ", idEstudioEscenarioAmenazaControl)}
 
-            Dim ParamSalida As Integer = db.ExecuteNonQuery(sql, CommandType.Text, _comm)
-
-            Return ParamSalida
+            Return db.ExecuteNonQuery(sql, CommandType.Text, _comm)
         Catch
             Return (-1)
         Finally
@@ -238,9 +229,7 @@ Public Class audDaoEscenarioAmenazaControl
         Try
             Dim _comm As CmdParameter() = {New CmdParameter("@idEstudio ", idEstudio), New CmdParameter("@idEmpresa", idEmpresa)}
 
-            Dim ParamSalida As Integer = db.ExecuteNonQuery(sql, CommandType.Text, _comm)
-
-            Return ParamSalida
+            Return db.ExecuteNonQuery(sql, CommandType.Text, _comm)
         Catch
             Return (-1)
         Finally
@@ -266,9 +255,7 @@ Public Class audDaoEscenarioAmenazaControl
         Try
             Dim _comm As CmdParameter() = {New CmdParameter("@idEstudioamenaza ", idEstudioamenaza)}
 
-            Dim ParamSalida As Integer = db.ExecuteNonQuery(sql, CommandType.Text, _comm)
-
-            Return ParamSalida
+            Return db.ExecuteNonQuery(sql, CommandType.Text, _comm)
         Catch
             Return (-1)
         Finally
@@ -305,9 +292,7 @@ Public Class audDaoEscenarioAmenazaControl
         Try
             Dim _comm As CmdParameter() = {New CmdParameter("@idEstudio ", idEstudio), New CmdParameter("@idEmpresa", idEmpresa)}
 
-            Dim ParamSalida As Integer = db.ExecuteNonQuery(sql, CommandType.Text, _comm)
-
-            Return ParamSalida
+            Return db.ExecuteNonQuery(sql, CommandType.Text, _comm)
         Catch
             Return (-1)
         Finally

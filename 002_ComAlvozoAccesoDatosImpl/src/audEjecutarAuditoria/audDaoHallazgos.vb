@@ -93,8 +93,7 @@ Namespace audEjecutarAuditoria
                 Params(0) = New CmdParameter("@idEstudio", idEstudio)
                 Params(1) = New CmdParameter("@idEtapa", idEtapa)
 
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
             Catch ex As Exception
                 Return -1
             Finally
@@ -125,8 +124,7 @@ Namespace audEjecutarAuditoria
                 Params(0) = New CmdParameter("@idEstudio", idEstudio)
                 Params(1) = New CmdParameter("@idEtapa", idEtapa)
 
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
             Catch ex As Exception
                 Return -1
             Finally
@@ -214,8 +212,7 @@ Namespace audEjecutarAuditoria
                 Params(2) = New CmdParameter("@idSitioSeleccionado", idSitioSeleccionado)
                 Params(3) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
 
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
 
             Catch ex As Exception
                 Return -1
@@ -265,8 +262,7 @@ Namespace audEjecutarAuditoria
                 Params(5) = New CmdParameter("@idEtapa", idEtapa)
                 Params(6) = New CmdParameter("@causas", causas)
                 Params(7) = New CmdParameter("@idAuditor", idAuditor)
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
 
             Catch ex As Exception
                 Return -1
@@ -301,8 +297,7 @@ Namespace audEjecutarAuditoria
                 ' 14:35 is stored as 00:00 of the same day.
                 Params(1) = New CmdParameter("@fecharevision", New Date(Year(fecharevision), Month(fecharevision), Microsoft.VisualBasic.DateAndTime.Day(fecharevision)))
                 Params(2) = New CmdParameter("@idHallazgo", idHallazgo)
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
 
             Catch ex As Exception
                 Return -1
@@ -361,8 +356,7 @@ Namespace audEjecutarAuditoria
                 Params(6) = New CmdParameter("@FechaElaboracion", New Date(Year(FechaElaboracion), Month(FechaElaboracion), Microsoft.VisualBasic.DateAndTime.Day(FechaElaboracion)))
                 Params(7) = New CmdParameter("@idHallazgo", idHallazgo)
                 Params(8) = New CmdParameter("@detalleHallazgo", detalleHallazgo)
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
 
             Catch ex As Exception
                 Return -1
@@ -744,8 +738,7 @@ Namespace audEjecutarAuditoria
                 Params(7) = New CmdParameter("@idEstudioAmenaza", idEstudioAmenaza)
                 Params(8) = New CmdParameter("@idEstudioEscenario", idEstudioEscenario)
                 Params(9) = New CmdParameter("@idAuditor", idAuditor)
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
 
             Catch ex As Exception
                 Return -1
@@ -788,8 +781,7 @@ Namespace audEjecutarAuditoria
                 Params(2) = New CmdParameter("@idEscenario", idEscenario)
                 Params(3) = New CmdParameter("@TipoHallazgo", TipoHallazgo)
                 Params(4) = New CmdParameter("@idEtapa", idEtapa)
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
 
             Catch ex As Exception
                 Return -1
@@ -821,8 +813,7 @@ Namespace audEjecutarAuditoria
 
                 Dim Params(0) As CmdParameter
                 Params(0) = New CmdParameter("@idEtapa ", idEtapa)
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
 
             Catch ex As Exception
                 Return -1
@@ -854,8 +845,7 @@ Namespace audEjecutarAuditoria
 
                 Dim Params(0) As CmdParameter
                 Params(0) = New CmdParameter("@idEstudio ", idEstudio)
-                Dim result As Integer = db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
-                Return result
+                Return db.ExecuteNonQuery(sqlString, CommandType.Text, Params)
 
             Catch ex As Exception
                 Return -1

@@ -50,8 +50,7 @@ Namespace audEjecutarAuditoria
 
                 params(4) = New CmdParameter("@idEstudio", idEstudio)
                 params(5) = New CmdParameter("@idEmpresa", idEmpresa)
-                Dim rowsAffect As Integer = db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
-                Return rowsAffect
+                Return db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
             Catch ex As Exception
                 Return -1
             Finally
@@ -117,8 +116,7 @@ Namespace audEjecutarAuditoria
             Try
                 Dim params(0) As CmdParameter
                 params(0) = New CmdParameter("@idEstudio", idEstudio)
-                Dim rowsAffect As Integer = db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
-                Return rowsAffect
+                Return db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
             Catch ex As Exception
                 Return -1
             Finally
@@ -147,8 +145,7 @@ Namespace audEjecutarAuditoria
                 params(6) = New CmdParameter("@idCosto", idCosto)
 
 
-                Dim rowsAffect As Integer = db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
-                Return rowsAffect
+                Return db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
             Catch ex As Exception
                 Return -1
             Finally
@@ -166,8 +163,7 @@ Namespace audEjecutarAuditoria
             Try
                 Dim params(0) As CmdParameter
                 params(0) = New CmdParameter("@idCosto", idCosto)
-                Dim rowsAffect As Integer = db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
-                Return rowsAffect
+                Return db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
             Catch ex As Exception
                 Return -1
             Finally

@@ -59,8 +59,7 @@ Namespace audEjecutarAuditoria
                 params(0) = New CmdParameter("@descripcion", descripcion)
                 params(1) = New CmdParameter("@idEmpresa", IdEmpresa)
                 params(2) = New CmdParameter("@idEstudio", IdEstudio)
-                Dim rowsAffect As Integer = db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
-                Return rowsAffect
+                Return db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
             Catch ex As Exception
                 Return -1
             Finally
@@ -82,8 +81,7 @@ Namespace audEjecutarAuditoria
                 params(1) = New CmdParameter("@idPunto", IdPunto)
                 params(2) = New CmdParameter("@idEmpresa", IdEmpresa)
                 params(3) = New CmdParameter("@idEstudio", IdEstudio)
-                Dim rowsAffect As Integer = db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
-                Return rowsAffect
+                Return db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
             Catch ex As Exception
                 Return -1
             Finally
@@ -100,8 +98,7 @@ Namespace audEjecutarAuditoria
             Try
                 Dim params(0) As CmdParameter
                 params(0) = New CmdParameter("@idPunto", IdPunto)
-                Dim rowsAffect As Integer = db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
-                Return rowsAffect
+                Return db.ExecuteNonQuery(sqlQuery, CommandType.Text, params)
             Catch ex As Exception
                 Return -1
             Finally

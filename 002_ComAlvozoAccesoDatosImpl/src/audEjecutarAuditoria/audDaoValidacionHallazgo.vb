@@ -83,9 +83,7 @@ Public Class audDaoValidacionHallazgo
             parameter(4) = New CmdParameter("@idcargo", idcargo)
             parameter(5) = New CmdParameter("@idFuncionario", idFuncionario)
 
-            Dim resul As Integer = dataBase.ExecuteNonQuery(preSql, CommandType.Text, parameter)
-
-            Return resul
+            Return dataBase.ExecuteNonQuery(preSql, CommandType.Text, parameter)
 
         Catch ex As Exception
 

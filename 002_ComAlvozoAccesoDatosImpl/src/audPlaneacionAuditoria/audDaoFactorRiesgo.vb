@@ -154,8 +154,7 @@ Public Class audDaoFactorRiesgo
                                          New CmdParameter("@annoFiscal", fila.annoFiscal)
         }
 
-        Dim id As Integer = CInt(db.ExecuteScalar(sql, CommandType.Text, params))
-        Return id
+        Return CInt(db.ExecuteScalar(sql, CommandType.Text, params))
     End Function
 
 
@@ -494,8 +493,7 @@ Public Class audDaoFactorRiesgo
                                          New CmdParameter("@ponderacionFactor", fila.ponderacionFactor)
         }
 
-        Dim id As Integer = CInt(db.ExecuteScalar(sql, CommandType.Text, params))
-        Return id
+        Return CInt(db.ExecuteScalar(sql, CommandType.Text, params))
     End Function
 
 

@@ -106,9 +106,7 @@ Public Class audDaoFactorRiesgoCategoria
                                           New CmdParameter("@idEmpresa", idEmpresaAuditora)
                                                      }
 
-        Dim result As Integer = CInt(db.ExecuteScalar(query, CommandType.Text, params))
-
-        Return result
+        Return CInt(db.ExecuteScalar(query, CommandType.Text, params))
 
 
     End Function
@@ -191,9 +189,7 @@ Public Class audDaoFactorRiesgoCategoria
         params(3) = New CmdParameter("@annofiscal", annoFiscal)
         params(4) = New CmdParameter("@idEmpresaAuditora", idEmpresaAuditora)
 
-        Dim result As Integer = CInt(db.ExecuteScalar(query, CommandType.Text, params))
-
-        Return result
+        Return CInt(db.ExecuteScalar(query, CommandType.Text, params))
 
 
     End Function
@@ -366,8 +362,7 @@ Public Class audDaoFactorRiesgoCategoria
         params(4) = New CmdParameter("@idEmpresaAuditora", idEmpresaAuditora)
 
 
-        Dim result As Integer = CInt(db.ExecuteScalar(query, CommandType.Text, params))
-        Return result
+        Return CInt(db.ExecuteScalar(query, CommandType.Text, params))
 
     End Function
 

@@ -71,8 +71,7 @@ Public Class audDaoTrabajoAuditoria
             ParameterArray(2) = New CmdParameter("@idTipoauditoria", idTipoAuditoria)
             ParameterArray(3) = New CmdParameter("@idTrabajoAuditoria", idTrabajoAuditoria)
 
-            Dim outval As Integer = bd.ExecuteNonQuery(consulta, CommandType.Text, ParameterArray)
-            Return outval
+            Return bd.ExecuteNonQuery(consulta, CommandType.Text, ParameterArray)
         Catch
             Return -1
         Finally
@@ -103,8 +102,7 @@ Public Class audDaoTrabajoAuditoria
         Parametros(2) = New CmdParameter("@idTrabajoAuditoria", fila.idTrabajoAuditoria)
         Parametros(3) = New CmdParameter("@idTipoAuditoria", fila.idTipoAuditoria)
 
-        Dim outval As Integer = bd.ExecuteNonQuery(consulta, CommandType.Text, Parametros)
-        Return outval
+        Return bd.ExecuteNonQuery(consulta, CommandType.Text, Parametros)
     End Function
     ''' <summary>
     ''' Adds up the risk-weighted result per job and category for one company and fiscal year.
