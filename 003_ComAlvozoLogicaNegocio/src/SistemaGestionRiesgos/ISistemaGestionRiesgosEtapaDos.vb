@@ -69,7 +69,7 @@ Namespace SistemaGestionRiesgos
         Function CargarIdentificadoresDeEstudioAndCategoriaRiesgo(ByVal idRiesgoAmenazaEstudio As Integer) As DsRiesgoAmenazaEstudio
 
         '-------------------------------------------------------------
-        'A::::: Agregadas el 23 de Noviembre para Resolver Incidencia de mantis #1967
+        'A::::: Agregadas el 23 de Noviembre
         Function ConsultarAreasPorIdEstudio(ByVal idEstudio As Integer) As DsEstudioArea
         ''' <summary>
         ''' Same argument as ConsultarAreasPorIdEstudio, but returns escenarios as
