@@ -82,7 +82,7 @@ Public Class EditarActivo
         Dim datilla As DataSet
         datilla = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Select Case datilla.Tables(0).Rows(0).Item("idPerfil")
-            Case 18, 14, 6, 17
+            Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6, 17
 
                 btnAgregarActivo.Enabled = False
                 btnAdicionarOtroActivo.Enabled = False
@@ -90,7 +90,7 @@ Public Class EditarActivo
                 txtValor.Enabled = False
                 btnGuardar.Visible = False
 
-            Case 19
+            Case Sesion.perfilEnum.Consultor
 
                 btnAgregarActivo.Enabled = If(String.IsNullOrEmpty(Request.Item("mod")), False, True)
                 btnAdicionarOtroActivo.Enabled = If(String.IsNullOrEmpty(Request.Item("mod")), False, True)

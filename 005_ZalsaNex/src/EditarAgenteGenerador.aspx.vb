@@ -77,15 +77,15 @@ Partial Public Class EditarAgenteGenerador
         Dim daoUsuario As New DaoUsuario
         Dim dsPerfilUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil = dsPerfilUsuario.Tables(0).Rows(0)("idPerfil")
-        If idPerfil = 18 OrElse
-         idPerfil = 14 OrElse
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse
+         idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse
          idPerfil = 6 OrElse
          idPerfil = 17 Then
             btnAceptar.Enabled = False
             btnAdicionarOtroAgente.Enabled = False
             btnSegmentos.Enabled = True
         Else
-            If idPerfil = 19 Then
+            If idPerfil = Sesion.perfilEnum.Consultor Then
                 btnAceptar.Enabled = (Not String.IsNullOrEmpty(Request("mod")))
                 btnAdicionarOtroAgente.Enabled = (Not String.IsNullOrEmpty(Request("mod")))
             End If

@@ -73,10 +73,10 @@ Public Class EditarAmenaza
 
         Dim perfil As Object = dsPermisos.Tables(0).Rows(0).Item("idPerfil")
 
-        If perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
+        If perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17 Then
             Me.btnAgregarAmenaza.Enabled = False
             Me.btnAdicionarOtraAmenaza.Enabled = False
-        ElseIf perfil = 19 Then
+        ElseIf perfil = Sesion.perfilEnum.Consultor Then
             Me.btnAgregarAmenaza.Enabled = Not String.IsNullOrEmpty(Request("mod"))
             Me.btnAdicionarOtraAmenaza.Enabled = Not String.IsNullOrEmpty(Request("modulo"))
         End If

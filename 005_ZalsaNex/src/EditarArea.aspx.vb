@@ -78,10 +78,10 @@ Public Class EditarArea : Inherits BasePage
         dsUsuario = daoUsuario.PerfilUsuario(sesion.IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil = dsUsuario.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             btnAgregarArea.Enabled = False
             btnAdicionarOtraArea.Enabled = False
-        ElseIf idPerfil = 19 Then
+        ElseIf idPerfil = Sesion.perfilEnum.Consultor Then
             btnAgregarArea.Enabled = String.IsNullOrEmpty((Request("modulo"))) = False
             btnAdicionarOtraArea.Enabled = String.IsNullOrEmpty((Request("modulo"))) = False
         End If

@@ -97,12 +97,12 @@ Public Class EditarCargo
         Dim dsPerfilUsuario As Data.DataSet = objUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim permiso As Object = dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
 
-        Dim bloquearbotones As Boolean = If((permiso = 18 OrElse permiso = 14 OrElse permiso = 6 OrElse permiso = 17), True, False)
+        Dim bloquearbotones As Boolean = If((permiso = Sesion.perfilEnum.Lider_del_equipo OrElse permiso = Sesion.perfilEnum.Gestor_de_empresa OrElse permiso = 6 OrElse permiso = 17), True, False)
 
         If bloquearbotones Then
             btnAgregarCargo.Enabled = False
             btnAdicionarOtroCargo.Enabled = False
-        ElseIf (permiso = 19) Then
+        ElseIf (permiso = Sesion.perfilEnum.Consultor) Then
             btnAgregarCargo.Enabled = If(String.IsNullOrEmpty(Request("modulo")), False, True)
             btnAdicionarOtroCargo.Enabled = If(String.IsNullOrEmpty(Request("modulo")), False, True)
         End If

@@ -102,10 +102,10 @@ Public Class EditarCategoria
         Dim idperfil As Object
 
         idperfil = perfil.Tables(0).Rows(0)("idPerfil")
-        If (idperfil = 18 OrElse idperfil = 14 OrElse idperfil = 6 OrElse idperfil = 17) Then
+        If (idperfil = Sesion.perfilEnum.Lider_del_equipo OrElse idperfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idperfil = 6 OrElse idperfil = 17) Then
             btnAgregarCategoria.Enabled = False
             btnAdicionarOtraCategoria.Enabled = False
-        ElseIf (idperfil = 19) Then
+        ElseIf (idperfil = Sesion.perfilEnum.Consultor) Then
             btnAgregarCategoria.Enabled = Not String.IsNullOrEmpty(Request.Item("mod"))
             btnAdicionarOtraCategoria.Enabled = Not String.IsNullOrEmpty(Request.Item("mod"))
         End If

@@ -189,12 +189,12 @@ Partial Public Class EditarControl
         ds = daoUsuario.PerfilUsuario(sesion.IdUsuario, Me.lblIdEmpresa.Text, 0)
         Dim idPerfil = ds.Tables(0).Rows(0).Item("idPerfil")
 
-        If (idPerfil = 18 OrElse idPerfil = 14 OrElse
+        If (idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse
             idPerfil = 6 OrElse idPerfil = 17) Then
             btnAceptar.Enabled = False
             btnAgregarControl.Enabled = False
             Me.btnAdicionarOtroControl.Enabled = False
-        ElseIf idPerfil = 19 Then
+        ElseIf idPerfil = Sesion.perfilEnum.Consultor Then
             btnAceptar.Enabled = Not String.IsNullOrEmpty(Request("modulo"))
             btnAgregarControl.Enabled = True
             Me.btnAdicionarOtroControl.Enabled = Not String.IsNullOrEmpty(Request("modulo"))

@@ -46,10 +46,10 @@ Partial Public Class EditarCriterioCobit
 
         Select Case DsUsuario.Tables(0).Rows(0)("idPerfil")
 
-            Case 18, 14, 6, 17
+            Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6, 17
                 Me.btnAgregarCriterioCobit.Enabled = False
                 Me.btnAdicionarOtraCriterio.Enabled = False
-            Case 19
+            Case Sesion.perfilEnum.Consultor
                 Me.btnAgregarCriterioCobit.Enabled = Not String.IsNullOrEmpty(Request("mod"))
                 Me.btnAdicionarOtraCriterio.Enabled = Not String.IsNullOrEmpty(Request("mod"))
 

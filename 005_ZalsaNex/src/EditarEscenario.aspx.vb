@@ -89,7 +89,7 @@ Public Class EditarEscenario
         Dim usuPerfil As DataSet = vDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil As Object = usuPerfil.Tables(0).Rows(0)("idPerfil")
 
-        If idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 19 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             btnAgregarEscenario.Enabled = False
             btnAdicionarOtroEscenario.Enabled = False
         End If

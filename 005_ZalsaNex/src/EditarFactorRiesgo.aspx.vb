@@ -92,7 +92,7 @@ Public Class EditarFactorRiesgo
         If dtsconsultaper.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 14 Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 18 Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnAceptar.Enabled = False
         End If
         If dtsvaltarea.Tables(0).Rows.Count > 0 Then
@@ -110,7 +110,7 @@ Public Class EditarFactorRiesgo
         If dtsconsultaper.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 14 Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 18 Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnAceptar.Enabled = False
         End If
         If dtsvaltarea.Tables(0).Rows.Count > 0 Then

@@ -66,9 +66,9 @@ Public Class EditarFrecuenciaAmenaza
         Dim perfil As [Object]
         perfil = ds.Tables(0).Rows(0)("idPerfil")
 
-        If perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
+        If perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17 Then
             btnAceptar.Enabled = False
-        ElseIf perfil = 19 Then
+        ElseIf perfil = Sesion.perfilEnum.Consultor Then
             btnAceptar.Enabled = False
         End If
 

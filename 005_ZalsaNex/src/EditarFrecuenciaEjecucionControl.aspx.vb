@@ -55,12 +55,12 @@ Partial Public Class EditarFrecuenciaEjecucionControl
         Dim Usuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfiles As DataSet = Usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim PerfilUsuario As Object = dsPerfiles.Tables(0).Rows(0)("idPerfil")
-        If ((PerfilUsuario = 18) _
-                OrElse (PerfilUsuario = 14) _
+        If ((PerfilUsuario = Sesion.perfilEnum.Lider_del_equipo) _
+                OrElse (PerfilUsuario = Sesion.perfilEnum.Gestor_de_empresa) _
                 OrElse (PerfilUsuario = 6) _
                 OrElse (PerfilUsuario = 17)) Then
             btnAgregar.Enabled = False
-        ElseIf PerfilUsuario = 19 Then
+        ElseIf PerfilUsuario = Sesion.perfilEnum.Consultor Then
             btnAgregar.Enabled = (Not String.IsNullOrEmpty(Request("modulo")))
         End If
     End Sub

@@ -80,14 +80,14 @@ Public Class EditarFuncionario
 
         Dim codigoPerfil = datos.Tables(0).Rows(0)("idPerfil")
 
-        If codigoPerfil = 18 OrElse codigoPerfil = 14 OrElse codigoPerfil = 6 OrElse codigoPerfil = 17 Then
+        If codigoPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse codigoPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse codigoPerfil = 6 OrElse codigoPerfil = 17 Then
 
             btnAceptar.Enabled = False
             btnAdicionarOtro.Enabled = False
             btnCorreo.Enabled = False
             btnModificar.Enabled = False
 
-        ElseIf codigoPerfil = 19 Then
+        ElseIf codigoPerfil = Sesion.perfilEnum.Consultor Then
             btnAceptar.Enabled = Not String.IsNullOrEmpty(Request("modulo"))
             btnAdicionarOtro.Enabled = Not String.IsNullOrEmpty(Request("modulo"))
             btnCorreo.Enabled = Not String.IsNullOrEmpty(Request("modulo"))

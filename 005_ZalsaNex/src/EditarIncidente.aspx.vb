@@ -66,7 +66,7 @@ Public Class EditarIncidente
         Dim objDaoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfilUsuario As DataSet = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim perfil As Object = dsPerfilUsuario.Tables(0).Rows(0)("idPerfil")
-        If perfil = 18 OrElse perfil = 17 OrElse perfil = 14 OrElse perfil = 6 Then
+        If perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = 17 OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 Then
             btnAdicionarOtroIncidente.Enabled = False
             btnAgregarIncidente.Enabled = False
 

@@ -47,9 +47,9 @@ Public Class EditarMacroproceso
         datosPerfilUsuario = daoPerfilUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object = datosPerfilUsuario.Tables(0).Rows(0)("idPerfil")
 
-        If (idPerfil = 19 OrElse _
-                idPerfil = 18 OrElse _
-                idPerfil = 14 OrElse _
+        If (idPerfil = Sesion.perfilEnum.Consultor OrElse _
+                idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse _
+                idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse _
                 idPerfil = 6 OrElse _
                 idPerfil = 17) Then
             btnAgregarMacroproceso.Enabled = False

@@ -61,7 +61,7 @@ Public Class EditarModeloRiesgo
         Dim daoUsuario As New ConfiguracionEmpresa.DaoUsuario
         Dim ds As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim perfil = ds.Tables(0).Rows(0)("idPerfil")
-        Dim lectura As Boolean = perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17
+        Dim lectura As Boolean = perfil = Sesion.perfilEnum.Consultor OrElse perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17
         If lectura Then
             btnAgregarModelo.Enabled = False
             btnAdicionarOtroModelo.Enabled = False

@@ -90,12 +90,12 @@ Partial Public Class EditarObjetivoControl
         Dim Perfil As Object = dspermisos.Tables(0).Rows(0)("idPerfil")
 
         'Perfil Lectura 
-        If Perfil = 18 OrElse Perfil = 14 OrElse Perfil = 6 OrElse Perfil = 17 Then
+        If Perfil = Sesion.perfilEnum.Lider_del_equipo OrElse Perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse Perfil = 6 OrElse Perfil = 17 Then
             btnAceptar.Enabled = False
             btnAdicionarOtroObjetivo.Enabled = False
             btnModificar.Enabled = False
 
-        ElseIf Perfil = 19 Then
+        ElseIf Perfil = Sesion.perfilEnum.Consultor Then
             'Perfil Editar. Se anula porque puede ser usado desde control de vulnerabilidades y vida
             btnAceptar.Enabled = Not String.IsNullOrEmpty(Request("mod"))
             btnModificar.Enabled = Not String.IsNullOrEmpty(Request("mod"))

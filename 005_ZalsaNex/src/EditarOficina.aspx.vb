@@ -87,10 +87,10 @@ Public Class EditarOficina
         Dim ds = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim PerfilUsuario = ds.Tables(0).Rows(0).Item("idPerfil")
 
-        If (PerfilUsuario = 18 Or PerfilUsuario = 14 Or PerfilUsuario = 6 Or PerfilUsuario = 17) Then
+        If (PerfilUsuario = Sesion.perfilEnum.Lider_del_equipo Or PerfilUsuario = Sesion.perfilEnum.Gestor_de_empresa Or PerfilUsuario = 6 Or PerfilUsuario = 17) Then
             Me.btnAgregarOficina.Enabled = False
             Me.btnAdicionarOtraOficina.Enabled = False
-        ElseIf PerfilUsuario = 19 Then
+        ElseIf PerfilUsuario = Sesion.perfilEnum.Consultor Then
             Me.btnAgregarOficina.Enabled = Not String.IsNullOrEmpty(Request("modulo"))
             Me.btnAdicionarOtraOficina.Enabled = Not String.IsNullOrEmpty(Request("modulo"))
         End If

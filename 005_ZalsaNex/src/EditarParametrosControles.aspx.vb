@@ -35,7 +35,7 @@ Public Class EditarParametrosControles
         Dim dsPerfilUsuario As DataSet = oDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(lblIdEmpresa.Text, Integer), 0)
         Dim IdPerfil As Object = dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
 
-        If (IdPerfil = 19 OrElse IdPerfil = 18 OrElse IdPerfil = 14 OrElse IdPerfil = 6 OrElse IdPerfil = 17) = True Then
+        If (IdPerfil = Sesion.perfilEnum.Consultor OrElse IdPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse IdPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse IdPerfil = 6 OrElse IdPerfil = 17) = True Then
             Me.btnGuardar.Enabled = False
         End If
     End Sub

@@ -56,7 +56,7 @@ Public Class EditarPreguntasCobit
         dsPerfil = objServicioPerfilEmpresaMantenimiento.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim perfil As Object = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
 
-        If perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
+        If perfil = Sesion.perfilEnum.Consultor OrElse perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17 Then
             btnAgregar.Enabled = False
             btnAdicionar.Enabled = False
         End If

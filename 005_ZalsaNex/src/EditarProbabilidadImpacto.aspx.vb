@@ -35,7 +35,7 @@ Public Class EditarProbabilidadImpacto
         dsPerfil = clsUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         idPerfil = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             Me.btnGuardar.Enabled = False
         End If
     End Sub

@@ -29,7 +29,7 @@ Public Class EditarRespuesta
         Dim accesoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim datos As DataSet = accesoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil = datos.Tables(0).Rows(0)("idPerfil")
-        If If(idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17, True, False) Then
+        If If(idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17, True, False) Then
             btnGuardar.Enabled = False
         End If
     End Sub

@@ -95,7 +95,7 @@ Public Class EditarRespuestaFactor
         If dsPerfil.Tables(0).Rows.Count = 0 Then Response.Redirect("~/Public/SinPermisos.aspx")
 
         'Si el perfil del usuario es el de solo lectura******************************************************************************************
-        If dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             Me.btnAgregar.Enabled = False
         End If
         If datostablas.Tables(0).Rows.Count > 0 Then
@@ -117,7 +117,7 @@ Public Class EditarRespuestaFactor
         If dsPerfil.Tables(0).Rows.Count = 0 Then Response.Redirect("~/Public/SinPermisos.aspx")
 
         'Si el perfil del usuario es el de solo lectura******************************************************************************************
-        If dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             Me.btnAgregar.Enabled = False
         End If
         If datostablas.Tables(0).Rows.Count > 0 Then

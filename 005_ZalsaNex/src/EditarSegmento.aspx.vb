@@ -68,11 +68,11 @@ Public Class EditarSegmento : Inherits BasePage
         Dim dao As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim ds As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim valorPerfil As Object = ds.Tables(0).Rows(0)("idPerfil")
-        If ((valorPerfil = 18) OrElse (valorPerfil = 14) OrElse (valorPerfil = 6) OrElse (valorPerfil = 17)) Then
+        If ((valorPerfil = Sesion.perfilEnum.Lider_del_equipo) OrElse (valorPerfil = Sesion.perfilEnum.Gestor_de_empresa) OrElse (valorPerfil = 6) OrElse (valorPerfil = 17)) Then
             btnAceptar.Enabled = False
             btnAdicionarOtroSegmento.Enabled = False
         Else
-            If valorPerfil = 19 Then
+            If valorPerfil = Sesion.perfilEnum.Consultor Then
                 btnAceptar.Enabled = Not String.IsNullOrEmpty(Request("mod"))
                 btnAdicionarOtroSegmento.Enabled = Not String.IsNullOrEmpty(Request("mod"))
             End If

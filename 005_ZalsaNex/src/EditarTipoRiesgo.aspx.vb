@@ -43,7 +43,7 @@ Partial Public Class EditarTipoRiesgo
         Dim Usuario As New DaoUsuario
         Dim ds As DataSet = Usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim mi_perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
-        If mi_perfil = 18 OrElse mi_perfil = 17 OrElse mi_perfil = 14 OrElse mi_perfil = 6 OrElse mi_perfil = 17 Then '14 administrador empresa
+        If mi_perfil = Sesion.perfilEnum.Lider_del_equipo OrElse mi_perfil = 17 OrElse mi_perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse mi_perfil = 6 Then '14 administrador empresa
             btnAdicionarOtroTipo.Enabled = False
             btnAgregarTipo.Enabled = False
         End If

@@ -53,7 +53,7 @@ Partial Public Class EditarTrabajosInternos
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 14 Or ds.Tables(0).Rows(0).Item("idPerfil") = 18 Or ds.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnAceptar.Enabled = False
             btnAdicionarOtro.Enabled = False
         End If

@@ -517,14 +517,14 @@ Partial Public Class EditarUsuario
         datos = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         idperfil = datos.Tables(0).Rows(0)("idPerfil")
 
-        If idperfil = 13 OrElse idperfil = 16 OrElse idperfil = 18 Then   ' Administrador Entidad Estudio , Administrador Propietario, Coordinador Entidad Estudio
+        If idperfil = 13 OrElse idperfil = 16 OrElse idperfil = Sesion.perfilEnum.Lider_del_equipo Then   ' Administrador Entidad Estudio , Administrador Propietario, Coordinador Entidad Estudio
 
             btnAsignarEmpresa.Enabled = True
             btnModificar.Enabled = True
             btnAceptar.Enabled = True
             btnCambiarPassword.Enabled = True
 
-        ElseIf idperfil = 19 OrElse idperfil = 14 OrElse idperfil = 6 OrElse idperfil = 17 Then   ' Administrador entidad estudio visor,Coordinador entidad estudio visor, visor multiples estudios, visor auditado
+        ElseIf idperfil = Sesion.perfilEnum.Consultor OrElse idperfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idperfil = 6 OrElse idperfil = 17 Then   ' Administrador entidad estudio visor,Coordinador entidad estudio visor, visor multiples estudios, visor auditado
 
             btnModificar.Enabled = False
             btnAceptar.Enabled = False

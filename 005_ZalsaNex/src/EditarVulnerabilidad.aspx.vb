@@ -75,10 +75,10 @@ Partial Public Class EditarVulnerabilidad
         Dim dsUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil As Object = dsUsuario.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             btnAgregar.Enabled = False
             btnAdicionarOtraVulnerabilidad.Enabled = False
-        ElseIf idPerfil = 19 Then
+        ElseIf idPerfil = Sesion.perfilEnum.Consultor Then
             btnAgregar.Enabled = Not String.IsNullOrEmpty(Request("mod"))
             btnAdicionarOtraVulnerabilidad.Enabled = Not String.IsNullOrEmpty(Request("mod"))
         End If

@@ -48,10 +48,10 @@ Public Class EditarZona
         Dim suPerm As DaoUsuario = New DaoUsuario()
         Dim ds As DataSet = suPerm.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim PerfilUsuario As Object = ds.Tables(0).Rows(0)("idPerfil")
-        If PerfilUsuario = 18 OrElse PerfilUsuario = 14 OrElse PerfilUsuario = 6 OrElse PerfilUsuario = 17 Then
+        If PerfilUsuario = Sesion.perfilEnum.Lider_del_equipo OrElse PerfilUsuario = Sesion.perfilEnum.Gestor_de_empresa OrElse PerfilUsuario = 6 OrElse PerfilUsuario = 17 Then
             btnAgregarZona.Enabled = False
             btnAdicionarOtraZona.Enabled = False
-        ElseIf PerfilUsuario = 19 Then
+        ElseIf PerfilUsuario = Sesion.perfilEnum.Consultor Then
             btnAgregarZona.Enabled = String.IsNullOrEmpty(Request("modulo")) = False
             btnAdicionarOtraZona.Enabled = String.IsNullOrEmpty(Request("modulo")) = False
 

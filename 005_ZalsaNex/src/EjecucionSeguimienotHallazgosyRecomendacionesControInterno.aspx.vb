@@ -130,7 +130,7 @@ Partial Public Class EjecucionSeguimienotHallazgosyRecomendacionesControInterno
 
         Dim id As Object = ds.Tables(0).Rows(0).Item("idPerfil")
 
-        If id = 18 OrElse id = 14 OrElse id = 6 Then
+        If id = Sesion.perfilEnum.Lider_del_equipo OrElse id = Sesion.perfilEnum.Gestor_de_empresa OrElse id = 6 Then
             btnNuevaFechaCorte.Enabled = False
             btnGuardar.Enabled = False
         End If

@@ -61,7 +61,7 @@ Public Class EstablecerRelAmenazaControl
         Dim ds As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request.Item("IdEmpresa"), 0)
         Dim idPerfil = ds.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = 17 OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 Then
             Me.gvListaControl.Columns(2).Visible = False
         End If
     End Sub

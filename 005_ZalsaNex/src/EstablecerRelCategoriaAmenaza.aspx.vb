@@ -79,7 +79,7 @@ Partial Class EstablecerRelCategoriaAmenaza
         dsPerfilUsuario = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("IdEmpresa")), 0)
         Dim idPerfil As Object = dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 18 OrElse idPerfil = 17 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = 17 OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 Then
             gvListaAmenaza.Columns(2).Visible = False
         End If
     End Sub

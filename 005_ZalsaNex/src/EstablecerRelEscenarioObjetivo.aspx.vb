@@ -86,7 +86,7 @@ Partial Class EstablecerRelEscenarioObjetivo
 
         perfil = dats.Tables(0).Rows(0).Item("idPerfil")
 
-        If perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17 Then
+        If perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17 Then
             gvListaObjetivo.Columns(2).Visible = False
         End If
     End Sub

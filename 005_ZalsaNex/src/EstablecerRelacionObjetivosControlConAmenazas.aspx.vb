@@ -64,7 +64,7 @@ Public Class EstablecerRelacionObjetivosControlConAmenazas
         dsDataset = oDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Dim valor = dsDataset.Tables(0).Rows(0)("idPerfil")
-        Dim condicionBoton = If(valor = 18 OrElse valor = 17 OrElse valor = 14 OrElse valor = 6, True, False)
+        Dim condicionBoton = If(valor = Sesion.perfilEnum.Lider_del_equipo OrElse valor = 17 OrElse valor = Sesion.perfilEnum.Gestor_de_empresa OrElse valor = 6, True, False)
         If condicionBoton Then
             btnAsignarAmenaza.Enabled = False
             btnAsignarTodasAmenazas.Enabled = False

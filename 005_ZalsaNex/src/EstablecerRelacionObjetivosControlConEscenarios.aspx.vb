@@ -54,7 +54,7 @@ Public Class EstablecerRelacionObjetivosControlConEscenarios
         Dim perfil As Object
         tblPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         perfil = (tblPerfil.Tables(0).Rows(0)("idPerfil"))
-        If perfil = 18 OrElse perfil = 17 OrElse perfil = 14 OrElse perfil = 6 Then
+        If perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = 17 OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 Then
             'bloquear Botones
             btnAsignarObjetivo.Enabled = False
             btnAsignarTodosObjetivos.Enabled = False

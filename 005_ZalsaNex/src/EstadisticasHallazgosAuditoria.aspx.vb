@@ -148,7 +148,7 @@ Public Class EstadisticasHallazgosAuditoria
         End If
 
         Dim modoauditoria As Object = dtsPerfil.Tables(0).Rows(0).Item("idPerfil")
-        Dim esModoAuditoria As Boolean = If(modoauditoria = 19 OrElse modoauditoria = 18 OrElse modoauditoria = 14 OrElse modoauditoria = 6 OrElse modoauditoria = 17, True, False)
+        Dim esModoAuditoria As Boolean = If(modoauditoria = Sesion.perfilEnum.Consultor OrElse modoauditoria = Sesion.perfilEnum.Lider_del_equipo OrElse modoauditoria = Sesion.perfilEnum.Gestor_de_empresa OrElse modoauditoria = 6 OrElse modoauditoria = 17, True, False)
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)

@@ -97,7 +97,7 @@ Public Class EstadisticasRecomendaciones
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         Dim perfil As Object = dt.Tables(0).Rows(0)("idPerfil")
-        Dim esPerfilAutorizado As Boolean = If(perfil = 19 OrElse perfil = 18 OrElse perfil = 14 OrElse perfil = 6 OrElse perfil = 17, True, False)
+        Dim esPerfilAutorizado As Boolean = If(perfil = Sesion.perfilEnum.Consultor OrElse perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 OrElse perfil = 17, True, False)
     End Sub
     Private Sub CargarNombreEmpresa(empresaId As Integer)
         Dim _serv As LogicaNegocio.Configuracion.IConfiguracionEmpresa

@@ -70,7 +70,7 @@ Public Class EvaluarProteccionOfrecida
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or ds.Tables(0).Rows(0)("EstadoE5") = "T" Then
+        If dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0)("EstadoE5") = "T" Then
             btnGuardar.Enabled = False
             btnGuardarNohayControl.Enabled = False
         End If

@@ -64,8 +64,8 @@ Public Class FactorPonderacionCategoriaPorTipoAuditoria
         End If
 
         'Si el perfil es de consulta, solo lectura, no puede enviar a aprobar
-        If consultarUsuarioPerfiles.Tables(0).Rows(0).Item("idPerfil") = 14 Or _
-            consultarUsuarioPerfiles.Tables(0).Rows(0).Item("idPerfil") = 18 Then
+        If consultarUsuarioPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or _
+            consultarUsuarioPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnGuardar.Enabled = False
         End If
         If tablaEstado.Tables(0).Rows.Count > 0 Then

@@ -78,7 +78,7 @@ Partial Public Class FactorPonderacionCategoriaPorTipoAuditoria_old
         If dtPermisosPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dtPermisosPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dtPermisosPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Then
+        If dtPermisosPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtPermisosPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnGuardar.Enabled = False
         End If
         If dtEstadoPlan.Tables(0).Rows.Count > 0 AndAlso (dtEstadoPlan.Tables(0).Rows(0).Item("terminado") = 1 Or dtEstadoPlan.Tables(0).Rows(0).Item("terminado") = True) Then

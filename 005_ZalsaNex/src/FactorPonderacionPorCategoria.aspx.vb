@@ -60,7 +60,7 @@ Public Class FactorPonderacionPorCategoria
         If dsdatos.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsdatos.Tables(0).Rows(0)("idPerfil") = 14 Or dsdatos.Tables(0).Rows(0)("idPerfil") = 18 Then
+        If dsdatos.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsdatos.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnGuardar.Enabled = False
         End If
         If dsEstadodepan.Tables(0).Rows.Count > 0 Then

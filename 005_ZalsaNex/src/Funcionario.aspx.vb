@@ -77,14 +77,14 @@ Partial Class Funcionario
         Dim ds As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Me.lblIdEmpresa.Text, 0)
         Dim idPerfil As Object = ds.Tables(0).Rows(0)("idPerfil")
         '-------- Deshabilitar los botones y link del grid view
-        If idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             Me.btnAgregarFuncionario.Enabled = False
             Me.btnCargarDatos.Enabled = False
             For Each row As GridViewRow In Me.gvListaFuncionario.Rows
                 CType(row.FindControl("lnkEliminar"), LinkButton).Visible = False
             Next
 
-        ElseIf idPerfil = 19 Then
+        ElseIf idPerfil = Sesion.perfilEnum.Consultor Then
             Me.btnCargarDatos.Visible = False
             For Each row As GridViewRow In Me.gvListaFuncionario.Rows
                 CType(row.FindControl("lnkEliminar"), LinkButton).Visible = False

@@ -101,7 +101,7 @@ Partial Public Class ListarTrabajosParaCronograma
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If tablaPerfiles.Tables(0).Rows(0)("idPerfil") = 14 Or tablaPerfiles.Tables(0).Rows(0)("idPerfil") = 18 Or tablaPerfiles.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If tablaPerfiles.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or tablaPerfiles.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or tablaPerfiles.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
 
             Me.btnCerrarPlan.Visible = False
 

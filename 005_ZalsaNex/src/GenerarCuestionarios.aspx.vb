@@ -118,8 +118,8 @@ Public Class GenerarCuestionarios
         If dsPermiso.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         Else
-            If dsPermiso.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPermiso.Tables(0).Rows(0).Item("idPerfil") = 18 _
-                Or dsPermiso.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+            If dsPermiso.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPermiso.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo _
+                Or dsPermiso.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
                 btnGuardar.Enabled = False
                 btnAsignarFactor.Enabled = False
                 btnDesasignarFactor.Enabled = False

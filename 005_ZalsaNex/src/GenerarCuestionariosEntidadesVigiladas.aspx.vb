@@ -74,7 +74,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 19) Then
+        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor) Then
             btnGuardar.Enabled = False
             btnAsignarFactor.Enabled = False
             btnDesasignarFactor.Enabled = False

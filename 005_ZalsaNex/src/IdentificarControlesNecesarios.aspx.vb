@@ -127,7 +127,7 @@ Public Class IdentificarControlesNecesarios
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Then
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnGuardar.Enabled = False
             btnMantenimientoControl.Enabled = False
             btnGuardarNohayControl.Enabled = False
@@ -185,7 +185,7 @@ Public Class IdentificarControlesNecesarios
 
         dsperfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
-        If dsperfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsperfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dstodos = daoNotasAuditorConsultar.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             dstodos = daoNotasAuditorConsultar.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

@@ -108,7 +108,7 @@ Partial Public Class IngresarTrabajosAuditoria
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If ((datoPerfil0.Tables(0).Rows(0).Item("idPerfil") = 14 Or datoPerfil0.Tables(0).Rows(0).Item("idPerfil") = 18) Or datoPerfil0.Tables(0).Rows(0).Item("idPerfil") = 19) Then
+        If ((datoPerfil0.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or datoPerfil0.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo) Or datoPerfil0.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor) Then
             btnGuardar.Enabled = False
         End If
 
