@@ -115,7 +115,7 @@ Partial Public Class EditarAgenteGenerador
         txtCodigo.Visible = False
 
         Dim iSGREst As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        Dim estudio As DsEstudio = iSGREst.CargarEstudio(CInt(idEstudio))
+        Dim estudio As DsEstudio = iSGREst.CargarEstudio(idEstudio)
         lblNombreEstudio.Text = estudio.TblEstudio(0).nombreEstudio
     End Sub
     Private Sub CargarAgente(ByVal IdAgente As Integer)

@@ -190,9 +190,9 @@ Public Class EditarEscenario
 
     Protected Sub btnAdicionarOtroEscenario_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdicionarOtroEscenario.Click
         If Not IsNothing(Request("modulo")) Then
-            Response.Redirect("EditarEscenario.aspx?IdEmpresa=" + CStr(lblIdEmpresa.Text) + "&IdTipoEscenario=" + CStr(lblIdTipoEscenario.Text) + "&IdEstudio=" + CStr(Me.idEstudio) + "&idUsuario=" + Request("idUsuario") + "&modulo=" + Request("modulo"))
+            Response.Redirect("EditarEscenario.aspx?IdEmpresa=" + lblIdEmpresa.Text + "&IdTipoEscenario=" + lblIdTipoEscenario.Text + "&IdEstudio=" + CStr(Me.idEstudio) + "&idUsuario=" + Request("idUsuario") + "&modulo=" + Request("modulo"))
         Else
-            Response.Redirect("EditarEscenario.aspx?IdEmpresa=" + CStr(lblIdEmpresa.Text) + "&IdTipoEscenario=" + CStr(lblIdTipoEscenario.Text) + "&idUsuario=" + Request("idUsuario"))
+            Response.Redirect("EditarEscenario.aspx?IdEmpresa=" + lblIdEmpresa.Text + "&IdTipoEscenario=" + lblIdTipoEscenario.Text + "&idUsuario=" + Request("idUsuario"))
         End If
     End Sub
 

@@ -40,7 +40,7 @@ Partial Public Class EditarObjetivoControl
             ''Cargar el menu
             Dim Encabezado As EncabezadoAudap
             Encabezado = CType(Me.Master, EncabezadoAudap)
-            Dim url = "?" + "idEmpresa" + "=" + Me.lblIdEmpresa.Text + "&" + "idEstudio" + "=" + CStr(Request("idEstudio")) + "&" + "idUsuario" + "=" + CStr(Request("idUsuario"))
+            Dim url = "?" + "idEmpresa" + "=" + Me.lblIdEmpresa.Text + "&" + "idEstudio" + "=" + Request("idEstudio") + "&" + "idUsuario" + "=" + Request("idUsuario")
             If String.IsNullOrEmpty(Request("mod")) Then
                 Encabezado.CargarMenu("0403", 8, url, 0, Request("idEmpresa"))
 
@@ -268,9 +268,9 @@ Partial Public Class EditarObjetivoControl
         End If
 
         If Me.lblIdEstudioEscenario.Text <> "" Then
-            Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdEstudioEscenario=" + CStr(Me.lblIdEstudioEscenario.Text) + "&idEstudio=" + CStr(Request("idEstudio")) + "&idUsuario=" + CStr(Request("idUsuario")) + OrigenModificacion)
+            Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdEstudioEscenario=" + Me.lblIdEstudioEscenario.Text + "&idEstudio=" + Request("idEstudio") + "&idUsuario=" + Request("idUsuario") + OrigenModificacion)
         End If
-        Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&idEstudio=" + CStr(Request("idEstudio")) + "&idUsuario=" + CStr(Request("idUsuario")) + OrigenModificacion)
+        Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&idEstudio=" + Request("idEstudio") + "&idUsuario=" + Request("idUsuario") + OrigenModificacion)
     End Sub
 
     ''' <summary>
@@ -288,9 +288,9 @@ Partial Public Class EditarObjetivoControl
         End If
 
         If Me.lblIdEstudioEscenario.Text <> "" Then
-            Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdEstudioEscenario=" + CStr(Me.lblIdEstudioEscenario.Text) + "&IdObjetivo=" + CStr(Me.lblIdObjetivo.Text) + "&idEstudio=" + CStr(Request("idEstudio")) + "&idUsuario=" + CStr(Request("idUsuario")) + OrigenModificacion)
+            Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdEstudioEscenario=" + Me.lblIdEstudioEscenario.Text + "&IdObjetivo=" + Me.lblIdObjetivo.Text + "&idEstudio=" + Request("idEstudio") + "&idUsuario=" + Request("idUsuario") + OrigenModificacion)
         End If
-        Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdObjetivo=" + CStr(Me.lblIdObjetivo.Text) + "&idEstudio=" + CStr(Request("idEstudio")) + "&idUsuario=" + CStr(Request("idUsuario")) + OrigenModificacion)
+        Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdObjetivo=" + Me.lblIdObjetivo.Text + "&idEstudio=" + Request("idEstudio") + "&idUsuario=" + Request("idUsuario") + OrigenModificacion)
     End Sub
 
 

@@ -26,7 +26,7 @@ Partial Public Class ListarTrabajosParaCronograma
             If Not IsNothing(Request("IdEmpresa")) Then
 
                 idEmpresa = Request("IdEmpresa")
-                CargarNombreEmpresa(CInt(idEmpresa))
+                CargarNombreEmpresa(idEmpresa)
                 CargarperiodoAnnoFiscal(CInt(Request("PeriodoFiscal")))
 
             End If
