@@ -275,9 +275,9 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
     ''' </summary>
     Private Sub CargarAmenazas()
         Dim DaoAuditoria As New audDaoEvaluacionCumplimiento
-        Dim dsMaya As DataSet
-        dsMaya = DaoAuditoria.AmenazasporSitio(CInt(Request("idEstudio")), Left(Request("id"), 6), "", "", drpSitio.SelectedValue)
-        drpAmenaza.DataSource = dsMaya.Tables(0)
+        Dim dsAmenazas As DataSet
+        dsAmenazas = DaoAuditoria.AmenazasporSitio(CInt(Request("idEstudio")), Left(Request("id"), 6), "", "", drpSitio.SelectedValue)
+        drpAmenaza.DataSource = dsAmenazas.Tables(0)
         drpAmenaza.DataTextField = "descripcionLista"
         drpAmenaza.DataValueField = "idEstudioAmenaza"
         drpAmenaza.DataBind()
