@@ -47,8 +47,8 @@ Public Class EstablecerRelacionObjetivosControlConAmenazas
         End If
 
         sitemap.ActualizarEstados(Me.lblIdEmpresa.Text, Me.lblIdEstudio.Text, "T", "040404", ruta)
-        Dim ciboMenu As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & Me.lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario")
-        CType(Master, EncabezadoAudap).CargarMenu("0404", 6, ciboMenu, Me.lblIdEstudio.Text, Me.lblIdEmpresa.Text)
+        Dim parametrosMenu As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & Me.lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario")
+        CType(Master, EncabezadoAudap).CargarMenu("0404", 6, parametrosMenu, Me.lblIdEstudio.Text, Me.lblIdEmpresa.Text)
     End Sub
     Private Sub Permisos()
         Dim audDaoCierreEtapas As New audDaoCierreEtapas()
