@@ -214,7 +214,7 @@ Public Class FactorPonderacionPorCategoria
         Dim columna As Integer
         Dim factorRiesgo, categoria, calificacion, pesoCategoria As Integer
         Dim sumaPesoXFila As Integer
-        Dim RRr As New ExceptionLogicaNegocio
+        Dim excepcionLN As New ExceptionLogicaNegocio
         Dim dsFactorRiesgoCategoria As New DsFactorRiesgoCategoria
         Dim count As Integer = 0
         For Each filaT1 As GridViewRow In gvMatriz.Rows
@@ -237,12 +237,12 @@ Public Class FactorPonderacionPorCategoria
                         Else
                             Dim eee As New ErrorLogicaNegocio
                             eee.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblValorEnteroObligatorio"), fila + 1)
-                            RRr.agregarError(eee)
+                            excepcionLN.agregarError(eee)
                         End If
                     Else
                         Dim eee As New ErrorLogicaNegocio
                         eee.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblValorEnteroObligatorio"), fila + 1)
-                        RRr.agregarError(eee)
+                        excepcionLN.agregarError(eee)
                     End If
                     'validaciones por columnas
 
@@ -250,7 +250,7 @@ Public Class FactorPonderacionPorCategoria
                         If sumaPesoXFila <> 100 Then
                             Dim ee As New ErrorLogicaNegocio
                             ee.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblErrorSumPesos"), factorRiesgo)
-                            RRr.agregarError(ee)
+                            excepcionLN.agregarError(ee)
 
                         End If
                     End If
@@ -263,8 +263,8 @@ Public Class FactorPonderacionPorCategoria
                 Next
             End If
         Next
-        If RRr.getListaErrores().Count > 0 Then
-            Throw RRr
+        If excepcionLN.getListaErrores().Count > 0 Then
+            Throw excepcionLN
         End If
         Dim cc As Integer
         Dim interador As Integer = 0
