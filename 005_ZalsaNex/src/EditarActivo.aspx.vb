@@ -79,9 +79,9 @@ Public Class EditarActivo
     Private Sub Permisos()
         Dim dao As DaoUsuario
         dao = New DaoUsuario
-        Dim datilla As DataSet
-        datilla = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
-        Select Case datilla.Tables(0).Rows(0).Item("idPerfil")
+        Dim dsPerfil As DataSet
+        dsPerfil = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
+        Select Case dsPerfil.Tables(0).Rows(0).Item("idPerfil")
             Case Sesion.perfilEnum.Lider_del_equipo, Sesion.perfilEnum.Gestor_de_empresa, 6, 17
 
                 btnAgregarActivo.Enabled = False

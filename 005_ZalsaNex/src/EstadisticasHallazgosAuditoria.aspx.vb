@@ -147,8 +147,8 @@ Public Class EstadisticasHallazgosAuditoria
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        Dim modoauditoria As Object = dtsPerfil.Tables(0).Rows(0).Item("idPerfil")
-        Dim esModoAuditoria As Boolean = If(modoauditoria = Sesion.perfilEnum.Consultor OrElse modoauditoria = Sesion.perfilEnum.Lider_del_equipo OrElse modoauditoria = Sesion.perfilEnum.Gestor_de_empresa OrElse modoauditoria = 6 OrElse modoauditoria = 17, True, False)
+        Dim idPerfil As Object = dtsPerfil.Tables(0).Rows(0).Item("idPerfil")
+        Dim esModoAuditoria As Boolean = If(idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17, True, False)
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)
