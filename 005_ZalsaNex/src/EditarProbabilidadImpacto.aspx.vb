@@ -16,11 +16,11 @@ Public Class EditarProbabilidadImpacto
                 lblIdEmpresa.Text = Request("IdEmpresa")
                 Me.CargarNombreEmpresa(CInt(lblIdEmpresa.Text))
                 btnGuardar.Visible = True
-            Dim lblTituloMaster As EncabezadoAudap
-            lblTituloMaster = Master
-            Dim Idioma As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario")
-            lblTituloMaster.CargarMenu("0403", 8, Idioma, 0, CInt(lblIdEmpresa.Text))
-            lblTituloMaster.RutaPagina("0403030102", Idioma)
+            Dim encabezado As EncabezadoAudap
+            encabezado = Master
+            Dim parametros As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario")
+            encabezado.CargarMenu("0403", 8, parametros, 0, CInt(lblIdEmpresa.Text))
+            encabezado.RutaPagina("0403030102", parametros)
             CargarControles()
             Me.Permisos()
             End If
