@@ -138,12 +138,12 @@ Public Class IdentificarControlesNecesarios
     Public Sub validarEstados()
 
         Dim daoestado As New audDaoEstadosEtapas
-        Dim daoconsultamaxpaso As DataSet
+        Dim dsMaximoPaso As DataSet
         Dim Desarrollada As Object
         Dim servicio As ISistemaGestionRiesgosEtapaCuatro
         Dim dsE2 As DsEstudioEscenario
         Dim existe As DataRow
-        daoconsultamaxpaso = daoestado.ConsultarMaximopasoTerminadoDesarrolloAuditorias(Request("idEstudio"), Request("idEmpresa"))
+        dsMaximoPaso = daoestado.ConsultarMaximopasoTerminadoDesarrolloAuditorias(Request("idEstudio"), Request("idEmpresa"))
         servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro), ISistemaGestionRiesgosEtapaCuatro)
         Desarrollada = 0
         dsE2 = servicio.ConsultarEscenariosDeEstudioParaEvaluacionProteccionOfrecida(Me.idEstudio)
@@ -153,7 +153,7 @@ Public Class IdentificarControlesNecesarios
                 Desarrollada = Desarrollada + 1
             End If
         Next
-        If Me.lblEscenariosNoterminados.Text = "" And daoconsultamaxpaso.Tables(0).Rows(0).Item("maximo") < Request("id") Then
+        If Me.lblEscenariosNoterminados.Text = "" And dsMaximoPaso.Tables(0).Rows(0).Item("maximo") < Request("id") Then
 
             Dim dao As SiteMapDao = SiteMapDao.ObtenerInstancia
             dao.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "04040501", "0404050201")

@@ -255,7 +255,7 @@ Partial Public Class IngresarTrabajosAuditoria
         Dim lblTipoAud As Label
         Dim chkSeleccion As CheckBox
         Dim dsTrabajosAuditorias As New DsTrabajosAuditoria
-        Dim dsdata As New audDaoTrabajoAuditoria
+        Dim daoTrabajoAuditoria As New audDaoTrabajoAuditoria
         Dim sitemapdao As SiteMapDao = SiteMapDao.ObtenerInstancia()
 
         For Each row As GridViewRow In gvListaTrabajosAuditoria.Rows
@@ -300,7 +300,7 @@ Partial Public Class IngresarTrabajosAuditoria
 
                 If drdTrabajoAuditoria.trabajoseleccionplan = 0 Then
                     If (drdTrabajoAuditoria.seleccionado) Then
-                        dsdata.GuardartrabajosSeleccionados(drdTrabajoAuditoria, Request("PeriodoFiscal"), Request("idEmpresa"))
+                        daoTrabajoAuditoria.GuardartrabajosSeleccionados(drdTrabajoAuditoria, Request("PeriodoFiscal"), Request("idEmpresa"))
                         validarEstados()
                     End If
                 Else
@@ -309,7 +309,7 @@ Partial Public Class IngresarTrabajosAuditoria
                         validarEstados()
                     End If
                     If (drdTrabajoAuditoria.seleccionado = False) Then
-                        dsdata.EliminarTrabajosSeleccionados(Request("idEmpresa"), Request("PeriodoFiscal"), drpTipoAuditoria.SelectedValue, drdTrabajoAuditoria.trabajoseleccionplan)
+                        daoTrabajoAuditoria.EliminarTrabajosSeleccionados(Request("idEmpresa"), Request("PeriodoFiscal"), drpTipoAuditoria.SelectedValue, drdTrabajoAuditoria.trabajoseleccionplan)
                         validarEstados()
                     End If
                 End If
