@@ -174,15 +174,15 @@ Public Class GenerarCuestionarios
                         tablafactoressele.TblFactorRiesgoTipoAuditoria.Item(i).ponderacionFactor = CInt(txtPonderacion.Text)
                         total = total + txtPonderacion.Text
                     Else
-                        Dim elol2 As Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
-                        Dim escenario As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
-                        elol2 = New Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
-                        elol2.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblPesoObligatorio"))
-                        escenario.agregarError(elol2)
+                        Dim error2 As Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
+                        Dim excepcionLN As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
+                        error2 = New Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
+                        error2.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblPesoObligatorio"))
+                        excepcionLN.agregarError(error2)
 
-                        ucErroresLN.llenarErrores(escenario)
+                        ucErroresLN.llenarErrores(excepcionLN)
 
-                        Throw escenario
+                        Throw excepcionLN
                     End If
                 Catch ex As Exception
                     ucErroresLN.llenarErrores(ex)
@@ -548,14 +548,14 @@ Public Class GenerarCuestionarios
                         Total = Total + txtPonderacion.Text
                     Else
                         Dim error2 As Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
-                        Dim escenario As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
+                        Dim excepcionLN As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
                         error2 = New Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
 
                         error2.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblPesoObligatorio"))
-                        escenario.agregarError(error2)
+                        excepcionLN.agregarError(error2)
 
-                        ucErroresLN.llenarErrores(escenario)
-                        Throw escenario
+                        ucErroresLN.llenarErrores(excepcionLN)
+                        Throw excepcionLN
                     End If
 
                 Catch ex As Exception
@@ -589,14 +589,14 @@ Public Class GenerarCuestionarios
                 If Total <> 100 Then
 
                     Dim error2 As Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
-                    Dim escenario As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
+                    Dim excepcionLN As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
                     error2 = New Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
 
                     error2.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblSumPonderacionRtaNoValido"))
-                    escenario.agregarError(error2)
+                    excepcionLN.agregarError(error2)
 
-                    ucErroresLN.llenarErrores(escenario)
-                    Throw escenario
+                    ucErroresLN.llenarErrores(excepcionLN)
+                    Throw excepcionLN
                 Else
                     servicio.GuardarPonderacionFactor(ds)
                     ValidacionEstados()
