@@ -300,14 +300,14 @@ Partial Public Class EditarUsuario
             Next
 
             Try
-                Dim datos As New ExceptionLogicaNegocio
+                Dim excepcionNegocio As New ExceptionLogicaNegocio
                 Dim errorNegocio As New ErrorLogicaNegocio
 
                 If valido = False Then
                     errorNegocio.Descripcion = String.Format(Me.GetGlobalResourceObject("Idioma", "lblContrasenaNumero"))
-                    datos.agregarError(errorNegocio)
-                    ucErroresLN.llenarErrores(datos)
-                    Throw datos
+                    excepcionNegocio.agregarError(errorNegocio)
+                    ucErroresLN.llenarErrores(excepcionNegocio)
+                    Throw excepcionNegocio
                 End If
                 dsUsuario.TblUsuario(0).password = txtPassword.Text
 
@@ -343,13 +343,13 @@ Partial Public Class EditarUsuario
 
 
         Try
-            Dim datos2 As New ExceptionLogicaNegocio
+            Dim excepcionNegocio2 As New ExceptionLogicaNegocio
             Dim errorNegocio2 As New ErrorLogicaNegocio
             If usuarioEmpresa = False Then
                 errorNegocio2.Descripcion = String.Format(Me.GetLocalResourceObject("EmpresaObligatoria"))
-                datos2.agregarError(errorNegocio2)
-                ucErroresLN.llenarErrores(datos2)
-                Throw datos2
+                excepcionNegocio2.agregarError(errorNegocio2)
+                ucErroresLN.llenarErrores(excepcionNegocio2)
+                Throw excepcionNegocio2
             End If
         Catch ex As Exception
             ucErroresLN.Visible = True
@@ -363,12 +363,12 @@ Partial Public Class EditarUsuario
 
         Try
             If busqueda.Tables(0).Rows.Count > 0 And dsUsuario.TblUsuario(0).idUsuario = 0 Then
-                Dim datos2 As New ExceptionLogicaNegocio
+                Dim excepcionNegocio2 As New ExceptionLogicaNegocio
                 Dim errorNegocio2 As New ErrorLogicaNegocio
                 errorNegocio2.Descripcion = String.Format(Me.GetLocalResourceObject("UsuarioRepetido"))
-                datos2.agregarError(errorNegocio2)
-                ucErroresLN.llenarErrores(datos2)
-                Throw datos2
+                excepcionNegocio2.agregarError(errorNegocio2)
+                ucErroresLN.llenarErrores(excepcionNegocio2)
+                Throw excepcionNegocio2
             End If
         Catch ex As Exception
             ucErroresLN.Visible = True
