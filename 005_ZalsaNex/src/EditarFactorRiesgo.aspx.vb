@@ -126,7 +126,7 @@ Public Class EditarFactorRiesgo
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub CargarperiodoAnnoFiscal(ByVal annoFiscal As Integer)
-        Dim idServicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim periplan As New AccesoDatosImpl.audPlaneacionAuditoria.audDaoPlanAnualAuditoria
         Dim dtsperiodofiscal As DataSet = periplan.ConsultarAnnoFiscal(annoFiscal)
         lblPeriodoPlanAuditoria.Text = dtsperiodofiscal.Tables(0).Rows(0).Item("FechaInicio") & "-" & dtsperiodofiscal.Tables(0).Rows(0).Item("FechaFin")
@@ -135,32 +135,32 @@ Public Class EditarFactorRiesgo
 
     Protected Sub CargarSectorEconomico(ByVal IdSector As Integer)
 
-        Dim idServicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim dsSector As DsSectorEconomico
-        dsSector = idServicio.CargarSectorEconomico(IdSector)
+        dsSector = servicio.CargarSectorEconomico(IdSector)
         Me.lblTipoAuditoria.Text = String.Format(GetGlobalResourceObject("Idioma", "lblSector")) & ": "
         Me.txtTipoAuditoria.Text = String.Format(dsSector.TblSectorEconomico(0).nombreSector)
     End Sub
 
     Protected Sub CargarTipoAuditorias(ByVal IdTipoauditoria As Integer)
-        Dim idServicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim ds As DsTiposAuditoria = idServicio.ConsultarTiposAuditoria(IdTipoauditoria)
+        Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim ds As DsTiposAuditoria = servicio.ConsultarTiposAuditoria(IdTipoauditoria)
 
         Me.txtTipoAuditoria.Text = String.Format(ds.TipoAuditoria(0).descripcionAuditoria)
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)
-        Dim idServicio As audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
+        Dim servicio As audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
         Dim ds As DsEmpresa
-        ds = idServicio.CargarEmpresa(IdEmpresa)
+        ds = servicio.CargarEmpresa(IdEmpresa)
         lblNombreE.Text = ds.TblEmpresa(0).nombreEmpresa
 
     End Sub
 
     Private Sub CargarFactorRiesgo(ByVal idFactorRiesgo As Integer)
-        Dim idServicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim ds As DsFactorRiesgo
-        ds = idServicio.ConsultarFactorRiesgoPorId(idFactorRiesgo)
+        ds = servicio.ConsultarFactorRiesgoPorId(idFactorRiesgo)
         Me.txtFactor.Text = ds.TblFactorRiesgo(0).descripcionFactor
         txtDetalleFactor.Text = ds.TblFactorRiesgo(0).detalleFactor
         txtPonderacion.Text = ds.TblFactorRiesgo(0).ponderacionFactor
@@ -223,16 +223,16 @@ Public Class EditarFactorRiesgo
         Else
             dsFactor.TblFactorRiesgo(0).unicaRespuesta = False
         End If
-        Dim idServicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
 
         Try
             WebCambios.LlenarDatosAuditoria(dsFactor)
             If Request("moduloplaneacion") = 1 Then
-                idFactor = idServicio.GuardarFactorRiesgoTipoAuditoriaClase(dsFactor, Request("idTipoAuditoria"))
+                idFactor = servicio.GuardarFactorRiesgoTipoAuditoriaClase(dsFactor, Request("idTipoAuditoria"))
                 lblidFactor.Text = idFactor
                 Response.Redirect("ListarRespuestasPorFactor.aspx?idEmpresa=" & Request("idEmpresa") & "&moduloplaneacion=1" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idTipoAuditoria=" & Request("idTipoAuditoria") & "&idUsuario=" & Request("idUsuario") & "&IdFactorRiesgo=" & dsFactor.TblFactorRiesgo(0).idFactorRiesgo, False)
             Else
-                idFactor = idServicio.GuardarFactorRiesgoSectorClase(dsFactor, Request("idSector"))
+                idFactor = servicio.GuardarFactorRiesgoSectorClase(dsFactor, Request("idSector"))
                 lblidFactor.Text = idFactor
                 Response.Redirect("ListarRespuestasPorFactor.aspx?idEmpresa=" & Request("idEmpresa") & "&moduloplaneacion=2" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idSector=" & Request("idsector") & "&idUsuario=" & Request("idUsuario") & "&IdFactorRiesgo=" & dsFactor.TblFactorRiesgo(0).idFactorRiesgo, False)
             End If

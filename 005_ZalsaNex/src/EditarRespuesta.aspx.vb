@@ -59,7 +59,7 @@ Public Class EditarRespuesta
     End Sub
     Private Sub AgregarParametrosRespuesta()
         Dim dsRespuesta As New DsRespuesta
-        Dim Guardar As IConfiguracionElementoSGR
+        Dim servicio As IConfiguracionElementoSGR
         Dim cont As Integer = 0
         For Each row As GridViewRow In gvRespuesta.Rows
             dsRespuesta.TblRespuesta.AddTblRespuestaRow(dsRespuesta.TblRespuesta.NewTblRespuestaRow())
@@ -107,10 +107,10 @@ Public Class EditarRespuesta
             cont = cont + 1
         Next
 
-        Guardar = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
+        servicio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         Try
 
-            Guardar.GuardarParametrosRespuesta(dsRespuesta)
+            servicio.GuardarParametrosRespuesta(dsRespuesta)
             lblExito.Text = String.Format(CStr(Me.GetGlobalResourceObject("Idioma", "lblExito")))
             lblExito.Visible = True
             ucErroresLN.Visible = False

@@ -110,14 +110,14 @@ Public Class EstablecerRelacionObjetivosControlConEscenarios
     Protected Sub chkSeleccionarObjetivo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim objCheckBox As CheckBox
         objCheckBox = CType(sender, CheckBox)
-        Dim objetivoControlElegible As IConfiguracionElementoSGR
+        Dim servicio As IConfiguracionElementoSGR
         Dim row As GridViewRow = CType(objCheckBox.NamingContainer, GridViewRow)
         Dim lblIdObjetivo As Label = CType(row.FindControl("lblIdObjetivo"), Label)
         Dim objetivoControlRecuperado As DsObjetivoControl
-        objetivoControlElegible = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
+        servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         lblIdObjetivo.Visible = False
         idObjetivo = CType(lblIdObjetivo.Text, Integer)
-        objetivoControlRecuperado = objetivoControlElegible.BuscarObjetivoControlPorIdentificador(idObjetivo)
+        objetivoControlRecuperado = servicio.BuscarObjetivoControlPorIdentificador(idObjetivo)
         txtDetalleObjetivo.Text = objetivoControlRecuperado.TblObjetivoControl(0).detalleObjetivo
         objCheckBox.Focus()
     End Sub
