@@ -12,7 +12,7 @@ Public Class EditarFactorRiesgo
     Private idFactorRiesgo As Integer
 
     Private idFactor As Integer
-    Private NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia
+    Private daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ucErroresLN.Visible = False
 
@@ -26,7 +26,7 @@ Public Class EditarFactorRiesgo
                 Dim facderiesgo As New audDaoEstadosPlaneacion
                 Dim dtasignaciondeevaluadoresfinal As DataSet = facderiesgo.ConsultarFactordeRiesgosinRespuestasInternas(CInt(Request("idTipoauditoria")))
                 If dtasignaciondeevaluadoresfinal.Tables(0).Rows.Count > 0 Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020102")
                     URLActual = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idTipoAuditoria=" & Request("idTipoAuditoria") & "&idUsuario=" & Request("idUsuario")
                     master.CargarMenuPlaneacionAnualInternas("040202", 8, URLActual, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
                 End If
@@ -38,7 +38,7 @@ Public Class EditarFactorRiesgo
                 Dim facderiesgo As New audDaoEstadosPlaneacion
                 Dim dtasignaciondeevaluadoresfinal As DataSet = facderiesgo.ConsultarFactordeRiesgosinRespuestasExternas(CInt(Request("idSector")))
                 If dtasignaciondeevaluadoresfinal.Tables(0).Rows.Count > 0 Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010102")
                     URLActual = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idsector=" & Request("idsector") & "&idUsuario=" & Request("idUsuario")
                     master.CargarMenuPlaneacionAnualExternas("040201", 8, URLActual, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
                 End If
@@ -241,7 +241,7 @@ Public Class EditarFactorRiesgo
                 Dim dtasignaciondeevaluadoresfinal As DataSet = facderiesgo.ConsultarFactordeRiesgosinRespuestasInternas(Request("idTipoAuditoria"))
                 If dtasignaciondeevaluadoresfinal.Tables(0).Rows.Count > 0 Then
                     Dim master As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020102")
                     Dim URLActual As String = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idTipoAuditoria=" & Request("idTipoAuditoria") & "&idUsuario=" & Request("idUsuario")
                     master.CargarMenuPlaneacionAnualInternas("040202", 8, URLActual, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
                 End If
@@ -250,7 +250,7 @@ Public Class EditarFactorRiesgo
                 Dim dtasignaciondeevaluadoresfinal As DataSet = facderiesgo.ConsultarFactordeRiesgosinRespuestasExternas(Request("idSector"))
                 If dtasignaciondeevaluadoresfinal.Tables(0).Rows.Count > 0 Then
                     Dim master As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010102")
                     Dim URLActual As String = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idsector=" & Request("idsector") & "&idUsuario=" & Request("idUsuario")
                     master.CargarMenuPlaneacionAnualExternas("040201", 8, URLActual, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
                 End If

@@ -9,7 +9,7 @@ Public Class GenerarCuestionarios
     Private idUsuario As Integer
     Private idFactor As Integer
     Private parametros As String
-    Private NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia
+    Private daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia
 
     ''' <summary>
     ''' Nombre del metodo: Page_Load
@@ -50,7 +50,7 @@ Public Class GenerarCuestionarios
             If t.Tables(0).Rows.Count > 0 Then
                 lblfactoressinrespuesta.Text = String.Format((GetGlobalResourceObject("idioma", "lblFactoressinRespuesta")))
                 lblfactoressinrespuesta.Visible = True
-                NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
+                daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
                 parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
                 Master.CargarMenuPlaneacionAnualInternas("040202", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
             Else
@@ -89,7 +89,7 @@ Public Class GenerarCuestionarios
         If t.Tables(0).Rows.Count > 0 Then
             lblfactoressinrespuesta.Text = String.Format((GetGlobalResourceObject("idioma", "lblFactoressinRespuesta"))) & " "
             lblfactoressinrespuesta.Visible = True
-            NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
+            daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
             parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
             Dim Master As EncabezadoAudap = Page.Master
             Master.CargarMenuPlaneacionAnualInternas("040202", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
@@ -623,7 +623,7 @@ Public Class GenerarCuestionarios
     End Sub
 
     Public Sub ValidacionEstados()
-        Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia
+        Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia
         Dim estados As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
         Dim dao As New Com.Alvozo.AccesoDatosImpl.audConfiguracionAuditoria.audDaoTipoAuditoria
         Dim acumulaPonderancion As Integer = 0
@@ -654,14 +654,14 @@ Public Class GenerarCuestionarios
 
         x = estados.ConsultarFactordeRiesgosinRespuestasInternas(drpTipoAuditoria.SelectedValue)
         If Formulariododebe > 0 Or x.Tables(0).Rows.Count > 0 Then
-            NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
+            daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
             Dim MasterUPPER As EncabezadoAudap = Page.Master
             parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
             MasterUPPER.CargarMenuPlaneacionAnualInternas("040202", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
         End If
         If Formulariododebe = 0 And t.Tables(0).Rows(0).Item("maximo") < Request("id") And x.Tables(0).Rows.Count = 0 Then
 
-            NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020103")
+            daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020103")
             Dim Master As EncabezadoAudap = Page.Master
             parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
             Master.CargarMenuPlaneacionAnualInternas("040202", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))

@@ -15,7 +15,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
     Dim idUsuario As Integer
     Dim idFactor As Integer
     Dim parametros As String
-    Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+    Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ucErroresLN.Visible = False
@@ -99,7 +99,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
 #Region "Validar pasos"
     Public Sub ValidacionEstados()
         Dim usuario As Sesion
-        Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+        Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
         Dim daoEstados As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
         Dim dao As New Com.Alvozo.AccesoDatosImpl.audConfiguracionEmpresa.audDaoSectorEconomico
         Dim dsTerminado, dsRespuestas As DataSet
@@ -139,7 +139,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
 
         If sumarTotal > 0 Or dsRespuestas.Tables(0).Rows.Count > 0 Then
             With CType(Me.Master, EncabezadoAudap)
-                NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "0402010101", "0402010102")
+                daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "0402010101", "0402010102")
                 parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
                 .CargarMenuPlaneacionAnualExternas("040201", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
                 .RutaPagina("0402010102", parametros)
@@ -149,7 +149,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
 
         If sumarTotal = 0 And dsTerminado.Tables(0).Rows(0).Item("maximo") < Request("id") And dsRespuestas.Tables(0).Rows.Count = 0 Then
             With CType(Me.Master, EncabezadoAudap)
-                NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "0402010101", "0402010103")
+                daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "0402010101", "0402010103")
                 parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
                 .CargarMenuPlaneacionAnualExternas("040201", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
                 .RutaPagina("0402010102", parametros)
@@ -534,7 +534,7 @@ Public Class GenerarCuestionariosEntidadesVigiladas
         If dsTerminado.Tables(0).Rows.Count > 0 Then
             lblfactoressinrespuesta.Text = String.Format(Me.GetGlobalResourceObject("idioma", "lblFactoressinRespuesta")) & " "
             lblfactoressinrespuesta.Visible = True
-            NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010102")
+            daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010102")
             parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idsector=" & Request("idsector") & "&idUsuario=" & Request("idUsuario")
             With CType(Me.Master, EncabezadoAudap)
                 .CargarMenuPlaneacionAnualExternas("040201", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))

@@ -8,7 +8,7 @@ Imports Com.Alvozo.AccesoDatosImpl
 Public Class ListarFactoresRiesgo
     Inherits BasePage
     Private idEmpresa As Integer
-    Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia
+    Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
@@ -23,7 +23,7 @@ Public Class ListarFactoresRiesgo
                 Dim Oaudfactordeesgo As New audPlaneacionAuditoria.audDaoEstadosPlaneacion
                 Dim ODsfactordeesgo = Oaudfactordeesgo.ConsultarFactordeRiesgosinRespuestasInternas(Request("idTipoAuditoria"))
                 If ODsfactordeesgo.Tables(0).Rows.Count > 0 Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
                     url = "?idEmpresa=" + Request("IdEmpresa") + "&moduloplaneacion=1&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idTipoAuditoria=" + Request("idTipoAuditoria") + "&idUsuario=" + Request("idUsuario")
                     EncabezadoAudap.CargarMenuPlaneacionAnualInternas("040202", 8, url, Request("PeriodoFiscal"), Request("IdEmpresa"))
                 End If
@@ -37,7 +37,7 @@ Public Class ListarFactoresRiesgo
                 Dim Oaudrespuesta As New audPlaneacionAuditoria.audDaoEstadosPlaneacion
                 Dim ODsrespusta = Oaudrespuesta.ConsultarFactordeRiesgosinRespuestasExternas(Request("idSector"))
                 If ODsrespusta.Tables(0).Rows.Count > 0 Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010102")
                     urlexternas = "?idEmpresa=" + Request("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idsector=" + Request("idsector") + "&idUsuario=" + Request("idUsuario")
                     EncabezadoAudapExternas.CargarMenuPlaneacionAnualExternas("040201", 8, urlexternas, Request("PeriodoFiscal"), Request("IdEmpresa"))
                 End If

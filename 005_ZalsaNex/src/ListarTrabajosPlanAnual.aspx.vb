@@ -13,7 +13,7 @@ Public Class ListarTrabajosPlanAnual
 
     Private idEmpresaAuditada As Integer
     Private idEmpresaAuditora As Integer
-    Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+    Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 

@@ -10,7 +10,7 @@ Public Class MenuPlaneacionAnual
     Dim daoEstados As New audDaoEstadosPlaneacion
     Dim dsEstados As DataSet
     Dim parametros As String
-    Private NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+    Private daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
@@ -34,7 +34,7 @@ Public Class MenuPlaneacionAnual
                 If dsEstados.Tables(0).Rows.Count = 0 Then
 
                     daoEstados.InsertarEstadosInicialmentePlaneacionAnualExternas(Request("idEmpresa"), Request("periodoFiscal"))
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010101")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010101")
 
                     Me.parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
                     Pagina.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))

@@ -25,9 +25,9 @@ Public Class MenuPlaneacionAnualInterna
                 dsEstados = daoEstados.ConsultarExistenciadeEstadosenPlaneacionanualInterna(Request("periodoFiscal"), Request("idEmpresa"))
                 If dsEstados.Tables(0).Rows.Count = 0 Then
 
-                    Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+                    Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
                     daoEstados.InsertarEstadosInicialmentePlaneacionAnualInternas(Request("idEmpresa"), Request("periodoFiscal"))
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020101")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020101")
 
                     parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloPlaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
                     Pagina.CargarMenuPlaneacionAnualInternas("040202", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))

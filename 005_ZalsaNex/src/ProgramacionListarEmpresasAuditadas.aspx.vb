@@ -20,7 +20,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
 
     Dim idEmpresa As Int32
     Dim parametros As String
-    Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+    Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
     Dim contador As Integer = 0
 
     ''' <summary>
@@ -52,7 +52,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
                 Dim estado As New audDaoEstadosPlaneacion
                 Dim respuesta As DataSet = estado.ConsultarMaximopasoTerminadoexternas(CInt(Request.Item("periodoFiscal")), CInt(Request.Item("idEmpresa")))
                 If contador = 0 And respuesta.Tables(0).Rows(0).Item("maximo") < Request.Item("id") Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")), "T", "040201", "0402010401")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")), "T", "040201", "0402010401")
                     parametros = "?idEmpresa=" + Request.Item("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request.Item("PeriodoFiscal") + "&idUsuario=" + Request.Item("idUsuario")
                     masterPage.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request.Item("PeriodoFiscal")), CInt(Request.Item("IdEmpresa")))
                 End If
@@ -68,7 +68,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
                 End If
 
                 If contador > 0 Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")), "T", "040201", "0402010302")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")), "T", "040201", "0402010302")
                     parametros = "?idEmpresa=" + Request.Item("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request.Item("PeriodoFiscal") + "&idUsuario=" + Request.Item("idUsuario")
                     masterPage.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request.Item("PeriodoFiscal")), CInt(Request.Item("IdEmpresa")))
                 End If

@@ -13,7 +13,7 @@ Public Class ProgramacionListarEmpresasSupervisar
     Dim idEmpresa As Integer
     Dim contador As Integer = 0
     Dim parametros As String
-    Dim NombreEspacio As Com.Alvozo.Core.Seguridad.Dao.SiteMapDao = Com.Alvozo.Core.Seguridad.Dao.SiteMapDao.ObtenerInstancia()
+    Dim daoSiteMap As Com.Alvozo.Core.Seguridad.Dao.SiteMapDao = Com.Alvozo.Core.Seguridad.Dao.SiteMapDao.ObtenerInstancia()
 
 #Region "Metodos Basicos"
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -99,7 +99,7 @@ Public Class ProgramacionListarEmpresasSupervisar
             If contador = 0 And dsMaximopaso.Tables(0).Rows(0)("maximo") < Request("id") Then
                 Dim encabezado As EncabezadoAudap
                 encabezado = DirectCast(Master, EncabezadoAudap)
-                NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010403")
+                daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010403")
                 parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
                 encabezado.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
 
@@ -109,7 +109,7 @@ Public Class ProgramacionListarEmpresasSupervisar
             If contador > 0 Then
                 Dim encabezado As EncabezadoAudap
                 encabezado = DirectCast(Master, EncabezadoAudap)
-                NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010401")
+                daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040201", "0402010401")
                 parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
                 encabezado.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
             End If

@@ -16,7 +16,7 @@ Public Class SeleccionCategoriasRiesgosAplicables
     Private idEmpresa As Int32
     Private idEstudio As Int32
     Private idCategoriaRiesgo As Int32
-    Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+    Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ucErroresLN.Visible = False
@@ -299,7 +299,7 @@ Public Class SeleccionCategoriasRiesgosAplicables
 
                 Dim dscateg As DataSet = EstadosPlan.Consultarcategoriassinimpactointernasuno(CInt(Request("periodoFiscal")), CInt(Request("idEmpresa")), 1)
                 If (dsmaxpasoterm.Tables(0).Rows(0).Item("maximo") < Request("id")) Or (dscateg.Tables(0).Rows.Count > 0) Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020104")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020104")
 
                     Dim EncabezadoPlaneacionInternas = CType(Master, EncabezadoAudap)
                     Dim rutaCompletaPaginaM As String = "?idEmpresa=" + Request("IdEmpresa") + _
@@ -314,7 +314,7 @@ Public Class SeleccionCategoriasRiesgosAplicables
                 Dim dscateg As DataSet = EstadosPlan.Consultarcategoriassinimpactoexternasuno(CInt(Request("periodoFiscal")), CInt(Request("idEmpresa")), 2)
                 If (dsmaxpasotermexternas.Tables(0).Rows(0).Item("maximo") < Request("id")) Or (dscateg.Tables(0).Rows.Count > 0) Then
 
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010104")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010104")
                     Dim EncabezadoPlaneacionExternas = CType(Master, EncabezadoAudap)
                     Dim rutaCompletaPaginaE As String = "?idEmpresa=" + Request("IdEmpresa") + _
                                                                "&moduloplaneacion=2" + "&PeriodoFiscal=" + Request("PeriodoFiscal") + _
@@ -329,7 +329,7 @@ Public Class SeleccionCategoriasRiesgosAplicables
 
             If (Request("moduloplaneacion") = 1) Then
 
-                NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020103")
+                daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020103")
 
                 Dim EncabezadoPlaneacionInternas = CType(Master, EncabezadoAudap)
                 Dim rutaCompletaPaginaM As String = "?idEmpresa=" + Request("IdEmpresa") + _
@@ -339,7 +339,7 @@ Public Class SeleccionCategoriasRiesgosAplicables
                 EncabezadoPlaneacionInternas.RutaPagina("0402020103", rutaCompletaPaginaM)
 
             Else
-                NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010103")
+                daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010103")
                 Dim EncabezadoPlaneacionExternas = CType(Master, EncabezadoAudap)
                 Dim rutaCompletaPaginaE As String = "?idEmpresa=" + Request("IdEmpresa") + _
                                                            "&moduloplaneacion=2" + "&PeriodoFiscal=" + Request("PeriodoFiscal") + _
