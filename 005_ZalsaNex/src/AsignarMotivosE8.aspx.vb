@@ -63,7 +63,7 @@ Partial Public Class AsignarMotivosE8
         If ds.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 14 Or ds.Tables(0).Rows(0).Item("idPerfil") = 18 Then
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             Me.btnAgregar.Enabled = False
         End If
     End Sub
@@ -82,9 +82,9 @@ Partial Public Class AsignarMotivosE8
         Me.lblRecomendacion.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "lblRecomendacion"))) & ": " & dtRecomendacionDetalle.Tables(0).Rows(0)("descripcion")
     End Sub
     Private Sub CargarEscenariodeRiesgo()
-        Dim objDaoSitio As New DaoEscenario()
+        Dim objDaoEscenario As New DaoEscenario()
         Dim dtEscenariodeRiego As DataSet
-        dtEscenariodeRiego = objDaoSitio.ConsultarEscenarioPoridEscenario(CInt(Request("idEscenario")))
+        dtEscenariodeRiego = objDaoEscenario.ConsultarEscenarioPoridEscenario(CInt(Request("idEscenario")))
         Me.lblEscenariodeRiesgooSitio.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "EscenarioRiesgo"))) & ": " & dtEscenariodeRiego.Tables(0).Rows(0)("detalleescenario")
     End Sub
     Private Sub CargarSitioPrueba()

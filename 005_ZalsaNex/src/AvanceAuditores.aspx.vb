@@ -93,11 +93,11 @@ Public Class AvanceAuditores
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 19 And Microsoft.VisualBasic.Left(Request("id"), 6) = "040401" Then
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor And Microsoft.VisualBasic.Left(Request("id"), 6) = "040401" Then
             btnGuardar.Enabled = False
         End If
 
-        If ds.Tables(0).Rows(0).Item("idPerfil") = 14 Or ds.Tables(0).Rows(0).Item("idPerfil") = 18 Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             btncerrarE5.Enabled = False
             btncerrarE6.Enabled = False
             btncerrarE7.Enabled = False
@@ -414,9 +414,9 @@ Public Class AvanceAuditores
         If ds.Tables(0).Rows.Count > 0 Then
             For Each row As DataRow In ds.Tables(0).Rows
                 daoSitio1.EliminaAreasConOficina(row("idArea"), row("idEstudioArea"), "040406", CInt(Request("idEstudio")))
-                Dim daoSitio2 As DataSet
-                daoSitio2 = daoSitio1.ConsultarSitio(CInt(Request("idEstudio")), "040406", row("idArea"))
-                For Each row2 As DataRow In daoSitio2.Tables(0).Rows
+                Dim dsSitios As DataSet
+                dsSitios = daoSitio1.ConsultarSitio(CInt(Request("idEstudio")), "040406", row("idArea"))
+                For Each row2 As DataRow In dsSitios.Tables(0).Rows
                     If row2("idArea") = row("idArea") Then
                         daoSitio1.EliminaSitio(row2("idSitio"))
                     End If
@@ -426,9 +426,9 @@ Public Class AvanceAuditores
         If dsArea2.Tables(0).Rows.Count > 0 Then
             For Each row As DataRow In dsArea2.Tables(0).Rows
                 daoSitio1.EliminaAreasConOficina(row("idArea"), row("idEstudioArea"), "040407", CInt(Request("idEstudio")))
-                Dim daoSitio2 As DataSet
-                daoSitio2 = daoSitio1.ConsultarSitio(CInt(Request("idEstudio")), "040407", row("idArea"))
-                For Each row2 As DataRow In daoSitio2.Tables(0).Rows
+                Dim dsSitios As DataSet
+                dsSitios = daoSitio1.ConsultarSitio(CInt(Request("idEstudio")), "040407", row("idArea"))
+                For Each row2 As DataRow In dsSitios.Tables(0).Rows
                     If row2("idArea") = row("idArea") Then
                         daoSitio1.EliminaSitio(row2("idSitio"))
                     End If

@@ -10,7 +10,7 @@ Partial Public Class CartadeEntrega
     Dim idTrabajoAudCandidato As Integer
     Dim idSitioSeleccionado As Integer
     Dim parametros As String
-    Dim NombreEspacio As Com.Alvozo.Core.Seguridad.Dao.SiteMapDao = Com.Alvozo.Core.Seguridad.Dao.SiteMapDao.ObtenerInstancia
+    Dim daoSiteMap As Com.Alvozo.Core.Seguridad.Dao.SiteMapDao = Com.Alvozo.Core.Seguridad.Dao.SiteMapDao.ObtenerInstancia
 
     Protected Sub MenuPestanas_MenuItemClick(ByVal sender As Object, _
                   ByVal e As System.Web.UI.WebControls.MenuEventArgs) Handles MenuPestanas.MenuItemClick
@@ -125,7 +125,7 @@ Partial Public Class CartadeEntrega
         End If
         Dim AudDaoCarta As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoCartaAuditoria
         Dim validarNivel As DataSet = AudDaoCarta.ConsultarNivelCartaEntrega(Request("id"))
-        If usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 14 Or usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 18 Or (usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 17 And Left(Request("id"), 6) = "040405") Or (usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 17 And validarNivel.Tables(0).Rows(0).Item("NivelInforme") <> "SA") Then
+        If usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or (usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 17 And Left(Request("id"), 6) = "040405") Or (usuarioLogueado.Tables(0).Rows(0).Item("idPerfil") = 17 And validarNivel.Tables(0).Rows(0).Item("NivelInforme") <> "SA") Then
             btnGuardarDatosOrigen.Enabled = False
             btnGuardarDatosDestino.Enabled = False
             btnGuardarTextoCarta.Enabled = False

@@ -105,7 +105,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or (Left(Request("id"), 6) = "040406" And DatosEstado.Tables(0).Rows(0).Item("EstadoE6") = "T") Or (Left(Request("id"), 6) = "040407" And DatosEstado.Tables(0).Rows(0).Item("EstadoE7") = "T") Then
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or (Left(Request("id"), 6) = "040406" And DatosEstado.Tables(0).Rows(0).Item("EstadoE6") = "T") Or (Left(Request("id"), 6) = "040407" And DatosEstado.Tables(0).Rows(0).Item("EstadoE7") = "T") Then
             btnAgregarDiseno.Enabled = False
             btnGuardarRecursos.Enabled = False
             btnagregarReferencia.Enabled = False
@@ -235,7 +235,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
         Dim dsPerfil As DataSet
         Dim daoUsuario As New AccesoDatosConfiguracionEmpresa.DaoUsuario
         dsPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             consultanotas = Accesodatosnotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             consultanotas = Accesodatosnotas.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
@@ -375,8 +375,8 @@ Partial Public Class DisenoyplanEjecucionpruebas
         End If
     End Sub
     Sub llenarCargosdePersonal()
-        Dim Dt_cargos As New audDaoCargos
-        Dim dscargos As DataSet = Dt_cargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, "", "")
+        Dim daoCargos As New audDaoCargos
+        Dim dscargos As DataSet = daoCargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, "", "")
         If dscargos.Tables(0).Rows.Count > 0 Then
             gvListaCargos.DataSource = dscargos
             gvListaCargos.DataBind()
@@ -531,8 +531,8 @@ Partial Public Class DisenoyplanEjecucionpruebas
         Try
             Dim daorefplan As New audDaoReferenciaPlanEjecucionPruebas
             Dim ruta As String
-            Dim dtDisennoyPlanPruebas As New audDaoDisenoyPlanEjecutaPCyPS
-            Dim dsDisennoyPlanPruebas As DataSet = dtDisennoyPlanPruebas.ConsultardatosDisenoPrueba(Left(Request("id"), 6), Request("idEstudio"), drpTecnicasVerificacion.SelectedValue, "")
+            Dim daoDisennoyPlanPruebas As New audDaoDisenoyPlanEjecutaPCyPS
+            Dim dsDisennoyPlanPruebas As DataSet = daoDisennoyPlanPruebas.ConsultardatosDisenoPrueba(Left(Request("id"), 6), Request("idEstudio"), drpTecnicasVerificacion.SelectedValue, "")
             If drpMedio.SelectedValue = "Magnetico" Then
                 If MyFile.Value <> "" Then
                     ruta = Server.MapPath("~/RefPapelesHallazgos")
@@ -586,8 +586,8 @@ Partial Public Class DisenoyplanEjecucionpruebas
     End Sub
     Protected Sub gvListaReferencias_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles gvListaReferencias.RowCommand
         Try
-            Dim dtDisennoyPlanPruebas As New audDaoDisenoyPlanEjecutaPCyPS
-            Dim dsDisennoyPlanPruebas As DataSet = dtDisennoyPlanPruebas.ConsultardatosDisenoPrueba(Left(Request("id"), 6), Request("idEstudio"), drpTecnicasVerificacion.SelectedValue, "")
+            Dim daoDisennoyPlanPruebas As New audDaoDisenoyPlanEjecutaPCyPS
+            Dim dsDisennoyPlanPruebas As DataSet = daoDisennoyPlanPruebas.ConsultardatosDisenoPrueba(Left(Request("id"), 6), Request("idEstudio"), drpTecnicasVerificacion.SelectedValue, "")
             Dim daorefplan As New audDaoReferenciaPlanEjecucionPruebas
             Dim DT_RefPlan As DataTable = daorefplan.ConsultarReferenciasPlanEjecucion(dsDisennoyPlanPruebas.Tables(0).Rows(0).Item("idDisennoyPlanPruebas"), "").Tables(0)
 
@@ -799,7 +799,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
 
 
     Protected Sub btnBuscarCargos_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuscarCargos.Click
-        Dim dt_cargos As New audDaoCargos
+        Dim daoCargos As New audDaoCargos
 
 
         If rblCriterio.SelectedValue = "codigo" Then
@@ -808,7 +808,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
             Dim CargoCodigoBuscar As Integer
             Dim valido = Integer.TryParse(txtCriterio.Text, CargoCodigoBuscar)
             If valido = True Then
-                Dim dscargos As DataSet = dt_cargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, CargoCodigoBuscar, "")
+                Dim dscargos As DataSet = daoCargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, CargoCodigoBuscar, "")
 
                 If dscargos.Tables(0).Rows.Count <= 0 Then
                     gvListaCargos.Visible = False
@@ -828,7 +828,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
                 gvListaCargos.Visible = True
             End If
         ElseIf rblCriterio.SelectedValue = "descripcion" Then
-            Dim dscargos As DataSet = dt_cargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, "", txtCriterio.Text)
+            Dim dscargos As DataSet = daoCargos.CargosporEstudioPruebasSeleccionados(Request("idEmpresa"), Request("idEstudio"), Left(Request("id"), 6), drpTecnicasVerificacion.SelectedValue, "", txtCriterio.Text)
             If dscargos.Tables(0).Rows.Count <= 0 Then
                 gvListaCargos.Visible = False
                 lblCodigoNoValido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNoExiste"))

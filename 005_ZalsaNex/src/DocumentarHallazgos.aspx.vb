@@ -14,7 +14,7 @@ Public Class DocumentarHallazgos
     Inherits BasePage
     Dim idEmpresaAuditada, idEmpresaAuditora, idTrabajoAudCandidato As Integer
     Dim parametros As String
-    Private NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+    Private daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
 
     Protected Sub MenuPestanas_MenuItemClick(sender As Object, e As MenuEventArgs) Handles MenuPestanas.MenuItemClick
 
@@ -118,8 +118,8 @@ Public Class DocumentarHallazgos
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 14 _
-         Or dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 18 _
+        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa _
+         Or dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo _
          Or (dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 17 And Left(Request("id"), 6) = "040405") _
          Or (dsEtapa.Tables(0).Rows(0).Item("EstadoE5") = "T" And Left(Request("id"), 6) = "040405") _
          Or (dsEtapa.Tables(0).Rows(0).Item("EstadoE6") = "T" And Left(Request("id"), 6) = "040406") _
@@ -533,13 +533,13 @@ Public Class DocumentarHallazgos
 
         Dim daoPlanSeguimiento As New audDaoPlanSeguimiento
 
-        Dim dsPlanSeguimiento As DataSet = daoPlanSeguimiento.consultarEstadoPlaneacionparaInactivar(CStr(idsubetapa), CInt(Request("idEstudio")))
+        Dim dsPlanSeguimiento As DataSet = daoPlanSeguimiento.consultarEstadoPlaneacionparaInactivar(idsubetapa, CInt(Request("idEstudio")))
 
         If dsPlanSeguimiento.Tables(0).Rows(0).Item("Activo") = True Then
 
 
-            NombreEspacio.ActivarOpcionMenu(idsubetapa, CInt(Request("idEstudio")), True, idsubetapa)
-            NombreEspacio.ActivarOpcionMenu(idsubetapaInactiva, CInt(Request("idEstudio")), False, id)
+            daoSiteMap.ActivarOpcionMenu(idsubetapa, CInt(Request("idEstudio")), True, idsubetapa)
+            daoSiteMap.ActivarOpcionMenu(idsubetapaInactiva, CInt(Request("idEstudio")), False, id)
 
 
 
@@ -770,11 +770,11 @@ Public Class DocumentarHallazgos
     End Sub
 
     Protected Sub btnMantenimientoCargos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMantenimientoCargos.Click
-        Response.Redirect("~/Configuracion/ListarCargos.aspx?idEmpresa=" & CStr(Request("idEmpresa")) & "&idUsuario=" & CStr(Request("idUsuario")) & "&id=" & CStr(Request("id")) & "&modulo=AR&idEstudio=" & CStr(Request("idEstudio")))
+        Response.Redirect("~/Configuracion/ListarCargos.aspx?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&id=" & Request("id") & "&modulo=AR&idEstudio=" & Request("idEstudio"))
     End Sub
 
     Protected Sub btnMantenimientoFuncionarios_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMantenimientoFuncionarios.Click
-        Response.Redirect("~/Configuracion/ListarFuncionario.aspx?idEmpresa=" & CStr(Request("idEmpresa")) & "&idUsuario=" & CStr(Request("idUsuario")) & "&id=" & CStr(Request("id")) & "&modulo=AR&idEstudio=" & CStr(Request("idEstudio")))
+        Response.Redirect("~/Configuracion/ListarFuncionario.aspx?idEmpresa=" & Request("idEmpresa") & "&idUsuario=" & Request("idUsuario") & "&id=" & Request("id") & "&modulo=AR&idEstudio=" & Request("idEstudio"))
     End Sub
 
     Protected Sub rbResultadosValidacion_SelectedIndexChanged(sender As Object, e As EventArgs) Handles rbResultadosValidacion.SelectedIndexChanged
@@ -959,7 +959,7 @@ Public Class DocumentarHallazgos
             Dim dao As New audDaoValidacionHallazgo
             If rbResultadosValidacion.SelectedValue = "ACO" Then
                 If txtobservaciones.Text <> "" Then
-                    dao.GuardarValidacionHallazgoAuditoria(CInt(Request("idHallazgo")), Date.Today, rbResultadosValidacion.SelectedValue, CStr(txtobservaciones.Text), CInt(drpCargos.SelectedValue), CInt(drpFuncionarios.SelectedValue))
+                    dao.GuardarValidacionHallazgoAuditoria(CInt(Request("idHallazgo")), Date.Today, rbResultadosValidacion.SelectedValue, txtobservaciones.Text, CInt(drpCargos.SelectedValue), CInt(drpFuncionarios.SelectedValue))
 
                     CargarDatosrevisionDelHallazgo()
                     lblExitoValidacion.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "lblExito")))
@@ -970,7 +970,7 @@ Public Class DocumentarHallazgos
                 End If
             Else
                 lblObservacion.Text = ""
-                dao.GuardarValidacionHallazgoAuditoria(CInt(Request("idHallazgo")), Date.Today, rbResultadosValidacion.SelectedValue, CStr(txtobservaciones.Text), CInt(drpCargos.SelectedValue), CInt(drpFuncionarios.SelectedValue))
+                dao.GuardarValidacionHallazgoAuditoria(CInt(Request("idHallazgo")), Date.Today, rbResultadosValidacion.SelectedValue, txtobservaciones.Text, CInt(drpCargos.SelectedValue), CInt(drpFuncionarios.SelectedValue))
 
                 CargarDatosrevisionDelHallazgo()
                 lblExitoValidacion.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "lblExito")))
@@ -1058,7 +1058,7 @@ Public Class DocumentarHallazgos
         dsPerfiles = daoUsr.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
 
-        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 19 _
+        If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor _
          Or dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 17 Then
 
             dsE = daoEN.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))

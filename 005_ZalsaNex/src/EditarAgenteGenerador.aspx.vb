@@ -77,15 +77,15 @@ Partial Public Class EditarAgenteGenerador
         Dim daoUsuario As New DaoUsuario
         Dim dsPerfilUsuario As DataSet = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim idPerfil = dsPerfilUsuario.Tables(0).Rows(0)("idPerfil")
-        If idPerfil = 18 OrElse
-         idPerfil = 14 OrElse
+        If idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse
+         idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse
          idPerfil = 6 OrElse
          idPerfil = 17 Then
             btnAceptar.Enabled = False
             btnAdicionarOtroAgente.Enabled = False
             btnSegmentos.Enabled = True
         Else
-            If idPerfil = 19 Then
+            If idPerfil = Sesion.perfilEnum.Consultor Then
                 btnAceptar.Enabled = (Not String.IsNullOrEmpty(Request("mod")))
                 btnAdicionarOtroAgente.Enabled = (Not String.IsNullOrEmpty(Request("mod")))
             End If
@@ -115,7 +115,7 @@ Partial Public Class EditarAgenteGenerador
         txtCodigo.Visible = False
 
         Dim iSGREst As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
-        Dim estudio As DsEstudio = iSGREst.CargarEstudio(CInt(idEstudio))
+        Dim estudio As DsEstudio = iSGREst.CargarEstudio(idEstudio)
         lblNombreEstudio.Text = estudio.TblEstudio(0).nombreEstudio
     End Sub
     Private Sub CargarAgente(ByVal IdAgente As Integer)

@@ -12,7 +12,7 @@ Public Class EditarFactorRiesgo
     Private idFactorRiesgo As Integer
 
     Private idFactor As Integer
-    Private NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia
+    Private daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ucErroresLN.Visible = False
 
@@ -26,7 +26,7 @@ Public Class EditarFactorRiesgo
                 Dim facderiesgo As New audDaoEstadosPlaneacion
                 Dim dtasignaciondeevaluadoresfinal As DataSet = facderiesgo.ConsultarFactordeRiesgosinRespuestasInternas(CInt(Request("idTipoauditoria")))
                 If dtasignaciondeevaluadoresfinal.Tables(0).Rows.Count > 0 Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020102")
                     URLActual = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idTipoAuditoria=" & Request("idTipoAuditoria") & "&idUsuario=" & Request("idUsuario")
                     master.CargarMenuPlaneacionAnualInternas("040202", 8, URLActual, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
                 End If
@@ -38,7 +38,7 @@ Public Class EditarFactorRiesgo
                 Dim facderiesgo As New audDaoEstadosPlaneacion
                 Dim dtasignaciondeevaluadoresfinal As DataSet = facderiesgo.ConsultarFactordeRiesgosinRespuestasExternas(CInt(Request("idSector")))
                 If dtasignaciondeevaluadoresfinal.Tables(0).Rows.Count > 0 Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010102")
                     URLActual = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idsector=" & Request("idsector") & "&idUsuario=" & Request("idUsuario")
                     master.CargarMenuPlaneacionAnualExternas("040201", 8, URLActual, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
                 End If
@@ -92,7 +92,7 @@ Public Class EditarFactorRiesgo
         If dtsconsultaper.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 14 Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 18 Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnAceptar.Enabled = False
         End If
         If dtsvaltarea.Tables(0).Rows.Count > 0 Then
@@ -110,7 +110,7 @@ Public Class EditarFactorRiesgo
         If dtsconsultaper.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 14 Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 18 Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dtsconsultaper.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnAceptar.Enabled = False
         End If
         If dtsvaltarea.Tables(0).Rows.Count > 0 Then
@@ -126,7 +126,7 @@ Public Class EditarFactorRiesgo
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub CargarperiodoAnnoFiscal(ByVal annoFiscal As Integer)
-        Dim idServicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim periplan As New AccesoDatosImpl.audPlaneacionAuditoria.audDaoPlanAnualAuditoria
         Dim dtsperiodofiscal As DataSet = periplan.ConsultarAnnoFiscal(annoFiscal)
         lblPeriodoPlanAuditoria.Text = dtsperiodofiscal.Tables(0).Rows(0).Item("FechaInicio") & "-" & dtsperiodofiscal.Tables(0).Rows(0).Item("FechaFin")
@@ -135,32 +135,32 @@ Public Class EditarFactorRiesgo
 
     Protected Sub CargarSectorEconomico(ByVal IdSector As Integer)
 
-        Dim idServicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
+        Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim dsSector As DsSectorEconomico
-        dsSector = idServicio.CargarSectorEconomico(IdSector)
+        dsSector = servicio.CargarSectorEconomico(IdSector)
         Me.lblTipoAuditoria.Text = String.Format(GetGlobalResourceObject("Idioma", "lblSector")) & ": "
         Me.txtTipoAuditoria.Text = String.Format(dsSector.TblSectorEconomico(0).nombreSector)
     End Sub
 
     Protected Sub CargarTipoAuditorias(ByVal IdTipoauditoria As Integer)
-        Dim idServicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
-        Dim ds As DsTiposAuditoria = idServicio.ConsultarTiposAuditoria(IdTipoauditoria)
+        Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim ds As DsTiposAuditoria = servicio.ConsultarTiposAuditoria(IdTipoauditoria)
 
         Me.txtTipoAuditoria.Text = String.Format(ds.TipoAuditoria(0).descripcionAuditoria)
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)
-        Dim idServicio As audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
+        Dim servicio As audConfiguracionEmpresa.IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
         Dim ds As DsEmpresa
-        ds = idServicio.CargarEmpresa(IdEmpresa)
+        ds = servicio.CargarEmpresa(IdEmpresa)
         lblNombreE.Text = ds.TblEmpresa(0).nombreEmpresa
 
     End Sub
 
     Private Sub CargarFactorRiesgo(ByVal idFactorRiesgo As Integer)
-        Dim idServicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim ds As DsFactorRiesgo
-        ds = idServicio.ConsultarFactorRiesgoPorId(idFactorRiesgo)
+        ds = servicio.ConsultarFactorRiesgoPorId(idFactorRiesgo)
         Me.txtFactor.Text = ds.TblFactorRiesgo(0).descripcionFactor
         txtDetalleFactor.Text = ds.TblFactorRiesgo(0).detalleFactor
         txtPonderacion.Text = ds.TblFactorRiesgo(0).ponderacionFactor
@@ -223,16 +223,16 @@ Public Class EditarFactorRiesgo
         Else
             dsFactor.TblFactorRiesgo(0).unicaRespuesta = False
         End If
-        Dim idServicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
+        Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
 
         Try
             WebCambios.LlenarDatosAuditoria(dsFactor)
             If Request("moduloplaneacion") = 1 Then
-                idFactor = idServicio.GuardarFactorRiesgoTipoAuditoriaClase(dsFactor, Request("idTipoAuditoria"))
+                idFactor = servicio.GuardarFactorRiesgoTipoAuditoriaClase(dsFactor, Request("idTipoAuditoria"))
                 lblidFactor.Text = idFactor
                 Response.Redirect("ListarRespuestasPorFactor.aspx?idEmpresa=" & Request("idEmpresa") & "&moduloplaneacion=1" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idTipoAuditoria=" & Request("idTipoAuditoria") & "&idUsuario=" & Request("idUsuario") & "&IdFactorRiesgo=" & dsFactor.TblFactorRiesgo(0).idFactorRiesgo, False)
             Else
-                idFactor = idServicio.GuardarFactorRiesgoSectorClase(dsFactor, Request("idSector"))
+                idFactor = servicio.GuardarFactorRiesgoSectorClase(dsFactor, Request("idSector"))
                 lblidFactor.Text = idFactor
                 Response.Redirect("ListarRespuestasPorFactor.aspx?idEmpresa=" & Request("idEmpresa") & "&moduloplaneacion=2" & "&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idSector=" & Request("idsector") & "&idUsuario=" & Request("idUsuario") & "&IdFactorRiesgo=" & dsFactor.TblFactorRiesgo(0).idFactorRiesgo, False)
             End If
@@ -241,7 +241,7 @@ Public Class EditarFactorRiesgo
                 Dim dtasignaciondeevaluadoresfinal As DataSet = facderiesgo.ConsultarFactordeRiesgosinRespuestasInternas(Request("idTipoAuditoria"))
                 If dtasignaciondeevaluadoresfinal.Tables(0).Rows.Count > 0 Then
                     Dim master As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040202", "0402020102")
                     Dim URLActual As String = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idTipoAuditoria=" & Request("idTipoAuditoria") & "&idUsuario=" & Request("idUsuario")
                     master.CargarMenuPlaneacionAnualInternas("040202", 8, URLActual, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
                 End If
@@ -250,7 +250,7 @@ Public Class EditarFactorRiesgo
                 Dim dtasignaciondeevaluadoresfinal As DataSet = facderiesgo.ConsultarFactordeRiesgosinRespuestasExternas(Request("idSector"))
                 If dtasignaciondeevaluadoresfinal.Tables(0).Rows.Count > 0 Then
                     Dim master As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010102")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request("idEmpresa")), CInt(Request("PeriodoFiscal")), "T", "040201", "0402010102")
                     Dim URLActual As String = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idsector=" & Request("idsector") & "&idUsuario=" & Request("idUsuario")
                     master.CargarMenuPlaneacionAnualExternas("040201", 8, URLActual, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
                 End If

@@ -40,7 +40,7 @@ Partial Public Class EditarObjetivoControl
             ''Cargar el menu
             Dim Encabezado As EncabezadoAudap
             Encabezado = CType(Me.Master, EncabezadoAudap)
-            Dim url = "?" + "idEmpresa" + "=" + Me.lblIdEmpresa.Text + "&" + "idEstudio" + "=" + CStr(Request("idEstudio")) + "&" + "idUsuario" + "=" + CStr(Request("idUsuario"))
+            Dim url = "?" + "idEmpresa" + "=" + Me.lblIdEmpresa.Text + "&" + "idEstudio" + "=" + Request("idEstudio") + "&" + "idUsuario" + "=" + Request("idUsuario")
             If String.IsNullOrEmpty(Request("mod")) Then
                 Encabezado.CargarMenu("0403", 8, url, 0, Request("idEmpresa"))
 
@@ -90,12 +90,12 @@ Partial Public Class EditarObjetivoControl
         Dim Perfil As Object = dspermisos.Tables(0).Rows(0)("idPerfil")
 
         'Perfil Lectura 
-        If Perfil = 18 OrElse Perfil = 14 OrElse Perfil = 6 OrElse Perfil = 17 Then
+        If Perfil = Sesion.perfilEnum.Lider_del_equipo OrElse Perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse Perfil = 6 OrElse Perfil = 17 Then
             btnAceptar.Enabled = False
             btnAdicionarOtroObjetivo.Enabled = False
             btnModificar.Enabled = False
 
-        ElseIf Perfil = 19 Then
+        ElseIf Perfil = Sesion.perfilEnum.Consultor Then
             'Perfil Editar. Se anula porque puede ser usado desde control de vulnerabilidades y vida
             btnAceptar.Enabled = Not String.IsNullOrEmpty(Request("mod"))
             btnModificar.Enabled = Not String.IsNullOrEmpty(Request("mod"))
@@ -268,9 +268,9 @@ Partial Public Class EditarObjetivoControl
         End If
 
         If Me.lblIdEstudioEscenario.Text <> "" Then
-            Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdEstudioEscenario=" + CStr(Me.lblIdEstudioEscenario.Text) + "&idEstudio=" + CStr(Request("idEstudio")) + "&idUsuario=" + CStr(Request("idUsuario")) + OrigenModificacion)
+            Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdEstudioEscenario=" + Me.lblIdEstudioEscenario.Text + "&idEstudio=" + Request("idEstudio") + "&idUsuario=" + Request("idUsuario") + OrigenModificacion)
         End If
-        Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&idEstudio=" + CStr(Request("idEstudio")) + "&idUsuario=" + CStr(Request("idUsuario")) + OrigenModificacion)
+        Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&idEstudio=" + Request("idEstudio") + "&idUsuario=" + Request("idUsuario") + OrigenModificacion)
     End Sub
 
     ''' <summary>
@@ -288,9 +288,9 @@ Partial Public Class EditarObjetivoControl
         End If
 
         If Me.lblIdEstudioEscenario.Text <> "" Then
-            Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdEstudioEscenario=" + CStr(Me.lblIdEstudioEscenario.Text) + "&IdObjetivo=" + CStr(Me.lblIdObjetivo.Text) + "&idEstudio=" + CStr(Request("idEstudio")) + "&idUsuario=" + CStr(Request("idUsuario")) + OrigenModificacion)
+            Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdEstudioEscenario=" + Me.lblIdEstudioEscenario.Text + "&IdObjetivo=" + Me.lblIdObjetivo.Text + "&idEstudio=" + Request("idEstudio") + "&idUsuario=" + Request("idUsuario") + OrigenModificacion)
         End If
-        Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdObjetivo=" + CStr(Me.lblIdObjetivo.Text) + "&idEstudio=" + CStr(Request("idEstudio")) + "&idUsuario=" + CStr(Request("idUsuario")) + OrigenModificacion)
+        Response.Redirect("EditarObjetivoControl.aspx?IdEmpresa=" + CStr(Me.idEmpresa) + "&IdObjetivo=" + Me.lblIdObjetivo.Text + "&idEstudio=" + Request("idEstudio") + "&idUsuario=" + Request("idUsuario") + OrigenModificacion)
     End Sub
 
 

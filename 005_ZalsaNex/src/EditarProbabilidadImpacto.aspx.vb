@@ -16,11 +16,11 @@ Public Class EditarProbabilidadImpacto
                 lblIdEmpresa.Text = Request("IdEmpresa")
                 Me.CargarNombreEmpresa(CInt(lblIdEmpresa.Text))
                 btnGuardar.Visible = True
-            Dim lblTituloMaster As EncabezadoAudap
-            lblTituloMaster = Master
-            Dim Idioma As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario")
-            lblTituloMaster.CargarMenu("0403", 8, Idioma, 0, CInt(lblIdEmpresa.Text))
-            lblTituloMaster.RutaPagina("0403030102", Idioma)
+            Dim encabezado As EncabezadoAudap
+            encabezado = Master
+            Dim parametros As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario")
+            encabezado.CargarMenu("0403", 8, parametros, 0, CInt(lblIdEmpresa.Text))
+            encabezado.RutaPagina("0403030102", parametros)
             CargarControles()
             Me.Permisos()
             End If
@@ -35,7 +35,7 @@ Public Class EditarProbabilidadImpacto
         dsPerfil = clsUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         idPerfil = dsPerfil.Tables(0).Rows(0).Item("idPerfil")
 
-        If idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17 Then
+        If idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17 Then
             Me.btnGuardar.Enabled = False
         End If
     End Sub

@@ -29,7 +29,7 @@ Public Class EditarRespuesta
         Dim accesoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim datos As DataSet = accesoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         Dim idPerfil = datos.Tables(0).Rows(0)("idPerfil")
-        If If(idPerfil = 19 OrElse idPerfil = 18 OrElse idPerfil = 14 OrElse idPerfil = 6 OrElse idPerfil = 17, True, False) Then
+        If If(idPerfil = Sesion.perfilEnum.Consultor OrElse idPerfil = Sesion.perfilEnum.Lider_del_equipo OrElse idPerfil = Sesion.perfilEnum.Gestor_de_empresa OrElse idPerfil = 6 OrElse idPerfil = 17, True, False) Then
             btnGuardar.Enabled = False
         End If
     End Sub
@@ -59,7 +59,7 @@ Public Class EditarRespuesta
     End Sub
     Private Sub AgregarParametrosRespuesta()
         Dim dsRespuesta As New DsRespuesta
-        Dim Guardar As IConfiguracionElementoSGR
+        Dim servicio As IConfiguracionElementoSGR
         Dim cont As Integer = 0
         For Each row As GridViewRow In gvRespuesta.Rows
             dsRespuesta.TblRespuesta.AddTblRespuestaRow(dsRespuesta.TblRespuesta.NewTblRespuestaRow())
@@ -107,10 +107,10 @@ Public Class EditarRespuesta
             cont = cont + 1
         Next
 
-        Guardar = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
+        servicio = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR)
         Try
 
-            Guardar.GuardarParametrosRespuesta(dsRespuesta)
+            servicio.GuardarParametrosRespuesta(dsRespuesta)
             lblExito.Text = String.Format(CStr(Me.GetGlobalResourceObject("Idioma", "lblExito")))
             lblExito.Visible = True
             ucErroresLN.Visible = False

@@ -47,8 +47,8 @@ Public Class EstablecerRelacionObjetivosControlConAmenazas
         End If
 
         sitemap.ActualizarEstados(Me.lblIdEmpresa.Text, Me.lblIdEstudio.Text, "T", "040404", ruta)
-        Dim ciboMenu As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & Me.lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario")
-        CType(Master, EncabezadoAudap).CargarMenu("0404", 6, ciboMenu, Me.lblIdEstudio.Text, Me.lblIdEmpresa.Text)
+        Dim parametrosMenu As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & Me.lblIdEstudio.Text & "&idUsuario=" & Request("idUsuario")
+        CType(Master, EncabezadoAudap).CargarMenu("0404", 6, parametrosMenu, Me.lblIdEstudio.Text, Me.lblIdEmpresa.Text)
     End Sub
     Private Sub Permisos()
         Dim audDaoCierreEtapas As New audDaoCierreEtapas()
@@ -64,7 +64,7 @@ Public Class EstablecerRelacionObjetivosControlConAmenazas
         dsDataset = oDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
 
         Dim valor = dsDataset.Tables(0).Rows(0)("idPerfil")
-        Dim condicionBoton = If(valor = 18 OrElse valor = 17 OrElse valor = 14 OrElse valor = 6, True, False)
+        Dim condicionBoton = If(valor = Sesion.perfilEnum.Lider_del_equipo OrElse valor = 17 OrElse valor = Sesion.perfilEnum.Gestor_de_empresa OrElse valor = 6, True, False)
         If condicionBoton Then
             btnAsignarAmenaza.Enabled = False
             btnAsignarTodasAmenazas.Enabled = False

@@ -54,7 +54,7 @@ Public Class EstablecerRelacionObjetivosControlConEscenarios
         Dim perfil As Object
         tblPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), 0)
         perfil = (tblPerfil.Tables(0).Rows(0)("idPerfil"))
-        If perfil = 18 OrElse perfil = 17 OrElse perfil = 14 OrElse perfil = 6 Then
+        If perfil = Sesion.perfilEnum.Lider_del_equipo OrElse perfil = 17 OrElse perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse perfil = 6 Then
             'bloquear Botones
             btnAsignarObjetivo.Enabled = False
             btnAsignarTodosObjetivos.Enabled = False
@@ -110,14 +110,14 @@ Public Class EstablecerRelacionObjetivosControlConEscenarios
     Protected Sub chkSeleccionarObjetivo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim objCheckBox As CheckBox
         objCheckBox = CType(sender, CheckBox)
-        Dim objetivoControlElegible As IConfiguracionElementoSGR
+        Dim servicio As IConfiguracionElementoSGR
         Dim row As GridViewRow = CType(objCheckBox.NamingContainer, GridViewRow)
         Dim lblIdObjetivo As Label = CType(row.FindControl("lblIdObjetivo"), Label)
         Dim objetivoControlRecuperado As DsObjetivoControl
-        objetivoControlElegible = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
+        servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionElementoSGR), IConfiguracionElementoSGR)
         lblIdObjetivo.Visible = False
         idObjetivo = CType(lblIdObjetivo.Text, Integer)
-        objetivoControlRecuperado = objetivoControlElegible.BuscarObjetivoControlPorIdentificador(idObjetivo)
+        objetivoControlRecuperado = servicio.BuscarObjetivoControlPorIdentificador(idObjetivo)
         txtDetalleObjetivo.Text = objetivoControlRecuperado.TblObjetivoControl(0).detalleObjetivo
         objCheckBox.Focus()
     End Sub

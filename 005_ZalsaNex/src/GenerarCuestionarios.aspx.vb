@@ -9,7 +9,7 @@ Public Class GenerarCuestionarios
     Private idUsuario As Integer
     Private idFactor As Integer
     Private parametros As String
-    Private NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia
+    Private daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia
 
     ''' <summary>
     ''' Nombre del metodo: Page_Load
@@ -50,7 +50,7 @@ Public Class GenerarCuestionarios
             If t.Tables(0).Rows.Count > 0 Then
                 lblfactoressinrespuesta.Text = String.Format((GetGlobalResourceObject("idioma", "lblFactoressinRespuesta")))
                 lblfactoressinrespuesta.Visible = True
-                NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
+                daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
                 parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
                 Master.CargarMenuPlaneacionAnualInternas("040202", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
             Else
@@ -89,7 +89,7 @@ Public Class GenerarCuestionarios
         If t.Tables(0).Rows.Count > 0 Then
             lblfactoressinrespuesta.Text = String.Format((GetGlobalResourceObject("idioma", "lblFactoressinRespuesta"))) & " "
             lblfactoressinrespuesta.Visible = True
-            NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
+            daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
             parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
             Dim Master As EncabezadoAudap = Page.Master
             Master.CargarMenuPlaneacionAnualInternas("040202", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
@@ -118,8 +118,8 @@ Public Class GenerarCuestionarios
         If dsPermiso.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         Else
-            If dsPermiso.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPermiso.Tables(0).Rows(0).Item("idPerfil") = 18 _
-                Or dsPermiso.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+            If dsPermiso.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPermiso.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo _
+                Or dsPermiso.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
                 btnGuardar.Enabled = False
                 btnAsignarFactor.Enabled = False
                 btnDesasignarFactor.Enabled = False
@@ -174,15 +174,15 @@ Public Class GenerarCuestionarios
                         tablafactoressele.TblFactorRiesgoTipoAuditoria.Item(i).ponderacionFactor = CInt(txtPonderacion.Text)
                         total = total + txtPonderacion.Text
                     Else
-                        Dim elol2 As Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
-                        Dim escenario As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
-                        elol2 = New Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
-                        elol2.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblPesoObligatorio"))
-                        escenario.agregarError(elol2)
+                        Dim error2 As Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
+                        Dim excepcionLN As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
+                        error2 = New Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
+                        error2.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblPesoObligatorio"))
+                        excepcionLN.agregarError(error2)
 
-                        ucErroresLN.llenarErrores(escenario)
+                        ucErroresLN.llenarErrores(excepcionLN)
 
-                        Throw escenario
+                        Throw excepcionLN
                     End If
                 Catch ex As Exception
                     ucErroresLN.llenarErrores(ex)
@@ -548,14 +548,14 @@ Public Class GenerarCuestionarios
                         Total = Total + txtPonderacion.Text
                     Else
                         Dim error2 As Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
-                        Dim escenario As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
+                        Dim excepcionLN As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
                         error2 = New Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
 
                         error2.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblPesoObligatorio"))
-                        escenario.agregarError(error2)
+                        excepcionLN.agregarError(error2)
 
-                        ucErroresLN.llenarErrores(escenario)
-                        Throw escenario
+                        ucErroresLN.llenarErrores(excepcionLN)
+                        Throw excepcionLN
                     End If
 
                 Catch ex As Exception
@@ -589,14 +589,14 @@ Public Class GenerarCuestionarios
                 If Total <> 100 Then
 
                     Dim error2 As Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
-                    Dim escenario As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
+                    Dim excepcionLN As New Com.Alvozo.LogicaNegocio.ExceptionLogicaNegocio
                     error2 = New Com.Alvozo.LogicaNegocio.ErrorLogicaNegocio
 
                     error2.Descripcion = String.Format(GetGlobalResourceObject("Idioma", "lblSumPonderacionRtaNoValido"))
-                    escenario.agregarError(error2)
+                    excepcionLN.agregarError(error2)
 
-                    ucErroresLN.llenarErrores(escenario)
-                    Throw escenario
+                    ucErroresLN.llenarErrores(excepcionLN)
+                    Throw excepcionLN
                 Else
                     servicio.GuardarPonderacionFactor(ds)
                     ValidacionEstados()
@@ -623,7 +623,7 @@ Public Class GenerarCuestionarios
     End Sub
 
     Public Sub ValidacionEstados()
-        Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia
+        Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia
         Dim estados As New Com.Alvozo.AccesoDatosImpl.audPlaneacionAuditoria.audDaoEstadosPlaneacion
         Dim dao As New Com.Alvozo.AccesoDatosImpl.audConfiguracionAuditoria.audDaoTipoAuditoria
         Dim acumulaPonderancion As Integer = 0
@@ -654,14 +654,14 @@ Public Class GenerarCuestionarios
 
         x = estados.ConsultarFactordeRiesgosinRespuestasInternas(drpTipoAuditoria.SelectedValue)
         If Formulariododebe > 0 Or x.Tables(0).Rows.Count > 0 Then
-            NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
+            daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020102")
             Dim MasterUPPER As EncabezadoAudap = Page.Master
             parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
             MasterUPPER.CargarMenuPlaneacionAnualInternas("040202", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
         End If
         If Formulariododebe = 0 And t.Tables(0).Rows(0).Item("maximo") < Request("id") And x.Tables(0).Rows.Count = 0 Then
 
-            NombreEspacio.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020103")
+            daoSiteMap.ActualizarEstadosPlaneacionAnualInternas(Request("idEmpresa"), Request("PeriodoFiscal"), "T", "040202", "0402020103")
             Dim Master As EncabezadoAudap = Page.Master
             parametros = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=1&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
             Master.CargarMenuPlaneacionAnualInternas("040202", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))

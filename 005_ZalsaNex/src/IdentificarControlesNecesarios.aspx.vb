@@ -127,7 +127,7 @@ Public Class IdentificarControlesNecesarios
         If dsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Then
+        If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnGuardar.Enabled = False
             btnMantenimientoControl.Enabled = False
             btnGuardarNohayControl.Enabled = False
@@ -138,12 +138,12 @@ Public Class IdentificarControlesNecesarios
     Public Sub validarEstados()
 
         Dim daoestado As New audDaoEstadosEtapas
-        Dim daoconsultamaxpaso As DataSet
+        Dim dsMaximoPaso As DataSet
         Dim Desarrollada As Object
         Dim servicio As ISistemaGestionRiesgosEtapaCuatro
         Dim dsE2 As DsEstudioEscenario
         Dim existe As DataRow
-        daoconsultamaxpaso = daoestado.ConsultarMaximopasoTerminadoDesarrolloAuditorias(Request("idEstudio"), Request("idEmpresa"))
+        dsMaximoPaso = daoestado.ConsultarMaximopasoTerminadoDesarrolloAuditorias(Request("idEstudio"), Request("idEmpresa"))
         servicio = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaCuatro), ISistemaGestionRiesgosEtapaCuatro)
         Desarrollada = 0
         dsE2 = servicio.ConsultarEscenariosDeEstudioParaEvaluacionProteccionOfrecida(Me.idEstudio)
@@ -153,7 +153,7 @@ Public Class IdentificarControlesNecesarios
                 Desarrollada = Desarrollada + 1
             End If
         Next
-        If Me.lblEscenariosNoterminados.Text = "" And daoconsultamaxpaso.Tables(0).Rows(0).Item("maximo") < Request("id") Then
+        If Me.lblEscenariosNoterminados.Text = "" And dsMaximoPaso.Tables(0).Rows(0).Item("maximo") < Request("id") Then
 
             Dim dao As SiteMapDao = SiteMapDao.ObtenerInstancia
             dao.ActualizarEstados(Request("idEmpresa"), Request("idEstudio"), "T", "04040501", "0404050201")
@@ -185,7 +185,7 @@ Public Class IdentificarControlesNecesarios
 
         dsperfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
-        If dsperfil.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
+        If dsperfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
             dstodos = daoNotasAuditorConsultar.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             dstodos = daoNotasAuditorConsultar.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)

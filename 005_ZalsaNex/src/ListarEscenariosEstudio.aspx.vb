@@ -31,25 +31,25 @@ Public Class ListarEscenariosEstudio
     End Sub
 
     Private Sub ValidarsiExistenToDos()
-        Dim blexistenootas As Boolean = False
+        Dim existenToDos As Boolean = False
         Dim objdao As Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoNotasauditor = New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoNotasauditor
         Dim ds As DataSet
         Dim objDaoUsuario As Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         Dim dsUsuario As DataSet = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
-        If (dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 19 Or dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 17) Then
+        If (dsUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsUsuario.Tables(0).Rows(0).Item("idPerfil") = 17) Then
             ds = objdao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
         Else
             ds = objdao.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
         For Each row As DataRow In ds.Tables(0).Rows
             If Trim(row("estado")) = "P" Then
-                blexistenootas = True
+                existenToDos = True
                 Exit For
             End If
         Next
 
-        If blexistenootas = True Then
+        If existenToDos = True Then
             btnAgregarToDos.BackColor = Color.Red
         Else
             btnAgregarToDos.BackColor = Color.Green

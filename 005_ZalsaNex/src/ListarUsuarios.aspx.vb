@@ -9,7 +9,7 @@ Partial Public Class ListarUsuarios
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
             If Not IsNothing(Request("IdEmpresa")) Then
-                Me.lblIdEmpresa.Text = CType(Request("IdEmpresa"), String)
+                Me.lblIdEmpresa.Text = Request("IdEmpresa")
                 Me.CargarNombreEmpresa(IdEmpresa:=CType(Me.lblIdEmpresa.Text, Integer))
 
             End If
@@ -36,10 +36,10 @@ Partial Public Class ListarUsuarios
         Dim ds As DataSet = dUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CType(Me.lblIdEmpresa.Text, Integer), 0)
         Dim perfil = ds.Tables(0).Rows(0)("idPerfil")
         If perfil = 13 Then
-        ElseIf perfil = 19 OrElse _
-               perfil = 18 OrElse _
+        ElseIf perfil = Sesion.perfilEnum.Consultor OrElse _
+               perfil = Sesion.perfilEnum.Lider_del_equipo OrElse _
                perfil = 6 OrElse _
-               perfil = 14 OrElse _
+               perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse _
                perfil = 17 Then
             'Ocultar el boton de Agregar Usuario
             btnAgregarUsuario.Visible = False
@@ -111,13 +111,13 @@ Partial Public Class ListarUsuarios
         Try
 
             Select Case e.CommandName
-                Case CType("EDITAR", String)
+                Case "EDITAR"
                     Response.Redirect("EditarUsuario.aspx?IdPersona=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(0) & "&idPerfil=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(1) & "&idEmpresa=" & Me.lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario"))
-                Case CType("ELIMINAR", String)
+                Case "ELIMINAR"
                     Dim servicio As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
                     servicio.EliminarUsuario(CInt(gvListaUsuario.DataKeys(CType(e.CommandArgument, Integer)).Values(0)))
                     Me.LlenarDatosUsuarios()
-                Case CType("PERFIL", String)
+                Case "PERFIL"
                     Response.Redirect("UsuarioEmpresa.aspx?IdPersona=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(0) & "&idPerfil=" & gvListaUsuario.DataKeys(CInt(e.CommandArgument)).Values(1) & "&idEmpresa=" & Me.lblIdEmpresa.Text & "&idUsuario=" & Request("idUsuario"))
 
             End Select

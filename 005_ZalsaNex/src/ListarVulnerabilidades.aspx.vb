@@ -32,17 +32,17 @@ Public Class ListarVulnerabilidades
                 LlenarDatosVulnerabilidades(CInt(lblIdEmpresa.Text))
             End If
 
-            Dim pagebage As EncabezadoAudap = Me.Master
+            Dim paginaMaster As EncabezadoAudap = Me.Master
             Dim qs As String = "?idEmpresa=" & lblIdEmpresa.Text & "&idEstudio=" & Request.Item("idEstudio") & "&idUsuario=" & Request.Item("idUsuario")
             If String.IsNullOrEmpty(Request.Item("mod")) Then
                 lblNombreEstudio.Visible = False
                 lblEstudio.Visible = False
-                pagebage.CargarMenu("0403", 8, qs, 0, CInt(lblIdEmpresa.Text))
-                pagebage.RutaPagina("0403020208", qs)
+                paginaMaster.CargarMenu("0403", 8, qs, 0, CInt(lblIdEmpresa.Text))
+                paginaMaster.RutaPagina("0403020208", qs)
             Else
                 obtenerNombreEstudio(Request.Item("idEstudio"))
-                pagebage.CargarMenu("0404", 6, qs, CInt(Request.Item("IdEstudio")), CInt(lblIdEmpresa.Text))
-                pagebage.RutaPagina("04040305", qs)
+                paginaMaster.CargarMenu("0404", 6, qs, CInt(Request.Item("IdEstudio")), CInt(lblIdEmpresa.Text))
+                paginaMaster.RutaPagina("04040305", qs)
             End If
             Permisos()
 
@@ -59,12 +59,12 @@ Public Class ListarVulnerabilidades
         Dim ds As DataSet = _daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, lblIdEmpresa.Text, 0)
         Dim _perfil As Object = ds.Tables(0).Rows(0)("idPerfil")
 
-        If _perfil = 18 OrElse _perfil = 14 OrElse _perfil = 6 OrElse _perfil = 17 Then
+        If _perfil = Sesion.perfilEnum.Lider_del_equipo OrElse _perfil = Sesion.perfilEnum.Gestor_de_empresa OrElse _perfil = 6 OrElse _perfil = 17 Then
             btnAgregar.Enabled = False
             For Each row As GridViewRow In gvListaVulnerabilidad.Rows
                 DirectCast(row.FindControl("lnkEliminar"), LinkButton).Visible = False
             Next
-        ElseIf _perfil = 19 Then
+        ElseIf _perfil = Sesion.perfilEnum.Consultor Then
             btnAgregar.Enabled = Not String.IsNullOrEmpty(Request.Item("mod"))
             For Each row As GridViewRow In gvListaVulnerabilidad.Rows
                 DirectCast(row.FindControl("lnkEliminar"), LinkButton).Visible = False

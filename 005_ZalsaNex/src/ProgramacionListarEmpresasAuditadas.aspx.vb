@@ -20,7 +20,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
 
     Dim idEmpresa As Int32
     Dim parametros As String
-    Dim NombreEspacio As SiteMapDao = SiteMapDao.ObtenerInstancia()
+    Dim daoSiteMap As SiteMapDao = SiteMapDao.ObtenerInstancia()
     Dim contador As Integer = 0
 
     ''' <summary>
@@ -52,7 +52,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
                 Dim estado As New audDaoEstadosPlaneacion
                 Dim respuesta As DataSet = estado.ConsultarMaximopasoTerminadoexternas(CInt(Request.Item("periodoFiscal")), CInt(Request.Item("idEmpresa")))
                 If contador = 0 And respuesta.Tables(0).Rows(0).Item("maximo") < Request.Item("id") Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")), "T", "040201", "0402010401")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")), "T", "040201", "0402010401")
                     parametros = "?idEmpresa=" + Request.Item("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request.Item("PeriodoFiscal") + "&idUsuario=" + Request.Item("idUsuario")
                     masterPage.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request.Item("PeriodoFiscal")), CInt(Request.Item("IdEmpresa")))
                 End If
@@ -68,7 +68,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
                 End If
 
                 If contador > 0 Then
-                    NombreEspacio.ActualizarEstadosPlaneacionAnualExternas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")), "T", "040201", "0402010302")
+                    daoSiteMap.ActualizarEstadosPlaneacionAnualExternas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")), "T", "040201", "0402010302")
                     parametros = "?idEmpresa=" + Request.Item("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request.Item("PeriodoFiscal") + "&idUsuario=" + Request.Item("idUsuario")
                     masterPage.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, CInt(Request.Item("PeriodoFiscal")), CInt(Request.Item("IdEmpresa")))
                 End If
@@ -95,7 +95,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 14 Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 18 Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 19 Then
+        If DsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnCerrarPlan.Visible = False
 
         End If
@@ -109,7 +109,7 @@ Partial Class ProgramacionListarEmpresasAuditadas
     End Sub
 
     Private Sub CargarperiodoAnnoFiscal(ByVal annoFiscal As Integer)
-        Dim planaudloger As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
+        Dim servicioPlaneacionAuditoria As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
         Dim dao As New audDaoPlanAnualAuditoria
         Dim dsPeriodoFiscal As DataSet = dao.ConsultarAnnoFiscal(annoFiscal)
 
@@ -117,9 +117,9 @@ Partial Class ProgramacionListarEmpresasAuditadas
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Int32)
-        Dim empresaLogger As IaudConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa), IaudConfiguracionEmpresa)
-        Dim ds As DsEmpresa = empresaLogger.CargarEmpresa(IdEmpresa)
-        Dim FilaDatos As DsEmpresa.TblEmpresaRow = CType(ds.TblEmpresa(0), DsEmpresa.TblEmpresaRow)
+        Dim servicioConfiguracionEmpresa As IaudConfiguracionEmpresa = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa), IaudConfiguracionEmpresa)
+        Dim ds As DsEmpresa = servicioConfiguracionEmpresa.CargarEmpresa(IdEmpresa)
+        Dim FilaDatos As DsEmpresa.TblEmpresaRow = ds.TblEmpresa(0)
         lblNombreEmpresa.Text = FilaDatos.nombreEmpresa
     End Sub
 
@@ -127,12 +127,12 @@ Partial Class ProgramacionListarEmpresasAuditadas
     ''' finalidad: consultar las empresas auditadas
     ''' </summary>
     Private Sub LlenarEmpresasAuditadas(ByVal idEmpresa As Int32)
-        Dim empresalogger As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
+        Dim servicioPlaneacionAuditoria As IaudPlaneacionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria), IaudPlaneacionAuditoria)
         Dim empresa As New audDaoEmpresa
         Dim dsEmpresaXauditar As DsEmpresaXAuditar = empresa.ReporteEmpresasAuditadasPorEntidadSeleccionadas(CInt(Request.Item("idEmpresa")), CInt(Request.Item("PeriodoFiscal")))
 
         For Each rowEmpresa As DsEmpresaXAuditar.TblEmpresaXAuditarRow In dsEmpresaXauditar.TblEmpresaXAuditar
-            Dim ds As DsTrabajoAudCandidato = empresalogger.ConsultarProgramacionVisitasPorEntidadAuditada(rowEmpresa.idEmpresa, CInt(Request.Item("periodoFiscal")), Request.Item("idEmpresa"))
+            Dim ds As DsTrabajoAudCandidato = servicioPlaneacionAuditoria.ConsultarProgramacionVisitasPorEntidadAuditada(rowEmpresa.idEmpresa, CInt(Request.Item("periodoFiscal")), Request.Item("idEmpresa"))
             If ds.TblTrabajoAudCandidato.Count > 0 Then
                 rowEmpresa.empresaprogamado = True
             Else
@@ -195,8 +195,8 @@ Partial Class ProgramacionListarEmpresasAuditadas
     End Sub
 
     Protected Sub btnCerrarPlan_Click(sender As Object, e As EventArgs) Handles btnCerrarPlan.Click
-        Dim cerrarPlan As New audDaoEstadosPlaneacion
-        cerrarPlan.CerrarPlanAnualExternas(CInt(Request.Item("idEmpresa")), Request.Item("periodoFiscal"))
+        Dim daoEstadosPlaneacion As New audDaoEstadosPlaneacion
+        daoEstadosPlaneacion.CerrarPlanAnualExternas(CInt(Request.Item("idEmpresa")), Request.Item("periodoFiscal"))
         btnCerrarPlan.Visible = False
     End Sub
 End Class

@@ -52,7 +52,7 @@ Public Class RecursosTiempo
         If (dsPerfil.Tables(0).Rows.Count = 0) Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 19 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 17 Or Ds.Tables(0).Rows(0)("EstadoE5") = "T") Then
+        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 17 Or Ds.Tables(0).Rows(0)("EstadoE5") = "T") Then
             btnGuardar.Enabled = False
             For Each row As GridViewRow In gvListaRecusosTiempo.Rows
                 If (row.RowType = DataControlRowType.DataRow) Then
@@ -62,14 +62,14 @@ Public Class RecursosTiempo
         End If
     End Sub
     Protected Sub obtenerNombreEmpresaAndEstudio(ByVal idEstudio As Integer)
-        Dim objDHU As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
+        Dim servicioEtapaUno As ISistemaGestionRiesgosEtapaUno = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaUno)
         Dim objDaoEmpresa As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoEmpresa()
         Dim dsCargarEstudio As DsEstudio
-        dsCargarEstudio = objDHU.CargarEstudio(idEstudio)
+        dsCargarEstudio = servicioEtapaUno.CargarEstudio(idEstudio)
         lblNombreEstudio.Text = dsCargarEstudio.TblEstudio(0).nombreEstudio
         'Validación de empresa ejemplo
         Dim resultado As Integer = objDaoEmpresa.EmpresaEjemplo(idEmpresa)
-        If (CInt(resultado) > 0) Then
+        If (resultado > 0) Then
 
             lblNombreEmpresa.Text = dsCargarEstudio.TblEstudio(0).nombreEmpresa & "-" & String.Format(GetGlobalResourceObject("Idioma", "lblEjemplo"))
 

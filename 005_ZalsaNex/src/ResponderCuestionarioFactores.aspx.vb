@@ -26,7 +26,7 @@ Public Class ResponderCuestionarioFactores
         If Not IsPostBack Then
             If Not IsNothing(Request("IdEmpresaAuditada")) Then
                 Dim Masterpage As EncabezadoAudap = CType(Me.Master, EncabezadoAudap)
-                Dim parametros As String = "?idEmpresa=" + Request("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idUsuario=" + CStr(Request("idUsuario"))
+                Dim parametros As String = "?idEmpresa=" + Request("IdEmpresa") + "&moduloplaneacion=2&PeriodoFiscal=" + Request("PeriodoFiscal") + "&idUsuario=" + Request("idUsuario")
                 Masterpage.CargarMenuPlaneacionAnualExternas("040201", 8, parametros, Request("PeriodoFiscal"), Request("IdEmpresa"))
                 Masterpage.RutaPagina("0402010201", parametros)
 
@@ -61,7 +61,7 @@ Public Class ResponderCuestionarioFactores
         If dtsPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
-        If dtsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dtsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Then
+        If dtsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Then
             btnVolverDos.Enabled = False
         End If
         If dtsEstados.Tables(0).Rows.Count > 0 Then
@@ -185,9 +185,9 @@ Public Class ResponderCuestionarioFactores
                     dts.TblFactorRiesgoEntidadAuditada(0).idRespuestaFactor = 0
                 End If
 
-                For Each drvdocumentos As GridViewRow In gvRespuestasFactor.Rows
-                    If drvdocumentos.RowType = DataControlRowType.DataRow Then
-                        lblIdFactorRiesgoEntidad = DirectCast(drvdocumentos.FindControl("lblIdFactorRiesgoEntidad"), Label)
+                For Each filaRespuesta As GridViewRow In gvRespuestasFactor.Rows
+                    If filaRespuesta.RowType = DataControlRowType.DataRow Then
+                        lblIdFactorRiesgoEntidad = DirectCast(filaRespuesta.FindControl("lblIdFactorRiesgoEntidad"), Label)
                         dts.TblFactorRiesgoEntidadAuditada(0).idFactorRiesgoEntidad = lblIdFactorRiesgoEntidad.Text
                         Exit For
                     End If
@@ -203,9 +203,9 @@ Public Class ResponderCuestionarioFactores
                         dts.TblFactorRiesgoEntidadAuditada(cont).ponderacionFactor = lblPonderacionFactor.Text
                         dts.TblFactorRiesgoEntidadAuditada(cont).idRespuestaFactor = idr.ToString
                         dts.TblFactorRiesgoEntidadAuditada(cont).idEmpresaAuditora = Request("idEmpresa")
-                        For Each drvdocumentos As GridViewRow In gvRespuestasFactor.Rows
-                            If drvdocumentos.RowType = DataControlRowType.DataRow Then
-                                lblIdFactorRiesgoEntidad = DirectCast(drvdocumentos.FindControl("lblIdFactorRiesgoEntidad"), Label)
+                        For Each filaRespuesta As GridViewRow In gvRespuestasFactor.Rows
+                            If filaRespuesta.RowType = DataControlRowType.DataRow Then
+                                lblIdFactorRiesgoEntidad = DirectCast(filaRespuesta.FindControl("lblIdFactorRiesgoEntidad"), Label)
                                 dts.TblFactorRiesgoEntidadAuditada(cont).idFactorRiesgoEntidad = lblIdFactorRiesgoEntidad.Text
                                 dts.TblFactorRiesgoEntidadAuditada(cont).idEmpresaAuditada = lblIdEmpresa.Text
                                 Exit For

@@ -96,7 +96,7 @@ Public Class ResultadosEvaluacionporAreaySitio
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If ((ds.Tables(0).Rows(0)("idPerfil") = 14 Or ds.Tables(0).Rows(0)("idPerfil") = 18 Or ds.Tables(0).Rows(0)("idPerfil") = 17) Or (dsEtapas.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406")) Then
+        If ((ds.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0)("idPerfil") = 17) Or (dsEtapas.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406")) Then
             btnguardar.Enabled = False
 
         End If
@@ -535,7 +535,7 @@ Public Class ResultadosEvaluacionporAreaySitio
                             ControlIC.Font.Size = 10
                             Dim CONTROLVALUE = New Web.UI.WebControls.TextBox
                             CONTROLVALUE.Text = Math.Round(SumaIC, 2)
-                            currentCell.Text = Convert.ToString(ValorTexto)
+                            currentCell.Text = ValorTexto
 
                         End If
 

@@ -106,7 +106,7 @@ Public Class ResultadosEvaluacionporSitioyAmenaza
         End If
         'Si el estado de la etapa esta inactivo no le permitira actualizar
         'Si el perfil es de consulta (18) no le va permitir actualizar
-        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dsPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or (dsEtapas.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406")) Then
+        If (dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dsPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or (dsEtapas.Tables(0).Rows(0)("EstadoE6") = "T" And Left(Request("id"), 6) = "040406")) Then
             btnguardar.Enabled = False
         End If
     End Sub
@@ -178,12 +178,12 @@ Public Class ResultadosEvaluacionporSitioyAmenaza
             dtsitio = objSitio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", "")
         End If
 
-        Dim objRev As New audDaoOpinionAuditorPruebas
+        Dim daoOpinion As New audDaoOpinionAuditorPruebas
         Dim dtsOp As DataSet
 
 
         For Each filaSitio As DataRow In dtsitio.Tables(0).Rows
-            dtsOp = objRev.ConsultaropinionPruebas(Left(Request("id"), 6), Request("idEstudio"), "SA", filaSitio("idSitioSeleccionado"), 0)
+            dtsOp = daoOpinion.ConsultaropinionPruebas(Left(Request("id"), 6), Request("idEstudio"), "SA", filaSitio("idSitioSeleccionado"), 0)
 
             If (dtsOp.Tables(0).Rows.Count = 0) Then
                 filaSitio("nombresitio") = filaSitio("nombresitio") & " - " & String.Format(GetGlobalResourceObject("idioma", "lblenEstudio"))

@@ -79,7 +79,7 @@ Public Class SeleccionEmpresasPorAuditar
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If dtPerfil.Tables(0).Rows(0)("idPerfil") = 14 Or dtPerfil.Tables(0).Rows(0)("idPerfil") = 18 Or dtPerfil.Tables(0).Rows(0)("idPerfil") = 19 Then
+        If dtPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or dtPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or dtPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Then
             btnGuardar.Enabled = False
         End If
 
@@ -101,9 +101,9 @@ Public Class SeleccionEmpresasPorAuditar
 
         Dim apruebaProgramacion As New audPlaneacionAuditoria.audDaoTrabajoCandidatoAud
 
-        Dim es As New audConfiguracionEmpresa.audDaoEmpresa
+        Dim daoEmpresa As New audConfiguracionEmpresa.audDaoEmpresa
         Dim dtempresaExiste As DataSet
-        dtempresaExiste = es.ReporteEmpresasAuditadasPorEntidadSeleccionadas(Request("idempresa"), Request("periodoFiscal"))
+        dtempresaExiste = daoEmpresa.ReporteEmpresasAuditadasPorEntidadSeleccionadas(Request("idempresa"), Request("periodoFiscal"))
 
         If dtempresaExiste.Tables(0).Rows.Count > 0 And dtMaximoPaso.Tables(0).Rows(0)("maximo") < Request("id") Then
 

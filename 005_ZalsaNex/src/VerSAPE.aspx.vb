@@ -91,7 +91,7 @@ Public Class VerSAPE
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
 
-        If (ds.Tables(0).Rows(0).Item("idPerfil") = 14 Or ds.Tables(0).Rows(0).Item("idPerfil") = 18 Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsEstadoEtapas.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
+        If (ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Gestor_de_empresa Or ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Lider_del_equipo Or ds.Tables(0).Rows(0).Item("idPerfil") = 17 Or dsEstadoEtapas.Tables(0).Rows(0).Item("EstadoE5") = "T") Then
             btnguardar.Enabled = False
         End If
     End Sub
@@ -159,16 +159,16 @@ Public Class VerSAPE
 
         Dim cuenta As Integer = 0
 
-        For Each oopin As DsEstudioCategoria.TblEstudioCategoriaRow In TotalCategorias.TblEstudioCategoria.Rows
+        For Each oCategoria As DsEstudioCategoria.TblEstudioCategoriaRow In TotalCategorias.TblEstudioCategoria.Rows
 
-            If oopin.seleccionado = True Then
+            If oCategoria.seleccionado = True Then
                 cuenta = cuenta + 1
 
-                oopin.identificadorDescripcion = oopin.identificadorDescripcion + " - " + String.Format(GetGlobalResourceObject("idioma", "lblTerminadoM"))
+                oCategoria.identificadorDescripcion = oCategoria.identificadorDescripcion + " - " + String.Format(GetGlobalResourceObject("idioma", "lblTerminadoM"))
 
             Else
 
-                oopin.identificadorDescripcion = oopin.identificadorDescripcion + " - " + String.Format(GetGlobalResourceObject("idioma", "lblenEstudio"))
+                oCategoria.identificadorDescripcion = oCategoria.identificadorDescripcion + " - " + String.Format(GetGlobalResourceObject("idioma", "lblenEstudio"))
 
             End If
 
