@@ -126,7 +126,7 @@ Public Class CheckListE7
 
         Dim tablaSitios As DataSet
 
-        Dim usuario As String = IIf(lblIdPerfil.Text = 17, Request("idUsuario"), "")
+        Dim usuario As String = IIf(lblIdPerfil.Text = 17, CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario), "")
         tablaSitios = DaoSitio.ConsultarSitioSeleccionadosCheckList(lblIdEstudio.Text, Left(Request("id"), 6), "", usuario)
 
         If tablaSitios.Tables(0).Rows.Count > 0 Then
