@@ -86,7 +86,7 @@ Public Class ResultadoEvaluacionExactitud
 
     Private Sub CargarSitio()
         Dim objDaoSitio As New DaoSitio
-        Dim idUsuarioP As String = IIf(lblIdPerfil.Text = 17, Request("idUsuario"), "")
+        Dim idUsuarioP As String = IIf(lblIdPerfil.Text = 17, CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario), "")
         Dim DatosSitio = objDaoSitio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(CInt(lblIdEstudio.Text), Left(Request("id"), 6), "", idUsuarioP)
         drpSitioSeleccionado.DataSource = DatosSitio.Tables(0)
         drpSitioSeleccionado.DataTextField = "nombresitio"
