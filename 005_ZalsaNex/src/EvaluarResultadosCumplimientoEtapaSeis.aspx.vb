@@ -64,7 +64,7 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
         dsPerf = dao3.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
         'Seleccionar si el usuario logueado es un usuario auditado o uno interno puede revisar los check list de todos los sitios para cargar el menú lateral
         If dsPerf.Tables(0).Rows(0)("idPerfil") = 17 Then
-            ds1 = daositio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", Request("idUsuario"))
+            ds1 = daositio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         Else
             ds1 = daositio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", "")
         End If
@@ -116,7 +116,7 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
 
         'Seleccionar si el usuario logueado es un usuario auditado o uno interno puede revisar los check list de todos los sitios para cargar el menú lateral
         If dsPerf.Tables(0).Rows(0)("idPerfil") = 17 Then
-            consulta = daositio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", Request("idUsuario"))
+            consulta = daositio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         Else
             consulta = daositio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", "")
         End If
@@ -258,7 +258,7 @@ Public Class EvaluarResultadosCumplimientoEtapaSeis
         dsPerf = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
         'Seleccionar si el usuario logueado es un usuario auditado o uno interno puede revisar los check list de todos los sitios para cargar el menú lateral
         If dsPerf.Tables(0).Rows(0)("idPerfil") = 17 Then
-            ds = daositio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", Request("idUsuario"))
+            ds = daositio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         Else
             ds = daositio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(CInt(Request("idEstudio")), Left(Request("id"), 6), "", "")
         End If
