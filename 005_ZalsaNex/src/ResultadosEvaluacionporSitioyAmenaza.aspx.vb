@@ -172,7 +172,7 @@ Public Class ResultadosEvaluacionporSitioyAmenaza
         dsPerfilUser = objPerfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio"))
         Dim dtsitio As DataSet
         If dsPerfilUser.Tables(0).Rows(0)("idPerfil") = 17 Then
-            dtsitio = objSitio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
+            dtsitio = objSitio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         Else
 
             dtsitio = objSitio.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", "")
