@@ -127,7 +127,7 @@ Public Class ListaSitiosInFormeE6porSitioAmenazaDetallado
         Dim daoUsuario As New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         perfilFiltro = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio"))
         If perfilFiltro.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            dtsGetAreasYPruebas = objCarta.ConsultarSitiosParaInforme(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
+            dtsGetAreasYPruebas = objCarta.ConsultarSitiosParaInforme(Request("idEstudio"), Left(Request("id"), 6), "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         Else
             dtsGetAreasYPruebas = objCarta.ConsultarSitiosParaInforme(Request("idEstudio"), Left(Request("id"), 6), "", "")
         End If
