@@ -140,7 +140,7 @@ Partial Class Cuestionario
         Dim dsSitio As DataSet
         Dim Daositio As New DaoSitio
         Dim Cadena As String
-        Cadena = IIf(lblIdPerfil.Text = 17, Request("idUsuario"), "")
+        Cadena = IIf(lblIdPerfil.Text = 17, CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario), "")
 
         dsSitios = Daositio.ConsultarSitioSeleccionadosCheckList(lblIdEstudio.Text, Left(Request("id"), 6), "", Cadena)
         If dsSitios.Tables(0).Rows.Count > 0 Then
