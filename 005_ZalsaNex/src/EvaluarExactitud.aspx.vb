@@ -86,7 +86,7 @@ Partial Public Class EvaluarExactitud
 
 
         Dim daosi As New audEjecutarAuditoria.DaoSitio
-        Dim validaPerfil As String = IIf(lblIdPerfil.Text = 17, Request("idUsuario"), "")
+        Dim validaPerfil As String = IIf(lblIdPerfil.Text = 17, CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario), "")
         dsSitios = daosi.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(lblIdEstudio.Text, Left(Request("id"), 6), "", validaPerfil)
 
 
@@ -234,7 +234,7 @@ Partial Public Class EvaluarExactitud
         Dim dtsSitios As DataSet
         Dim dao As New audEjecutarAuditoria.DaoSitio
 
-        Dim validaPerfil As String = IIf(lblIdPerfil.Text = 17, Request("idUsuario"), "")
+        Dim validaPerfil As String = IIf(lblIdPerfil.Text = 17, CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario), "")
         dtsSitios = dao.ConsultarSitioSeleccionadosCheckListEnEstadoTerminado(lblIdEstudio.Text, Left(Request("id"), 6), "", validaPerfil)
 
         drpSitio.DataSource = dtsSitios.Tables(0)
