@@ -81,7 +81,7 @@ Partial Public Class InformeAuditoria
         'auditor senior que se está logueado en la aplicación. Solo un usuario logueado tiene el perfil 17 que es Alvozo
         Dim daousuario As New ConfiguracionEmpresa.DaoUsuario
         Dim dsPerfilUsuario As DataSet = daousuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(lblIdEmpresa.Text), CInt(lblIdEstudio.Text))
-        Dim idUsuario As String = IIf(dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 17, Request("idUsuario"), "")
+        Dim idUsuario As String = IIf(dsPerfilUsuario.Tables(0).Rows(0).Item("idPerfil") = 17, CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario), "")
         Dim dsAlineacion As DataSet = audDaoactor.ConsultarSitiosParaInforme(CInt(lblIdEstudio.Text), Left(Request("id"), 6), "", idUsuario)
 
         If dsAlineacion.Tables(0).Rows.Count > 0 Then
