@@ -47,7 +47,7 @@ Public Class ListaSitiosCartaporSitio
 
         perfildata = DaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio")) 'consulta el tipo de perfil del usuario
         If perfildata.Tables(0).Rows(0)("idPerfil") = 17 Then
-            dsSitios = DaoCartaEntrega.ConsultarSitiosParaInforme(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
+            dsSitios = DaoCartaEntrega.ConsultarSitiosParaInforme(Request("idEstudio"), Left(Request("id"), 6), "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         Else
             dsSitios = DaoCartaEntrega.ConsultarSitiosParaInforme(Request("idEstudio"), Left(Request("id"), 6), "", "")
         End If
