@@ -159,7 +159,7 @@ Partial Public Class ResponderCuestionario
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
         If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            Datos = dao.ConsultarSitioSeleccionadosCheckList(CInt(Request("idEstudio")), Left(Request("id"), 6), "", Request("idUsuario"))
+            Datos = dao.ConsultarSitioSeleccionadosCheckList(CInt(Request("idEstudio")), Left(Request("id"), 6), "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
 
         Else
             Datos = dao.ConsultarSitioSeleccionadosCheckList(CInt(Request("idEstudio")), Left(Request("id"), 6), "", "")
