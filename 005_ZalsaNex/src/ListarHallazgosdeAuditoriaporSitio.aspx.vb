@@ -109,7 +109,7 @@ Public Class ListarHallazgosdeAuditoriaporSitio
         End If
         Dim dtsSitios As DataSet
         If dsPerfilUsuario.Tables(0).Rows(0)("idPerfil") = 17 Then
-            dtsSitios = objDaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), etapa, "", Request("idUsuario"))
+            dtsSitios = objDaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), etapa, "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         Else
             dtsSitios = objDaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), etapa, "", "")
         End If
