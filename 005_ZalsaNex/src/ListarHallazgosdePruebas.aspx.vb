@@ -61,7 +61,7 @@ Public Class ListarHallazgosdePruebas
         Dim listaPerfil As DataSet = daousuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio"))
         Dim dsSitios As DataSet
         If listaPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
-            dsSitios = DaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
+            dsSitios = DaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         Else
             dsSitios = DaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", "")
         End If
@@ -137,7 +137,7 @@ Public Class ListarHallazgosdePruebas
         Dim listaPerfil As DataSet = daousuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), Request("idEstudio"))
         Dim dsSitios As DataSet
         If listaPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
-            dsSitios = DaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", Request("idUsuario"))
+            dsSitios = DaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         Else
             dsSitios = DaoSitio.ConsultarSitioSeleccionadosCheckListconHallazgosEnEstadoTerminado(Request("idEstudio"), Left(Request("id"), 6), "", "")
         End If
