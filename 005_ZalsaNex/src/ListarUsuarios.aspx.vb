@@ -87,7 +87,7 @@ Partial Public Class ListarUsuarios
 
         If Not (ds.Tables(0).Rows(0)("idPerfil") = 13 Or _
                 ds.Tables(0).Rows(0)("idPerfil") = 16) Then
-            strIdUsuario = Request("idUsuario")
+            strIdUsuario = CStr(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
             strIdEmpresa = Me.lblIdEmpresa.Text
             Me.btnAgregarUsuario.Visible = False
         End If
