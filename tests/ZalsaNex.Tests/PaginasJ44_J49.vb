@@ -452,6 +452,42 @@ Public Class J49_ResultadosPruebasCumplimiento
         Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblNoSitiosSel"))
     End Sub
 
+    ' A user of profile 17 (usuario auditado) who audits zone "Norte" sees the finished site of that zone
+    ' and not the one of zone "Sur", audited by another user, even when the page's address carries the
+    ' other user's id.
+    <Fact>
+    Public Sub ElUsuarioAuditadoVeSoloLosSitiosDeSuZonaAunqueLaDireccionTraigaOtroUsuario()
+        Const estudio As Integer = 149701
+        Bd.Ejecutar("DELETE FROM AuditoresRegionalesporestudio WHERE idEstudioRegional IN (SELECT idEstudioRegional FROM EstudioRegional WHERE idEstudio = @p0) OR idUsuario BETWEEN 149701 AND 149702", estudio)
+        Bd.Ejecutar("DELETE FROM EstudioRegional WHERE idEstudio = @p0", estudio)
+        Bd.Ejecutar("DELETE FROM SitioCheckList WHERE idSitio IN (SELECT idSitio FROM Sitio WHERE idEstudio = @p0) OR idSitioSeleccionado BETWEEN 149701 AND 149702", estudio)
+        Bd.Ejecutar("DELETE FROM OpinionPruebas WHERE idEstudio = @p0", estudio)
+        Bd.Ejecutar("DELETE FROM Sitio WHERE idEstudio = @p0", estudio)
+        For Each sentencia In {"DELETE FROM UsuarioEstudio WHERE idUsuario BETWEEN 149701 AND 149702", "DELETE FROM Usuario WHERE idUsuario BETWEEN 149701 AND 149702",
+                               "DELETE FROM EstudioArea WHERE idEstudioArea = 149701", "DELETE FROM AreaOrganizacional WHERE idArea = 149701",
+                               "DELETE FROM ZonaGeografica WHERE idZona BETWEEN 149701 AND 149702"}
+            Bd.Ejecutar(sentencia)
+        Next
+        EtapasFinales.NuevoEstudio(estudio, "Auditoria 149700")
+        Etapas5y6.NuevaAuditoria(estudio, "0404060203")
+        Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, nombreArea, idEmpresa) VALUES (149701, 'Cartera', 1)")
+        Bd.Ejecutar("INSERT INTO EstudioArea (idEstudioArea, idArea, idEstudio) VALUES (149701, 149701, @p0)", estudio)
+        For Each z In {({149701, "Norte", "j49norte"}), ({149702, "Sur", "j49sur"})}
+            Bd.Ejecutar("INSERT INTO ZonaGeografica (idZona, nombreZona, idEmpresa) VALUES (@p0, @p1, 1)", z(0), z(1))
+            Bd.Ejecutar("INSERT INTO Sitio (idSitio, idArea, idEstudio, idEstudioArea, idEtapa, idZona) VALUES (@p0, 149701, @p1, 149701, '040406', @p0)", z(0), estudio)
+            Bd.Ejecutar("DELETE FROM SitioCheckList WHERE idSitio = @p0", z(0))
+            Bd.Ejecutar("INSERT INTO SitioCheckList (idSitioSeleccionado, idSitio, EstadoRespondidoCheck) VALUES (@p0, @p0, 'T')", z(0))
+            Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (@p0, @p1, 'Auditado', @p2, true, 1, 17)", z(0), z(2), z(1))
+            Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (@p0, @p0, 1, 17)", z(0))
+            Bd.Ejecutar("INSERT INTO EstudioRegional (idEstudioRegional, idEstudio, idEtapa, idRegional) VALUES (@p0, @p1, '040406', @p0)", z(0), estudio)
+            Bd.Ejecutar("INSERT INTO AuditoresRegionalesporestudio (idAuditorRegional, idEstudioRegional, idUsuario) VALUES (@p0, @p0, @p0)", z(0))
+        Next
+
+        Dim b = New Navegador().Entrar("j49norte").SinFalla()
+        b.Abrir("/ResultadosEvaluacionporSitioyAmenaza.aspx?idEmpresa=1&idUsuario=149702&idEstudio=149701&id=0404060204").SinFalla()
+        Assert.Equal({"149701"}, b.Opciones("drpSitioSeleccionado").Select(Function(o) o.Item1))
+    End Sub
+
 End Class
 
 ' Audits of J44-J49 worked through their pages: an audit of company 1 whose earlier stages are done.
