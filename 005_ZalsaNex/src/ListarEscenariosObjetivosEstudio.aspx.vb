@@ -64,7 +64,7 @@ Public Class ListarEscenariosObjetivosEstudio
         dstUsuarios = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         If dstUsuarios.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dstUsuarios.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            dtsNotasToDos = objaudDaoNotasauditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            dtsNotasToDos = objaudDaoNotasauditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             dtsNotasToDos = objaudDaoNotasauditor.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
