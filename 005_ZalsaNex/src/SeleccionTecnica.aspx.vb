@@ -113,7 +113,7 @@ Public Class SeleccionTecnica
 
         dsPerfilUsuarios = objDaouSUARIO.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or dsPerfilUsuarios.Tables(0).Rows(0)("idPerfil") = 17 Then
-            ds = objDao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            ds = objDao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             ds = objDao.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
