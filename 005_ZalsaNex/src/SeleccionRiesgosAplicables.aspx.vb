@@ -86,7 +86,7 @@ Public Class SeleccionRiesgosAplicables
         Dim PerfilusuarioResult = Conseguiridperfil.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
         If PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or PerfilusuarioResult.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            dsNotas = _NotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), CStr(0), Request("idUsuario"))
+            dsNotas = _NotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), CStr(0), CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
 
         Else
             dsNotas = _NotaAuditor.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), CStr(0))
