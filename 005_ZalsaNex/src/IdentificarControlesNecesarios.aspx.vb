@@ -186,7 +186,7 @@ Public Class IdentificarControlesNecesarios
         dsperfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
 
         If dsperfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsperfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            dstodos = daoNotasAuditorConsultar.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            dstodos = daoNotasAuditorConsultar.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             dstodos = daoNotasAuditorConsultar.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
