@@ -414,6 +414,22 @@ Public Class J38_RiesgosAplicablesYDelphi
         Assert.True(CBool(Bd.Valor("SELECT evaluacionDelphy FROM Estudio WHERE idEstudio = 138100")))
     End Sub
 
+    ' Two consultants with a note each on the step, Ana's answered and Beto's pending: Ana's notes button
+    ' stays green though the address carries Beto's id; Beto's is red.
+    <Fact>
+    Public Sub ElBotonDeNotasMuestraLasNotasPendientesDelUsuarioQueEntro()
+        J14J31.Borrar("DELETE FROM NotasAuditor WHERE idEstudio = 138900", "DELETE FROM UsuarioEstudio WHERE idUsuario IN (138901, 138902)",
+                      "DELETE FROM Usuario WHERE idUsuario IN (138901, 138902)")
+        Preparar(138900)
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (138901, 'j38ana', 'Ana', 'Rios', true, 1, 19), (138902, 'j38beto', 'Beto', 'Gil', true, 1, 19)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (138901, 138901, 1, 19), (138902, 138902, 1, 19)")
+        Bd.Ejecutar("INSERT INTO NotasAuditor (idMenu, idEmpresa, observacion, estado, fecha, idCreador, idEstudio, idModificador) VALUES ('04040301', 1, 'Revisar las categorías', 'C', getdate(), 1, 138900, 138901), ('04040301', 1, 'Falta el riesgo legal', 'P', getdate(), 1, 138900, 138902)")
+        Dim ruta = "/SeleccionRiesgosAplicables.aspx?idEmpresa=1&idUsuario=138902&idEstudio=138900&id=04040301"
+        Dim colorDeNotas = Function(b As Navegador) Regex.Match(b.Html, "<input[^>]*btnAgregarToDos[^>]*background-color:(\w+)").Groups(1).Value
+        Assert.Equal("Green", colorDeNotas(New Navegador().Entrar("j38ana").Abrir(ruta).SinFalla()))
+        Assert.Equal("Red", colorDeNotas(New Navegador().Entrar("j38beto").Abrir(ruta).SinFalla()))
+    End Sub
+
 End Class
 
 ' J39 Etapa 3: documentación de amenazas (incidentes, segmentos, tipos de riesgo)
