@@ -236,7 +236,7 @@ Partial Public Class DisenoyplanEjecucionpruebas
         Dim daoUsuario As New AccesoDatosConfiguracionEmpresa.DaoUsuario
         dsPerfil = daoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            consultanotas = Accesodatosnotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            consultanotas = Accesodatosnotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             consultanotas = Accesodatosnotas.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
