@@ -1061,7 +1061,7 @@ Public Class DocumentarHallazgos
         If dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor _
          Or dsPerfiles.Tables(0).Rows(0).Item("idPerfil") = 17 Then
 
-            dsE = daoEN.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            dsE = daoEN.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             dsE = daoEN.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
