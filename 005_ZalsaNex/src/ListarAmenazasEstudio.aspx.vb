@@ -35,7 +35,7 @@ Public Class ListarAmenazasEstudio
         Dim datosPerfil As DataSet = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
         If datosPerfil.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or datosPerfil.Tables(0).Rows(0)("idPerfil") = 17 Then
-            datos = ddao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            datos = ddao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             datos = ddao.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
