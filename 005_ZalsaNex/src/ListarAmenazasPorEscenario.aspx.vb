@@ -92,7 +92,7 @@ Public Class ListarAmenazasPorEscenario
         Dim daoU As New DaoUsuario
         Dim dtsU As DataSet = daoU.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dtsU.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dtsU.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            dts = dao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            dts = dao.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             dts = dao.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
