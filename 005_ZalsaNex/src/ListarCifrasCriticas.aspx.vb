@@ -75,7 +75,7 @@ Public Class ListarCifrasCriticas
         objDaoUsuario = New Com.Alvozo.AccesoDatosImpl.ConfiguracionEmpresa.DaoUsuario
         dstUsuario = objDaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dstUsuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dstUsuario.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            dtstNotasAuditor = objDaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), "0", Request("idUsuario"))
+            dtstNotasAuditor = objDaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), "0", CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             dtstNotasAuditor = objDaoNotas.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), "0")
         End If
