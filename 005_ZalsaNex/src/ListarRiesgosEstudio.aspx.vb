@@ -50,7 +50,7 @@ Public Class ListarRiesgosEstudio
             Exit Sub
         End If
         If DsPerfil.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or DsPerfil.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            DS = DaoNotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            DS = DaoNotaAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             DS = DaoNotaAuditor.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
