@@ -62,7 +62,7 @@ Public Class SelRequArchivoPermanente
         Dim ods3 As DataSet = oDaoEmpresaAndUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If ods3.Tables(0).Rows.Count = 0 Then Response.Redirect("~/Public/SinPermisos.aspx")
         If ods3.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or ods3.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            Ods = oDaoAuditorias.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            Ods = oDaoAuditorias.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             Ods = oDaoAuditorias.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
