@@ -121,7 +121,7 @@ Public Class SeleccionCriterio
         ds = DaoUsuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
         If (ds.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor _
                     Or ds.Tables(0).Rows(0).Item("idPerfil") = 17) Then
-            notas = DaoNotasAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            notas = DaoNotasAuditor.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             notas = DaoNotasAuditor.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
         End If
