@@ -57,7 +57,7 @@ Public Class SeleccionRiesgosCriticos
                                                        Request("idEmpresa"),
                                                        Request("id"),
                                                        0,
-                                                       Request("idUsuario")) 'Estado pendiente a realizar
+                                                       CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario) 'Estado pendiente a realizar
         Else
             dsnotas = daodsnotas.ConsultarnotasSupervisor(Request("idEstudio"),
                                                           Request("idEmpresa"),
