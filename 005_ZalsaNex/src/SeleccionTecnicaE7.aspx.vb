@@ -91,7 +91,7 @@ Partial Public Class SeleccionTecnicaE7
         Dim usuario As New ConfiguracionEmpresa.DaoUsuario
         Dim dtsUsuario As DataSet = usuario.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dtsUsuario.Tables(0).Rows(0)("idPerfil") = Sesion.perfilEnum.Consultor Or dtsUsuario.Tables(0).Rows(0)("idPerfil") = 17 Then
-            dtsNotas = daoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            dtsNotas = daoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             dtsNotas = daoNotas.ConsultarnotasSupervisor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0)
 
