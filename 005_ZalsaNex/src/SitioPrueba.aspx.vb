@@ -189,7 +189,7 @@ Public Class SitioPrueba
 
         dsinformacionusuario = dao.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request.Item("idEmpresa"), 0)
         If dsinformacionusuario.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsinformacionusuario.Tables(0).Rows(0).Item("idPerfil") = 17 Then
-            ds = audDaotodosnotas.ConsultarnotasAuditor(Request.Item("idEstudio"), Request.Item("idEmpresa"), Request.Item("id"), 0, Request.Item("idUsuario"))
+            ds = audDaotodosnotas.ConsultarnotasAuditor(Request.Item("idEstudio"), Request.Item("idEmpresa"), Request.Item("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         Else
             ds = audDaotodosnotas.ConsultarnotasSupervisor(Request.Item("idEstudio"), Request.Item("idEmpresa"), Request.Item("id"), 0)
         End If
