@@ -264,7 +264,7 @@ Public Class SitioPruebaE7
         dsu = daoUsuarios.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         If dsu.Tables(0).Rows(0).Item("idPerfil") = Sesion.perfilEnum.Consultor Or dsu.Tables(0).Rows(0).Item("idPerfil") = 17 Then
 
-            ds = DaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, Request("idUsuario"))
+            ds = DaoNotas.ConsultarnotasAuditor(Request("idEstudio"), Request("idEmpresa"), Request("id"), 0, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
 
 
         Else
