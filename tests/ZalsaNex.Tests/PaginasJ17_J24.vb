@@ -595,6 +595,21 @@ Public Class J24_ActivosAgentesYVulnerabilidades
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarVulnerabilidad(J14J31.ConFila(New DsVulnerabilidad, "idVulnerabilidad", 0, "idEmpresa", 1, "descripcionVulnerabilidad", "J24 Otra", "codigo", "J24V")))
     End Sub
 
+    ' A read-only user (profile 18) opening the asset page with the admin's user id in the address finds the
+    ' add button disabled, as with his own id: the rights are those of the session's user.
+    <Fact>
+    Public Sub UnUsuarioDeLecturaConOtroUsuarioEnLaDireccionNoPuedeAgregarActivos()
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 124901", "DELETE FROM Usuario WHERE idUsuario = 124901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (124901, 'j24lectura', 'Luis', 'Mora', true, 1, 18)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (124901, 124901, 1, 18)")
+        Dim b = New Navegador().Entrar("j24lectura").SinFalla()
+        For Each idUsuario In {"1", "124901"}
+            b.Abrir("/Configuracion/EditarActivo.aspx?idEmpresa=1&idUsuario=" & idUsuario).SinFalla()
+            Dim boton = Text.RegularExpressions.Regex.Match(b.Html, "<input[^>]*\$btnAgregarActivo""[^>]*>").Value
+            Assert.Contains("disabled", boton)
+        Next
+    End Sub
+
 End Class
 
 ' Ayudas de las pruebas de páginas de J17 a J24.
