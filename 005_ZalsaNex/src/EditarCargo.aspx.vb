@@ -114,7 +114,9 @@ Public Class EditarCargo
         Dim objConfiguracion As Configuracion.IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         cargo = objConfiguracion.CargarCargo(idCargoSeleccionado)
         txtNombreCargo.Text = cargo.TblCargo(0).nombreCargo
-        txtDescripcionCargo.Text = cargo.TblCargo(0).descripcionCargo
+        If Not cargo.TblCargo(0).IsdescripcionCargoNull Then
+            txtDescripcionCargo.Text = cargo.TblCargo(0).descripcionCargo
+        End If
 
         If cargo.TblCargo(0).idCargo <> 0 Then
             Try
