@@ -289,6 +289,20 @@ Public Class J19_CargosYFuncionarios
         Assert.Equal("J19F", CStr(Bd.Valor("SELECT codigo FROM Funcionario WHERE nombreFuncionario = 'J19 Ana Ruiz Paz'")))
     End Sub
 
+    ' A position without a description, as the bulk load leaves one whose file has none, opens for editing
+    ' and is saved with the description then typed.
+    <Fact>
+    Public Sub UnCargoSinDescripcionSeAbreYSeGuardaConLaQueSeEscribe()
+        J14J31.Borrar("DELETE FROM Cargo WHERE idCargo = 119901", "DELETE FROM AreaOrganizacional WHERE idArea = 119901")
+        Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, idEmpresa, nombreArea, tieneOficinas) VALUES (119901, 1, 'J19 Tesoreria', false)")
+        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (119901, 'J19 Cajero', 119901, 1)")
+        Dim b = New Navegador().Entrar().Abrir("/Configuracion/EditarCargo.aspx?IdCargo=119901&IdEmpresa=1&idUsuario=1").SinFalla()
+        Assert.Equal("J19 Cajero", b.Campos().First(Function(c) c.Key.EndsWith("$txtNombreCargo")).Value)
+        b.Enviar(V("txtDescripcionCargo", "Recibe pagos"), "btnAgregarCargo").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal("Recibe pagos", CStr(Bd.Valor("SELECT descripcionCargo FROM Cargo WHERE idCargo = 119901")))
+    End Sub
+
 End Class
 
 ' J20 Config: computer applications catalog
