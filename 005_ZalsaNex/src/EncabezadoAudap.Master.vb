@@ -138,6 +138,13 @@ Public Class EncabezadoAudap
 
     End Sub
 
+    'Sin sesión va al Login antes de que la página de contenido se cargue.
+    Protected Sub Page_Init(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Init
+        If IsNothing(Session(WebCambios.DATOS_SESION)) Then
+            Response.Redirect("~/Login.aspx")
+        End If
+    End Sub
+
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If IsNothing(Session(WebCambios.DATOS_SESION)) Then
             Response.Redirect("~/Login.aspx")
@@ -165,7 +172,7 @@ Public Class EncabezadoAudap
         Dim DaoSitio As SiteMapDao = SiteMapDao.ObtenerInstancia
 
         'Llamada al servicio para obtener los datos de la ruta.
-        dsListaMenu = DaoSitio.ObtenerMenu(Inicio, nivel, idEstudio, idEmpresa, Request("idUsuario"))
+        dsListaMenu = DaoSitio.ObtenerMenu(Inicio, nivel, idEstudio, idEmpresa, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
 
         If (mnMenu.Items.Count > 0) Then
             mnMenu.Items.Clear()
@@ -354,7 +361,7 @@ Public Class EncabezadoAudap
         Dim DaoSitio As SiteMapDao = SiteMapDao.ObtenerInstancia
 
         'Llamada al servicio para obtener los datos de la ruta.
-        dsListaMenu = CType(DaoSitio.ObtenerMenuPlaneacionAnualExterna(Inicio, nivel, annoFiscal, idEmpresa, Request("idUsuario")), Data.DataSet)
+        dsListaMenu = CType(DaoSitio.ObtenerMenuPlaneacionAnualExterna(Inicio, nivel, annoFiscal, idEmpresa, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario), Data.DataSet)
 
         If (mnMenu.Items.Count > 0) Then
             mnMenu.Items.Clear()
@@ -416,7 +423,7 @@ Public Class EncabezadoAudap
         Dim DaoSitio As SiteMapDao = SiteMapDao.ObtenerInstancia
 
         'Llamada al servicio para obtener los datos de la ruta.
-        dsListaMenu = CType(DaoSitio.ObtenerMenuPlaneacionAnualInterna(Inicio, nivel, annoFiscal, idEmpresa, Request("idUsuario")), Data.DataSet)
+        dsListaMenu = CType(DaoSitio.ObtenerMenuPlaneacionAnualInterna(Inicio, nivel, annoFiscal, idEmpresa, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario), Data.DataSet)
 
         If (mnMenu.Items.Count > 0) Then
             mnMenu.Items.Clear()
