@@ -283,6 +283,25 @@ Public Class J04_AnnosFiscales
         Assert.Equal({"1905", "01/03/1905", "28/02/1906"}, b.Filas("gvAnnoFiscal")(Paginas.FilaCon(b, "gvAnnoFiscal", "1905") + 1).Take(3).ToArray())
     End Sub
 
+    ' A user whose profile has no internal plan and no weighting by sector gets neither in the planning
+    ' menus (MenuPlaneaciones, MenuPlaneacionAnual), though the URL carries the administrator's id.
+    <Fact>
+    Public Sub LosMenusDePlaneacionMuestranSoloLasOpcionesDelPerfilDelUsuario()
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 104001", "DELETE FROM Usuario WHERE idUsuario = 104001",
+                      "DELETE FROM PaginaPerfil WHERE idPerfil = 104001", "DELETE FROM Perfil WHERE idPerfil = 104001")
+        Bd.Ejecutar("INSERT INTO Perfil (idPerfil, idDescripcionPerfil) VALUES (104001, 18)")
+        Bd.Ejecutar("INSERT INTO PaginaPerfil (idPaginaPerfil, idPagina, idPerfil) SELECT 104000 + idPagina, idPagina, 104001 FROM PaginaPerfil " &
+                    "WHERE idPerfil = 18 AND idPagina NOT IN (SELECT idPagina FROM Pagina WHERE idMenu IN ('040202', '0402010104'))")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (104001, 'j04restringido', 'Eva', 'Paz', true, 1, 104001)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (104001, 104001, 1, 104001)")
+        Dim b = New Navegador().Entrar("j04restringido").Abrir("/MenuPlaneaciones.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+        Assert.Contains("MenuPlaneacionAnual.aspx?idEmpresa=1", b.Html)
+        Assert.DoesNotContain("MenuPlaneacionAnualInterna.aspx", b.Html)
+        b.Abrir("/MenuPlaneacionAnual.aspx?idEmpresa=1&moduloplaneacion=2&PeriodoFiscal=" & PlanAnualPruebas.AnnoActual() & "&idUsuario=1&id=040201").SinFalla()
+        Assert.Contains(">Entidades vigiladas</a>", b.Html)
+        Assert.DoesNotContain(">Ponderación de factores por sector</a>", b.Html)
+    End Sub
+
 End Class
 
 ' J05 Plan anual externo: entidades vigiladas por auditar
