@@ -84,4 +84,12 @@ Public Class J01_Ingreso
         Next
     End Sub
 
+    ' A session that expired: the page of the link still in the browser sends the user to the login.
+    <Fact>
+    Public Sub SinSesionUnaPaginaDeConfiguracionTerminaEnElIngreso()
+        Dim pagina = New Navegador().Abrir("/Configuracion/EditarCargo.aspx?IdEmpresa=1&idUsuario=1")
+        Assert.Equal(200, pagina.Codigo)
+        Assert.Equal("/Login.aspx", pagina.Url.AbsolutePath)
+    End Sub
+
 End Class
