@@ -14,7 +14,7 @@ Partial Class ListarEmpresas
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not IsPostBack Then
             If IsNothing(Request("idUsuario")) = False Then
-                lblIdUsuario.Text = Request("idUsuario")
+                lblIdUsuario.Text = CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario.ToString()
             Else
                 lblIdUsuario.Text = "0"
             End If
