@@ -65,6 +65,31 @@ Public Class J02_Empresas
         Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM Empresa WHERE nombreEmpresa LIKE 'J02 %'")))
     End Sub
 
+    ' Two company managers, each related to one company: the list shows the signed-in one's company, also
+    ' when the URL names the other user.
+    <Fact>
+    Public Sub LaListaMuestraLasEmpresasDelUsuarioQueIngreso()
+        Dim borrar = Sub()
+                         Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario IN (102901, 102902)")
+                         Bd.Ejecutar("DELETE FROM Usuario WHERE idUsuario IN (102901, 102902)")
+                         Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresa = 102901")
+                     End Sub
+        borrar()
+        Try
+            Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (102901, 'Filial de J02', false)")
+            For Each u In {({102901, "j02gestor1", 1}), ({102902, "j02gestor2", 102901})}
+                Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (@p0, @p1, 'Ana', 'Ruiz', true, 1, 14)", u(0), u(1))
+                Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (@p0, @p0, @p1, 14)", u(0), u(2))
+            Next
+            Dim b = New Navegador().Entrar("j02gestor1").SinFalla()
+            Assert.Equal({"Empresa principal"}, b.Filas("gvEmpresa").Skip(1).Select(Function(f) f(2)))
+            b.Abrir("/Configuracion/ListarEmpresas.aspx?idUsuario=102902").SinFalla()
+            Assert.Equal({"Empresa principal"}, b.Filas("gvEmpresa").Skip(1).Select(Function(f) f(2)))
+        Finally
+            borrar()
+        End Try
+    End Sub
+
     ' From the new-company form a company type (Adicionar tipo) and a sector (Ver sectores) are added on their
     ' pages, a repeated name refused there, and each is in the form's list after Volver.
     <Fact>
