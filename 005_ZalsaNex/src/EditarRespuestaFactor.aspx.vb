@@ -121,7 +121,7 @@ Public Class EditarRespuestaFactor
             Me.btnAgregar.Enabled = False
         End If
         If datostablas.Tables(0).Rows.Count > 0 Then
-            If datostablas.Tables(0).Rows(0)("terminado") = 1 Then
+            If datostablas.Tables(0).Rows(0)("terminado") = 1 Or datostablas.Tables(0).Rows(0)("terminado") = True Then
                 Me.btnAgregar.Enabled = False
             End If
         End If
