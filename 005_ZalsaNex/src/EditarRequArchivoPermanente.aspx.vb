@@ -86,7 +86,7 @@ Public Class EditarRequArchivoPermanente
         Dim dsTiposAuditoria As LogicaNegocio.DsTiposAuditoria
 
         dsTiposAuditoria = objLNP.ConsultarTiposAuditoria(IdTipoauditoria)
-        txtTipoAuditoria.Text = String.Format(dsTiposAuditoria.TipoAuditoria.Item(0).descripcionAuditoria)
+        txtTipoAuditoria.Text = dsTiposAuditoria.TipoAuditoria.Item(0).descripcionAuditoria
     End Sub
 
     Protected Sub btnAceptar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAceptar.Click
@@ -131,8 +131,8 @@ Public Class EditarRequArchivoPermanente
         Dim dt As DataTable
 
         dt = objDaoReqArchivoPermanente.ConsultarRequerimientosPorId(Request("idRequerimiento")).Tables(0)
-        txtReqArchivoPermanente.Text = String.Format(dt.Rows(0).Item("descripcion"))
-        txtDetalleReqArchivoPermanente.Text = String.Format(dt.Rows(0).Item("detalle"))
+        txtReqArchivoPermanente.Text = CStr(dt.Rows(0).Item("descripcion"))
+        txtDetalleReqArchivoPermanente.Text = CStr(dt.Rows(0).Item("detalle"))
     End Sub
     Private Sub ModificarReqArchivoPermanente(ByVal idRequerimiento As Integer)
         Dim objDaoReqArchivoPermanente As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoArchivoPermanente
