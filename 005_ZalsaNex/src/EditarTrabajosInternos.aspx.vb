@@ -96,7 +96,7 @@ Partial Public Class EditarTrabajosInternos
         servPlaneacion = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         dsTipo = servPlaneacion.ConsultarTiposAuditoria(IdTipoauditoria)
 
-        lblEditarTrabajoAuditoria.Text = String.Format(GetGlobalResourceObject("idioma", "MantTrabajos")) + " - " + String.Format(dsTipo.TipoAuditoria.Item(0).NombreAuditoria)
+        lblEditarTrabajoAuditoria.Text = String.Format(GetGlobalResourceObject("idioma", "MantTrabajos")) + " - " + dsTipo.TipoAuditoria.Item(0).NombreAuditoria
 
 
     End Sub
