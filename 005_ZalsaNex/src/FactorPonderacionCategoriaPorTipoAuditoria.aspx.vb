@@ -103,7 +103,7 @@ Public Class FactorPonderacionCategoriaPorTipoAuditoria
         Dim DsTiposAuditoria As DsTiposAuditoria
         DsTiposAuditoria = servicioLN.ConsultarTiposAuditoria(IdTipoauditoria)
         Me.lblEmpresaAuditada.Text = String.Format(GetGlobalResourceObject("Idioma", "lblNombreTipoAud")) & ": " & _
-        String.Format(DsTiposAuditoria.TipoAuditoria(0).descripcionAuditoria)
+        DsTiposAuditoria.TipoAuditoria(0).descripcionAuditoria
     End Sub
 
     Protected Sub btnReporte_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReporte.Click
@@ -151,7 +151,7 @@ Public Class FactorPonderacionCategoriaPorTipoAuditoria
         Dim daoFactorRiesgo As New audDaoFactorRiesgo
         Dim DsFactor As DsFactorRiesgo
         DsFactor = daoFactorRiesgo.ConsultarFactorRiesgoPorId(lblidFactorRiesgoAsigna.Text)
-        Me.lblFactorRiesgoElegido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblFactor")) & ": " & String.Format(DsFactor.TblFactorRiesgo(0).descripcionFactor)
+        Me.lblFactorRiesgoElegido.Text = String.Format(GetGlobalResourceObject("Idioma", "lblFactor")) & ": " & DsFactor.TblFactorRiesgo(0).descripcionFactor
 
     End Sub
 
