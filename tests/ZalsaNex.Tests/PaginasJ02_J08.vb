@@ -468,6 +468,21 @@ Public Class J06_FactoresRiesgo
         Assert.Equal("30/70", CStr(Bd.Valor(pesos, 106702)))
     End Sub
 
+    ' Company 106800's external plan of the year is finished: the answer form that the list of its factor
+    ' opens keeps its Agregar button disabled.
+    <Fact>
+    Public Sub UnPlanExternoTerminadoNoRecibeRespuestasNuevas()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM EmpresasSeleccionadasPlanAnualprograma WHERE idEmpresa = 106800", "DELETE FROM FactorRiesgo WHERE idFactorRiesgo = 106801")
+        Dim b = Paginas.PlanExterno(106800, anno)
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, ponderacionFactor, unicaRespuesta) VALUES (106801, 106800, 'J06 Liquidez', 50, false)")
+        Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnualprograma (annoFiscal, idEmpresa, idEmpresaSel, idSector, terminado) VALUES (@p0, 106800, 1, 1, true)", anno)
+        b.Abrir("/ListarRespuestasPorFactor.aspx?IdEmpresa=106800&IdFactorRiesgo=106801&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idSector=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregar").SinFalla()
+        Assert.Contains("EditarRespuestaFactor.aspx", b.Url.ToString())
+        Assert.Matches("<input[^>]*name=""[^""]*\$btnAgregar""[^>]*disabled=""disabled""", b.Html)
+    End Sub
+
 End Class
 
 ' J07 Plan anual: categorías de riesgo aplicables y relación modelo-categoría
