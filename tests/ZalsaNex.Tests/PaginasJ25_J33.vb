@@ -527,6 +527,22 @@ Public Class J30_TiposAuditoriaYArchivoPermanente
         Next
     End Sub
 
+    ' A permanent-file requirement whose texts hold braces is saved from the list and opens again for editing
+    ' with those texts (audit type 130900 of its own).
+    <Fact>
+    Public Sub UnRequerimientoConLlavesSeGuardaYSeAbreParaEditar()
+        J14J31.Borrar("DELETE FROM ArchivoPermanente WHERE idTipoAuditoria = 130900", "DELETE FROM TipoAuditoria WHERE idTipoAuditoria = 130900")
+        Bd.Ejecutar("INSERT INTO TipoAuditoria (idTipoAuditoria, nombreAuditoria, descripcionAuditoria, proceso, seguimiento, idTipoEscenario) VALUES (130900, 'Calidad J30', 'Prueba', true, true, 4)")
+        Dim lista = "/ListarReqArchivoPermanente.aspx?IdEmpresa=1&idUsuario=1&id=0403030206"
+        Dim b = New Navegador().Entrar().Abrir(lista).SinFalla().Enviar(V("drpTipoAuditoria", "130900"), objetivo:="drpTipoAuditoria").SinFalla()
+        b.Enviar(boton:="btnAgregar").SinFalla()
+        b.Enviar(V("txtReqArchivoPermanente", "Actas {2024}", "txtDetalleReqArchivoPermanente", "Firmadas {todas}"), "btnAceptar").SinFalla()
+        b.Enviar(V("drpTipoAuditoria", "130900"), objetivo:="drpTipoAuditoria").SinFalla()
+        b.Pulsar("lnkVer").SinFalla()
+        Assert.Equal("Actas {2024}", Campo(b, "txtReqArchivoPermanente"))
+        Assert.Equal("Firmadas {todas}", Campo(b, "txtDetalleReqArchivoPermanente"))
+    End Sub
+
 End Class
 
 ' J31: COBIT criteria and their questions (ListarCriterioCobit, menu 0403030104)
