@@ -104,7 +104,7 @@ Public Class ResponderCuestionarioFactoresInterna
     Protected Function CargarTipoAuditorias(ByVal IdTipoauditoria As Integer)
         Dim servicioPlaneacionAuditoria As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim dsTipoAuditoria As DsTiposAuditoria = servicioPlaneacionAuditoria.ConsultarTiposAuditoria(IdTipoauditoria)
-        Return String.Format(dsTipoAuditoria.TipoAuditoria.Item(0).NombreAuditoria)
+        Return dsTipoAuditoria.TipoAuditoria.Item(0).NombreAuditoria
     End Function
     Private Function CargarNombreTrabajo(ByVal idTrabajo As Integer)
         Dim ServConfiguracion As IaudConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionEmpresa)
