@@ -118,7 +118,7 @@ Public Class PriorizacionInterna
         dsTiposAudit = servicio.ConsultarTiposAuditoria(IdTipoauditoria)
 
 
-        Return String.Format(dsTiposAudit.TipoAuditoria(0).NombreAuditoria)
+        Return dsTiposAudit.TipoAuditoria(0).NombreAuditoria
     End Function
 
     Private Function CargarNombreTrabajoAuditoria(idTrabajoAuditoria As Integer)
