@@ -47,7 +47,7 @@ Partial Public Class ResultadosEstimaSeguridadPorTrabajoAuditoria
         Dim ServicioPlaneacionAuditoria As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim dsTiposAuditoria As DsTiposAuditoria
         dsTiposAuditoria = ServicioPlaneacionAuditoria.ConsultarTiposAuditoria(IdTipoauditoria)
-        Return String.Format(dsTiposAuditoria.TipoAuditoria(0).NombreAuditoria)
+        Return dsTiposAuditoria.TipoAuditoria(0).NombreAuditoria
     End Function
 
     Private Function CargarNombreTrabajoAuditoria(ByVal idTrabajoAuditoria As Integer)
