@@ -69,7 +69,7 @@ Public Class ListaTrabajosAuditoriaResultadosEstimaExpoRiesgos
         ' Declaración del servicio de Planeación Auditoria Anual
         Dim DsTipoAuditoria As DsTiposAuditoria
         DsTipoAuditoria = ServicioPlanAnual.ConsultarTiposAuditoria(IdTipoauditoria)
-        gvListaTrabajosAudInterna.Columns(1).HeaderText = String.Format(DsTipoAuditoria.TipoAuditoria(0).NombreAuditoria)
+        gvListaTrabajosAudInterna.Columns(1).HeaderText = DsTipoAuditoria.TipoAuditoria(0).NombreAuditoria
     End Sub
     Protected Sub CargarTipoAuditorias()
         Dim ServicioLogicaPlanAnual As IaudPlaneacionAuditoria 'Declaración del servicio de Planeación Auditoria Anual
