@@ -101,7 +101,7 @@ Partial Public Class ListaTrabajosAuditoriaResultadosEstimaSeguridad
         Dim planAnualAuditoriaLN As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim data As DsTiposAuditoria = planAnualAuditoriaLN.ConsultarTiposAuditoria(IdTipoauditoria)
 
-        gvListaTrabajosAudInterna.Columns(1).HeaderText = String.Format(data.TipoAuditoria(0).NombreAuditoria)
+        gvListaTrabajosAudInterna.Columns(1).HeaderText = data.TipoAuditoria(0).NombreAuditoria
 
     End Sub
 
