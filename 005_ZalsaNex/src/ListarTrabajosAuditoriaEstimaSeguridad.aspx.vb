@@ -51,7 +51,7 @@ Partial Public Class ListarTrabajosAuditoriaEstimaSeguridad
         Dim LnplanAnual As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim dsTipoAuditoria As DsTiposAuditoria
         dsTipoAuditoria = LnplanAnual.ConsultarTiposAuditoria(IdTipoauditoria)
-        gvListaTrabajosAudInterna.Columns(1).HeaderText = String.Format(dsTipoAuditoria.TipoAuditoria(0).NombreAuditoria)
+        gvListaTrabajosAudInterna.Columns(1).HeaderText = dsTipoAuditoria.TipoAuditoria(0).NombreAuditoria
     End Sub
     Private Function CargarNombreEmpresa(ByVal idEmpresa As Integer) As Object
         Dim ConfEmpresa As IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
