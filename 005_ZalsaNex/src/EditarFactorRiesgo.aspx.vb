@@ -139,14 +139,14 @@ Public Class EditarFactorRiesgo
         Dim dsSector As DsSectorEconomico
         dsSector = servicio.CargarSectorEconomico(IdSector)
         Me.lblTipoAuditoria.Text = String.Format(GetGlobalResourceObject("Idioma", "lblSector")) & ": "
-        Me.txtTipoAuditoria.Text = String.Format(dsSector.TblSectorEconomico(0).nombreSector)
+        Me.txtTipoAuditoria.Text = dsSector.TblSectorEconomico(0).nombreSector
     End Sub
 
     Protected Sub CargarTipoAuditorias(ByVal IdTipoauditoria As Integer)
         Dim servicio As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim ds As DsTiposAuditoria = servicio.ConsultarTiposAuditoria(IdTipoauditoria)
 
-        Me.txtTipoAuditoria.Text = String.Format(ds.TipoAuditoria(0).descripcionAuditoria)
+        Me.txtTipoAuditoria.Text = ds.TipoAuditoria(0).descripcionAuditoria
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)
