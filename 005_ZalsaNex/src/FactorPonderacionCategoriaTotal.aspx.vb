@@ -77,7 +77,7 @@ Partial Public Class FactorPonderacionCategoriaTotal
         If (dsnombreProcesoAuditado.TblTrabajosAuditoria(0).IsidTrabajoAuditoriaNull) Then
             lblProcesoAuditado.Text = Request("IdTrabajoAuditoria")
         Else
-            lblProcesoAuditado.Text = String.Format(dsTiposAuditoria.TipoAuditoria(0).NombreAuditoria) + ":" + _
+            lblProcesoAuditado.Text = dsTiposAuditoria.TipoAuditoria(0).NombreAuditoria + ":" + _
                                             dsnombreProcesoAuditado.TblTrabajosAuditoria(0).NombreTrabajoAuditoria
 
             lblProcesoAuditado.Visible = True
