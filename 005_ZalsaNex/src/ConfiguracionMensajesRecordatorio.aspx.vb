@@ -204,8 +204,8 @@ Public Class ConfiguracionMensajesRecordatorio
         Dim DaoMensajeConfiguracion As audDaoEnvioCorreos = New audDaoEnvioCorreos
         Dim ds As Data.DataSet
         ds = DaoMensajeConfiguracion.ConsultardatosMensajeConfiguracion("RI", Request("idEmpresa"))
-        txtAsuntoRI.Text = String.Format(ds.Tables(0).Rows(0)("asunto"))
-        txtMensajeParrafoInicialRI.Text = String.Format(ds.Tables(0).Rows(0)("mensajeParrafoInicial"))
+        txtAsuntoRI.Text = CStr(ds.Tables(0).Rows(0)("asunto"))
+        txtMensajeParrafoInicialRI.Text = CStr(ds.Tables(0).Rows(0)("mensajeParrafoInicial"))
 
         If IsDBNull(ds.Tables(0).Rows(0)("idUsuario")) = True Then
             drpusuarioResponsableImplantar.SelectedIndex = 0
@@ -354,8 +354,8 @@ Public Class ConfiguracionMensajesRecordatorio
         Dim DaoMensajeConfiguracion As audDaoEnvioCorreos = New audDaoEnvioCorreos
         Dim ds As Data.DataSet
         ds = DaoMensajeConfiguracion.ConsultardatosMensajeConfiguracion("AA", Request("idEmpresa"))
-        txtAsuntoAA.Text = String.Format(ds.Tables(0).Rows(0)("asunto"))
-        txtMensajeParrafoInicialAA.Text = String.Format(ds.Tables(0).Rows(0)("mensajeParrafoInicial"))
+        txtAsuntoAA.Text = CStr(ds.Tables(0).Rows(0)("asunto"))
+        txtMensajeParrafoInicialAA.Text = CStr(ds.Tables(0).Rows(0)("mensajeParrafoInicial"))
 
         If IsDBNull(ds.Tables(0).Rows(0)("idUsuario")) = True Then
             drpusuarioAA.SelectedIndex = 0
@@ -460,8 +460,8 @@ Public Class ConfiguracionMensajesRecordatorio
         Dim DaoMensajeConfiguracion As audDaoEnvioCorreos = New audDaoEnvioCorreos
         Dim ds As Data.DataSet
         ds = DaoMensajeConfiguracion.ConsultardatosMensajeConfiguracion("RS", Request("idEmpresa"))
-        txtAsuntoRS.Text = String.Format(ds.Tables(0).Rows(0)("asunto"))
-        txtMensajeParrafoInicialRS.Text = String.Format(ds.Tables(0).Rows(0)("mensajeParrafoInicial"))
+        txtAsuntoRS.Text = CStr(ds.Tables(0).Rows(0)("asunto"))
+        txtMensajeParrafoInicialRS.Text = CStr(ds.Tables(0).Rows(0)("mensajeParrafoInicial"))
 
         If IsDBNull(ds.Tables(0).Rows(0)("idUsuario")) = True Then
             drpusuarioRS.SelectedIndex = 0
