@@ -137,7 +137,7 @@ Public Class ListarFactoresRiesgo
         Dim oDsSectorEconomico As LogicaNegocio.DsSectorEconomico
         oDsSectorEconomico = oConfiguracionEmpresa.CargarSectorEconomico(IdSector)
         'Colocamos el nombre del sector en la etiqueta que dice Auditar Empresa.
-        Me.lblEmpresaAuditada.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblSector")) + ": " + String.Format(oDsSectorEconomico.TblSectorEconomico(0).nombreSector)
+        Me.lblEmpresaAuditada.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblSector")) + ": " + oDsSectorEconomico.TblSectorEconomico(0).nombreSector
     End Sub
 
     Private Sub CargarperiodoAnnoFiscal(ByVal annoFiscal As Integer)
@@ -164,7 +164,7 @@ Public Class ListarFactoresRiesgo
         Dim oaudServicio As LogicaNegocio.audPlaneacionAuditoria.IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim oDs As LogicaNegocio.DsTiposAuditoria
         oDs = oaudServicio.ConsultarTiposAuditoria(IdTipoauditoria)
-        Me.lblEmpresaAuditada.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblNombreTipoAud")) + ": " + String.Format(oDs.TipoAuditoria(0).descripcionAuditoria)
+        Me.lblEmpresaAuditada.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblNombreTipoAud")) + ": " + oDs.TipoAuditoria(0).descripcionAuditoria
     End Sub
 
 #Region "funciones"
