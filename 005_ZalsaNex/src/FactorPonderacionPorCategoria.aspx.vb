@@ -86,7 +86,7 @@ Public Class FactorPonderacionPorCategoria
     Protected Sub CargarSectorEconomico(ByVal IdSector As Integer)
         Dim servicio As Configuracion.IConfiguracionEmpresa = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.ConfiguracionEmpresa)
         Dim dsSector As DsSectorEconomico = servicio.CargarSectorEconomico(IdSector)
-        lblEmpresaAuditada.Text = String.Format(GetGlobalResourceObject("Idioma", "lblSector")) & ": " & String.Format(dsSector.TblSectorEconomico(0).nombreSector)
+        lblEmpresaAuditada.Text = String.Format(GetGlobalResourceObject("Idioma", "lblSector")) & ": " & dsSector.TblSectorEconomico(0).nombreSector
     End Sub
 
     Private Sub CargarNombreEmpresa(ByVal IdEmpresa As Integer)
