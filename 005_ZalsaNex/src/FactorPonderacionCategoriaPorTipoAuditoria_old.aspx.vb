@@ -103,7 +103,7 @@ Partial Public Class FactorPonderacionCategoriaPorTipoAuditoria_old
 
         Dim srvaudPlaneacionAuditoria As IaudPlaneacionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audPlaneacionAuditoria)
         Dim dstiposauditorias As DsTiposAuditoria = srvaudPlaneacionAuditoria.ConsultarTiposAuditoria(IdTipoauditoria)
-        lblEmpresaAuditada.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblNombreTipoAud"))) & ": " & String.Format(dstiposauditorias.TipoAuditoria(0).descripcionAuditoria)
+        lblEmpresaAuditada.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "lblNombreTipoAud"))) & ": " & dstiposauditorias.TipoAuditoria(0).descripcionAuditoria
 
     End Sub
 #End Region
