@@ -65,6 +65,31 @@ Public Class J02_Empresas
         Assert.Equal(2L, CLng(Bd.Valor("SELECT count(*) FROM Empresa WHERE nombreEmpresa LIKE 'J02 %'")))
     End Sub
 
+    ' Two company managers, each related to one company: the list shows the signed-in one's company, also
+    ' when the URL names the other user.
+    <Fact>
+    Public Sub LaListaMuestraLasEmpresasDelUsuarioQueIngreso()
+        Dim borrar = Sub()
+                         Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario IN (102901, 102902)")
+                         Bd.Ejecutar("DELETE FROM Usuario WHERE idUsuario IN (102901, 102902)")
+                         Bd.Ejecutar("DELETE FROM Empresa WHERE idEmpresa = 102901")
+                     End Sub
+        borrar()
+        Try
+            Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (102901, 'Filial de J02', false)")
+            For Each u In {({102901, "j02gestor1", 1}), ({102902, "j02gestor2", 102901})}
+                Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (@p0, @p1, 'Ana', 'Ruiz', true, 1, 14)", u(0), u(1))
+                Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (@p0, @p0, @p1, 14)", u(0), u(2))
+            Next
+            Dim b = New Navegador().Entrar("j02gestor1").SinFalla()
+            Assert.Equal({"Empresa principal"}, b.Filas("gvEmpresa").Skip(1).Select(Function(f) f(2)))
+            b.Abrir("/Configuracion/ListarEmpresas.aspx?idUsuario=102902").SinFalla()
+            Assert.Equal({"Empresa principal"}, b.Filas("gvEmpresa").Skip(1).Select(Function(f) f(2)))
+        Finally
+            borrar()
+        End Try
+    End Sub
+
     ' From the new-company form a company type (Adicionar tipo) and a sector (Ver sectores) are added on their
     ' pages, a repeated name refused there, and each is in the form's list after Volver.
     <Fact>
@@ -196,6 +221,20 @@ Public Class J03_Usuarios
         Assert.True(Paginas.FilaCon(b, "gvListaUsuario", "admin") >= 0)
     End Sub
 
+    ' A user who is neither administrator nor profile 13 finds only his own record in ListarUsuarios, even
+    ' when the page's address carries another user's id.
+    <Fact>
+    Public Sub ElUsuarioRestringidoSoloSeVeASiMismoAunqueLaDireccionTraigaOtroUsuario()
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario = 103901")
+        Bd.Ejecutar("DELETE FROM Usuario WHERE idUsuario = 103901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (103901, 'j03lectora', 'Eva', 'Paz', true, 1, 18)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (103901, 103901, 1, 18)")
+        Dim b = New Navegador().Entrar("j03lectora").Abrir("/ListarUsuarios.aspx?idEmpresa=1&idUsuario=1&id=040101").SinFalla()
+        Dim logins = b.Filas("gvListaUsuario").Skip(1).SelectMany(Function(f) f).ToList()
+        Assert.Contains("j03lectora", logins)
+        Assert.DoesNotContain("admin", logins)
+    End Sub
+
     ' Contrasena: a user who changes his own password gets it dated now; an administrator who
     ' resets another's leaves it already expired, so the user must change it at the next login
     <Fact>
@@ -267,6 +306,25 @@ Public Class J04_AnnosFiscales
         Assert.Equal("1905", b.Campos()("ctl00$ContenidoPrincipal$txtAnnoFiscal"))
         b.Enviar(New Dictionary(Of String, String) From {{"txtFechaInicial", "01/03/1905"}}, "btnGuardar").SinFalla()
         Assert.Equal({"1905", "01/03/1905", "28/02/1906"}, b.Filas("gvAnnoFiscal")(Paginas.FilaCon(b, "gvAnnoFiscal", "1905") + 1).Take(3).ToArray())
+    End Sub
+
+    ' A user whose profile has no internal plan and no weighting by sector gets neither in the planning
+    ' menus (MenuPlaneaciones, MenuPlaneacionAnual), though the URL carries the administrator's id.
+    <Fact>
+    Public Sub LosMenusDePlaneacionMuestranSoloLasOpcionesDelPerfilDelUsuario()
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 104001", "DELETE FROM Usuario WHERE idUsuario = 104001",
+                      "DELETE FROM PaginaPerfil WHERE idPerfil = 104001", "DELETE FROM Perfil WHERE idPerfil = 104001")
+        Bd.Ejecutar("INSERT INTO Perfil (idPerfil, idDescripcionPerfil) VALUES (104001, 18)")
+        Bd.Ejecutar("INSERT INTO PaginaPerfil (idPaginaPerfil, idPagina, idPerfil) SELECT 104000 + idPagina, idPagina, 104001 FROM PaginaPerfil " &
+                    "WHERE idPerfil = 18 AND idPagina NOT IN (SELECT idPagina FROM Pagina WHERE idMenu IN ('040202', '0402010104'))")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (104001, 'j04restringido', 'Eva', 'Paz', true, 1, 104001)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (104001, 104001, 1, 104001)")
+        Dim b = New Navegador().Entrar("j04restringido").Abrir("/MenuPlaneaciones.aspx?IdEmpresa=1&idUsuario=1").SinFalla()
+        Assert.Contains("MenuPlaneacionAnual.aspx?idEmpresa=1", b.Html)
+        Assert.DoesNotContain("MenuPlaneacionAnualInterna.aspx", b.Html)
+        b.Abrir("/MenuPlaneacionAnual.aspx?idEmpresa=1&moduloplaneacion=2&PeriodoFiscal=" & PlanAnualPruebas.AnnoActual() & "&idUsuario=1&id=040201").SinFalla()
+        Assert.Contains(">Entidades vigiladas</a>", b.Html)
+        Assert.DoesNotContain(">Ponderación de factores por sector</a>", b.Html)
     End Sub
 
 End Class
@@ -408,6 +466,21 @@ Public Class J06_FactoresRiesgo
         Const pesos As String = "SELECT string_agg(CAST(ponderacionFactor AS varchar), '/' ORDER BY idFactorRiesgo) FROM FactorRiesgoTipoAuditoria WHERE idEmpresa = 106700 AND idTipoAuditoria = @p0"
         Assert.Equal("50/50", CStr(Bd.Valor(pesos, 106701)))
         Assert.Equal("30/70", CStr(Bd.Valor(pesos, 106702)))
+    End Sub
+
+    ' Company 106800's external plan of the year is finished: the answer form that the list of its factor
+    ' opens keeps its Agregar button disabled.
+    <Fact>
+    Public Sub UnPlanExternoTerminadoNoRecibeRespuestasNuevas()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM EmpresasSeleccionadasPlanAnualprograma WHERE idEmpresa = 106800", "DELETE FROM FactorRiesgo WHERE idFactorRiesgo = 106801")
+        Dim b = Paginas.PlanExterno(106800, anno)
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, ponderacionFactor, unicaRespuesta) VALUES (106801, 106800, 'J06 Liquidez', 50, false)")
+        Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnualprograma (annoFiscal, idEmpresa, idEmpresaSel, idSector, terminado) VALUES (@p0, 106800, 1, 1, true)", anno)
+        b.Abrir("/ListarRespuestasPorFactor.aspx?IdEmpresa=106800&IdFactorRiesgo=106801&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idSector=1&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnAgregar").SinFalla()
+        Assert.Contains("EditarRespuestaFactor.aspx", b.Url.ToString())
+        Assert.Matches("<input[^>]*name=""[^""]*\$btnAgregar""[^>]*disabled=""disabled""", b.Html)
     End Sub
 
 End Class

@@ -289,6 +289,20 @@ Public Class J19_CargosYFuncionarios
         Assert.Equal("J19F", CStr(Bd.Valor("SELECT codigo FROM Funcionario WHERE nombreFuncionario = 'J19 Ana Ruiz Paz'")))
     End Sub
 
+    ' A position without a description, as the bulk load leaves one whose file has none, opens for editing
+    ' and is saved with the description then typed.
+    <Fact>
+    Public Sub UnCargoSinDescripcionSeAbreYSeGuardaConLaQueSeEscribe()
+        J14J31.Borrar("DELETE FROM Cargo WHERE idCargo = 119901", "DELETE FROM AreaOrganizacional WHERE idArea = 119901")
+        Bd.Ejecutar("INSERT INTO AreaOrganizacional (idArea, idEmpresa, nombreArea, tieneOficinas) VALUES (119901, 1, 'J19 Tesoreria', false)")
+        Bd.Ejecutar("INSERT INTO Cargo (idCargo, nombreCargo, idArea, idEmpresa) VALUES (119901, 'J19 Cajero', 119901, 1)")
+        Dim b = New Navegador().Entrar().Abrir("/Configuracion/EditarCargo.aspx?IdCargo=119901&IdEmpresa=1&idUsuario=1").SinFalla()
+        Assert.Equal("J19 Cajero", b.Campos().First(Function(c) c.Key.EndsWith("$txtNombreCargo")).Value)
+        b.Enviar(V("txtDescripcionCargo", "Recibe pagos"), "btnAgregarCargo").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        Assert.Equal("Recibe pagos", CStr(Bd.Valor("SELECT descripcionCargo FROM Cargo WHERE idCargo = 119901")))
+    End Sub
+
 End Class
 
 ' J20 Config: computer applications catalog
@@ -593,6 +607,21 @@ Public Class J24_ActivosAgentesYVulnerabilidades
 
         sgr.GuardarVulnerabilidad(J14J31.ConFila(New DsVulnerabilidad, "idVulnerabilidad", 0, "idEmpresa", 1, "descripcionVulnerabilidad", "J24 Sin respaldo", "detalleVulnerabilidad", "No hay copias", "codigo", "J24V"))
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() sgr.GuardarVulnerabilidad(J14J31.ConFila(New DsVulnerabilidad, "idVulnerabilidad", 0, "idEmpresa", 1, "descripcionVulnerabilidad", "J24 Otra", "codigo", "J24V")))
+    End Sub
+
+    ' A read-only user (profile 18) opening the asset page with the admin's user id in the address finds the
+    ' add button disabled, as with his own id: the rights are those of the session's user.
+    <Fact>
+    Public Sub UnUsuarioDeLecturaConOtroUsuarioEnLaDireccionNoPuedeAgregarActivos()
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 124901", "DELETE FROM Usuario WHERE idUsuario = 124901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (124901, 'j24lectura', 'Luis', 'Mora', true, 1, 18)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (124901, 124901, 1, 18)")
+        Dim b = New Navegador().Entrar("j24lectura").SinFalla()
+        For Each idUsuario In {"1", "124901"}
+            b.Abrir("/Configuracion/EditarActivo.aspx?idEmpresa=1&idUsuario=" & idUsuario).SinFalla()
+            Dim boton = Text.RegularExpressions.Regex.Match(b.Html, "<input[^>]*\$btnAgregarActivo""[^>]*>").Value
+            Assert.Contains("disabled", boton)
+        Next
     End Sub
 
 End Class
