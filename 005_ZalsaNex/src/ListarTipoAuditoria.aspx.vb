@@ -153,6 +153,7 @@ Partial Public Class ListarTipoAuditoria
         objBoConfiguracionAuditoria = CType(LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionAuditoria), IaudConfiguracionAuditoria)
         Try
             objBoConfiguracionAuditoria.GuardarTipoAuditorias(objDsTipoAutoria)
+            lblIdTipoAuditoria.Text = objDsTipoAutoria.TipoAuditoria(0).idTipoAuditoria
             lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
             lblExito.Visible = True
         Catch ex As ExceptionLogicaNegocio
