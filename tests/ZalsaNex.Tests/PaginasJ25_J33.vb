@@ -513,6 +513,16 @@ Public Class J30_TiposAuditoriaYArchivoPermanente
         Assert.Equal({"J30 Sistemas"}, tipos().Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J30 ")))
     End Sub
 
+    ' A new type saved again after a correction stays one type, with the corrected description
+    <Fact>
+    Public Sub UnTipoNuevoGuardadoOtraVezNoSeRepite()
+        Bd.Ejecutar("DELETE FROM TipoAuditoria WHERE nombreAuditoria = 'J30 Riesgos'")
+        Dim b = New Navegador().Entrar().Abrir("/ListarTipoAuditoria.aspx?IdEmpresa=1&idUsuario=1&id=0403030201").SinFalla().Enviar(boton:="btnAgregarTipoAuditoria").SinFalla()
+        b.Enviar(V("txtNombreTipo", "J30 Riesgos", "txtDescripcionTipoAuditoria", "Riesgo"), "btnAgregar").SinFalla()
+        b.Enviar(V("txtDescripcionTipoAuditoria", "Riesgos operativos"), "btnAgregar").SinFalla()
+        Assert.Equal("1 Riesgos operativos", CStr(Bd.Valor("SELECT count(*) || ' ' || max(descripcionAuditoria) FROM TipoAuditoria WHERE nombreAuditoria = 'J30 Riesgos'")))
+    End Sub
+
     ' audListarObjetivosAuditoria keeps what the insert returns in txtId, as the new objective's id
     <Fact>
     Public Sub CadaObjetivoDeAuditoriaNuevoDevuelveSuId()
