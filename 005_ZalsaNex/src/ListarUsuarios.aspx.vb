@@ -43,7 +43,9 @@ Partial Public Class ListarUsuarios
                perfil = 17 Then
             'Ocultar el boton de Agregar Usuario
             btnAgregarUsuario.Visible = False
-            CType(gvListaUsuario.Rows(0).FindControl("lnkPerfil"), LinkButton).Visible = False
+            For Each fila As GridViewRow In gvListaUsuario.Rows
+                CType(fila.FindControl("lnkPerfil"), LinkButton).Visible = False
+            Next
 
         ElseIf perfil = 16 Then
 
