@@ -222,17 +222,18 @@ Public Class J03_Usuarios
     End Sub
 
     ' A user who is neither administrator nor profile 13 finds only his own record in ListarUsuarios, even
-    ' when the page's address carries another user's id.
+    ' when the page's address carries another user's id, and no row of it offers him his profiles.
     <Fact>
     Public Sub ElUsuarioRestringidoSoloSeVeASiMismoAunqueLaDireccionTraigaOtroUsuario()
         Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario = 103901")
         Bd.Ejecutar("DELETE FROM Usuario WHERE idUsuario = 103901")
         Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (103901, 'j03lectora', 'Eva', 'Paz', true, 1, 18)")
-        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (103901, 103901, 1, 18)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (103901, 103901, 1, 18), (103902, 103901, 2, 18)")
         Dim b = New Navegador().Entrar("j03lectora").Abrir("/ListarUsuarios.aspx?idEmpresa=1&idUsuario=1&id=040101").SinFalla()
         Dim logins = b.Filas("gvListaUsuario").Skip(1).SelectMany(Function(f) f).ToList()
         Assert.Contains("j03lectora", logins)
         Assert.DoesNotContain("admin", logins)
+        Assert.DoesNotContain("lnkPerfil", b.Html)
     End Sub
 
     ' Contrasena: a user who changes his own password gets it dated now; an administrator who
