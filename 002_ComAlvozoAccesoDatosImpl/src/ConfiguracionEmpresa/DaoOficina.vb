@@ -108,7 +108,7 @@ Namespace ConfiguracionEmpresa
         End Sub
 
         Public Function ConsultarOficinaPoridOficinaAndPoridArea(ByVal idOficina As Integer, ByVal idArea As Integer) As DsOficina Implements Com.Alvozo.AccesoDatos.ConfiguracionEmpresa.IDaoOficina.ConsultarOficinaPoridOficinaAndPoridArea
-            Dim sql As String = "SELECT " & CamposOficina & " FROM Oficina o WHERE o.idOficina = @idOficina AND o.idArea = @idArea"
+            Dim sql As String = "SELECT " & CamposOficina & ", z.nombreZona FROM Oficina o LEFT JOIN ZonaGeografica z ON z.idZona = o.idZona WHERE o.idOficina = @idOficina AND o.idArea = @idArea"
             Dim params() As CmdParameter = New CmdParameter(1) {}
             params(0) = New CmdParameter("@idOficina", idOficina)
             params(1) = New CmdParameter("@idArea", idArea)
@@ -119,7 +119,7 @@ Namespace ConfiguracionEmpresa
         ''' Substring match on the name, like the other name searches of the lists.
         ''' </summary>
         Public Function ConsultarOficinaPornombreOficinaAndPoridArea(ByVal nombre As String, ByVal idArea As Integer) As DsOficina Implements Com.Alvozo.AccesoDatos.ConfiguracionEmpresa.IDaoOficina.ConsultarOficinaPornombreOficinaAndPoridArea
-            Dim sql As String = "SELECT " & CamposOficina & " FROM Oficina o " & _
+            Dim sql As String = "SELECT " & CamposOficina & ", z.nombreZona FROM Oficina o LEFT JOIN ZonaGeografica z ON z.idZona = o.idZona " & _
                                 " WHERE o.nombreOficina LIKE '%' + @nombreOficina + '%' AND o.idArea = @idArea AND o.creadaPorUsuario = 1"
             Dim params() As CmdParameter = New CmdParameter(1) {}
             params(0) = New CmdParameter("@nombreOficina", nombre)
