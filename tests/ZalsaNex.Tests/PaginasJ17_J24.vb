@@ -159,6 +159,8 @@ Public Class J18_CatalogosOrganizacion
         b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 Tes"), "btnBuscar").SinFalla()
         b.Pulsar("lnkVerOficinas").SinFalla()
         Assert.Equal({"J18 Sucursal centro", "Atiende el centro", "J18 Zona norte"}, b.Filas("gvListaOficina")(1).Skip(1).Take(3))
+        ' its search by name shows the office's zone as the list does
+        Assert.Equal({"J18 Sucursal centro", "Atiende el centro", "J18 Zona norte"}, b.Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 Suc"), "btnBuscar").Filas("gvListaOficina")(1).Skip(1).Take(3))
         ' the list's Eliminar from the configuration menu: the list reopens without the deleted area
         b.Abrir("/Configuracion/ListarAreasOrganizacionales.aspx?idEmpresa=1&idUsuario=1").Enviar(V("rblCriterio", "nombre", "txtCriterio", "J18 "), "btnBuscar")
         b.Pulsar("lnkEliminar", "", PaginasJ17J24.Columna(b, "gvListaAreaOrganizacional", 2).IndexOf("J18 Auditoria externa")).SinFalla()
