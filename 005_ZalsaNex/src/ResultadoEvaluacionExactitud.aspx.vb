@@ -306,7 +306,7 @@ Public Class ResultadoEvaluacionExactitud
         urGraficaEvaluacionPorAmenaza = rvGraficaResultadoAmenaza.Report
         urGraficaEvaluacionPorAmenaza.IdEmpresa = lblIdEmpresa.Text
         urGraficaEvaluacionPorAmenaza.IdEstudio = lblIdEstudio.Text
-        urGraficaEvaluacionPorAmenaza.IdSitio = drpSitioSeleccionado.SelectedValue
+        urGraficaEvaluacionPorAmenaza.IdSitio = Val(drpSitioSeleccionado.SelectedValue)
         rvGraficaResultadoAmenaza.Visible = True
 
 
@@ -315,7 +315,7 @@ Public Class ResultadoEvaluacionExactitud
         urGraficaEvaluacionPorMotivo.IdEmpresa = lblIdEmpresa.Text
         urGraficaEvaluacionPorMotivo.IdEstudio = lblIdEstudio.Text
         urGraficaEvaluacionPorMotivo.IdEtapa = Left(Request("Id"), 6)
-        urGraficaEvaluacionPorMotivo.idSitioSeleccionado = drpSitioSeleccionado.SelectedValue
+        urGraficaEvaluacionPorMotivo.idSitioSeleccionado = Val(drpSitioSeleccionado.SelectedValue)
         rvGraficaResultadoMotivo.Visible = True
 
 
@@ -366,6 +366,7 @@ Public Class ResultadoEvaluacionExactitud
     Private Sub CargarOpinion()
 
         Dim objOpinion7 As New audDaoOpinionAuditorPruebas
+        If drpSitioSeleccionado.Items.Count = 0 Then Exit Sub
         Dim DatosOpinion = objOpinion7.ConsultaropinionPruebas(Left(Request("id"), 6), CInt(lblIdEstudio.Text), "SA", CInt(drpSitioSeleccionado.SelectedValue), 0)
 
         txtopinionAuditor.Text = ""
