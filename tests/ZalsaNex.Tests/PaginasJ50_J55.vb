@@ -247,6 +247,14 @@ Public Class J51_EjecucionPruebasSustantivas
         Assert.Empty(J14J31.FilasReporte(b.Html))
     End Sub
 
+    ' The accuracy by site of an audit with no site finished yet opens with no sites.
+    <Fact>
+    Public Sub LaExactitudPorSitioDeUnaAuditoriaSinSitiosTerminadosSeAbreVacia()
+        Sustantivas.NuevaAuditoria(151000, "0404070106")
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("ResultadoEvaluacionExactitud.aspx", 151001, "0404070204")).SinFalla()
+        Assert.Empty(b.Opciones("drpSitioSeleccionado"))
+    End Sub
+
 End Class
 
 ' J52 Audit stage 7: COBIT information-criteria evaluation
