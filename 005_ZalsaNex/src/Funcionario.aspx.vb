@@ -231,7 +231,7 @@ Partial Class Funcionario
             If (Integer.TryParse(Me.txtCriterio.Text, valor)) Then
                 valor = Me.txtCriterio.Text
                 Dim dsFuncionario As DsFuncionario = cnfg.BuscarFuncionarioPorIdentificador(valor)
-                If dsFuncionario.Tables(0).Rows.Count <= 0 Then
+                If dsFuncionario.Tables(0).Rows.Count <= 0 OrElse Not dsFuncionario.Tables(0).Rows(0)("idEmpresa").Equals(CInt(Me.lblIdEmpresa.Text)) Then
                     Me.gvListaFuncionario.Visible = False
                     Me.lblNoFuncionario.Text = String.Format(CType(GetGlobalResourceObject("Idioma", "lblNoExiste"), String))
                     Me.lblNoFuncionario.Visible = True
