@@ -305,6 +305,20 @@ Public Class J19_CargosYFuncionarios
         Assert.Equal("Recibe pagos", CStr(Bd.Valor("SELECT descripcionCargo FROM Cargo WHERE idCargo = 119901")))
     End Sub
 
+    ' ListarFuncionario: a search by code finds the company's own official, not another company's.
+    <Fact>
+    Public Sub ElCodigoDeUnFuncionarioDeOtraEmpresaNoSeEncuentra()
+        J14J31.Borrar("DELETE FROM Funcionario WHERE idFuncionario IN (119501, 119502)", "DELETE FROM Empresa WHERE idEmpresa = 119500")
+        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, pertenecePlan) VALUES (119500, 'J19 Otra empresa', false)")
+        Bd.Ejecutar("INSERT INTO Funcionario (idFuncionario, nombreFuncionario, codigo, idEmpresa) VALUES (119501, 'J19 Propio', 'J19P', 1), (119502, 'J19 Ajeno', 'J19X', 119500)")
+        Dim b = New Navegador().Entrar().SinFalla()
+        b.Abrir("/Configuracion/ListarFuncionario.aspx?idEmpresa=1&idUsuario=1").SinFalla()
+        b.Enviar(V("rblCriterio", "codigo", "txtCriterio", "119501"), "btnBuscar").SinFalla()
+        Assert.Contains("J19 Propio", b.Html)
+        b.Enviar(V("rblCriterio", "codigo", "txtCriterio", "119502"), "btnBuscar").SinFalla()
+        Assert.DoesNotContain("J19 Ajeno", b.Html)
+    End Sub
+
 End Class
 
 ' J20 Config: computer applications catalog
