@@ -309,6 +309,20 @@ Public Class J43_ProteccionOfrecida
         Assert.Empty(b.Opciones("drpEscenarios"))
     End Sub
 
+    ' A consultant who opens the SAPE by area from a link carrying another user's id saves the area's
+    ' opinion under her own id.
+    <Fact>
+    Public Sub LaOpinionDelSAPEPorAreaQuedaANombreDelUsuarioQueEntro()
+        Const estudio As Integer = 143001
+        EstudioRiesgos.Crear(143000)
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 143901", "DELETE FROM Usuario WHERE idUsuario = 143901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (143901, 'j43ana', 'Ana', 'Rios', true, 1, 19)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (143901, 143901, 1, 19)")
+        Dim b = New Navegador().Entrar("j43ana").Abrir(EstudioRiesgos.Ruta("VerSAPEporArea.aspx", estudio, "040405020203")).SinFalla()
+        b.Enviar(V("drpAreas", "143001", "txtopinionAuditor", "Controles suficientes"), "btnguardar").SinFalla()
+        Assert.Equal(143901, CInt(Bd.Valor("SELECT idAuditor FROM OpinionAuditorControlInterno WHERE idEstudio = @p0 AND idDependencia = 143001", estudio)))
+    End Sub
+
 End Class
 
 ''' <summary>
