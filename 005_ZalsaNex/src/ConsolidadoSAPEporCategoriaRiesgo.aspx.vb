@@ -358,7 +358,7 @@ Public Class ConsolidadoSAPEporCategoriaRiesgo
 
     Protected Sub btnguardarOpinionAuditor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnguardarOpinionAuditor.Click
         Dim dao As New audDaoOpinionAuditorControlInterno
-        dao.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), Request("idEstudio"), "G", 0, 0, 0, txtopinionAuditor.Text, "CR", Request("idUsuario"))
+        dao.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), Request("idEstudio"), "G", 0, 0, 0, txtopinionAuditor.Text, "CR", CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         lblExito.Text = String.Format(GetGlobalResourceObject("idioma", "lblExito"))
         lblExito.Visible = True
 
