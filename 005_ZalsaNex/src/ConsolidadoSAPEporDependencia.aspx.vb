@@ -407,7 +407,7 @@ Public Class ConsolidadoSAPEporDependencia
 
     Protected Sub btnguardarOpinionAuditor_Click(sender As Object, e As EventArgs) Handles btnguardarOpinionAuditor.Click
         Dim audDaoOpinionControlInterno As New audDaoOpinionAuditorControlInterno()
-        audDaoOpinionControlInterno.GuardarOpinionAuditorControlInterno(Strings.Left(Request("id"), 6), CInt(Request("idEstudio")), "G", 0, 0, 0, txtopinionAuditor.Text, "AO", CInt(Request("idUsuario")))
+        audDaoOpinionControlInterno.GuardarOpinionAuditorControlInterno(Strings.Left(Request("id"), 6), CInt(Request("idEstudio")), "G", 0, 0, 0, txtopinionAuditor.Text, "AO", CInt(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
 
         lblExito.Text = String.Format(Me.GetGlobalResourceObject("idioma", "lblExito"))
         lblExito.Visible = True
