@@ -229,7 +229,7 @@ Public Class ResultadoEvaluacionConsolidadoArea
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGuardar.Click
         Dim daoOpinionAuditorPruebas As New audEjecutarAuditoria.audDaoOpinionAuditorPruebas
 
-        daoOpinionAuditorPruebas.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), CInt(lblIdEstudio.Text), "AC", 0, 0, txtopinionAuditor.Text, CInt(Request("idUsuario")))
+        daoOpinionAuditorPruebas.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), CInt(lblIdEstudio.Text), "AC", 0, 0, txtopinionAuditor.Text, CInt(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
 
 
         lblExito.Text = String.Format(GetGlobalResourceObject("idioma", "lblExito"))
