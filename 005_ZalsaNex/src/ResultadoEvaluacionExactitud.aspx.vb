@@ -273,9 +273,10 @@ Public Class ResultadoEvaluacionExactitud
     Protected Sub btngGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
 
         Dim objDaoOpinionEtapa10 As New audDaoOpinionAuditorPruebas
+        If drpSitioSeleccionado.Items.Count = 0 Then Exit Sub
 
         lblCategoriaSeleccionada.Text = drpSitioSeleccionado.SelectedValue
-        objDaoOpinionEtapa10.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), CInt(lblIdEstudio.Text), "SA", CInt(drpSitioSeleccionado.SelectedValue), 0, txtopinionAuditor.Text, CInt(Request("idUsuario")))
+        objDaoOpinionEtapa10.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), CInt(lblIdEstudio.Text), "SA", CInt(drpSitioSeleccionado.SelectedValue), 0, txtopinionAuditor.Text, CInt(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         CargarOpinion()
 
 
