@@ -198,7 +198,7 @@ Public Class ResultadoEvaluacionExactitudArea
         'Registra las observaciones en la base de datos
         Dim daoOpinion As New audDaoOpinionAuditorPruebas()
         lblAreaSeleccionada.Text = drpAreaSeleccionada.SelectedValue
-        daoOpinion.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), lblIdEstudio.Text, "AS", 0, drpAreaSeleccionada.SelectedValue, txtopinionAuditor.Text, Request("idUsuario"))
+        daoOpinion.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), lblIdEstudio.Text, "AS", 0, drpAreaSeleccionada.SelectedValue, txtopinionAuditor.Text, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         'Se llena el label con el nuevo valor
         LlenarDatosOpinion()
         lblExito.Text = String.Format(CType(GetGlobalResourceObject("idioma", "lblExito"), String))
