@@ -176,7 +176,7 @@ Public Class ResultadosEvaluacionporAreaConsolidado
 
     Protected Sub btnguardar_Click(sender As Object, e As EventArgs) Handles btnguardar.Click
         Dim OpinionAuditorPruebasServicio As New audDaoOpinionAuditorPruebas()
-        OpinionAuditorPruebasServicio.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), Request("idEstudio"), "AC", 0, 0, txtopinionAuditor.Text, Request("idUsuario"))
+        OpinionAuditorPruebasServicio.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), Request("idEstudio"), "AC", 0, 0, txtopinionAuditor.Text, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         lblExito.Text = String.Format(GetGlobalResourceObject("idioma", "lblExito"))
         lblExito.Visible = True
         ValidarEstados()
