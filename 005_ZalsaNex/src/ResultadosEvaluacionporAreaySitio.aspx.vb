@@ -182,7 +182,7 @@ Public Class ResultadosEvaluacionporAreaySitio
     Protected Sub btnguardar_Click(sender As Object, e As EventArgs) Handles btnguardar.Click
         Dim DaoPruebas As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoOpinionAuditorPruebas
         lblareaSeleccionada.Text = drpAreaSeleccionada.SelectedValue
-        DaoPruebas.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), Request("idEstudio"), "AS", 0, drpAreaSeleccionada.SelectedValue, txtopinionAuditor.Text, Request("idUsuario"))
+        DaoPruebas.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), Request("idEstudio"), "AS", 0, drpAreaSeleccionada.SelectedValue, txtopinionAuditor.Text, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         LlenarDatosOpinion()
         lblExito.Text = String.Format(Me.GetGlobalResourceObject("idioma", "lblExito"))
         lblExito.Visible = True
