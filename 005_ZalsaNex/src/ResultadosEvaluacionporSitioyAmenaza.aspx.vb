@@ -229,7 +229,7 @@ Public Class ResultadosEvaluacionporSitioyAmenaza
         Dim objOpinionAuditor As New audDaoOpinionAuditorPruebas
         Me.lblSitioSeleccionado.Text = Me.drpSitioSeleccionado.SelectedValue
         objOpinionAuditor.GuardarOpinionAuditorPruebas(Left(Request("id"), 6), Request("idEstudio"), "SA", Me.drpSitioSeleccionado.SelectedValue, 0, _
-                                               Me.txtopinionAuditor.Text, Request("idUsuario"))
+                                               Me.txtopinionAuditor.Text, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
         LlenarDatosOpinion()
         Me.lblExito.Text = String.Format(GetGlobalResourceObject("idioma", "lblExito"))
         Me.lblExito.Visible = True
