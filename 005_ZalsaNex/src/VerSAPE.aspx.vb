@@ -472,7 +472,7 @@ Public Class VerSAPE
 
         Me.lblCategoriaSeleccionada.Text = drpCategorias.SelectedValue
 
-        SAPEs.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), Request("idEstudio"), "P", drpCategorias.SelectedValue, 0, 0, Me.txtopinionAuditor.Text, "CR", Request("idUsuario"))
+        SAPEs.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), Request("idEstudio"), "P", drpCategorias.SelectedValue, 0, 0, Me.txtopinionAuditor.Text, "CR", CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
 
         LlenarDatosCategorias(Request("idEstudio"))
 
