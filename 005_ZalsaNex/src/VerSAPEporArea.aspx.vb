@@ -140,6 +140,10 @@ Public Class VerSAPEporArea
     End Sub
 
     Private Sub LlenarDatosOpinion()
+        If drpAreas.SelectedValue = "" Then
+            txtopinionAuditor.Text = ""
+            Exit Sub
+        End If
         Dim audDaoOpinionAuditorControlInterno As New audEjecutarAuditoria.audDaoOpinionAuditorControlInterno
         Dim ds As DataSet = audDaoOpinionAuditorControlInterno.ConsultaropinionControlInterno(Left(Request("id"), 6), CInt(Request("idEstudio")), "P", 0, 0, drpAreas.SelectedValue, "")
 
@@ -345,7 +349,7 @@ Public Class VerSAPEporArea
         If Not IsNothing(Request("IdEmpresa")) Then
             Reporte.IdEstudio = Request("idEstudio")
             Reporte.IdEmpresa = Request("IdEmpresa")
-            Reporte.IdArea = drpAreas.SelectedValue
+            If drpAreas.SelectedValue <> "" Then Reporte.IdArea = drpAreas.SelectedValue
             idEmpresa = Request("IdEmpresa")
         End If
     End Sub
@@ -379,10 +383,11 @@ Public Class VerSAPEporArea
 
     Protected Sub btnguardar_Click(sender As Object, e As EventArgs) Handles btnguardar.Click
         Dim audDaoOpinionAuditorControlInterno As New audEjecutarAuditoria.audDaoOpinionAuditorControlInterno
+        If drpAreas.SelectedValue = "" Then Exit Sub
 
 
         lblAreaSeleccionada.Text = drpAreas.SelectedValue
-        audDaoOpinionAuditorControlInterno.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), CInt(Request("idEstudio")), "P", 0, 0, CInt(drpAreas.SelectedValue), txtopinionAuditor.Text, "AO", CInt(Request("idUsuario")))
+        audDaoOpinionAuditorControlInterno.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), CInt(Request("idEstudio")), "P", 0, 0, CInt(drpAreas.SelectedValue), txtopinionAuditor.Text, "AO", CInt(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         LlenarDatosAreas(CInt(Request("idEstudio")))
         drpAreas.SelectedValue = lblAreaSeleccionada.Text
         MostrarAmenazas()
