@@ -439,7 +439,7 @@ Public Class VerSAPEporEscenario
     Protected Sub btnguardar_Click(sender As Object, e As EventArgs) Handles btnguardar.Click
         Dim dao As New audDaoOpinionAuditorControlInterno
         lblEscenarioSeleccionado.Text = drpEscenarios.SelectedValue
-        dao.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), CInt(Request("idEstudio")), "P", 0, CInt(drpEscenarios.SelectedValue), 0, txtopinionAuditor.Text, "ER", CInt(Request("idUsuario")))
+        dao.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), CInt(Request("idEstudio")), "P", 0, CInt(drpEscenarios.SelectedValue), 0, txtopinionAuditor.Text, "ER", CInt(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         LlenarDatosEscenarios(CInt(Request("idEstudio")))
         drpEscenarios.SelectedValue = lblEscenarioSeleccionado.Text
         MostrarAmenazas()
