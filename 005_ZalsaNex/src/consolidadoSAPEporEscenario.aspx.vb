@@ -321,7 +321,7 @@ Partial Public Class ConsolidadoSAPEporEscenario
 
     Protected Sub btnguardarOpinionAuditor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnguardarOpinionAuditor.Click
         Dim daoOpinionAuditor As New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoOpinionAuditorControlInterno
-        daoOpinionAuditor.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), CInt(Request("idEstudio")), "G", 0, 0, 0, txtopinionAuditor.Text, "ER", CInt(Request("idUsuario")))
+        daoOpinionAuditor.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), CInt(Request("idEstudio")), "G", 0, 0, 0, txtopinionAuditor.Text, "ER", CInt(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         'Llamado al mensaje de exito
         'Cargando el mensaje de exito
         lblExito.Text = String.Format(GetGlobalResourceObject("idioma", "lblExito"))
