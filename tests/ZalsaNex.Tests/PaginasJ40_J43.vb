@@ -309,6 +309,19 @@ Public Class J43_ProteccionOfrecida
         Assert.Empty(b.Opciones("drpEscenarios"))
     End Sub
 
+    ' A study with no area yet opens its SAPE by area with the list of areas empty; saving there writes no opinion.
+    <Fact>
+    Public Sub ElSAPEPorAreaAbreUnEstudioSinAreas()
+        Const estudio As Integer = 143502
+        EstudiosPrueba.Crear(estudio, 1, "MenuEstados", "OpinionAuditorControlInterno", "EstudioArea")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', terminado = false WHERE idEstudio = @p0", estudio)
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, estudio, "T", "040401", "04040408")
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("VerSAPEporArea.aspx", estudio, "040405020203")).SinFalla()
+        Assert.Empty(b.Opciones("drpAreas"))
+        b.Enviar(V("txtopinionAuditor", "Sin areas"), "btnguardar").SinFalla()
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM OpinionAuditorControlInterno WHERE idEstudio = @p0", estudio)))
+    End Sub
+
     ' A consultant who opens the SAPE by area from a link carrying another user's id saves the area's
     ' opinion under her own id.
     <Fact>
