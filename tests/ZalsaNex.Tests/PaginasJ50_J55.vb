@@ -255,6 +255,16 @@ Public Class J51_EjecucionPruebasSustantivas
         Assert.Empty(b.Opciones("drpSitioSeleccionado"))
     End Sub
 
+    ' Saving the opinion of an audit with no site finished yet writes none.
+    <Fact>
+    Public Sub GuardarLaOpinionDeUnaAuditoriaSinSitiosTerminadosNoEscribeNada()
+        Sustantivas.NuevaAuditoria(151000, "0404070106")
+        Bd.Ejecutar("DELETE FROM OpinionPruebas WHERE idEstudio = 151001")
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("ResultadoEvaluacionExactitud.aspx", 151001, "0404070204")).SinFalla()
+        b.Enviar(V("txtopinionAuditor", "Sin sitios"), "btnGuardar").SinFalla()
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM OpinionPruebas WHERE idEstudio = 151001")))
+    End Sub
+
 End Class
 
 ' J52 Audit stage 7: COBIT information-criteria evaluation
