@@ -88,7 +88,7 @@ Partial Public Class EditarCriterioCobit
         DsCriterioCobit.TblCriterioCobit(0).descripcionCriterio = txtDescripcionCriterioCobit.Text
         DsCriterioCobit.TblCriterioCobit(0).nombreCriterio = txtNombreCriterioCobit.Text
         DsCriterioCobit.TblCriterioCobit(0).idEmpresa = lblIdEmpresa.Text
-        DsCriterioCobit.TblCriterioCobit(0).idUsuario = Request("idUsuario")
+        DsCriterioCobit.TblCriterioCobit(0).idUsuario = CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario
 
         Dim NCriterioCobit As audConfiguracion.IaudConfiguracionAuditoria = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.audConfiguracionAuditoria)
         Try
