@@ -470,7 +470,7 @@ Public Class DocumentarHallazgos
     Protected Sub btnGuardar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGuardar.Click
         Try
             Dim dao As New audDaoHallazgos
-            dao.GuardarAnalisisdeHallazgoControlInterno(txtCausasHallazgo.Text, CInt(drpCalificacionesImpacto.SelectedValue), txtDescripcionImpacto.Text, drpTipoEstandarComparacion.SelectedValue, txtEstandarComparacion.Text, Request("idUsuario"), Today, CInt(Request("idHallazgo")), txtdetalleHallazgo.Text)
+            dao.GuardarAnalisisdeHallazgoControlInterno(txtCausasHallazgo.Text, CInt(drpCalificacionesImpacto.SelectedValue), txtDescripcionImpacto.Text, drpTipoEstandarComparacion.SelectedValue, txtEstandarComparacion.Text, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Today, CInt(Request("idHallazgo")), txtdetalleHallazgo.Text)
             lblExito.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "lblExito")))
             lblExito.Visible = True
             CargarInformacionHallazgo()
@@ -489,12 +489,12 @@ Public Class DocumentarHallazgos
             Dim dao As New audDaoRecomendacionesHallazgos
 
             If TxtIdRecomendacion.Text = "" Then
-                dao.GuardarRecomendacionHallazgoAuditoria(0, CInt(Request("idHallazgo")), txtRecomendacion.Text, txtDetalleRecomendacion.Text, CInt(drpPrioridadRecomendacion.SelectedValue), CInt(Request("idUsuario")), CInt(Request("idEmpresa")))
+                dao.GuardarRecomendacionHallazgoAuditoria(0, CInt(Request("idHallazgo")), txtRecomendacion.Text, txtDetalleRecomendacion.Text, CInt(drpPrioridadRecomendacion.SelectedValue), CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")))
                 ActualizaropcionesEtapa8()
 
             Else
 
-                dao.GuardarRecomendacionHallazgoAuditoria(TxtIdRecomendacion.Text, CInt(Request("idHallazgo")), txtRecomendacion.Text, txtDetalleRecomendacion.Text, CInt(drpPrioridadRecomendacion.SelectedValue), CInt(Request("idUsuario")), CInt(Request("idEmpresa")))
+                dao.GuardarRecomendacionHallazgoAuditoria(TxtIdRecomendacion.Text, CInt(Request("idHallazgo")), txtRecomendacion.Text, txtDetalleRecomendacion.Text, CInt(drpPrioridadRecomendacion.SelectedValue), CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")))
 
             End If
 
@@ -927,13 +927,13 @@ Public Class DocumentarHallazgos
 
                 Else
 
-                    Dim dsrevisor As DsUsuario = daoUsr.ConsultarUsuarioPoridUsuario(CInt(Request("idUsuario")))
+                    Dim dsrevisor As DsUsuario = daoUsr.ConsultarUsuarioPoridUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
                     lblSupervisorreviso.Text = dsrevisor.TblUsuario(0).idUsuario & "-" & dsrevisor.TblUsuario(0).nombreUsuario
 
                 End If
             Else
 
-                Dim dsrevisor As DsUsuario = daoUsr.ConsultarUsuarioPoridUsuario(CInt(Request("idUsuario")))
+                Dim dsrevisor As DsUsuario = daoUsr.ConsultarUsuarioPoridUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
                 lblSupervisorreviso.Text = dsrevisor.TblUsuario(0).idUsuario & "-" & dsrevisor.TblUsuario(0).nombreUsuario
 
             End If
@@ -946,7 +946,7 @@ Public Class DocumentarHallazgos
             dsperfiles = dao1.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, CInt(Request("idEmpresa")), 0)
 
 
-            Dim dsrevisor As DsUsuario = daoUsr.ConsultarUsuarioPoridUsuario(CInt(Request("idUsuario")))
+            Dim dsrevisor As DsUsuario = daoUsr.ConsultarUsuarioPoridUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
             lblSupervisorreviso.Text = dsrevisor.TblUsuario(0).idUsuario & "-" & dsrevisor.TblUsuario(0).nombreUsuario
 
         End If
@@ -993,7 +993,7 @@ Public Class DocumentarHallazgos
         Try
 
             Dim dao As New audDaoHallazgos
-            dao.GuardarRevisiondeHallazgoControlInterno(CInt(Request("idUsuario")), Date.Today, CInt(Request("idHallazgo")))
+            dao.GuardarRevisiondeHallazgoControlInterno(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Date.Today, CInt(Request("idHallazgo")))
             lblExito.Text = String.Format(CStr(GetGlobalResourceObject("idioma", "lblExito")))
             lblExito.Visible = True
 
