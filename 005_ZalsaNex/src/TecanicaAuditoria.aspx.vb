@@ -185,10 +185,10 @@ Public Class TecanicaAuditoria
         Try
             If Me.txtId.Text.Trim = "" Then
 
-                Me.txtId.Text = daoTecnica.GuardarTecnicaAuditoria(Me.txtDescripcion.Text.Trim, Me.txtDetalle.Text.Trim, Me.rblTipo.SelectedValue, Me.lblIdEmpresa.Text, Request("idUsuario"))
+                Me.txtId.Text = daoTecnica.GuardarTecnicaAuditoria(Me.txtDescripcion.Text.Trim, Me.txtDetalle.Text.Trim, Me.rblTipo.SelectedValue, Me.lblIdEmpresa.Text, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
             Else
 
-                daoTecnica.ActualizarTecnicaAuditoria(Me.txtId.Text.Trim, Me.txtDescripcion.Text.Trim, Me.txtDetalle.Text.Trim, Me.rblTipo.SelectedValue, Request("idUsuario"))
+                daoTecnica.ActualizarTecnicaAuditoria(Me.txtId.Text.Trim, Me.txtDescripcion.Text.Trim, Me.txtDetalle.Text.Trim, Me.rblTipo.SelectedValue, CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
             End If
             Me.lblExito.Text = String.Format(GetGlobalResourceObject("Idioma", "lblExito"))
             Me.lblExito.Visible = True
