@@ -349,7 +349,7 @@ Public Class EvaluarProteccionOfrecida
                 'Consultar el estudio amenaza escenario
 
                 Dim dsEstudioAmenazaEscenario As DataSet = daoEstudioAmenazaEscenario.ConsultarEstudioAmenazaEscenarioPoridEstudioAmenazaAndidEstudioEscenario(Request("idEstudioAmenaza"), Request("idEstudioEscenario"))
-                objHallazgos.GuardarHallazgoControlInterno(dsEstudioAmenaza.TblEstudioAmenaza(0).idAmenaza, Request("idEstudio"), dsEstudioEscenario.TblEstudioEscenario(0).idEscenario, Me.lblHallazgo.Text, "CI", Left(Request("id"), 6), dsEstudioAmenazaEscenario.Tables(0).Rows(0)("idEstudioAmenazaEscenario"), Request("idEstudioAmenaza"), Request("idEstudioEscenario"), Request("idUsuario"))
+                objHallazgos.GuardarHallazgoControlInterno(dsEstudioAmenaza.TblEstudioAmenaza(0).idAmenaza, Request("idEstudio"), dsEstudioEscenario.TblEstudioEscenario(0).idEscenario, Me.lblHallazgo.Text, "CI", Left(Request("id"), 6), dsEstudioAmenazaEscenario.Tables(0).Rows(0)("idEstudioAmenazaEscenario"), Request("idEstudioAmenaza"), Request("idEstudioEscenario"), CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
             ElseIf dsEvaluaciones.TblEstudioAmenazaEscenario(0).proteccionExistente = "Apropiada" Then
                 objHallazgos.EliminarHallazgoControlInterno(dsEstudioAmenaza.TblEstudioAmenaza(0).idAmenaza, Request("idEstudio"), dsEstudioEscenario.TblEstudioEscenario(0).idEscenario, "CI", Left(Request("id"), 6))
                 Me.lblTituloHallazgo.Text = ""
