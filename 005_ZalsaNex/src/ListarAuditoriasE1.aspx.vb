@@ -567,7 +567,7 @@ Public Class ListarAuditoriasE1
         ' y luego realizar el proceso de copiar el estudio anterior.
         Dim daoEstudio As New SistemaGestionRiesgos.DaoEstudio
         Try
-            daoEstudio.CrearAuditoriaDesdeAuditoria(Me.gvCopia.SelectedRow.Cells(1).Text, Me.txtNuevoNombre.Text.Trim(), Request("idUsuario"))
+            daoEstudio.CrearAuditoriaDesdeAuditoria(Me.gvCopia.SelectedRow.Cells(1).Text, Me.txtNuevoNombre.Text.Trim(), CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario)
 
             Me.lblExito.Visible = False
             Me.LlenarDatosEstudios(CInt(Me.lblIdEmpresa.Text))
