@@ -79,6 +79,30 @@ Public Class J44_HallazgosYRecomendaciones
         Assert.DoesNotContain(" ASO ", reporte)
     End Sub
 
+    ' The admin documents a finding from a list whose address carries a consultant's user id: the analysis,
+    ' the recommendation and the review are recorded as his, and the review tab names him as the reviewer.
+    <Fact>
+    Public Sub ElAnalisisLaRecomendacionYLaRevisionSonDelUsuarioQueEntroAunqueLaDireccionTraigaOtro()
+        Const estudio As Integer = 144001
+        Etapas5y6.AuditoriaConHallazgos(144000)
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 144901", "DELETE FROM Usuario WHERE idUsuario = 144901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (144901, 'j44ana', 'Ana', 'Rojas', true, 1, 19)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (144901, 144901, 1, 19)")
+        Dim id = CInt(Bd.Valor("SELECT idHallazgo FROM HallazgosAuditoria WHERE idEstudio = @p0 AND idAmenaza = 144001", estudio))
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("ListarHallazgosdeAuditoria.aspx", estudio, "04040503").Replace("idUsuario=1&", "idUsuario=144901&")).SinFalla()
+        b.Pulsar("lnkResponder", "", b.Filas("gvListaHallazgosControlInterno").Skip(1).ToList().FindIndex(Function(f) f(1) = "Pagos sin conciliar")).SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="1").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"txtdetalleHallazgo", "Diez pagos duplicados en marzo"}, {"txtCausasHallazgo", "Sin conciliacion diaria"},
+                 {"txtDescripcionImpacto", "Perdida de fondos"}, {"drpCalificacionesImpacto", "1"}, {"txtEstandarComparacion", "Manual de tesoreria"}}, "btnGuardar").SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="2").SinFalla()
+        b.Enviar(New Dictionary(Of String, String) From {{"txtRecomendacion", "Conciliar a diario"}, {"txtDetalleRecomendacion", "Conciliar los pagos cada dia"}, {"drpPrioridadRecomendacion", "1"}}, "btnGuardarRecomendacion").SinFalla()
+        b.Enviar(objetivo:="MenuPestanas", argumento:="4").SinFalla()
+        Assert.Equal("1-Administrador", Etapas5y6.Mensaje(b, "lblSupervisorreviso"))
+        b.Enviar(boton:="btnGuardarrevision").SinFalla()
+        Assert.Equal("1 1", Bd.Valor("SELECT idAuditor || ' ' || idSupervisor FROM HallazgosAuditoria WHERE idHallazgo = @p0", id).ToString())
+        Assert.Equal(1, CInt(Bd.Valor("SELECT idUsuario FROM RecomendacionesHallazgosAuditoria WHERE idHallazgo = @p0", id)))
+    End Sub
+
     ' A file reference whose name is already in the folder is refused with its notice; the first file stays.
     <Fact>
     Public Sub UnArchivoDeReferenciaConElNombreDeOtroNoLoReemplaza()
