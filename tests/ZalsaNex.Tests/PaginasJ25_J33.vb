@@ -587,4 +587,18 @@ Public Class J31_CriteriosCobit
         Assert.Equal({"J31 Eficacia"}, criterios().Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J31 ")))
     End Sub
 
+    ' The admin adds a criterion from a list whose address carries a consultant's user id: the criterion is
+    ' recorded as saved by the admin, the user signed in.
+    <Fact>
+    Public Sub ElCriterioQuedaGuardadoPorElUsuarioQueEntroAunqueLaDireccionTraigaOtro()
+        Bd.Ejecutar("DELETE FROM CriterioCobit WHERE nombreCriterio LIKE 'J31u %'")
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 131901", "DELETE FROM Usuario WHERE idUsuario = 131901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (131901, 'j31eva', 'Eva', 'Paz', true, 1, 19)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (131901, 131901, 1, 19)")
+        Dim b = New Navegador().Entrar().Abrir("/audConfiguracion/ListarCriterioCobit.aspx?idEmpresa=1&idUsuario=131901&id=0403030104").SinFalla()
+        b.Enviar(boton:="btnAgregarCriterioCobit").Enviar(V("txtNombreCriterioCobit", "J31u Disponibilidad", "txtDescripcionCriterioCobit", "Informacion a tiempo"), "btnAgregarCriterioCobit").SinFalla()
+        Assert.True(Visible(b, "lblExito"))
+        Assert.Equal(1, CInt(Bd.Valor("SELECT idUsuario FROM CriterioCobit WHERE nombreCriterio = 'J31u Disponibilidad'")))
+    End Sub
+
 End Class
