@@ -178,6 +178,25 @@ Public Class J32_ListaAuditorias
         Assert.True(Visible(b, "lblCodigoNoValido"))
     End Sub
 
+    ' The admin copies an audit from a list whose address carries a consultant's user id: the copy is
+    ' assigned to the admin, who made it, and not to the consultant.
+    <Fact>
+    Public Sub LaAuditoriaCopiadaQuedaAsignadaAQuienLaCopioAunqueLaDireccionTraigaOtroUsuario()
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio LIKE 'J32c %')")
+        Bd.Ejecutar("DELETE FROM Estudio WHERE nombreEstudio LIKE 'J32c %'")
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 132901", "DELETE FROM Usuario WHERE idUsuario = 132901", "DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = 132100")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (132901, 'j32sara', 'Sara', 'Luna', true, 1, 19)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (132901, 132901, 1, 19)")
+        Bd.Ejecutar("INSERT INTO ProcesoEmpresa (idProcesoEmpresa, descripcionProceso, idEmpresa, idTipoMacroproceso) VALUES (132100, 'J32c Bancos', 1, 1)")
+        Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio, idTipoEstudio, idProcesoEmpresa) VALUES (132101, 1, 'J32c Auditoria de bancos', 1, 132100)")
+        Dim b = New Navegador().Entrar().Abrir("/audEjecutarAuditoria/ListarAuditoriasE1.aspx?idEmpresa=1&idUsuario=132901&id=0404").SinFalla()
+        b.Enviar(boton:="btnAgregarEstudio").Enviar(V("rbtnTipoEstudio", "1", "txtEstudio", "J32c Auditoria de bancos 2026", "drpTipoProceso", "132100"), "btnCopiar").SinFalla()
+        b.Enviar(objetivo:="gvCopia", argumento:="Select$0").SinFalla()
+        b.Enviar(V("txtNuevoNombre", "J32c Auditoria de bancos 2026"), "btnCopia").SinFalla()
+        Dim copia = CInt(Bd.Valor("SELECT idEstudio FROM Estudio WHERE nombreEstudio = 'J32c Auditoria de bancos 2026'"))
+        Assert.Equal("1", Bd.Valor("SELECT string_agg(idUsuario::text, ',') FROM UsuarioEstudio WHERE idEstudio = @p0", copia).ToString())
+    End Sub
+
     <Fact>
     Public Sub LaNotaDelSupervisorLaVeSoloSuAuditorYAlComentarlaQuedaCerrada()
         Bd.Ejecutar("DELETE FROM NotasAuditor WHERE idEstudio = 132000")
