@@ -215,7 +215,9 @@ Partial Public Class ListarTrabajosParaCronograma
 
     Protected Sub btnCerrarPlan_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCerrarPlan.Click
         Dim terminarPlan As audDaoEstadosPlaneacion = New audDaoEstadosPlaneacion()
-        terminarPlan.CerrarPlanAnualInternas(Request("idEmpresa"), Request("periodoFiscal"))
+        If Me.btnCerrarPlan.Visible Then
+            terminarPlan.CerrarPlanAnualInternas(Request("idEmpresa"), Request("periodoFiscal"))
+        End If
         Me.btnCerrarPlan.Visible = False
     End Sub
 
