@@ -196,7 +196,9 @@ Partial Class ProgramacionListarEmpresasAuditadas
 
     Protected Sub btnCerrarPlan_Click(sender As Object, e As EventArgs) Handles btnCerrarPlan.Click
         Dim daoEstadosPlaneacion As New audDaoEstadosPlaneacion
-        daoEstadosPlaneacion.CerrarPlanAnualExternas(CInt(Request.Item("idEmpresa")), Request.Item("periodoFiscal"))
+        If btnCerrarPlan.Visible Then
+            daoEstadosPlaneacion.CerrarPlanAnualExternas(CInt(Request.Item("idEmpresa")), Request.Item("periodoFiscal"))
+        End If
         btnCerrarPlan.Visible = False
     End Sub
 End Class
