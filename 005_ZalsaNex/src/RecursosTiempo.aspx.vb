@@ -37,6 +37,8 @@ Public Class RecursosTiempo
             LlenarDatosEtapas(CInt(Request("idEmpresa")), CInt(Request("idEstudio")))
             validarPermisos()
             validarEstados()
+        Else
+            validarPermisos()
         End If
     End Sub
 
