@@ -57,7 +57,7 @@ Public Class MetodoDelphy
                 numeroParticipantes = CInt(Request("numeroParticipantes"))
             End If
 
-            lblIdEmpresa.Text = Request("IdEmpresa")
+            lblIdEmpresa.Text = idEmpresa
             lblIdEstudio.Text = Request("IdEstudio")
             lblNumParticipantes.Text = Request("numeroParticipantes")
 
@@ -136,6 +136,7 @@ Public Class MetodoDelphy
         ds = dao.CargarEstudio(idEstudio)
         lblNombreEstudio.Text = ds.TblEstudio(0).nombreEstudio
         lblNombreEmpresa.Text = ds.TblEstudio(0).nombreEmpresa
+        idEmpresa = ds.TblEstudio(0).idEmpresa
     End Sub
 
     ''' <summary>
