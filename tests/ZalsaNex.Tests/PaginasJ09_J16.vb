@@ -533,6 +533,28 @@ Public Class J15_PlanInterno
         Assert.NotEqual("", PaginasJ09J16.Etiqueta(b, "lblRelacionDetalle"))
     End Sub
 
+    ' A user whose profile in the company becomes a team leader's while the annual schedule is open, with
+    ' every job detailed, presses Close plan: the page hides the button for that profile and the plan stays open.
+    <Fact>
+    Public Sub UnPerfilQueYaNoCierraElPlanNoLoCierraDesdeElCronogramaAbierto()
+        Dim anno = PaginasJ09J16.PlanInterno(115)
+        J14J31.MatrizInterna(115500, anno)
+        For Each t In {115501, 115502}
+            Bd.Ejecutar("INSERT INTO TrabajoAuditoriaSeleccionado (idTrabajoAuditoria, idEmpresa, annoFiscal, idTipoAuditoria, terminado) VALUES (@p0, 1, @p1, 115500, false)", t, anno)
+            Bd.Ejecutar("INSERT INTO TrabajoAudCandidatoInternas (idTrabajoAudCandidato, nombreTrabajo, annoFiscal, idEmpresaAuditora) VALUES (@p0, 'Trabajo ' || @p0, @p1, 1)", t, anno)
+        Next
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario = 115901")
+        Bd.Ejecutar("DELETE FROM Usuario WHERE idUsuario = 115901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (115901, 'j15auditor', 'Ana', 'Rojas', true, 1, 16)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (115901, 115901, 1, 16)")
+        Dim b = PaginasJ09J16.AbrirPlan(New Navegador().Entrar("j15auditor"), anno, "040202", "0402020302", "ListarTrabajosParaCronograma").SinFalla()
+        Assert.Contains("btnCerrarPlan", b.Html)
+        Bd.Ejecutar("UPDATE UsuarioEstudio SET idPerfil = 18 WHERE idUsuario = 115901")
+        b.Enviar(boton:="btnCerrarPlan").SinFalla()
+        Assert.DoesNotContain("btnCerrarPlan", b.Html)
+        Assert.Equal(0, CInt(Bd.Valor("SELECT COUNT(*) FROM TrabajoAuditoriaSeleccionado WHERE idEmpresa = 1 AND annoFiscal = @p0 AND terminado", anno)))
+    End Sub
+
 End Class
 
 ' J16 Plan interno: seguimiento de las auditorías planeadas
