@@ -133,6 +133,25 @@ Public Class J35_RecursosEtapaUno
         Assert.Equal(8D, CDec(Bd.Valor("SELECT horas FROM Etapa WHERE idEstudio = 135200 AND idEtapa = '040402'")))
     End Sub
 
+    ' Un auditor al que quitan de la empresa con los tiempos abiertos ya no los guarda: la página lo
+    ' lleva a la de sin permisos y los porcentajes quedan como estaban.
+    <Fact>
+    Public Sub UnUsuarioQuitadoDeLaEmpresaNoGuardaLosTiemposQueTeniaAbiertos()
+        AuditoriaPrueba.Crear(135300, 1, "Etapa", "DuracionEstimadaAuditoria")
+        Call New audDaoDuracionEstimada().InsertarDuracionEstimada(New DateTime(2026, 2, 1), New DateTime(2026, 3, 1), "80", 1, 135300)
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario = 135901")
+        Bd.Ejecutar("DELETE FROM Usuario WHERE idUsuario = 135901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (135901, 'j35auditor', 'Luis', 'Mora', true, 1, 16)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (135901, 135901, 1, 16)")
+        Dim b = New Navegador().Entrar("j35auditor").Abrir(AuditoriaPrueba.Ruta("RecursosTiempo.aspx", 135300, "0404010201")).SinFalla()
+        Dim planeacion = AuditoriaPrueba.Casilla(b, "gvListaRecusosTiempo", "01", "txtporcentaje")
+        Dim conocimiento = AuditoriaPrueba.Casilla(b, "gvListaRecusosTiempo", "02", "txtporcentaje")
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idUsuario = 135901")
+        b.Enviar(New Dictionary(Of String, String) From {{planeacion, "25"}, {conocimiento, "10"}}, "btnGuardar").SinFalla()
+        Assert.Contains("SinPermisos.aspx", b.Url.ToString())
+        Assert.Equal(20D, CDec(Bd.Valor("SELECT porcentaje FROM Etapa WHERE idEstudio = 135300 AND idEtapa = '040401'")))
+    End Sub
+
     <Fact>
     Public Sub LasEtapasRepartenLasHorasEstimadasYSeAjustanUnaAUna()
         Bd.Ejecutar("DELETE FROM Etapa WHERE idEstudio = 135000")
