@@ -84,6 +84,11 @@ Public Class EditarPreguntasCobit
     End Sub
 
     Protected Sub btnAgregar_Click(sender As Object, e As EventArgs) Handles btnAgregar.Click
+        If drpPeso.SelectedValue = "" Then
+            lblExito.Text = String.Format(CStr(GetGlobalResourceObject("Idioma", "SeleccioneRespuesta")))
+            lblExito.Visible = True
+            Exit Sub
+        End If
         Dim dsPreguntaCobit As New DsPreguntaCobit
         dsPreguntaCobit.tblPreguntaCobit.AddtblPreguntaCobitRow(dsPreguntaCobit.tblPreguntaCobit.NewtblPreguntaCobitRow())
 
