@@ -240,7 +240,7 @@ Public Class SeleccionarAlternativaTratamientoEtapa2
         Next
 
         Try
-            servicio.GuardarSeleccionAmenazas(ds)
+            If ds.TblEstudioAmenaza.Count > 0 Then servicio.GuardarSeleccionAmenazas(ds)
             VerificarEstado("0404031001")
             ValidaSeleccion()
             lblExito.Text = String.Format(Me.GetGlobalResourceObject("Idioma", "lblExito"))
