@@ -121,7 +121,7 @@ Partial Public Class AsignarMotivosE8
     Private Function CargarIdPlanEjecucion() As String
         Dim objDaoEjecucionSeguimiento As New audDaoEjecucionSeguimiento
         Dim DtsIdPlanEjecucion As DataSet
-        DtsIdPlanEjecucion = objDaoEjecucionSeguimiento.ConsultarMaximoIdTablaEjecucionSeguimientoporIdPlanResponsables(CInt(Request("idPlan")))
+        DtsIdPlanEjecucion = objDaoEjecucionSeguimiento.ConsultarTablaEjecucionSeguimientoporIdPlanResponsables(CInt(Request("idPlan")), CInt(Me.lblidFechaCorte.Text))
         Dim idEjecucionSeguimiento As String
         idEjecucionSeguimiento = ""
         If DtsIdPlanEjecucion.Tables(0).Rows.Count > 0 Then
