@@ -600,6 +600,9 @@ Public Class J31_CriteriosCobit
             Assert.True(Visible(b, "lblExito"))
             b.Enviar(boton:="btnAdicionar").SinFalla()
         Next
+        ' a question with no answer chosen is refused and not saved
+        b.Enviar(V("txtDescripcion", "Sin respuesta?", "drpPeso", ""), "btnAgregar").SinFalla()
+        Assert.Contains("Seleccione respuesta", b.Texto())
         Assert.Equal({"Se usa la informacion?", "Llega a tiempo?"}, b.Abrir(preguntas).Filas("gvListaCriterioCobit").Skip(1).Select(Function(f) f(0)))
 
         b.Abrir(lista).Pulsar("lnkEliminar", "", criterios().FindIndex(Function(f) f(0) = "J31 Integridad")).SinFalla()
