@@ -60,6 +60,18 @@ Public Class J40_PerfilesRiesgoInherente
         Assert.Equal({"140002", "140001,140002", ""}, {guardadas(140001), guardadas(140003), guardadas(140002)})
     End Sub
 
+    ' Una auditoría que aún no tiene amenazas con riesgo inherente guarda su selección vacía sin fallar.
+    <Fact>
+    Public Sub SinAmenazasLaSeleccionSeGuardaSinFallar()
+        Const estudio As Integer = 140501
+        Bd.Ejecutar("DELETE FROM MenuEstados WHERE idEstudio = @p0", estudio)
+        EstudiosPrueba.Crear(estudio, 1, "EstudioAmenaza")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', terminado = false WHERE idEstudio = @p0", estudio)
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("SeleccionarAlternativaTratamientoEtapa2.aspx", estudio, "04040308")).SinFalla()
+        b.Enviar(boton:="btnGuardar").SinFalla()
+        Assert.True(EstudioRiesgos.Visible(b, "lblExito"))
+    End Sub
+
 End Class
 
 ' J41 Etapa 4: matrices de localización de amenazas (escenario x área x categoría de riesgo)
