@@ -402,6 +402,15 @@ Public Class J54_PlanYEjecucionSeguimiento
         b.Enviar(V("txtFechaCompromisoResponsableImplantar", "15/03/2026"), "btnGuardar").SinFalla()
         Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblFechaCorteultima"))
         Assert.Equal(1L, CLng(Bd.Valor("SELECT count(*) FROM FechaCorte WHERE idEstudio = @p0", estudio)))
+
+        ' at a later cut-off the reason given again is kept for that cut-off, and the first one keeps its own
+        b.Abrir(Etapas5y6.Ruta("EjecucionSeguimienotHallazgosyRecomendacionesControInterno.aspx", estudio, "0404080102")).SinFalla()
+        b.Enviar(boton:="btnNuevaFechaCorte").SinFalla()
+        b.Enviar(V("txtFechaCompromisoResponsableImplantar", "30/04/2026"), "btnGuardar").SinFalla()
+        b.Enviar(V("gvRecomendacionesRespuesta$ctl02$drpRespuesta", "3"), objetivo:="gvRecomendacionesRespuesta$ctl02$drpRespuesta").SinFalla()
+        b.Enviar(V("txtopinionAuditor", "Sigue", Sustantivas.Fila(b, "gvListaMotivos", "Cambio de personal") & "$chkSeleccionMotivo", "on"), "btnAgregar").SinFalla()
+        Assert.NotEqual("", Etapas5y6.Mensaje(b, "lblExito"))
+        Assert.Equal("2026-03-31 Cambio de personal, 2026-04-30 Cambio de personal", CStr(Bd.Valor("SELECT string_agg(to_char(f.FechaCorte, 'YYYY-MM-DD') || ' ' || m.descripcion, ', ' ORDER BY f.FechaCorte) FROM MotivosSeguimientoSeleccionados s JOIN MotivosSeguimiento m ON m.idMotivo = s.idMotivo JOIN EjecucionSeguimiento e ON e.idEjecucionSeguimiento = s.idEjecucionSeguimiento JOIN FechaCorte f ON f.idFechaCorte = e.idFechaCorte WHERE m.idEstudio = @p0", estudio)))
     End Sub
 
     ' A finding that has no recommendations yet opens its follow-up plan all the same.
