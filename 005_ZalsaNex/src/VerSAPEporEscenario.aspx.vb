@@ -438,6 +438,7 @@ Public Class VerSAPEporEscenario
 
     Protected Sub btnguardar_Click(sender As Object, e As EventArgs) Handles btnguardar.Click
         Dim dao As New audDaoOpinionAuditorControlInterno
+        If drpEscenarios.SelectedValue = "" Then Exit Sub
         lblEscenarioSeleccionado.Text = drpEscenarios.SelectedValue
         dao.GuardarOpinionAuditorControlInterno(Left(Request("id"), 6), CInt(Request("idEstudio")), "P", 0, CInt(drpEscenarios.SelectedValue), 0, txtopinionAuditor.Text, "ER", CInt(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario))
         LlenarDatosEscenarios(CInt(Request("idEstudio")))
