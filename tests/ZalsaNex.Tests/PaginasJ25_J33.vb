@@ -178,6 +178,25 @@ Public Class J32_ListaAuditorias
         Assert.True(Visible(b, "lblCodigoNoValido"))
     End Sub
 
+    ' The admin copies an audit from a list whose address carries a consultant's user id: the copy is
+    ' assigned to the admin, who made it, and not to the consultant.
+    <Fact>
+    Public Sub LaAuditoriaCopiadaQuedaAsignadaAQuienLaCopioAunqueLaDireccionTraigaOtroUsuario()
+        Bd.Ejecutar("DELETE FROM UsuarioEstudio WHERE idEstudio IN (SELECT idEstudio FROM Estudio WHERE nombreEstudio LIKE 'J32c %')")
+        Bd.Ejecutar("DELETE FROM Estudio WHERE nombreEstudio LIKE 'J32c %'")
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 132901", "DELETE FROM Usuario WHERE idUsuario = 132901", "DELETE FROM ProcesoEmpresa WHERE idProcesoEmpresa = 132100")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (132901, 'j32sara', 'Sara', 'Luna', true, 1, 19)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (132901, 132901, 1, 19)")
+        Bd.Ejecutar("INSERT INTO ProcesoEmpresa (idProcesoEmpresa, descripcionProceso, idEmpresa, idTipoMacroproceso) VALUES (132100, 'J32c Bancos', 1, 1)")
+        Bd.Ejecutar("INSERT INTO Estudio (idEstudio, idEmpresa, nombreEstudio, idTipoEstudio, idProcesoEmpresa) VALUES (132101, 1, 'J32c Auditoria de bancos', 1, 132100)")
+        Dim b = New Navegador().Entrar().Abrir("/audEjecutarAuditoria/ListarAuditoriasE1.aspx?idEmpresa=1&idUsuario=132901&id=0404").SinFalla()
+        b.Enviar(boton:="btnAgregarEstudio").Enviar(V("rbtnTipoEstudio", "1", "txtEstudio", "J32c Auditoria de bancos 2026", "drpTipoProceso", "132100"), "btnCopiar").SinFalla()
+        b.Enviar(objetivo:="gvCopia", argumento:="Select$0").SinFalla()
+        b.Enviar(V("txtNuevoNombre", "J32c Auditoria de bancos 2026"), "btnCopia").SinFalla()
+        Dim copia = CInt(Bd.Valor("SELECT idEstudio FROM Estudio WHERE nombreEstudio = 'J32c Auditoria de bancos 2026'"))
+        Assert.Equal("1", Bd.Valor("SELECT string_agg(idUsuario::text, ',') FROM UsuarioEstudio WHERE idEstudio = @p0", copia).ToString())
+    End Sub
+
     <Fact>
     Public Sub LaNotaDelSupervisorLaVeSoloSuAuditorYAlComentarlaQuedaCerrada()
         Bd.Ejecutar("DELETE FROM NotasAuditor WHERE idEstudio = 132000")
@@ -581,10 +600,27 @@ Public Class J31_CriteriosCobit
             Assert.True(Visible(b, "lblExito"))
             b.Enviar(boton:="btnAdicionar").SinFalla()
         Next
+        ' a question with no answer chosen is refused and not saved
+        b.Enviar(V("txtDescripcion", "Sin respuesta?", "drpPeso", ""), "btnAgregar").SinFalla()
+        Assert.Contains("Seleccione respuesta", b.Texto())
         Assert.Equal({"Se usa la informacion?", "Llega a tiempo?"}, b.Abrir(preguntas).Filas("gvListaCriterioCobit").Skip(1).Select(Function(f) f(0)))
 
         b.Abrir(lista).Pulsar("lnkEliminar", "", criterios().FindIndex(Function(f) f(0) = "J31 Integridad")).SinFalla()
         Assert.Equal({"J31 Eficacia"}, criterios().Select(Function(f) f(0)).Where(Function(n) n.StartsWith("J31 ")))
+    End Sub
+
+    ' The admin adds a criterion from a list whose address carries a consultant's user id: the criterion is
+    ' recorded as saved by the admin, the user signed in.
+    <Fact>
+    Public Sub ElCriterioQuedaGuardadoPorElUsuarioQueEntroAunqueLaDireccionTraigaOtro()
+        Bd.Ejecutar("DELETE FROM CriterioCobit WHERE nombreCriterio LIKE 'J31u %'")
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 131901", "DELETE FROM Usuario WHERE idUsuario = 131901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (131901, 'j31eva', 'Eva', 'Paz', true, 1, 19)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (131901, 131901, 1, 19)")
+        Dim b = New Navegador().Entrar().Abrir("/audConfiguracion/ListarCriterioCobit.aspx?idEmpresa=1&idUsuario=131901&id=0403030104").SinFalla()
+        b.Enviar(boton:="btnAgregarCriterioCobit").Enviar(V("txtNombreCriterioCobit", "J31u Disponibilidad", "txtDescripcionCriterioCobit", "Informacion a tiempo"), "btnAgregarCriterioCobit").SinFalla()
+        Assert.True(Visible(b, "lblExito"))
+        Assert.Equal(1, CInt(Bd.Valor("SELECT idUsuario FROM CriterioCobit WHERE nombreCriterio = 'J31u Disponibilidad'")))
     End Sub
 
 End Class

@@ -60,6 +60,18 @@ Public Class J40_PerfilesRiesgoInherente
         Assert.Equal({"140002", "140001,140002", ""}, {guardadas(140001), guardadas(140003), guardadas(140002)})
     End Sub
 
+    ' Una auditoría que aún no tiene amenazas con riesgo inherente guarda su selección vacía sin fallar.
+    <Fact>
+    Public Sub SinAmenazasLaSeleccionSeGuardaSinFallar()
+        Const estudio As Integer = 140501
+        Bd.Ejecutar("DELETE FROM MenuEstados WHERE idEstudio = @p0", estudio)
+        EstudiosPrueba.Crear(estudio, 1, "EstudioAmenaza")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', terminado = false WHERE idEstudio = @p0", estudio)
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("SeleccionarAlternativaTratamientoEtapa2.aspx", estudio, "04040308")).SinFalla()
+        b.Enviar(boton:="btnGuardar").SinFalla()
+        Assert.True(EstudioRiesgos.Visible(b, "lblExito"))
+    End Sub
+
 End Class
 
 ' J41 Etapa 4: matrices de localización de amenazas (escenario x área x categoría de riesgo)
@@ -307,6 +319,33 @@ Public Class J43_ProteccionOfrecida
         Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, estudio, "T", "040401", "04040408")
         Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("VerSAPEporEscenario.aspx", estudio, "040405020202")).SinFalla()
         Assert.Empty(b.Opciones("drpEscenarios"))
+    End Sub
+
+    ' A study with no area yet opens its SAPE by area with the list of areas empty; saving there writes no opinion.
+    <Fact>
+    Public Sub ElSAPEPorAreaAbreUnEstudioSinAreas()
+        Const estudio As Integer = 143502
+        EstudiosPrueba.Crear(estudio, 1, "MenuEstados", "OpinionAuditorControlInterno", "EstudioArea")
+        Bd.Ejecutar("UPDATE Estudio SET EstadoE5 = 'PI', EstadoE6 = 'PI', EstadoE7 = 'PI', terminado = false WHERE idEstudio = @p0", estudio)
+        Call New Com.Alvozo.Core.Seguridad.Dao.SiteMapDao().ActualizarEstados(1, estudio, "T", "040401", "04040408")
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("VerSAPEporArea.aspx", estudio, "040405020203")).SinFalla()
+        Assert.Empty(b.Opciones("drpAreas"))
+        b.Enviar(V("txtopinionAuditor", "Sin areas"), "btnguardar").SinFalla()
+        Assert.Equal(0L, CLng(Bd.Valor("SELECT COUNT(*) FROM OpinionAuditorControlInterno WHERE idEstudio = @p0", estudio)))
+    End Sub
+
+    ' A consultant who opens the SAPE by area from a link carrying another user's id saves the area's
+    ' opinion under her own id.
+    <Fact>
+    Public Sub LaOpinionDelSAPEPorAreaQuedaANombreDelUsuarioQueEntro()
+        Const estudio As Integer = 143001
+        EstudioRiesgos.Crear(143000)
+        J14J31.Borrar("DELETE FROM UsuarioEstudio WHERE idUsuario = 143901", "DELETE FROM Usuario WHERE idUsuario = 143901")
+        Bd.Ejecutar("INSERT INTO Usuario (idUsuario, login, nombreUsuario, apellidoUsuario, activo, idEmpresa, idPerfil) VALUES (143901, 'j43ana', 'Ana', 'Rios', true, 1, 19)")
+        Bd.Ejecutar("INSERT INTO UsuarioEstudio (idUsuarioEstudio, idUsuario, idEmpresa, idPerfil) VALUES (143901, 143901, 1, 19)")
+        Dim b = New Navegador().Entrar("j43ana").Abrir(EstudioRiesgos.Ruta("VerSAPEporArea.aspx", estudio, "040405020203")).SinFalla()
+        b.Enviar(V("drpAreas", "143001", "txtopinionAuditor", "Controles suficientes"), "btnguardar").SinFalla()
+        Assert.Equal(143901, CInt(Bd.Valor("SELECT idAuditor FROM OpinionAuditorControlInterno WHERE idEstudio = @p0 AND idDependencia = 143001", estudio)))
     End Sub
 
 End Class
