@@ -594,7 +594,7 @@ Namespace SistemaGestionRiesgos
 
             Dim innerJoin As String = "SELECT ee.idEstudioEscenario, ee.idEstudio, e.idEscenario" _
                 & ", ROUND(AVG(ea.proteccionExistenteAuditoria),2) AS porcentajePE FROM EstudioAmenazaEscenario eae,Escenario e, EstudioEscenario ee, EstudioAmenaza ea, ProtExistenteRiesgoResidualEmpresa pee, ProtExistenteRiesgoResidual pe, RiesgoInherente ri, Amenaza a" _
-                & " WHERE ee.idEstudioEscenario = @idEstudioEscenario AND ea.idProteccionEmpresaMonitoreo = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion AND ea.idRiesgoInherente = ri.idRiesgo AND eae.idEstudioEscenario = ee.idEstudioEscenario AND eae.idEstudioAmenaza = ea.idEstudioAmenaza" _
+                & " WHERE ee.idEstudioEscenario = @idEstudioEscenario AND ea.idProteccionEmpresaAuditoria = pee.idProteccionEmpresa AND pee.idProteccion = pe.idProteccion AND ea.idRiesgoInherente = ri.idRiesgo AND eae.idEstudioEscenario = ee.idEstudioEscenario AND eae.idEstudioAmenaza = ea.idEstudioAmenaza" _
                 & " AND ee.idEscenario = e.idEscenario AND ea.idEstudio = ee.idEstudio AND ea.idAmenaza = a.idAmenaza AND ea.tieneControl = 1 GROUP BY ee.idEstudioEscenario, ee.idEstudio, e.idEscenario"
 
             Dim dsEstudioEscenario = New DsEstudioEscenario()
