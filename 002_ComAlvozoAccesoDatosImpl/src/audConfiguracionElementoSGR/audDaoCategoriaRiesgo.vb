@@ -414,10 +414,10 @@ Namespace audConfiguracionElementoSGR
             LocalizadorAccesoDatos.DataBase), IDataBase)
 
             ' SELECT * returns every column of CategoriaRiesgo. The match is exact on both the
-            ' modality and the description.
+            ' modality and the description; a modality of 0 is stored as NULL and matches NULL.
             Dim sql As String = _
                 "SELECT * FROM CategoriaRiesgo " & _
-                "WHERE (idModRiesgo = @idModRiesgo) " & _
+                "WHERE (idModRiesgo = @idModRiesgo OR (idModRiesgo IS NULL AND @idModRiesgo IS NULL)) " & _
                 "AND descripcionCategoria = @descripcionCategoria " & _
                 " AND idEmpresa = @idEmpresa "
 
