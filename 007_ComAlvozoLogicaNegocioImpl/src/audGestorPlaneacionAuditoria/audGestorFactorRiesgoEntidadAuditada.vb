@@ -430,8 +430,9 @@ Namespace audGestorPlaneacionAuditoria
                 Next
 
             Catch ex As Exception
-                ' Any exception ends here and is not passed on to the caller.
+                ' Any exception is passed on to the caller.
                 db.RollbackTran()
+                Throw
             Finally
                 db.Close()
             End Try
