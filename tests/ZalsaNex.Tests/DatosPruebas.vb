@@ -211,4 +211,16 @@ Public Class DatosPruebas
         Assert.Equal({"040405", "040406"}, Bd.Valor("SELECT string_agg(DISTINCT idEtapa, ',') FROM SitioAmenaza WHERE idEstudio = @p0", estudio).ToString().Split(","c))
     End Sub
 
+    ' The audit average of a scenario takes its controlled threats by their audit protection level: a threat
+    ' audited at 40 that was never monitored counts.
+    <Fact>
+    Public Sub ElPromedioDeAuditoriaDeUnEscenarioCuentaLasAmenazasNoMonitoreadas()
+        EtapasFinales.NuevaPruebaCumplimiento(9200, "040406")
+        Bd.Ejecutar("UPDATE EstudioAmenaza SET tieneControl = TRUE, proteccionExistenteAuditoria = 40, idProteccionEmpresaAuditoria = 1, idProteccionEmpresaMonitoreo = NULL WHERE idEstudioAmenaza = 9201")
+        Dim dao = DirectCast(LocalizadorAccesoDatos.ObtenerServicio(LocalizadorAccesoDatos.DaoEstudioEscenario), Com.Alvozo.AccesoDatos.SistemaGestionRiesgos.IDaoEstudioEscenario)
+        Dim filas = dao.ConsultarPorcentajesProteccionExistenteAndRiesgoResidualAuditoriaCumplControlesPorEscenario(9201).tblEstudioEscenario
+        Assert.Equal(1, filas.Count)
+        Assert.Equal(40D, CDec(filas(0)("porcentajePE")))
+    End Sub
+
 End Class
