@@ -489,6 +489,17 @@ Public Class J22_CategoriasYModelosRiesgo
         Assert.Contains("J22 Operativo", PaginasJ17J24.Columna(b, "gvListaModeloRiesgo", 2))
     End Sub
 
+    ' A category with no risk model (model 0) is refused when another of the company without a model has
+    ' its name.
+    <Fact>
+    Public Sub UnaCategoriaSinModeloNoRepiteNombre()
+        Bd.Ejecutar("DELETE FROM CategoriaRiesgo WHERE descripcionCategoria = 'J22 Sin modelo'")
+        Dim categoria = Function(codigo As String) J14J31.ConFila(New DsCategoriaRiesgo, "idCategoriaRiesgo", 0, "idModRiesgo", 0, "idEmpresa", 1, "descripcionCategoria", "J22 Sin modelo",
+                                                                  "detalleCategoria", "Perdidas", "codigo", codigo, "provision", 0, "saldoProvision", 0, "idUsuario", 1)
+        J14J31.ElementoSGR().GuardarCategoria(categoria("J22S1"))
+        Assert.Throws(Of ExceptionLogicaNegocio)(Function() J14J31.ElementoSGR().GuardarCategoria(categoria("J22S2")))
+    End Sub
+
 End Class
 
 ' J23 Config: threats, controls, threat-control relation
