@@ -100,6 +100,21 @@ Public Class J09_CuestionariosEntidades
         Assert.Equal(2, PaginasJ17J24.Columna(b, "gvEmpresas", 2).Where(Function(r) r = PaginasJ09J16.Si).Count())
     End Sub
 
+    ' An answer to a factor that the auditing company has not weighted for the entity's sector cannot be
+    ' scored: the save fails instead of passing for done.
+    <Fact>
+    Public Sub UnFactorSinPonderacionDelSectorNoSeGuardaComoRespondido()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM RespuestaFactorRiesgoEntidadAud WHERE idEmpresa = 109700", "DELETE FROM FactorRiesgoEntidadAuditada WHERE idEmpresaAuditora = 109700",
+                      "DELETE FROM RespuestaFactor WHERE idRespuestaFactor = 109731", "DELETE FROM FactorRiesgo WHERE idFactorRiesgo = 109703", "DELETE FROM Empresa WHERE idEmpresa IN (109700, 109701)")
+        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idSector, idEmpresaAuditora, pertenecePlan) VALUES (109700, 'Auditora J09 B', 3, NULL, false), (109701, 'Vigilada J09 B', 3, 109700, true)")
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, unicaRespuesta) VALUES (109703, 109700, 'Factor J09 sin peso', true)")
+        Bd.Ejecutar("INSERT INTO RespuestaFactor (idRespuestaFactor, idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (109731, 109703, 'Alta', 100)")
+        Dim ds = J14J31.ConFila(New DsFactorRiesgoEntidadAuditada, "idEmpresaAuditada", 109701, "idFactorRiesgo", 109703, "idRespuestaFactor", 109731,
+                                "idEmpresaAuditora", 109700, "idFactorRiesgoEntidad", 0, "ponderacionFactor", 0)
+        Assert.ThrowsAny(Of Exception)(Sub() Servicio.GuardarRespuestaCuestionarioFactor(ds, anno, 109700))
+    End Sub
+
 End Class
 
 ' J10 Priorización externa: resultados, nivel de seguridad, exposición al riesgo, matriz del plan
