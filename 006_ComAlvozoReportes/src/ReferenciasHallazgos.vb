@@ -170,7 +170,7 @@ Public Class ReferenciasHallazgos
 
     Public Shared Function cargarPrioridadRecomendacioHallazgo(ByVal idPrioridad As Integer)
         Dim Prioridad As New audEjecutarAuditoria.audDaoHallazgos
-        Dim dsPrioridad As DataSet = Prioridad.ConsultarprioridadRecomendaciones("")
+        Dim dsPrioridad As DataSet = Prioridad.ConsultarprioridadRecomendaciones(CStr(idPrioridad))
         ' Rows(0) throws when the query returns no rows.
         Return dsPrioridad.Tables(0).Rows(0)("descripcion")
     End Function
