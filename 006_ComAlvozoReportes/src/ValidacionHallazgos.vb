@@ -31,7 +31,7 @@ Partial Public Class ValidacionHallazgos
     End Function
     Public Shared Function cargarPrioridadRecomendacioHallazgo(ByVal idPrioridad As Integer)
         Dim ConsultaPrioridadRecomendacion As New audDaoHallazgos
-        Dim Prioridad As DataSet = ConsultaPrioridadRecomendacion.ConsultarprioridadRecomendaciones("")
+        Dim Prioridad As DataSet = ConsultaPrioridadRecomendacion.ConsultarprioridadRecomendaciones(CStr(idPrioridad))
         Return Prioridad.Tables(0).Rows(0)("descripcion")
     End Function
     ''' <summary>
