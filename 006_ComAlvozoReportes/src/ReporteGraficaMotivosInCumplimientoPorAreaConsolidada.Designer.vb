@@ -16,6 +16,7 @@ Partial Class ReporteGraficaMotivosInCumplimientoPorAreaConsolidada
         Dim Corners2 As Telerik.Reporting.Charting.Styles.Corners = New Telerik.Reporting.Charting.Styles.Corners()
         Dim ReportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim ReportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim ReportParameter3 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
         Me.DetailSection1 = New Telerik.Reporting.DetailSection()
         Me.Chart1 = New Telerik.Reporting.Chart()
@@ -134,8 +135,11 @@ Partial Class ReporteGraficaMotivosInCumplimientoPorAreaConsolidada
         ReportParameter1.Name = "IdEstudio"
         ReportParameter1.Type = Telerik.Reporting.ReportParameterType.[Integer]
         ReportParameter2.Name = "IdEtapa"
+        ReportParameter3.Name = "IdEstudioArea"
+        ReportParameter3.Type = Telerik.Reporting.ReportParameterType.[Integer]
         Me.ReportParameters.Add(ReportParameter1)
         Me.ReportParameters.Add(ReportParameter2)
+        Me.ReportParameters.Add(ReportParameter3)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
     End Sub
