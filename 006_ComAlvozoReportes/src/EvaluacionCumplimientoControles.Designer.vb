@@ -301,7 +301,7 @@ Partial Class EvaluacionCumplimientoControles
         Me.TextBox27.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(3.912299156188965R, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.5999998450279236R, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.TextBox27.Style.Font.Bold = True
         Me.TextBox27.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Left
-        Me.TextBox27.Value = "=PESegunPruebaCumplimiento()"
+        Me.TextBox27.Value = "=RRSegunPruebaCumplimiento()"
         '
         'EvaluacionCumplimientoControles
         '

@@ -138,6 +138,9 @@ Partial Public Class EvaluacionCumplimientoControles
     Public Shared Function PESegunPruebaCumplimiento() As String
         Return My.Resources.Idioma.PESegunPruebaCumplimiento
     End Function
+    Public Shared Function RRSegunPruebaCumplimiento() As String
+        Return My.Resources.Idioma.RRSegunpruebasCumplimiento
+    End Function
     Public Shared Function Reporte() As String
         Return My.Resources.Idioma.DetalleEvaluacionCumplimientoControles
     End Function
