@@ -126,6 +126,12 @@ Public Class J44_HallazgosYRecomendaciones
         End Try
     End Sub
 
+    ' The findings' references and validation reports print the priority of the recommendation they are given.
+    <Fact>
+    Public Sub LosReportesDelHallazgoDanLaPrioridadPedida()
+        Assert.Equal({"Media", "Baja"}, {CStr(Com.Alvozo.Reportes.ReferenciasHallazgos.cargarPrioridadRecomendacioHallazgo(2)), CStr(Com.Alvozo.Reportes.ValidacionHallazgos.cargarPrioridadRecomendacioHallazgo(3))})
+    End Sub
+
 End Class
 
 ' J45 Audit stage 5: consolidated protection (PE/SAPE) and control-objective coverage reports
