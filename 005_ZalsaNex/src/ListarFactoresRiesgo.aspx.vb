@@ -104,7 +104,7 @@ Public Class ListarFactoresRiesgo
         Dim oPermisoDB As New ConfiguracionEmpresa.DaoUsuario
         Dim ODSPerfil = oPermisoDB.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim Oaudestadodeplan As New audPlaneacionAuditoria.audDaoEstadosPlaneacion
-        Dim ODsestodeplaneacion = Oaudestadodeplan.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
+        Dim ODsestodeplaneacion = Oaudestadodeplan.ConsultarEstadoDeplanExternas(Request("periodoFiscal"), Request("idEmpresa"))
         If ODSPerfil.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
