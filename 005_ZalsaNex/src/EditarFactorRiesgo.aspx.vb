@@ -106,7 +106,7 @@ Public Class EditarFactorRiesgo
         Dim dtsconsultaper As DataSet
         dtsconsultaper = usu.PerfilUsuario(CType(Session(WebCambios.DATOS_SESION), Sesion).IdUsuario, Request("idEmpresa"), 0)
         Dim dtarea As New audDaoEstadosPlaneacion
-        Dim dtsvaltarea As DataSet = dtarea.ConsultarEstadoDeplanInterno(Request("periodoFiscal"), Request("idEmpresa"))
+        Dim dtsvaltarea As DataSet = dtarea.ConsultarEstadoDeplanExternas(Request("periodoFiscal"), Request("idEmpresa"))
         If dtsconsultaper.Tables(0).Rows.Count = 0 Then
             Response.Redirect("~/Public/SinPermisos.aspx")
         End If
@@ -114,7 +114,7 @@ Public Class EditarFactorRiesgo
             btnAceptar.Enabled = False
         End If
         If dtsvaltarea.Tables(0).Rows.Count > 0 Then
-            If dtsvaltarea.Tables(0).Rows(0).Item("terminado") = 1 Then
+            If dtsvaltarea.Tables(0).Rows(0).Item("terminado") = 1 Or dtsvaltarea.Tables(0).Rows(0).Item("terminado") = True Then
                 btnAceptar.Enabled = False
             End If
         End If
