@@ -28,7 +28,7 @@ Public Class ReporteResultadosExpoARiesgosCategoriaPerfildosExternas
 
             Dim vEncabezado As EncabezadoAudap = Master
             Dim urlSiguente As String = "?idEmpresa=" & Request("IdEmpresa") & "&moduloplaneacion=2&PeriodoFiscal=" & Request("PeriodoFiscal") & "&idUsuario=" & Request("idUsuario")
-            vEncabezado.CargarMenuPlaneacionAnualInternas("040201", 8, urlSiguente, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
+            vEncabezado.CargarMenuPlaneacionAnualExternas("040201", 8, urlSiguente, CInt(Request("PeriodoFiscal")), CInt(Request("IdEmpresa")))
             vEncabezado.RutaPagina("0402010203", urlSiguente)
 
         End If
