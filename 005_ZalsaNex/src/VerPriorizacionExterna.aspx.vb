@@ -116,7 +116,7 @@ Public Class VerPriorizacionExterna
         rvGraficaTrabajosEspecificos1.IdEmpresa = CInt(Request("IdEmpresa"))
         rvGraficaTrabajosEspecificos1.IdSector = CInt(drpSector.SelectedValue)
         rvGraficaTrabajosEspecificos1.AnnoFiscal = CInt(Request("periodoFiscal"))
-        rvGraficaTrabajosEspecificos1.IdEmpresaAuditada = CInt(drpEmpresaAuditada.SelectedValue)
+        rvGraficaTrabajosEspecificos1.IdEmpresaAuditada = CInt(Val(drpEmpresaAuditada.SelectedValue))
         rvGraficaTrabajosEspecificos.Visible = True
 
         Dim rvGraficaCategoriasEspecificos1 As Com.Alvozo.Reportes.ReporteGraficaResultadosExpoARiesgosEmpresaEspecifico
@@ -124,7 +124,7 @@ Public Class VerPriorizacionExterna
         rvGraficaCategoriasEspecificos1.IdEmpresa = CInt(Request("IdEmpresa"))
         rvGraficaCategoriasEspecificos1.IdSector = CInt(drpSector.SelectedValue)
         rvGraficaCategoriasEspecificos1.AnnoFiscal = CInt(Request("periodoFiscal"))
-        rvGraficaCategoriasEspecificos1.IdCategoriaRiesgo = CInt(drpCategoriaRiesgoEspecifico.SelectedValue)
+        rvGraficaCategoriasEspecificos1.IdCategoriaRiesgo = CInt(Val(drpCategoriaRiesgoEspecifico.SelectedValue))
         rvGraficaCategoriasEspecificos.Visible = True
     End Sub
 #End Region
@@ -152,12 +152,14 @@ Public Class VerPriorizacionExterna
 
         'Creamos la matriz
         CrearMatriz(idEmpresa)
-        SumaImpactos()
-        TotalesPoFila()
-        PonderacionClasesRiesgo()
-        PonderacionFactorRiesgo()
-        Rankingporcolumna()
-        RankingPorFila()
+        If gvMatriz.Rows.Count > 0 Then
+            SumaImpactos()
+            TotalesPoFila()
+            PonderacionClasesRiesgo()
+            PonderacionFactorRiesgo()
+            Rankingporcolumna()
+            RankingPorFila()
+        End If
 
     End Sub
     Protected Sub drpSector_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles drpSector.SelectedIndexChanged
@@ -165,12 +167,14 @@ Public Class VerPriorizacionExterna
             panelcontGrilla.Visible = True
             'Creamos la matriz
             CrearMatriz(idEmpresa)
-            SumaImpactos()
-            TotalesPoFila()
-            PonderacionClasesRiesgo()
-            PonderacionFactorRiesgo()
-            Rankingporcolumna()
-            RankingPorFila()
+            If gvMatriz.Rows.Count > 0 Then
+                SumaImpactos()
+                TotalesPoFila()
+                PonderacionClasesRiesgo()
+                PonderacionFactorRiesgo()
+                Rankingporcolumna()
+                RankingPorFila()
+            End If
             LlenarEmpresasAuditoria()
             LlenarCategoriasRiesgo()
             LlenarCategoriasEspecifico()
@@ -664,7 +668,7 @@ Public Class VerPriorizacionExterna
     Private Sub LlenarEmpresasdeCategoriaEspecifico()
         Dim historicoPlan As New audDaoHistoricoExpoARiesgosFactor
         Dim priorizaEmpresas As DataSet
-        priorizaEmpresas = historicoPlan.ConsultarPriorizacionporCategoriaExternas(drpCategoriaRiesgoEspecifico.SelectedValue, Request("idEmpresa"), drpSector.SelectedValue, Request("periodoFiscal"))
+        priorizaEmpresas = historicoPlan.ConsultarPriorizacionporCategoriaExternas(Val(drpCategoriaRiesgoEspecifico.SelectedValue), Request("idEmpresa"), drpSector.SelectedValue, Request("periodoFiscal"))
         gvListaTrabajosEspecifico.DataSource = priorizaEmpresas
         gvListaTrabajosEspecifico.DataBind()
         gvListaTrabajosEspecifico.Visible = True
@@ -673,7 +677,7 @@ Public Class VerPriorizacionExterna
     Private Sub LlenarCategoriasdeEmpresaAuditoriaEspecifico()
         Dim historicoPlan As New audDaoHistoricoExpoARiesgosFactor
         Dim priorizaCategorias As DataSet
-        priorizaCategorias = historicoPlan.ConsultarPriorizacionporEmpresaExternas(drpEmpresaAuditada.SelectedValue, Request("idEmpresa"), drpSector.SelectedValue, Request("periodoFiscal"))
+        priorizaCategorias = historicoPlan.ConsultarPriorizacionporEmpresaExternas(Val(drpEmpresaAuditada.SelectedValue), Request("idEmpresa"), drpSector.SelectedValue, Request("periodoFiscal"))
         gvCategoriasEspecifico.DataSource = priorizaCategorias
         gvCategoriasEspecifico.DataBind()
         gvCategoriasEspecifico.Visible = True
