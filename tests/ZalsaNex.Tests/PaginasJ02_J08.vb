@@ -484,6 +484,23 @@ Public Class J06_FactoresRiesgo
         Assert.Matches("<input[^>]*name=""[^""]*\$btnAgregar""[^>]*disabled=""disabled""", b.Html)
     End Sub
 
+    ' Company 106900's external plan of the year is finished (its internal plan has none): the factor list of
+    ' sector 3 shows no delete link, and the factor form it opens keeps Aceptar disabled.
+    <Fact>
+    Public Sub UnPlanExternoTerminadoNoBorraNiCambiaSusFactores()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM EmpresasSeleccionadasPlanAnualprograma WHERE idEmpresa = 106900", "DELETE FROM factorRiesgoSectorClase WHERE idFactorRiesgo = 106901",
+                      "DELETE FROM FactorRiesgo WHERE idFactorRiesgo = 106901")
+        Dim b = Paginas.PlanExterno(106900, anno)
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, detalleFactor, ponderacionFactor, unicaRespuesta) VALUES (106901, 106900, 'J06 Solidez', 'Detalle', 50, false)")
+        Bd.Ejecutar("INSERT INTO factorRiesgoSectorClase (idFactorRiesgo, idSector) VALUES (106901, 3)")
+        Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnualprograma (annoFiscal, idEmpresa, idEmpresaSel, idSector, terminado) VALUES (@p0, 106900, 1, 3, true)", anno)
+        b.Abrir("/ListarFactoresRiesgo.aspx?IdEmpresa=106900&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idSector=3&idUsuario=1").SinFalla()
+        Assert.DoesNotContain("lnkEliminar", b.Html)
+        b.Pulsar("lnkEditar", "", Paginas.FilaCon(b, "gvListaFactores", "J06 Solidez")).SinFalla()
+        Assert.Matches("<input[^>]*name=""[^""]*\$btnAceptar""[^>]*disabled=""disabled""", b.Html)
+    End Sub
+
 End Class
 
 ' J07 Plan anual: categorías de riesgo aplicables y relación modelo-categoría
