@@ -177,6 +177,8 @@ Public Class J10_PriorizacionExterna
         Assert.Equal({"Banco J10", "Cooperativa J10"}, reporte.Select(Function(f) f("nombreEmpresa")))
         Assert.Equal({"31,00", "9,00"}, reporte.Select(Function(f) f("total")))
         Assert.Equal({"77,5", "22,5"}, reporte.Select(Function(f) f("ponderacion")))
+        ' its menu is the external plan's: the plan's detail, still pending, is no link
+        Assert.DoesNotMatch("<a class=""level\d+"" href=""[^""]*[?;]id=0402010302""", b.Html)
     End Sub
 
     ' An entity chosen in sector 2, which has no factors in the year, is ranked in no sector; the page opens
@@ -190,6 +192,16 @@ Public Class J10_PriorizacionExterna
         PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010202", "VerPriorizacionEntidadSegunNivelSeguridad").SinFalla()
         b.Enviar(V("drpSectores", "2"), objetivo:="drpSectores").SinFalla()
         Assert.Contains("lblNoEmpresa", b.Html)
+    End Sub
+
+    ' Before any risk category is marked applicable for the year, the plan matrix page opens, with no matrix.
+    <Fact>
+    Public Sub LaMatrizDeUnPlanSinCategoriasSeAbre()
+        Dim anno = PaginasJ09J16.PlanExterno(110)
+        Bd.Ejecutar("DELETE FROM ModeloCategoria WHERE annoFiscal = @p0 AND idEmpresa = 1", anno)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010203", "VerPriorizacionExterna").SinFalla()
+        Assert.Empty(b.Filas("gvMatriz"))
     End Sub
 
 End Class
