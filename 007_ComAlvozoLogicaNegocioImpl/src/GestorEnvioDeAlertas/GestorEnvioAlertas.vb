@@ -58,7 +58,8 @@ Namespace GestorEnvioDeAlertas
                 smtp.Port = CInt(configuracion.Item("puerto"))
                 smtp.EnableSsl = Not IsDBNull(configuracion.Item("HabilitaSSL")) AndAlso CBool(configuracion.Item("HabilitaSSL"))
                 If ValorTexto(configuracion.Item("pasWord")) <> "" Then
-                    smtp.Credentials = New System.Net.NetworkCredential(CStr(configuracion.Item("emailEnvios")), CStr(configuracion.Item("pasWord")))
+                    ' ConfiguracionCorreos guarda la contraseña en hexadecimal (EncriptarDatos)
+                    smtp.Credentials = New System.Net.NetworkCredential(CStr(configuracion.Item("emailEnvios")), System.Text.Encoding.Default.GetString(System.Runtime.Remoting.Metadata.W3cXsd2001.SoapHexBinary.Parse(CStr(configuracion.Item("pasWord"))).Value))
                 End If
                 Try
                     smtp.Send(mensaje)
