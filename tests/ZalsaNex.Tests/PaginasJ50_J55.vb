@@ -436,6 +436,8 @@ Friend Class ReceptorSmtp
     Private ReadOnly escucha As Net.Sockets.TcpListener
     Public ReadOnly Mensajes As New List(Of String)
     Public ReadOnly Destinatarios As New List(Of String)
+    ' the passwords the clients logged in with (AUTH LOGIN, which it offers)
+    Public ReadOnly Claves As New List(Of String)
     Public ReadOnly Puerto As Integer
 
     Public Sub New()
@@ -478,6 +480,18 @@ Friend Class ReceptorSmtp
                                 Mensajes.Add(datos.ToString())
                             End SyncLock
                             escritor.WriteLine("250 OK")
+                        ElseIf orden.StartsWith("EHLO") Then
+                            escritor.WriteLine("250-prueba")
+                            escritor.WriteLine("250 AUTH LOGIN")
+                        ElseIf orden = "AUTH LOGIN" Then
+                            escritor.WriteLine("334 VXNlcm5hbWU6")
+                            lector.ReadLine()
+                            escritor.WriteLine("334 UGFzc3dvcmQ6")
+                            Dim clave = Text.Encoding.UTF8.GetString(Convert.FromBase64String(lector.ReadLine()))
+                            SyncLock Mensajes
+                                Claves.Add(clave)
+                            End SyncLock
+                            escritor.WriteLine("235 OK")
                         ElseIf orden = "QUIT" Then
                             escritor.WriteLine("221 Adios")
                             Exit Do
@@ -642,6 +656,24 @@ Public Class J55_AlertasYEstadoRecomendaciones
         Assert.True(CBool(enviadas(155001)))
         Assert.True(IsDBNull(enviadas(155002)))
         Assert.True(IsDBNull(enviadas(155003)))
+    End Sub
+
+    ' ConfiguracionCorreos keeps the account's password in hexadecimal ("clave1" as 636C61766531); the
+    ' reminder logs in to the company's server with the password itself.
+    <Fact>
+    Public Sub ElRecordatorioEntraAlServidorConLaClaveDeLaCuenta()
+        Bd.Ejecutar("DELETE FROM RecordatorioAuditoriaFuncionario WHERE idRecordatorioAuditoria BETWEEN 155000 AND 155999")
+        EtapasFinales.BorrarRango(155000, "RecordatorioAuditoria", "idRecordatorioAuditoria", "Correo", "idCorreo", "Funcionario", "idFuncionario")
+        Bd.Ejecutar("DELETE FROM ConfiguraCorreo WHERE idEmpresa = 155011")
+        Bd.Ejecutar("INSERT INTO Funcionario (idFuncionario, nombreFuncionario, idEmpresa) VALUES (155011, 'Marta Diaz', 155011)")
+        Bd.Ejecutar("INSERT INTO Correo (idCorreo, idFuncionario, direccionCorreo) VALUES (155011, 155011, 'marta@empresa.test')")
+        Bd.Ejecutar("INSERT INTO RecordatorioAuditoria (idRecordatorioAuditoria, asuntoAlerta, mensajeAlerta, fechaAlerta) VALUES (155011, 'Vence', 'Debe implantar', @p0)", New Date(2001, 5, 1))
+        Bd.Ejecutar("INSERT INTO RecordatorioAuditoriaFuncionario (idRecordatorioAuditoria, idFuncionario) VALUES (155011, 155011)")
+        Using receptor As New ReceptorSmtp()
+            Call New Com.Alvozo.AccesoDatosImpl.audEjecutarAuditoria.audDaoConfiguracionCorreos().InsertarConfiguracioncorreo("127.0.0.1", receptor.Puerto, "alertas@zalsanex.test", "636C61766531", False, 155011, "Alertas ZalsaNex")
+            Com.Alvozo.LogicaNegocioImpl.GestorEnvioDeAlertas.GestorEnvioAlertas.getInstance().envioRecordatorios(New Date(2001, 5, 1))
+            Assert.Equal({"clave1"}, receptor.Claves)
+        End Using
     End Sub
 
 End Class
