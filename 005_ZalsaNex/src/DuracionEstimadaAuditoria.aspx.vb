@@ -14,6 +14,7 @@ Public Class DuracionEstimadaAuditoria
     Dim idUsuario As Integer
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        lblExito.Visible = False
 
         If Not IsPostBack Then
 
@@ -197,7 +198,7 @@ Public Class DuracionEstimadaAuditoria
     Private Sub CrearHorasEstimadas(ByVal fechaInicial As Date, ByVal fechaFinal As Date, _
                                 ByVal horasEstimadas As String, ByVal idEmpresa As Integer, ByVal idEstudio As Integer)
         Dim objaudDaoDuracionEstimada As audDaoDuracionEstimada = New audDaoDuracionEstimada()
-        objaudDaoDuracionEstimada.InsertarDuracionEstimada(fechaInicial, fechaFinal, horasEstimadas, idEmpresa, idEstudio)
+        If objaudDaoDuracionEstimada.InsertarDuracionEstimada(fechaInicial, fechaFinal, horasEstimadas, idEmpresa, idEstudio) = -1 Then Return
 
         lblExito.Text = String.Format(Me.GetGlobalResourceObject("idioma", "lblExito"))
 
