@@ -27,6 +27,20 @@ Public Class J34_PlaneacionEtapaUno
         Assert.Equal(0, dao.ConsultarHorasEstimadas(1, 135999).Tables(0).Rows.Count)
     End Sub
 
+    ' Modificar con horas de coma decimal, que la base no acepta, tras una modificación guardada: no se
+    ' dice guardado y la fila sigue con lo guardado antes.
+    <Fact>
+    Public Sub UnaDuracionQueNoSeGuardaNoSeDaPorGuardada()
+        AuditoriaPrueba.Crear(134300, 2, "DuracionEstimadaAuditoria")
+        Call New audDaoDuracionEstimada().InsertarDuracionEstimada(New DateTime(2026, 3, 2), New DateTime(2026, 4, 30), "120", 1, 134300)
+        Dim b = New Navegador().Entrar().Abrir(AuditoriaPrueba.Ruta("DuracionEstimadaAuditoria.aspx", 134300, "0404010104")).SinFalla()
+        b.Enviar(V("txtFechaInicial", "02/03/2026", "txtFechaFinal", "30/04/2026", "txtHoras", "12.5"), "btnModificar").SinFalla()
+        Assert.Contains("lblExito", b.Html)
+        b.Enviar(V("txtHoras", "14,5"), "btnModificar").SinFalla()
+        Assert.DoesNotContain("lblExito", b.Html)
+        Assert.Equal(12.5D, CDec(Bd.Valor("SELECT horasEstimadas FROM DuracionEstimadaAuditoria WHERE idEstudio = 134300")))
+    End Sub
+
     ' Auditoría de procesos 134100: sus dos objetivos propios y dos escenarios del proceso, y un
     ' objetivo de otro estudio que la página no ofrece. Cada paso hecho abre en el menú el siguiente:
     ' escenarios, puntos de interés (que en su primera visita, vacía, siguen siendo el paso en curso),
