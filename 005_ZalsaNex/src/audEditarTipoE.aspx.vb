@@ -82,9 +82,9 @@ Partial Public Class audEditarTipoE
             idEmpresa = CInt(lblIdEmpresa.Text)
             ' lblAuditora holds the HTML-encoded value set in Page_Load, so it is decoded before
             ' it goes back into the query string.
-            Response.Redirect("EditarEmpresa.aspx?IdEmpresa=" & idEmpresa & "&Auditora=" & Server.HtmlDecode(lblAuditora.Text) & "&idUsuario=" & Request("idUsuario"))
+            Response.Redirect("EditarEmpresa.aspx?IdEmpresa=" & idEmpresa & "&Auditora=" & Server.UrlEncode(Server.HtmlDecode(lblAuditora.Text)) & "&idUsuario=" & Request("idUsuario"))
         Else
-            Response.Redirect("EditarEmpresa.aspx?Auditora=" & Server.HtmlDecode(lblAuditora.Text) & "&idUsuario=" & Request("idUsuario"))
+            Response.Redirect("EditarEmpresa.aspx?Auditora=" & Server.UrlEncode(Server.HtmlDecode(lblAuditora.Text)) & "&idUsuario=" & Request("idUsuario"))
         End If
 
     End Sub
