@@ -379,6 +379,16 @@ Public Class J05_EntidadesVigiladas
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarTipoEmpresa(tipo("COOPERATIVA J05")))
     End Sub
 
+    ' audEditarTipoE: Volver takes the auditing company's name back whole, an ampersand and a hash in it too
+    <Fact>
+    Public Sub VolverDelTipoDeEntidadDevuelveElNombreDeLaAuditoraEntero()
+        Dim b = New Navegador().Entrar().Abrir("/Configuracion/EditarTipoE.aspx?IdEmpresa=1&Auditora=" & Uri.EscapeDataString("Banco A&B #1") & "&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnVolverTE").SinFalla()
+        Dim consulta = Web.HttpUtility.ParseQueryString(b.Url.Query)
+        Assert.Equal("Banco A&B #1", consulta("Auditora"))
+        Assert.Equal("1", consulta("idUsuario"))
+    End Sub
+
 End Class
 
 ' J06 Plan anual: factores de riesgo, respuestas y cuestionarios
