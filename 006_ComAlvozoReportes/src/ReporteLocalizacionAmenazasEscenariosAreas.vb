@@ -97,6 +97,8 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosAreas
         Return Idioma.ReporteLocalizacionAmenazasEscenariosVsAreas
     End Function
 
+    Private _columnasArea As New System.Collections.Generic.List(Of ReportItemBase)
+
     Private Sub ReportePerfilDeRiesgoResidualPorCategoríaDeRiesgo_NeedDataSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.NeedDataSource
         Dim servicioEtapaDos As ISistemaGestionRiesgosEtapaDos = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaDos)
         Dim servicioEtapaTres As ISistemaGestionRiesgosEtapaTres = LocalizadorServicios.ObtenerServicio(LocalizadorServicios.SistemaGestionRiesgosEtapaTres)
@@ -115,6 +117,11 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosAreas
 
         Dim textoSuma As String
         Dim indiceColumna As Integer = 0
+        For Each columnaPrevia As ReportItemBase In _columnasArea
+            Me.ReportHeaderSection1.Items.Remove(columnaPrevia)
+            Me.DetailSection1.Items.Remove(columnaPrevia)
+        Next
+        _columnasArea.Clear()
         ' Area columns are added in the order of ds.TblEstudioArea, so column 3 + n always belongs
         ' to ds.TblEstudioArea(n). Two areas with the same idArea would add a duplicate column
         ' name and throw.
@@ -124,6 +131,7 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosAreas
 
             Dim titulo As New TextBox
             Me.ReportHeaderSection1.Items.AddRange(New ReportItemBase() {titulo})
+            _columnasArea.Add(titulo)
             ' Columns are 2.2327 cm wide and touch each other. Column 0 starts at 6.4076 + 0.5 =
             ' 6.9076 cm and column 2 at 6.9076 + 4.4654 = 11.373 cm. Only four columns end inside
             ' the 16.43 cm report width.
@@ -135,6 +143,7 @@ Partial Public Class ReporteLocalizacionAmenazasEscenariosAreas
 
             Dim txtEsencario As TextBox = New TextBox
             Me.DetailSection1.Items.AddRange(New ReportItemBase() {txtEsencario})
+            _columnasArea.Add(txtEsencario)
             txtEsencario.Location = New Telerik.Reporting.Drawing.PointU(New Unit(6.4076070785522461 + (2.2327036857604981 * indiceColumna) + 0.5, UnitType.Cm), New Unit(0.05311027541756630, UnitType.Cm))
             txtEsencario.Name = "txtArea" & indiceColumna
             txtEsencario.Size = New Telerik.Reporting.Drawing.SizeU(New Unit(2.2327036857604981, UnitType.Cm), New Unit(0.59999984502792358, UnitType.Cm))
