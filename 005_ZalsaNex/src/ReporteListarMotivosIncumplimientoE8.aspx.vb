@@ -46,13 +46,14 @@ Public Class ReporteListarMotivosIncumplimientoE8
                 TipoResponsabilidad = "RI"
                 TipoSeguimiento = "PS"
             End If
+            ViewState("Etapa") = Etapa
         End If
 
         Dim ListaMotivosIncumplimiento As ListaMotivosIncumplimientoE8 = rvListaMotivosE6.Report
         If Not IsNothing(Request("IdEmpresa")) Then
             ListaMotivosIncumplimiento.IdEmpresa = CInt(Request("IdEmpresa"))
             ListaMotivosIncumplimiento.IdEstudio = CInt(Request("idEstudio"))
-            ListaMotivosIncumplimiento.IdEtapa = Etapa
+            ListaMotivosIncumplimiento.IdEtapa = ViewState("Etapa")
             idEmpresa = CInt(Request("IdEmpresa"))
         End If
         'Determina si el estudio tiene información por medio del proceso almacenado y si no la tiene muestra el label con el mensaje
