@@ -127,6 +127,15 @@ Public Class J41_MatricesLocalizacion
         Assert.Single(Regex.Matches(EtapasFinales.Renderizar(reporte), ">Riesgo operativo</td>"))
     End Sub
 
+    ' El reporte de escenarios y áreas que el visor vuelve a generar en un postback lleva cada área una vez.
+    <Fact>
+    Public Sub ElReporteDeEscenariosYAreasEnUnPostbackNoRepiteLasAreas()
+        EstudioRiesgos.Crear(141000)
+        Dim b = New Navegador().Entrar().Abrir(EstudioRiesgos.Ruta("ReporteLocalizacionAmenazasEscenariosAreas.aspx", 141001, "0404040402")).SinFalla()
+        Assert.Single(Regex.Matches(b.Html, ">Tesorería</td>"))
+        Assert.Single(Regex.Matches(b.Enviar().SinFalla().Html, ">Tesorería</td>"))
+    End Sub
+
 End Class
 
 ' J42 Etapa 4: objetivos de control por escenario y por amenaza
