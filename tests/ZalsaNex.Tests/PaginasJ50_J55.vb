@@ -424,6 +424,18 @@ Public Class J54_PlanYEjecucionSeguimiento
         Assert.Contains("Saldos sin conciliar", b.Texto())
     End Sub
 
+    ' The report of the stage's reasons shows them again when the viewer posts the page back.
+    <Fact>
+    Public Sub ElReporteDeMotivosLosMuestraTambienEnUnPostback()
+        Const estudio As Integer = 154201
+        EstudiosPrueba.Crear(estudio, 1)
+        Bd.Ejecutar("DELETE FROM MotivosSeguimiento WHERE idEstudio = @p0", estudio)
+        Bd.Ejecutar("INSERT INTO MotivosSeguimiento (idMotivo, descripcion, idEstudio, idEtapa) VALUES (154201, 'Falta de presupuesto', @p0, '040405')", estudio)
+        Dim b = New Navegador().Entrar().Abrir(Etapas5y6.Ruta("Reportes/audEtapa8/ReporteListarMotivosIncumplimientoE8.aspx", estudio, "0404080102", "&E=040405")).SinFalla()
+        Assert.Contains("Falta de presupuesto", b.Html)
+        Assert.Contains("Falta de presupuesto", b.Enviar().SinFalla().Html)
+    End Sub
+
 End Class
 
 ''' <summary>
