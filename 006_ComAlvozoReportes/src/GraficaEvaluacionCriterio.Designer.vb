@@ -13,6 +13,7 @@ Partial Class GraficaEvaluacionCriterio
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(GraficaEvaluacionCriterio))
         Dim ReportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Dim ReportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
+        Dim ReportParameter3 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter()
         Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection()
         Me.DetailSection1 = New Telerik.Reporting.DetailSection()
         Me.Chart1 = New Telerik.Reporting.Chart()
@@ -132,8 +133,11 @@ Partial Class GraficaEvaluacionCriterio
         ReportParameter1.Type = Telerik.Reporting.ReportParameterType.[String]
         ReportParameter2.Name = "IdEstudio"
         ReportParameter2.Type = Telerik.Reporting.ReportParameterType.[String]
+        ReportParameter3.Name = "IdEstudioArea"
+        ReportParameter3.Type = Telerik.Reporting.ReportParameterType.[Integer]
         Me.ReportParameters.Add(ReportParameter1)
         Me.ReportParameters.Add(ReportParameter2)
+        Me.ReportParameters.Add(ReportParameter3)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
 

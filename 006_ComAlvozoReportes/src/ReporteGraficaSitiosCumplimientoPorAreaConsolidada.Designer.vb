@@ -19,6 +19,7 @@ Partial Class ReporteGraficaSitiosCumplimientoPorAreaConsolidada
         Dim ReportParameter1 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter
         Dim ReportParameter2 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter
         Dim ReportParameter3 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter
+        Dim ReportParameter4 As Telerik.Reporting.ReportParameter = New Telerik.Reporting.ReportParameter
         Me.PageHeaderSection1 = New Telerik.Reporting.PageHeaderSection
         Me.DetailSection1 = New Telerik.Reporting.DetailSection
         Me.Chart1 = New Telerik.Reporting.Chart
@@ -139,9 +140,12 @@ Partial Class ReporteGraficaSitiosCumplimientoPorAreaConsolidada
         ReportParameter2.Name = "IdEtapa"
         ReportParameter3.Name = "IdEmpresa"
         ReportParameter3.Type = Telerik.Reporting.ReportParameterType.[Integer]
+        ReportParameter4.Name = "IdEstudioArea"
+        ReportParameter4.Type = Telerik.Reporting.ReportParameterType.[Integer]
         Me.ReportParameters.Add(ReportParameter1)
         Me.ReportParameters.Add(ReportParameter2)
         Me.ReportParameters.Add(ReportParameter3)
+        Me.ReportParameters.Add(ReportParameter4)
         Me.Style.BackgroundColor = System.Drawing.Color.White
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
 
