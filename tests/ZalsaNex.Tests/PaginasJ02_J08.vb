@@ -379,6 +379,16 @@ Public Class J05_EntidadesVigiladas
         Assert.Throws(Of ExceptionLogicaNegocio)(Sub() servicio.GuardarTipoEmpresa(tipo("COOPERATIVA J05")))
     End Sub
 
+    ' audEditarTipoE: Volver takes the auditing company's name back whole, an ampersand and a hash in it too
+    <Fact>
+    Public Sub VolverDelTipoDeEntidadDevuelveElNombreDeLaAuditoraEntero()
+        Dim b = New Navegador().Entrar().Abrir("/Configuracion/EditarTipoE.aspx?IdEmpresa=1&Auditora=" & Uri.EscapeDataString("Banco A&B #1") & "&idUsuario=1").SinFalla()
+        b.Enviar(boton:="btnVolverTE").SinFalla()
+        Dim consulta = Web.HttpUtility.ParseQueryString(b.Url.Query)
+        Assert.Equal("Banco A&B #1", consulta("Auditora"))
+        Assert.Equal("1", consulta("idUsuario"))
+    End Sub
+
 End Class
 
 ' J06 Plan anual: factores de riesgo, respuestas y cuestionarios
@@ -482,6 +492,23 @@ Public Class J06_FactoresRiesgo
         b.Enviar(boton:="btnAgregar").SinFalla()
         Assert.Contains("EditarRespuestaFactor.aspx", b.Url.ToString())
         Assert.Matches("<input[^>]*name=""[^""]*\$btnAgregar""[^>]*disabled=""disabled""", b.Html)
+    End Sub
+
+    ' Company 106900's external plan of the year is finished (its internal plan has none): the factor list of
+    ' sector 3 shows no delete link, and the factor form it opens keeps Aceptar disabled.
+    <Fact>
+    Public Sub UnPlanExternoTerminadoNoBorraNiCambiaSusFactores()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM EmpresasSeleccionadasPlanAnualprograma WHERE idEmpresa = 106900", "DELETE FROM factorRiesgoSectorClase WHERE idFactorRiesgo = 106901",
+                      "DELETE FROM FactorRiesgo WHERE idFactorRiesgo = 106901")
+        Dim b = Paginas.PlanExterno(106900, anno)
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, detalleFactor, ponderacionFactor, unicaRespuesta) VALUES (106901, 106900, 'J06 Solidez', 'Detalle', 50, false)")
+        Bd.Ejecutar("INSERT INTO factorRiesgoSectorClase (idFactorRiesgo, idSector) VALUES (106901, 3)")
+        Bd.Ejecutar("INSERT INTO EmpresasSeleccionadasPlanAnualprograma (annoFiscal, idEmpresa, idEmpresaSel, idSector, terminado) VALUES (@p0, 106900, 1, 3, true)", anno)
+        b.Abrir("/ListarFactoresRiesgo.aspx?IdEmpresa=106900&moduloplaneacion=2&PeriodoFiscal=" & anno & "&idSector=3&idUsuario=1").SinFalla()
+        Assert.DoesNotContain("lnkEliminar", b.Html)
+        b.Pulsar("lnkEditar", "", Paginas.FilaCon(b, "gvListaFactores", "J06 Solidez")).SinFalla()
+        Assert.Matches("<input[^>]*name=""[^""]*\$btnAceptar""[^>]*disabled=""disabled""", b.Html)
     End Sub
 
 End Class

@@ -100,6 +100,21 @@ Public Class J09_CuestionariosEntidades
         Assert.Equal(2, PaginasJ17J24.Columna(b, "gvEmpresas", 2).Where(Function(r) r = PaginasJ09J16.Si).Count())
     End Sub
 
+    ' An answer to a factor that the auditing company has not weighted for the entity's sector cannot be
+    ' scored: the save fails instead of passing for done.
+    <Fact>
+    Public Sub UnFactorSinPonderacionDelSectorNoSeGuardaComoRespondido()
+        Dim anno = PlanAnualPruebas.AnnoActual()
+        J14J31.Borrar("DELETE FROM RespuestaFactorRiesgoEntidadAud WHERE idEmpresa = 109700", "DELETE FROM FactorRiesgoEntidadAuditada WHERE idEmpresaAuditora = 109700",
+                      "DELETE FROM RespuestaFactor WHERE idRespuestaFactor = 109731", "DELETE FROM FactorRiesgo WHERE idFactorRiesgo = 109703", "DELETE FROM Empresa WHERE idEmpresa IN (109700, 109701)")
+        Bd.Ejecutar("INSERT INTO Empresa (idEmpresa, nombreEmpresa, idSector, idEmpresaAuditora, pertenecePlan) VALUES (109700, 'Auditora J09 B', 3, NULL, false), (109701, 'Vigilada J09 B', 3, 109700, true)")
+        Bd.Ejecutar("INSERT INTO FactorRiesgo (idFactorRiesgo, idEmpresa, descripcionFactor, unicaRespuesta) VALUES (109703, 109700, 'Factor J09 sin peso', true)")
+        Bd.Ejecutar("INSERT INTO RespuestaFactor (idRespuestaFactor, idFactorRiesgo, descripcionRespuesta, pesoRespuesta) VALUES (109731, 109703, 'Alta', 100)")
+        Dim ds = J14J31.ConFila(New DsFactorRiesgoEntidadAuditada, "idEmpresaAuditada", 109701, "idFactorRiesgo", 109703, "idRespuestaFactor", 109731,
+                                "idEmpresaAuditora", 109700, "idFactorRiesgoEntidad", 0, "ponderacionFactor", 0)
+        Assert.ThrowsAny(Of Exception)(Sub() Servicio.GuardarRespuestaCuestionarioFactor(ds, anno, 109700))
+    End Sub
+
 End Class
 
 ' J10 Priorización externa: resultados, nivel de seguridad, exposición al riesgo, matriz del plan
@@ -162,6 +177,8 @@ Public Class J10_PriorizacionExterna
         Assert.Equal({"Banco J10", "Cooperativa J10"}, reporte.Select(Function(f) f("nombreEmpresa")))
         Assert.Equal({"31,00", "9,00"}, reporte.Select(Function(f) f("total")))
         Assert.Equal({"77,5", "22,5"}, reporte.Select(Function(f) f("ponderacion")))
+        ' its menu is the external plan's: the plan's detail, still pending, is no link
+        Assert.DoesNotMatch("<a class=""level\d+"" href=""[^""]*[?;]id=0402010302""", b.Html)
     End Sub
 
     ' An entity chosen in sector 2, which has no factors in the year, is ranked in no sector; the page opens
@@ -175,6 +192,16 @@ Public Class J10_PriorizacionExterna
         PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010202", "VerPriorizacionEntidadSegunNivelSeguridad").SinFalla()
         b.Enviar(V("drpSectores", "2"), objetivo:="drpSectores").SinFalla()
         Assert.Contains("lblNoEmpresa", b.Html)
+    End Sub
+
+    ' Before any risk category is marked applicable for the year, the plan matrix page opens, with no matrix.
+    <Fact>
+    Public Sub LaMatrizDeUnPlanSinCategoriasSeAbre()
+        Dim anno = PaginasJ09J16.PlanExterno(110)
+        Bd.Ejecutar("DELETE FROM ModeloCategoria WHERE annoFiscal = @p0 AND idEmpresa = 1", anno)
+        Dim b = New Navegador().Entrar()
+        PaginasJ09J16.AbrirPlan(b, anno, "040201", "0402010203", "VerPriorizacionExterna").SinFalla()
+        Assert.Empty(b.Filas("gvMatriz"))
     End Sub
 
 End Class

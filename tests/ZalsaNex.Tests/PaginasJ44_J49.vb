@@ -126,6 +126,12 @@ Public Class J44_HallazgosYRecomendaciones
         End Try
     End Sub
 
+    ' The findings' references and validation reports print the priority of the recommendation they are given.
+    <Fact>
+    Public Sub LosReportesDelHallazgoDanLaPrioridadPedida()
+        Assert.Equal({"Media", "Baja"}, {CStr(Com.Alvozo.Reportes.ReferenciasHallazgos.cargarPrioridadRecomendacioHallazgo(2)), CStr(Com.Alvozo.Reportes.ValidacionHallazgos.cargarPrioridadRecomendacioHallazgo(3))})
+    End Sub
+
 End Class
 
 ' J45 Audit stage 5: consolidated protection (PE/SAPE) and control-objective coverage reports
@@ -510,6 +516,14 @@ Public Class J49_ResultadosPruebasCumplimiento
         Dim b = New Navegador().Entrar("j49norte").SinFalla()
         b.Abrir("/ResultadosEvaluacionporSitioyAmenaza.aspx?idEmpresa=1&idUsuario=149702&idEstudio=149701&id=0404060204").SinFalla()
         Assert.Equal({"149701"}, b.Opciones("drpSitioSeleccionado").Select(Function(o) o.Item1))
+    End Sub
+
+    ' The consolidated reasons chart takes the study area its page may give it.
+    <Fact>
+    Public Sub ElGraficoConsolidadoDeMotivosTomaElAreaDelEstudio()
+        Dim reporte As New Com.Alvozo.Reportes.ReporteGraficaMotivosInCumplimientoPorAreaConsolidada()
+        reporte.IdEstudioArea = 149001
+        Assert.Equal(149001, reporte.IdEstudioArea)
     End Sub
 
 End Class
