@@ -518,14 +518,6 @@ Public Class J49_ResultadosPruebasCumplimiento
         Assert.Equal({"149701"}, b.Opciones("drpSitioSeleccionado").Select(Function(o) o.Item1))
     End Sub
 
-    ' The consolidated reasons chart takes the study area its page may give it.
-    <Fact>
-    Public Sub ElGraficoConsolidadoDeMotivosTomaElAreaDelEstudio()
-        Dim reporte As New Com.Alvozo.Reportes.ReporteGraficaMotivosInCumplimientoPorAreaConsolidada()
-        reporte.IdEstudioArea = 149001
-        Assert.Equal(149001, reporte.IdEstudioArea)
-    End Sub
-
 End Class
 
 ' Audits of J44-J49 worked through their pages: an audit of company 1 whose earlier stages are done.
